@@ -1,0 +1,55 @@
+Partial Class R4010
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnExcluirIdeDep As System.Windows.Forms.Button
+    Friend WithEvents btnSalvarIdeDep As System.Windows.Forms.Button
+    Friend WithEvents DataGridIdeDep As System.Windows.Forms.DataGridView
+    Friend WithEvents txtcpfDep As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents grpBenefPen_DedSusp As System.Windows.Forms.GroupBox
+    Friend WithEvents txtvlrDepenSusp_DedSusp As System.Windows.Forms.TextBox
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents btnNovoBenefPen_DedSusp As System.Windows.Forms.Button
+    Friend WithEvents btnExcluirBenefPen_DedSusp As System.Windows.Forms.Button
+    Friend WithEvents btnSalvarBenefPen_DedSusp As System.Windows.Forms.Button
+    Friend WithEvents DataGridBenefPen_DedSusp As System.Windows.Forms.DataGridView
+    Friend WithEvents txtcpfDep_DedSusp As System.Windows.Forms.TextBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents chkindJud As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbindFciScp As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents btnExcluirInfoProcJud As System.Windows.Forms.Button
+    Friend WithEvents btnSalvarInfoProcJud As System.Windows.Forms.Button
+    Friend WithEvents btnExcluirInfoRRA As System.Windows.Forms.Button
+    Friend WithEvents btnSalvarInfoRRA As System.Windows.Forms.Button
+    Friend WithEvents btnExcluirInfoPgtoExt As System.Windows.Forms.Button
+    Friend WithEvents btnSalvarInfoPgtoExt As System.Windows.Forms.Button
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents grpInfoReemb As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbtpInscPrestador_InfoReemb As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtvlrReembAnt_InfoReemb As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txtvlrReemb_InfoReemb As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents btnNovoInfoReemb As System.Windows.Forms.Button
+    Friend WithEvents btnExcluirInfoReemb As System.Windows.Forms.Button
+    Friend WithEvents btnSalvarInfoReemb As System.Windows.Forms.Button
+    Friend WithEvents DataGridInfoReemb As System.Windows.Forms.DataGridView
+    Friend WithEvents txtnrInscPrestador_InfoReemb As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents grpInfoDependPl As System.Windows.Forms.GroupBox
+    Friend WithEvents grpInfoReembDep As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbtpInsc_InfoReembDep As System.Windows.Forms.ComboBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtvlrReembAnt_InfoReembDep As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtvlrReemb_InfoReembDep As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents btnNovoInfoReembDep As System.Windows.Forms.Button
+    Friend WithEvents btnExcluirInfoReembDep As System.Windows.Forms.Button
+    Friend WithEvents btnSalvarInfoReembDep As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,227 @@
+Imports RFDFuncoes
+Imports System.Data.OleDb
+Imports RFDFuncoes.NumericFormat
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class RFDGadgetLivrosFiscais
+    Inherits System.Windows.Forms.Form
+
+    'Exigido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents DSLivrosFiscais As System.Data.DataSet
+    Friend WithEvents tc As System.Windows.Forms.TabControl
+    Friend WithEvents tpLivros As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtQtdeLinhasUteis As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtMargemEsquerda As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cbTermoAutomatico As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCompetenciaAte As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtCompetenciaDe As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtPrimeiraFolha As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtUltimaFolha As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents tpTermos As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtRegistroNumero As System.Windows.Forms.TextBox
+    Friend WithEvents cmbContador As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtDataDoArquivamento As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtOrgao As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtNumeroDaOrdem As System.Windows.Forms.TextBox
+    Friend WithEvents txtSocioResponsavelCPF As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtSocioResponsavelNome As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtDataDoEncerramento As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtFolhaEncerramento As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtDataDeAbertura As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents gbModelos As System.Windows.Forms.GroupBox
+    Friend WithEvents rbComercio As System.Windows.Forms.RadioButton
+    Friend WithEvents rbIndustria As System.Windows.Forms.RadioButton
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cbTrocarExpressao As System.Windows.Forms.CheckBox
+    Friend WithEvents btnOpcoes As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuLivros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirRegistroDeEntradas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirRegistroDeSaidas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTermos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTermoRegistroDeEntradas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTermoRegistroDeSaidas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnTermoApuracaoDoICMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTermoApuracaoDoIPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirRegistroDeEntradasExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtgExpExcel As System.Windows.Forms.DataGridView
+    Friend WithEvents btnImprimirRegistroDeSaidasExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnApuracaoIPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnApuracaoICMS As System.Windows.Forms.ToolStripMenuItem
+
+    ''' <summary>
+    ''' One connection, command and reader serve every routine of the form. Each use must leave them
+    ''' in a state the next query can reuse.
+    ''' </summary>
+    Dim Funcoes As New RFDMonitorFuncoes
+    Dim strSelectSQL As String = ""
+    Dim DB As New OleDbConnection
+    Dim cmd As New OleDbCommand
+    Dim RS As OleDbDataReader
+    Dim SQL As String = ""
+
+    ''' <summary>
+    ''' Stays Nothing until a transaction is begun on DB.
+    ''' </summary>
+    Dim objTran As OleDbTransaction
+
+    Public OperacaoProibida As Boolean = False
+    Public CaixaEntrada As String
+    Public Ano As String = ""
+    Public Mes As String = ""
+    Public TSPED As String = ""
+    Public ConnectionStringMYGASGER As String = ""
+    Public ConnectionStringCENTRALIZADOR As String = ""
+    Public MySettingsUsuarioLogin As String = ""
+
+    Public CaixaEntradaNome As String = ""
+    Public CaixaEntradaEndereco As String = ""
+    Public CaixaEntradaIE As String = ""
+    Public CaixaEntradaCidade As String = ""
+    Public CaixaEntradaUF As String = ""
+    Public CaixaEntradaNumero As String = ""
+    Public CaixaEntradaBairro As String = ""
+
+    Public CaixaEntradaContadorNome As String = ""
+    Public CaixaEntradaContadorCPF As String = ""
+    Public CaixaEntradaContadorCRC As String = ""
+    Public Cod_MunCaixaEntrada As String = ""
+    ''' <summary>
+    ''' Stays at DateTime.MinValue until assigned.
+    ''' </summary>
+    Dim CompetenciaInicial As DateTime
+
+    ''' <summary>
+    ''' These flags are text defaulting to "N", so checks must compare against the same strings
+    ''' rather than a Boolean.
+    ''' </summary>
+    Public MySettingsEstaServidorHistorico As String = "N"
+    Public MySettingsExercicioEscolhido As String = ""
+    Public IncluirSTLivroFiscal As String = "N"
+
+    Dim IND_OPER As String = ""
+
+    ''' <summary>
+    ''' Tabela and Linha are Nothing until a report table is created.
+    ''' </summary>
+    Dim Tabela As RFDFuncoes.Relatorio.Livro_E_SDataTable
+    Dim Linha As RFDFuncoes.Relatorio.Livro_E_SRow
+    ''' <summary>
+    ''' TabelaExcel and LinhaTabelaExcel are Nothing until a table is built for export.
+    ''' </summary>
+    Dim TabelaExcel As DataTable
+    Dim LinhaTabelaExcel As DataRow
+
+    Dim LinhaDetalhe As String = ""
+    ''' <summary>
+    ''' Kept as a String like the margin, so any arithmetic on it needs a conversion first.
+    ''' </summary>
+    Dim QtdeColunas As String = "150"
+    Dim MargemEsquerda As String = ""
+    ''' <summary>
+    ''' The period bounds are also DateTime.MinValue until the caller sets them.
+    ''' </summary>
+    Public PeriodoDe As DateTime
+    Public PeriodoAte As DateTime
+    Dim Competencia As String = ""
+    ''' <summary>
+    ''' The counters and page numbers start at zero for each new form instance.
+    ''' </summary>
+    Dim ContadorDeLinhas As Integer = 0
+    Dim ContadorGeralDeLinhas As Integer = 0
+    Dim Pagina As Integer = 0
+    Dim PagSEQ As Integer = 0
+    Dim QtdeLinhasUteis As Integer = 0
+    Dim NumeroDaOrdem As Integer = 0
+    Dim UltimaFolha As Integer = 0
+    Dim PaginaAdicional As Integer = 0
+
+    'Armazenará os dados da linha do Registro 9999
+    Dim COL01 As String = "0.00"
+    ''' <summary>
+    ''' The totals are held as formatted text, not Decimal, so summing them means parsing each
+    ''' value.
+    ''' </summary>
+    Dim COL02 As String = "0.00"
+    Dim COL03 As String = "0.00"
+    Dim COL04 As String = "0.00"
+    Dim COL05 As String = "0.00"
+    Dim COL06 As String = "0.00"
+    Dim COL07 As String = "0.00"
+    Dim COL08 As String = "0.00"
+    Dim COL09 As String = "0.00"
+    Dim COL10 As String = "0.00"
+    Dim COL11 As String = "0.00"
+    Dim COL12 As String = "0.00"
+    Dim COL13 As String = "0.00"
+    Dim COL14 As String = "0.00"
+    Dim COL15 As String = "0.00"
+    Dim COL16 As String = "0.00"
+    Dim COL17 As String = "0.00"
+    Dim COL18 As String = "0.00"
+
+    Dim TermoUtilizado As String = "Folha"
+    Dim AlinhamentoDoTermoUtilizado As Integer = 3
+
+    Dim DS As New DataSet
+    Dim DA As New OleDbDataAdapter
+
+    Dim Relatorio As String = ""
+
+    ''' <summary>
+    ''' Field initializers run before this call. None of them may refer to a control, since every
+    ''' WithEvents field above is Nothing until InitializeComponent returns.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Descartar substituições de formulário para limpar a lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            ' components stays Nothing when the designer adds no container-owned components. Other
+            ' objects are touched only when disposing is True, never on the finalizer path.
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            ' Called in Finally so the base form is always disposed, even if disposing the
+            ' designer components throws.
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class

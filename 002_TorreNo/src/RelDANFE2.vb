@@ -1,0 +1,8 @@
+Partial Class RelDANFE2
+
+
+    Partial Class RelDANFE2DataTable
+
+    End Class
+
+End Class

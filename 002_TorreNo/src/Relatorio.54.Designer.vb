@@ -1,0 +1,545 @@
+Partial Public Class Relatorio
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class ConsultaLogAlteracaoDataTable
+        Inherits Global.System.Data.TypedTableBase(Of ConsultaLogAlteracaoRow)
+        
+        Public Event ConsultaLogAlteracaoRowChanging As ConsultaLogAlteracaoRowChangeEventHandler
+        
+        Public Event ConsultaLogAlteracaoRowChanged As ConsultaLogAlteracaoRowChangeEventHandler
+        
+        Public Event ConsultaLogAlteracaoRowDeleting As ConsultaLogAlteracaoRowChangeEventHandler
+        
+        Public Event ConsultaLogAlteracaoRowDeleted As ConsultaLogAlteracaoRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NUM_DOCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNUM_DOC
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_NUM_ITEMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_NUM_ITEM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DescricaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDescricao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CamposSalvosColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCamposSalvos
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property UsuarioColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUsuario
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NomeUsuarioColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNomeUsuario
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As ConsultaLogAlteracaoRow
+            Get
+                Return CType(Me.Rows(index),ConsultaLogAlteracaoRow)
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddConsultaLogAlteracaoRow(ByVal row As ConsultaLogAlteracaoRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddConsultaLogAlteracaoRow( _
+                    ByVal CaixaEntrada As String,  _
+                    ByVal NomeCaixaEntrada As String,  _
+                    ByVal Ano As String,  _
+                    ByVal Mes As String,  _
+                    ByVal IND_OPER As String,  _
+                    ByVal COD_PART As String,  _
+                    ByVal RazaoSocial As String,  _
+                    ByVal COD_SIT As String,  _
+                    ByVal COD_MOD As String,  _
+                    ByVal SER As String,  _
+                    ByVal NUM_DOC As String,  _
+                    ByVal C170_NUM_ITEM As String,  _
+                    ByVal Descricao As String,  _
+                    ByVal CamposSalvos As String,  _
+                    ByVal Usuario As String,  _
+                    ByVal NomeUsuario As String) As ConsultaLogAlteracaoRow
+            Dim rowConsultaLogAlteracaoRow As ConsultaLogAlteracaoRow = CType(Me.NewRow,ConsultaLogAlteracaoRow)
+            Dim columnValuesArray() As Object = New Object() {CaixaEntrada, NomeCaixaEntrada, Ano, Mes, IND_OPER, COD_PART, RazaoSocial, COD_SIT, COD_MOD, SER, NUM_DOC, C170_NUM_ITEM, Descricao, CamposSalvos, Usuario, NomeUsuario}
+            rowConsultaLogAlteracaoRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowConsultaLogAlteracaoRow)
+            Return rowConsultaLogAlteracaoRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As ConsultaLogAlteracaoDataTable = CType(MyBase.Clone,ConsultaLogAlteracaoDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New ConsultaLogAlteracaoDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnCaixaEntrada = MyBase.Columns("CaixaEntrada")
+            Me.columnNomeCaixaEntrada = MyBase.Columns("NomeCaixaEntrada")
+            Me.columnAno = MyBase.Columns("Ano")
+            Me.columnMes = MyBase.Columns("Mes")
+            Me.columnIND_OPER = MyBase.Columns("IND_OPER")
+            Me.columnCOD_PART = MyBase.Columns("COD_PART")
+            Me.columnRazaoSocial = MyBase.Columns("RazaoSocial")
+            Me.columnCOD_SIT = MyBase.Columns("COD_SIT")
+            Me.columnCOD_MOD = MyBase.Columns("COD_MOD")
+            Me.columnSER = MyBase.Columns("SER")
+            Me.columnNUM_DOC = MyBase.Columns("NUM_DOC")
+            Me.columnC170_NUM_ITEM = MyBase.Columns("C170_NUM_ITEM")
+            Me.columnDescricao = MyBase.Columns("Descricao")
+            Me.columnCamposSalvos = MyBase.Columns("CamposSalvos")
+            Me.columnUsuario = MyBase.Columns("Usuario")
+            Me.columnNomeUsuario = MyBase.Columns("NomeUsuario")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnCaixaEntrada = New Global.System.Data.DataColumn("CaixaEntrada", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCaixaEntrada)
+            Me.columnNomeCaixaEntrada = New Global.System.Data.DataColumn("NomeCaixaEntrada", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNomeCaixaEntrada)
+            Me.columnAno = New Global.System.Data.DataColumn("Ano", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAno)
+            Me.columnMes = New Global.System.Data.DataColumn("Mes", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMes)
+            Me.columnIND_OPER = New Global.System.Data.DataColumn("IND_OPER", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnIND_OPER)
+            Me.columnCOD_PART = New Global.System.Data.DataColumn("COD_PART", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCOD_PART)
+            Me.columnRazaoSocial = New Global.System.Data.DataColumn("RazaoSocial", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRazaoSocial)
+            Me.columnCOD_SIT = New Global.System.Data.DataColumn("COD_SIT", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCOD_SIT)
+            Me.columnCOD_MOD = New Global.System.Data.DataColumn("COD_MOD", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCOD_MOD)
+            Me.columnSER = New Global.System.Data.DataColumn("SER", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSER)
+            Me.columnNUM_DOC = New Global.System.Data.DataColumn("NUM_DOC", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUM_DOC)
+            Me.columnC170_NUM_ITEM = New Global.System.Data.DataColumn("C170_NUM_ITEM", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_NUM_ITEM)
+            Me.columnDescricao = New Global.System.Data.DataColumn("Descricao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDescricao)
+            Me.columnCamposSalvos = New Global.System.Data.DataColumn("CamposSalvos", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCamposSalvos)
+            Me.columnUsuario = New Global.System.Data.DataColumn("Usuario", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUsuario)
+            Me.columnNomeUsuario = New Global.System.Data.DataColumn("NomeUsuario", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNomeUsuario)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewConsultaLogAlteracaoRow() As ConsultaLogAlteracaoRow
+            Return CType(Me.NewRow,ConsultaLogAlteracaoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New ConsultaLogAlteracaoRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(ConsultaLogAlteracaoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent ConsultaLogAlteracaoRowChanged(Me, New ConsultaLogAlteracaoRowChangeEvent(CType(e.Row,ConsultaLogAlteracaoRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent ConsultaLogAlteracaoRowChanging(Me, New ConsultaLogAlteracaoRowChangeEvent(CType(e.Row,ConsultaLogAlteracaoRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent ConsultaLogAlteracaoRowDeleted(Me, New ConsultaLogAlteracaoRowChangeEvent(CType(e.Row,ConsultaLogAlteracaoRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent ConsultaLogAlteracaoRowDeleting(Me, New ConsultaLogAlteracaoRowChangeEvent(CType(e.Row,ConsultaLogAlteracaoRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveConsultaLogAlteracaoRow(ByVal row As ConsultaLogAlteracaoRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As Relatorio = New Relatorio()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "ConsultaLogAlteracaoDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class ServicosDataTable
+        Inherits Global.System.Data.TypedTableBase(Of ServicosRow)
+        
+        Private columnDataEmissao As Global.System.Data.DataColumn
+        
+        Private columnNF As Global.System.Data.DataColumn
+        
+        Private columnParticipante As Global.System.Data.DataColumn
+        
+        Private columnValorContabil As Global.System.Data.DataColumn
+        
+        Private columnBaseCalculo As Global.System.Data.DataColumn
+        
+        Private columnAliquota As Global.System.Data.DataColumn
+        
+        Private columnTipo As Global.System.Data.DataColumn
+        
+        Private columnValorImpTrib As Global.System.Data.DataColumn
+        
+        Private columnCodigo As Global.System.Data.DataColumn
+        
+        Private columnDataRecebimento As Global.System.Data.DataColumn
+        
+        Private columnValorRecebimento As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "SERVICOS"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataEmissaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataEmissao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NFColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNF
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ParticipanteColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnParticipante
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ValorContabilColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnValorContabil
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property BaseCalculoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBaseCalculo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property AliquotaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAliquota
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TipoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTipo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ValorImpTribColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnValorImpTrib
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CodigoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCodigo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataRecebimentoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataRecebimento
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ValorRecebimentoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnValorRecebimento
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As ServicosRow
+            Get
+                Return CType(Me.Rows(index),ServicosRow)
+            End Get
+        End Property
+        
+        Public Event ServicosRowChanging As ServicosRowChangeEventHandler
+        
+        Public Event ServicosRowChanged As ServicosRowChangeEventHandler
+        
+        Public Event ServicosRowDeleting As ServicosRowChangeEventHandler
+        
+        Public Event ServicosRowDeleted As ServicosRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddServicosRow(ByVal row As ServicosRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddServicosRow( _
+                    ByVal DataEmissao As String,  _
+                    ByVal NF As String,  _
+                    ByVal Participante As String,  _
+                    ByVal ValorContabil As Decimal,  _
+                    ByVal BaseCalculo As Decimal,  _
+                    ByVal Aliquota As Decimal,  _
+                    ByVal Tipo As String,  _
+                    ByVal ValorImpTrib As Decimal,  _
+                    ByVal Codigo As String,  _
+                    ByVal DataRecebimento As String,  _
+                    ByVal ValorRecebimento As Decimal) As ServicosRow
+            Dim rowServicosRow As ServicosRow = CType(Me.NewRow,ServicosRow)
+            Dim columnValuesArray() As Object = New Object() {DataEmissao, NF, Participante, ValorContabil, BaseCalculo, Aliquota, Tipo, ValorImpTrib, Codigo, DataRecebimento, ValorRecebimento}
+            rowServicosRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowServicosRow)
+            Return rowServicosRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As ServicosDataTable = CType(MyBase.Clone,ServicosDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New ServicosDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnDataEmissao = MyBase.Columns("DataEmissao")
+            Me.columnNF = MyBase.Columns("NF")
+            Me.columnParticipante = MyBase.Columns("Participante")
+            Me.columnValorContabil = MyBase.Columns("ValorContabil")
+            Me.columnBaseCalculo = MyBase.Columns("BaseCalculo")
+            Me.columnAliquota = MyBase.Columns("Aliquota")
+            Me.columnTipo = MyBase.Columns("Tipo")
+            Me.columnValorImpTrib = MyBase.Columns("ValorImpTrib")
+            Me.columnCodigo = MyBase.Columns("Codigo")
+            Me.columnDataRecebimento = MyBase.Columns("DataRecebimento")
+            Me.columnValorRecebimento = MyBase.Columns("ValorRecebimento")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnDataEmissao = New Global.System.Data.DataColumn("DataEmissao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataEmissao)
+            Me.columnNF = New Global.System.Data.DataColumn("NF", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNF)
+            Me.columnParticipante = New Global.System.Data.DataColumn("Participante", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnParticipante)
+            Me.columnValorContabil = New Global.System.Data.DataColumn("ValorContabil", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorContabil)
+            Me.columnBaseCalculo = New Global.System.Data.DataColumn("BaseCalculo", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBaseCalculo)
+            Me.columnAliquota = New Global.System.Data.DataColumn("Aliquota", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAliquota)
+            Me.columnTipo = New Global.System.Data.DataColumn("Tipo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTipo)
+            Me.columnValorImpTrib = New Global.System.Data.DataColumn("ValorImpTrib", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorImpTrib)
+            Me.columnCodigo = New Global.System.Data.DataColumn("Codigo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCodigo)
+            Me.columnDataRecebimento = New Global.System.Data.DataColumn("DataRecebimento", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataRecebimento)
+            Me.columnValorRecebimento = New Global.System.Data.DataColumn("ValorRecebimento", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorRecebimento)
+            Me.ExtendedProperties.Add("Generator_RowClassName", "ServicosRow")
+            Me.ExtendedProperties.Add("Generator_RowEvArgName", "ServicosRowChangeEvent")
+            Me.ExtendedProperties.Add("Generator_RowEvHandlerName", "ServicosRowChangeEventHandler")
+            Me.ExtendedProperties.Add("Generator_TableClassName", "ServicosDataTable")
+            Me.ExtendedProperties.Add("Generator_TablePropName", "Servicos")
+            Me.ExtendedProperties.Add("Generator_TableVarName", "tableServicos")
+            Me.ExtendedProperties.Add("Generator_UserTableName", "SERVICOS")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewServicosRow() As ServicosRow
+            Return CType(Me.NewRow,ServicosRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New ServicosRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(ServicosRow)
+        End Function
+        
+    End Class
+    
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmGadgetMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnGestaoAppFilas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAcompanhamentoTicketTurboSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAcompanhamentoPVAServidorAPP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuImpExp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAuditoria As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDivergenciasICMSHomologacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGeraGIA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnConfrontarPlanilha As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCentralLogs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbUsuarios As System.Windows.Forms.ComboBox
+    Friend WithEvents btnAcompanhamentoTicketTurboSPEDNFEEnt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDivergenciasIPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEventos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuNF1Digitar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuParticipante As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComplementosDaEscrituraçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu1300 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu1700 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LançamentosDiretoDeAjustesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLanctoC197 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLanctoD197 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuE111 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuE220 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuInfoSobreValoresAgregados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTotaisOperacoesCartoes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuInventario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBlocoH As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBlocoK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCreditoOrtogado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnZalsaLixImpMovDOC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuP100 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnGestaoCompTSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTabelaObsAjustes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuLivrosFiscais As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnInvFiscal As System.Windows.Forms.ToolStripMenuItem
+End Class

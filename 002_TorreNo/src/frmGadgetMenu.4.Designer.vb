@@ -1,0 +1,55 @@
+Partial Class frmGadgetMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents sepSubApuracao As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu1921 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu1925 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu1926 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnInvFiscalGestao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnInvFiscalEditar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnInvFiscalManutCFOP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAjusteCreditoPerdas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuApuracaoICMSDetalhamentoCFOP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuRelatorioFaturamento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGuiasRecolhimento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuDARFPISCOFINS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuGARE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSimplesNacional As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConsultaDeAnexos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCalculoSimplesNacional As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblAmbienteLogado As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents pnlAlertaHomologacao As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents MnuDivergenciasProdutorRural As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnInvFiscalAjuste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDivergencias As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCalculoFEEF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DARFIPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnInvRel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnInvRelPosicao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnInvRelMovto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGAREST As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuEvolucaoImpostosSefaz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEvolucaoImpostosFederal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnConfrontarLivroApuracao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents sepApuracaoImpCSLL As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuApuracaoImpCSLL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBloqueioTicketsTurboSped As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnMovtoSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuConversaoSintegra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuRegistro0500 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+End Class

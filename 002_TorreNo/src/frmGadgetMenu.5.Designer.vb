@@ -1,0 +1,52 @@
+Partial Class frmGadgetMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuApuracaoImpostos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuREINF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR1070 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR2010 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnParametrosContasSpedCFOP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR2020 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR2070 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu711 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeclan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR2060 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FaturamentoConsolidadoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNotificacoes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents sepAtalhos As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tmrPiscarBotao As System.Windows.Forms.Timer
+    Friend WithEvents mnuApuracaoCentralizada As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCadastroFeriados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNovoLivrosFiscais As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblInstancia As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuLanctoC597 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuR1010 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelatorioDiferencialSN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuIntervencaoCFOPTipoItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuParametrosSN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCIAP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNovoCIAP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR2055 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuDivergenciasProdutorRuralNovo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRelNFArmazenGeral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGestaoCreditoOutorgado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuF800 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR1601 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLanctoC857 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLanctoC897 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRegraConversaoOrigemMercadoria As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuLanctoD737 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuR4010 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR4020 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR4040 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR4080 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR1050 As System.Windows.Forms.ToolStripMenuItem
+End Class

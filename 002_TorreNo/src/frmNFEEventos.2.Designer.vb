@@ -1,0 +1,53 @@
+Partial Class frmNFEEventos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmnuVisualizarMensagem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dtg As System.Windows.Forms.DataGridView
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolBar1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmbTipoDocumento As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txtNroNF As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnImprimir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnManifestacaoConfirmacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnManifestacaoCiencia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnManifestacaoDesconhecimento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnManifestacaoNaoRealizada As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTodosOsEventosDeManifestacoes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnNenhumEventoDeManifestacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEventoDeCartasDeCorrecao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEventoDeCancelamento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkManifestacaoVencidas As System.Windows.Forms.CheckBox
+    Friend WithEvents optXMLCienciaManifestacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optRetificacaoEventos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXMLCienciaManifestacaoTodos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXMLCienciaManifestacaoValidadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXMLCienciaManifestacaoNaoValidadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optXMLManifestacaoDefinitiva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXMLManifestacaoDefinitivaConfirmacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXMLManifestacaoDefinitivaOperacaoNaoRealizada As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXMLManifestacaoDefinitivaDesconhecimento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXMLManifestacaoDefinitivaTodos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAte As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtDe As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnNfEventosRecusa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEventoManifestacaoVsCancelamento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEventoInsucessoEntregaNFe As System.Windows.Forms.ToolStripMenuItem
+End Class

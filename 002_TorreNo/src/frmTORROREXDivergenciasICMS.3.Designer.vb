@@ -1,0 +1,4 @@
+Partial Class frmTORROREXDivergenciasICMS
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,62 @@
+Partial Class frmTORROREXDivergenciasICMSRelatorios
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dtg As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolBar1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cmbTipoDocumento As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents dtpCompetencia As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnOpcoes As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnFiltros As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnCFOP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCFOP As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnCSTCAD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCSTCAD As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAliqICMSXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAliqICMSXML As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnCSTXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCSTXML As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAliqICMSCAD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAliqICMSCAD As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnLimparFiltros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnReducXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtReducXML As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnReducCAD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtReducCAD As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnNaoInterUF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txtNroNF As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnProdutosAtalho As System.Windows.Forms.Button
+    Friend WithEvents btnCFOPNao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCFOPNao As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnProdutoFiltro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtProdutoFiltro As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnICMSSTEstadual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnComplementarCIAP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCreditoSimplesNacional As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDevolucaoSimplesNacional As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGFE_ICMSSTNaoCalculados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGFE_NFeEntrValidadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGFE_ValEntSimpl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnGFE_ValEntCompl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGFE_NFeSaidaValidadas As System.Windows.Forms.ToolStripMenuItem
+
+End Class

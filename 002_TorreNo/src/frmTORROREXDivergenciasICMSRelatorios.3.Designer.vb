@@ -1,0 +1,53 @@
+Partial Class frmTORROREXDivergenciasICMSRelatorios
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnGFE_NFeSaiSimpl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnGFE_NFeSaiCompl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDiferencasIgnorar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtDiferencasIgnorar As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnNecessitamNotaComplementar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnDivergenciaECF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEmissaoPropria As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCodigosDaSituacaoTributaria As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCOD_SITValidadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCOD_SITCanceladas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCOD_SITInutilizadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCOD_SITDenegadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSomenteQuebras As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnMapaResumoNovo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtDe As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripLabel5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnICMSSTInterEstadual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnaliseICMSProprio As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGerarPlanilhaExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDevolucao_ST As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEstornoICMSProprio As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSAT_EmissaoPropria As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnComQuebras As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuSituacaoDoSATs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optSATRegular As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optSATCancelado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optSATXMLDeCancelamento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optSATQuebraDeSequencial As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuStatusSATs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optSATImportado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optSATNaoImportado As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnGIAInconsistenciasCFOP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dtg2 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnRelGnre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnQuebraSeqSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDevolucao_ProdutosComST As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNFsRecebidasdoGrupoDormenia As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmTurboSpedImpMovDOC
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolBar1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cmbTipoDocumento As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cmbStatus As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents btnOpcoes As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnStatusTipoDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtCompetencia As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ManutençõesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripLabel4 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txtNroNF As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnExcluirDocSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents txtTopLinhas As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnImportar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtFiltroDesc As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnAplicarFiltroErros As System.Windows.Forms.Button
+    Friend WithEvents cmbFiltroErros As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTop As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripLabel5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnVerificarCancelados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkVisualizaCOFINS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkVisualizaPIS As System.Windows.Forms.CheckBox
+    Friend WithEvents chkVisualizaIPI As System.Windows.Forms.CheckBox
+    Friend WithEvents chkVisualizaICMS As System.Windows.Forms.CheckBox
+    Friend WithEvents btnVisualizarMarcarDesmarcar As System.Windows.Forms.Button
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCFOP As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCSTPisCofins As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtNatBCCred As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCodCred As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+End Class

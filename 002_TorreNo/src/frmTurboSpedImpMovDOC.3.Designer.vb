@@ -1,0 +1,63 @@
+Partial Class frmTurboSpedImpMovDOC
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CSTICMSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCSTIcms As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem22 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtSER_NFC As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnLimparFiltros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem25 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAliqPIS As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem26 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCodItem As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnRevalidar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem28 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtNatRecFiltro As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem29 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAliqCOFINS As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents CodigoContribuiçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCodContribuicao As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents pnlBarra As System.Windows.Forms.Panel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents pnlErros As System.Windows.Forms.Panel
+    Friend WithEvents txtAte As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtDe As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents chkVisualizaGERAIS As System.Windows.Forms.CheckBox
+    Friend WithEvents btnExcluirEcfSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConsultarRegrasConversao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConsultarRegrasConversaoICMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConsultarRegrasConversaoIPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEditar As System.Windows.Forms.Button
+    Friend WithEvents btnSalvar As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnReenviar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtNroFabricacao As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtNCM As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnHelp As System.Windows.Forms.Button
+    Friend WithEvents mnuPopup As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuEntrarDados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCopiarBase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem33 As System.Windows.Forms.ToolStripSeparator
+
+End Class

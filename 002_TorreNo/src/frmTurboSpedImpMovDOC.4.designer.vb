@@ -1,0 +1,56 @@
+Partial Class frmTurboSpedImpMovDOC
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnCopiarNCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnConsultarCodPart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem36 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCodAtivEcon As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnNFEsDenegadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBuscarNFEsInutilizadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem115 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCOD_SIT As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem37 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnTrocarCODSIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAssumirDifCanT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem39 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAjustarECF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSalvarProdutosInexistentesNoCadastro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCopiarProdutoParaProvavelPLU As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optFiltroNFEValidadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optFiltroNFENaoValidadas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnExcluirSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnQtde1Qtde0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SubstituirC170CODITEMPorNovoCódigoDeProdutoRelacionadoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAjustarECFSEFAZ As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnReenviarSATIntervencao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnZerarSimplesFaturamento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBasePISCOFINSDesconto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBasePISCOFINSDescontoTirar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBasePISCOFINSDescontoDevolver As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnRecalcularPISCofins As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCopiarValorIPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCadProd As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label99 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbDepartamento As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCADPROD_SaidaCST As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents XMLCST_ICMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtXMLCST_ICMS As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem21 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtUsoNFEntradaFiltro As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem27 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCFOPNao As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnMarcarReimportar As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmTurboSpedImpMovDOC
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSelecionarECFParaReimportar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVerCartaCorrecao As System.Windows.Forms.Button
+    Friend WithEvents btnMarcarSATReimportar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem40 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolCopiarValorDoICMSST As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents optSemTicketAberto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtNR_SAT As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem41 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCHV_DOC As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAssumirDifTotSomaItens As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnConsultarRegrasConversaoICMSSN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnParticipante As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem42 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem43 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCSTIPI As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem44 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAliqIPI As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem45 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCOD_CTA As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnCopiarBaseICMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem46 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAliqICMS As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem47 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dddd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtAliqFCP As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents txtAliqFCPST As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnEditaC113 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnIgnorarIntervencaoCSTICMS20_70 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnIgnorarIntervencaoC113 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnIgnorarUFParticipanteCTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sprLogBuffer As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnConsultaLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ckbVisualizaCadastro As System.Windows.Forms.CheckBox
+    Friend WithEvents btnAssumirPLUCodigoProduto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem48 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCOD_PART As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnCriaCIAP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnIgnorarIntervencaoCNPJDestinatario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnRelatorioAlteracoesEscrituracao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnExclusaoICMS_BasePisCofins As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sfd As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ToolStripMenuItem49 As System.Windows.Forms.ToolStripMenuItem
+End Class

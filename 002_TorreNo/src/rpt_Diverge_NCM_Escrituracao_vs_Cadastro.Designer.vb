@@ -1,0 +1,98 @@
+Option Strict Off
+Option Explicit On
+
+Public Class rpt_Diverge_NCM_Escrituracao_vs_Cadastro
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+#Region "ReportClass - Not intended to be modified."
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rpt_Diverge_NCM_Escrituracao_vs_Cadastro.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return true
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "TorreNo.rpt_Diverge_NCM_Escrituracao_vs_Cadastro.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+#End Region
+
+<System.ComponentModel.Browsable(false),  _
+ System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property Section1 As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(0)
+    End Get
+End Property
+
+<System.ComponentModel.Browsable(false),  _
+ System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property Section2 As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(1)
+    End Get
+End Property
+
+<System.ComponentModel.Browsable(false),  _
+ System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property GroupHeaderSection1 As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(2)
+    End Get
+End Property
+
+<System.ComponentModel.Browsable(false),  _
+ System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property Section3 As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(3)
+    End Get
+End Property
+
+<System.ComponentModel.Browsable(false),  _
+ System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property GroupFooterSection1 As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(4)
+    End Get
+End Property
+
+<System.ComponentModel.Browsable(false),  _
+ System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property Section4 As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(5)
+    End Get
+End Property
+
+<System.ComponentModel.Browsable(false),  _
+ System.ComponentModel.DesignerSerializationVisibilityAttribute(System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property Section5 As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(6)
+    End Get
+End Property
+
+End Class

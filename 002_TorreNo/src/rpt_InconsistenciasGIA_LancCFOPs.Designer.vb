@@ -1,0 +1,132 @@
+Option Strict Off
+Option Explicit On
+
+Public Class rpt_InconsistenciasGIA_LancCFOPs
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+Public Overrides Property ResourceName() As String
+    Get
+        Return "rpt_InconsistenciasGIA_LancCFOPs.rpt"
+    End Get
+    Set
+        'Do nothing
+    End Set
+End Property
+
+Public Overrides Property NewGenerator() As Boolean
+    Get
+        Return true
+    End Get
+    Set
+        'Do nothing
+    End Set
+End Property
+
+Public Overrides Property FullResourceName() As String
+    Get
+        Return "TorreNo.rpt_InconsistenciasGIA_LancCFOPs.rpt"
+    End Get
+    Set
+        'Do nothing
+    End Set
+End Property
+
+<Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+ Global.System.ComponentModel.BrowsableAttribute(false)> _
+Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(0)
+    End Get
+End Property
+
+<Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+ Global.System.ComponentModel.BrowsableAttribute(false)> _
+Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(1)
+    End Get
+End Property
+
+<Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+ Global.System.ComponentModel.BrowsableAttribute(false)> _
+Public ReadOnly Property GroupHeaderSection2() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(2)
+    End Get
+End Property
+
+<Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+ Global.System.ComponentModel.BrowsableAttribute(false)> _
+Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(3)
+    End Get
+End Property
+
+<Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+ Global.System.ComponentModel.BrowsableAttribute(false)> _
+Public ReadOnly Property GroupFooterSection2() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(4)
+    End Get
+End Property
+
+<Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+ Global.System.ComponentModel.BrowsableAttribute(false)> _
+Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(5)
+    End Get
+End Property
+
+<Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), _
+ Global.System.ComponentModel.BrowsableAttribute(false)> _
+Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+        Return Me.ReportDefinition.Sections(6)
+    End Get
+End Property
+End Class
+
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
+Public Class Cachedrpt_InconsistenciasGIA_LancCFOPs
+    Inherits System.ComponentModel.Component
+    Implements CrystalDecisions.ReportSource.ICachedReport
+Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+    Get
+        return true
+    End Get
+    Set
+        'Do nothing
+    End Set
+End Property
+
+Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+    Get
+        Return False
+    End Get
+    Set
+        'Do nothing
+    End Set
+End Property
+
+Public Overridable Property CacheTimeOut() As TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+    Get
+        Return CrystalDecisions.ReportSource.CachedReportConstants.DEFAULT_TIMEOUT
+    End Get
+    Set
+        'Do nothing
+    End Set
+End Property
+
+Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+    Dim rptDoc As rpt_InconsistenciasGIA_LancCFOPs = New rpt_InconsistenciasGIA_LancCFOPs
+    rptDoc.Site = Me.Site
+    Return rptDoc
+End Function
+
+    Public Overridable Function GetCustomizedCacheKey(request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+        Dim key As String = Nothing
+        Return key
+    End Function
+End Class

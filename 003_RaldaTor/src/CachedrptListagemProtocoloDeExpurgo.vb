@@ -1,0 +1,61 @@
+'''<summary>
+'''The report component that holds the cached report. Makes it easier to refresh
+'''</summary>
+<System.Drawing.ToolboxBitmap(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")>  _
+Public Class CachedrptListagemProtocoloDeExpurgo
+    Inherits System.ComponentModel.Component
+    Implements CrystalDecisions.ReportSource.ICachedReport
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+        Get
+            ' Always true; the setter drops its value.
+            Return true
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+        Get
+            ' Always false; assignments are ignored, so logon info stays unshared.
+            Return false
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    Public Overridable Property CacheTimeOut() As System.TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+        Get
+            ' Fixed at the library's default timeout; a new span cannot be set.
+            Return CrystalDecisions.ReportSource.CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+    
+    'This method is used to create a 'fresh' report
+    Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+        Dim report As rptListagemProtocoloDeExpurgo
+        report = New rptListagemProtocoloDeExpurgo
+        ' Every call returns a separate report that takes this component's Site; an unsited
+        ' component passes Nothing on.
+        report.Site = Me.Site
+        Return report
+    End Function
+    
+    'Gets a customized cache key. This method is to be overriden if
+    'you want to define your own caching policy.
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+        Dim key As String
+        ' Nothing is the result for any request, so the request never feeds into the cache key.
+        key = Nothing
+        Return key
+    End Function
+End Class

@@ -1,0 +1,53 @@
+Partial Class frm08
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnImprimirNFe_Saida As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirNFe_Saida_Val_Simpl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnImprimirNFe_Saida_Val_Compl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnGFE_ICMSSTvsXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirSubsExterna As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGFE_ICMSSTNaoCalculados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optFiltrarXMLAindaNaoIntegrados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirRelatorioAuxiliar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepRelSPED As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnRelGnre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirOperacoesNaoFiscais As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExtracaoGeral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsSeparadorManifestacao As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents optFiltroManifestacaoNaoRealizada As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optFiltroManifestacaoDesconhecimento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnInterestaduaisUso3_4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAnaliseICMSProprio As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optFiltroManifestacaoConfirmacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents optFiltroManifestacaoCiencia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FiltrarCNPJCPFEmitenteopcionalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFiltroCNPJCPFEmitente As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFiltroNumeroNFE As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFiltroRazaoSocialEmitente As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFiltroFinalPrestacaoCidade As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnLimparFiltros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDevolucaoChaveReferenciada As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnRelAuxFaturamentoSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents optFiltroNFETudoCertoSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkIncluirEmissaoPropria As System.Windows.Forms.CheckBox
+    Friend WithEvents btnConsultarRegrasConversaoICMSSN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirCTe_Entr_Val As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImprimirCTe_Entr_Val_Simpl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnImprimirCTe_Entr_Val_Compl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChkIncluirTodosMod_NFe_Entr_Val As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUsaDataEmissao As System.Windows.Forms.CheckBox
+    Friend WithEvents btnRelAuxFaturamentoNFCe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFiltroCFOP As System.Windows.Forms.ToolStripTextBox
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents mnu03 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NFPMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents ArquivosMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu02 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sep97 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSair As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblCaixaEntrada As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cmbCaixaEntrada As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnu04 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BarraStatus As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblStatusUsuario As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblWorkstation As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NFEMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblVersao As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents GestãoFiscalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu08 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNFRecebidaNF1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNFRecebidaNFE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuValidarNF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents CTEMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVisualizarCTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuValidarCTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents sepNFRecebidaNF1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents sepNF1Digitar As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCadastroProdutos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbGrupoEconomico As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents mnuGestaoDoRoboDosXML55 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVisualizarXMLInvalidados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVisualizarTrafegoEmailRobo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEnviarXMLAdHoc55 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ofd As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents pctPoweredIT As System.Windows.Forms.PictureBox
+    Friend WithEvents btnAtalhoNFRecebidaNFE As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnAtalhoValidarNF As System.Windows.Forms.ToolStripButton
+
+    Friend WithEvents mnuAudit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuValidarECF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnListagemExtrato As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeparadorDownloadCertificado As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCertificadosGestao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerVerificaBaseParada As System.Windows.Forms.Timer
+    Friend WithEvents btnManifestacaoDest As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnHelpCaixasEntrada As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlConsultaCaixaEntrada As System.Windows.Forms.Panel
+End Class

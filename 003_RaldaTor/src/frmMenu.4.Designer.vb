@@ -1,0 +1,55 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnBloqueioTicketsTurboSped As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAcompanhamentoTicketTurboSPEDNFEEnt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepParametros As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents sepConversaoSintegra As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnMovtoSPED As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnParametroContabilICMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConsultaCadEmitente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnConfrontarPlanilha As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EMaloteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDashboardMalote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnFecharMalote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCadastroMalote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlAlertaHomologacao As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblAmbienteLogado As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents sepAtalhos As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnFecharMaloteEntregas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDashbordEntregas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepParticipante As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuParticipante As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEnviaMultiplosXML55 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnCopiarXMLSatDisco As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVisaoSituacionalNFC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnListagemNFCe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlAlertaCertificados As System.Windows.Forms.Panel
+    Friend WithEvents btnFecharAlertaCertificados As System.Windows.Forms.Button
+    Friend WithEvents lblAlertaCertificados As System.Windows.Forms.Label
+    Friend WithEvents btnAtalhoAlertaCertificados As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExtracaoXMLECF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnParametroContabilICMSST As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnNFServicos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSecurityManager As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepMonitoramento As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnMonitoramento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNotificacoes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tmrPiscarBotao As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripMenuItem34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnRessarcimento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GestaoRessarcimentoMenuItem36 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DetalharRessarcimentoMenuItem36_Click As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepNFServicos As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSimuladorTributario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConsultaNFEEventosSaida As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepMonitorShadow As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnMonitorShadow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem37 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuImpExp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblInstancia As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuNFServico As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerIdle As System.Windows.Forms.Timer
+    Friend WithEvents POCAnalisarChaveDeAcessoEentosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sepCAT42IxsaLor As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCAT42IxsaLor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGestaoDoRoboDosXML57 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEnviarXMLAdHoc57 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEnviaMultiplosXML57 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem41 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem40 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuGestaoDoRoboDosXML59 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEnviarXMLAdHoc59 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEnviaMultiplosXML59 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem45 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuGestaoDoRoboDosXML65 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEnviarXMLAdHoc65 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEnviaMultiplosXML65 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem42 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents C155ListagemDeCteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEnviaMultiplosXML55_BaseARC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem43 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnNF3e As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR1601 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadCTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEnviarXMLAdHoc66 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEnviaMultiplosXML59_BaseARC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEnviaMultiplosXML65_BaseARC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEnviaMultiplosXML57_BaseARC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnNFCom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnEnviarXMLAdHoc62 As System.Windows.Forms.ToolStripMenuItem
+End Class

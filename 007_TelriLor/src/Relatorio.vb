@@ -1,0 +1,2 @@
+Partial Class Relatorio
+End Class

@@ -1,0 +1,64 @@
+Partial Class TORROREXMatrizProtocolosImpostos2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dtgProtocolosAss As System.Windows.Forms.DataGridView
+    Friend WithEvents txtLinkAss As System.Windows.Forms.LinkLabel
+    Friend WithEvents DataGridView8 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnEditar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnPesquisarProduto As System.Windows.Forms.Button
+    Friend WithEvents btnPesquisarUfs As System.Windows.Forms.Button
+    Friend WithEvents btnPesquisarProdutoDatagridview1 As System.Windows.Forms.Button
+    Friend WithEvents TabImpExp As System.Windows.Forms.TabPage
+    Friend WithEvents DataGridView5 As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSairExp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txtProtocoloExp As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnRefreshExp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSalvarExp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnExportExcelExp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnUploadExcelExp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents openFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btnMultiplosRef As System.Windows.Forms.Button
+    Friend WithEvents GroupPesqNCM As System.Windows.Forms.GroupBox
+    Friend WithEvents btnPesquisaNCM As System.Windows.Forms.Button
+    Friend WithEvents txtPesquisaNCM As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents DataGridView6 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnFiltroNCM As System.Windows.Forms.Button
+    Friend WithEvents txtFiltroNCM As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents btnSelAll As System.Windows.Forms.Button
+    Friend WithEvents AplicarParaProducao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnMesclar As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmbTipoAcordo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents cmbTipoAcordoRef As System.Windows.Forms.ComboBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents cmbTipoAcordoAss As System.Windows.Forms.ComboBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents TabPesqRefxPro As System.Windows.Forms.TabPage
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSairPesqRef As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel6 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txtPesquisaPesqRef As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnRefreshPesqRef As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSalvarPesqRef As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnExportExcelPesqRef As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnUploadExcelPesqRef As System.Windows.Forms.ToolStripButton
+    Friend WithEvents dtgRefxProtocolo As System.Windows.Forms.DataGridView
+    Friend WithEvents btnTemplate As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTemplateUF As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTemplateRef As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnTemplateExp As System.Windows.Forms.ToolStripButton
+
+End Class

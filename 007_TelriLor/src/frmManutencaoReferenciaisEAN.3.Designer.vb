@@ -1,0 +1,4 @@
+Partial Class frmManutencaoReferenciaisEAN
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,85 @@
+Partial Class frmMatrizConsultaSefaz
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSaidaICMSAliqECFREInterEst As System.Windows.Forms.TextBox
+    Friend WithEvents Label257 As System.Windows.Forms.Label
+    Friend WithEvents Label258 As System.Windows.Forms.Label
+    Friend WithEvents Label259 As System.Windows.Forms.Label
+    Friend WithEvents Label260 As System.Windows.Forms.Label
+    Friend WithEvents txtSaidaICMSAliqConsFinalReducao0 As System.Windows.Forms.TextBox
+    Friend WithEvents txtCargaMediaInd As System.Windows.Forms.TextBox
+    Friend WithEvents Label261 As System.Windows.Forms.Label
+    Friend WithEvents Label262 As System.Windows.Forms.Label
+    Friend WithEvents txtCargaLiquidaInd As System.Windows.Forms.TextBox
+    Friend WithEvents Label263 As System.Windows.Forms.Label
+    Friend WithEvents txtIVAReduzidoAjustado As System.Windows.Forms.TextBox
+    Friend WithEvents Label266 As System.Windows.Forms.Label
+    Friend WithEvents Label265 As System.Windows.Forms.Label
+    Friend WithEvents Label264 As System.Windows.Forms.Label
+    Friend WithEvents txtIVAReduzidoAjustado7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIVAAjustado7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIVAReduzidoImp As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaICMSAliqConsFinalReducao2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label256 As System.Windows.Forms.Label
+    Friend WithEvents Label267 As System.Windows.Forms.Label
+
+    Friend WithEvents txtCargaMediaAtc As System.Windows.Forms.TextBox
+    Friend WithEvents Label270 As System.Windows.Forms.Label
+    Friend WithEvents txtIVAReduzidoAtc As System.Windows.Forms.TextBox
+    Friend WithEvents Label269 As System.Windows.Forms.Label
+    Friend WithEvents txtCargaLiquidaAtc As System.Windows.Forms.TextBox
+    Friend WithEvents Label268 As System.Windows.Forms.Label
+    Friend WithEvents txtIVAReduzidoAjustadoAtc As System.Windows.Forms.TextBox
+    Friend WithEvents txtIVAReduzidoAjustadoAtc7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIVAAjustadoAtc7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIVAReduzidoImpAtc As System.Windows.Forms.TextBox
+    Friend WithEvents Label273 As System.Windows.Forms.Label
+    Friend WithEvents Label272 As System.Windows.Forms.Label
+    Friend WithEvents Label271 As System.Windows.Forms.Label
+    Friend WithEvents txtCSTBenefEspSaidaInterEst As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaCSTInterEst As System.Windows.Forms.TextBox
+    Friend WithEvents txtAliqBenefEspSaidaInterEst As System.Windows.Forms.TextBox
+    Friend WithEvents txtLeiBenefEspSaidaInterEst As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaICMSAliqConsFinalReducao As System.Windows.Forms.TextBox
+    Friend WithEvents Label274 As System.Windows.Forms.Label
+    Friend WithEvents Label275 As System.Windows.Forms.Label
+
+    Friend WithEvents txtCargaMediaVar As System.Windows.Forms.TextBox
+    Friend WithEvents txtCargaLiquidaVar As System.Windows.Forms.TextBox
+    Friend WithEvents Label276 As System.Windows.Forms.Label
+    Friend WithEvents txtIVAReduzidoVar As System.Windows.Forms.TextBox
+    Friend WithEvents Label277 As System.Windows.Forms.Label
+    Friend WithEvents txtIVAReduzidoAjustadoVar As System.Windows.Forms.TextBox
+    Friend WithEvents Label278 As System.Windows.Forms.Label
+    Friend WithEvents txtReduzidoImpVar As System.Windows.Forms.TextBox
+    Friend WithEvents Label279 As System.Windows.Forms.Label
+    Friend WithEvents Label281 As System.Windows.Forms.Label
+    Friend WithEvents Label280 As System.Windows.Forms.Label
+    Friend WithEvents txtIVAReduzidoAjustadoVar7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIVAAjustadoVar7 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaCST0InterEst As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtSaidaCST0 As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtArtigoCreditoOutorgado As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtICMSValorPautaOpeInt As System.Windows.Forms.TextBox
+    Friend WithEvents Label282 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+
+    Friend WithEvents txtCSTBenefEspSaida0InterEst_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaCST0InterEst_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaCSTECF0_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents txtCSTBenefEspSaida0_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaCST0_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents Label285 As System.Windows.Forms.Label
+    Friend WithEvents Label284 As System.Windows.Forms.Label
+    Friend WithEvents Label283 As System.Windows.Forms.Label
+    Friend WithEvents txtSaidaCST2InterEst_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents Label287 As System.Windows.Forms.Label
+    Friend WithEvents Label286 As System.Windows.Forms.Label
+    Friend WithEvents txtCSTBenefEspSaida2InterEst_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents txtSaidaCST2_cBenef As System.Windows.Forms.TextBox
+    Friend WithEvents Label288 As System.Windows.Forms.Label
+End Class

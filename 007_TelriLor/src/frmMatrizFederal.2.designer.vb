@@ -1,0 +1,62 @@
+Partial Class frmMatrizFederal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCopiar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuColar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents chkComuns As System.Windows.Forms.CheckBox
+    Friend WithEvents chkVarejo As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAtacado As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIndustria As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents openFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents btnPesquisar As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents btnSalvar As ToolStripButton
+    Friend WithEvents btnExportExcel As ToolStripButton
+    Friend WithEvents btnAdicionar As ToolStripButton
+    Friend WithEvents btnEditar As ToolStripButton
+    Friend WithEvents btnExcluir As ToolStripButton
+    Friend WithEvents btnUploadExcel As ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents cmbFiltroData As ToolStripComboBox
+    Friend WithEvents txtData As ToolStripTextBox
+    Friend WithEvents ToolStripSeparator17 As ToolStripSeparator
+    Friend WithEvents btnFiltros As ToolStripButton
+    Friend WithEvents mnuPopup As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuCopiarReferencial As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDuplicarLinha As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConsistir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents txtFiltroTAG As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
+    Friend WithEvents btnAplicarParaProducao As System.Windows.Forms.ToolStripButton
+    Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
+    Friend WithEvents txtNCM As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnMultiplos As System.Windows.Forms.Button
+    Friend WithEvents btnDesconsiderar As System.Windows.Forms.Button
+    Friend WithEvents txtNCMDesconsiderar As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblDataHoraRevisaoIntegral As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+
+End Class
