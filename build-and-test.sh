@@ -1,0 +1,19 @@
+#!/usr/bin/env bash
+# Builds every project of the solution and runs the tests under Mono (and Xvfb, for the forms).
+# Ends with a plain line "N passed, N failed" taken from the runner's summary.
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build TORROREX.sln -nologo -v q -clp:NoSummary
+runner="$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)"
+set +e
+MONO_IOMAP=all xvfb-run -a mono "$runner" tests/bin/Debug/Tests.dll -noshadow | tee /tmp/xunit-summary.$$
+rc=${PIPESTATUS[0]}
+set -e
+line="$(grep -E 'Total: [0-9]+' /tmp/xunit-summary.$$ | tail -1)"
+rm -f /tmp/xunit-summary.$$
+total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$line")
+errors=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$line")
+failed=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$line")
+skipped=$(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$line")
+echo "$((total - failed - errors - skipped)) passed, $((failed + errors)) failed, ${skipped} skipped"
+exit "$rc"
