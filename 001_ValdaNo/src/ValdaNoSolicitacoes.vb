@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class ValdaNoSolicitacoes
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim DB As New OleDbConnection()
     Dim cmd As New OleDbCommand()
     Dim RS As OleDb.OleDbDataReader

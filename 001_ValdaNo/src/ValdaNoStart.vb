@@ -1,9 +1,9 @@
 Imports System.Data.OleDb
 Imports System.Threading
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Module ValdaNoStart
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
     Dim IniFile As String = System.AppDomain.CurrentDomain.BaseDirectory & "VALDANO.INI"
     Dim LogadoAmbienteHomologacao As String = ""
     Dim ServidorTaldaToGer As String = ""

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.Data.OleDb
 Imports RaldaTor
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 ''' <summary>
 ''' Every method shares the one connection and command held here, opening the connection if
@@ -13,7 +13,7 @@ Public Class CentralizaValores
 
 #Region "COMANDOS PARA ACESSAR A DATABASE"
 
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand
     Private objTran As OleDbTransaction

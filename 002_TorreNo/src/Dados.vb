@@ -1,12 +1,12 @@
 Imports System.Data
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports RaldaTor
 
 Public Class Dados
 
     'Conectar na base de dados SQL
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand
     Private objTran As OleDbTransaction

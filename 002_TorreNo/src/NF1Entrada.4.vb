@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes
-Imports RFDFuncoes.Funcoes
+Imports TORROREXFuncoes
+Imports TORROREXFuncoes.Funcoes
 
 Partial Public Class NF1Entrada
 

@@ -2,7 +2,7 @@ Imports System.Xml.XPath
 Imports System.Xml.Serialization
 
 Public Class R1050
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Public ConnectionStringCENTRALIZADOR As String = ""
     Public ConnectionStringMYGASGER As String = ""
     Public CaixaEntrada As String = ""
@@ -60,7 +60,7 @@ Public Class R1050
 
     Private Sub btnSalvarEvento_Click(sender As Object, e As EventArgs) Handles btnSalvarEvento.Click
         Try
-            Dim rFuncoes As New RFDFuncoes.R1050Funcoes
+            Dim rFuncoes As New TORROREXFuncoes.R1050Funcoes
             rFuncoes.ConnectionStringCENTRALIZADOR = Me.ConnectionStringCENTRALIZADOR
             rFuncoes.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
             rFuncoes.CaixaEntrada = Me.CaixaEntrada
@@ -121,7 +121,7 @@ Public Class R1050
 
     Private Sub btnRefreshEventos_Click(sender As Object, e As EventArgs) Handles btnRefreshEventos.Click
         Try
-            Dim rFuncoes As New RFDFuncoes.R1050Funcoes
+            Dim rFuncoes As New TORROREXFuncoes.R1050Funcoes
             rFuncoes.ConnectionStringCENTRALIZADOR = Me.ConnectionStringCENTRALIZADOR
             rFuncoes.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
             rFuncoes.CaixaEntrada = Me.CaixaEntrada
@@ -171,7 +171,7 @@ Public Class R1050
     ''' </summary>
     Private Sub CarregaEventoSelcionado(IDEventoSelecionado)
         Try
-            Dim rFuncoes As New RFDFuncoes.R1050Funcoes
+            Dim rFuncoes As New TORROREXFuncoes.R1050Funcoes
             rFuncoes.ConnectionStringCENTRALIZADOR = Me.ConnectionStringCENTRALIZADOR
             rFuncoes.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
             rFuncoes.CaixaEntrada = Me.CaixaEntrada
@@ -235,7 +235,7 @@ Public Class R1050
 
     Private Sub btnEnviarEvento_Click(sender As Object, e As EventArgs) Handles btnEnviarEvento.Click
         For i = 0 To Me.DataGridEntidadesLigadas.SelectedRows.Count - 1
-            Dim rFuncoes As New RFDFuncoes.R1050Funcoes
+            Dim rFuncoes As New TORROREXFuncoes.R1050Funcoes
             Dim sEvento As String = "R1050"
             rFuncoes.ConnectionStringCENTRALIZADOR = Me.ConnectionStringCENTRALIZADOR
             rFuncoes.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
@@ -253,7 +253,7 @@ Public Class R1050
                 Me.Cursor = Cursors.WaitCursor
                 ' This lets the wait cursor paint before the blocking transmission call.
                 Application.DoEvents()
-                Dim rRFDReinfPrincipal As New RFDFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+                Dim rRFDReinfPrincipal As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
                 If rRFDReinfPrincipal.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, rFuncoes.ID, sEvento, rFuncoes.XMLEvt, rFuncoes.Ano, rFuncoes.Mes, Me.MySettingsUsuarioLogin) = False Then
                     ' A False result moves on to the next selected row without any message.
                     Continue For
@@ -275,7 +275,7 @@ Public Class R1050
             ' Lengths from 11 (CPF) to 14 (CNPJ) are looked up. Anything else, including an empty
             ' box, is cleared when focus leaves.
             If Me.txtcnpjLig.Text.Trim.Length >= 11 And Me.txtcnpjLig.Text.Trim.Length <= 14 Then
-                Dim ptp As New RFDFuncoes.Participante(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR, Me.ConnectionStringCENTRALIZADOR)
+                Dim ptp As New TORROREXFuncoes.Participante(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR, Me.ConnectionStringCENTRALIZADOR)
                 Me.lblRazaoSocialLig.Text = ptp.SelectItem(Me.txtcnpjLig.Text)
             Else
                 Me.txtcnpjLig.Text = String.Empty

@@ -1,5 +1,5 @@
 Public Class R2099
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     'CONEXOES
     Public ConnectionStringCENTRALIZADOR As String = ""
@@ -45,7 +45,7 @@ Public Class R2099
 
     Public Sub BuscaDadosContato()
         Try
-            Dim ObjFuncao As New RFDFuncoes.R2099Funcoes
+            Dim ObjFuncao As New TORROREXFuncoes.R2099Funcoes
             ObjFuncao.ConnectionStringCENTRALIZADOR = Me.ConnectionStringCENTRALIZADOR
             ObjFuncao.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
             ObjFuncao.CaixaEntrada = Me.CaixaEntrada
@@ -82,7 +82,7 @@ Public Class R2099
             Dim QtdLinhasEvtServPr As Integer = 0
 
             Dim lote As Integer = 0
-            Dim ObjReinfFuncoes As New RFDFuncoes.RFDReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
+            Dim ObjReinfFuncoes As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
             ObjReinfFuncoes.Ano = Me.Ano
             ObjReinfFuncoes.Mes = Me.Mes
 
@@ -126,7 +126,7 @@ Public Class R2099
 
     Private Sub btnSalvar_Click(sender As Object, e As EventArgs) Handles btnSalvar.Click
         Try
-            Dim ObjFuncao As New RFDFuncoes.R2099Funcoes
+            Dim ObjFuncao As New TORROREXFuncoes.R2099Funcoes
             ObjFuncao.ConnectionStringCENTRALIZADOR = Me.ConnectionStringCENTRALIZADOR
             ObjFuncao.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
             ObjFuncao.CaixaEntrada = Me.CaixaEntrada
@@ -181,7 +181,7 @@ Public Class R2099
                 Application.DoEvents()
 
                 ' This uses the Diversos connection strings, not the ones set on this form.
-                Dim reinf = New RFDFuncoes.RFDReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+                Dim reinf = New TORROREXFuncoes.RFDReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
                 Dim retorno As Boolean = reinf.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, ObjFuncao.ID, "R2099", ObjFuncao.XMLEvt, ObjFuncao.Ano, ObjFuncao.Mes, Me.MySettingsUsuarioLogin)
                 If Not retorno Then
                     MsgBox("Evento Não Enviado!", MsgBoxStyle.Exclamation, "MENSAGEM")

@@ -1,7 +1,7 @@
 Partial Public Class R4010
     Inherits System.Windows.Forms.Form
 
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes()
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes()
 
     ''' <summary>
     ''' These stay empty until the caller assigns them.

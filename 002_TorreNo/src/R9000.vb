@@ -1,5 +1,5 @@
 Public Class R9000
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Public ConnectionStringCENTRALIZADOR As String = ""
     Public ConnectionStringMYGASGER As String = ""
     Public CaixaEntrada As String = ""
@@ -19,7 +19,7 @@ Public Class R9000
     End Sub
     Private Sub CarregaRegistro()
         Try
-            Dim Regs As New RFDFuncoes.R9000Funcoes
+            Dim Regs As New TORROREXFuncoes.R9000Funcoes
             Regs.ConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR
             Regs.ConnectionStringMYGASGER = ConnectionStringMYGASGER
             Regs.CaixaEntrada = CaixaEntrada
@@ -58,7 +58,7 @@ Public Class R9000
     End Sub
     Public Sub BuscaID()
         Try
-            Dim BuscaUltimoID As New RFDFuncoes.R9000Funcoes
+            Dim BuscaUltimoID As New TORROREXFuncoes.R9000Funcoes
             BuscaUltimoID.ConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR
             BuscaUltimoID.ConnectionStringMYGASGER = ConnectionStringMYGASGER
 
@@ -75,7 +75,7 @@ Public Class R9000
     End Sub
     Private Sub btnSalvar_Click(sender As Object, e As EventArgs) Handles btnGerar.Click
         Try
-            Dim Regs As New RFDFuncoes.R9000Funcoes
+            Dim Regs As New TORROREXFuncoes.R9000Funcoes
             Regs.ConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR
             Regs.ConnectionStringMYGASGER = ConnectionStringMYGASGER
             Regs.CaixaEntrada = CaixaEntrada
@@ -106,7 +106,7 @@ Public Class R9000
     End Sub
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         Try
-            Dim RFDReinfP As New RFDFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
+            Dim RFDReinfP As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
             RFDReinfP.PreencheGridRegistrosGravados("R-9000", DataGridView1, dtpGeracao.Value.Year.ToString, dtpGeracao.Value.Month.ToString, "")
             FormataGrid()
 
@@ -151,7 +151,7 @@ Public Class R9000
         End Try
     End Sub
     Private Sub btnEnviar_Click(sender As Object, e As EventArgs) Handles btnEnviar.Click
-        Dim Regs As New RFDFuncoes.R9000Funcoes
+        Dim Regs As New TORROREXFuncoes.R9000Funcoes
         Regs.ConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR
         Regs.ConnectionStringMYGASGER = ConnectionStringMYGASGER
         Regs.CaixaEntrada = CaixaEntrada
@@ -162,7 +162,7 @@ Public Class R9000
             ' Lets the wait cursor paint before the transmission call blocks the UI thread.
             Application.DoEvents()
             ' Uses the Diversos connection strings, not this form's fields.
-            Dim REnviar As New RFDFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+            Dim REnviar As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
             Dim resultado As Boolean = REnviar.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, Regs.ID, "R9000", Regs.XMLEvt, Regs.Ano, Regs.Mes, MySettingsUsuarioLogin)
             If resultado = False Then
                 MsgBox("Evento Não Enviado!", MsgBoxStyle.Exclamation, "MENSAGEM")

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 
 Public Class RFDApuracaoImpostos
@@ -8,7 +8,7 @@ Public Class RFDApuracaoImpostos
 #Region "Definicoes de Variaveis"
 
     'Definicao de variaveis
-    Private Funcoes As New RFDMonitorFuncoes
+    Private Funcoes As New TORROREXMonitorFuncoes
 
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand

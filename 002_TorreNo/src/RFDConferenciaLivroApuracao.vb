@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class RFDConferenciaLivroApuracao
     Inherits System.Windows.Forms.Form

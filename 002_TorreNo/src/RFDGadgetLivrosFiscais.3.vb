@@ -122,7 +122,7 @@ Partial Public Class RFDGadgetLivrosFiscais
             MargemEsquerda = Space(Val(txtMargemEsquerda.Text))
             Pagina = 0
             UltimaFolha = Val(txtUltimaFolha.Text.Trim)
-            Tabela = New RFDFuncoes.Relatorio.Livro_E_SDataTable
+            Tabela = New TORROREXFuncoes.Relatorio.Livro_E_SDataTable
             Tabela.Namespace = "Livro_E_S"
 
             PeriodoDe = Me.txtCompetenciaDe.Value
@@ -133,7 +133,7 @@ Partial Public Class RFDGadgetLivrosFiscais
                 RegistroDeApuracaoIPI()
                 Relatorio = "LVM8"
                 If TSPED = "S" Then
-                    Dim TSPEDMalote As New RFDFuncoes.TSPEDMalote(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
+                    Dim TSPEDMalote As New TORROREXFuncoes.TSPEDMalote(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
                     ' The delivery is recorded under the start month of the range.
                     TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaDe.Value.Year, "0000"), Format(txtCompetenciaDe.Value.Month, "00"), Relatorio, "", MySettingsUsuarioLogin)
                 End If
@@ -153,7 +153,7 @@ Partial Public Class RFDGadgetLivrosFiscais
                     frm.ShowDialog()
 
                     If TSPED = "S" Then
-                        Dim TSPEDMalote As New RFDFuncoes.TSPEDMalote(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
+                        Dim TSPEDMalote As New TORROREXFuncoes.TSPEDMalote(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
                         TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaDe.Value.Year, "0000"), Format(txtCompetenciaDe.Value.Month, "00"), Relatorio, "", MySettingsUsuarioLogin)
                     End If
                     lblStatus.Text = ""
@@ -164,7 +164,7 @@ Partial Public Class RFDGadgetLivrosFiscais
                     MsgBox("Mensagem: " & e2.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
                     If TSPED = "S" Then
 
-                        Dim TSPEDMalote As New RFDFuncoes.TSPEDMalote(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
+                        Dim TSPEDMalote As New TORROREXFuncoes.TSPEDMalote(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
                         ' On failure, the delivery uses the end month and passes the full
                         ' exception text.
                         TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaAte.Value.Year, "0000"), Format(txtCompetenciaAte.Value.Month, "00"), Relatorio, e2.ToString, MySettingsUsuarioLogin)
@@ -215,10 +215,10 @@ Partial Public Class RFDGadgetLivrosFiscais
     Private Sub RegistroDeApuracaoIPI()
         Dim DtInicio As Date = Me.PeriodoDe
         Dim ds As DataSet
-        Dim row As RFDFuncoes.Relatorio.Livro_RegistroApuracaoIPIRow
+        Dim row As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIRow
         Dim rpt As rpt_Livro_RegistroApuracaoIPI
         Dim frm As rptViewer
-        Dim Tabela As RFDFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
+        Dim Tabela As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
         Dim dsAux As DataSet
         Dim adp As OleDbDataAdapter
         Dim I, J As Integer
@@ -231,7 +231,7 @@ Partial Public Class RFDGadgetLivrosFiscais
                 Me.DB.Open()
             End If
 
-            Tabela = New RFDFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
+            Tabela = New TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
             Tabela.Namespace = "Livro_RegistroApuracaoIPI"
 
             ' A string comparison works here because yyyy-MM-dd is fixed width, so "2024-02-15"
@@ -365,7 +365,7 @@ Partial Public Class RFDGadgetLivrosFiscais
         Ano = Format(txtCompetenciaAte.Value.Year, "0000")
         Me.OperacaoProibida = False
         ' Uses Diversos.ConnectionStringDB, not the connection strings held by this form.
-        Dim ObjTSPEDCompetencia As New RFDFuncoes.TSPEDCompetencia(Diversos.ConnectionStringDB)
+        Dim ObjTSPEDCompetencia As New TORROREXFuncoes.TSPEDCompetencia(Diversos.ConnectionStringDB)
         Dim Status As String = ""
         Dim Mensagem As String = ""
         ObjTSPEDCompetencia.RetornarStatusCompetencia(Me.CaixaEntrada, Me.Ano, Me.Mes, Status, Mensagem, "", "")

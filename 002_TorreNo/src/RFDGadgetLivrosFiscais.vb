@@ -1,6 +1,6 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.OleDb
-Imports RFDFuncoes.NumericFormat
+Imports TORROREXFuncoes.NumericFormat
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class RFDGadgetLivrosFiscais
@@ -85,7 +85,7 @@ Partial Public Class RFDGadgetLivrosFiscais
     ''' One connection, command and reader serve every routine of the form. Each use must leave them
     ''' in a state the next query can reuse.
     ''' </summary>
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
     Dim strSelectSQL As String = ""
     Dim DB As New OleDbConnection
     Dim cmd As New OleDbCommand
@@ -136,8 +136,8 @@ Partial Public Class RFDGadgetLivrosFiscais
     ''' <summary>
     ''' Tabela and Linha are Nothing until a report table is created.
     ''' </summary>
-    Dim Tabela As RFDFuncoes.Relatorio.Livro_E_SDataTable
-    Dim Linha As RFDFuncoes.Relatorio.Livro_E_SRow
+    Dim Tabela As TORROREXFuncoes.Relatorio.Livro_E_SDataTable
+    Dim Linha As TORROREXFuncoes.Relatorio.Livro_E_SRow
     ''' <summary>
     ''' TabelaExcel and LinhaTabelaExcel are Nothing until a table is built for export.
     ''' </summary>

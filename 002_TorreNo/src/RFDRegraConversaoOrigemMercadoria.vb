@@ -1,12 +1,12 @@
 Imports System.ComponentModel
 Imports System.Data.OleDb
 Imports System.Decimal
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 
 Public Class RFDRegraConversaoOrigemMercadoria
 
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Public ConnectionStringSPED As String = ""
     Public CaixaEntrada As String = ""
     Public MySettingsConnectionStringMYGASGER As String = ""
@@ -412,7 +412,7 @@ Public Class RFDRegraConversaoOrigemMercadoria
         DataGridRegras.Columns.Clear()
 
         Dim ColunaCombo As DataGridViewComboBoxColumn
-        Dim NFE As New RFDFuncoes.ArquivoNFE
+        Dim NFE As New TORROREXFuncoes.ArquivoNFE
 
         'coluna da origem da mercadoria do xml
         ColunaCombo = New System.Windows.Forms.DataGridViewComboBoxColumn

@@ -1,8 +1,8 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Public Class RelatorioFaturamento
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
     Dim DB As New OleDbConnection
     Dim cmd As New OleDbCommand
     Dim objTran As OleDbTransaction

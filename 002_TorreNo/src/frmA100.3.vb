@@ -102,7 +102,7 @@ Partial Public Class frmA100
                     If Val(txtVL_PIS_RET.Text.Trim.Replace(",", ".")) <> 0 Or Val(txtVL_COFINS_RET.Text.Trim.Replace(",", ".")) <> 0 Then
                         'Automatiza um Lançamento no Registro F600
                         If MsgBox("ATENÇÃO! Deseja Efetuar Agora os Lançamentos dos Valores de Retenção do PIS/COFINS para o Registro F600?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.Yes Then
-                            Dim F600 As New RFDFuncoes.frmF600
+                            Dim F600 As New TORROREXFuncoes.frmF600
                             F600.CaixaEntrada = CaixaEntrada
                             F600.nfCNPJ = txtCOD_PART.Text
                             F600.nfVL_RET_PIS = txtVL_PIS_RET.Text.Trim
@@ -236,7 +236,7 @@ Partial Public Class frmA100
             Exit Sub
         End If
 
-        Dim frm99 As New RFDFuncoes.frm99
+        Dim frm99 As New TORROREXFuncoes.frm99
         frm99.UF = cmbUF.Text
         frm99.Tabela = "RFDMunicipio"
         frm99.ConnectionStringDB = Diversos.ConnectionStringDB
@@ -284,7 +284,7 @@ Partial Public Class frmA100
     Private Sub cmdParticipante_Click(sender As System.Object, e As System.EventArgs) Handles cmdParticipante.Click
         LimpaDadosParticipante()
 
-        Dim frm99 As New RFDFuncoes.frm99
+        Dim frm99 As New TORROREXFuncoes.frm99
         frm99.Tabela = "Participante"
         frm99.ConnectionStringDB = Diversos.ConnectionStringDB
         frm99.ShowDialog()

@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class frmApuracaoICMS
     Inherits System.Windows.Forms.Form
@@ -28,7 +28,7 @@ Partial Public Class frmApuracaoICMS
             End If
         End If
 
-        Dim cxEntrada As New RFDFuncoes.CaixaEntrada(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR)
+        Dim cxEntrada As New TORROREXFuncoes.CaixaEntrada(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR)
         cxEntrada.DB.ConnectionString = MySettingsConnectionStringCENTRALIZADOR
         cxEntrada.Identificacao = CaixaEntrada
         cxEntrada.SelectRegistro()

@@ -1,5 +1,5 @@
 Option Explicit On
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.ComponentModel
 Imports System.Data.OleDb
 Imports CrystalDecisions.CrystalReports
@@ -11,7 +11,7 @@ Imports CrystalDecisions.Shared
 ''' the shared DB and cmd fields, and every method closes DB before it returns.
 ''' </summary>
 Public Class frmCalculoFEEF
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
     Dim Competencia As String = ""
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand
@@ -506,9 +506,9 @@ Public Class frmCalculoFEEF
 
         Try
 
-            Dim dt As New RFDFuncoes.Relatorio.FEEFDataTable
+            Dim dt As New TORROREXFuncoes.Relatorio.FEEFDataTable
             dt.Namespace = "RelatorioFEEF"
-            Dim workRow As RFDFuncoes.Relatorio.FEEFRow
+            Dim workRow As TORROREXFuncoes.Relatorio.FEEFRow
             Dim cn1 As New System.Data.DataSet
 
             For count = 0 To dtg.Rows.Count - 1
@@ -915,7 +915,7 @@ Public Class frmCalculoFEEF
 
         OperacaoProibida = False
 
-        Dim Competencia As New RFDFuncoes.TSPEDCompetencia(ConnectionStringDB)
+        Dim Competencia As New TORROREXFuncoes.TSPEDCompetencia(ConnectionStringDB)
 
         Dim ST, ENC, Retorno1, Retorno2 As String
 
@@ -974,7 +974,7 @@ Public Class frmCalculoFEEF
         End If
 
         Dim ValorFiltro As String = ""
-        Dim frmProduto As New RFDFuncoes.frmProduto
+        Dim frmProduto As New TORROREXFuncoes.frmProduto
 
         Dim fCount As Integer = 0
         Dim TelaOrigemNaoMenu As String = "V"

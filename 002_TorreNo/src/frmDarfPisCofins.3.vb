@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class frmDarfPisCofins
     Inherits System.Windows.Forms.Form

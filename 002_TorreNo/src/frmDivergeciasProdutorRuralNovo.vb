@@ -1,10 +1,10 @@
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Data
 Imports System.Data.OleDb
 Partial Public Class frmDivergeciasProdutorRuralNovo
     Inherits System.Windows.Forms.Form
 
-    Dim Funcoes As RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim DB As OleDb.OleDbConnection
     Dim cmd As OleDb.OleDbCommand
     Dim SQL As String

@@ -1,4 +1,4 @@
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Data.OleDb
 

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmGia2
@@ -113,7 +113,7 @@ Partial Public Class frmGia2
     ''' A Dim at class level is Private. These objects are created once per form instance and shared
     ''' by every method that uses them.
     ''' </summary>
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     ''' <summary>
     ''' The period stays an empty string until it is filled, so code reading it must treat "" as "no
     ''' period chosen".

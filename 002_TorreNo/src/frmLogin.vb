@@ -2,11 +2,11 @@ Imports System.Data
 Imports System.Data.OleDb
 Imports System.Globalization
 
-Imports RFDFuncoes
-Imports RFDFuncoes.Diversos
+Imports TORROREXFuncoes
+Imports TORROREXFuncoes.Diversos
 
 Public Class frmLogin
-	Private Funcoes As New RFDMonitorFuncoes
+	Private Funcoes As New TORROREXMonitorFuncoes
 	Private SenhaDigitada As String = ""
 	Private DataHoraUltimoLogin As String = ""
 	Private ServidorTaldaToGer As String = ""
@@ -96,7 +96,7 @@ Public Class frmLogin
 		Dim DestinoPath As String
 		Dim rede As String
 		Dim arquivo As String
-		Dim TelaProgresso As RFDFuncoes.DisplayDownload
+		Dim TelaProgresso As TORROREXFuncoes.DisplayDownload
 		Dim msg As String
 		Dim ex As Exception
 
@@ -113,7 +113,7 @@ Public Class frmLogin
 
 			rede = "https://downloads.servidor.example/download/"
 			arquivo = "Setup_UpdateRFDMonitor_" & VersãoAtualizadaDownLoad.Replace(".", "") & ".exe"
-			TelaProgresso = New RFDFuncoes.DisplayDownload
+			TelaProgresso = New TORROREXFuncoes.DisplayDownload
 			Try
 				Me.Refresh()
 				Application.DoEvents()
@@ -298,7 +298,7 @@ SairConectDataBase:
 
 		Dim rede As String = "https://downloads.servidor.example/download/"
 		Dim arquivo As String = "Setup_UpdateRFDMonitor_" & latestVersion.Replace(".", "") & ".exe"
-		Dim TelaProgresso As RFDFuncoes.DisplayDownload = New RFDFuncoes.DisplayDownload
+		Dim TelaProgresso As TORROREXFuncoes.DisplayDownload = New TORROREXFuncoes.DisplayDownload
 		Try
 			Me.Refresh()
 			Application.DoEvents()

@@ -1,4 +1,4 @@
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Data.SqlClient
 Imports RaldaTor
 Imports System.Windows.Forms.DataVisualization.Charting

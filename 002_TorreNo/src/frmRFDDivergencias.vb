@@ -84,7 +84,7 @@ Partial Public Class frmRFDDivergencias
     ''' These module-level fields are private to the form, and each form instance gets its own
     ''' connection and command. One form therefore shares them across all of its queries.
     ''' </summary>
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim DB As New OleDb.OleDbConnection
     Dim cmd As New OleDb.OleDbCommand
     ''' <summary>

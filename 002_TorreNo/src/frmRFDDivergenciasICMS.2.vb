@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmRFDDivergenciasICMS
     Inherits System.Windows.Forms.Form
@@ -324,7 +324,7 @@ Partial Public Class frmRFDDivergenciasICMS
         '
         '--- carga das informações da caixa de entrada 15/09/2018
         '
-        Dim D2 As New RFDFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        Dim D2 As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
         ' Identificacao must be set before SelectRegistro, which loads the record for this inbox.
         D2.Identificacao = CaixaEntrada
         D2.SelectRegistro()

@@ -3,7 +3,7 @@ Imports System.Math
 Imports System.Drawing
 Imports System.Data
 Imports System.Xml
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.SqlClient
 
 Partial Public Class frmRFDDivergenciasICMS

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 

@@ -27,7 +27,7 @@ Partial Public Class frmRFDDivergenciasICMS
     Friend WithEvents OptICMSSTDataEntradaPropriaRegE210_E220 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnNFsRemessaDemonstracaoEntrada As System.Windows.Forms.ToolStripMenuItem
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes 'instancia o objeto responsável por estabelecer a conexão com o firebird.
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes 'instancia o objeto responsável por estabelecer a conexão com o firebird.
 
     Dim Feriado As Feriados
     ''' <summary>

@@ -9,8 +9,8 @@ Partial Public Class frmRFDDivergenciasICMSAjustes
     ''' stay in place, and nothing here undoes them.
     ''' </summary>
     Private Sub btnGerarEstornoE113_Click(sender As System.Object, e As System.EventArgs) Handles btnGerarEstornoE113.Click
-        Dim E113 As RFDFuncoes.E111
-        Dim C195 As RFDFuncoes.C195
+        Dim E113 As TORROREXFuncoes.E111
+        Dim C195 As TORROREXFuncoes.C195
         Dim strMsgAviso As String
         Dim CodAjApurReal As String
         Dim incluiuAlgumRegEFD As Boolean
@@ -169,8 +169,8 @@ Partial Public Class frmRFDDivergenciasICMSAjustes
             ' One E111 instance serves both purposes, switched through REG. It is "113" before
             ' each IncluirRegistroE113 and "E111" before each ReconstituiRegistroE111. Every E113
             ' block sets REG back to "113" first, because an earlier rebuild may have left "E111".
-            E113 = New RFDFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
-            C195 = New RFDFuncoes.C195(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            E113 = New TORROREXFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            C195 = New TORROREXFuncoes.C195(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
             ' These four flags are set once per click, before the row loop. Each
             ' ExcluirRegistroC195C197OriremTela call below therefore runs only for the first row
             ' that reaches its block, and later rows skip it. If these assignments moved inside
@@ -1607,9 +1607,9 @@ Partial Public Class frmRFDDivergenciasICMSAjustes
                 Try
                     CodAjApurReal = "38"
                     If Not COD_AJ_APUR_38.Trim = "" Then
-                        Dim Reconstituir_E111 As RFDFuncoes.E111
+                        Dim Reconstituir_E111 As TORROREXFuncoes.E111
                         Dim VL_AJ_APUR As Double
-                        Reconstituir_E111 = New RFDFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+                        Reconstituir_E111 = New TORROREXFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
                         VL_AJ_APUR = 0.0
                         Reconstituir_E111.MES = dtpCompetencia.Value.Month
                         Reconstituir_E111.ANO = Format(dtpCompetencia.Value.Year, "0000")
@@ -1642,9 +1642,9 @@ Partial Public Class frmRFDDivergenciasICMSAjustes
                     Try
                         CodAjApurReal = "39"
                         If Not COD_AJ_APUR_38.Trim = "" Then
-                            Dim Reconstituir_E111 As RFDFuncoes.E111
+                            Dim Reconstituir_E111 As TORROREXFuncoes.E111
                             Dim VL_AJ_APUR As Double
-                            Reconstituir_E111 = New RFDFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+                            Reconstituir_E111 = New TORROREXFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
                             VL_AJ_APUR = 0.0
                             Reconstituir_E111.MES = dtpCompetencia.Value.Month
                             Reconstituir_E111.ANO = Format(dtpCompetencia.Value.Year, "0000")

@@ -1,12 +1,12 @@
 #Region "Imports..."
 Imports RaldaTor
 Imports TorreNo.RFDMonitorFuncoesX
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Data.OleDb
 Imports System.Object
 Imports System.Data.SqlClient
 Imports System.Windows.Forms
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Math
 Imports System.Diagnostics
 Imports System.ComponentModel
@@ -180,13 +180,13 @@ Partial Public Class frmRFDDivergenciasICMSAjustes
     ''' A cached Crystal Reports component placed on the form. It lives in the components container
     ''' and is released with it in Dispose.
     ''' </summary>
-    Friend WithEvents CachedrptSAT_MapaResumoSUB1 As RFDFuncoes.CachedrptSAT_MapaResumoSUB
+    Friend WithEvents CachedrptSAT_MapaResumoSUB1 As TORROREXFuncoes.CachedrptSAT_MapaResumoSUB
     Friend WithEvents btnInterestaduaisUso3_4_7_A As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnFECP_CFOP As System.Windows.Forms.ToolStripButton
     Friend WithEvents btn_FECP As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnRelFOTRJ As System.Windows.Forms.ToolStripMenuItem
 
-    Private Funcoes As RFDMonitorFuncoes
+    Private Funcoes As TORROREXMonitorFuncoes
     Private Feriado As Feriados
     ''' <summary>
     ''' Class-level Dim fields are Private and live as long as the form, so every method shares one

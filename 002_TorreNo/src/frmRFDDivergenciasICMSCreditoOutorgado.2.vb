@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Partial Public Class frmRFDDivergenciasICMSCreditoOutorgado
     Inherits System.Windows.Forms.Form
 

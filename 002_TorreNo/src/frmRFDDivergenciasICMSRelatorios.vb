@@ -1,4 +1,4 @@
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Data.OleDb
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -205,10 +205,10 @@ Partial Public Class frmRFDDivergenciasICMSRelatorios
     Friend WithEvents btnMapaResumo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnNFEEntradasInsumoCreditosICMS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnAnaliseXMLemitidoComICMSSTVazio As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CachedrptSAT_MapaResumoSUB1 As RFDFuncoes.CachedrptSAT_MapaResumoSUB
+    Friend WithEvents CachedrptSAT_MapaResumoSUB1 As TORROREXFuncoes.CachedrptSAT_MapaResumoSUB
 
 #Region "Variáveis Globais"
-    Private Funcoes As RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As OleDbConnection
     Private cmd As OleDbCommand
     ''' <summary>

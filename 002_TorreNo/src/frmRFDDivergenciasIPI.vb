@@ -12,7 +12,7 @@ Imports System.Net
 ''' through Crystal Reports and export it to Excel.
 ''' </summary>
 Public Class frmRFDDivergenciasIPI
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand
     Private RS As OleDbDataReader
@@ -125,7 +125,7 @@ Public Class frmRFDDivergenciasIPI
         DB.ConnectionString = ConnectionStringSPED
         cmd.Connection = DB
 
-        Dim objDadosSPED As New RFDFuncoes.DadosSPED(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim objDadosSPED As New TORROREXFuncoes.DadosSPED(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         'Flag sobre o Ignorar Sefaz (IND_IGNORA_SEFAZ)
         If objDadosSPED.VerificarSeIgnoraSefaz(CaixaEntrada) = True Then
@@ -168,7 +168,7 @@ Public Class frmRFDDivergenciasIPI
                 Dim stex2 As String = ""
                 ' CompetenciaAtual fills the year into stex and the month into stex2, as the date
                 ' string below reads them.
-                Dim ObjCompetencia As New RFDFuncoes.TSPEDCompetencia(ConnectionStringCENTRALIZADOR)
+                Dim ObjCompetencia As New TORROREXFuncoes.TSPEDCompetencia(ConnectionStringCENTRALIZADOR)
                 ObjCompetencia.CompetenciaAtual(CaixaEntrada, stex, stex2)
                 CompetenciaInicial = CDate("01/" & stex2 & "/" & stex)
             End If
@@ -358,7 +358,7 @@ Public Class frmRFDDivergenciasIPI
             ' with each statement keyword on its own line. The dialog is modal, so the form stays
             ' disabled until it is closed.
             If HostName.Split(".")(0).ToUpper.IndexOf("DEVHOST-PC") = 0 Then
-                Dim Frm As New RFDFuncoes.frmMsg
+                Dim Frm As New TORROREXFuncoes.frmMsg
                 Frm.Texto = "USE SPED" & Mid(CaixaEntrada, 1, 8) & vbCrLf &
                     SQLString.Replace("CREATE TABLE", vbCrLf & "CREATE TABLE") _
                                 .Replace("INSERT", vbCrLf & "INSERT") _
@@ -496,7 +496,7 @@ Public Class frmRFDDivergenciasIPI
     ''' wait cursor is restored only after that window closes.
     ''' </summary>
     Private Sub btnProdutosAtalho_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdutosAtalho.Click
-        Dim frm As New RFDFuncoes.frmProduto
+        Dim frm As New TORROREXFuncoes.frmProduto
         frm.MySettingsDigitarProdutoRelacionado = MySettingsDigitarProdutoRelacionado
         frm.MySettingsPermSincronizacaoCad = MySettingsPermSincronizacaoCad
 
@@ -549,8 +549,8 @@ Public Class frmRFDDivergenciasIPI
     ''' </summary>
     Sub RelDivergenciasIPI(ByVal btn As ToolStripMenuItem)
         Dim Titulo As String = "1 - Divergências IPI " & cmbTipoDocumento.Text
-        Dim RowTabela As RFDFuncoes.Relatorio.DIVERGENCIAS_IPIRow
-        Dim Tabela As New RFDFuncoes.Relatorio.DIVERGENCIAS_IPIDataTable
+        Dim RowTabela As TORROREXFuncoes.Relatorio.DIVERGENCIAS_IPIRow
+        Dim Tabela As New TORROREXFuncoes.Relatorio.DIVERGENCIAS_IPIDataTable
 
         Tabela.Namespace = "DivergenciasIPI"
 
@@ -696,7 +696,7 @@ Public Class frmRFDDivergenciasIPI
         ' Only with TSPED = "S": any competence status other than "A" sets OperacaoProibida and
         ' warns that the month is closed.
         If TSPED = "S" Then
-            Dim objCompe = New RFDFuncoes.TSPEDCompetencia(ConnectionStringCENTRALIZADOR)
+            Dim objCompe = New TORROREXFuncoes.TSPEDCompetencia(ConnectionStringCENTRALIZADOR)
             Dim stex As String = ""
             Dim stex2 As String = ""
             objCompe.RetornarStatusCompetencia(CaixaEntrada, Ano, Mes, stex2, stex, "", "")

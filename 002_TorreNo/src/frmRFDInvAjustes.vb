@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 ''' <summary>
 ''' Screen for listing, adding, editing and deleting a month's inventory adjustments. Every data
@@ -9,7 +9,7 @@ Public Class frmRFDInvAjustes
 
 #Region "Variaveis"
 
-    Dim Funcoes As New RFDMonitorFuncoes()
+    Dim Funcoes As New TORROREXMonitorFuncoes()
 
     Dim Ano As String = ""
     Dim Mes As String = ""

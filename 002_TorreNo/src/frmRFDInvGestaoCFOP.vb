@@ -1,5 +1,5 @@
 Public Class frmRFDInvGestaoCFOP
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim ConsiteContabilista As Boolean
 
     Private Sub frmRFDInvGestaoCFOP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.OleDb
 
 Partial Public Class frmRFDM110M510

@@ -1,5 +1,5 @@
 Imports RaldaTor
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class frmRFDM220M620
     Inherits System.Windows.Forms.Form

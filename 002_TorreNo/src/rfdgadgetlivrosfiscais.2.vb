@@ -171,7 +171,7 @@ Partial Public Class RFDGadgetLivrosFiscais
         ' These conversions run before the Try. Their exceptions skip the error message box and
         ' the mailbox record.
         UltimaFolha = CInt(Val(txtUltimaFolha.Text.Trim))
-        Tabela = New RFDFuncoes.Relatorio.Livro_E_SDataTable
+        Tabela = New TORROREXFuncoes.Relatorio.Livro_E_SDataTable
         Tabela.Namespace = "Livro_E_S"
         TabelaExcel = New DataTable
         TabelaExcel.Columns.Add("Texto")
@@ -219,7 +219,7 @@ Partial Public Class RFDGadgetLivrosFiscais
 
                 ' The delivery is recorded with an empty error text. The failure path below
                 ' records Erro.ToString() instead.
-                Dim TS As RFDFuncoes.TSPEDMalote = New RFDFuncoes.TSPEDMalote(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
+                Dim TS As TORROREXFuncoes.TSPEDMalote = New TORROREXFuncoes.TSPEDMalote(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
                 ' The period comes only from the start picker: year padded to four digits and
                 ' month to two, so month 3 becomes "03".
                 TS.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaDe.Value.Year, "0000"), Format(txtCompetenciaDe.Value.Month, "00"), Vazio, "", MySettingsUsuarioLogin)
@@ -236,7 +236,7 @@ Partial Public Class RFDGadgetLivrosFiscais
             MsgBox("Mensagem: " & Erro.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             If TSPED = "S" Then
 
-                Dim TS As RFDFuncoes.TSPEDMalote = New RFDFuncoes.TSPEDMalote(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
+                Dim TS As TORROREXFuncoes.TSPEDMalote = New TORROREXFuncoes.TSPEDMalote(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
                 TS.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaDe.Value.Year, "0000"), Format(txtCompetenciaDe.Value.Month, "00"), Vazio, Erro.ToString(), MySettingsUsuarioLogin)
             End If
 

@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ''' so calls on one instance must not overlap.
 ''' </summary>
 Public Class ArquivoNF3e
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     Public DB As New OleDbConnection
     Dim cmd As New OleDbCommand
@@ -625,7 +625,7 @@ Public Class ArquivoNF3e
                 '------------------------------------------------------------------------------
                 'RECUPERA O XML
                 '------------------------------------------------------------------------------
-                Dim NF3eLida As New RFDFuncoes.NF3eLida
+                Dim NF3eLida As New TORROREXFuncoes.NF3eLida
                 NF3eLida.ARCHIVE_XMLNF3e(cmd, ChaveAcessoNF3e, ConteudoXML)
 
                 ' The declaration is prefixed only when ConteudoXML is non-empty and does not
@@ -677,7 +677,7 @@ Public Class ArquivoNF3e
         CriaComboOrigemQuantidade(OrigemQuantidade, Nothing)
         OrigemQuantidade.Name = "OrigemQuantidade"
         OrigemQuantidade.HeaderText = "Origem Quantidade"
-        ' getText and getValue are member names on the items of RFDFuncoes.ComboItem. The grid
+        ' getText and getValue are member names on the items of TORROREXFuncoes.ComboItem. The grid
         ' reads the display text and the stored value through them.
         OrigemQuantidade.DisplayMember = "getText"
         OrigemQuantidade.ValueMember = "getValue"
@@ -950,7 +950,7 @@ Public Class ArquivoNF3e
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboTributacaoICMS = False
 
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ' The blank first entry gives an unset code a matching value, so empty cells display
         ' without a DataError.
         ComboItem.add("", "")
@@ -981,7 +981,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboTributacaoPIS(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboTributacaoPIS = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("", "")
         ComboItem.add("01-Operação Tributável (Base Calc = Valor Operação e Alíq. Normal)", "01")
         ComboItem.add("02-Operação Tributável (Base Calc = Valor Operação e Alíq. Diferenciada)", "02")
@@ -1003,7 +1003,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboTributacaoCOFINS(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboTributacaoCOFINS = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("", "")
         ComboItem.add("01-Operação Tributável (Base Calc = Valor Operação e Alíq. Normal)", "01")
         ComboItem.add("02-Operação Tributável (Base Calc = Valor Operação e Alíq. Diferenciada)", "02")
@@ -1025,7 +1025,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboOrigemQuantidade(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboOrigemQuantidade = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("", "")
         ComboItem.add("1-Media", "1")
         ComboItem.add("2-Medido", "2")
@@ -1046,7 +1046,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboGrandezaMedicao(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboGrandezaMedicao = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("", "")
         ComboItem.add("01-Demanda", "01")
         ComboItem.add("02-Demanda Reativa", "02")
@@ -1067,7 +1067,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboPostoTarifarioMedicao(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboPostoTarifarioMedicao = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("", "")
         ComboItem.add("0-Único/Não se aplica", "0")
         ComboItem.add("1-Ponta", "1")
@@ -1094,7 +1094,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboUnidadeMedida(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboUnidadeMedida = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("1-kW (Aplica-se somente a TUSD)", "1")
         ComboItem.add("2-kWh (Aplica-se tanto a TUSD quanto TE)", "2")
         ComboItem.add("3-kVAr", "3")
@@ -1113,7 +1113,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboUnidadeMedicao(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboUnidadeMedicao = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("", "")
         ComboItem.add("1-kW", "1")
         ComboItem.add("2-kWh", "2")
@@ -1133,7 +1133,7 @@ Public Class ArquivoNF3e
     Public Function CriaComboMotivoNaoLeituraMedicao(ByRef combogrid As System.Windows.Forms.DataGridViewComboBoxColumn _
                                  , ByRef combobox As System.Windows.Forms.ComboBox) As Boolean
         CriaComboMotivoNaoLeituraMedicao = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
         ComboItem.add("", "")
         ComboItem.add("1-Consumidor", "1")
         ComboItem.add("2-Distribuidora", "2")
@@ -1155,7 +1155,7 @@ Public Class ArquivoNF3e
     ''' </summary>
     Public Function CriaComboFinalidadeNF3e(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboFinalidadeNF3e = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("1-NF3e Normal", "1")
         ComboItem.add("2-NF3e de Substituição", "2")
@@ -1168,7 +1168,7 @@ Public Class ArquivoNF3e
 
     Public Function CriaComboTipoAcessante(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboTipoAcessante = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("0-Gerador", "0")
         ComboItem.add("1-Cativo", "1")
@@ -1187,7 +1187,7 @@ Public Class ArquivoNF3e
 
     Public Function CriaComboClasseConsumo(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboClasseConsumo = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("", "")
         ComboItem.add("01-Comercial", "01")
@@ -1206,7 +1206,7 @@ Public Class ArquivoNF3e
 
     Public Function CriaComboSubClasseConsumo(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboSubClasseConsumo = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("", "")
         ComboItem.add("01-Residencial", "01")
@@ -1246,7 +1246,7 @@ Public Class ArquivoNF3e
 
     Public Function CriaComboTipoFaseLigacao(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboTipoFaseLigacao = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("1-Monofásico", "1")
         ComboItem.add("2-Bifásico", "2")
@@ -1259,7 +1259,7 @@ Public Class ArquivoNF3e
 
     Public Function CriaComboGrupoTensao(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboGrupoTensao = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("01-A1 - Alta Tensão (230kV ou mais)", "01")
         ComboItem.add("02-A2 - Alta Tensão (88 a 138kV)", "02")
@@ -1287,7 +1287,7 @@ Public Class ArquivoNF3e
     ''' </summary>
     Public Function CriaComboModalidadeTarifa(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboModalidadeTarifa = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("01–Convencional Monômia", "01")
         ComboItem.add("02–Convencional Binômia", "02")
@@ -1307,7 +1307,7 @@ Public Class ArquivoNF3e
 
     Public Function CriaComboMotivoSubstituicao(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboMotivoSubstituicao = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("01–Erro de Leitura", "01")
         ComboItem.add("02–Erro de Preço ou Erro de Tarifa", "02")
@@ -1322,7 +1322,7 @@ Public Class ArquivoNF3e
 
     Public Function CriaComboTipoServicoUtilizado(ByRef combo As System.Windows.Forms.ComboBox) As Boolean
         CriaComboTipoServicoUtilizado = False
-        Dim ComboItem As New RFDFuncoes.ComboItem
+        Dim ComboItem As New TORROREXFuncoes.ComboItem
 
         ComboItem.add("1-Telefonia", "1")
         ComboItem.add("2-Comunicação de dados", "2")

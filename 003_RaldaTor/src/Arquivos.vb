@@ -1,11 +1,11 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports RFDFuncoes ' Pasta RFDFuncoes: adicionar a referencia na Solution
+Imports TORROREXFuncoes ' Pasta TORROREXFuncoes: adicionar a referencia na Solution
 Imports System.Data.OleDb
 Imports System.Xml.Serialization
 
 Partial Public Class Arquivos
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Public DB As New OleDb.OleDbConnection
     Public cmd As New OleDbCommand
 

@@ -7,7 +7,7 @@ Imports System.Threading
 ''' </summary>
 Public Class BACALHAU_ConsultarDistribuicaoNFE
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     Public ConnectionStringDB2 As String = ""
     Public ServidorTaldaToGer As String = ""

@@ -8,7 +8,7 @@ Imports System.Security.Cryptography.X509Certificates
 ''' per-request log in RFDNFEConsultaDestLOG. It also feeds the monitoring grids.
 ''' </summary>
 Public Class BACALHAU_NFEManifestDestFuturo
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim DB As New OleDbConnection
     Dim cmd As New OleDbCommand
     Dim objTran As OleDbTransaction
@@ -481,7 +481,7 @@ Public Class BACALHAU_NFEManifestDestFuturo
                 'A) Transmissões de Evento para Centalizador
                 'B) Recuperação Automatica do Certificado via AD
                 'C) Download Automatico do XML
-                Dim RFD_NFEEVE As New RFDFuncoes.NFEEVE(MySettingsConnectionStringDB2, _
+                Dim RFD_NFEEVE As New TORROREXFuncoes.NFEEVE(MySettingsConnectionStringDB2, _
                                                          MySettingsConnectionStringDB, _
                                                          "S", _
                                                          CaixaEntrada)
@@ -561,7 +561,7 @@ Public Class BACALHAU_NFEManifestDestFuturo
                                                   ByVal TextoEvento As String)
 
         'Configuração do Webservices para Manifestação na Versão 1.00
-        Dim RFD_NFEEVE As New RFDFuncoes.NFEEVE(MySettingsConnectionStringDB2, _
+        Dim RFD_NFEEVE As New TORROREXFuncoes.NFEEVE(MySettingsConnectionStringDB2, _
                                            MySettingsConnectionStringDB, _
                                            "S", _
                                            CaixaEntrada)
@@ -730,9 +730,9 @@ Public Class BACALHAU_NFEManifestDestFuturo
                 ' The server lookup can leave oCertificado as Nothing. Only then is a local
                 ' certificate chosen.
                 If oCertificado Is Nothing Then
-                    Dim pCertificado As New RFDFuncoes.NFEAssinaturaDigitalXML( _
+                    Dim pCertificado As New TORROREXFuncoes.NFEAssinaturaDigitalXML( _
                                                                  "", _
-                                                                 RFDFuncoes.NFEAssinaturaDigitalXML.CertificadoCriterio.CriterioB, _
+                                                                 TORROREXFuncoes.NFEAssinaturaDigitalXML.CertificadoCriterio.CriterioB, _
                                                                  True, _
                                                                  oCertificado)
 
@@ -1180,9 +1180,9 @@ PulaNSU:
 
                 oCertificado = Nothing
                 'Em caso de certificados A3, certificar que o Cartão de Certificado Corresponde ao CNPJ Nominal ou a Raiz CNPJ
-                Dim pCertificado As New RFDFuncoes.NFEAssinaturaDigitalXML( _
+                Dim pCertificado As New TORROREXFuncoes.NFEAssinaturaDigitalXML( _
                                                              "", _
-                                                             RFDFuncoes.NFEAssinaturaDigitalXML.CertificadoCriterio.CriterioB, _
+                                                             TORROREXFuncoes.NFEAssinaturaDigitalXML.CertificadoCriterio.CriterioB, _
                                                              True, _
                                                              oCertificado)
 
@@ -2791,9 +2791,9 @@ PulaNSU:
 
                 oCertificado = Nothing
                 'Em caso de certificados A3, certificar que o Cartão de Certificado Corresponde ao CNPJ Nominal ou a Raiz CNPJ
-                Dim pCertificado As New RFDFuncoes.NFEAssinaturaDigitalXML( _
+                Dim pCertificado As New TORROREXFuncoes.NFEAssinaturaDigitalXML( _
                                                              "", _
-                                                             RFDFuncoes.NFEAssinaturaDigitalXML.CertificadoCriterio.CriterioB, _
+                                                             TORROREXFuncoes.NFEAssinaturaDigitalXML.CertificadoCriterio.CriterioB, _
                                                              True, _
                                                              oCertificado)
 

@@ -10,7 +10,7 @@ Imports System.Xml
 Imports System.Security
 Imports System.Security.Cryptography
 Imports System.Security.Cryptography.X509Certificates
-Imports RFDFuncoes.RFDMonitorValidaCaixaEntrada
+Imports TORROREXFuncoes.RFDMonitorValidaCaixaEntrada
 
 
 ''' <summary>
@@ -20,7 +20,7 @@ Imports RFDFuncoes.RFDMonitorValidaCaixaEntrada
 ''' </summary>
 Public Class BACALHAU_ProcessarXML
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     ''' <summary>
     ''' Passed to ValidaCaixaEntrada and read after each call. While it is True, the current file is
     ''' kept in the inbox.
@@ -319,7 +319,7 @@ Inicio:
 
                 If TipoXML = "NFE" Then
 
-                    Dim objLeituraXML As New RFDFuncoes.NFELida
+                    Dim objLeituraXML As New TORROREXFuncoes.NFELida
                     Try
                         Call objLeituraXML.LeituraXML("", ObjXMLmapper.InnerXml.Trim)
                     Catch ex As Exception
@@ -852,7 +852,7 @@ ProximoArquivo:
     ''' three transactions. On failure everything is rolled back and an exception is thrown;
     ''' ProblemaTelveza tells the caller whether the error looked transient.
     ''' </summary>
-    Public Sub EnviaSQLNFeXML_ARC(Crawler As Boolean, ConnectionStringDBCentralizador As String, ConnectionStringLANROBEX As String, ConnectionStringArcXML As String, ArquivoLogOperacao As String, NomeArquivo As String, CaixaEntrada As String, ByRef NFE As RFDFuncoes.NFELida.NFEEstrutura, ByRef TabItens As DataTable, ConteudoXML As String, ProtocoloXMLCancel As String, ByRef ProblemaTelveza As Boolean, ExecucaoAdHoc As String, Centralizador As String, TSPED As String, SomenteBaseSemXML As Boolean)
+    Public Sub EnviaSQLNFeXML_ARC(Crawler As Boolean, ConnectionStringDBCentralizador As String, ConnectionStringLANROBEX As String, ConnectionStringArcXML As String, ArquivoLogOperacao As String, NomeArquivo As String, CaixaEntrada As String, ByRef NFE As TORROREXFuncoes.NFELida.NFEEstrutura, ByRef TabItens As DataTable, ConteudoXML As String, ProtocoloXMLCancel As String, ByRef ProblemaTelveza As Boolean, ExecucaoAdHoc As String, Centralizador As String, TSPED As String, SomenteBaseSemXML As Boolean)
 
         ' A note without its own key takes the protocol key and is treated as authorized (100).
         ' Crawler is ByVal, so this change stays local.

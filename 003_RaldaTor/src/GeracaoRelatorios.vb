@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes.RFDMonitorFuncoes
-Imports RFDFuncoes.My.Resources
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
+Imports TORROREXFuncoes.My.Resources
 Imports System.Data.Common
 
 ''' <summary>
@@ -10,7 +10,7 @@ Imports System.Data.Common
 ''' because they read the class field rather than a parameter.
 ''' </summary>
 Public Class GeracaoRelatorios
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     ''' <summary>
     ''' One connection and one command are shared by all methods. Each method closes the connection,
     ''' resets the connection string and reopens it, so calls must not overlap.
@@ -722,21 +722,21 @@ ProximaOperacao:
         Dim xFlagC As String, xFlagG As String
         Dim xEndereco As String
         Dim xFlagB As String
-        Dim rwMapa As RFDFuncoes.Relatorio.MapaResumoRow
+        Dim rwMapa As TORROREXFuncoes.Relatorio.MapaResumoRow
         Dim xFlagD As String, xFlagF As String, xFlagAliq320 As String, xFlagAliq450 As String, xFlagE As String, xFlagA As String
-        Dim oTabelaMapa As RFDFuncoes.Relatorio.MapaResumoDataTable
+        Dim oTabelaMapa As TORROREXFuncoes.Relatorio.MapaResumoDataTable
         Dim xFlagH As String
         Dim da As OleDbDataAdapter
         Dim ds As DataSet, dsMapa As DataSet, dsSub As DataSet
-        Dim rwSub As RFDFuncoes.Relatorio.MapaResumoSubRow
+        Dim rwSub As TORROREXFuncoes.Relatorio.MapaResumoSubRow
         Dim oRelatorio As CrystalDecisions.CrystalReports.Engine.ReportClass
         Dim oFaturamento As rptECF_Faturamento
-        Dim oMapaDF As RFDFuncoes.rptECF_MapaResumo_DF
-        Dim oMapaRJ As RFDFuncoes.rptECF_MapaResumo_RJ
+        Dim oMapaDF As TORROREXFuncoes.rptECF_MapaResumo_DF
+        Dim oMapaRJ As TORROREXFuncoes.rptECF_MapaResumo_RJ
         Dim oMapaSP As rptECF_MapaResumoZALSALIX
-        Dim oMapaSub As RFDFuncoes.rptECF_MapaResumoSUB
+        Dim oMapaSub As TORROREXFuncoes.rptECF_MapaResumoSUB
         Dim oViewer As rptViewer
-        Dim oTabelaSub As RFDFuncoes.Relatorio.MapaResumoSubDataTable
+        Dim oTabelaSub As TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
         Dim dvSub As DataView, dvMapa As DataView
         Dim iLinha As Integer, iTab As Integer, iReg As Integer, iMapa As Integer, iSub As Integer
 
@@ -759,7 +759,7 @@ ProximaOperacao:
         Funcoes.RecuperaFlagsTributarias(My.Settings.ConnectionStringDB, Identificacao, xFlagA, xFlagB, UF, xFlagC, xFlagD, xFlagAliq320, xFlagE, xFlagAliq450, xFlagF, xFlagG, False, xFlagH)
 
         xEndereco = ""
-        oTabelaMapa = New RFDFuncoes.Relatorio.MapaResumoDataTable
+        oTabelaMapa = New TORROREXFuncoes.Relatorio.MapaResumoDataTable
         oTabelaMapa.Namespace = "MapaResumo"
 
         lblStatus.Text = "Processando as ECFs..."
@@ -889,7 +889,7 @@ ProximaOperacao:
             lblStatusProgressBar.Maximum = oTabelaMapa.Rows.Count
             Application.DoEvents()
 
-            oTabelaSub = New RFDFuncoes.Relatorio.MapaResumoSubDataTable
+            oTabelaSub = New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
             oTabelaSub.Namespace = "MapaResumoSub"
             lblStatusProgressBar.Maximum = oTabelaMapa.Rows.Count
 
@@ -989,10 +989,10 @@ ProximaECF:
             dsSub.Tables.Add(dvSub.ToTable)
 
             oRelatorio = New CrystalDecisions.CrystalReports.Engine.ReportClass
-            oMapaSub = New RFDFuncoes.rptECF_MapaResumoSUB
+            oMapaSub = New TORROREXFuncoes.rptECF_MapaResumoSUB
             oMapaSP = New rptECF_MapaResumoZALSALIX
-            oMapaRJ = New RFDFuncoes.rptECF_MapaResumo_RJ
-            oMapaDF = New RFDFuncoes.rptECF_MapaResumo_DF
+            oMapaRJ = New TORROREXFuncoes.rptECF_MapaResumo_RJ
+            oMapaDF = New TORROREXFuncoes.rptECF_MapaResumo_DF
             oFaturamento = New rptECF_Faturamento
 
             ' btnOrigem is compared with button names as literal strings. Any UF other than SP, RJ

@@ -1,6 +1,6 @@
 Public Class LerArquivoNF1
 
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDb.OleDbConnection
     Private cmd As New OleDb.OleDbCommand
     Private RS As OleDb.OleDbDataReader

@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ''' Boolean functions return False on failure.
 ''' </summary>
 Public Class ManutencaoCodAjuste
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand
     Private objTran As OleDbTransaction

@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class MovimentoNFE
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand
     Private objTran As OleDbTransaction

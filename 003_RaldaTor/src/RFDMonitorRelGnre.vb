@@ -7,7 +7,7 @@ Imports System.Data.OleDb
 Public Class RFDMonitorRelGnre
 
     'Declara instancia para as funcoes
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand

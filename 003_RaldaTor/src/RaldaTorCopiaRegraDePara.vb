@@ -1,8 +1,8 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.OleDb
 
 Public Class RaldaTorCopiaRegraDePara
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
     Public IPI As String = ""
     Public ICMS As String = ""
     Public PISCOFINS As String = ""

@@ -1,6 +1,6 @@
 Option Explicit On
 
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.OleDb
 
 ''' <summary>
@@ -9,7 +9,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class RaldaTorDetalharRessarcimento
 
-    Private Funcoes As RFDMonitorFuncoes = New RFDMonitorFuncoes
+    Private Funcoes As TORROREXMonitorFuncoes = New TORROREXMonitorFuncoes
 
     Private DB As OleDb.OleDbConnection = New OleDb.OleDbConnection
     Private cmd As OleDb.OleDbCommand = New OleDb.OleDbCommand
@@ -28,7 +28,7 @@ Public Class RaldaTorDetalharRessarcimento
 
     Private Sub RaldaTorDetalharRessarcimento_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim ClsCaixaEntrada As RFDFuncoes.CaixaEntrada = New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, _
+        Dim ClsCaixaEntrada As TORROREXFuncoes.CaixaEntrada = New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, _
                                                                                       My.Settings.ConnectionStringDB)
 
         ClsCaixaEntrada.DB.ConnectionString = My.Settings.ConnectionStringDB

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Security.Cryptography
 
 ''' <summary>
@@ -7,7 +7,7 @@ Imports System.Security.Cryptography
 ''' because Load and the detail button both parse txtDataEmissao.
 ''' </summary>
 Public Class RaldaTorSATMapaRes
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim SQL As String = ""
 
     Public CaixaEntrada As String = ""

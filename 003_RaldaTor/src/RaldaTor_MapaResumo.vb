@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 Public Class RaldaTor_MapaResumo
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Public IndAtiv As String = ""
 
 

@@ -25,7 +25,7 @@ Partial Public Class frm02
 
 #Region " Funções/Rotinas "
 
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private ListaDesbloqueioInsercao As String = ""
     Private ListaConfirmacao As String = ""
     Private ListaIDConfirmacao As String = ""

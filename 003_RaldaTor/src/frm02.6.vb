@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.Windows.Forms.DataGridView
 Imports System
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 
 Partial Public Class frm02

@@ -17,7 +17,7 @@ Partial Public Class frm02
             CarregandoDadosCaixaEntrada = True
             LimpaTela(sender, e)
 
-            Dim dadosCaixaEntrada As RFDFuncoes.CaixaEntrada = New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+            Dim dadosCaixaEntrada As TORROREXFuncoes.CaixaEntrada = New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
             ' Column 0 holds the record key. A row whose first cell is empty throws here, and the
             ' screen stays as LimpaTela left it.
             dadosCaixaEntrada.Identificacao = DataGridView1.Rows(e.RowIndex).Cells(0).Value.ToString.Trim
@@ -27,7 +27,7 @@ Partial Public Class frm02
                 Exit Sub
             End If
 
-            Dim dadosSped As New RFDFuncoes.DadosSPED(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, "", "")
+            Dim dadosSped As New TORROREXFuncoes.DadosSPED(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, "", "")
 
             ' Every adjustment list is rebuilt for this record's state before any stored code is
             ' selected below. Refilling a list after its SelectedValue is set would lose the
@@ -528,7 +528,7 @@ Partial Public Class frm02
             cmbCodAjuste_54.SelectedValue = Val(dadosCaixaEntrada.COD_AJ_APUR_54)
 
 
-            Dim dadosR1010 As RFDFuncoes.R1010 = New RFDFuncoes.R1010(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, dadosCaixaEntrada.Identificacao)
+            Dim dadosR1010 As TORROREXFuncoes.R1010 = New TORROREXFuncoes.R1010(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, dadosCaixaEntrada.Identificacao)
             dadosR1010.SelectProcessoJudicial(dadosR1010.NUM_PROC)
             txtNUM_PROC.Text = dadosR1010.NUM_PROC
             txtID_SEC_JUD.Text = dadosR1010.ID_SEC_JUD

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Xml.XPath
 Imports System.Xml
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Net.Mail
 Imports System.Net.Mime.MediaTypeNames
 Imports HtmlAgilityPack
@@ -15,7 +15,7 @@ Partial Public Class frm02
     Private Sub btnCertificados_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCertificados.Click
 
         Dim cert As New X509Certificate2
-        Dim certif As New RFDFuncoes.Certificado
+        Dim certif As New TORROREXFuncoes.Certificado
 
         Try
             cert = certif.BuscaCertificadoPorSubject("", True)
@@ -48,7 +48,7 @@ Partial Public Class frm02
             Exit Sub
         End If
 
-        Dim Resposta As New RFDFuncoes.frm99
+        Dim Resposta As New TORROREXFuncoes.frm99
         Resposta.UF = Me.cmbUF.Text
         Resposta.Tabela = "RFDMunicipio"
         Resposta.ConnectionStringDB = My.Settings.ConnectionStringDB
@@ -131,7 +131,7 @@ Partial Public Class frm02
         Me.DataGridView2.Columns.Add("VigenciaFinal", "Vigência Final")
         Me.DataGridView2.Columns("VigenciaFinal").DataPropertyName = "VigenciaFinal"
 
-        Dim cxEntrada As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim cxEntrada As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
         ' The identification must be set before the fill, because the grid is loaded for it.
         cxEntrada.Identificacao = Me.txtIdentificacao.Text
         cxEntrada.PopulaGridIESubst(Me.DataGridView2)
@@ -314,7 +314,7 @@ Partial Public Class frm02
 
     Private Sub btnAtualizarOpcoes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAtualizarOpcoes.Click
 
-        Dim cxEntrada As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim cxEntrada As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
 
         ' When the contract options can't be loaded, the screen keeps its current checkboxes,
         ' flags and combos.
@@ -550,7 +550,7 @@ Partial Public Class frm02
 
     Private Sub cmdCNAE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCNAE.Click
 
-        Dim Resposta As New RFDFuncoes.frm99
+        Dim Resposta As New TORROREXFuncoes.frm99
         Resposta.UF = Me.cmbUF.Text
         Resposta.Tabela = "EFDMatrizCNAE"
         ' The CNAE table is read through ConnectionStringDB2, while the municipality search uses

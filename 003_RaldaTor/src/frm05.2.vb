@@ -1,5 +1,5 @@
-Imports RFDFuncoes
-Imports RFDFuncoes.RFDConfig
+Imports TORROREXFuncoes
+Imports TORROREXFuncoes.RFDConfig
 Imports SAT
 Imports System.XML
 

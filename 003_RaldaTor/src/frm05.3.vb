@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports RFDFuncoes.Funcoes
+Imports TORROREXFuncoes.Funcoes
 Imports HtmlAgilityPack
 Imports System.Data
 Imports System.Data.OleDb

@@ -75,7 +75,7 @@ Partial Public Class frm05
     ''' Field initializers run before the constructor body, so this instance exists before
     ''' InitializeComponent creates any control.
     ''' </summary>
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     ''' <summary>
     ''' These start as empty strings rather than Nothing, so reading them before assignment is safe

@@ -7,7 +7,7 @@ Imports System.Drawing.Printing
 ''' reads them. Modelo must not be Nothing, because it is trimmed.
 ''' </summary>
 Public Class frm06
-    Private Funcoes As RFDFuncoes.RFDMonitorFuncoes = New RFDFuncoes.RFDMonitorFuncoes()
+    Private Funcoes As TORROREXFuncoes.TORROREXMonitorFuncoes = New TORROREXFuncoes.TORROREXMonitorFuncoes()
     Public Identificacao As String
     Public Modelo As String
     Public DataMovimento As String

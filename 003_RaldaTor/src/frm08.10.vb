@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes.Relatorio
+Imports TORROREXFuncoes.Relatorio
 
 Partial Public Class frm08
     Inherits System.Windows.Forms.Form
@@ -33,7 +33,7 @@ Partial Public Class frm08
 
         'Preenchimento Dataset
         Try
-            Dim CADASTRO As New RFDFuncoes.Relatorio.DIVERGENCIASDataTable
+            Dim CADASTRO As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
             CADASTRO.Namespace = "Divergencias"
 
             Dim Caracteristicas As New DataSet
@@ -93,7 +93,7 @@ Partial Public Class frm08
             Dim i As Integer = 0
 
             For i = 0 To Caracteristicas.Tables("DTE113").Rows.Count - 1
-                Dim Divergencia As RFDFuncoes.Relatorio.DIVERGENCIASRow
+                Dim Divergencia As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
                 Divergencia = CADASTRO.NewRow
                 ' One field carries both the document number and the participant code, joined by
                 ' 20 spaces.
@@ -257,7 +257,7 @@ Partial Public Class frm08
 
             Dim Mreport As New CrystalDecisions.CrystalReports.Engine.ReportClass
 
-            Dim rptNFsDevolucao As New RFDFuncoes.rpt_Diverge_XML_ICMS_ST_InterEstadual_Agrupado_COM_OBS
+            Dim rptNFsDevolucao As New TORROREXFuncoes.rpt_Diverge_XML_ICMS_ST_InterEstadual_Agrupado_COM_OBS
 
 
 

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.ComponentModel
 Partial Public Class frmCAT42IxsaLor
     Inherits System.Windows.Forms.Form

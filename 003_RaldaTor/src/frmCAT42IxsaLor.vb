@@ -80,7 +80,7 @@ Partial Public Class frmCAT42IxsaLor
     ''' A separate instance is created for each form when it is constructed, before
     ''' InitializeComponent runs.
     ''' </summary>
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     ''' <summary>
     ''' Starts as an empty string rather than Nothing, so string comparisons and concatenation work
     ''' before a value is assigned.

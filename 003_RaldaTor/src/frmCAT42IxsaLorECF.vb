@@ -18,7 +18,7 @@ Public Class frmCAT42IxsaLorECF
     ''' later instance.
     ''' </summary>
     Private Shared Colunas As String = ""
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     Private NomeArquivoLOG As String = ""
 
@@ -503,7 +503,7 @@ Pula:
 
     Public Class CrawlerFile
 
-        Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+        Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
         Private CNPJ_Contribuinte As String = ""
         Private DT_Periodo As String = ""
         Private DATA_Emissao As String = ""

@@ -9,7 +9,7 @@ Imports Microsoft.VisualBasic.FileIO
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Xml.Schema
 Imports System.Data.Odbc
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 
 Partial Public Class frmCTE
@@ -22,7 +22,7 @@ Partial Public Class frmCTE
     ''' </summary>
     Private Sub btnValidarCTE_Click(sender As System.Object, e As System.EventArgs) Handles btnValidarCTE.Click
 
-        Dim Objeto As RFDFuncoes.CaixaEntrada
+        Dim Objeto As TORROREXFuncoes.CaixaEntrada
 
         If My.Settings.EstaServidorHistorico = "S" Then
             MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", vbExclamation, "MENSAGEM")
@@ -61,7 +61,7 @@ Partial Public Class frmCTE
             Exit Sub
         End If
 
-        Objeto = New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Objeto = New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
 
         Objeto.Identificacao = FormRFDMonitorValidacaoNova.Identificacao
 
@@ -130,7 +130,7 @@ Partial Public Class frmCTE
         Dim Retorno As Integer
         Dim NumeroCTE, CNPJEmitente, SerieCTE, DataEmissaoCTE, StatusCTE As String
 
-        Dim CTEEVE As RFDFuncoes.CTEEVE
+        Dim CTEEVE As TORROREXFuncoes.CTEEVE
 
         If My.Settings.EstaServidorHistorico = "S" Then
             MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", vbExclamation, "MENSAGEM")
@@ -219,7 +219,7 @@ Partial Public Class frmCTE
 
                 Try
                     ' A new CTEEVE is created for each document.
-                    CTEEVE = New RFDFuncoes.CTEEVE(My.Settings.ConnectionStringDB, My.Settings.NotaFiscalSQL, Identificacao)
+                    CTEEVE = New TORROREXFuncoes.CTEEVE(My.Settings.ConnectionStringDB, My.Settings.NotaFiscalSQL, Identificacao)
                     Retorno = CTEEVE.NovaConsultarEventosXML(Certificado, My.Settings.OpcaoCertificadoPublico, TSPED, My.Settings.ConnectionStringDB2, My.Settings.IDCentralizador, CNPJEmitente, SerieCTE, NumeroCTE, IdentificacaoCTE, DataEmissaoCTE, StatusCTE, My.Settings.PathNFeWSDL, My.Settings.CertificadoSerial, My.Settings.PathNFeXML)
 
                     If Retorno <> 0 Then cont += 1

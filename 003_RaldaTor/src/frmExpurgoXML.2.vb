@@ -14,7 +14,7 @@ Imports System.Windows.Forms
 
 Imports System.Reflection.Assembly
 
-Imports RaldaTor.RFDFuncoes
+Imports RaldaTor.TORROREXFuncoes
 Imports RaldaTor.Modelo_ZALSALIX
 
 Imports System.Xml.XPath

@@ -4,7 +4,7 @@ Partial Public Class frmExpurgoXML
     Inherits System.Windows.Forms.Form
 
 #Region "Variaveis"
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     ''' <summary>
     ''' Starts as "" rather than Nothing, so callers can read it before it is set.
     ''' </summary>

@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class frmLogin
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim SenhaDigitada As String = ""
     Dim LogadoAmbienteHomologacao As String = "N"
     Dim DataHoraUltimoLogin As String = ""
@@ -32,7 +32,7 @@ Public Class frmLogin
         End If
 
         chkReset.Checked = False
-        Me.Text = Me.Text & " - Versão: " & RFDFuncoes.Diversos.VersaoExecutavel & " - Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao
+        Me.Text = Me.Text & " - Versão: " & TORROREXFuncoes.Diversos.VersaoExecutavel & " - Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao
 
         If File.Exists(IniFile) = False Then
             MsgBox("Não Existe o Arquivo de Configuração. Voce Será redirecionado Agora para o Utilitário de Configuração", MsgBoxStyle.Information, "MENSAGEM")
@@ -132,7 +132,7 @@ Public Class frmLogin
 
             NomeArquivoDownload = "Setup_UpdateRFDMonitor_" & VerificaAtualizacao.Replace(".", "") & ".exe"
 
-            Dim Download As New RFDFuncoes.DisplayDownload
+            Dim Download As New TORROREXFuncoes.DisplayDownload
             Try
                 Me.Refresh()
                 Application.DoEvents()
@@ -296,8 +296,8 @@ AbrirConexaoServidor:
 
             My.Settings.AdminUser = "N"
 
-            Dim SegurancaCentralizador As RFDFuncoes.Seguranca
-            SegurancaCentralizador = New RFDFuncoes.Seguranca(txtUsuarioLogin.Text.Trim)
+            Dim SegurancaCentralizador As TORROREXFuncoes.Seguranca
+            SegurancaCentralizador = New TORROREXFuncoes.Seguranca(txtUsuarioLogin.Text.Trim)
 
             Funcoes.GravaLogOperacao("", "", "Validando Login: " & txtUsuarioLogin.Text.Trim, "LoginTrace.TXT")
             If SegurancaCentralizador.VerificaSeLoginValido(StringConexao, txtUsuarioLogin.Text.Trim, txtSenha.Text.Trim, False) = False Then
@@ -398,7 +398,7 @@ SemAcesso:
             Exit Sub
         End If
 
-        Dim strVersao As String = RFDFuncoes.Diversos.VersaoExecutavel
+        Dim strVersao As String = TORROREXFuncoes.Diversos.VersaoExecutavel
         Me.Cursor = Cursors.WaitCursor
 
         Dim PathDestinoDownload As String = "C:\Temp"
@@ -415,7 +415,7 @@ SemAcesso:
 
         NomeArquivoDownload = "Setup_UpdateRFDMonitor_" & strVersao.Replace(".", "") & ".exe"
 
-        Dim Download As New RFDFuncoes.DisplayDownload
+        Dim Download As New TORROREXFuncoes.DisplayDownload
         Try
             Me.Refresh()
             Application.DoEvents()
@@ -492,8 +492,8 @@ SemAcesso:
 
         Dim StringConexao As String = Funcoes.RetornaProviderDatabaseMYGASGER(ServidorTaldaToGer, txtUsuarioLogin.Text.Trim, LogadoAmbienteHomologacao)
 
-        Dim SegurancaCentralizador As RFDFuncoes.Seguranca
-        SegurancaCentralizador = New RFDFuncoes.Seguranca(txtUsuarioLogin.Text.Trim)
+        Dim SegurancaCentralizador As TORROREXFuncoes.Seguranca
+        SegurancaCentralizador = New TORROREXFuncoes.Seguranca(txtUsuarioLogin.Text.Trim)
         If SegurancaCentralizador.VerificaSeLoginValido(StringConexao, txtUsuarioLogin.Text.Trim, "", True) = False Then
             MsgBox("Este usuário Não é um Usuário Válido!", MsgBoxStyle.Information, "MENSAGEM")
             Exit Sub

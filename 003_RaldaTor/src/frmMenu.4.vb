@@ -6,7 +6,7 @@ Imports System.Net.Security
 Imports System.Net.Sockets
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Data.SqlTypes
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports RFDFuncoesConfig
 Imports RaldaTor.MDIParent_Relatorio
 Imports CrystalDecisions.Windows
@@ -702,7 +702,7 @@ Partial Public Class frmMenu
         Dim QtdReenvio As Integer = 0
         Dim NotaExiste As Boolean = False
 
-        Dim ProcessarXML As New RFDFuncoes.ProcessarXML
+        Dim ProcessarXML As New TORROREXFuncoes.ProcessarXML
 
         ' The same routine is called for every model, including CT-e, SAT, NF3e and NFCom. Only
         ' NotaExiste is read afterwards to decide success; the other output variables are not used

@@ -13,7 +13,7 @@ Partial Public Class frmMenu
 
     Private Sub DetalharRessarcimentoMenuItem36_Click_Click(sender As Object, e As EventArgs) Handles DetalharRessarcimentoMenuItem36_Click.Click
         Try
-            Dim Seguranca As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
             If Not Seguranca.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) Then
                 MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
@@ -39,7 +39,7 @@ Partial Public Class frmMenu
         Dim CaixaEntradaNome As String = ""
         Dim CaixaEntradaIE As String = ""
         Dim CaixaEntradaCodigoCidade As String = ""
-        Dim CaixaEntradaObj As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim CaixaEntradaObj As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
         CaixaEntradaObj.Identificacao = CaixaEntradaSelecionada
         CaixaEntradaObj.Nome = CaixaEntradaNome
         CaixaEntradaObj.IE = CaixaEntradaIE
@@ -61,7 +61,7 @@ Partial Public Class frmMenu
 
     Private Sub btnSimuladorTributario_Click(sender As Object, e As EventArgs) Handles btnSimuladorTributario.Click
         Try
-            Dim Seguranca As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
             If Not Seguranca.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) Then
                 MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
@@ -94,7 +94,7 @@ Partial Public Class frmMenu
         Dim CaixaEntradaCodigoCidade As String = ""
         Dim CaixaEntradaRegimeEspecialICMS As Boolean
         Dim CaixaEntradaRegimeEspecialICMS2 As Boolean
-        Dim CaixaEntradaObj As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim CaixaEntradaObj As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
         CaixaEntradaObj.Identificacao = CaixaEntradaSelecionada
         CaixaEntradaObj.Nome = CaixaEntradaNome
         CaixaEntradaObj.IE = CaixaEntradaIE
@@ -119,7 +119,7 @@ Partial Public Class frmMenu
     Private Sub btnConsultaNFEEventosSaida_Click(sender As Object, e As EventArgs) Handles btnConsultaNFEEventosSaida.Click
 
         Try
-            Dim Seguranca As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
             If Not Seguranca.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) Then
                 MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
@@ -143,13 +143,13 @@ Partial Public Class frmMenu
             Exit Sub
         End If
 
-        Dim frmRFDConsultaNFEEventosSaidasObj As New RFDFuncoes.frmRFDConsultaNFEEventosSaidas
+        Dim frmRFDConsultaNFEEventosSaidasObj As New TORROREXFuncoes.frmRFDConsultaNFEEventosSaidas
         frmRFDConsultaNFEEventosSaidasObj.CaixaEntrada = CaixaEntradaSelecionada
         frmRFDConsultaNFEEventosSaidasObj.MySettingsConnectionStringDB2 = My.Settings.ConnectionStringDB2
         frmRFDConsultaNFEEventosSaidasObj.MySettingsConnectionStringDB = My.Settings.ConnectionStringDB
 
         'BUSCA A RAZAO SOCIAL
-        Dim CaixaEntradaHistorico As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim CaixaEntradaHistorico As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
         CaixaEntradaHistorico.Identificacao = frmRFDConsultaNFEEventosSaidasObj.CaixaEntrada
         If Not CaixaEntradaHistorico.SelectRegistro Then Exit Sub
         frmRFDConsultaNFEEventosSaidasObj.CaixaEntradaNome = CaixaEntradaHistorico.Nome
@@ -206,14 +206,14 @@ Partial Public Class frmMenu
 
             Dim Path2BAT As String = PathPrincipal & "eMaloteMonitorTMF.BAT"
 
-            Dim DisplayDownload As RFDFuncoes.DisplayDownload = Nothing
+            Dim DisplayDownload As TORROREXFuncoes.DisplayDownload = Nothing
             Try
                 Me.Refresh()
                 Application.DoEvents()
 
                 For i = 0 To ListArquivosDestino.Trim.Split("|").Length - 1
 
-                    DisplayDownload = New RFDFuncoes.DisplayDownload
+                    DisplayDownload = New TORROREXFuncoes.DisplayDownload
                     With DisplayDownload
                         .URLArquivoDownload = PathDownload & ListArquivosDestino.Trim.Split("|")(i).Trim
                         .PathArquivoDestino = PathPrincipal & ListArquivosDestino.Trim.Split("|")(i).Trim
@@ -251,7 +251,7 @@ Partial Public Class frmMenu
     Private Sub mnuImpExp_Click(sender As Object, e As EventArgs) Handles mnuImpExp.Click
 
         Try
-            Dim Seguranca As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
             If Not Seguranca.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) Then
                 MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
@@ -282,10 +282,10 @@ Partial Public Class frmMenu
             Exit Sub
         End If
 
-        Dim frmImpExpObj As New RFDFuncoes.frmImpExp
+        Dim frmImpExpObj As New TORROREXFuncoes.frmImpExp
 
         'BUSCA A RAZAO SOCIAL
-        Dim CaixaEntradaObj As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim CaixaEntradaObj As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
         CaixaEntradaObj.Identificacao = CaixaEntradaSelecionada
         If Not CaixaEntradaObj.SelectRegistro Then Exit Sub
 
@@ -319,7 +319,7 @@ Partial Public Class frmMenu
 
     Private Sub mnuNFServico_Click(sender As Object, e As EventArgs) Handles mnuNFServico.Click
         Try
-            Dim Seguranca As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
             If Not Seguranca.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) Then
                 MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
@@ -343,7 +343,7 @@ Partial Public Class frmMenu
             Exit Sub
         End If
 
-        Dim CaixaEntradaObj As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim CaixaEntradaObj As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
         CaixaEntradaObj.DB.ConnectionString = My.Settings.ConnectionStringDB
         CaixaEntradaObj.Identificacao = CaixaEntradaSelecionada
         If Not CaixaEntradaObj.SelectRegistro Then Exit Sub
@@ -353,7 +353,7 @@ Partial Public Class frmMenu
             Exit Sub
         End If
 
-        Dim frmNFServicoObj As New RFDFuncoes.frmNFServico
+        Dim frmNFServicoObj As New TORROREXFuncoes.frmNFServico
         frmNFServicoObj.Text = "Notas Fiscais de Serviço (Série A) -    (" & cmbCaixaEntrada.Text.Trim & ")"
         frmNFServicoObj.CaixaEntrada = CaixaEntradaSelecionada
         frmNFServicoObj.BaseSPED = False

@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Drawing.Printing
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
@@ -8,7 +8,7 @@ Imports RaldaTor.ZALSALIX_Relatorios
 Imports System.Data.OleDb
 
 Public Class frmMonitorCentralNFCVisaoSit
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
     Dim DB As New OleDbConnection
     Dim cmd As New OleDbCommand
     Dim RS As New OleDbDataAdapter

@@ -1,5 +1,5 @@
-Imports RFDFuncoes
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Data.OleDb
 
 Partial Public Class frmMonitorCentralSATVisaoSit2

@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class frmNF
     Inherits System.Windows.Forms.Form
@@ -145,7 +145,7 @@ Partial Public Class frmNF
             Me.tabTimeLine.Hide()
         End If
 
-        Dim oCaixaEntrada As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim oCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
 
         oCaixaEntrada.Identificacao = Me.Identificacao
         ' When the registration is not found, setup stops here and the controls below keep their

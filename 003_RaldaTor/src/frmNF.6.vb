@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports RalvaNia
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports Microsoft.VisualBasic.FileSystem
 
 
@@ -129,7 +129,7 @@ Partial Public Class frmNF
                     If Dados2.Length >= 5 Then vMensagem = vMensagem & Space(3) & Funcoes.MyRight(Space(11) & Dados2(4).Trim, 11)
                 Next
 
-                Dim objfrmMsg As New RFDFuncoes.frmMsg
+                Dim objfrmMsg As New TORROREXFuncoes.frmMsg
 
                 objfrmMsg.TituloTela = "Dados do Medicamento"
                 objfrmMsg.Texto = vMensagem

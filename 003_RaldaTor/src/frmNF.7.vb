@@ -127,7 +127,7 @@ Partial Public Class frmNF
                 oComm.Parameters.AddWithValue("ChaveAcessoNFE", Me.DataGridView1.SelectedRows(i).Cells("ChaveAcessoNFE").Value.ToString.Trim)
                 oComm.ExecuteNonQuery()
 
-                Dim frmSPEDConsultaLOG As New RFDFuncoes.frmSPEDConsultaLOG(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, ConnectionStringSPED)
+                Dim frmSPEDConsultaLOG As New TORROREXFuncoes.frmSPEDConsultaLOG(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, ConnectionStringSPED)
                 frmSPEDConsultaLOG.CaixaEntrada = Me.Identificacao
                 frmSPEDConsultaLOG.CNPJCPFEmitente = Me.DataGridView1.SelectedRows(i).Cells("CNPJCPFEmitente").Value.ToString.Trim
                 frmSPEDConsultaLOG.Serie = Me.DataGridView1.SelectedRows(i).Cells("Serie").Value.ToString.Trim

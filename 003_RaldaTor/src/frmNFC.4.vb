@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.OleDb
 Imports HtmlAgilityPack
 Imports System.Threading
@@ -23,7 +23,7 @@ Partial Public Class frmNFC
         Dim msgDetalhes As String
         Dim vLinhasProcessadas As Integer
 
-        Dim Ocorrencias As RFDFuncoes.NFCEEVE
+        Dim Ocorrencias As TORROREXFuncoes.NFCEEVE
 
         If My.Settings.EstaServidorHistorico = "S" Then
             MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation, "MENSAGEM")
@@ -98,7 +98,7 @@ Partial Public Class frmNFC
 
                 Try
                     'Ocorrencias
-                    Ocorrencias = New RFDFuncoes.NFCEEVE(My.Settings.ConnectionStringDB, My.Settings.NotaFiscalSQL, Me.Identificacao)
+                    Ocorrencias = New TORROREXFuncoes.NFCEEVE(My.Settings.ConnectionStringDB, My.Settings.NotaFiscalSQL, Me.Identificacao)
                     ' Only the first character of the status combo is sent, e.g. "I" from
                     ' "I-Números Inutilizados".
                     vCodigoEvento = Ocorrencias.NovaConsultarEventosXML(_certificado, My.Settings.OpcaoCertificadoPublico,
@@ -152,11 +152,11 @@ Partial Public Class frmNFC
         Dim Command As New OleDbCommand
         Dim DBRFD As New OleDbConnection
         Dim vMensagem, StatusTicketTSPED, DatalimiteTicketTSPED, vErroRetorno As String
-        Dim TSPED As RFDFuncoes.TSPED
-        Dim Security As RFDFuncoes.Seguranca
+        Dim TSPED As TORROREXFuncoes.TSPED
+        Dim Security As TORROREXFuncoes.Seguranca
 
         Try
-            Security = New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Security = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
             If Security.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) = False Then
                 MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
@@ -176,7 +176,7 @@ Partial Public Class frmNFC
             Exit Sub
         End If
 
-        TSPED = New RFDFuncoes.TSPED
+        TSPED = New TORROREXFuncoes.TSPED
 
         'VERIFICA SE A FUNCAO E POSSIVEL PARA ESTE CLIENTE
         StatusTicketTSPED = ""

@@ -35,7 +35,7 @@ Partial Public Class frmNFSE
         ' with the export menus, which use the field and keep its last SelectedPath.
         Dim fbd As New FolderBrowserDialog
         Dim vDir As String = ""
-        Dim vRFD As RFDFuncoes.RFDNFS
+        Dim vRFD As TORROREXFuncoes.RFDNFS
         Dim vQtdeRegistrosIgnorados As Integer
 
         fbd.Description = "Diretorio Para Ler os XMLs da NFSe a Serem Importados"
@@ -53,7 +53,7 @@ Partial Public Class frmNFSE
         End If
 
         ' The same connection string is passed as the second and third arguments.
-        vRFD = New RFDFuncoes.RFDNFS(My.Settings.ConnectionStringDB2, _
+        vRFD = New TORROREXFuncoes.RFDNFS(My.Settings.ConnectionStringDB2, _
                                          My.Settings.ConnectionStringDB, _
                                          My.Settings.ConnectionStringDB, _
                                          CaixaEntrada)
@@ -422,9 +422,9 @@ Partial Public Class frmNFSE
             End If
 
             If vDir.Length > 0 Then
-                Dim vRFD As RFDFuncoes.RFDNFS
+                Dim vRFD As TORROREXFuncoes.RFDNFS
 
-                vRFD = New RFDFuncoes.RFDNFS(My.Settings.ConnectionStringDB2, _
+                vRFD = New TORROREXFuncoes.RFDNFS(My.Settings.ConnectionStringDB2, _
                                                  My.Settings.ConnectionStringDB, _
                                                  My.Settings.ConnectionStringDB, _
                                                  CaixaEntrada)
@@ -466,8 +466,8 @@ Partial Public Class frmNFSE
                 System.Threading.Thread.Sleep(3000)
             End If
             If vDir.Length > 0 Then
-                Dim vRFD As RFDFuncoes.RFDNFS
-                vRFD = New RFDFuncoes.RFDNFS(My.Settings.ConnectionStringDB2, _
+                Dim vRFD As TORROREXFuncoes.RFDNFS
+                vRFD = New TORROREXFuncoes.RFDNFS(My.Settings.ConnectionStringDB2, _
                                                  My.Settings.ConnectionStringDB, _
                                                  My.Settings.ConnectionStringDB, _
                                                  CaixaEntrada)

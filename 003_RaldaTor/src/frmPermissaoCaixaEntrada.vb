@@ -1,10 +1,10 @@
 Imports RalvaNia
-Imports RFDFuncoes.RFDMonitorFuncoes
-Imports RFDFuncoes.Seguranca
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
+Imports TORROREXFuncoes.Seguranca
 Public Class frmPermissaoCaixaEntrada
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
-    Dim ADM As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
+    Dim ADM As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
     ''' <summary>
     ''' Caller sets CPF, Usuario and Centralizador before showing the form, since Load reads them at
     ''' once.
@@ -46,7 +46,7 @@ Public Class frmPermissaoCaixaEntrada
         Dim Servidor, IP, ServidorDB2Port, dbDB2File, dbDB2User, dbDB2Pass, dbDB2Provider As String
         Dim dbDB2Port, IPCentral, Loja, Operador, Programa As String
         Dim tmpUsuario, tmpCentralizador As String
-        Dim Usuarios As RFDFuncoes.Usuarios
+        Dim Usuarios As TORROREXFuncoes.Usuarios
         Servidor = ""
         IP = ""
         dbDB2File = ""
@@ -66,7 +66,7 @@ Public Class frmPermissaoCaixaEntrada
         Dim Idioma As String = "C"
         Funcoes.RecuperaServidoresDatabases2(Servidor, IP, dbDB2File, ServidorDB2Port, dbDB2User, dbDB2Pass, dbDB2Port, IPCentral, tmpUsuario, tmpCentralizador, My.Settings.ConnectionStringDB2, Loja, Operador, Programa, Idioma)
         ProviderPathRt = Funcoes.RetornaProviderDatabaseCentralizador(IP, "P", Servidor, "", "", "", "")
-        Usuarios = New RFDFuncoes.Usuarios(My.Settings.UsuarioLogin)
+        Usuarios = New TORROREXFuncoes.Usuarios(My.Settings.UsuarioLogin)
         Usuarios.DB.ConnectionString = ProviderPathRt
         Usuarios.Usuario = Usuario.Trim
 
@@ -89,7 +89,7 @@ Public Class frmPermissaoCaixaEntrada
         Dim Servidor, IP, ServidorDB2Port, dbDB2File, dbDB2User, dbDB2Pass, dbDB2Provider As String
         Dim dbDB2Port, IPCentral, Loja, Operador, Programa As String
         Dim tmpUsuario, tmpCentralizador As String
-        Dim Usuarios As RFDFuncoes.Usuarios
+        Dim Usuarios As TORROREXFuncoes.Usuarios
         Servidor = ""
         IP = ""
         dbDB2File = ""
@@ -109,7 +109,7 @@ Public Class frmPermissaoCaixaEntrada
         Dim Idioma As String = "C"
         Funcoes.RecuperaServidoresDatabases2(Servidor, IP, dbDB2File, ServidorDB2Port, dbDB2User, dbDB2Pass, dbDB2Port, IPCentral, tmpUsuario, tmpCentralizador, My.Settings.ConnectionStringDB2, Loja, Operador, Programa, Idioma)
         ProviderPathRt = Funcoes.RetornaProviderDatabaseCentralizador(IP, "P", Servidor, "", "", "", "")
-        Usuarios = New RFDFuncoes.Usuarios(My.Settings.UsuarioLogin)
+        Usuarios = New TORROREXFuncoes.Usuarios(My.Settings.UsuarioLogin)
         Usuarios.DB.ConnectionString = ProviderPathRt
         Usuarios.Usuario = Usuario.Trim
 

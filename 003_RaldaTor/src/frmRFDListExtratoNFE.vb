@@ -1,4 +1,4 @@
-Imports RFDFuncoes.RFDMonitorFuncoes
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.Data.OleDb
 Imports System
 Imports Crystal = CrystalDecisions.CrystalReports.Engine
@@ -8,7 +8,7 @@ Imports System.Web
 
 Public Class frmRFDListExtratoNFE
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     ''' <summary>
     ''' The opener sets these fields before the form loads. ComboGrupoEconomico supplies the group
@@ -52,7 +52,7 @@ Public Class frmRFDListExtratoNFE
 
         Dim Teste As New ToolStripComboBox, TemNoGrupoEconomico As Boolean
         Dim CaixasGrupoEconomico As String = ""
-        Dim Caixa As New RFDFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        Dim Caixa As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
 
         ' Val returns 0 for non-numeric text, so any non-numeric AdminUser takes the first branch.
         If Val(My.Settings.AdminUser) = 0 Then

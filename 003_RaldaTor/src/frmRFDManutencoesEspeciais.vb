@@ -5,8 +5,8 @@ Imports System.Web.Mail
 Imports System.Security.Cryptography
 
 Public Class frmRFDManutencoesEspeciais
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
-    Dim ADM As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
+    Dim ADM As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
     ''' <summary>
     ''' These public fields are set by the caller before the form is shown; Usuario filters the
     ''' lists loaded below.
@@ -88,7 +88,7 @@ Public Class frmRFDManutencoesEspeciais
 
     Private Sub AtualizarCentralizadores(ByVal Centralizador As String, ByVal lstUsuarios As ListBox)
 
-        Dim Usuarios As New RFDFuncoes.Usuarios(My.Settings.UsuarioLogin)
+        Dim Usuarios As New TORROREXFuncoes.Usuarios(My.Settings.UsuarioLogin)
 
         'recuperando as tags dos servidores e banco dados - inicio
         Dim ServidorRFDBDL As String = ""
@@ -131,12 +131,12 @@ Public Class frmRFDManutencoesEspeciais
                 Exit Sub
             End If
 
-            Dim DadosSeguranca As New RFDFuncoes.Seguranca(lstUsuarios.SelectedItems.Item(i).ToString.Split("-")(0))
+            Dim DadosSeguranca As New TORROREXFuncoes.Seguranca(lstUsuarios.SelectedItems.Item(i).ToString.Split("-")(0))
 
             ' Default permissions and contact data come from the central DB2 connection, not from
             ' the centralizador database.
             DadosSeguranca.TrazerPermissoesDefault(My.Settings.ConnectionStringDB2, lstUsuarios.SelectedItems.Item(i).ToString.Split("-")(0), Nothing)
-            Dim usuario2test As New RFDFuncoes.Usuarios(My.Settings.UsuarioLogin)
+            Dim usuario2test As New TORROREXFuncoes.Usuarios(My.Settings.UsuarioLogin)
 
             'Entrando com conteúdo do campo 1 da tabela user - sql (adicionar)
             usuario2test.DB.ConnectionString = conexaoRFD

@@ -1,6 +1,6 @@
 Public Class frmRFDMonitorLMCCadastroBicos_2
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Public ConnectionStringSPED As String = ""
     Public CaixaEntrada As String = ""
     Public PRD As String = "N"
@@ -12,7 +12,7 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Year and month are zero-padded, e.g. month 3 becomes "03".
-        Dim LMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, Format(Now.Year, "0000"), Format(Now.Month, "00"))
+        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, Format(Now.Year, "0000"), Format(Now.Month, "00"))
 
         ' Each call fills one target and passes Nothing for the other.
         LMC.PopulaComboBomba(cmbBomba, Nothing)
@@ -31,7 +31,7 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
 
         'carga do grid
-        Dim LMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
         LMC.SERIE = cmbBomba.Text
         ' The grid is filtered by the toolbar combo, not by the pump picked in the edit group.
         LMC.PopulaGridRFDBicosLMC(DataGridView1, cmbBombaFiltro.Text)
@@ -61,7 +61,7 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
         If MsgBox("Deseja Salvar o Registro?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
 
         'atualizar
-        Dim LMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
         LMC.SERIE = cmbBomba.Text
         LMC.NUM_BICO = txtNumeroBico.Text.Trim
         LMC.SerieAnterior = SerieAnterior.Trim
@@ -98,7 +98,7 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
         If MsgBox("Deseja Excluir o Registro?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
 
         'excluir
-        Dim LMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         LMC.SERIE = cmbBomba.Text
         ' Deletion uses the values in the fields, not the grid's current row.
@@ -119,7 +119,7 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
         If e.RowIndex < 0 Then Exit Sub
         LimpaTela()
 
-        Dim LMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
         ' These column names must exist in the grid source, the same ones FormataDataGridView
         ' renames.
         LMC.SERIE = DataGridView1.Rows(e.RowIndex).Cells("SERIE").Value.ToString.Trim

@@ -1,8 +1,8 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Public Class frmRFDMonitorLMCCadastroBombas_2
 
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
 
     ''' <summary>
     ''' Passed unchanged to every LMC2 created on this screen.
@@ -33,7 +33,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
 
-        Dim objLMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         objLMC.PopulaGridRFDBombasLMC(DataGridView1)
 
@@ -65,7 +65,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
 
-        Dim objLMC As RFDFuncoes.LMC2
+        Dim objLMC As TORROREXFuncoes.LMC2
 
         If Consistencias() = False Then
             Exit Sub
@@ -75,7 +75,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
             Exit Sub
         End If
 
-        objLMC = New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        objLMC = New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         objLMC.SERIE = txtSerie.Text.Trim
         objLMC.FABRICANTE = txtFabricante.Text.Trim
@@ -107,7 +107,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
     Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcluir.Click
 
-        Dim objLMC As RFDFuncoes.LMC2
+        Dim objLMC As TORROREXFuncoes.LMC2
 
         ' A delete needs the same three non-empty fields as a save, though only the series is
         ' sent.
@@ -119,7 +119,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
             Exit Sub
         End If
 
-        objLMC = New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        objLMC = New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         objLMC.SERIE = txtSerie.Text.Trim
 
@@ -145,7 +145,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
         LimpaTela()
 
-        Dim objLMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         ' The series from the grid row is the key used to reload the full record.
         objLMC.SERIE = DataGridView1.Rows(e.RowIndex).Cells("SERIE").Value.ToString.Trim
@@ -326,7 +326,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
         ' A width of 870 reveals the seal panel to the right of the pump panel.
         Me.Width = 870
 
-        Dim objLMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         objLMC.PopulaGridRFDLacresLMC(DataGridView2, txtSerie.Text.Trim)
 
@@ -374,7 +374,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
             Exit Sub
         End If
 
-        Dim objLMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         objLMC.NUM_LACRE = txtNUM_LACRE.Text
 
@@ -409,7 +409,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
         End If
 
 
-        Dim objLMC As New RFDFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
 
         objLMC.SERIE = txtSerie.Text.Trim
         objLMC.NUM_LACRE = txtNUM_LACRE.Text.Trim

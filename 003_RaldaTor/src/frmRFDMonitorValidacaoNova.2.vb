@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Xml
 Imports System.Xml.Serialization
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports HtmlAgilityPack
 
 Partial Public Class frmRFDMonitorValidacaoNova

@@ -41,7 +41,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
         Dim flagTudoCerto As Boolean = False
         Dim SalvarComErro As Boolean = False
 
-        Dim RFDFuncoesNFEEVE As New RFDFuncoes.NFEEVE(My.Settings.ConnectionStringDB2, ConnectionStringDBCentralizador, "S", Identificacao)
+        Dim RFDFuncoesNFEEVE As New TORROREXFuncoes.NFEEVE(My.Settings.ConnectionStringDB2, ConnectionStringDBCentralizador, "S", Identificacao)
         Dim cmddb As OleDbCommand
         Dim cntdb As OleDbConnection
         Dim cmddb2 As OleDbCommand
@@ -51,17 +51,17 @@ Partial Public Class frmRFDMonitorValidacaoNova
         Dim Etapa As String
         Dim rsdb As OleDbDataReader
         Dim varlogFileName As String
-        Dim ObjTSPED As RFDFuncoes.TSPED
+        Dim ObjTSPED As TORROREXFuncoes.TSPED
         Dim data As Date
-        Dim RFDFuncoesTSPED As RFDFuncoes.TSPED
+        Dim RFDFuncoesTSPED As TORROREXFuncoes.TSPED
 
         Dim NFEspDb As DataSet
         Dim NFEspDt As DataTable
-        Dim RFDFuncoesNFEEVE2 As RFDFuncoes.NFEEVE
+        Dim RFDFuncoesNFEEVE2 As TORROREXFuncoes.NFEEVE
 
         Dim CTEspDb As DataSet
         Dim CTEspDt As DataTable
-        Dim RFDFuncoesCTEEVE As RFDFuncoes.CTEEVE
+        Dim RFDFuncoesCTEEVE As TORROREXFuncoes.CTEEVE
 
         Dim ClassificaNFRef As String
 
@@ -316,7 +316,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
         If MySettingsTSPED = "S" Then
 
             etapaAbertura = "Executando FilaTicketTSPEDCompetenciaBloqueada()"
-            RFDFuncoesTSPED = New RFDFuncoes.TSPED
+            RFDFuncoesTSPED = New TORROREXFuncoes.TSPED
             FuncaoTicket = "A"
             If RFDFuncoesTSPED.FilaTicketTSPEDCompetenciaBloqueada(ConnectionStringDB2, Identificacao, CDate(Me.txtDataEntradaSaidaApuracao.Text).Year, CDate(Me.txtDataEntradaSaidaApuracao.Text).Month) Then
                 If MySettingsTicketCompetenciaFechada = "S" Then
@@ -326,7 +326,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
 
         Else
 
-            ObjTSPED = New RFDFuncoes.TSPED
+            ObjTSPED = New TORROREXFuncoes.TSPED
             If ObjTSPED.DataFechamentoNFE(ConnectionStringDBCentralizador, Identificacao, Me.txtCNPJCPFEmitente.Text, Me.txtSerie.Text, Me.txtNumero.Text, data, TipoDOCOperacao) Then
                 If ObjTSPED.VerificaFechamentoMaloteNFEE(ConnectionStringDB2, Identificacao, data.Year, data.Month) Then
                     MsgBox("Impossível validar esta nota. Nota já validada no Malote do Período " & data.Month & "/" & data.Year & ". Para validar esta nota é necessário reabrir o Malote.", vbCritical, "MENSAGEM")
@@ -403,7 +403,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
                     NFEspDb = Me.DataGridEventos.DataSource
                     NFEspDt = NFEspDb.Tables(0)
 
-                    RFDFuncoesNFEEVE2 = New RFDFuncoes.NFEEVE(My.Settings.ConnectionStringDB2, ConnectionStringDBCentralizador, MySettingsNotaFiscalSQL, Identificacao)
+                    RFDFuncoesNFEEVE2 = New TORROREXFuncoes.NFEEVE(My.Settings.ConnectionStringDB2, ConnectionStringDBCentralizador, MySettingsNotaFiscalSQL, Identificacao)
                     RFDFuncoesNFEEVE2.GravarEventosGeralNFE(cmddb, NFEspDt)
 
                     If RFDFuncoesNFEEVE2.HouveRespostaEventoDeCancelamento Then
@@ -442,7 +442,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
                     CTEspDb = Me.DataGridEventos.DataSource
                     CTEspDt = CTEspDb.Tables(0)
 
-                    RFDFuncoesCTEEVE = New RFDFuncoes.CTEEVE(ConnectionStringDBCentralizador, MySettingsNotaFiscalSQL, Identificacao)
+                    RFDFuncoesCTEEVE = New TORROREXFuncoes.CTEEVE(ConnectionStringDBCentralizador, MySettingsNotaFiscalSQL, Identificacao)
                     RFDFuncoesCTEEVE.GravarEventosGeralCTE(cmddb, CTEspDt)
 
                     If RFDFuncoesCTEEVE.HouveRespostaEventoDeCancelamento Then
@@ -461,7 +461,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
 
                     etapaAbertura = "Executando RetornarStatusCompetencia()"
 
-                    Dim tspedCompetencia As New RFDFuncoes.TSPEDCompetencia(ConnectionStringDBCentralizador)
+                    Dim tspedCompetencia As New TORROREXFuncoes.TSPEDCompetencia(ConnectionStringDBCentralizador)
                     tspedCompetencia.RetornarStatusCompetencia(Identificacao, CDate(Me.txtDataEntradaSaidaApuracao.Text).Year, CDate(Me.txtDataEntradaSaidaApuracao.Text).Month, TSPEDStatusMesCompetenciaFederal, TSPEDStatusMesCompetenciaEstadual, "", "")
 
                     If (TSPEDStatusMesCompetenciaEstadual.Trim.Length <> 0) Or (TSPEDStatusMesCompetenciaFederal.Trim.Length <> 0) Then
@@ -1556,7 +1556,7 @@ IrNasNotasGerais:
                     cmddb3.Transaction = objTran3
 
                     If flagTudoCerto = True Then
-                        ObjTSPED = New RFDFuncoes.TSPED
+                        ObjTSPED = New TORROREXFuncoes.TSPED
                         If ObjTSPED.FilaTicketTSPEDCompetenciaBloqueada(ConnectionStringDB2, Identificacao, CDate(Me.txtDataEntradaSaidaApuracao.Text).Year, CDate(Me.txtDataEntradaSaidaApuracao.Text).Month) Then
                             MsgBox("Esta Chave de Acesso Se Encontra Escriturada no SPED em Competência que a fila de Tickes de Importação está Bloqueada. Impossível Re-validar!", vbCritical, "MENSAGEM")
                             Exit Sub
@@ -1658,7 +1658,7 @@ IrNasNotasGerais:
                     etapaAbertura = "Executando NovaConsultarEventosXML()"
 
                     Try
-                        Dim RFDFuncoesNFEEVENegativaPosteriori As New RFDFuncoes.NFEEVE(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, My.Settings.NotaFiscalSQL, Identificacao)
+                        Dim RFDFuncoesNFEEVENegativaPosteriori As New TORROREXFuncoes.NFEEVE(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB, My.Settings.NotaFiscalSQL, Identificacao)
                         Dim DocumentosTotalizados As Integer = RFDFuncoesNFEEVENegativaPosteriori.NovaConsultarEventosXML(oCertificadoConsulta, OpcaoCertificadoPublico, Me.txtCNPJCPFEmitente.Text, Me.txtSerie.Text, Me.txtNumero.Text, Me.txtChaveAcessoNFE.Text, Me.txtStatus.Text, My.Settings.PathNFeWSDL, My.Settings.CertificadoSerial, My.Settings.PathNFeXML, My.Settings.ConnectionStringDB2, My.Settings.IDCentralizador, MySettingsTSPED)
 
                     Catch ex As Exception
@@ -1771,7 +1771,7 @@ IrNasNotasGerais:
             LogOperacaoGeralDescricao += "UltimaEtapa = " + etapaAbertura.Trim + " | "
             LogOperacaoGeralDescricao = LogOperacaoGeralDescricao + "MensagemErroParaLog = " & IIf(MsgErroParaLog.Trim.Length = 0, "<sem erro>", MsgErroParaLog.Trim + " - SQL: " + Etapa)
 
-            LogOperacaoGeralDescricao = LogOperacaoGeralDescricao & "VersaoSistema: " & RFDFuncoes.Diversos.VersaoExecutavel & "  -  Ultimo Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao
+            LogOperacaoGeralDescricao = LogOperacaoGeralDescricao & "VersaoSistema: " & TORROREXFuncoes.Diversos.VersaoExecutavel & "  -  Ultimo Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao
 
             For x_1 As Integer = 0 To Me.DataGridItens.Rows.Count - 1
 

@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form

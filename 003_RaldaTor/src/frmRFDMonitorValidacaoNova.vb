@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Security.Cryptography.Xml
 Imports System.Data.OleDb
-Imports RaldaTor.RFDFuncoes.EventosFiscais
+Imports RaldaTor.TORROREXFuncoes.EventosFiscais
 Imports RalvaNia.br.gov.ce.sefaz.sid
 Imports RalvaNia
 Imports HtmlAgilityPack
@@ -350,7 +350,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
     ''' Funcoes is Nothing until an instance is assigned. No member can be reached through it before
     ''' then.
     ''' </summary>
-    Private Funcoes As RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As TORROREXFuncoes.TORROREXMonitorFuncoes
     Private TipoXML As String
     Private UF As String
     Public MySettingsValidaNCM As String

@@ -1,9 +1,9 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Public Class frmRFDPermissaoTelas
 
-    Dim Funcoes As New RFDMonitorFuncoes
-    Dim ADM As New RFDFuncoes.Seguranca(My.Settings.UsuarioLogin)
+    Dim Funcoes As New TORROREXMonitorFuncoes
+    Dim ADM As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
 
     ''' <summary>
     ''' The caller must set this before showing the form; it is shown on load and used as the user

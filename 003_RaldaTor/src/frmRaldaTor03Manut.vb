@@ -3,12 +3,12 @@ Imports System.Drawing.Imaging
 Imports System.Drawing
 Imports System.IO.Path
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Web.HttpUtility
 
 Public Class frmRaldaTor03Manut
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
 
     Dim DB As New OleDbConnection
     Dim DB2 As New OleDbConnection
@@ -586,7 +586,7 @@ Public Class frmRaldaTor03Manut
         End If
 
         ' Create a comparer.
-        Me.lstPLU.ListViewItemSorter = New RFDFuncoes.ListViewComparer(e.Column, sort_order)
+        Me.lstPLU.ListViewItemSorter = New TORROREXFuncoes.ListViewComparer(e.Column, sort_order)
 
         ' Sort.
         Me.lstPLU.Sort()

@@ -112,7 +112,7 @@ Partial Public Class frmUsuariosAdmin
         Dim category As String
         Dim servername, dbname, dbadm, dbport, dblogin, dbsenha, dbsambafilial, dbsambahost, dbsambaname As String
         Dim codigoempresa, centralizadorfiscal As String
-        Dim obj As RFDFuncoes.Usuarios
+        Dim obj As TORROREXFuncoes.Usuarios
         Dim k As Integer
         Dim Lista As String
 
@@ -157,7 +157,7 @@ Partial Public Class frmUsuariosAdmin
 
             If Not VetorStringConnection(k) Is Nothing Then
 
-                obj = New RFDFuncoes.Usuarios(My.Settings.UsuarioLogin)
+                obj = New TORROREXFuncoes.Usuarios(My.Settings.UsuarioLogin)
 
                 obj.DB.ConnectionString = VetorStringConnection(k)
 
@@ -281,14 +281,14 @@ continuar:
         Dim VetorListaNaoCentralizadores() As String
         Dim VetorStringConnection() As String
         Dim i, k As Integer
-        Dim pcp As RFDFuncoes.Usuarios
+        Dim pcp As TORROREXFuncoes.Usuarios
         Dim id As String
         Dim DB As String
         Dim chave As String
         Dim category As String
         Dim servername, dbname, dbadm, dbport, dblogin, dbsenha, dbsambafilial, dbsambahost, dbsambaname As String
         Dim VetorString() As String
-        Dim obj As RFDFuncoes.Usuarios
+        Dim obj As TORROREXFuncoes.Usuarios
         Dim permissao As Boolean
         Dim existe As Boolean
         Dim Msg As String
@@ -299,7 +299,7 @@ continuar:
 
         ReDim VetorStringConnection(VetorListaNaoCentralizadores.Count)
 
-        pcp = New RFDFuncoes.Usuarios(My.Settings.UsuarioLogin)
+        pcp = New TORROREXFuncoes.Usuarios(My.Settings.UsuarioLogin)
 
         For i = 0 To VetorListaNaoCentralizadores.Count - 1
 
@@ -348,7 +348,7 @@ continuar:
 
                 VetorString = VetorStringConnection(k).Split("|")
 
-                obj = New RFDFuncoes.Usuarios(My.Settings.UsuarioLogin)
+                obj = New TORROREXFuncoes.Usuarios(My.Settings.UsuarioLogin)
 
                 obj.DB.ConnectionString = VetorString(0)
 

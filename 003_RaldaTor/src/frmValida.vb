@@ -1,11 +1,11 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports ZALSALIX_Relatorios
 Imports System.Environment
 Imports System.IO
 Imports System.Text
 
 Public Class frmValida
-    Private Funcoes As New RFDMonitorFuncoes
+    Private Funcoes As New TORROREXMonitorFuncoes
     Public Identificacao As String = ""
     Public ListaArquivos As String = ""
     Public ListaArquivosPKAuditoria As String = ""

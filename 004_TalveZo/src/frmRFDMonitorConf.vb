@@ -27,7 +27,7 @@ Partial Public Class frmRFDMonitorConf
     Friend WithEvents chkDownloadNFeSomenteNaoValidadas As System.Windows.Forms.RadioButton
     Friend WithEvents chkDownloadNFeTodos As System.Windows.Forms.RadioButton
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim ServidorTelveza As String = ""
 
     Dim LogadoAmbienteHomologacao As String = ""
@@ -56,7 +56,7 @@ Partial Public Class frmRFDMonitorConf
             End
         End If
 
-        Me.Text = Me.Text & " - Versão: " & RFDFuncoes.Diversos.VersaoExecutavel
+        Me.Text = Me.Text & " - Versão: " & TORROREXFuncoes.Diversos.VersaoExecutavel
 
         ' BaseDirectory is the executable's folder, not the working directory. The name is joined
         ' with no separator, so this relies on BaseDirectory ending in one.

@@ -4,8 +4,8 @@ Imports System.Security.Cryptography
 Imports System.Security.Cryptography.X509Certificates
 Imports System.ServiceProcess
 Imports System.Net.Mail
-Imports RFDFuncoes.RFDComum
-Imports RFDFuncoes
+Imports TORROREXFuncoes.RFDComum
+Imports TORROREXFuncoes
 Imports System.Timers
 Imports System.ComponentModel
 Imports System.Runtime.InteropServices.ComTypes
@@ -131,7 +131,7 @@ Partial Public Class frmRFDMonitorConf
 
     Private Sub btnCertificados_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCertificados.Click
         Dim oCert As New X509Certificate2
-        Dim cert As New RFDFuncoes.Certificado
+        Dim cert As New TORROREXFuncoes.Certificado
         Try
             oCert = cert.BuscaCertificadoPorSubject("", True)
             txtCertificadoSerial.Text = oCert.SerialNumber.Trim

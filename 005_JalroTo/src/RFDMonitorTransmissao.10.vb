@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Xml
 Imports System.Data.OleDb
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class RFDMonitorTransmissao
 
@@ -23,7 +23,7 @@ Partial Public Class RFDMonitorTransmissao
         Dim Conectar As String = Funcoes.RetornaProviderDatabaseMYGASGER(ServidorCelera, "Robo Download Evento Cancelamento NFE", LogadoAmbienteHomologacao)
 
         ''Objeto de Seguranca
-        Dim SegurancaUsuario As New RFDFuncoes.Seguranca("")
+        Dim SegurancaUsuario As New TORROREXFuncoes.Seguranca("")
         ' Unknown users and users whose status is not "A" stop the run before any folder is
         ' touched.
         If SegurancaUsuario.TrazerPermissoesDefault(Conectar, DownloadUsuarioEveCancNFE, Nothing) = False Then
@@ -36,7 +36,7 @@ Partial Public Class RFDMonitorTransmissao
         End If
 
         ''Trazer as Caixas de Entrada Permitidas da Usuário
-        Dim ucx As New RFDFuncoes.UniversoCaixasEntradasPermitidas(Conectar, "GFE", DownloadUsuarioEveCancNFE, SegurancaUsuario.PerfilUsuario)
+        Dim ucx As New TORROREXFuncoes.UniversoCaixasEntradasPermitidas(Conectar, "GFE", DownloadUsuarioEveCancNFE, SegurancaUsuario.PerfilUsuario)
 
 
         Funcoes.GravaLogOperacao("", "", "Qtde de Caixas Permitias ao Usuario a serem Processadas: " & ucx.ListaCaixaEntradaPermitidas.Count, ArquivoLogOperacaoDownloadEveCancNFE)
@@ -124,7 +124,7 @@ Partial Public Class RFDMonitorTransmissao
         PathRascunhoRaiz = PathRascunho
 
         ''Exportar o XML do Archive
-        For Each CxEn As RFDFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In ucx.ListaCaixaEntradaPermitidas
+        For Each CxEn As TORROREXFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In ucx.ListaCaixaEntradaPermitidas
 
             ' From here on Conectar points to the centralizer of the current mailbox, not the
             ' MYGASGER base used for the permission check.

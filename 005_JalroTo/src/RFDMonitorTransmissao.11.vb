@@ -35,7 +35,7 @@ Partial Public Class RFDMonitorTransmissao
         'VERIFICA DADOS DO USUARIO LOGADO
         Dim Provider As String = Funcoes.RetornaProviderDatabaseMYGASGER(ServidorCelera, "Robo Download Evento Cancelamento NFC", LogadoAmbienteHomologacao)
 
-        Dim Seguranca As New RFDFuncoes.Seguranca("")
+        Dim Seguranca As New TORROREXFuncoes.Seguranca("")
 
         ' An unknown user ends the run before any inbox is touched.
         If Seguranca.TrazerPermissoesDefault(Provider, DownloadUsuarioEveCancNFC, Nothing) = False Then
@@ -56,7 +56,7 @@ Partial Public Class RFDMonitorTransmissao
         'var "centralizador" no Nivel "1" (Matriz)
         'var "CaixaEntrada" conteudo de caixas de entradas que estão contidas dentro do centralizador
 
-        Dim UniversoCaixas As New RFDFuncoes.UniversoCaixasEntradasPermitidas(Provider, "GFE", DownloadUsuarioEveCancNFC, Seguranca.PerfilUsuario)
+        Dim UniversoCaixas As New TORROREXFuncoes.UniversoCaixasEntradasPermitidas(Provider, "GFE", DownloadUsuarioEveCancNFC, Seguranca.PerfilUsuario)
 
         Funcoes.GravaLogOperacao("", "", "Qtde de Caixas Permitias ao Usuario a serem Processadas: " & UniversoCaixas.ListaCaixaEntradaPermitidas.Count, ArquivoLogOperacaoDownloadEveCancNFC)
 
@@ -189,7 +189,7 @@ Partial Public Class RFDMonitorTransmissao
         ' folder a sibling under the scratch root instead of nesting inside the previous one.
         DirRascunho = DownPath
 
-        For Each LinhaCaixa As RFDFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In UniversoCaixas.ListaCaixaEntradaPermitidas
+        For Each LinhaCaixa As TORROREXFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In UniversoCaixas.ListaCaixaEntradaPermitidas
 
             ''***********************************************************************************************************************************************************************************
             ''*** BUSCAR stringconnections de trabalho FINAL *******************************************************************************************************************************************

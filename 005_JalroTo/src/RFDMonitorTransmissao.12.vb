@@ -24,7 +24,7 @@ Partial Public Class RFDMonitorTransmissao
         Funcoes.GravaLogOperacao("", "", "Selecionando Caixas de Entrada do Usuario: " & DownloadUsuarioEveCancCTE, ArquivoLogOperacaoDownloadEveCancCTE)
 
         Dim ProviderDatabaseMYGASGER As String = Funcoes.RetornaProviderDatabaseMYGASGER(ServidorCelera, "Robo Download Evento Cancelamento CTE", LogadoAmbienteHomologacao)
-        Dim Seguranca As New RFDFuncoes.Seguranca("")
+        Dim Seguranca As New TORROREXFuncoes.Seguranca("")
 
         'Checar Status do Usuario.
         If Seguranca.TrazerPermissoesDefault(ProviderDatabaseMYGASGER, DownloadUsuarioEveCancCTE, Nothing) = False Then
@@ -38,7 +38,7 @@ Partial Public Class RFDMonitorTransmissao
 
         ' The mailboxes come from the "GFE" list filtered by the user's profile. An empty list
         ' only writes the start and end log lines.
-        Dim UniversoCaixasEntradasPermitidas As RFDFuncoes.UniversoCaixasEntradasPermitidas = New RFDFuncoes.UniversoCaixasEntradasPermitidas(ProviderDatabaseMYGASGER, "GFE", DownloadUsuarioEveCancCTE, Seguranca.PerfilUsuario)
+        Dim UniversoCaixasEntradasPermitidas As TORROREXFuncoes.UniversoCaixasEntradasPermitidas = New TORROREXFuncoes.UniversoCaixasEntradasPermitidas(ProviderDatabaseMYGASGER, "GFE", DownloadUsuarioEveCancCTE, Seguranca.PerfilUsuario)
         Funcoes.GravaLogOperacao("", "", "Qtde de Caixas Permitias ao Usuario a serem Processadas: " & UniversoCaixasEntradasPermitidas.ListaCaixaEntradaPermitidas.Count, ArquivoLogOperacaoDownloadEveCancCTE)
 
         ' One connection and one pair of commands are reused for all mailboxes. Only the
@@ -137,7 +137,7 @@ Partial Public Class RFDMonitorTransmissao
         ' root\CaixaEntrada.
         Dim PathRascInicial = PathRasc
 
-        For Each CaixaEntradaPermitida As RFDFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In UniversoCaixasEntradasPermitidas.ListaCaixaEntradaPermitidas
+        For Each CaixaEntradaPermitida As TORROREXFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In UniversoCaixasEntradasPermitidas.ListaCaixaEntradaPermitidas
 
             Dim ProviderDatabaseCentralizador As String = Funcoes.RetornaProviderDatabaseCentralizador(CaixaEntradaPermitida.Centralizador, CaixaEntradaPermitida.TipoBase, CaixaEntradaPermitida.ServidorLocalRemoto, "", DownloadUsuarioEveCancNFE, "", "")
             Funcoes.GravaLogOperacao("", "", "INICIO do Processamento  do Centralizador: " & CaixaEntradaPermitida.Centralizador & " - CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - " & CaixaEntradaPermitida.NomeCaixaEntrada, ArquivoLogOperacaoDownloadEveCancCTE)

@@ -52,7 +52,7 @@ Partial Public Class RFDMonitorTransmissao
         Dim tThreadID As Integer = Thread.CurrentThread.ManagedThreadId
         Funcoes.GravaLogOperacao("", "", "LAUNCH - ThreadID: " & tThreadID, tLogOperacao)
 
-        Funcoes.GravaLogOperacao("", "", "Versão: " & RFDFuncoes.Diversos.VersaoExecutavel() & "  -  Ultimo Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao(), tLogOperacao)
+        Funcoes.GravaLogOperacao("", "", "Versão: " & TORROREXFuncoes.Diversos.VersaoExecutavel() & "  -  Ultimo Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao(), tLogOperacao)
 
         ' The culture is set before any date is formatted with "/" or read back. The check below
         ' reads the pattern set here.
@@ -225,10 +225,10 @@ Partial Public Class RFDMonitorTransmissao
                 Funcoes.GravaLogOperacao("", "", "Chamando  processar.ProcessaXMLNFe() - ConnectionStringMYGASGER: " & Regex.Replace(If(ConnectionStringMYGASGER, ""), "(?i)(password|pwd)\s*=[^;]*", "$1=********"), tLogOperacao)
                 Funcoes.GravaLogOperacao("", "", "Chamando  processar.ProcessaXMLNFe() - ConnectionStringDBCentralizador: " & Regex.Replace(If(ConnectionStringDBCentralizador, ""), "(?i)(password|pwd)\s*=[^;]*", "$1=********"), tLogOperacao)
                 Dim NroArquivos As Integer = 0
-                Dim processar As New RFDFuncoes.ProcessarXML
+                Dim processar As New TORROREXFuncoes.ProcessarXML
                 processar.ProcessaXMLNFe(PathCaixaEntradaXML, "", False, IDServidorAPP, _
                                        tLogOperacao, QtdeLimiteArquivosXMLSubir, RodandoLocalmenteTelveza, PathErros, _
-                                       SubPastaErros, PathBackupEnviados, SubPastaBackupEnviados, EmailGerenciamentoDestinatario, RFDFuncoes.Diversos.VersaoExecutavel(), ServidorTelveza, _
+                                       SubPastaErros, PathBackupEnviados, SubPastaBackupEnviados, EmailGerenciamentoDestinatario, TORROREXFuncoes.Diversos.VersaoExecutavel(), ServidorTelveza, _
                                        Microcomputador, ConnectionStringDBCentralizador, ConnectionStringMYGASGER, "", IDCentralizador, TSPED, EmailDoCentralizador, _
                                        NomeCentralizador, ServidorLocalCentralizador, PortaIP, NotificacaoEmail, EmailDoCliente, NomeDoCliente, _
                                        TipoArmazenagemECF, UF, DataInicioEnvioXML, DataInicioEnvioECF, DataInicioEnvioNFCSAT, SistemaFiscalUsado, _

@@ -1,6 +1,6 @@
 Imports System.IO
-Imports RFDFuncoes
-Imports RFDFuncoes.Diversos
+Imports TORROREXFuncoes
+Imports TORROREXFuncoes.Diversos
 
 Partial Public Class RFDMonitorTransmissao
 

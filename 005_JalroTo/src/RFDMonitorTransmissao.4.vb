@@ -13,7 +13,7 @@ Partial Public Class RFDMonitorTransmissao
         End If
 
         'Leitura do arquivo .INI
-        Funcoes.INIWrite(IniFile, "RFDRobo", "VersaoExecutavel", RFDFuncoes.Diversos.VersaoExecutavel)
+        Funcoes.INIWrite(IniFile, "RFDRobo", "VersaoExecutavel", TORROREXFuncoes.Diversos.VersaoExecutavel)
         Dim DataUltimaAtualizacaoDiaria As String = Trim(Funcoes.INIRead(IniFile, "RFDRobo", "DataUltimaAtualizacaoDiaria", "2014/09/30"))
         Dim DataHoraUltimoLogin As String = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "DataHoraUltimoLogin", "")
 

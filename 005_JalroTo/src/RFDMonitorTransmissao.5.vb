@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 Imports System.Math
 Imports System.Xml
 Imports System.Windows.Forms
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 
 Partial Public Class RFDMonitorTransmissao
 

@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports System.Object
 Imports Ionic.Utils.Zip
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports RalvaNia
 Imports JalroTo.RFDMonitorTransmissao_EnvioRecepcao
 

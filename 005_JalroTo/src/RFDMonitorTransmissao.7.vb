@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports Ionic.Utils.Zip
 
 

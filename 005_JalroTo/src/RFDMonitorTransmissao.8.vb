@@ -18,7 +18,7 @@ Partial Public Class RFDMonitorTransmissao
 
         Dim ProviderMYGASGER As String = Funcoes.RetornaProviderDatabaseMYGASGER(ServidorCelera, "Robo DownloadCTE", LogadoAmbienteHomologacao)
 
-        Dim SegurancaUsuario As New RFDFuncoes.Seguranca("")
+        Dim SegurancaUsuario As New TORROREXFuncoes.Seguranca("")
         ' An unknown user, or one whose Status is not A, ends the run with only the start and
         ' end log lines written.
         If Not SegurancaUsuario.TrazerPermissoesDefault(ProviderMYGASGER, DownloadUsuarioCTE, Nothing) Then
@@ -30,7 +30,7 @@ Partial Public Class RFDMonitorTransmissao
             GoTo FimProcessar
         End If
 
-        Dim UniversoCaixasEntradasPermitidas As New RFDFuncoes.UniversoCaixasEntradasPermitidas(ProviderMYGASGER, "GFE", DownloadUsuarioCTE, SegurancaUsuario.PerfilUsuario)
+        Dim UniversoCaixasEntradasPermitidas As New TORROREXFuncoes.UniversoCaixasEntradasPermitidas(ProviderMYGASGER, "GFE", DownloadUsuarioCTE, SegurancaUsuario.PerfilUsuario)
 
         Funcoes.GravaLogOperacao("", "", "Qtde de Caixas Permitias ao Usuario a serem Processadas: " & UniversoCaixasEntradasPermitidas.ListaCaixaEntradaPermitidas.Count, ArquivoLogOperacaoDownloadCTE)
 
@@ -120,7 +120,7 @@ Partial Public Class RFDMonitorTransmissao
         End If
 
         'Efetuar o Download do XML da NFE de Todas as Caixas de Entrada Permitidas ao Usuario para Estas Caixas de Entrada
-        For Each CaixaEntradaDadosBasicos As RFDFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In UniversoCaixasEntradasPermitidas.ListaCaixaEntradaPermitidas
+        For Each CaixaEntradaDadosBasicos As TORROREXFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In UniversoCaixasEntradasPermitidas.ListaCaixaEntradaPermitidas
             Dim ConectionDatabaseCentralizador As String = Funcoes.RetornaProviderDatabaseCentralizador(CaixaEntradaDadosBasicos.Centralizador, CaixaEntradaDadosBasicos.TipoBase, CaixaEntradaDadosBasicos.ServidorLocalRemoto, "", DownloadUsuarioCTE, "", "")
             Funcoes.GravaLogOperacao("", "", "INICIO do Processamento  do Centralizador: " & CaixaEntradaDadosBasicos.Centralizador & " - CaixaEntrada: " & CaixaEntradaDadosBasicos.CaixaEntrada & " - " & CaixaEntradaDadosBasicos.NomeCaixaEntrada, ArquivoLogOperacaoDownloadCTE)
             If DownloadPathCTE.Trim.Length <> 0 Then

@@ -16,7 +16,7 @@ Partial Public Class RFDMonitorTransmissao
 
         Dim ProviderBase As String = Funcoes.RetornaProviderDatabaseMYGASGER(JalroTo.ServidorTelveza, "Robo Download Canceladores SAT", JalroTo.LogadoAmbienteHomologacao)
 
-        Dim RFDSegurancaGeral As New RFDFuncoes.Seguranca("")
+        Dim RFDSegurancaGeral As New TORROREXFuncoes.Seguranca("")
 
         ' An unknown user stops the whole run; no inbox is processed.
         If RFDSegurancaGeral.TrazerPermissoesDefault(ProviderBase, JalroTo.DownloadUsuarioCancSAT, Nothing) = False Then
@@ -30,7 +30,7 @@ Partial Public Class RFDMonitorTransmissao
             GoTo FimProcessamento
         End If
 
-        Dim PermissoesUsuario As New RFDFuncoes.UniversoCaixasEntradasPermitidas(ProviderBase, "GFE", JalroTo.DownloadUsuarioCancSAT, RFDSegurancaGeral.PerfilUsuario)
+        Dim PermissoesUsuario As New TORROREXFuncoes.UniversoCaixasEntradasPermitidas(ProviderBase, "GFE", JalroTo.DownloadUsuarioCancSAT, RFDSegurancaGeral.PerfilUsuario)
         Funcoes.GravaLogOperacao("", "", "Qtde de Caixas Permitias ao Usuario a serem Processadas: " & PermissoesUsuario.ListaCaixaEntradaPermitidas.Count, ArquivoLogOperacaoDownloadCancSAT)
 
         Dim OleDbConexao As New OleDbConnection
@@ -105,7 +105,7 @@ Partial Public Class RFDMonitorTransmissao
 
         ' An error inside one inbox is logged by the Catch below, and the loop moves on to the
         ' next inbox.
-        For Each CaixaEntradaPermitida As RFDFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In PermissoesUsuario.ListaCaixaEntradaPermitidas
+        For Each CaixaEntradaPermitida As TORROREXFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In PermissoesUsuario.ListaCaixaEntradaPermitidas
 
             Dim Servidor As String = Funcoes.RetornaProviderDatabaseCentralizador(CaixaEntradaPermitida.Centralizador, CaixaEntradaPermitida.TipoBase, CaixaEntradaPermitida.ServidorLocalRemoto, "", JalroTo.DownloadUsuarioCancSAT, "", "")
 

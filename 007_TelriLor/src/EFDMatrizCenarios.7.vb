@@ -1,9 +1,9 @@
 Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
-Imports RFDFuncoes.Mensagem
-Imports RFDFuncoes.Funcoes
-Imports RFDFuncoes
+Imports TORROREXFuncoes.Mensagem
+Imports TORROREXFuncoes.Funcoes
+Imports TORROREXFuncoes
 
 Partial Public Class EFDMatrizCenarios
    Inherits System.Windows.Forms.Form

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 
 Public Class frmLogin
 
-    Dim Funcoes As New Global.RFDFuncoes.GarbeBexFuncoes
+    Dim Funcoes As New Global.TORROREXFuncoes.GarbeBexFuncoes
     Dim DB As New OleDbConnection
     Dim cmd As New OleDbCommand
     Dim SenhaDigitada As String

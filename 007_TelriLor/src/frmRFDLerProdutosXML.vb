@@ -1,8 +1,8 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Xml
 Public Class frmRFDLerProdutosXML
 
-    Dim Funcoes As New RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXMonitorFuncoes
     Dim LogErros As String = ""
 
     Public Tabela As New DataTable

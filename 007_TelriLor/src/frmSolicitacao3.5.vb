@@ -389,7 +389,7 @@ Partial Public Class frmSolicitacao3
                             cmdSPED.Connection = DBSPED
                             cmdSPED.CommandTimeout = 60
 
-                            Dim oProdutos As New RFDFuncoes.Produtos(Diversos.ConnectionStringDB2, "", sProviderDatabaseSPED)
+                            Dim oProdutos As New TORROREXFuncoes.Produtos(Diversos.ConnectionStringDB2, "", sProviderDatabaseSPED)
                             Dim CaixaEntrada_IndAtiv As String = ""
                             Dim CaixaEntrada_CodReg As String = ""
                             Dim CaixaEntrada_RegBenef As String = ""

@@ -1,4 +1,4 @@
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports System.Data.OleDb
 
 Partial Public Class frmSolicitacao3
@@ -283,7 +283,7 @@ Partial Public Class frmSolicitacao3
                 End If
 
 
-                Dim frm As New RFDFuncoes.frm99
+                Dim frm As New TORROREXFuncoes.frm99
                 frm.Tabela = "COLECAO_PRODUTOS_ITWORKS"
                 frm.ConnectionStringDB = Diversos.ConnectionStringDB2
                 frm.flagColecaoProdutosByDescricao = flagColecaoProdutosByDescricao
@@ -296,7 +296,7 @@ Partial Public Class frmSolicitacao3
                     Dim EAN As String = frm.SelecionadoCodigo.Trim
                     Dim ProdutoSPED As String = ""
 
-                    Dim Produto As New RFDFuncoes.Produtos(Diversos.ConnectionStringDB2, "", "")
+                    Dim Produto As New TORROREXFuncoes.Produtos(Diversos.ConnectionStringDB2, "", "")
                     Produto.TrazerReferencialEANColecaoIndustria(EAN, "", ProdutoSPED, "", "", True, "", True, False, "")
 
                     Me.DataGridView1.Rows(e.RowIndex).Cells("NCM").Value = Mid(ProdutoSPED, 1, 8)
@@ -311,7 +311,7 @@ Partial Public Class frmSolicitacao3
 ' chosen here is written back to the grid.
 VerificarClassificados:
         If Me.cmbStatus.Text.Trim = "C-Classificados" Then
-            Dim frm As New RFDFuncoes.frm99
+            Dim frm As New TORROREXFuncoes.frm99
             Dim ProdutoPesquisado As String = ""
             Dim ProdutoReferencialSPED As String = ""
             frm.Tabela = "EFDMatrizProdutos"
@@ -341,7 +341,7 @@ VerificarClassificados:
             ' Users on the exclusive list, or "USRX", may always copy. Others may copy only from
             ' EAN or Descricao, or under status "R-Falta UF". Otherwise the clipboard is
             ' overwritten with a placeholder.
-            If RFDFuncoes.Diversos.ListaUsuariosExclusivosITWORKS.IndexOf(My.Settings.UsuarioLogin.ToUpper.Trim) >= 0 Or My.Settings.UsuarioLogin.ToUpper = "USRX".ToUpper Then
+            If TORROREXFuncoes.Diversos.ListaUsuariosExclusivosITWORKS.IndexOf(My.Settings.UsuarioLogin.ToUpper.Trim) >= 0 Or My.Settings.UsuarioLogin.ToUpper = "USRX".ToUpper Then
                 Me.CopiandoInformacaoAutorizada = True
             Else
                 Try

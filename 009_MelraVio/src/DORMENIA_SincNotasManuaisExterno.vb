@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 
 Public Class DORMENIA_SincNotasManuaisExterno
 
-    Dim Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Dim DB As New OleDb.OleDbConnection
     Dim cmd As New System.Data.OleDb.OleDbCommand
     Dim objTran As OleDbTransaction
@@ -176,8 +176,8 @@ Public Class DORMENIA_SincNotasManuaisExterno
                         Dim ValorTotal As String = ""
                         Dim ValorLiquido As String = ""
 
-                        Dim Participante As New RFDFuncoes.Participante(ConnectionStringMYGASGER, ConnectionStringSPED, ConnectionStringSPED)
-                        Dim Produtos As New RFDFuncoes.Produtos(ConnectionStringMYGASGER, ConnectionStringSPED, ConnectionStringSPED)
+                        Dim Participante As New TORROREXFuncoes.Participante(ConnectionStringMYGASGER, ConnectionStringSPED, ConnectionStringSPED)
+                        Dim Produtos As New TORROREXFuncoes.Produtos(ConnectionStringMYGASGER, ConnectionStringSPED, ConnectionStringSPED)
                         Dim vetor(41) As String
                         Dim CodigoProduto As String
 
@@ -215,7 +215,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
                                 ConnectionStringSPED = "Provider=SQLOLEDB.1;" +
                                                         "Data Source=" + IpServidorSPED + ";" +
                                                         "Initial Catalog=" + NomeDatabaseSPED + ";" +
-                                                        "User ID=taldato;password=" + RFDFuncoes.Diversos.taldatoSenha + ";" +
+                                                        "User ID=taldato;password=" + TORROREXFuncoes.Diversos.taldatoSenha + ";" +
                                                         "LANGUAGE=us_english;" +
                                                         "Use Procedure for Prepare=1;" +
                                                         "Connection Lifetime=0;" +
@@ -231,7 +231,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
                             End If
                         End If
 
-                        Dim NF0 As New RFDFuncoes.NF1Entrada(ConnectionStringSPED, TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim, "MELRAVIO")
+                        Dim NF0 As New TORROREXFuncoes.NF1Entrada(ConnectionStringSPED, TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim, "MELRAVIO")
 
                         NumeroAnterior = TabelaNF0.Tables("NF0").Rows.Item(i)("NUMERO").ToString.Trim
                         NF0.CaixaEntrada = TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim
@@ -345,7 +345,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
 
                             If NF0.ModeloDocumento = "06" Or NF0.ModeloDocumento = "28" Or NF0.ModeloDocumento = "29" Then
                                 NF0.C500_COD_CONS = ""
-                                Dim C500_PLUxClasseConsumo As New RFDFuncoes.PLUxClasseConsumo(ConnectionStringSPED, NF0.CaixaEntrada)
+                                Dim C500_PLUxClasseConsumo As New TORROREXFuncoes.PLUxClasseConsumo(ConnectionStringSPED, NF0.CaixaEntrada)
                                 C500_PLUxClasseConsumo.Produto = CodigoProduto
                                 C500_PLUxClasseConsumo.SelectRegistro()
                                 NF0.C500_COD_CONS = C500_PLUxClasseConsumo.ClasseConsumo
@@ -643,7 +643,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
                                  ByVal Serie As String,
                                  ByVal Numero As String)
 
-        Dim TSPEDFuncoes As New RFDFuncoes.TSPED
+        Dim TSPEDFuncoes As New TORROREXFuncoes.TSPED
         Dim TSPEDStatusGeral As String = ""
         Dim TSPEDSituacao As String = ""
         Dim TSPEDGrupo As String = ""

@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports System.Web.Services
 Imports System.IO
 Imports Taldato.Boleto
-Imports RFDFuncoes
+Imports TORROREXFuncoes
 Imports Newtonsoft.Json
 Imports RestSharp
 Imports ININ
@@ -20,7 +20,7 @@ Public Class DORMENIA_SincNotasServicoExterno
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     ' Declaração de variaveis  
     '
-    Private Funcoes As New RFDMonitorFuncoes
+    Private Funcoes As New TORROREXMonitorFuncoes
 
     'Conexão com o Banco de Dados
     Private DB As New OleDbConnection
@@ -270,7 +270,7 @@ Public Class DORMENIA_SincNotasServicoExterno
 
                         ' A new form per inbox keeps one inbox's settings and grid from
                         ' carrying into the next.
-                        ForNotasServico = New RFDFuncoes.frmNFServico
+                        ForNotasServico = New TORROREXFuncoes.frmNFServico
                         ForNotasServico.CaixaEntrada = CaixaEntrada.Tables("CaixaEntrada").Rows(k).Item("Identificacao").ToString.Trim
                         ForNotasServico.BaseSPED = False
                         ' Both the SPED and the centralizer strings point to the database

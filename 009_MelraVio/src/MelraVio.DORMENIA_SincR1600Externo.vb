@@ -1,18 +1,18 @@
 Imports System
 Imports System.Data
 Imports System.Data.OleDb
-Imports RFDFuncoes.Account
-Imports RFDFuncoes.RFDMonitorFuncoes
-Imports RFDFuncoes.Cripto
-Imports RFDFuncoes.Diversos
-Imports RFDFuncoes
+Imports TORROREXFuncoes.Account
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
+Imports TORROREXFuncoes.Cripto
+Imports TORROREXFuncoes.Diversos
+Imports TORROREXFuncoes
 
 ''' <summary>
 ''' Reads one period's card sales from the external view. Per inbox (CAIXADEENTRADA), it rewrites
 ''' that period's R1600 register with one credit/debit total per CNPJ.
 ''' </summary>
 Public Class DORMENIA_SincR1600Externo
-    Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+    Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand
     Private objTran As OleDbTransaction
@@ -150,9 +150,9 @@ Public Class DORMENIA_SincR1600Externo
                         ' for this inbox writes to this database.
                         ConnectionStringSPED = "Provider=SQLOLEDB.1;Data Source=" & DBMYGASGER_IPSERVIDORSPED & ";" & _
                                                 "Initial Catalog=" & DBMYGASGER_NomeDatabaseSPED.ToString().Trim() & ";User ID=sincuser;" & _
-                                                "password=" & RFDFuncoes.Diversos.taldatoSenha & ";LANGUAGE=us_english;Use Procedure for Prepare=1;" & _
+                                                "password=" & TORROREXFuncoes.Diversos.taldatoSenha & ";LANGUAGE=us_english;Use Procedure for Prepare=1;" & _
                                                 "Connection Lifetime=0;Max Pool Size=100;Pooling=True"
-                        Dim SPEDCompetencia As New RFDFuncoes.TSPEDCompetencia(ConnectionStringSPED)
+                        Dim SPEDCompetencia As New TORROREXFuncoes.TSPEDCompetencia(ConnectionStringSPED)
                         Dim OrigemCaixaEntrada As String = ""
                         Dim StatusCompetencia As String = ""
                         ' EMISSAO is sliced as MM/YYYY. For "03/2024", Mid(...,4,4) gives year

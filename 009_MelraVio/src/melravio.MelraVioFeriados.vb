@@ -1,14 +1,14 @@
 Imports System
 Imports System.Data
 Imports System.Data.OleDb
-Imports RFDFuncoes.Account
-Imports RFDFuncoes.RFDMonitorFuncoes
-Imports RFDFuncoes.Cripto
-Imports RFDFuncoes.Diversos
-Imports RFDFuncoes
+Imports TORROREXFuncoes.Account
+Imports TORROREXFuncoes.TORROREXMonitorFuncoes
+Imports TORROREXFuncoes.Cripto
+Imports TORROREXFuncoes.Diversos
+Imports TORROREXFuncoes
 
 Public Class MelraVioFeriados
-   Private Funcoes As New RFDFuncoes.RFDMonitorFuncoes
+   Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
    Private DB As New OleDbConnection
    Private cmd As New OleDbCommand
    Private objTran As OleDbTransaction
