@@ -20,7 +20,7 @@ Partial Public Class frmGadgetMenu
             ' The clicked control is passed as sender along with the profile. Any exception from
             ' the lookup is shown and the handler exits, so a failed check never falls through to
             ' opening the screen.
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -93,7 +93,7 @@ Partial Public Class frmGadgetMenu
     Private Sub btnInvRelPosicao_Click(sender As Object, e As EventArgs) Handles btnInvRelPosicao.Click
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -153,7 +153,7 @@ Partial Public Class frmGadgetMenu
     Private Sub btnInvRelMovto_Click(sender As Object, e As EventArgs) Handles btnInvRelMovto.Click
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -208,7 +208,7 @@ Partial Public Class frmGadgetMenu
 
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -257,7 +257,7 @@ Partial Public Class frmGadgetMenu
 
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -313,7 +313,7 @@ Partial Public Class frmGadgetMenu
 
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -389,7 +389,7 @@ Partial Public Class frmGadgetMenu
 
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -443,7 +443,7 @@ Partial Public Class frmGadgetMenu
 
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub
@@ -503,7 +503,7 @@ Partial Public Class frmGadgetMenu
 
         Try
             Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(TORROREXFuncoes.Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
                 Dim texto As String = "Usuário Sem Permissão de Acesso!"
                 MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
                 Exit Sub

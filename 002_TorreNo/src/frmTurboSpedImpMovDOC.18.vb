@@ -25,7 +25,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
             OperacaoProibida = False
 
-            Dim TSPEDCommon As New TSPEDCompetencia(TORROREXFuncoes.Diversos.ConnectionStringDB)
+            Dim TSPEDCommon As New TSPEDCompetencia(Diversos.ConnectionStringDB)
             Dim StatusEscrita As String = "", StatusEstoque As String = ""
 
             'primeiro, usuário não deve poder alterar competencias historicas, ou competencias fechadas
@@ -477,7 +477,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
                 OperacaoProibida = False
 
-                Dim TSPEDCommon As New TSPEDCompetencia(TORROREXFuncoes.Diversos.ConnectionStringDB)
+                Dim TSPEDCommon As New TSPEDCompetencia(Diversos.ConnectionStringDB)
                 Dim StatusEscrita As String = "", StatusEstoque As String = ""
 
                 'primeiro, usuário não deve poder alterar competencias historicas, ou competencias fechadas
