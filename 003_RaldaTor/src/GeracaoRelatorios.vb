@@ -722,13 +722,13 @@ ProximaOperacao:
         Dim xFlagC As String, xFlagG As String
         Dim xEndereco As String
         Dim xFlagB As String
-        Dim rwMapa As TORROREXFuncoes.Relatorio.MapaResumoRow
+        Dim rwMapa As TorreNo.Relatorio.MapaResumoRow
         Dim xFlagD As String, xFlagF As String, xFlagAliq320 As String, xFlagAliq450 As String, xFlagE As String, xFlagA As String
-        Dim oTabelaMapa As TORROREXFuncoes.Relatorio.MapaResumoDataTable
+        Dim oTabelaMapa As TorreNo.Relatorio.MapaResumoDataTable
         Dim xFlagH As String
         Dim da As OleDbDataAdapter
         Dim ds As DataSet, dsMapa As DataSet, dsSub As DataSet
-        Dim rwSub As TORROREXFuncoes.Relatorio.MapaResumoSubRow
+        Dim rwSub As TorreNo.Relatorio.MapaResumoSubRow
         Dim oRelatorio As CrystalDecisions.CrystalReports.Engine.ReportClass
         Dim oFaturamento As rptECF_Faturamento
         Dim oMapaDF As TORROREXFuncoes.rptECF_MapaResumo_DF
@@ -736,7 +736,7 @@ ProximaOperacao:
         Dim oMapaSP As rptECF_MapaResumoZALSALIX
         Dim oMapaSub As TORROREXFuncoes.rptECF_MapaResumoSUB
         Dim oViewer As rptViewer
-        Dim oTabelaSub As TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+        Dim oTabelaSub As TorreNo.Relatorio.MapaResumoSubDataTable
         Dim dvSub As DataView, dvMapa As DataView
         Dim iLinha As Integer, iTab As Integer, iReg As Integer, iMapa As Integer, iSub As Integer
 
@@ -759,7 +759,7 @@ ProximaOperacao:
         Funcoes.RecuperaFlagsTributarias(My.Settings.ConnectionStringDB, Identificacao, xFlagA, xFlagB, UF, xFlagC, xFlagD, xFlagAliq320, xFlagE, xFlagAliq450, xFlagF, xFlagG, False, xFlagH)
 
         xEndereco = ""
-        oTabelaMapa = New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+        oTabelaMapa = New TorreNo.Relatorio.MapaResumoDataTable
         oTabelaMapa.Namespace = "MapaResumo"
 
         lblStatus.Text = "Processando as ECFs..."
@@ -889,7 +889,7 @@ ProximaOperacao:
             lblStatusProgressBar.Maximum = oTabelaMapa.Rows.Count
             Application.DoEvents()
 
-            oTabelaSub = New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+            oTabelaSub = New TorreNo.Relatorio.MapaResumoSubDataTable
             oTabelaSub.Namespace = "MapaResumoSub"
             lblStatusProgressBar.Maximum = oTabelaMapa.Rows.Count
 

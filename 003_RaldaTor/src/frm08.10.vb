@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 
 Partial Public Class frm08
     Inherits System.Windows.Forms.Form
@@ -33,7 +33,7 @@ Partial Public Class frm08
 
         'Preenchimento Dataset
         Try
-            Dim CADASTRO As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+            Dim CADASTRO As New TorreNo.Relatorio.DIVERGENCIASDataTable
             CADASTRO.Namespace = "Divergencias"
 
             Dim Caracteristicas As New DataSet
@@ -93,7 +93,7 @@ Partial Public Class frm08
             Dim i As Integer = 0
 
             For i = 0 To Caracteristicas.Tables("DTE113").Rows.Count - 1
-                Dim Divergencia As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+                Dim Divergencia As TorreNo.Relatorio.DIVERGENCIASRow
                 Divergencia = CADASTRO.NewRow
                 ' One field carries both the document number and the participant code, joined by
                 ' 20 spaces.

@@ -15,10 +15,10 @@ Partial Public Class frm08
     ''' the rows of every other document model for the same inbox.
     ''' </summary>
     Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
-        Dim myRow As TORROREXFuncoes.Relatorio.RelNFeRow
+        Dim myRow As TorreNo.Relatorio.RelNFeRow
         Dim Msg As String
         Dim Resp As Integer
-        Dim RelNFeDT As TORROREXFuncoes.Relatorio.RelNFeDataTable
+        Dim RelNFeDT As TorreNo.Relatorio.RelNFeDataTable
         Dim i As Integer
 
         ' Stops before the confirmation prompt, so an empty grid never opens an empty report.
@@ -39,7 +39,7 @@ Partial Public Class frm08
         Resp = MsgBox(Msg, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM")
         If Resp = MsgBoxResult.No Then Exit Sub
 
-        RelNFeDT = New TORROREXFuncoes.Relatorio.RelNFeDataTable
+        RelNFeDT = New TorreNo.Relatorio.RelNFeDataTable
         RelNFeDT.Namespace = "RelNFe"
         'Insere os Registros do GRID no DataTable para Imprimir no Relatório
         For i = 0 To DataGridView1.Rows.Count - 1
@@ -171,7 +171,7 @@ Partial Public Class frm08
             Else
                 rptNFe.DataDefinition.FormulaFields("Filtro2").Text = "'(Sem Período Específico de Validação) - " & txtFiltroDeDataValidacao.Text & " até " & txtFiltroAteDataValidacao.Text & "'"
             End If
-            Dim oRelNFE As New TORROREXFuncoes.rptViewer
+            Dim oRelNFE As New TorreNo.rptViewer
             oRelNFE.rptDocument = rptNFe
             oRelNFE.ShowDialog()
         Catch ex As Exception
@@ -202,11 +202,11 @@ Partial Public Class frm08
         cn.ConnectionString = ConnectionStringSPED
         cmd.Connection = cn
 
-        Dim myRow As TORROREXFuncoes.Relatorio.DTE113Row
-        Dim Dte113DT As TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim myRow As TorreNo.Relatorio.DTE113Row
+        Dim Dte113DT As TorreNo.Relatorio.DTE113DataTable
 
         Try
-            Dte113DT = New TORROREXFuncoes.Relatorio.DTE113DataTable
+            Dte113DT = New TorreNo.Relatorio.DTE113DataTable
             Dte113DT.Namespace = "DTE113"
 
             Dim ds As New DataSet
@@ -272,7 +272,7 @@ Partial Public Class frm08
             rptNFCInut.DataDefinition.FormulaFields("Competencia").Text = "'" & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & "'"
             rptNFCInut.DataDefinition.FormulaFields("Title").Text = "'16 - Listagem das NFC-e Inutilizadas'"
 
-            Dim oRelNFCInut As New TORROREXFuncoes.rptViewer
+            Dim oRelNFCInut As New TorreNo.rptViewer
             oRelNFCInut.rptDocument = rptNFCInut
             oRelNFCInut.ShowDialog()
         Catch ex As Exception

@@ -24,7 +24,7 @@ Partial Public Class frm08
         ' Fill opens the closed connection and closes it again. Any failure, including a CDec on
         ' an empty value, ends in the error box and no report is shown.
         Try
-            Dim DT_Relatorio As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+            Dim DT_Relatorio As New TorreNo.Relatorio.DIVERGENCIASDataTable
             DT_Relatorio.Namespace = "DIVERGENCIAS"
             Dim DS As New DataSet
             Dim Sql As String = ""
@@ -89,7 +89,7 @@ Partial Public Class frm08
             ' C170_VL_BC_PIS, vPag to C170_VL_COFINS and vDif to C170_VL_ICMS. The report shows
             ' each value through that column.
             For i = 0 To DS.Tables("DIVERGENCIAS").Rows.Count - 1
-                Dim DT_rowRel As TORROREXFuncoes.Relatorio.DIVERGENCIASRow = DT_Relatorio.NewRow
+                Dim DT_rowRel As TorreNo.Relatorio.DIVERGENCIASRow = DT_Relatorio.NewRow
                 With DT_rowRel
                     .NUM_DOC = DS.Tables("DIVERGENCIAS").Rows(i).Item("nNF").ToString.Trim
                     .DT_DOC = DS.Tables("DIVERGENCIAS").Rows(i).Item("dhEmi").ToString.Trim
@@ -191,7 +191,7 @@ Partial Public Class frm08
         ConnectionSPED.ConnectionString = ConnectionStringSPED
         CommandSPED.Connection = ConnectionSPED
         Try
-            Dim DT_Relatorio As New TORROREXFuncoes.Relatorio.RetencoesNaoPreenchidasDataTable
+            Dim DT_Relatorio As New TorreNo.Relatorio.RetencoesNaoPreenchidasDataTable
             DT_Relatorio.Namespace = "RetencoesNaoPreenchidas"
             Dim DS As New DataSet
             Dim Sql As String = ""
@@ -210,7 +210,7 @@ Partial Public Class frm08
             dtAdp.Fill(DS, "RetencoesNaoPreenchidas")
 
             For i = 0 To DS.Tables("RetencoesNaoPreenchidas").Rows.Count - 1
-                Dim DT_rowRel As TORROREXFuncoes.Relatorio.RetencoesNaoPreenchidasRow = DT_Relatorio.NewRow
+                Dim DT_rowRel As TorreNo.Relatorio.RetencoesNaoPreenchidasRow = DT_Relatorio.NewRow
                 With DT_rowRel
                     .NumeroNFE = DS.Tables("RetencoesNaoPreenchidas").Rows(i).Item("NumeroNFE").ToString.Trim
                     .CNPJCPFEmitente = DS.Tables("RetencoesNaoPreenchidas").Rows(i).Item("CNPJCPFEmitente").ToString.Trim
@@ -299,10 +299,10 @@ Partial Public Class frm08
             dtAdp.SelectCommand = CommandSPED
             dtAdp.Fill(DS, "RecusaPeloDestinatario")
 
-            Dim DT_Relatorio As New TORROREXFuncoes.Relatorio.RelNFEntradasRecebidasDORMENIADataTable
+            Dim DT_Relatorio As New TorreNo.Relatorio.RelNFEntradasRecebidasDORMENIADataTable
             DT_Relatorio.Namespace = "RecusaPeloDestinatario"
             For i = 0 To DS.Tables("RecusaPeloDestinatario").Rows.Count - 1
-                Dim DT_rowRel As TORROREXFuncoes.Relatorio.RelNFEntradasRecebidasDORMENIARow = DT_Relatorio.NewRow
+                Dim DT_rowRel As TorreNo.Relatorio.RelNFEntradasRecebidasDORMENIARow = DT_Relatorio.NewRow
                 With DT_rowRel
                     .NUM_DOC = DS.Tables("RecusaPeloDestinatario").Rows(i).Item("Numero").ToString.Trim
                     .DataEmissao = DS.Tables("RecusaPeloDestinatario").Rows(i).Item("DataEmissao").ToString.Trim

@@ -29,7 +29,7 @@ Partial Public Class frm08
 
         Try
 
-            Dim dtRetencoesNaoPreenchidas As New TORROREXFuncoes.Relatorio.RetencoesNaoPreenchidasDataTable
+            Dim dtRetencoesNaoPreenchidas As New TorreNo.Relatorio.RetencoesNaoPreenchidasDataTable
             dtRetencoesNaoPreenchidas.Namespace = "RetencoesNaoPreenchidas"
 
             Dim dsRetencoesNaoPreenchidas As New DataSet
@@ -59,7 +59,7 @@ Partial Public Class frm08
             ' With no rows the loop is skipped and an empty report is still shown.
             For c = 0 To dsRetencoesNaoPreenchidas.Tables("RetencoesNaoPreenchidas").Rows.Count - 1
 
-                Dim dRow As TORROREXFuncoes.Relatorio.RetencoesNaoPreenchidasRow = dtRetencoesNaoPreenchidas.NewRow
+                Dim dRow As TorreNo.Relatorio.RetencoesNaoPreenchidasRow = dtRetencoesNaoPreenchidas.NewRow
 
                 With dRow
                     .NumeroNFE = dsRetencoesNaoPreenchidas.Tables("RetencoesNaoPreenchidas").Rows(c).Item("NumeroNFE").ToString.Trim
