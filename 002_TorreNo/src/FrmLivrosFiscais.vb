@@ -140,8 +140,8 @@ Partial Public Class frmLivrosFiscais
     ''' Only declared here, so both are Nothing until a table and row are assigned. Using them
     ''' earlier raises NullReferenceException.
     ''' </summary>
-    Dim Tabela As TORROREXFuncoes.Relatorio.Livro_E_SDataTable
-    Dim Linha As TORROREXFuncoes.Relatorio.Livro_E_SRow
+    Dim Tabela As Relatorio.Livro_E_SDataTable
+    Dim Linha As Relatorio.Livro_E_SRow
     Dim StatusCorrente As String = ""
     Dim StatusCorrenteFederal As String = ""
 

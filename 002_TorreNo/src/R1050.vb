@@ -253,7 +253,7 @@ Public Class R1050
                 Me.Cursor = Cursors.WaitCursor
                 ' This lets the wait cursor paint before the blocking transmission call.
                 Application.DoEvents()
-                Dim rRFDReinfPrincipal As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+                Dim rRFDReinfPrincipal As New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
                 If rRFDReinfPrincipal.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, rFuncoes.ID, sEvento, rFuncoes.XMLEvt, rFuncoes.Ano, rFuncoes.Mes, Me.MySettingsUsuarioLogin) = False Then
                     ' A False result moves on to the next selected row without any message.
                     Continue For

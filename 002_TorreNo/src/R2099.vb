@@ -82,7 +82,7 @@ Public Class R2099
             Dim QtdLinhasEvtServPr As Integer = 0
 
             Dim lote As Integer = 0
-            Dim ObjReinfFuncoes As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
+            Dim ObjReinfFuncoes As New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
             ObjReinfFuncoes.Ano = Me.Ano
             ObjReinfFuncoes.Mes = Me.Mes
 
@@ -181,7 +181,7 @@ Public Class R2099
                 Application.DoEvents()
 
                 ' This uses the Diversos connection strings, not the ones set on this form.
-                Dim reinf = New TORROREXFuncoes.RFDReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+                Dim reinf = New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(Me.GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
                 Dim retorno As Boolean = reinf.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, ObjFuncao.ID, "R2099", ObjFuncao.XMLEvt, ObjFuncao.Ano, ObjFuncao.Mes, Me.MySettingsUsuarioLogin)
                 If Not retorno Then
                     MsgBox("Evento Não Enviado!", MsgBoxStyle.Exclamation, "MENSAGEM")

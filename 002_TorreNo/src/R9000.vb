@@ -106,7 +106,7 @@ Public Class R9000
     End Sub
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         Try
-            Dim RFDReinfP As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
+            Dim RFDReinfP As New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
             RFDReinfP.PreencheGridRegistrosGravados("R-9000", DataGridView1, dtpGeracao.Value.Year.ToString, dtpGeracao.Value.Month.ToString, "")
             FormataGrid()
 
@@ -162,7 +162,7 @@ Public Class R9000
             ' Lets the wait cursor paint before the transmission call blocks the UI thread.
             Application.DoEvents()
             ' Uses the Diversos connection strings, not this form's fields.
-            Dim REnviar As New TORROREXFuncoes.RFDReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+            Dim REnviar As New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
             Dim resultado As Boolean = REnviar.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, Regs.ID, "R9000", Regs.XMLEvt, Regs.Ano, Regs.Mes, MySettingsUsuarioLogin)
             If resultado = False Then
                 MsgBox("Evento Não Enviado!", MsgBoxStyle.Exclamation, "MENSAGEM")

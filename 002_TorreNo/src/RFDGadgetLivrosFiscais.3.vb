@@ -122,7 +122,7 @@ Partial Public Class RFDGadgetLivrosFiscais
             MargemEsquerda = Space(Val(txtMargemEsquerda.Text))
             Pagina = 0
             UltimaFolha = Val(txtUltimaFolha.Text.Trim)
-            Tabela = New TORROREXFuncoes.Relatorio.Livro_E_SDataTable
+            Tabela = New Relatorio.Livro_E_SDataTable
             Tabela.Namespace = "Livro_E_S"
 
             PeriodoDe = Me.txtCompetenciaDe.Value
@@ -215,10 +215,10 @@ Partial Public Class RFDGadgetLivrosFiscais
     Private Sub RegistroDeApuracaoIPI()
         Dim DtInicio As Date = Me.PeriodoDe
         Dim ds As DataSet
-        Dim row As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIRow
+        Dim row As Relatorio.Livro_RegistroApuracaoIPIRow
         Dim rpt As rpt_Livro_RegistroApuracaoIPI
         Dim frm As rptViewer
-        Dim Tabela As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
+        Dim Tabela As Relatorio.Livro_RegistroApuracaoIPIDataTable
         Dim dsAux As DataSet
         Dim adp As OleDbDataAdapter
         Dim I, J As Integer
@@ -231,7 +231,7 @@ Partial Public Class RFDGadgetLivrosFiscais
                 Me.DB.Open()
             End If
 
-            Tabela = New TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
+            Tabela = New Relatorio.Livro_RegistroApuracaoIPIDataTable
             Tabela.Namespace = "Livro_RegistroApuracaoIPI"
 
             ' A string comparison works here because yyyy-MM-dd is fixed width, so "2024-02-15"

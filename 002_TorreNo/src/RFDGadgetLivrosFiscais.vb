@@ -136,8 +136,8 @@ Partial Public Class RFDGadgetLivrosFiscais
     ''' <summary>
     ''' Tabela and Linha are Nothing until a report table is created.
     ''' </summary>
-    Dim Tabela As TORROREXFuncoes.Relatorio.Livro_E_SDataTable
-    Dim Linha As TORROREXFuncoes.Relatorio.Livro_E_SRow
+    Dim Tabela As Relatorio.Livro_E_SDataTable
+    Dim Linha As Relatorio.Livro_E_SRow
     ''' <summary>
     ''' TabelaExcel and LinhaTabelaExcel are Nothing until a table is built for export.
     ''' </summary>

@@ -22,6 +22,102 @@ Partial Public Class Relatorio
         End Property
     End Class
     
+    '''<summary>
+    '''Row event argument class
+    '''</summary>
+    Public Class RetencoesNaoPreenchidasRowChangeEvent
+        Inherits Global.System.EventArgs
+        
+        Private eventRow As RetencoesNaoPreenchidasRow
+        
+        Private eventAction As Global.System.Data.DataRowAction
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New(ByVal row As RetencoesNaoPreenchidasRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Row() As RetencoesNaoPreenchidasRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+    
+    '''<summary>
+    '''Row event argument class
+    '''</summary>
+    Public Class NFEEventosManifestacaoVsCancelamentoRowChangeEvent
+        Inherits Global.System.EventArgs
+        
+        Private eventRow As NFEEventosManifestacaoVsCancelamentoRow
+        
+        Private eventAction As Global.System.Data.DataRowAction
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New(ByVal row As NFEEventosManifestacaoVsCancelamentoRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Row() As NFEEventosManifestacaoVsCancelamentoRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+    
+    '''<summary>
+    '''Row event argument class
+    '''</summary>
+    Public Class InterestaduaisUso3_4_7_ARowChangeEvent
+        Inherits Global.System.EventArgs
+        
+        Private eventRow As InterestaduaisUso3_4_7_ARow
+        
+        Private eventAction As Global.System.Data.DataRowAction
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New(ByVal row As InterestaduaisUso3_4_7_ARow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Row() As InterestaduaisUso3_4_7_ARow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+    
     Public Delegate Sub AjusteEstornoImpostoRowChangeEventHandler(ByVal sender As Object, ByVal e As AjusteEstornoImpostoRowChangeEvent)
     
     Public Delegate Sub AjusteEstornoImposto_SUMRowChangeEventHandler(ByVal sender As Object, ByVal e As AjusteEstornoImposto_SUMRowChangeEvent)
@@ -173,4 +269,10 @@ Partial Public Class Relatorio
     Public Delegate Sub _REINFRecibo_R2010RowChangeEventHandler(ByVal sender As Object, ByVal e As _REINFRecibo_R2010RowChangeEvent)
     
     Public Delegate Sub relatorioRowChangeEventHandler(ByVal sender As Object, ByVal e As relatorioRowChangeEvent)
+    
+    Public Delegate Sub RetencoesNaoPreenchidasRowChangeEventHandler(ByVal sender As Object, ByVal e As RetencoesNaoPreenchidasRowChangeEvent)
+    
+    Public Delegate Sub NFEEventosManifestacaoVsCancelamentoRowChangeEventHandler(ByVal sender As Object, ByVal e As NFEEventosManifestacaoVsCancelamentoRowChangeEvent)
+    
+    Public Delegate Sub InterestaduaisUso3_4_7_ARowChangeEventHandler(ByVal sender As Object, ByVal e As InterestaduaisUso3_4_7_ARowChangeEvent)
 End Class

@@ -189,6 +189,10 @@ Partial Public Class Relatorio
         
         Private columnobs7 As Global.System.Data.DataColumn
         
+        Private columnE113_S As Global.System.Data.DataColumn
+        
+        Private columnE113_N As Global.System.Data.DataColumn
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Sub New()
             MyBase.New
@@ -606,6 +610,20 @@ Partial Public Class Relatorio
             End Get
         End Property
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property E113_SColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnE113_S
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property E113_NColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnE113_N
+            End Get
+        End Property
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -712,6 +730,8 @@ Partial Public Class Relatorio
             Me.columnobs5 = MyBase.Columns("obs5")
             Me.columnosb6 = MyBase.Columns("osb6")
             Me.columnobs7 = MyBase.Columns("obs7")
+            Me.columnE113_S = MyBase.Columns("E113_S")
+            Me.columnE113_N = MyBase.Columns("E113_N")
         End Sub
         
     End Class

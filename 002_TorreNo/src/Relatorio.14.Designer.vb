@@ -120,6 +120,10 @@ Partial Public Class Relatorio
             MyBase.Columns.Add(Me.columnosb6)
             Me.columnobs7 = New Global.System.Data.DataColumn("obs7", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnobs7)
+            Me.columnE113_S = New Global.System.Data.DataColumn("E113_S", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnE113_S)
+            Me.columnE113_N = New Global.System.Data.DataColumn("E113_N", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnE113_N)
             Me.columnVL_AJ_ITEM.DefaultValue = CType(0D,Decimal)
             Me.columnVL_Creditar.DefaultValue = CType(0D,Decimal)
         End Sub

@@ -8,7 +8,7 @@ Partial Public Class Relatorio
     '''Inicializa as variáveis wrapping de acesso a tabela.
     '''</summary>
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-    Friend Sub InitVars(ByVal initTable As Boolean)
+    Friend Overloads Sub InitVars(ByVal initTable As Boolean)
         Me.tableRelNFe = CType(MyBase.Tables("RelNFe"),RelNFeDataTable)
         If (initTable = true) Then
             If (Not (Me.tableRelNFe) Is Nothing) Then
@@ -463,6 +463,24 @@ Partial Public Class Relatorio
         If (initTable = true) Then
             If (Not (Me.tableDiferimentoSaida) Is Nothing) Then
                 Me.tableDiferimentoSaida.InitVars
+            End If
+        End If
+        Me.tableRetencoesNaoPreenchidas = CType(MyBase.Tables("RetencoesNaoPreenchidas"),RetencoesNaoPreenchidasDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableRetencoesNaoPreenchidas) Is Nothing) Then
+                Me.tableRetencoesNaoPreenchidas.InitVars
+            End If
+        End If
+        Me.tableNFEEventosManifestacaoVsCancelamento = CType(MyBase.Tables("NFEEventosManifestacaoVsCancelamento"),NFEEventosManifestacaoVsCancelamentoDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableNFEEventosManifestacaoVsCancelamento) Is Nothing) Then
+                Me.tableNFEEventosManifestacaoVsCancelamento.InitVars
+            End If
+        End If
+        Me.tableInterestaduaisUso3_4_7_A = CType(MyBase.Tables("InterestaduaisUso3_4_7_A"),InterestaduaisUso3_4_7_ADataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableInterestaduaisUso3_4_7_A) Is Nothing) Then
+                Me.tableInterestaduaisUso3_4_7_A.InitVars
             End If
         End If
     End Sub

@@ -160,6 +160,12 @@ Partial Public Class Relatorio
         MyBase.Tables.Add(Me.tableApuracaoISS)
         Me.tableDiferimentoSaida = New DiferimentoSaidaDataTable()
         MyBase.Tables.Add(Me.tableDiferimentoSaida)
+        Me.tableRetencoesNaoPreenchidas = New RetencoesNaoPreenchidasDataTable()
+        MyBase.Tables.Add(Me.tableRetencoesNaoPreenchidas)
+        Me.tableNFEEventosManifestacaoVsCancelamento = New NFEEventosManifestacaoVsCancelamentoDataTable()
+        MyBase.Tables.Add(Me.tableNFEEventosManifestacaoVsCancelamento)
+        Me.tableInterestaduaisUso3_4_7_A = New InterestaduaisUso3_4_7_ADataTable()
+        MyBase.Tables.Add(Me.tableInterestaduaisUso3_4_7_A)
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -539,6 +545,21 @@ Partial Public Class Relatorio
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function ShouldSerializeDiferimentoSaida() As Boolean
+        Return false
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Function ShouldSerializeRetencoesNaoPreenchidas() As Boolean
+        Return false
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Function ShouldSerializeNFEEventosManifestacaoVsCancelamento() As Boolean
+        Return false
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Function ShouldSerializeInterestaduaisUso3_4_7_A() As Boolean
         Return false
     End Function
     

@@ -595,6 +595,190 @@ Partial Public Class Relatorio
         
         Public Event CalculoDeRessarcimentoRowChanged As CalculoDeRessarcimentoRowChangeEventHandler
         
+        Public Event CalculoDeRessarcimentoRowDeleting As CalculoDeRessarcimentoRowChangeEventHandler
+        
+        Public Event CalculoDeRessarcimentoRowDeleted As CalculoDeRessarcimentoRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddCalculoDeRessarcimentoRow(ByVal row As CalculoDeRessarcimentoRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddCalculoDeRessarcimentoRow(ByVal DataDocumento As Date, ByVal NumeroDocumento As String, ByVal CodigoProduto As String, ByVal ValorItem As Decimal, ByVal ValorUnitarioICMSST As Decimal, ByVal ValorTotalICMS As Decimal, ByVal ValorTOtalICMSST As Decimal, ByVal Documento As String, ByVal Nome As String, ByVal CaixaEntrada As String) As CalculoDeRessarcimentoRow
+            Dim rowCalculoDeRessarcimentoRow As CalculoDeRessarcimentoRow = CType(Me.NewRow,CalculoDeRessarcimentoRow)
+            Dim columnValuesArray() As Object = New Object() {DataDocumento, NumeroDocumento, CodigoProduto, ValorItem, ValorUnitarioICMSST, ValorTotalICMS, ValorTOtalICMSST, Documento, Nome, CaixaEntrada}
+            rowCalculoDeRessarcimentoRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowCalculoDeRessarcimentoRow)
+            Return rowCalculoDeRessarcimentoRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As CalculoDeRessarcimentoDataTable = CType(MyBase.Clone,CalculoDeRessarcimentoDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New CalculoDeRessarcimentoDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnDataDocumento = MyBase.Columns("DataDocumento")
+            Me.columnNumeroDocumento = MyBase.Columns("NumeroDocumento")
+            Me.columnCodigoProduto = MyBase.Columns("CodigoProduto")
+            Me.columnValorItem = MyBase.Columns("ValorItem")
+            Me.columnValorUnitarioICMSST = MyBase.Columns("ValorUnitarioICMSST")
+            Me.columnValorTotalICMS = MyBase.Columns("ValorTotalICMS")
+            Me.columnValorTOtalICMSST = MyBase.Columns("ValorTOtalICMSST")
+            Me.columnDocumento = MyBase.Columns("Documento")
+            Me.columnNome = MyBase.Columns("Nome")
+            Me.columnCaixaEntrada = MyBase.Columns("CaixaEntrada")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnDataDocumento = New Global.System.Data.DataColumn("DataDocumento", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataDocumento)
+            Me.columnNumeroDocumento = New Global.System.Data.DataColumn("NumeroDocumento", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNumeroDocumento)
+            Me.columnCodigoProduto = New Global.System.Data.DataColumn("CodigoProduto", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCodigoProduto)
+            Me.columnValorItem = New Global.System.Data.DataColumn("ValorItem", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorItem)
+            Me.columnValorUnitarioICMSST = New Global.System.Data.DataColumn("ValorUnitarioICMSST", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorUnitarioICMSST)
+            Me.columnValorTotalICMS = New Global.System.Data.DataColumn("ValorTotalICMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorTotalICMS)
+            Me.columnValorTOtalICMSST = New Global.System.Data.DataColumn("ValorTOtalICMSST", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorTOtalICMSST)
+            Me.columnDocumento = New Global.System.Data.DataColumn("Documento", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDocumento)
+            Me.columnNome = New Global.System.Data.DataColumn("Nome", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNome)
+            Me.columnCaixaEntrada = New Global.System.Data.DataColumn("CaixaEntrada", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCaixaEntrada)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewCalculoDeRessarcimentoRow() As CalculoDeRessarcimentoRow
+            Return CType(Me.NewRow,CalculoDeRessarcimentoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New CalculoDeRessarcimentoRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(CalculoDeRessarcimentoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            If (Not (Me.CalculoDeRessarcimentoRowChangedEvent) Is Nothing) Then
+                RaiseEvent CalculoDeRessarcimentoRowChanged(Me, New CalculoDeRessarcimentoRowChangeEvent(CType(e.Row,CalculoDeRessarcimentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            If (Not (Me.CalculoDeRessarcimentoRowChangingEvent) Is Nothing) Then
+                RaiseEvent CalculoDeRessarcimentoRowChanging(Me, New CalculoDeRessarcimentoRowChangeEvent(CType(e.Row,CalculoDeRessarcimentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            If (Not (Me.CalculoDeRessarcimentoRowDeletedEvent) Is Nothing) Then
+                RaiseEvent CalculoDeRessarcimentoRowDeleted(Me, New CalculoDeRessarcimentoRowChangeEvent(CType(e.Row,CalculoDeRessarcimentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            If (Not (Me.CalculoDeRessarcimentoRowDeletingEvent) Is Nothing) Then
+                RaiseEvent CalculoDeRessarcimentoRowDeleting(Me, New CalculoDeRessarcimentoRowChangeEvent(CType(e.Row,CalculoDeRessarcimentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveCalculoDeRessarcimentoRow(ByVal row As CalculoDeRessarcimentoRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As Relatorio = New Relatorio()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "CalculoDeRessarcimentoDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
     End Class
     
 End Class

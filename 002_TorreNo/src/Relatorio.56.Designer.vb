@@ -424,6 +424,1251 @@ Partial Public Class Relatorio
     End Class
     
     '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class RetencoesNaoPreenchidasDataTable
+        Inherits Global.System.Data.TypedTableBase(Of RetencoesNaoPreenchidasRow)
+        
+        Private columnNumeroNFE As Global.System.Data.DataColumn
+        
+        Private columnCNPJCPFEmitente As Global.System.Data.DataColumn
+        
+        Private columnrazaosocial As Global.System.Data.DataColumn
+        
+        Private columnCodigoProduto As Global.System.Data.DataColumn
+        
+        Private columnAtiv39ICMS As Global.System.Data.DataColumn
+        
+        Private columnDataEmissao As Global.System.Data.DataColumn
+        
+        Private columnDescricao As Global.System.Data.DataColumn
+        
+        Private columnCFOPItem As Global.System.Data.DataColumn
+        
+        Private columnCSTUsadoCalculo As Global.System.Data.DataColumn
+        
+        Private columnvBCSTRet As Global.System.Data.DataColumn
+        
+        Private columnvICMSSubstituto As Global.System.Data.DataColumn
+        
+        Private columnvICMSSTRet As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "RetencoesNaoPreenchidas"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NumeroNFEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNumeroNFE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CNPJCPFEmitenteColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCNPJCPFEmitente
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property razaosocialColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnrazaosocial
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CodigoProdutoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCodigoProduto
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Ativ39ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAtiv39ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataEmissaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataEmissao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DescricaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDescricao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CFOPItemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCFOPItem
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CSTUsadoCalculoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCSTUsadoCalculo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property vBCSTRetColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnvBCSTRet
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property vICMSSubstitutoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnvICMSSubstituto
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property vICMSSTRetColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnvICMSSTRet
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As RetencoesNaoPreenchidasRow
+            Get
+                Return CType(Me.Rows(index),RetencoesNaoPreenchidasRow)
+            End Get
+        End Property
+        
+        Public Event RetencoesNaoPreenchidasRowChanging As RetencoesNaoPreenchidasRowChangeEventHandler
+        
+        Public Event RetencoesNaoPreenchidasRowChanged As RetencoesNaoPreenchidasRowChangeEventHandler
+        
+        Public Event RetencoesNaoPreenchidasRowDeleting As RetencoesNaoPreenchidasRowChangeEventHandler
+        
+        Public Event RetencoesNaoPreenchidasRowDeleted As RetencoesNaoPreenchidasRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddRetencoesNaoPreenchidasRow(ByVal row As RetencoesNaoPreenchidasRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddRetencoesNaoPreenchidasRow(ByVal NumeroNFE As String, ByVal CNPJCPFEmitente As String, ByVal razaosocial As String, ByVal CodigoProduto As String, ByVal Ativ39ICMS As String, ByVal DataEmissao As String, ByVal Descricao As String, ByVal CFOPItem As String, ByVal CSTUsadoCalculo As String, ByVal vBCSTRet As Decimal, ByVal vICMSSubstituto As Decimal, ByVal vICMSSTRet As Decimal) As RetencoesNaoPreenchidasRow
+            Dim rowRetencoesNaoPreenchidasRow As RetencoesNaoPreenchidasRow = CType(Me.NewRow,RetencoesNaoPreenchidasRow)
+            Dim columnValuesArray() As Object = New Object() {NumeroNFE, CNPJCPFEmitente, razaosocial, CodigoProduto, Ativ39ICMS, DataEmissao, Descricao, CFOPItem, CSTUsadoCalculo, vBCSTRet, vICMSSubstituto, vICMSSTRet}
+            rowRetencoesNaoPreenchidasRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowRetencoesNaoPreenchidasRow)
+            Return rowRetencoesNaoPreenchidasRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As RetencoesNaoPreenchidasDataTable = CType(MyBase.Clone,RetencoesNaoPreenchidasDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New RetencoesNaoPreenchidasDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnNumeroNFE = MyBase.Columns("NumeroNFE")
+            Me.columnCNPJCPFEmitente = MyBase.Columns("CNPJCPFEmitente")
+            Me.columnrazaosocial = MyBase.Columns("razaosocial")
+            Me.columnCodigoProduto = MyBase.Columns("CodigoProduto")
+            Me.columnAtiv39ICMS = MyBase.Columns("Ativ39ICMS")
+            Me.columnDataEmissao = MyBase.Columns("DataEmissao")
+            Me.columnDescricao = MyBase.Columns("Descricao")
+            Me.columnCFOPItem = MyBase.Columns("CFOPItem")
+            Me.columnCSTUsadoCalculo = MyBase.Columns("CSTUsadoCalculo")
+            Me.columnvBCSTRet = MyBase.Columns("vBCSTRet")
+            Me.columnvICMSSubstituto = MyBase.Columns("vICMSSubstituto")
+            Me.columnvICMSSTRet = MyBase.Columns("vICMSSTRet")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnNumeroNFE = New Global.System.Data.DataColumn("NumeroNFE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNumeroNFE)
+            Me.columnCNPJCPFEmitente = New Global.System.Data.DataColumn("CNPJCPFEmitente", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCNPJCPFEmitente)
+            Me.columnrazaosocial = New Global.System.Data.DataColumn("razaosocial", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnrazaosocial)
+            Me.columnCodigoProduto = New Global.System.Data.DataColumn("CodigoProduto", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCodigoProduto)
+            Me.columnAtiv39ICMS = New Global.System.Data.DataColumn("Ativ39ICMS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAtiv39ICMS)
+            Me.columnDataEmissao = New Global.System.Data.DataColumn("DataEmissao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataEmissao)
+            Me.columnDescricao = New Global.System.Data.DataColumn("Descricao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDescricao)
+            Me.columnCFOPItem = New Global.System.Data.DataColumn("CFOPItem", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCFOPItem)
+            Me.columnCSTUsadoCalculo = New Global.System.Data.DataColumn("CSTUsadoCalculo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCSTUsadoCalculo)
+            Me.columnvBCSTRet = New Global.System.Data.DataColumn("vBCSTRet", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnvBCSTRet)
+            Me.columnvICMSSubstituto = New Global.System.Data.DataColumn("vICMSSubstituto", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnvICMSSubstituto)
+            Me.columnvICMSSTRet = New Global.System.Data.DataColumn("vICMSSTRet", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnvICMSSTRet)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewRetencoesNaoPreenchidasRow() As RetencoesNaoPreenchidasRow
+            Return CType(Me.NewRow,RetencoesNaoPreenchidasRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New RetencoesNaoPreenchidasRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(RetencoesNaoPreenchidasRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            If (Not (Me.RetencoesNaoPreenchidasRowChangedEvent) Is Nothing) Then
+                RaiseEvent RetencoesNaoPreenchidasRowChanged(Me, New RetencoesNaoPreenchidasRowChangeEvent(CType(e.Row,RetencoesNaoPreenchidasRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            If (Not (Me.RetencoesNaoPreenchidasRowChangingEvent) Is Nothing) Then
+                RaiseEvent RetencoesNaoPreenchidasRowChanging(Me, New RetencoesNaoPreenchidasRowChangeEvent(CType(e.Row,RetencoesNaoPreenchidasRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            If (Not (Me.RetencoesNaoPreenchidasRowDeletedEvent) Is Nothing) Then
+                RaiseEvent RetencoesNaoPreenchidasRowDeleted(Me, New RetencoesNaoPreenchidasRowChangeEvent(CType(e.Row,RetencoesNaoPreenchidasRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            If (Not (Me.RetencoesNaoPreenchidasRowDeletingEvent) Is Nothing) Then
+                RaiseEvent RetencoesNaoPreenchidasRowDeleting(Me, New RetencoesNaoPreenchidasRowChangeEvent(CType(e.Row,RetencoesNaoPreenchidasRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveRetencoesNaoPreenchidasRow(ByVal row As RetencoesNaoPreenchidasRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As Relatorio = New Relatorio()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "RetencoesNaoPreenchidasDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class NFEEventosManifestacaoVsCancelamentoDataTable
+        Inherits Global.System.Data.TypedTableBase(Of NFEEventosManifestacaoVsCancelamentoRow)
+        
+        Private columnCnpjCpf As Global.System.Data.DataColumn
+        
+        Private columnRazaoSocial As Global.System.Data.DataColumn
+        
+        Private columnSerie As Global.System.Data.DataColumn
+        
+        Private columnNumeroNFE As Global.System.Data.DataColumn
+        
+        Private columnDataEmissao As Global.System.Data.DataColumn
+        
+        Private columnValorTotal As Global.System.Data.DataColumn
+        
+        Private columnDataHoraEnvioCancelamento As Global.System.Data.DataColumn
+        
+        Private columnJustificativaCancelamento As Global.System.Data.DataColumn
+        
+        Private columnDataHoraEnvioManifestacao As Global.System.Data.DataColumn
+        
+        Private columnTipoEventoManifestacao As Global.System.Data.DataColumn
+        
+        Private columnDescricaoEventoManifestacao As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "NFEEventosManifestacaoVsCancelamento"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CnpjCpfColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCnpjCpf
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property RazaoSocialColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRazaoSocial
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property SerieColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSerie
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NumeroNFEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNumeroNFE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataEmissaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataEmissao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ValorTotalColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnValorTotal
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataHoraEnvioCancelamentoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataHoraEnvioCancelamento
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property JustificativaCancelamentoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnJustificativaCancelamento
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DataHoraEnvioManifestacaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDataHoraEnvioManifestacao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TipoEventoManifestacaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTipoEventoManifestacao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DescricaoEventoManifestacaoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDescricaoEventoManifestacao
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As NFEEventosManifestacaoVsCancelamentoRow
+            Get
+                Return CType(Me.Rows(index),NFEEventosManifestacaoVsCancelamentoRow)
+            End Get
+        End Property
+        
+        Public Event NFEEventosManifestacaoVsCancelamentoRowChanging As NFEEventosManifestacaoVsCancelamentoRowChangeEventHandler
+        
+        Public Event NFEEventosManifestacaoVsCancelamentoRowChanged As NFEEventosManifestacaoVsCancelamentoRowChangeEventHandler
+        
+        Public Event NFEEventosManifestacaoVsCancelamentoRowDeleting As NFEEventosManifestacaoVsCancelamentoRowChangeEventHandler
+        
+        Public Event NFEEventosManifestacaoVsCancelamentoRowDeleted As NFEEventosManifestacaoVsCancelamentoRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddNFEEventosManifestacaoVsCancelamentoRow(ByVal row As NFEEventosManifestacaoVsCancelamentoRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddNFEEventosManifestacaoVsCancelamentoRow(ByVal CnpjCpf As String, ByVal RazaoSocial As String, ByVal Serie As String, ByVal NumeroNFE As String, ByVal DataEmissao As String, ByVal ValorTotal As Decimal, ByVal DataHoraEnvioCancelamento As String, ByVal JustificativaCancelamento As String, ByVal DataHoraEnvioManifestacao As String, ByVal TipoEventoManifestacao As String, ByVal DescricaoEventoManifestacao As String) As NFEEventosManifestacaoVsCancelamentoRow
+            Dim rowNFEEventosManifestacaoVsCancelamentoRow As NFEEventosManifestacaoVsCancelamentoRow = CType(Me.NewRow,NFEEventosManifestacaoVsCancelamentoRow)
+            Dim columnValuesArray() As Object = New Object() {CnpjCpf, RazaoSocial, Serie, NumeroNFE, DataEmissao, ValorTotal, DataHoraEnvioCancelamento, JustificativaCancelamento, DataHoraEnvioManifestacao, TipoEventoManifestacao, DescricaoEventoManifestacao}
+            rowNFEEventosManifestacaoVsCancelamentoRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowNFEEventosManifestacaoVsCancelamentoRow)
+            Return rowNFEEventosManifestacaoVsCancelamentoRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As NFEEventosManifestacaoVsCancelamentoDataTable = CType(MyBase.Clone,NFEEventosManifestacaoVsCancelamentoDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New NFEEventosManifestacaoVsCancelamentoDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnCnpjCpf = MyBase.Columns("CnpjCpf")
+            Me.columnRazaoSocial = MyBase.Columns("RazaoSocial")
+            Me.columnSerie = MyBase.Columns("Serie")
+            Me.columnNumeroNFE = MyBase.Columns("NumeroNFE")
+            Me.columnDataEmissao = MyBase.Columns("DataEmissao")
+            Me.columnValorTotal = MyBase.Columns("ValorTotal")
+            Me.columnDataHoraEnvioCancelamento = MyBase.Columns("DataHoraEnvioCancelamento")
+            Me.columnJustificativaCancelamento = MyBase.Columns("JustificativaCancelamento")
+            Me.columnDataHoraEnvioManifestacao = MyBase.Columns("DataHoraEnvioManifestacao")
+            Me.columnTipoEventoManifestacao = MyBase.Columns("TipoEventoManifestacao")
+            Me.columnDescricaoEventoManifestacao = MyBase.Columns("DescricaoEventoManifestacao")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnCnpjCpf = New Global.System.Data.DataColumn("CnpjCpf", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCnpjCpf)
+            Me.columnRazaoSocial = New Global.System.Data.DataColumn("RazaoSocial", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRazaoSocial)
+            Me.columnSerie = New Global.System.Data.DataColumn("Serie", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSerie)
+            Me.columnNumeroNFE = New Global.System.Data.DataColumn("NumeroNFE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNumeroNFE)
+            Me.columnDataEmissao = New Global.System.Data.DataColumn("DataEmissao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataEmissao)
+            Me.columnValorTotal = New Global.System.Data.DataColumn("ValorTotal", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnValorTotal)
+            Me.columnDataHoraEnvioCancelamento = New Global.System.Data.DataColumn("DataHoraEnvioCancelamento", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataHoraEnvioCancelamento)
+            Me.columnJustificativaCancelamento = New Global.System.Data.DataColumn("JustificativaCancelamento", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnJustificativaCancelamento)
+            Me.columnDataHoraEnvioManifestacao = New Global.System.Data.DataColumn("DataHoraEnvioManifestacao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDataHoraEnvioManifestacao)
+            Me.columnTipoEventoManifestacao = New Global.System.Data.DataColumn("TipoEventoManifestacao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTipoEventoManifestacao)
+            Me.columnDescricaoEventoManifestacao = New Global.System.Data.DataColumn("DescricaoEventoManifestacao", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDescricaoEventoManifestacao)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewNFEEventosManifestacaoVsCancelamentoRow() As NFEEventosManifestacaoVsCancelamentoRow
+            Return CType(Me.NewRow,NFEEventosManifestacaoVsCancelamentoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New NFEEventosManifestacaoVsCancelamentoRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(NFEEventosManifestacaoVsCancelamentoRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            If (Not (Me.NFEEventosManifestacaoVsCancelamentoRowChangedEvent) Is Nothing) Then
+                RaiseEvent NFEEventosManifestacaoVsCancelamentoRowChanged(Me, New NFEEventosManifestacaoVsCancelamentoRowChangeEvent(CType(e.Row,NFEEventosManifestacaoVsCancelamentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            If (Not (Me.NFEEventosManifestacaoVsCancelamentoRowChangingEvent) Is Nothing) Then
+                RaiseEvent NFEEventosManifestacaoVsCancelamentoRowChanging(Me, New NFEEventosManifestacaoVsCancelamentoRowChangeEvent(CType(e.Row,NFEEventosManifestacaoVsCancelamentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            If (Not (Me.NFEEventosManifestacaoVsCancelamentoRowDeletedEvent) Is Nothing) Then
+                RaiseEvent NFEEventosManifestacaoVsCancelamentoRowDeleted(Me, New NFEEventosManifestacaoVsCancelamentoRowChangeEvent(CType(e.Row,NFEEventosManifestacaoVsCancelamentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            If (Not (Me.NFEEventosManifestacaoVsCancelamentoRowDeletingEvent) Is Nothing) Then
+                RaiseEvent NFEEventosManifestacaoVsCancelamentoRowDeleting(Me, New NFEEventosManifestacaoVsCancelamentoRowChangeEvent(CType(e.Row,NFEEventosManifestacaoVsCancelamentoRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveNFEEventosManifestacaoVsCancelamentoRow(ByVal row As NFEEventosManifestacaoVsCancelamentoRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As Relatorio = New Relatorio()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "NFEEventosManifestacaoVsCancelamentoDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class InterestaduaisUso3_4_7_ADataTable
+        Inherits Global.System.Data.TypedTableBase(Of InterestaduaisUso3_4_7_ARow)
+        
+        Private columnDT_DOC As Global.System.Data.DataColumn
+        
+        Private columnNUM_DOC As Global.System.Data.DataColumn
+        
+        Private columnCOD_PART As Global.System.Data.DataColumn
+        
+        Private columnR150_PART_NOME As Global.System.Data.DataColumn
+        
+        Private columnR150_PART_UF As Global.System.Data.DataColumn
+        
+        Private columnUsoItem As Global.System.Data.DataColumn
+        
+        Private columnClassificacaoUsoItem As Global.System.Data.DataColumn
+        
+        Private columnAtiv39ICMS As Global.System.Data.DataColumn
+        
+        Private columnNCM As Global.System.Data.DataColumn
+        
+        Private columnC170_COD_ITEM As Global.System.Data.DataColumn
+        
+        Private columnC170_DESCR_COMPL As Global.System.Data.DataColumn
+        
+        Private columnC170_CFOP As Global.System.Data.DataColumn
+        
+        Private columnC170_CST_ICMS As Global.System.Data.DataColumn
+        
+        Private columnC170_VL_BC_ICMS As Global.System.Data.DataColumn
+        
+        Private columnC170_ALIQ_ICMS As Global.System.Data.DataColumn
+        
+        Private columnC170_VL_ICMS As Global.System.Data.DataColumn
+        
+        Private columnCADPROD_VL_BC_ICMS As Global.System.Data.DataColumn
+        
+        Private columnCADPROD_ALIQ_ICMS As Global.System.Data.DataColumn
+        
+        Private columnCADPROD_VL_ICMS As Global.System.Data.DataColumn
+        
+        Private columnDiferencial_Aliquota As Global.System.Data.DataColumn
+        
+        Private columnDiferencial_Valor As Global.System.Data.DataColumn
+        
+        Private columnCADPROD_ALIQ_FCP As Global.System.Data.DataColumn
+        
+        Private columnCADPROD_VL_FCP As Global.System.Data.DataColumn
+        
+        Private columnCADPROD_NCM As Global.System.Data.DataColumn
+        
+        Private columnDiferencial_Valor_Mais_FCP As Global.System.Data.DataColumn
+        
+        Private columnC197 As Global.System.Data.DataColumn
+        
+        Private columnobs1 As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "InterestaduaisUso3_4_7_A"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DT_DOCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDT_DOC
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NUM_DOCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNUM_DOC
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property COD_PARTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCOD_PART
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property R150_PART_NOMEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnR150_PART_NOME
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property R150_PART_UFColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnR150_PART_UF
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property UsoItemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUsoItem
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ClassificacaoUsoItemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnClassificacaoUsoItem
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Ativ39ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAtiv39ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NCMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNCM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_COD_ITEMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_COD_ITEM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_DESCR_COMPLColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_DESCR_COMPL
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_CFOPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_CFOP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_CST_ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_CST_ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_VL_BC_ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_VL_BC_ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_ALIQ_ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_ALIQ_ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C170_VL_ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC170_VL_ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CADPROD_VL_BC_ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCADPROD_VL_BC_ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CADPROD_ALIQ_ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCADPROD_ALIQ_ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CADPROD_VL_ICMSColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCADPROD_VL_ICMS
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Diferencial_AliquotaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDiferencial_Aliquota
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Diferencial_ValorColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDiferencial_Valor
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CADPROD_ALIQ_FCPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCADPROD_ALIQ_FCP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CADPROD_VL_FCPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCADPROD_VL_FCP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CADPROD_NCMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCADPROD_NCM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Diferencial_Valor_Mais_FCPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDiferencial_Valor_Mais_FCP
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property C197Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnC197
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property obs1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnobs1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As InterestaduaisUso3_4_7_ARow
+            Get
+                Return CType(Me.Rows(index),InterestaduaisUso3_4_7_ARow)
+            End Get
+        End Property
+        
+        Public Event InterestaduaisUso3_4_7_ARowChanging As InterestaduaisUso3_4_7_ARowChangeEventHandler
+        
+        Public Event InterestaduaisUso3_4_7_ARowChanged As InterestaduaisUso3_4_7_ARowChangeEventHandler
+        
+        Public Event InterestaduaisUso3_4_7_ARowDeleting As InterestaduaisUso3_4_7_ARowChangeEventHandler
+        
+        Public Event InterestaduaisUso3_4_7_ARowDeleted As InterestaduaisUso3_4_7_ARowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddInterestaduaisUso3_4_7_ARow(ByVal row As InterestaduaisUso3_4_7_ARow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddInterestaduaisUso3_4_7_ARow(ByVal DT_DOC As String, ByVal NUM_DOC As String, ByVal COD_PART As String, ByVal R150_PART_NOME As String, ByVal R150_PART_UF As String, ByVal UsoItem As String, ByVal ClassificacaoUsoItem As String, ByVal Ativ39ICMS As String, ByVal NCM As String, ByVal C170_COD_ITEM As String, ByVal C170_DESCR_COMPL As String, ByVal C170_CFOP As String, ByVal C170_CST_ICMS As String, ByVal C170_VL_BC_ICMS As Decimal, ByVal C170_ALIQ_ICMS As Decimal, ByVal C170_VL_ICMS As Decimal, ByVal CADPROD_VL_BC_ICMS As Decimal, ByVal CADPROD_ALIQ_ICMS As Decimal, ByVal CADPROD_VL_ICMS As Decimal, ByVal Diferencial_Aliquota As Decimal, ByVal Diferencial_Valor As Decimal, ByVal CADPROD_ALIQ_FCP As Decimal, ByVal CADPROD_VL_FCP As Decimal, ByVal CADPROD_NCM As String, ByVal Diferencial_Valor_Mais_FCP As Decimal, ByVal C197 As String, ByVal obs1 As String) As InterestaduaisUso3_4_7_ARow
+            Dim rowInterestaduaisUso3_4_7_ARow As InterestaduaisUso3_4_7_ARow = CType(Me.NewRow,InterestaduaisUso3_4_7_ARow)
+            Dim columnValuesArray() As Object = New Object() {DT_DOC, NUM_DOC, COD_PART, R150_PART_NOME, R150_PART_UF, UsoItem, ClassificacaoUsoItem, Ativ39ICMS, NCM, C170_COD_ITEM, C170_DESCR_COMPL, C170_CFOP, C170_CST_ICMS, C170_VL_BC_ICMS, C170_ALIQ_ICMS, C170_VL_ICMS, CADPROD_VL_BC_ICMS, CADPROD_ALIQ_ICMS, CADPROD_VL_ICMS, Diferencial_Aliquota, Diferencial_Valor, CADPROD_ALIQ_FCP, CADPROD_VL_FCP, CADPROD_NCM, Diferencial_Valor_Mais_FCP, C197, obs1}
+            rowInterestaduaisUso3_4_7_ARow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowInterestaduaisUso3_4_7_ARow)
+            Return rowInterestaduaisUso3_4_7_ARow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As InterestaduaisUso3_4_7_ADataTable = CType(MyBase.Clone,InterestaduaisUso3_4_7_ADataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New InterestaduaisUso3_4_7_ADataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnDT_DOC = MyBase.Columns("DT_DOC")
+            Me.columnNUM_DOC = MyBase.Columns("NUM_DOC")
+            Me.columnCOD_PART = MyBase.Columns("COD_PART")
+            Me.columnR150_PART_NOME = MyBase.Columns("R150_PART_NOME")
+            Me.columnR150_PART_UF = MyBase.Columns("R150_PART_UF")
+            Me.columnUsoItem = MyBase.Columns("UsoItem")
+            Me.columnClassificacaoUsoItem = MyBase.Columns("ClassificacaoUsoItem")
+            Me.columnAtiv39ICMS = MyBase.Columns("Ativ39ICMS")
+            Me.columnNCM = MyBase.Columns("NCM")
+            Me.columnC170_COD_ITEM = MyBase.Columns("C170_COD_ITEM")
+            Me.columnC170_DESCR_COMPL = MyBase.Columns("C170_DESCR_COMPL")
+            Me.columnC170_CFOP = MyBase.Columns("C170_CFOP")
+            Me.columnC170_CST_ICMS = MyBase.Columns("C170_CST_ICMS")
+            Me.columnC170_VL_BC_ICMS = MyBase.Columns("C170_VL_BC_ICMS")
+            Me.columnC170_ALIQ_ICMS = MyBase.Columns("C170_ALIQ_ICMS")
+            Me.columnC170_VL_ICMS = MyBase.Columns("C170_VL_ICMS")
+            Me.columnCADPROD_VL_BC_ICMS = MyBase.Columns("CADPROD_VL_BC_ICMS")
+            Me.columnCADPROD_ALIQ_ICMS = MyBase.Columns("CADPROD_ALIQ_ICMS")
+            Me.columnCADPROD_VL_ICMS = MyBase.Columns("CADPROD_VL_ICMS")
+            Me.columnDiferencial_Aliquota = MyBase.Columns("Diferencial_Aliquota")
+            Me.columnDiferencial_Valor = MyBase.Columns("Diferencial_Valor")
+            Me.columnCADPROD_ALIQ_FCP = MyBase.Columns("CADPROD_ALIQ_FCP")
+            Me.columnCADPROD_VL_FCP = MyBase.Columns("CADPROD_VL_FCP")
+            Me.columnCADPROD_NCM = MyBase.Columns("CADPROD_NCM")
+            Me.columnDiferencial_Valor_Mais_FCP = MyBase.Columns("Diferencial_Valor_Mais_FCP")
+            Me.columnC197 = MyBase.Columns("C197")
+            Me.columnobs1 = MyBase.Columns("obs1")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnDT_DOC = New Global.System.Data.DataColumn("DT_DOC", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDT_DOC)
+            Me.columnNUM_DOC = New Global.System.Data.DataColumn("NUM_DOC", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNUM_DOC)
+            Me.columnCOD_PART = New Global.System.Data.DataColumn("COD_PART", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCOD_PART)
+            Me.columnR150_PART_NOME = New Global.System.Data.DataColumn("R150_PART_NOME", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnR150_PART_NOME)
+            Me.columnR150_PART_UF = New Global.System.Data.DataColumn("R150_PART_UF", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnR150_PART_UF)
+            Me.columnUsoItem = New Global.System.Data.DataColumn("UsoItem", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUsoItem)
+            Me.columnClassificacaoUsoItem = New Global.System.Data.DataColumn("ClassificacaoUsoItem", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnClassificacaoUsoItem)
+            Me.columnAtiv39ICMS = New Global.System.Data.DataColumn("Ativ39ICMS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAtiv39ICMS)
+            Me.columnNCM = New Global.System.Data.DataColumn("NCM", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNCM)
+            Me.columnC170_COD_ITEM = New Global.System.Data.DataColumn("C170_COD_ITEM", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_COD_ITEM)
+            Me.columnC170_DESCR_COMPL = New Global.System.Data.DataColumn("C170_DESCR_COMPL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_DESCR_COMPL)
+            Me.columnC170_CFOP = New Global.System.Data.DataColumn("C170_CFOP", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_CFOP)
+            Me.columnC170_CST_ICMS = New Global.System.Data.DataColumn("C170_CST_ICMS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_CST_ICMS)
+            Me.columnC170_VL_BC_ICMS = New Global.System.Data.DataColumn("C170_VL_BC_ICMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_VL_BC_ICMS)
+            Me.columnC170_ALIQ_ICMS = New Global.System.Data.DataColumn("C170_ALIQ_ICMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_ALIQ_ICMS)
+            Me.columnC170_VL_ICMS = New Global.System.Data.DataColumn("C170_VL_ICMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC170_VL_ICMS)
+            Me.columnCADPROD_VL_BC_ICMS = New Global.System.Data.DataColumn("CADPROD_VL_BC_ICMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCADPROD_VL_BC_ICMS)
+            Me.columnCADPROD_ALIQ_ICMS = New Global.System.Data.DataColumn("CADPROD_ALIQ_ICMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCADPROD_ALIQ_ICMS)
+            Me.columnCADPROD_VL_ICMS = New Global.System.Data.DataColumn("CADPROD_VL_ICMS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCADPROD_VL_ICMS)
+            Me.columnDiferencial_Aliquota = New Global.System.Data.DataColumn("Diferencial_Aliquota", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDiferencial_Aliquota)
+            Me.columnDiferencial_Valor = New Global.System.Data.DataColumn("Diferencial_Valor", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDiferencial_Valor)
+            Me.columnCADPROD_ALIQ_FCP = New Global.System.Data.DataColumn("CADPROD_ALIQ_FCP", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCADPROD_ALIQ_FCP)
+            Me.columnCADPROD_VL_FCP = New Global.System.Data.DataColumn("CADPROD_VL_FCP", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCADPROD_VL_FCP)
+            Me.columnCADPROD_NCM = New Global.System.Data.DataColumn("CADPROD_NCM", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCADPROD_NCM)
+            Me.columnDiferencial_Valor_Mais_FCP = New Global.System.Data.DataColumn("Diferencial_Valor_Mais_FCP", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDiferencial_Valor_Mais_FCP)
+            Me.columnC197 = New Global.System.Data.DataColumn("C197", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnC197)
+            Me.columnobs1 = New Global.System.Data.DataColumn("obs1", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnobs1)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewInterestaduaisUso3_4_7_ARow() As InterestaduaisUso3_4_7_ARow
+            Return CType(Me.NewRow,InterestaduaisUso3_4_7_ARow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New InterestaduaisUso3_4_7_ARow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(InterestaduaisUso3_4_7_ARow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            If (Not (Me.InterestaduaisUso3_4_7_ARowChangedEvent) Is Nothing) Then
+                RaiseEvent InterestaduaisUso3_4_7_ARowChanged(Me, New InterestaduaisUso3_4_7_ARowChangeEvent(CType(e.Row,InterestaduaisUso3_4_7_ARow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            If (Not (Me.InterestaduaisUso3_4_7_ARowChangingEvent) Is Nothing) Then
+                RaiseEvent InterestaduaisUso3_4_7_ARowChanging(Me, New InterestaduaisUso3_4_7_ARowChangeEvent(CType(e.Row,InterestaduaisUso3_4_7_ARow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            If (Not (Me.InterestaduaisUso3_4_7_ARowDeletedEvent) Is Nothing) Then
+                RaiseEvent InterestaduaisUso3_4_7_ARowDeleted(Me, New InterestaduaisUso3_4_7_ARowChangeEvent(CType(e.Row,InterestaduaisUso3_4_7_ARow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            If (Not (Me.InterestaduaisUso3_4_7_ARowDeletingEvent) Is Nothing) Then
+                RaiseEvent InterestaduaisUso3_4_7_ARowDeleting(Me, New InterestaduaisUso3_4_7_ARowChangeEvent(CType(e.Row,InterestaduaisUso3_4_7_ARow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveInterestaduaisUso3_4_7_ARow(ByVal row As InterestaduaisUso3_4_7_ARow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As Relatorio = New Relatorio()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "InterestaduaisUso3_4_7_ADataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
     '''Represents strongly named DataRow class.
     '''</summary>
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _

@@ -134,13 +134,13 @@ Partial Public Class Relatorio
         Public Property PastaTORROREXCli() As String
             Get
                 Try 
-                    Return CType(Me(Me.tablerelatorio.PastaTORROREXCliColumn),String)
+                    Return CType(Me(Me.tablerelatorio.PastaRFDCliColumn),String)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("The value for column 'PastaTORROREXCli' in table 'relatorio' is DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'PastaRFDCli' in table 'relatorio' is DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tablerelatorio.PastaTORROREXCliColumn) = value
+                Me(Me.tablerelatorio.PastaRFDCliColumn) = value
             End Set
         End Property
         

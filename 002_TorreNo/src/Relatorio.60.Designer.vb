@@ -470,12 +470,12 @@ Partial Public Class Relatorio
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Function IsPastaTORROREXCliNull() As Boolean
-            Return Me.IsNull(Me.tablerelatorio.PastaTORROREXCliColumn)
+            Return Me.IsNull(Me.tablerelatorio.PastaRFDCliColumn)
         End Function
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Sub SetPastaTORROREXCliNull()
-            Me(Me.tablerelatorio.PastaTORROREXCliColumn) = Global.System.Convert.DBNull
+            Me(Me.tablerelatorio.PastaRFDCliColumn) = Global.System.Convert.DBNull
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _

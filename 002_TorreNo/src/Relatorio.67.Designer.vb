@@ -554,6 +554,34 @@ Partial Public Class Relatorio
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property E113_S() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tableDTE113.E113_SColumn),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'E113_S' in table 'DTE113' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableDTE113.E113_SColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property E113_N() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tableDTE113.E113_NColumn),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'E113_N' in table 'DTE113' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableDTE113.E113_NColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Function IsCOD_PARTNull() As Boolean
             Return Me.IsNull(Me.tableDTE113.COD_PARTColumn)
         End Function

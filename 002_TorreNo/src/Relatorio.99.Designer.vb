@@ -4,10 +4,158 @@ Option Explicit On
 Partial Public Class Relatorio
     Inherits Global.System.Data.DataSet
     
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    Partial Public Class NFEventosRecusaRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tableNFEventosRecusa As NFEventosRecusaDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableNFEventosRecusa = CType(Me.Table,NFEventosRecusaDataTable)
+        End Sub
+        
+    End Class
+    
     Partial Public Class ProdutorRuralConsolidadoRow
         Inherits Global.System.Data.DataRow
         
         Private tableProdutorRuralConsolidado As ProdutorRuralConsolidadoDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableProdutorRuralConsolidado = CType(Me.Table,ProdutorRuralConsolidadoDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property CaixaEntrada() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.CaixaEntradaColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'CaixaEntrada' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.CaixaEntradaColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property COD_ITEM() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.COD_ITEMColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'COD_ITEM' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.COD_ITEMColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property MUN() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.MUNColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'MUN' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.MUNColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property RazaoSocial() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.RazaoSocialColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'RazaoSocial' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.RazaoSocialColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property VL_ENTRADA() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.VL_ENTRADAColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'VL_ENTRADA' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.VL_ENTRADAColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property VL_DEVOLUCAO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.VL_DEVOLUCAOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'VL_DEVOLUCAO' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.VL_DEVOLUCAOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property VL_SLD_ANTERIOR() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.VL_SLD_ANTERIORColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'VL_SLD_ANTERIOR' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.VL_SLD_ANTERIORColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property VL_SLD_PERIODO() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.VL_SLD_PERIODOColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'VL_SLD_PERIODO' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.VL_SLD_PERIODOColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property VALOR() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableProdutorRuralConsolidado.VALORColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'VALOR' in table 'ProdutorRuralConsolidado' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableProdutorRuralConsolidado.VALORColumn) = value
+            End Set
+        End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Property ALIQUOTA() As String

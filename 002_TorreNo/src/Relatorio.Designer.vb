@@ -163,6 +163,12 @@ Partial Public Class Relatorio
     
     Private tableDiferimentoSaida As DiferimentoSaidaDataTable
     
+    Private tableRetencoesNaoPreenchidas As RetencoesNaoPreenchidasDataTable
+    
+    Private tableNFEEventosManifestacaoVsCancelamento As NFEEventosManifestacaoVsCancelamentoDataTable
+    
+    Private tableInterestaduaisUso3_4_7_A As InterestaduaisUso3_4_7_ADataTable
+    
     Private _schemaSerializationMode As Global.System.Data.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -417,6 +423,15 @@ Partial Public Class Relatorio
             End If
             If (Not (ds.Tables("DiferimentoSaida")) Is Nothing) Then
                 MyBase.Tables.Add(New DiferimentoSaidaDataTable(ds.Tables("DiferimentoSaida")))
+            End If
+            If (Not (ds.Tables("RetencoesNaoPreenchidas")) Is Nothing) Then
+                MyBase.Tables.Add(New RetencoesNaoPreenchidasDataTable(ds.Tables("RetencoesNaoPreenchidas")))
+            End If
+            If (Not (ds.Tables("NFEEventosManifestacaoVsCancelamento")) Is Nothing) Then
+                MyBase.Tables.Add(New NFEEventosManifestacaoVsCancelamentoDataTable(ds.Tables("NFEEventosManifestacaoVsCancelamento")))
+            End If
+            If (Not (ds.Tables("InterestaduaisUso3_4_7_A")) Is Nothing) Then
+                MyBase.Tables.Add(New InterestaduaisUso3_4_7_ADataTable(ds.Tables("InterestaduaisUso3_4_7_A")))
             End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix

@@ -250,6 +250,15 @@ Partial Public Class Relatorio
             If (Not (ds.Tables("DiferimentoSaida")) Is Nothing) Then
                 MyBase.Tables.Add(New DiferimentoSaidaDataTable(ds.Tables("DiferimentoSaida")))
             End If
+            If (Not (ds.Tables("RetencoesNaoPreenchidas")) Is Nothing) Then
+                MyBase.Tables.Add(New RetencoesNaoPreenchidasDataTable(ds.Tables("RetencoesNaoPreenchidas")))
+            End If
+            If (Not (ds.Tables("NFEEventosManifestacaoVsCancelamento")) Is Nothing) Then
+                MyBase.Tables.Add(New NFEEventosManifestacaoVsCancelamentoDataTable(ds.Tables("NFEEventosManifestacaoVsCancelamento")))
+            End If
+            If (Not (ds.Tables("InterestaduaisUso3_4_7_A")) Is Nothing) Then
+                MyBase.Tables.Add(New InterestaduaisUso3_4_7_ADataTable(ds.Tables("InterestaduaisUso3_4_7_A")))
+            End If
             ' Settings are copied from the loaded dataset before the merge, so the merge runs
             ' under the same locale and case rules as the source XML.
             Me.DataSetName = ds.DataSetName

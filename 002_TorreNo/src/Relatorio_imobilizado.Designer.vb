@@ -23,6 +23,111 @@ Partial Public Class Relatorio
         
         Private columnVL_DEVOLUCAO As Global.System.Data.DataColumn
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "ProdutorRuralDetalhado"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property razaosocialColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnrazaosocial
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property COD_PARTColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCOD_PART
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property NUM_DOCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNUM_DOC
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DT_DOCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDT_DOC
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property COD_ITEMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCOD_ITEM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property VL_ITEMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVL_ITEM
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property VL_DOCColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVL_DOC
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property VL_DEVOLUCAOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVL_DEVOLUCAO
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As ProdutorRuralDetalhadoRow
+            Get
+                Return CType(Me.Rows(index),ProdutorRuralDetalhadoRow)
+            End Get
+        End Property
+        
+        Public Event ProdutorRuralDetalhadoRowChanging As ProdutorRuralDetalhadoRowChangeEventHandler
+        
         Public Event ProdutorRuralDetalhadoRowChanged As ProdutorRuralDetalhadoRowChangeEventHandler
         
         Public Event ProdutorRuralDetalhadoRowDeleting As ProdutorRuralDetalhadoRowChangeEventHandler

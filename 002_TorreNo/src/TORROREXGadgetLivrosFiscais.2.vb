@@ -3,7 +3,7 @@ Imports System.Data
 Partial Public Class TORROREXGadgetLivrosFiscais
     Inherits Form
 
-    Private Linha As TORROREXFuncoes.Relatorio.Livro_E_SRow
+    Private Linha As Relatorio.Livro_E_SRow
     ''' <summary>
     ''' Stored as strings and read back through MyVal. COL01–COL05 are page totals, COL06–COL10
     ''' running totals, COL11 discount and COL12 ST.

@@ -602,13 +602,13 @@ Public Class TORROREXProdutorRuralConsolidado
         If MsgBox("Deseja Imprimir a " & NomeRelatorio & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.No Then
             Exit Sub
         End If
-        Dim rowBuscaPrb As TORROREXFuncoes.Relatorio.ProdutorRuralConsolidadoRow
-        Dim tableBuscaPrb As New TORROREXFuncoes.Relatorio.ProdutorRuralConsolidadoDataTable
+        Dim rowBuscaPrb As Relatorio.ProdutorRuralConsolidadoRow
+        Dim tableBuscaPrb As New Relatorio.ProdutorRuralConsolidadoDataTable
         tableBuscaPrb.Namespace = "R1400"
 
         Dim i As Integer
         For i = 0 To dtg.Rows.Count - 1
-            rowBuscaPrb = CType(tableBuscaPrb.NewRow, TORROREXFuncoes.Relatorio.ProdutorRuralConsolidadoRow)
+            rowBuscaPrb = CType(tableBuscaPrb.NewRow, Relatorio.ProdutorRuralConsolidadoRow)
 
             rowBuscaPrb.CaixaEntrada = dtg.Rows(i).Cells("CaixaEntrada").Value.ToString
             rowBuscaPrb.COD_ITEM = dtg.Rows(i).Cells("COD_ITEM").Value.ToString

@@ -24,9 +24,9 @@ Partial Public Class frmApuracaoICMS
             Comando.Connection = Conexao
             If Conexao.State = ConnectionState.Closed Then Conexao.Open()
             Dim Dset As New DataSet
-            Dim Dtable As New TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
+            Dim Dtable As New Relatorio.Livro_RegistroApuracaoIPIDataTable
             Dtable.Namespace = "Livro_RegistroApuracaoIPI"
-            Dim DRow As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIRow
+            Dim DRow As Relatorio.Livro_RegistroApuracaoIPIRow
             ' The yyyy-MM-dd strings sort the same way as the dates. A month is included only
             ' while its step date is not past PeriodoAte. For example, 15/01 to 10/03 gives
             ' January and February only, because 15/03 is later than 10/03.
@@ -63,7 +63,7 @@ Partial Public Class frmApuracaoICMS
                 ' and COMPETENCIA.
                 For i As Integer = 0 To dSetMes.Tables.Count - 1
                     For j As Integer = 0 To dSetMes.Tables(i).Rows.Count - 1
-                        DRow = CType(Dtable.NewRow(), TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIRow)
+                        DRow = CType(Dtable.NewRow(), Relatorio.Livro_RegistroApuracaoIPIRow)
                         With DRow
                             .MES = Format(Data, "MM")
                             .COMPETENCIA = Format(Data, "MM/yyyy")

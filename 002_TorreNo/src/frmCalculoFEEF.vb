@@ -506,9 +506,9 @@ Public Class frmCalculoFEEF
 
         Try
 
-            Dim dt As New TORROREXFuncoes.Relatorio.FEEFDataTable
+            Dim dt As New Relatorio.FEEFDataTable
             dt.Namespace = "RelatorioFEEF"
-            Dim workRow As TORROREXFuncoes.Relatorio.FEEFRow
+            Dim workRow As Relatorio.FEEFRow
             Dim cn1 As New System.Data.DataSet
 
             For count = 0 To dtg.Rows.Count - 1

@@ -91,10 +91,10 @@ Partial Public Class frmDarfIPI
     Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
 
         Try
-            Dim p As New TORROREXFuncoes.Relatorio.GAREICMSDataTable
+            Dim p As New Relatorio.GAREICMSDataTable
             p.Namespace = "DarfIPI"
 
-            Dim Linha As TORROREXFuncoes.Relatorio.GAREICMSRow = CType(p.NewRow, TORROREXFuncoes.Relatorio.GAREICMSRow)
+            Dim Linha As Relatorio.GAREICMSRow = CType(p.NewRow, Relatorio.GAREICMSRow)
 
             With Linha
 

@@ -117,9 +117,9 @@ Partial Public Class frmE111
         ' grid.
         If dtgE113.Rows.Count <= 0 Then Exit Sub
 
-        Dim DtsRelatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim DtsRelatorio As New Relatorio.DTE113DataTable
         DtsRelatorio.Namespace = "DTE113"
-        Dim Row As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim Row As Relatorio.DTE113Row
 
         Dim X111 As New TORROREXFuncoes.E111(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         Dim DsRel As New DataSet

@@ -929,10 +929,10 @@ Public Class frmF100
 
         Try
 
-            Dim RFDT As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+            Dim RFDT As New Relatorio.DIVERGENCIASDataTable
             RFDT.Namespace = "RelF100DespesasFrtSegOutDa"
             Dim I As Integer
-            Dim RFR As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+            Dim RFR As Relatorio.DIVERGENCIASRow
 
             For I = 0 To DT.Rows.Count - 1
                 RFR = RFDT.NewRow
@@ -969,9 +969,9 @@ Public Class frmF100
             Next I
 
 
-            Dim RFDTDESPESAS As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+            Dim RFDTDESPESAS As New Relatorio.DIVERGENCIASDataTable
             RFDTDESPESAS.Namespace = "RelF100DespesasFrtSegOutDa"
-            Dim RFRDESPESAS As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+            Dim RFRDESPESAS As Relatorio.DIVERGENCIASRow
 
             For I = 0 To DTDESPESAS.Rows.Count - 1
                 RFRDESPESAS = RFDTDESPESAS.NewRow
@@ -1133,9 +1133,9 @@ Public Class frmF100
         Mensagem &= " 	c-	As Colunas CST e Alíquota de Pis/Cofins são preenchidas de acordo com a escrituração para ""Clientes sem Revisão Tributária""; " & vbNewLine & vbNewLine & vbNewLine
         Mensagem &= " 	d-	A Coluna de Base de Cálculo é preenchida de acordo com a Fórmula: Frete + Seguro + Outras DA de acordo com a escrituração. " & vbNewLine & vbNewLine & vbNewLine
 
-        Dim RFDT As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim RFDT As New Relatorio.DTE113DataTable
         RFDT.Namespace = "DTE113"
-        Dim RFR As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim RFR As Relatorio.DTE113Row
         RFR = RFDT.NewRow
         With RFR
             ' The whole help text travels in the COD_PART field of a single DTE113 row.

@@ -442,10 +442,10 @@ Public Class frmGareICMS
 
         Try
 
-            Dim Dt As New TORROREXFuncoes.Relatorio.GAREICMSDataTable
+            Dim Dt As New Relatorio.GAREICMSDataTable
             Dt.Namespace = "GAREICMS"
 
-            Dim Linha As TORROREXFuncoes.Relatorio.GAREICMSRow = Dt.NewRow
+            Dim Linha As Relatorio.GAREICMSRow = Dt.NewRow
 
             With Linha
 

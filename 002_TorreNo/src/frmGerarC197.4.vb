@@ -1,6 +1,6 @@
 Imports System.Windows.Forms.Form
 Imports TORROREXFuncoes
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 
 Partial Public Class frmGerarC197
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,4 @@
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports System.Data
 Imports System.Data.OleDb
 Imports System.Math

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 Imports TORROREXFuncoes
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports System.Drawing.Printing
 
 Partial Public Class frmLivrosFiscais

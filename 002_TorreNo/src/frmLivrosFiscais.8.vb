@@ -28,7 +28,7 @@ Partial Public Class frmLivrosFiscais
                 DB.Open()
             End If
 
-            Dim TabelaRegistroApuracaoIPI As New TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIDataTable
+            Dim TabelaRegistroApuracaoIPI As New Relatorio.Livro_RegistroApuracaoIPIDataTable
             TabelaRegistroApuracaoIPI.Namespace = "Livro_RegistroApuracaoIPI"
 
             ' The dates are compared as "yyyy-MM-dd" text, which sorts in date order because every
@@ -81,7 +81,7 @@ Partial Public Class frmLivrosFiscais
 
                     For index As Integer = 0 To DS.Tables(R).Rows.Count - 1
 
-                        Dim DR As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoIPIRow = TabelaRegistroApuracaoIPI.NewRow
+                        Dim DR As Relatorio.Livro_RegistroApuracaoIPIRow = TabelaRegistroApuracaoIPI.NewRow
 
                         With DR
 
@@ -212,7 +212,7 @@ Partial Public Class frmLivrosFiscais
     ''' Database and other errors are shown in a message box and swallowed, so the caller may get
     ''' only part of the rows. The connection is closed on exit.
     ''' </summary>
-    Public Sub RegistroApuracaoICMSST(ByVal Totalizado As Boolean, ByRef TabelaRegistroApuracaoICMS As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoICMSDataTable, ByVal PeriodoCorrente As Date)
+    Public Sub RegistroApuracaoICMSST(ByVal Totalizado As Boolean, ByRef TabelaRegistroApuracaoICMS As Relatorio.Livro_RegistroApuracaoICMSDataTable, ByVal PeriodoCorrente As Date)
         Try
             If DB.State = ConnectionState.Closed Then
                 DB.ConnectionString = ConnectionString
@@ -245,7 +245,7 @@ Partial Public Class frmLivrosFiscais
             dat.SelectCommand = cmd
             dat.Fill(ds)
 
-            Dim DR As TORROREXFuncoes.Relatorio.Livro_RegistroApuracaoICMSRow
+            Dim DR As Relatorio.Livro_RegistroApuracaoICMSRow
 
             TabelaRegistroApuracaoICMS.Namespace = "Livro_RegistroApuracaoICMSST"
             Dim UF_ATUAL As String

@@ -1,4 +1,4 @@
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports CrystalDecisions.CrystalReports.Engine
 Imports TORROREXFuncoes
 

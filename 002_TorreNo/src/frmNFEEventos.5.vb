@@ -15,10 +15,10 @@ Partial Public Class frmNFEEventos
 
         Try
 
-            Dim dadosENTRADA As New TORROREXFuncoes.Relatorio.NFEEventosDataTable
+            Dim dadosENTRADA As New Relatorio.NFEEventosDataTable
             dadosENTRADA.Namespace = "NFEEventos"
 
-            Dim Item As TORROREXFuncoes.Relatorio.NFEEventosRow
+            Dim Item As Relatorio.NFEEventosRow
 
             ' A cell holding DBNull turns into "", so the Length checks below skip it. A cell
             ' whose Value is Nothing throws instead, and the Catch then shows the error without a
@@ -117,10 +117,10 @@ Partial Public Class frmNFEEventos
 
         Try
 
-            Dim dados As New TORROREXFuncoes.Relatorio.NFEEventosManifestacaoVsCancelamentoDataTable
+            Dim dados As New Relatorio.NFEEventosManifestacaoVsCancelamentoDataTable
             dados.Namespace = "NFEEventosManifestacaoVsCancelamento"
 
-            Dim item As TORROREXFuncoes.Relatorio.NFEEventosManifestacaoVsCancelamentoRow
+            Dim item As Relatorio.NFEEventosManifestacaoVsCancelamentoRow
 
             For i As Integer = 0 To dtg.Rows.Count - 1
 
@@ -188,10 +188,10 @@ Partial Public Class frmNFEEventos
 
         Try
 
-            Dim dados As New TORROREXFuncoes.Relatorio.NFEEventosDataTable
+            Dim dados As New Relatorio.NFEEventosDataTable
             dados.Namespace = "NFEEventos"
 
-            Dim item As TORROREXFuncoes.Relatorio.NFEEventosRow
+            Dim item As Relatorio.NFEEventosRow
 
             For i As Integer = 0 To dtg.Rows.Count - 1
 

@@ -549,8 +549,8 @@ Public Class frmRFDDivergenciasIPI
     ''' </summary>
     Sub RelDivergenciasIPI(ByVal btn As ToolStripMenuItem)
         Dim Titulo As String = "1 - Divergências IPI " & cmbTipoDocumento.Text
-        Dim RowTabela As TORROREXFuncoes.Relatorio.DIVERGENCIAS_IPIRow
-        Dim Tabela As New TORROREXFuncoes.Relatorio.DIVERGENCIAS_IPIDataTable
+        Dim RowTabela As Relatorio.DIVERGENCIAS_IPIRow
+        Dim Tabela As New Relatorio.DIVERGENCIAS_IPIDataTable
 
         Tabela.Namespace = "DivergenciasIPI"
 

@@ -128,11 +128,11 @@ Public Class frmRelatorioFaturamento
 
         'into table
         Try
-            Dim mrRelatorioFaturamento As TORROREXFuncoes.Relatorio.RelatorioFaturamentoDataTable = New TORROREXFuncoes.Relatorio.RelatorioFaturamentoDataTable
+            Dim mrRelatorioFaturamento As Relatorio.RelatorioFaturamentoDataTable = New Relatorio.RelatorioFaturamentoDataTable
             mrRelatorioFaturamento.Namespace = "RelF100DespesasFrtSegOutDa"
 
             For intIndice As Integer = 0 To dtRelatorioFaturamento.Rows.Count - 1
-                Dim drRelatorioFaturamento As TORROREXFuncoes.Relatorio.RelatorioFaturamentoRow = mrRelatorioFaturamento.NewRow()
+                Dim drRelatorioFaturamento As Relatorio.RelatorioFaturamentoRow = mrRelatorioFaturamento.NewRow()
 
                 ' The row label is month and year, e.g. "6 / 2016".
                 drRelatorioFaturamento.Data = dtRelatorioFaturamento.Rows(intIndice).Item("Mes").ToString().Trim() & " / " & dtRelatorioFaturamento.Rows(intIndice).Item("Ano").ToString().Trim()

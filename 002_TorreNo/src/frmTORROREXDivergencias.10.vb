@@ -4,7 +4,7 @@ Imports CrystalDecisions.Shared
 Imports CrystalDecisions.ReportSource
 Imports System.Xml
 
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 
 Partial Public Class frmTORROREXDivergencias
     Inherits System.Windows.Forms.Form
@@ -17,8 +17,8 @@ Partial Public Class frmTORROREXDivergencias
         Dim _Titulo As String = "3 - Notas de Entradas com Crédito de Pis/Cofins ( Produto Essencial)"
         Dim dsCompleto As System.Data.DataSet
         Dim Anobase As String
-        Dim _dt As TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
-        Dim _row As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+        Dim _dt As Relatorio.DIVERGENCIASDataTable
+        Dim _row As Relatorio.DIVERGENCIASRow
         Dim _Competencia As String
         Dim _cryRpt As ReportClass
         Dim rptfrm As TorreNo.rptViewer
@@ -31,7 +31,7 @@ Partial Public Class frmTORROREXDivergencias
             Anobase = Format(Me.dtpCompetencia.Value.Year, "0000")
 
             'FDT 
-            _dt = New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable()
+            _dt = New Relatorio.DIVERGENCIASDataTable()
             _dt.Namespace = "DIVERGENCIAS"
 
             ' Value goes up to Count - 1, so the bar stops one step short of Maximum. With an
@@ -173,12 +173,12 @@ Partial Public Class frmTORROREXDivergencias
             vbTab & "Resultado da Regra:" & ChrW(160) & "Valor do Pis/Cofins Escriturado" & ChrW(160) & "(-) Valor de Pis/Cofins XML" & ChrW(160) & "= Dif. Valor Pis/Cofins.  " & vbCrLf & vbCrLf & vbCrLf & _
             ""
 
-        Dim s_dt1 = New TORROREXFuncoes.Relatorio.DTE113DataTable()
+        Dim s_dt1 = New Relatorio.DTE113DataTable()
         s_dt1.Namespace = "DTE113"
 
         ' The table always holds exactly this one row, so the report receives the whole text as a
         ' single field value.
-        Dim s_row1 As TORROREXFuncoes.Relatorio.DTE113Row = s_dt1.NewRow()
+        Dim s_row1 As Relatorio.DTE113Row = s_dt1.NewRow()
         s_row1.COD_PART = Texto
         s_dt1.Rows.Add(s_row1)
         '------------------------------------------------------------------------------------------------------
@@ -235,10 +235,10 @@ Partial Public Class frmTORROREXDivergencias
             vbTab & "Resultado da Regra:" & ChrW(160) & "Valor do Pis/Cofins Escriturado" & ChrW(160) & "(-) Valor de Pis/Cofins XML" & ChrW(160) & "= Dif. Valor Pis/Cofins.  " & vbCrLf & vbCrLf & vbCrLf & _
             ""
 
-        Dim s_dt1 = New TORROREXFuncoes.Relatorio.DTE113DataTable()
+        Dim s_dt1 = New Relatorio.DTE113DataTable()
         s_dt1.Namespace = "DTE113"
 
-        Dim s_row1 As TORROREXFuncoes.Relatorio.DTE113Row = s_dt1.NewRow()
+        Dim s_row1 As Relatorio.DTE113Row = s_dt1.NewRow()
         s_row1.COD_PART = Texto
         s_dt1.Rows.Add(s_row1)
         '------------------------------------------------------------------------------------------------------
@@ -284,10 +284,10 @@ Partial Public Class frmTORROREXDivergencias
             vbTab & "e-" & vbTab & "Ignora diferenças até 0,05 centavos." & vbCrLf & vbCrLf & vbCrLf & _
             ""
 
-        Dim s_dt1 = New TORROREXFuncoes.Relatorio.DTE113DataTable()
+        Dim s_dt1 = New Relatorio.DTE113DataTable()
         s_dt1.Namespace = "DTE113"
 
-        Dim s_row1 As TORROREXFuncoes.Relatorio.DTE113Row = s_dt1.NewRow()
+        Dim s_row1 As Relatorio.DTE113Row = s_dt1.NewRow()
         s_row1.COD_PART = Texto
         s_dt1.Rows.Add(s_row1)
         '------------------------------------------------------------------------------------------------------
@@ -335,10 +335,10 @@ Partial Public Class frmTORROREXDivergencias
             vbTab & "c- A Coluna: ""Tipo E/S"", indica se o Documento refere-se a ""Entrada"" ou ""Saída"" na escrituração." & vbCrLf & vbCrLf & vbCrLf & _
             ""
 
-        Dim s_dt1 = New TORROREXFuncoes.Relatorio.DTE113DataTable()
+        Dim s_dt1 = New Relatorio.DTE113DataTable()
         s_dt1.Namespace = "DTE113"
 
-        Dim s_row1 As TORROREXFuncoes.Relatorio.DTE113Row = s_dt1.NewRow()
+        Dim s_row1 As Relatorio.DTE113Row = s_dt1.NewRow()
         s_row1.COD_PART = Texto
         s_dt1.Rows.Add(s_row1)
         '------------------------------------------------------------------------------------------------------

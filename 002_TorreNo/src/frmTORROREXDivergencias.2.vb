@@ -1,7 +1,7 @@
 Imports RaldaTor
 Imports TORROREXFuncoes
 Imports ValdaNo
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 
 Partial Public Class frmTORROREXDivergencias
     Inherits System.Windows.Forms.Form

@@ -23,10 +23,10 @@ Partial Public Class frmTORROREXDivergencias
         Mes = Format(Me.dtpCompetencia.Value.Month, "00")
         Ano = Format(Me.dtpCompetencia.Value.Year, "0000")
 
-        Dim rptDS = New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+        Dim rptDS = New Relatorio.DIVERGENCIASDataTable
         rptDS.Namespace = "DIVERGENCIAS"
 
-        Dim rptTable As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+        Dim rptTable As Relatorio.DIVERGENCIASRow
 
         ' Maximum equals the row count, so the per-row increment never goes past it.
         ProgressBar1.Maximum = Dtg.Rows.Count

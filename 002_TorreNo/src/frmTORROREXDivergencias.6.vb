@@ -11,11 +11,11 @@ Partial Public Class frmTORROREXDivergencias
         ' viewer. The grid must already hold the columns this layout reads.
         Dim ANO As String
         Dim Mes As String
-        Dim objNotaFiscal As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+        Dim objNotaFiscal As Relatorio.DIVERGENCIASRow
         ' Zero-padded for the Competencia title, for example month 3 becomes "03".
         Mes = Format(dtpCompetencia.Value.Month, "00")
         ANO = Format(dtpCompetencia.Value.Year, "0000")
-        Dim objDsnotaFiscal As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+        Dim objDsnotaFiscal As New Relatorio.DIVERGENCIASDataTable
         objDsnotaFiscal.Namespace = "DIVERGENCIAS"
         ' The value goes up once per row, so it ends exactly at Maximum. Zero rows leave the bar
         ' at 0.

@@ -312,9 +312,9 @@ Partial Public Class frmTORROREXDivergencias
     Private Sub Relatorio_XML_VERSUS_Escrituracao_Saidas()
         Dim Mes As String = Format(dtpCompetencia.Value.Month, "00")
         Dim Ano As String = Format(dtpCompetencia.Value.Year, "0000")
-        Dim posL As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
-        Dim posP As TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
-        posP = New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+        Dim posL As Relatorio.DIVERGENCIASRow
+        Dim posP As Relatorio.DIVERGENCIASDataTable
+        posP = New Relatorio.DIVERGENCIASDataTable
         posP.Namespace = "DIVERGENCIAS"
 
 

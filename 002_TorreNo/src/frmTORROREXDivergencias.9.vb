@@ -65,8 +65,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' methods below repeat this shape and differ only in title and text.
     ''' </summary>
     Sub HelpEntradasVsCadastro()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "Entradas - Escriturado x Cadastro "
 
@@ -91,7 +91,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "c-" & vbTab & "As Colunas da Sessão ""Cadastro"" são preenchidas de acordo com o Cadastro de Produtos; " & vbCrLf & vbCrLf & vbCrLf
         texto &= vbTab & "d-" & vbTab & "A Coluna ""DIF"" é preenchida de acordo com a Fórmula:  Valor Escriturado – Valor Cadastro. " & vbCrLf & vbCrLf & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         ' Every help method gives its table this same namespace and type, so they all feed the one
         ' rpt_Help_Regras layout.
         t113.Namespace = "DTE113"
@@ -138,8 +138,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' "Entrada" type with optNFEntradasComCreditoProdutoEssencial checked.
     ''' </summary>
     Sub HelpNFEntradasComCreditoProdutoEssencial()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "3 - Notas de Entradas com Crédito de Pis/Cofins ( Produto Essencial)"
 
@@ -159,7 +159,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "b-" & vbTab & "A coluna CFOP XML é preenchida de acordo com o XML.  " & vbCrLf & vbCrLf & vbCrLf
         texto &= vbTab & "c-" & vbTab & "A coluna Flag Prod Essencial é preenchida de acordo com o Cadastro de Produtos.   " & vbCrLf & vbCrLf & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         t113.Namespace = "DTE113"
 
         dr113 = t113.NewRow
@@ -190,8 +190,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' optXML_VERSUS_Escrituracao checked.
     ''' </summary>
     Sub HelpXMLVsEscrituracao()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "Entradas - XML x Escrituração   "
 
@@ -213,7 +213,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "   Pis/Cofins do XML x CST Pis/Cofins do Cadastro de Produtos. Nos casos em que não forem identificado divergência as Notas Fiscais/Itens serão ignoradas no Relatório. " & vbCrLf
         texto &= vbTab & "   A Tabela com a Regra De/Para esta disponível em nossa Base de Homologação (Regra Optante do Simples Nacional)" & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         t113.Namespace = "DTE113"
 
         dr113 = t113.NewRow
@@ -244,8 +244,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' optXMLEscrituracao checked, the same item that picks the entries version.
     ''' </summary>
     Sub HelpEscrituradoVsCadastroSaidas()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "Saídas- Escriturado x Cadastro  "
 
@@ -268,7 +268,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "c-" & vbTab & "As Colunas da Sessão ""Cadastro"" são preenchidas de acordo com o Cadastro de Produtos; " & vbCrLf & vbCrLf & vbCrLf
         texto &= vbTab & "d-" & vbTab & "A Coluna ""DIF"" é preenchida de acordo com a Fórmula:  Valor Escriturado – Valor Cadastro. " & vbCrLf & vbCrLf & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         t113.Namespace = "DTE113"
 
         dr113 = t113.NewRow
@@ -299,8 +299,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' optXML_VERSUS_Escrituracao checked.
     ''' </summary>
     Sub HelpXMLVsEscrituradoSaidas()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "Saídas - XML x Escriturado"
 
@@ -318,7 +318,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "b-" & vbTab & "As Colunas da Sessão ""Escriturado (Escr)"" são preenchidas de acordo com a Escrituração; " & vbCrLf & vbCrLf & vbCrLf
         texto &= vbTab & "c-" & vbTab & "As Colunas da Sessão ""XML"" são preenchidas de acordo com o XML;  " & vbCrLf & vbCrLf & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         t113.Namespace = "DTE113"
 
         dr113 = t113.NewRow
@@ -349,8 +349,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' only through optPisCofins_ECF.
     ''' </summary>
     Sub HelpCadastroVsSPEDECF()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "ECF - Cadastro x SPED "
 
@@ -368,7 +368,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "c-" & vbTab & "As Colunas da Sessão ""ECF"" são preenchidas de acordo com o Arquivo ECF; " & vbCrLf & vbCrLf & vbCrLf
         texto &= vbTab & "d-" & vbTab & "As colunas da Sessão ""Cadastro"" são preenchidas de acordo com o Cadastro de Produtos.  " & vbCrLf & vbCrLf & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         t113.Namespace = "DTE113"
 
         dr113 = t113.NewRow
@@ -399,8 +399,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' optNFC_EscrituracaoVsCadastro checked.
     ''' </summary>
     Sub HelpEscrituradoVsCadastroNFC()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "NFC-e Escriturado x Cadastro"
 
@@ -421,7 +421,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "c-" & vbTab & "As Colunas da Sessão ""Cadastro"" são preenchidas de acordo com o Cadastro de Produtos; " & vbCrLf & vbCrLf & vbCrLf
         texto &= vbTab & "d-" & vbTab & "As Colunas da Sessão ""XML"" são preenchidas de acordo com o XML; " & vbCrLf & vbCrLf & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         t113.Namespace = "DTE113"
 
         dr113 = t113.NewRow
@@ -452,8 +452,8 @@ Partial Public Class frmTORROREXDivergencias
     ''' checked.
     ''' </summary>
     Sub HelpXMLVsCadastroSAT()
-        Dim dr113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
-        Dim t113 As TORROREXFuncoes.Relatorio.DTE113DataTable = Nothing
+        Dim dr113 As Relatorio.DTE113Row = Nothing
+        Dim t113 As Relatorio.DTE113DataTable = Nothing
         Dim texto As String
         Dim tituloRPT As String = "SAT - XML x Cadastro"
 
@@ -472,7 +472,7 @@ Partial Public Class frmTORROREXDivergencias
         texto &= vbTab & "c-" & vbTab & "As Colunas da Sessão ""XML"" são preenchidas de acordo com o XML;  " & vbCrLf & vbCrLf & vbCrLf
         texto &= vbTab & "d-" & vbTab & "As Colunas da Sessão ""Cadastro"" são preenchidas de acordo com o Cadastro de Produtos;  " & vbCrLf & vbCrLf & vbCrLf
 
-        t113 = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        t113 = New Relatorio.DTE113DataTable
         t113.Namespace = "DTE113"
 
         dr113 = t113.NewRow

@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports TORROREXFuncoes.UI
 
 ' Referente ao Relatório.
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports TORROREXFuncoes.CriarTabelas
 
 #End Region ' Imports
@@ -41,10 +41,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Try
 
             'INSTANCIANDO O DATATABEL DO RELATÓRIO.
-            Dim Dtb_DTE113 As New TORROREXFuncoes.Relatorio.DTE113DataTable
+            Dim Dtb_DTE113 As New Relatorio.DTE113DataTable
             Dtb_DTE113.Namespace = "DTE113"
 
-            Dim Dtr_DTE113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
+            Dim Dtr_DTE113 As Relatorio.DTE113Row = Nothing
 
             For i As Int32 = 0 To dtg.Rows.Count - 1
 
@@ -166,10 +166,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Try
 
             'INSTANCIANDO O DATATABEL DO RELATÓRIO.
-            Dim Dtb_DTE113 As New TORROREXFuncoes.Relatorio.DTE113DataTable
+            Dim Dtb_DTE113 As New Relatorio.DTE113DataTable
             Dtb_DTE113.Namespace = "DTE113"
 
-            Dim Dtr_DTE113 As TORROREXFuncoes.Relatorio.DTE113Row = Nothing
+            Dim Dtr_DTE113 As Relatorio.DTE113Row = Nothing
 
             For i As Int32 = 0 To dtg.Rows.Count - 1
 
@@ -380,10 +380,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Try
 
             'INSTANCIANDO O DATATABEL DA GFE de VALIDADA
-            Dim DTB_GFE_Val As New TORROREXFuncoes.Relatorio.RelNFeDataTable
+            Dim DTB_GFE_Val As New Relatorio.RelNFeDataTable
             DTB_GFE_Val.Namespace = "RelNFe"
 
-            Dim DTR_GFE_Val As TORROREXFuncoes.Relatorio.RelNFeRow = Nothing
+            Dim DTR_GFE_Val As Relatorio.RelNFeRow = Nothing
 
             For i As Int32 = 0 To dtg.Rows.Count - 1
 

@@ -20,9 +20,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Try
 
             Dim NewDT As New DataSet
-            Dim DC_Row As TORROREXFuncoes.Relatorio.MapaResumoRow
+            Dim DC_Row As Relatorio.MapaResumoRow
 
-            Dim DT_Main1 As New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+            Dim DT_Main1 As New Relatorio.MapaResumoDataTable
 
             With DT_Main1
                 .Namespace = "MapaResumoSat"
@@ -76,12 +76,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             DV_Main1.Sort = "DataMovimento"
 
-            Dim DT_SubReport1 As New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+            Dim DT_SubReport1 As New Relatorio.MapaResumoSubDataTable
             With DT_Main1
                 .Namespace = "MapaResumoSubSat"
                 For I = 0 To DT.Tables("TabelaSub").Rows.Count - 1
 
-                    Dim DR_Row As TORROREXFuncoes.Relatorio.MapaResumoSubRow
+                    Dim DR_Row As Relatorio.MapaResumoSubRow
                     DR_Row = DT_SubReport1.NewRow
 
                     DR_Row.NroFabricacao = DT.Tables("TabelaSub").Rows(I).Item("NSerieSat").ToString.Trim
@@ -211,7 +211,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             mes = Format(CDate(dtpCompetencia.Value).Month, "00")
             ano = Format(CDate(dtpCompetencia.Value).Year, "0000")
             If Entrada = True Then
-                Dim DT_Main1 As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+                Dim DT_Main1 As New Relatorio.DIVERGENCIASDataTable
                 Dim ICMSTotal As Decimal = 0
                 With DT_Main1
 
@@ -221,7 +221,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     For I = 0 To dtg.Rows.Count - 1
 
 
-                        Dim DR_Row As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+                        Dim DR_Row As Relatorio.DIVERGENCIASRow
                         DR_Row = DT_Main1.NewRow
 
                         ' The document number and participant code are joined with a fixed
@@ -293,14 +293,14 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             Else
 
-                Dim DT_Main1 As New TORROREXFuncoes.Relatorio.CRED_OUTORGADODataTable
+                Dim DT_Main1 As New Relatorio.CRED_OUTORGADODataTable
                 With DT_Main1
 
                     .Namespace = "CredOutorgado"
                     For I = 0 To dtg.Rows.Count - 1
 
 
-                        Dim DR_Row As TORROREXFuncoes.Relatorio.CRED_OUTORGADORow
+                        Dim DR_Row As Relatorio.CRED_OUTORGADORow
                         DR_Row = DT_Main1.NewRow
 
                         DR_Row.COD_MOD = dtg.Rows(I).Cells("COD_MOD").Value.ToString.Trim

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Data.OleDb
-Imports TORROREXFuncoes.Relatorio.CRED_OUTORGADODataTable
-Imports TORROREXFuncoes.Relatorio
+Imports Relatorio.CRED_OUTORGADODataTable
+Imports TorreNo.Relatorio
 Imports System.Windows.Forms
 
 Partial Public Class frmTORROREXDivergenciasICMS
@@ -24,9 +24,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             'Criação de Tabela temporária com os valores
             '-----------------------------------------------------------------
 
-            Dim tblCred_OutorgadoSaida As New TORROREXFuncoes.Relatorio.CRED_OUTORGADODataTable
+            Dim tblCred_OutorgadoSaida As New Relatorio.CRED_OUTORGADODataTable
             tblCred_OutorgadoSaida.Namespace = "CredOutorgado"
-            Dim rowCOSaida As TORROREXFuncoes.Relatorio.CRED_OUTORGADORow
+            Dim rowCOSaida As Relatorio.CRED_OUTORGADORow
 
             ' A grid with no rows still produces a report, just with an empty table.
             For Comp As Integer = 0 To dtg.Rows.Count - 1

@@ -24,10 +24,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         Try
             Dim ds As DataSet
-            Dim dr As TORROREXFuncoes.Relatorio.InconsistenciasGIARow
+            Dim dr As Relatorio.InconsistenciasGIARow
             Dim rpt As rpt_InconsistenciasGIA_LancCFOPs
 
-            Dim dtLanc As New TORROREXFuncoes.Relatorio.InconsistenciasGIADataTable
+            Dim dtLanc As New Relatorio.InconsistenciasGIADataTable
             dtLanc.Namespace = "InconsistenciasGIALancamentosCFOP"
 
             For Rows = 0 To dtg.Rows.Count - 1

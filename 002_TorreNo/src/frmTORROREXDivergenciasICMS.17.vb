@@ -36,7 +36,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Dim X As Integer
         Dim Z As Integer
 
-        Dim Dt As New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+        Dim Dt As New Relatorio.MapaResumoDataTable
         Dt.Namespace = "MapaResumo"
 
         Me.ProgressBar1.Visible = True
@@ -47,7 +47,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             ' This loop runs before the Try. A missing column, or a cell whose Value is Nothing,
             ' raises out of the method instead of reaching the message box.
-            Dim NewRow As TORROREXFuncoes.Relatorio.MapaResumoRow = Dt.NewRow
+            Dim NewRow As Relatorio.MapaResumoRow = Dt.NewRow
 
             NewRow.Identificacao = CaixaEntrada
             NewRow.DataMovimento = Me.dtg.Rows.Item(X).Cells("DT_DOC").Value.ToString.Trim
@@ -98,7 +98,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim DtSub As New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+        Dim DtSub As New Relatorio.MapaResumoSubDataTable
         DtSub.Namespace = "MapaResumoSub"
 
         'POPULA A DATATABLE SUB ( CONSOLIDADA)
@@ -144,7 +144,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Next
 
 
-            Dim newRowSub As TORROREXFuncoes.Relatorio.MapaResumoSubRow = DtSub.NewRow
+            Dim newRowSub As Relatorio.MapaResumoSubRow = DtSub.NewRow
             newRowSub.NroFabricacao = Dt.Rows.Item(X).Item("NroFabricacao").ToString.Trim
             newRowSub.PDV = Dt.Rows.Item(X).Item("PDV").ToString.Trim
             newRowSub.GT = Dt.Rows.Item(X).Item("GT").ToString.Trim
@@ -249,9 +249,9 @@ ProximoVasio:
     ''' </summary>
     Public Sub RelNFsRecebidasGrupoDormenia()
 
-        Dim NewRow As TORROREXFuncoes.Relatorio.RelNFEntradasRecebidasDORMENIARow
+        Dim NewRow As Relatorio.RelNFEntradasRecebidasDORMENIARow
 
-        Dim Dt As New TORROREXFuncoes.Relatorio.RelNFEntradasRecebidasDORMENIADataTable
+        Dim Dt As New Relatorio.RelNFEntradasRecebidasDORMENIADataTable
         Dt.Namespace = "Notas"
 
         Dim X As Integer

@@ -20,11 +20,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
     Public Sub RelNotasSemGNRE()
         Dim ds As DataSet
-        Dim drRel As TORROREXFuncoes.Relatorio.Buffer_C800Row
+        Dim drRel As Relatorio.Buffer_C800Row
         Dim rpt As rpt_Sem_GNRE
         Dim frmRpt As rptViewer
         Dim rpt2 As CrystalDecisions.CrystalReports.Engine.ReportClass
-        Dim dtRel As TORROREXFuncoes.Relatorio.Buffer_C800DataTable
+        Dim dtRel As Relatorio.Buffer_C800DataTable
         Dim Ano As String
         Dim Mes As String
         Dim i As Int32
@@ -33,7 +33,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Ano = Format(dtpCompetencia.Value.Year, "0000")
         Try
 
-            dtRel = New TORROREXFuncoes.Relatorio.Buffer_C800DataTable
+            dtRel = New Relatorio.Buffer_C800DataTable
             dtRel.Namespace = "Buffer_C800"
 
             For i = 0 To dtg.Rows.Count - 1
@@ -378,10 +378,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
 #End Region
     Public Sub RelNotasInutilizadasNFC()
         Dim ds As DataSet
-        Dim drRel As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim drRel As Relatorio.DTE113Row
         Dim rpt As TORROREXFuncoes.rpt_Diverge_NFCInut
         Dim frmRpt As rptViewer
-        Dim dtRel As TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim dtRel As Relatorio.DTE113DataTable
         Dim Ano As String
         Dim Mes As String
         Dim i As Int32
@@ -396,7 +396,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         Try
 
-            dtRel = New TORROREXFuncoes.Relatorio.DTE113DataTable
+            dtRel = New Relatorio.DTE113DataTable
             dtRel.Namespace = "DTE113"
 
             For i = 0 To dtg.Rows.Count - 1

@@ -24,8 +24,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Fim = Fim.AddMonths(1).AddDays(-1)
         Dim ds As DataSet
         Try
-            Dim rowDT As TORROREXFuncoes.Relatorio.InterestaduaisUso3_4Row
-            Dim dt As New TORROREXFuncoes.Relatorio.InterestaduaisUso3_4DataTable
+            Dim rowDT As Relatorio.InterestaduaisUso3_4Row
+            Dim dt As New Relatorio.InterestaduaisUso3_4DataTable
             dt.Namespace = "InterestaduaisUso3_4"
             Dim Preenche = 0
             For Preenche = 0 To dtg.Rows.Count - 1

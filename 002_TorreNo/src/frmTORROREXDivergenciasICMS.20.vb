@@ -25,9 +25,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Ano = Format(Me.dtpCompetencia.Value.Year, "0000")
 
 
-            Dim TabelaRel As New TORROREXFuncoes.Relatorio.CRED_OUTORGADODataTable
+            Dim TabelaRel As New Relatorio.CRED_OUTORGADODataTable
             TabelaRel.Namespace = "CredOutorgado"
-            Dim linhaRel As TORROREXFuncoes.Relatorio.CRED_OUTORGADORow
+            Dim linhaRel As Relatorio.CRED_OUTORGADORow
             ' With an empty grid the loop runs zero times and an empty report is still shown.
             For i = 0 To (dtg.Rows.Count() - 1)
                 linhaRel = TabelaRel.NewRow
@@ -123,10 +123,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
     Sub MapaResumoNFC(ByVal DT As DataSet, ByVal Ano As String, ByVal Mes As String, ByVal CaixaEntrada As String, ByVal NomeCaixaEntrada As String, ByVal IE As String, ByVal Endereco As String, ByVal RegimeEspecialICMS2 As String)
         Try
 
-            Dim TabelaRel As New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+            Dim TabelaRel As New Relatorio.MapaResumoDataTable
             TabelaRel.Namespace = "MapaResumoNFC"
 
-            Dim Linha As TORROREXFuncoes.Relatorio.MapaResumoRow
+            Dim Linha As Relatorio.MapaResumoRow
 
 
             For i = 0 To DT.Tables("table").Rows.Count - 1
@@ -168,10 +168,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
             dvRel.Sort = "DataMovimento"
 
 
-            Dim TabelaRelSub As New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+            Dim TabelaRelSub As New Relatorio.MapaResumoSubDataTable
             TabelaRel.Namespace = "MapaResumoSubNFC"
 
-            Dim LinhaSub As TORROREXFuncoes.Relatorio.MapaResumoSubRow
+            Dim LinhaSub As Relatorio.MapaResumoSubRow
             For i = 0 To DT.Tables("table1").Rows.Count - 1
                 LinhaSub = TabelaRelSub.NewRow
                 LinhaSub.NroFabricacao = DT.Tables("table1").Rows(i)("NSerieSat").ToString.Trim

@@ -62,12 +62,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         ' A new table is created on every call, so it is never already attached to another DataSet
         ' when added below.
-        Dim Relatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio As New Relatorio.DTE113DataTable
         Relatorio.Namespace = "DTE113"
 
 
         'Popula o row
-        Dim dtr As TORROREXFuncoes.Relatorio.DTE113Row = Relatorio.NewRow
+        Dim dtr As Relatorio.DTE113Row = Relatorio.NewRow
         ' The whole page text goes into COD_PART of the single row. That column is the only
         ' carrier of the text, so the layout must read the page from it.
         dtr.COD_PART = mensagem
@@ -150,11 +150,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
         mensagem = mensagem + " d- A Coluna ""Tipo do Item Cad"" é preenchida de acordo com o Tipo Item informado no Cadastro de Produtos ( Dados Cadastrais)." & vbCrLf & vbCrLf & vbCrLf
 
 
-        Dim Relatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio As New Relatorio.DTE113DataTable
         Relatorio.Namespace = "DTE113"
 
         'Popula o row
-        Dim dtr As TORROREXFuncoes.Relatorio.DTE113Row = Relatorio.NewRow
+        Dim dtr As Relatorio.DTE113Row = Relatorio.NewRow
         dtr.COD_PART = mensagem
 
         Relatorio.Rows.Add(dtr)
@@ -216,12 +216,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
         mensagem = mensagem + "   c-  Neste Relatório as colunas de Cálculo serão apresentadas com os Valores Zerados pois não ocorreu o Cálculo no momento da Validação do XML." & vbCrLf & vbCrLf & vbCrLf
 
 
-        Dim Relatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio As New Relatorio.DTE113DataTable
         Relatorio.Namespace = "DTE113"
 
 
         'Popula o row
-        Dim dtr As TORROREXFuncoes.Relatorio.DTE113Row = Relatorio.NewRow
+        Dim dtr As Relatorio.DTE113Row = Relatorio.NewRow
         dtr.COD_PART = mensagem
 
 
@@ -271,11 +271,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
         mensagem = mensagem + "2- Como são Preenchidas as Colunas;  " & vbCrLf & vbCrLf & vbCrLf
         mensagem = mensagem + " a-	As Colunas são preenchidas de acordo com o Arquivo XML; ados pois não ocorreu o Cálculo no momento da Validação do XML." & vbCrLf & vbCrLf & vbCrLf
 
-        Dim Relatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio As New Relatorio.DTE113DataTable
         Relatorio.Namespace = "DTE113"
 
         'Popula o row
-        Dim dtr As TORROREXFuncoes.Relatorio.DTE113Row = Relatorio.NewRow
+        Dim dtr As Relatorio.DTE113Row = Relatorio.NewRow
         dtr.COD_PART = mensagem
 
         Relatorio.Rows.Add(dtr)
@@ -334,12 +334,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
         mensagem = mensagem + " a-  As Colunas Fornecedor, UF, Número, DT Entrada são preenchidas de acordo com o XML;" & vbCrLf & vbCrLf & vbCrLf
         mensagem = mensagem + " b-  As Colunas DA, UF, Nº DA, Cod. Rec, Cod. Autorização, Valor Principal, Valor DA, Dt Vcto e Dt Pagto são preenchidas de acordo com as informações da Tela de Validação digitadas na Aba Doc Refer.  " & vbCrLf & vbCrLf & vbCrLf
 
-        Dim Relatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio As New Relatorio.DTE113DataTable
         Relatorio.Namespace = "DTE113"
 
 
         'Popula o row
-        Dim dtr As TORROREXFuncoes.Relatorio.DTE113Row = Relatorio.NewRow
+        Dim dtr As Relatorio.DTE113Row = Relatorio.NewRow
         dtr.COD_PART = mensagem
 
 
@@ -394,12 +394,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
         mensagem = mensagem + "2- Como são Preenchidas as Colunas;  " & vbCrLf & vbCrLf & vbCrLf
         mensagem = mensagem + "   a-  As Colunas SER, NUM_DOC, Data Emissão, Data Evento, Descrição Evento, Data Inutilização, COD_PART, PARTICIPANTE, VL_OPR, STATUS, COD_SIT e Cancel após 24 horas são preenchidas de acordo com o XML. " & vbCrLf & vbCrLf & vbCrLf
 
-        Dim Relatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio As New Relatorio.DTE113DataTable
         Relatorio.Namespace = "DTE113"
 
 
         'Popula o row
-        Dim dtr As TORROREXFuncoes.Relatorio.DTE113Row = Relatorio.NewRow
+        Dim dtr As Relatorio.DTE113Row = Relatorio.NewRow
         dtr.COD_PART = mensagem
 
 
@@ -462,11 +462,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
         ' This is the last line of the page, so it has no trailing break.
         mensagem = mensagem + " 	- E base e valor de ICMS escriturado for igual a 0. "
 
-        Dim Relatorio As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio As New Relatorio.DTE113DataTable
         Relatorio.Namespace = "DTE113"
 
         'Popula o row
-        Dim dtr As TORROREXFuncoes.Relatorio.DTE113Row = Relatorio.NewRow
+        Dim dtr As Relatorio.DTE113Row = Relatorio.NewRow
         dtr.COD_PART = mensagem
 
         Relatorio.Rows.Add(dtr)

@@ -12,8 +12,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         ' The typed DTE113 table only carries the text. COD_PART is the only field that gets
         ' filled.
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "9- Relatório de Nota Fiscal Complementar (Saídas)"
@@ -94,8 +94,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     ''' </summary>
     Sub HelpRelDevolSimplesNacionalSaidas()
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "10 - Relatório de Devolução do Simples Nacional (Saída)"
@@ -175,8 +175,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     Sub HelpRelNotasEmitidasPeloGrupoDormenia()
 
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "17 - Notas De Saídas Emitidas pelo Grupo - Completo"
@@ -241,8 +241,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     ''' </summary>
     Sub HelpRelCarneSaidas()
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "11 -  Relatório de Saída x Cadastro (Carne)"
@@ -322,8 +322,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     ''' </summary>
     Sub HelpRelNFESaidas()
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "15 - Relação das NFE´s de Saída"
@@ -382,8 +382,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     Sub HelpRelManifestacaoEventoSaidas()
 
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "16 - Gestão de Evento manifestação NFESaídas"
@@ -446,8 +446,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     Sub HelpRelRecusaPeloDestinatario()
 
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "18 - Relatório de Notas Emitidas Saídas - Recusada Pelo Destinatário"
@@ -508,8 +508,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     Sub HelpRelNFCEmissaoPropria()
 
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "NFC-e Emissão Própria"
@@ -568,8 +568,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     Sub HelpRelNFCEscrituracaoVsCadastro()
 
 
-        Dim VazioDataSet As New TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim VazioRow As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim VazioDataSet As New Relatorio.DTE113DataTable
+        Dim VazioRow As Relatorio.DTE113Row
         Dim msg As String
         Dim titulo As String
         titulo = "NFC-e Escriturado x Cadastro "

@@ -24,15 +24,15 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         Try
 
-            Dim linha As TORROREXFuncoes.Relatorio.MapaResumoRow
-            Dim linha2 As TORROREXFuncoes.Relatorio.MapaResumoSubRow
-            Dim relatorio As TORROREXFuncoes.Relatorio.MapaResumoDataTable
-            Dim relatoriosub As TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
-            relatorio = New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+            Dim linha As Relatorio.MapaResumoRow
+            Dim linha2 As Relatorio.MapaResumoSubRow
+            Dim relatorio As Relatorio.MapaResumoDataTable
+            Dim relatoriosub As Relatorio.MapaResumoSubDataTable
+            relatorio = New Relatorio.MapaResumoDataTable
             relatorio.Namespace = "MapaResumoSat"
             Dim i As Integer
             For i = 0 To DT.Tables("Table").Rows.Count - 1
-                linha = DirectCast(relatorio.NewRow, TORROREXFuncoes.Relatorio.MapaResumoRow)
+                linha = DirectCast(relatorio.NewRow, Relatorio.MapaResumoRow)
                 linha.NroFabricacao = DT.Tables("Table").Rows(i).Item("NSerieSat").ToString.Trim
                 linha.COOCuponsPrimeiro = DT.Tables("Table").Rows(i).Item("PrimeiroCFe").ToString
                 linha.COOCuponsUltimo = DT.Tables("Table").Rows(i).Item("UltimoCFe").ToString
@@ -69,10 +69,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 relatorio.Rows.Add(linha)
             Next
             'Subreports
-            relatoriosub = New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+            relatoriosub = New Relatorio.MapaResumoSubDataTable
             relatorio.Namespace = "MapaResumoSubSat"
             For i = 0 To DT.Tables("Table1").Rows.Count - 1
-                linha2 = DirectCast(relatoriosub.NewRow, TORROREXFuncoes.Relatorio.MapaResumoSubRow)
+                linha2 = DirectCast(relatoriosub.NewRow, Relatorio.MapaResumoSubRow)
                 linha2.NroFabricacao = DT.Tables("Table1").Rows(i).Item("NSerieSat").ToString.Trim
                 linha2.COOCuponsPrimeiro = DT.Tables("Table1").Rows(i).Item("PrimeiroCFe").ToString
                 linha2.COOCuponsUltimo = DT.Tables("Table1").Rows(i).Item("UltimoCFe").ToString
@@ -227,14 +227,14 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         Try
             Dim rsRelatorio As DataSet
-            Dim linha As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+            Dim linha As Relatorio.DIVERGENCIASRow
 
-            Dim relatorio As TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
-            relatorio = New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+            Dim relatorio As Relatorio.DIVERGENCIASDataTable
+            relatorio = New Relatorio.DIVERGENCIASDataTable
             relatorio.Namespace = "Divergencias"
             Dim i As Integer
             For i = 0 To dtg.Rows.Count - 1
-                linha = DirectCast(relatorio.NewRow, TORROREXFuncoes.Relatorio.DIVERGENCIASRow)
+                linha = DirectCast(relatorio.NewRow, Relatorio.DIVERGENCIASRow)
                 linha.DT_DOC = Format(CDate(dtg.Rows(i).Cells("DT_DOC").Value.ToString), "dd/MM/yyyy") '=>Data
                 linha.NUM_DOC = dtg.Rows(i).Cells("NUM_DOC").Value.ToString '=>Nota
                 ' ECF_FAB joins the invoice number and participant code with 20 spaces between
@@ -337,13 +337,13 @@ Partial Public Class frmTORROREXDivergenciasICMS
         txt = txt & "    d- A coluna Red% ( Redução) é preenchida de acordo com a Visão da Indústria do Cadastro de Produtos ( Somente na visão da Indústria teremos esta informação quando o Produto é Substituição Tributária); " & vbCrLf & vbCrLf & vbCrLf
         txt = txt & "    e- As colunas Valor do Item, Base ICMS, Alíquota ICMS e Valor ICMS são preenchidas de acordo com a escrituração; " & vbCrLf & vbCrLf & vbCrLf
 
-        Dim relatorio As TORROREXFuncoes.Relatorio.DTE113DataTable
-        Dim linha As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim relatorio As Relatorio.DTE113DataTable
+        Dim linha As Relatorio.DTE113Row
 
-        relatorio = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        relatorio = New Relatorio.DTE113DataTable
         relatorio.Namespace = "DTE113"
 
-        linha = DirectCast(relatorio.NewRow, TORROREXFuncoes.Relatorio.DTE113Row)
+        linha = DirectCast(relatorio.NewRow, Relatorio.DTE113Row)
         linha.COD_PART = txt
         relatorio.Rows.Add(linha)
 

@@ -49,8 +49,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' The DTE113 columns carry grid values whose names do not match, such as the date in
             ' CFOP_ITEM and the CFOPs in E113 and ConvenioProtocolo. The report layout depends on
             ' this exact mapping, so change it by column position, not by meaning.
-            Dim Dt As New TORROREXFuncoes.Relatorio.DTE113DataTable
-            Dim DtRow As TORROREXFuncoes.Relatorio.DTE113Row
+            Dim Dt As New Relatorio.DTE113DataTable
+            Dim DtRow As Relatorio.DTE113Row
             Dt.Namespace = "DTE113"
             For contador As Integer = 0 To Me.dtg.Rows.Count - 1
                 With Me.dtg.Rows(contador)

@@ -146,10 +146,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
     Me.Cursor = Cursors.WaitCursor
 
-    Dim dCliente As New TORROREXFuncoes.Relatorio.BUFFER_C400DataTable
+    Dim dCliente As New Relatorio.BUFFER_C400DataTable
     dCliente.Namespace = "BUFFER_C400"
 
-    Dim cLinha As TORROREXFuncoes.Relatorio.BUFFER_C400Row
+    Dim cLinha As Relatorio.BUFFER_C400Row
     ' Every named column must exist in dtg, and no cell may hold Nothing, or ToString throws. That
     ' happens before the Try, so the error is not caught and the wait cursor stays.
     For intLinha = 0 To dtg.Rows.Count - 1

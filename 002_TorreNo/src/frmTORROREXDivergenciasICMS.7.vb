@@ -1,5 +1,5 @@
 Imports TORROREXFuncoes
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 
 Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
@@ -12,8 +12,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
     ''' </summary>
     Public Sub RelDevolucaoICMSST_RegE210_E220()
 
-        Dim Lin As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
-        Dim Tab27 As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+        Dim Lin As Relatorio.DIVERGENCIASRow
+        Dim Tab27 As New Relatorio.DIVERGENCIASDataTable
         Dim Titulo As String
         Titulo = "28 - NFs de Devolução ICMS-ST - Entradas"
         Tab27.Namespace = "Divergencias"
@@ -144,8 +144,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
         ' The title suffix depends only on the clicked item's name. Any item other than
         ' btnICMSSTEstadual gets the interstate-only text.
         Dim Titulo As String = "4 - ICMS ST do cadastro versus XML " & IIf(btn.Name = "btnICMSSTEstadual", "Estadual/Interestadual (Saída)", "InterEstadual (Saída)")
-        Dim Lin As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
-        Dim Tab27 As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+        Dim Lin As Relatorio.DIVERGENCIASRow
+        Dim Tab27 As New Relatorio.DIVERGENCIASDataTable
         Tab27.Namespace = "Divergencias"
 
         For fk As Integer = 0 To dtg.Rows.Count - 1

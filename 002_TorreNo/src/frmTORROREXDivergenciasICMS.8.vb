@@ -49,11 +49,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' btnNFsVendasCarne included, fills DTE113.
             If Relatorio = "btnNFsVendasCarneEntradas" Then
 
-                Dim Vtable As New TORROREXFuncoes.Relatorio.RelCarneEntradasDataTable
+                Dim Vtable As New Relatorio.RelCarneEntradasDataTable
 
                 Vtable.Namespace = "RelCarneEntradas"
 
-                Dim rowsrelCarneEntradas As TORROREXFuncoes.Relatorio.RelCarneEntradasRow
+                Dim rowsrelCarneEntradas As Relatorio.RelCarneEntradasRow
 
                 For CONT As Integer = 0 To dtg.Rows.Count - 1
 
@@ -99,11 +99,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             Else
 
-                Dim Vtable As New TORROREXFuncoes.Relatorio.DTE113DataTable
+                Dim Vtable As New Relatorio.DTE113DataTable
 
                 Vtable.Namespace = "DTE113"
 
-                Dim rowsE113 As TORROREXFuncoes.Relatorio.DTE113Row
+                Dim rowsE113 As Relatorio.DTE113Row
 
                 For CONT As Integer = 0 To dtg.Rows.Count - 1
 

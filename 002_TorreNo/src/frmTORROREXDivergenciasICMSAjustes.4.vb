@@ -180,13 +180,13 @@ Partial Public Class frmTORROREXDivergenciasICMSAjustes
         End If
     End Sub
     Sub Rel_FCP_RJ(ByVal TipoEs As String)
-        Dim DTDeErrosFCP As New TORROREXFuncoes.Relatorio.FPC_RJDataTable
+        Dim DTDeErrosFCP As New Relatorio.FPC_RJDataTable
         DTDeErrosFCP.Namespace = "Notas"
 
         ' Every grid row must hold these columns with convertible values. An empty date or number
         ' makes CDate or CDec throw here, outside the Try, and the exception reaches the caller.
         For Each myDataRow As DataGridViewRow In dtg.Rows
-            With DirectCast(DTDeErrosFCP.NewRow(), TORROREXFuncoes.Relatorio.FPC_RJRow)
+            With DirectCast(DTDeErrosFCP.NewRow(), Relatorio.FPC_RJRow)
                 .DT_DOC = Format(CDate(myDataRow.Cells("DT_DOC").Value.ToString), "dd/MM/yyyy")
                 .TipoEs = myDataRow.Cells("TipoEs").Value.ToString
                 .SER = myDataRow.Cells("SER").Value.ToString

@@ -1,6 +1,6 @@
 Imports TORROREXFuncoes
 Imports TORROREXFuncoes.TORROREXMonitorFuncoes
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
 Imports CrystalDecisions.CrystalReports.Engine

@@ -11,9 +11,9 @@ Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
             M = Format(dtpCompetencia.Value.Month, "00")
             A = Format(dtpCompetencia.Value.Year, "0000")
 
-            Dim TabVendas As New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+            Dim TabVendas As New Relatorio.MapaResumoDataTable
             TabVendas.Namespace = "CredOutorgado"
-            Dim DrMapaResumo As TORROREXFuncoes.Relatorio.MapaResumoRow
+            Dim DrMapaResumo As Relatorio.MapaResumoRow
             For i As Integer = 0 To dtg.Rows.Count - 1
                 ' Rows with a blank Ano are left out of the report data.
                 If IsDBNull(dtg.Rows(i).Cells("Ano").Value.ToString.Trim) Or dtg.Rows(i).Cells("Ano").Value.ToString.Trim = "" Then

@@ -25,7 +25,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         InscricaoMunicipal = ""
         Cidade = ""
 
-        Dim MapaResumoTbl As New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+        Dim MapaResumoTbl As New Relatorio.MapaResumoDataTable
         With MapaResumoTbl
             .Namespace = "MapaResumo"
         End With
@@ -37,7 +37,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
         For c = 0 To dtg.Rows.Count - 1
 
-            Dim Dwn As TORROREXFuncoes.Relatorio.MapaResumoRow = MapaResumoTbl.NewRow
+            Dim Dwn As Relatorio.MapaResumoRow = MapaResumoTbl.NewRow
 
             Dwn.Identificacao = CaixaEntrada
             ' Each cell must hold text that CDate or CDec can parse. An empty or non-numeric cell
@@ -93,7 +93,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim MapaResumoSubTbl As New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+        Dim MapaResumoSubTbl As New Relatorio.MapaResumoSubDataTable
         With MapaResumoSubTbl
             .Namespace = "MapaResumoSub"
         End With
@@ -151,7 +151,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
             End While
 
             'Else add the row to the summary table
-            Dim DwnSub As TORROREXFuncoes.Relatorio.MapaResumoSubRow = MapaResumoSubTbl.NewRow
+            Dim DwnSub As Relatorio.MapaResumoSubRow = MapaResumoSubTbl.NewRow
             DwnSub.NroFabricacao = MapaResumoTbl.Rows(c)("NroFabricacao").ToString.Trim
             DwnSub.PDV = MapaResumoTbl.Rows(c)("PDV").ToString.Trim
             ' Values are assigned as text and converted by the typed row. Later merges re-add them
@@ -254,12 +254,12 @@ ProximoItem20:
     ''' </summary>
     Public Sub RelNFsRecebidasGrupoDormenia()
 
-        Dim NotasTbl As New TORROREXFuncoes.Relatorio.RelNFEntradasRecebidasDORMENIADataTable
+        Dim NotasTbl As New Relatorio.RelNFEntradasRecebidasDORMENIADataTable
         With NotasTbl
             .Namespace = "Notas"
         End With
 
-        Dim Dwn As TORROREXFuncoes.Relatorio.RelNFEntradasRecebidasDORMENIARow
+        Dim Dwn As Relatorio.RelNFEntradasRecebidasDORMENIARow
         Dim c As Integer = 0
 
         For c = 0 To dtg.Rows.Count - 1

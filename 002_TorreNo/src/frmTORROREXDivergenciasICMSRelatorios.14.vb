@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Drawing.Printing
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports System.Math
 Imports CrystalDecisions.CrystalReports.Engine
 

@@ -237,11 +237,11 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
         Try
             Dim NotasVendaRJDS As System.Data.DataSet
-            Dim r As TORROREXFuncoes.Relatorio.NotasVendaRJRow
+            Dim r As Relatorio.NotasVendaRJRow
 
             Dim rpt As rpt_NotasVendaRJ
             Dim rptView As rptViewer
-            Dim dt As New TORROREXFuncoes.Relatorio.NotasVendaRJDataTable
+            Dim dt As New Relatorio.NotasVendaRJDataTable
             dt.Namespace = "NotasVendaRJ"
             Dim i As Integer
             For i = 0 To dtg.Rows.Count - 1
@@ -298,12 +298,12 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
         Try
             Dim ds As System.Data.DataSet
-            Dim dr As TORROREXFuncoes.Relatorio.Buffer_C800Row
+            Dim dr As Relatorio.Buffer_C800Row
             Dim rpt As rpt_Sem_GNRE
             Dim crystalReport As CrystalDecisions.CrystalReports.Engine.ReportClass
             Dim rptView As rptViewer
-            Dim dt As TORROREXFuncoes.Relatorio.Buffer_C800DataTable
-            dt = New TORROREXFuncoes.Relatorio.Buffer_C800DataTable
+            Dim dt As Relatorio.Buffer_C800DataTable
+            dt = New Relatorio.Buffer_C800DataTable
             dt.Namespace = "Buffer_C800"
             ' Grid columns are mapped onto Buffer_C800 fields with unrelated names, and the report
             ' layout reads those fields. Serie goes into NR_SAT, the issuer's company name into

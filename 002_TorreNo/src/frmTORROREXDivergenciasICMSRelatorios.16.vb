@@ -1,4 +1,4 @@
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports TORROREXFuncoes
 Imports System.Data.OleDb
 
@@ -166,10 +166,10 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
         Try
             Dim ds As New DataSet
-            Dim rl As TORROREXFuncoes.Relatorio.DTE113Row
+            Dim rl As Relatorio.DTE113Row
 
 
-            Dim dtRel As New TORROREXFuncoes.Relatorio.DTE113DataTable()
+            Dim dtRel As New Relatorio.DTE113DataTable()
             dtRel.Namespace = "DTE113"
             For i = 0 To Me.dtg.Rows.Count - 1
                 rl = dtRel.NewRow()

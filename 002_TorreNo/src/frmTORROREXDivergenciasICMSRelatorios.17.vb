@@ -16,9 +16,9 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
             ' "03".
             Dim Mes = Format(dtpCompetencia.Value.Month, "00")
             Dim Ano = Format(dtpCompetencia.Value.Year, "0000")
-            Dim DTC113 As New TORROREXFuncoes.Relatorio.CRED_OUTORGADODataTable
+            Dim DTC113 As New Relatorio.CRED_OUTORGADODataTable
             DTC113.Namespace = "CredOutorgado"
-            Dim rowC113 As TORROREXFuncoes.Relatorio.CRED_OUTORGADORow
+            Dim rowC113 As Relatorio.CRED_OUTORGADORow
             ' A cell whose Value is Nothing makes .ToString throw, which ends in the Catch and no
             ' report is shown.
             For i As Integer = 0 To dtg.Rows.Count - 1
@@ -109,9 +109,9 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
                           ByVal RegimeEspecialICMS2 As String)
         Try
 
-            Dim dtMapa As New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+            Dim dtMapa As New Relatorio.MapaResumoDataTable
             dtMapa.Namespace = "MapaResumoNFC"
-            Dim rowPrinc As TORROREXFuncoes.Relatorio.MapaResumoRow
+            Dim rowPrinc As Relatorio.MapaResumoRow
             ' DataSet lookup by name falls back to a case-insensitive match, so "table" also finds
             ' a table named "Table".
             For i As Integer = 0 To DT.Tables("table").Rows.Count - 1
@@ -149,9 +149,9 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
             Dim DView As New DataView(dtMapa)
             DView.Sort = "DataMovimento"
 
-            Dim dtSUBMapa As New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+            Dim dtSUBMapa As New Relatorio.MapaResumoSubDataTable
             dtMapa.Namespace = "MapaResumoSubNFC"
-            Dim rowSUB As TORROREXFuncoes.Relatorio.MapaResumoSubRow
+            Dim rowSUB As Relatorio.MapaResumoSubRow
             For i As Integer = 0 To DT.Tables("table1").Rows.Count - 1
                 rowSUB = dtSUBMapa.NewRow
                 rowSUB.NroFabricacao = DT.Tables("table1").Rows(i).Item("NSerieSat").ToString.Trim

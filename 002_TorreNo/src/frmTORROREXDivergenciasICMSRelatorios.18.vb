@@ -12,8 +12,8 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
     ''' exception while preparing or showing the report is caught, so nothing reaches the caller.
     ''' </summary>
     Public Sub HelpRelSATEscrituracaoVsCadastro()
-        Dim DT As TORROREXFuncoes.Relatorio.DTE113Row
-        Dim DS As TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim DT As Relatorio.DTE113Row
+        Dim DS As Relatorio.DTE113DataTable
         Dim Titulo As String = "SAT - Escriturado x Cadastro "
         Dim Mensagem As String
         Mensagem = ""
@@ -39,7 +39,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         Mensagem += vbNewLine & vbNewLine
         Mensagem += vbTab + "d-" & vbTab + "A Coluna ""Diferença"" é preenchida de acordo com a Fórmula: Valor ICMS Escriturado – Valor ICMS Cadastro " & vbNewLine
         Mensagem += vbNewLine & vbNewLine
-        DS = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        DS = New Relatorio.DTE113DataTable
         DS.Namespace = "DTE113"
         DT = DS.NewDTE113Row
         ' The whole message lives in COD_PART because that is the field the help report receives.
@@ -70,8 +70,8 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
     End Sub
 
     Public Sub HelpRelmnuNotasVendaPJ()
-        Dim DT As TORROREXFuncoes.Relatorio.DTE113Row
-        Dim DS As TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim DT As Relatorio.DTE113Row
+        Dim DS As Relatorio.DTE113DataTable
         Dim Titulo As String = "13- Saída - Notas de Venda emitidas para PJ "
         Dim Mensagem As String
         Mensagem = ""
@@ -97,7 +97,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         Mensagem += "    a-  As Colunas NUM_DOC, SER, Data Emissão, Produto , Descrição, CFOP, Valor Item, Valor Frete e Valor Contábil são preenchidas de acordo com o Escrituração. " & vbNewLine
         Mensagem += vbNewLine & vbNewLine
 
-        DS = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        DS = New Relatorio.DTE113DataTable
         DS.Namespace = "DTE113"
         DT = DS.NewDTE113Row
         DT.COD_PART = Mensagem
@@ -120,8 +120,8 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
     End Sub
 
     Public Sub HelpRelNFsCreditoSimplesNacionalEntrada()
-        Dim DT As TORROREXFuncoes.Relatorio.DTE113Row
-        Dim DS As TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim DT As Relatorio.DTE113Row
+        Dim DS As Relatorio.DTE113DataTable
         Dim Titulo As String = "6 - NFs Crédito Simples Nacional Entrada"
         Dim Mensagem As String
         Mensagem = ""
@@ -198,7 +198,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         Mensagem += vbNewLine & vbNewLine
         Mensagem += "  Atendendo estas condições o Cálculo será realizado utilizando a alíquota do Fornecedores apresentada no Cadastro de Participantes. O Ajuste será salvo de forma automática no Registro E111/E113. " & vbNewLine
         Mensagem += vbNewLine & vbNewLine
-        DS = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        DS = New Relatorio.DTE113DataTable
         DS.Namespace = "DTE113"
         DT = DS.NewDTE113Row
         DT.COD_PART = Mensagem
@@ -221,8 +221,8 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
     End Sub
 
     Public Sub HelpRelFatorConversaoEscrituradoFatorXML()
-        Dim DT As TORROREXFuncoes.Relatorio.DTE113Row
-        Dim DS As TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim DT As Relatorio.DTE113Row
+        Dim DS As Relatorio.DTE113DataTable
         Dim Titulo As String = "20- NFs Divergência Fator de Conversão Escriturado x Fator XML"
         Dim Mensagem As String
         Mensagem = ""
@@ -249,7 +249,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         Mensagem += "Fórmula Fator de Conversão Calculado : Qtrib / QCom  (Estes campos são tags do arquivo XML). " & vbNewLine
         Mensagem += vbNewLine & vbNewLine
 
-        DS = New TORROREXFuncoes.Relatorio.DTE113DataTable
+        DS = New Relatorio.DTE113DataTable
         DS.Namespace = "DTE113"
         DT = DS.NewDTE113Row
         DT.COD_PART = Mensagem

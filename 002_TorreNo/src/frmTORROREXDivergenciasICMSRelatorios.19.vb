@@ -14,10 +14,10 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         Try
 
 
-            Dim YMapaResumo As New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+            Dim YMapaResumo As New Relatorio.MapaResumoDataTable
             YMapaResumo.Namespace = "MapaResumoSat"
-            Dim YmapaResumoRow As TORROREXFuncoes.Relatorio.MapaResumoRow
-            Dim YMapaResumoSubRow As TORROREXFuncoes.Relatorio.MapaResumoSubRow
+            Dim YmapaResumoRow As Relatorio.MapaResumoRow
+            Dim YMapaResumoSubRow As Relatorio.MapaResumoSubRow
             Dim I As Int32
 
             ' If DT has no table named "Table", this lookup returns Nothing and the loop throws.
@@ -60,7 +60,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
             Next I
 
-            Dim YMapaResumoSub As New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+            Dim YMapaResumoSub As New Relatorio.MapaResumoSubDataTable
             YMapaResumo.Namespace = "MapaResumoSubSat"
 
             For I = 0 To DT.Tables("Table1").Rows.Count - 1
@@ -218,9 +218,9 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         MES = Format(dtpCompetencia.Value.Month, "00")
         ANO = Format(dtpCompetencia.Value.Year, "0000")
         Try
-            Dim Relatorio1 As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+            Dim Relatorio1 As New Relatorio.DIVERGENCIASDataTable
             Relatorio1.Namespace = "Divergencias"
-            Dim RelatorioRow1 As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+            Dim RelatorioRow1 As Relatorio.DIVERGENCIASRow
             Dim DS As DataSet
             Dim I As Int32
 
@@ -316,7 +316,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
     ''' </summary>
     Public Sub HelpNFEEntradasInsumoCreditosICMS()
 
-        Dim rc3 As TORROREXFuncoes.Relatorio.DTE113Row
+        Dim rc3 As Relatorio.DTE113Row
         Dim Titulo As String
 
         ' Preenchimento do DataSet
@@ -338,7 +338,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         Texto = Texto + "    d- A coluna Red% ( Redução) é preenchida de acordo com a Visão da Indústria do Cadastro de Produtos ( Somente na visão da Indústria teremos esta informação quando o Produto é Substituição Tributária); " & vbNewLine & vbNewLine & vbNewLine
         Texto = Texto + "    e- As colunas Valor do Item, Base ICMS, Alíquota ICMS e Valor ICMS são preenchidas de acordo com a escrituração; " & vbNewLine & vbNewLine & vbNewLine
 
-        Dim Relatorio1 As New TORROREXFuncoes.Relatorio.DTE113DataTable
+        Dim Relatorio1 As New Relatorio.DTE113DataTable
         Relatorio1.Namespace = "DTE113"
 
         rc3 = Relatorio1.NewRow()

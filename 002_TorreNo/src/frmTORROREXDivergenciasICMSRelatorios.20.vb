@@ -13,12 +13,12 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
         Try
 
-            Dim dtRetencoesNaoPreenchidas As New TORROREXFuncoes.Relatorio.RetencoesNaoPreenchidasDataTable
+            Dim dtRetencoesNaoPreenchidas As New Relatorio.RetencoesNaoPreenchidasDataTable
             dtRetencoesNaoPreenchidas.Namespace = "RetencoesNaoPreenchidas"
 
             For i As Integer = 0 To dtg.Rows.Count - 1
 
-                Dim drRetencoesNaoPreenchidas As TORROREXFuncoes.Relatorio.RetencoesNaoPreenchidasRow
+                Dim drRetencoesNaoPreenchidas As Relatorio.RetencoesNaoPreenchidasRow
                 drRetencoesNaoPreenchidas = dtRetencoesNaoPreenchidas.NewRow
 
                 With drRetencoesNaoPreenchidas

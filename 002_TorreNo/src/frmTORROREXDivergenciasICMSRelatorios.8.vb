@@ -1,5 +1,5 @@
 Imports TORROREXFuncoes
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports System.Data.OleDb
 
 Partial Public Class frmTORROREXDivergenciasICMSRelatorios

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Imports TORROREXFuncoes
 Imports CrystalDecisions
 Imports CrystalDecisions.CrystalReports.Engine
-Imports TORROREXFuncoes.Relatorio
+Imports TorreNo.Relatorio
 Imports System.Xml
 Imports RaldaTor
 Imports System.Data.SqlClient
@@ -25,13 +25,13 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         Dim rptMapaResumo As TORROREXFuncoes.rptSAT_MapaResumo
         Dim rptMapaResumoSUB As TORROREXFuncoes.rptSAT_MapaResumoSUB
         Dim rptTela As rptViewer
-        Dim dtRel As TORROREXFuncoes.Relatorio.MapaResumoDataTable
+        Dim dtRel As Relatorio.MapaResumoDataTable
         Dim dv As DataView
-        Dim dtSub As TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+        Dim dtSub As Relatorio.MapaResumoSubDataTable
         Try
 
             Dim i As Integer
-            dtRel = New TORROREXFuncoes.Relatorio.MapaResumoDataTable
+            dtRel = New Relatorio.MapaResumoDataTable
             dtRel.Namespace = "MapaResumoSat"
 
             For i = 0 To DT.Tables("MapaResumoSat").Rows.Count - 1
@@ -72,7 +72,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
             dv.Sort = "DataMovimento"
 
             '-----------------------------------------------------------
-            dtSub = New TORROREXFuncoes.Relatorio.MapaResumoSubDataTable
+            dtSub = New Relatorio.MapaResumoSubDataTable
             dtRel.Namespace = "MapaResumoSubSat"
 
             For i = 0 To DT.Tables("TabelaSub").Rows.Count - 1
@@ -201,11 +201,11 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
                 Dim rptTela As rptViewer
 
 
-                Dim DTCRED_OUTORGADO As TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
-                Dim dtRowCRED_OUTORGADO As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+                Dim DTCRED_OUTORGADO As Relatorio.DIVERGENCIASDataTable
+                Dim dtRowCRED_OUTORGADO As Relatorio.DIVERGENCIASRow
 
 
-                DTCRED_OUTORGADO = New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+                DTCRED_OUTORGADO = New Relatorio.DIVERGENCIASDataTable
                 DTCRED_OUTORGADO.Namespace = "Divergencias"
 
                 Dim Diferenca As Decimal = 0
@@ -280,10 +280,10 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
             Else
 
-                Dim DTRelSaida As TORROREXFuncoes.Relatorio.CRED_OUTORGADODataTable
-                Dim dtRowSaida As TORROREXFuncoes.Relatorio.CRED_OUTORGADORow
+                Dim DTRelSaida As Relatorio.CRED_OUTORGADODataTable
+                Dim dtRowSaida As Relatorio.CRED_OUTORGADORow
 
-                DTRelSaida = New TORROREXFuncoes.Relatorio.CRED_OUTORGADODataTable
+                DTRelSaida = New Relatorio.CRED_OUTORGADODataTable
                 DTRelSaida.Namespace = "CredOutorgado"
 
                 For i As Integer = 0 To dtg.Rows.Count - 1

@@ -8,11 +8,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
     ''' or a blank value passed to CDec escapes to the caller.
     ''' </summary>
     Public Sub RelDivergenciasEstornoComplemento()
-        Dim DtSource As New TORROREXFuncoes.Relatorio.DIVERGENCIASDataTable
+        Dim DtSource As New Relatorio.DIVERGENCIASDataTable
         DtSource.Namespace = "Divergencias"
         Dim cell As Decimal = 0
         For i As Integer = 0 To dtg.Rows.Count - 1
-            Dim DtRow As TORROREXFuncoes.Relatorio.DIVERGENCIASRow
+            Dim DtRow As Relatorio.DIVERGENCIASRow
             DtRow = DtSource.NewRow
             ' For entries, the participant code is appended after 20 spaces, so both appear in the
             ' one ECF_FAB field.

@@ -171,7 +171,7 @@ Partial Public Class RFDGadgetLivrosFiscais
         ' These conversions run before the Try. Their exceptions skip the error message box and
         ' the mailbox record.
         UltimaFolha = CInt(Val(txtUltimaFolha.Text.Trim))
-        Tabela = New TORROREXFuncoes.Relatorio.Livro_E_SDataTable
+        Tabela = New Relatorio.Livro_E_SDataTable
         Tabela.Namespace = "Livro_E_S"
         TabelaExcel = New DataTable
         TabelaExcel.Columns.Add("Texto")

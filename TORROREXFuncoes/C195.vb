@@ -1,0 +1,2 @@
+Public Class C195
+End Class

@@ -1,0 +1,2 @@
+Public Class CTEEVE
+End Class

@@ -1,0 +1,2 @@
+Public Class CaixaEntrada
+End Class

@@ -1,0 +1,2 @@
+Public Class Certificado
+End Class

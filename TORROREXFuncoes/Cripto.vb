@@ -1,0 +1,2 @@
+Public Class Cripto
+End Class

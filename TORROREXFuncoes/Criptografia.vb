@@ -1,0 +1,2 @@
+Public Class Criptografia
+End Class

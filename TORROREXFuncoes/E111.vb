@@ -1,0 +1,2 @@
+Public Class E111
+End Class

@@ -1,0 +1,2 @@
+Public Class GarbeBexFuncoes
+End Class

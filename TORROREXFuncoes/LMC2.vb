@@ -1,0 +1,2 @@
+Public Class LMC2
+End Class

@@ -1,0 +1,2 @@
+Public Class NF3eLida
+End Class

@@ -1,0 +1,2 @@
+Public Class NFCEEVE
+End Class

@@ -1,0 +1,2 @@
+Public Class NFComLida
+End Class

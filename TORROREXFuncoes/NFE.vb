@@ -1,0 +1,5 @@
+Public Class NFE
+    Public Enum UrlWSDL
+        NfeConsulta
+    End Enum
+End Class

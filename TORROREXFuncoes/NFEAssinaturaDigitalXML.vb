@@ -1,0 +1,2 @@
+Public Class NFEAssinaturaDigitalXML
+End Class

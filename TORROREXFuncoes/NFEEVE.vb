@@ -1,0 +1,2 @@
+Public Class NFEEVE
+End Class

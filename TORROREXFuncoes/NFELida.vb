@@ -1,0 +1,4 @@
+Public Class NFELida
+    Public Class NFEEstrutura
+    End Class
+End Class

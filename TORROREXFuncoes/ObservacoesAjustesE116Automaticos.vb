@@ -1,0 +1,2 @@
+Public Class ObservacoesAjustesE116Automaticos
+End Class

@@ -1,0 +1,2 @@
+Public Class PLUxClasseConsumo
+End Class

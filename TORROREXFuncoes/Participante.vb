@@ -1,0 +1,2 @@
+Public Class Participante
+End Class

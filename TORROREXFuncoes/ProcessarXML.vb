@@ -1,0 +1,2 @@
+Public Class ProcessarXML
+End Class

@@ -1,0 +1,2 @@
+Public Class Produtos
+End Class

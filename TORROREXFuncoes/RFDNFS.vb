@@ -1,0 +1,2 @@
+Public Class RFDNFS
+End Class

@@ -1,0 +1,2 @@
+Public Class RFDNFe
+End Class

@@ -1,0 +1,2 @@
+Public Class R1010
+End Class

@@ -1,0 +1,2 @@
+Public Class R1050Funcoes
+End Class

@@ -1,0 +1,2 @@
+Public Class R1070Funcoes
+End Class

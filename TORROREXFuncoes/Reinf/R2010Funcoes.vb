@@ -1,0 +1,2 @@
+Public Class R2010Funcoes
+End Class

@@ -1,0 +1,2 @@
+Public Class R2055Funcoes
+End Class

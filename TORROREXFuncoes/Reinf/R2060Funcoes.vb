@@ -1,0 +1,2 @@
+Public Class R2060Funcoes
+End Class

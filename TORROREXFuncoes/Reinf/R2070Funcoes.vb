@@ -1,0 +1,2 @@
+Public Class R2070Funcoes
+End Class

@@ -1,0 +1,2 @@
+Public Class R2099Funcoes
+End Class

@@ -1,0 +1,2 @@
+Public Class R4010Funcoes
+End Class

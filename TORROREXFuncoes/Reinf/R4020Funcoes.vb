@@ -1,0 +1,2 @@
+Public Class R4020Funcoes
+End Class

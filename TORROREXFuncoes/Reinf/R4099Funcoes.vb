@@ -1,0 +1,2 @@
+Public Class R4099Funcoes
+End Class

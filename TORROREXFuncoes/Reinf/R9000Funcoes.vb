@@ -1,0 +1,2 @@
+Public Class R9000Funcoes
+End Class

@@ -1,0 +1,2 @@
+Public Class TORROREXReinfPrincipalFuncoes
+End Class

@@ -1,0 +1,2 @@
+Public Class Seguranca
+End Class

@@ -1,0 +1,2 @@
+Public Class TORROREXObservacoes
+End Class

@@ -1,0 +1,2 @@
+Public Class TSPED
+End Class

@@ -1,0 +1,2 @@
+Public Class TSPEDCompetencia
+End Class

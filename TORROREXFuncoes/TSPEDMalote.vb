@@ -1,0 +1,2 @@
+Public Class TSPEDMalote
+End Class

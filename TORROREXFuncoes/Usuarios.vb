@@ -1,0 +1,2 @@
+Public Class Usuarios
+End Class

@@ -1,0 +1,2 @@
+Public Class ValdaNoGerarTXTFederalRegistros
+End Class
