@@ -6,7 +6,7 @@ cd "$(dirname "$0")"
 dotnet build TORROREX.sln -nologo -v q -clp:NoSummary
 runner="$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)"
 set +e
-MONO_IOMAP=all xvfb-run -a mono "$runner" tests/bin/Debug/Tests.dll -noshadow | tee /tmp/xunit-summary.$$
+MONO_IOMAP=all timeout 1800 xvfb-run -a mono "$runner" tests/bin/Debug/Tests.dll -noshadow -parallel none | tee /tmp/xunit-summary.$$
 rc=${PIPESTATUS[0]}
 set -e
 line="$(grep -E 'Total: [0-9]+' /tmp/xunit-summary.$$ | tail -1)"

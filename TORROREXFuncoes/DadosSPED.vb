@@ -46,7 +46,7 @@ Public Class DadosSPED
         SQL &= " where substring(COD_AJ_APUR, 1, 2) = ?"
         If Tamanho > 0 Then SQL &= " and len(COD_AJ_APUR) = " & Tamanho
         SQL &= " order by COD_AJ_APUR"
-        Dim Tabela As DataTable = Consultar(ConnectionStringMYGASGER, SQL, If(UF, "").Trim)
+        Dim Tabela As DataTable = AcessoBanco.Consultar(ConnectionStringMYGASGER, SQL, If(UF, "").Trim)
         Combo.DataSource = Nothing
         Combo.DisplayMember = "Descricao"
         Combo.ValueMember = "CodigoAjuste"
@@ -60,7 +60,7 @@ Public Class DadosSPED
         SQL &= " from TORROREXCodInfAdicE115 (nolock)"
         SQL &= " where substring(COD_INF_ADIC, 1, 2) = ? and Descricao like '%FEEF%'"
         SQL &= " order by COD_INF_ADIC"
-        Dim Tabela As DataTable = Consultar(ConnectionStringMYGASGER, SQL, If(UF, "").Trim)
+        Dim Tabela As DataTable = AcessoBanco.Consultar(ConnectionStringMYGASGER, SQL, If(UF, "").Trim)
         Combo.DataSource = Nothing
         Combo.DisplayMember = "Descricao"
         Combo.ValueMember = "COD_INF_ADIC"
@@ -80,13 +80,13 @@ Public Class DadosSPED
         SQL &= " where substring(CodSubItem, 1, 3) = ?"
         SQL &= " order by CodSubItem"
         Grid.Columns.Clear()
-        Grid.DataSource = Consultar(ConnectionStringMYGASGER, SQL, If(C3, "").Trim)
+        Grid.DataSource = AcessoBanco.Consultar(ConnectionStringMYGASGER, SQL, If(C3, "").Trim)
     End Sub
 
     ''' <summary>Whether the inbox is marked to be left out of the state SPED (IgnorarSPEDSefaz = "S").</summary>
     Public Function VerificarSeIgnoraSefaz(ByVal CaixaEntrada As String) As Boolean
         Dim SQL As String = "select IgnorarSPEDSefaz from TORROREXCaixaEntrada (nolock) where Identificacao = ?"
-        Dim Tabela As DataTable = Consultar(ConnectionStringCENTRALIZADOR, SQL, If(CaixaEntrada, "").Trim)
+        Dim Tabela As DataTable = AcessoBanco.Consultar(ConnectionStringCENTRALIZADOR, SQL, If(CaixaEntrada, "").Trim)
         If Tabela.Rows.Count = 0 Then Return False
         Return Tabela.Rows(0)("IgnorarSPEDSefaz").ToString.Trim = "S"
     End Function
@@ -128,40 +128,5 @@ Public Class DadosSPED
             If Conexao.State = ConnectionState.Open Then Conexao.Close()
         End Try
     End Sub
-
-    ''' <summary>Runs a query with positional parameters and returns its rows.</summary>
-    Friend Shared Function Consultar(ByVal ConnectionString As String, ByVal SQL As String, ByVal ParamArray Valores() As Object) As DataTable
-        Dim Tabela As New DataTable("Tabela")
-        Dim Conexao As New System.Data.OleDb.OleDbConnection(ConnectionString)
-        Dim Comando As New System.Data.OleDb.OleDbCommand(SQL, Conexao)
-        Comando.CommandTimeout = 0
-        For i As Integer = 0 To Valores.Length - 1
-            Comando.Parameters.AddWithValue("@p" & i, If(Valores(i), DBNull.Value))
-        Next
-        Try
-            Conexao.Open()
-            Dim Adaptador As New System.Data.OleDb.OleDbDataAdapter(Comando)
-            Adaptador.Fill(Tabela)
-        Finally
-            If Conexao.State = ConnectionState.Open Then Conexao.Close()
-        End Try
-        Return Tabela
-    End Function
-
-    ''' <summary>Runs a command with positional parameters and returns the rows it changed.</summary>
-    Friend Shared Function Executar(ByVal ConnectionString As String, ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
-        Dim Conexao As New System.Data.OleDb.OleDbConnection(ConnectionString)
-        Dim Comando As New System.Data.OleDb.OleDbCommand(SQL, Conexao)
-        Comando.CommandTimeout = 0
-        For i As Integer = 0 To Valores.Length - 1
-            Comando.Parameters.AddWithValue("@p" & i, If(Valores(i), DBNull.Value))
-        Next
-        Try
-            Conexao.Open()
-            Return Comando.ExecuteNonQuery()
-        Finally
-            If Conexao.State = ConnectionState.Open Then Conexao.Close()
-        End Try
-    End Function
 
 End Class

@@ -1,6 +1,3 @@
-Imports DocumentFormat.OpenXml.Packaging
-Imports DocumentFormat.OpenXml.Spreadsheet
-
 ''' <summary>
 ''' Reads an Excel workbook (.xlsx) through the Open XML SDK, without the OLE DB provider: the
 ''' screens fall back to it when the provider cannot open the sheet (more than 255 columns,
@@ -11,25 +8,26 @@ Public Class ExportarExcelUsingOpenXml
     ''' <summary>
     ''' Loads the first worksheet of the workbook into dt: the first row gives the column names
     ''' (an empty heading becomes F1, F2, ... as the OLE DB provider names them), every further
-    ''' row becomes a row of text values. Barra and Label, when given, show the progress.
+    ''' row becomes a row of text values. Barra (a ProgressBar or ToolStripProgressBar) and Rotulo
+    ''' (a Label or status label), when given, show the progress.
     ''' </summary>
-    Public Sub ImportExcel(ByVal dt As DataTable, ByVal PathArquivo As String, ByVal Barra As ProgressBar, ByVal Rotulo As Label)
+    Public Sub ImportExcel(ByVal dt As DataTable, ByVal PathArquivo As String, Optional ByVal Barra As Object = Nothing, Optional ByVal Rotulo As Object = Nothing)
 
-        Using Documento As SpreadsheetDocument = SpreadsheetDocument.Open(PathArquivo, False)
+        Using Documento As DocumentFormat.OpenXml.Packaging.SpreadsheetDocument = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(PathArquivo, False)
 
-            Dim Workbook As WorkbookPart = Documento.WorkbookPart
-            Dim Primeira As Sheet = Workbook.Workbook.Descendants(Of Sheet)().FirstOrDefault()
+            Dim Workbook As DocumentFormat.OpenXml.Packaging.WorkbookPart = Documento.WorkbookPart
+            Dim Primeira As DocumentFormat.OpenXml.Spreadsheet.Sheet = Workbook.Workbook.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Sheet)().FirstOrDefault()
             If Primeira Is Nothing Then
                 Throw New Exception("A planilha " & PathArquivo & " não possui abas.")
             End If
 
-            Dim Planilha As WorksheetPart = CType(Workbook.GetPartById(Primeira.Id.Value), WorksheetPart)
-            Dim Textos As SharedStringTable = Nothing
+            Dim Planilha As DocumentFormat.OpenXml.Packaging.WorksheetPart = CType(Workbook.GetPartById(Primeira.Id.Value), DocumentFormat.OpenXml.Packaging.WorksheetPart)
+            Dim Textos As DocumentFormat.OpenXml.Spreadsheet.SharedStringTable = Nothing
             If Workbook.SharedStringTablePart IsNot Nothing Then
                 Textos = Workbook.SharedStringTablePart.SharedStringTable
             End If
 
-            Dim Linhas As List(Of Row) = Planilha.Worksheet.Descendants(Of Row)().ToList()
+            Dim Linhas As List(Of DocumentFormat.OpenXml.Spreadsheet.Row) = Planilha.Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Row)().ToList()
             If Linhas.Count = 0 Then Exit Sub
 
             ' cabecalho
@@ -78,10 +76,10 @@ Public Class ExportarExcelUsingOpenXml
     End Sub
 
     ''' <summary>The values of one row by column index (0 = A).</summary>
-    Private Function LerLinha(ByVal Linha As Row, ByVal Textos As SharedStringTable) As Dictionary(Of Integer, String)
+    Private Function LerLinha(ByVal Linha As DocumentFormat.OpenXml.Spreadsheet.Row, ByVal Textos As DocumentFormat.OpenXml.Spreadsheet.SharedStringTable) As Dictionary(Of Integer, String)
         Dim Valores As New Dictionary(Of Integer, String)
         Dim Proxima As Integer = 0
-        For Each Celula As Cell In Linha.Elements(Of Cell)()
+        For Each Celula As DocumentFormat.OpenXml.Spreadsheet.Cell In Linha.Elements(Of DocumentFormat.OpenXml.Spreadsheet.Cell)()
             Dim Coluna As Integer = Proxima
             If Celula.CellReference IsNot Nothing AndAlso Celula.CellReference.HasValue Then
                 Coluna = IndiceColuna(Celula.CellReference.Value)
@@ -102,19 +100,19 @@ Public Class ExportarExcelUsingOpenXml
         Return Indice - 1
     End Function
 
-    Private Function ValorCelula(ByVal Celula As Cell, ByVal Textos As SharedStringTable) As String
+    Private Function ValorCelula(ByVal Celula As DocumentFormat.OpenXml.Spreadsheet.Cell, ByVal Textos As DocumentFormat.OpenXml.Spreadsheet.SharedStringTable) As String
         If Celula.DataType IsNot Nothing AndAlso Celula.DataType.HasValue Then
-            Dim Tipo As CellValues = Celula.DataType.Value
-            If Tipo = CellValues.SharedString Then
+            Dim Tipo As DocumentFormat.OpenXml.Spreadsheet.CellValues = Celula.DataType.Value
+            If Tipo = DocumentFormat.OpenXml.Spreadsheet.CellValues.SharedString Then
                 If Celula.CellValue Is Nothing OrElse Textos Is Nothing Then Return ""
                 Return Textos.ElementAt(Integer.Parse(Celula.CellValue.Text)).InnerText
-            ElseIf Tipo = CellValues.InlineString Then
+            ElseIf Tipo = DocumentFormat.OpenXml.Spreadsheet.CellValues.InlineString Then
                 If Celula.InlineString Is Nothing Then Return ""
                 Return Celula.InlineString.InnerText
-            ElseIf Tipo = CellValues.Boolean Then
+            ElseIf Tipo = DocumentFormat.OpenXml.Spreadsheet.CellValues.Boolean Then
                 If Celula.CellValue Is Nothing Then Return ""
                 Return If(Celula.CellValue.Text = "1", "True", "False")
-            ElseIf Tipo <> CellValues.Number Then
+            ElseIf Tipo <> DocumentFormat.OpenXml.Spreadsheet.CellValues.Number Then
                 If Celula.CellValue Is Nothing Then Return ""
                 Return Celula.CellValue.Text
             End If

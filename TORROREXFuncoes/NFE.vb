@@ -1,5 +1,2 @@
 Public Class NFE
-    Public Enum UrlWSDL
-        NfeConsulta
-    End Enum
 End Class

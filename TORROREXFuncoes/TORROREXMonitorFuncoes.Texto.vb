@@ -189,4 +189,150 @@ Partial Public Class TORROREXMonitorFuncoes
         Return Date.TryParse(Texto, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, Data)
     End Function
 
+#Region "Tabelas do SPED (combos de códigos)"
+
+    ''' <summary>Table 4.3.5 of the EFD-Contribuições: code of the social contribution assessed.</summary>
+    Friend Shared ReadOnly Tabela435 As String(,) = {
+        {"01", "Contribuição não-cumulativa apurada a alíquota básica"},
+        {"02", "Contribuição não-cumulativa apurada a alíquotas diferenciadas"},
+        {"03", "Contribuição não-cumulativa apurada a alíquota por unidade de medida de produto"},
+        {"04", "Contribuição não-cumulativa apurada a alíquota básica - Atividade Imobiliária"},
+        {"31", "Contribuição apurada por substituição tributária"},
+        {"32", "Contribuição apurada por substituição tributária - Vendas à Zona Franca de Manaus"},
+        {"51", "Contribuição cumulativa apurada a alíquota básica"},
+        {"52", "Contribuição cumulativa apurada a alíquotas diferenciadas"},
+        {"53", "Contribuição cumulativa apurada a alíquota por unidade de medida de produto"},
+        {"54", "Contribuição cumulativa apurada a alíquota básica - Atividade Imobiliária"},
+        {"70", "Contribuição apurada da Atividade Imobiliária - RET"},
+        {"71", "Contribuição apurada de SCP - Incidência Não Cumulativa"},
+        {"72", "Contribuição apurada de SCP - Incidência Cumulativa"},
+        {"99", "Contribuição para o PIS/Pasep - Folha de Salários"}}
+
+    ''' <summary>
+    ''' Fills the combo with table 4.3.5 as "01-Descrição" (the callers take the code with
+    ''' Mid(..., 1, 2)). RegimeTributario "R" (lucro real) lists the non-cumulative codes, "P"
+    ''' (lucro presumido) the cumulative ones, both with the substitution, SCP and payroll codes;
+    ''' any other regime lists the whole table. ComItemEmBranco puts an empty first item, for the
+    ''' records where the code is optional.
+    ''' </summary>
+    Public Shared Sub CriaTabela_435(ByVal Combo As ComboBox, ByVal ComItemEmBranco As Boolean, Optional ByVal RegimeTributario As String = "")
+        Dim Regime As String = If(RegimeTributario, "").Trim.ToUpper
+        Dim Codigos As String() = Nothing
+        If Regime = "R" Then Codigos = {"01", "02", "03", "04", "31", "32", "71", "99"}
+        If Regime = "P" Then Codigos = {"31", "32", "51", "52", "53", "54", "70", "72", "99"}
+        PreencheComboTabela(Combo, Nothing, Nothing, Tabela435, ComItemEmBranco, Codigos)
+    End Sub
+
+    ''' <summary>Table 4.3.6 of the EFD-Contribuições: type of credit, groups 100 (taxed domestic revenue), 200 (untaxed domestic revenue) and 300 (exports).</summary>
+    Friend Shared ReadOnly Property Tabela436 As String(,)
+        Get
+            Dim Tipos As String(,) = {
+                {"01", "Alíquota Básica"}, {"02", "Alíquotas Diferenciadas"}, {"03", "Alíquota por Unidade de Produto"},
+                {"04", "Estoque de Abertura"}, {"05", "Aquisição Embalagens para revenda"}, {"06", "Presumido da Agroindústria"},
+                {"07", "Outros Créditos Presumidos"}, {"08", "Importação"}, {"09", "Atividade Imobiliária"}, {"99", "Outros"}}
+            Dim Grupos As String(,) = {{"1", "Receita Tributada no Mercado Interno"}, {"2", "Receita Não Tributada no Mercado Interno"}, {"3", "Receita de Exportação"}}
+            Dim Tabela(Grupos.GetLength(0) * Tipos.GetLength(0) - 1, 1) As String
+            Dim N As Integer = 0
+            For G As Integer = 0 To Grupos.GetLength(0) - 1
+                For T As Integer = 0 To Tipos.GetLength(0) - 1
+                    Tabela(N, 0) = Grupos(G, 0) & Tipos(T, 0)
+                    Tabela(N, 1) = Tipos(T, 1) & " - " & Grupos(G, 1)
+                    N += 1
+                Next
+            Next
+            Return Tabela
+        End Get
+    End Property
+
+    ''' <summary>Fills the combo with table 4.3.6 as "101-Descrição" (code in Mid(..., 1, 3)); ComItemEmBranco as in CriaTabela_435.</summary>
+    Public Shared Sub CriaTabela_436(ByVal Combo As ComboBox, ByVal ComItemEmBranco As Boolean)
+        PreencheComboTabela(Combo, Nothing, Nothing, Tabela436, ComItemEmBranco, Nothing)
+    End Sub
+
+    ''' <summary>Table 4.3.7 of the EFD-Contribuições: nature of the basis of the credit.</summary>
+    Friend Shared ReadOnly Tabela437 As String(,) = {
+        {"01", "Aquisição de bens para revenda"},
+        {"02", "Aquisição de bens utilizados como insumo"},
+        {"03", "Aquisição de serviços utilizados como insumo"},
+        {"04", "Energia elétrica e térmica, inclusive sob a forma de vapor"},
+        {"05", "Aluguéis de prédios"},
+        {"06", "Aluguéis de máquinas e equipamentos"},
+        {"07", "Armazenagem de mercadoria e frete na operação de venda"},
+        {"08", "Contraprestações de arrendamento mercantil"},
+        {"09", "Máquinas, equipamentos e outros bens incorporados ao ativo imobilizado (crédito sobre encargos de depreciação)"},
+        {"10", "Máquinas, equipamentos e outros bens incorporados ao ativo imobilizado (crédito com base no valor de aquisição)"},
+        {"11", "Amortização e Depreciação de edificações e benfeitorias em imóveis"},
+        {"12", "Devolução de Vendas Sujeitas à Incidência Não-Cumulativa"},
+        {"13", "Outras Operações com Direito a Crédito"},
+        {"14", "Atividade de Transporte de Cargas - Subcontratação"},
+        {"15", "Atividade Imobiliária - Custo Incorrido de Unidade Imobiliária"},
+        {"16", "Atividade Imobiliária - Custo Orçado de unidade não concluída"},
+        {"17", "Atividade de Prestação de Serviços de Limpeza, Conservação e Manutenção - vale-transporte, vale-refeição ou vale-alimentação, fardamento ou uniforme"},
+        {"18", "Estoque de abertura de bens"}}
+
+    ''' <summary>
+    ''' Fills table 4.3.7 into whichever is given: a combo (items "01-Descrição"), or a grid combo
+    ''' column or cell (shown as "01-Descrição", valued by the code through getText/getValue, so
+    ''' a cell holding NAT_BC_CRED finds its item). Codigos, when given (separated by commas),
+    ''' keeps only those codes; ComItemEmBranco as in CriaTabela_435.
+    ''' </summary>
+    Public Shared Sub CriaTabela_437(ByVal Combo As ComboBox, ByVal Coluna As DataGridViewComboBoxColumn, ByVal Celula As DataGridViewComboBoxCell,
+                                     ByVal ComItemEmBranco As Boolean, Optional ByVal Codigos As String = "")
+        Dim Lista As String() = If(Codigos, "").Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(C) C.Trim).Where(Function(C) C.Length <> 0).ToArray
+        PreencheComboTabela(Combo, Coluna, Celula, Tabela437, ComItemEmBranco, If(Lista.Length = 0, Nothing, Lista))
+    End Sub
+
+    ''' <summary>Nature of the lawsuit of register 1010 (IND_NAT_ACAO) of the EFD-Contribuições.</summary>
+    Friend Shared ReadOnly TabelaR1010 As String(,) = {
+        {"01", "Decisão judicial transitada em julgado, a favor da pessoa jurídica"},
+        {"02", "Decisão judicial não transitada em julgado, a favor da pessoa jurídica"},
+        {"03", "Decisão judicial oriunda de liminar em mandado de segurança"},
+        {"04", "Decisão judicial oriunda de liminar em medida cautelar"},
+        {"05", "Decisão judicial oriunda de antecipação de tutela"},
+        {"06", "Decisão judicial vinculada a depósito administrativo ou judicial em montante integral"},
+        {"07", "Medida judicial em que a pessoa jurídica não é o autor"},
+        {"08", "Súmula vinculante aprovada pelo STF"},
+        {"09", "Decisão judicial oriunda de liminar em mandado de segurança coletivo"},
+        {"99", "Outros"}}
+
+    ''' <summary>Fills the combo with the natures of register 1010 as "01-Descrição"; ComItemEmBranco as in CriaTabela_435.</summary>
+    Public Shared Sub CriaTabela_R1010(ByVal Combo As ComboBox, ByVal ComItemEmBranco As Boolean)
+        PreencheComboTabela(Combo, Nothing, Nothing, TabelaR1010, ComItemEmBranco, Nothing)
+    End Sub
+
+    ''' <summary>The items "código-descrição" of a code table, in table order, the listed codes only when a list is given.</summary>
+    Friend Shared Function ItensTabelaSPED(ByVal Tabela As String(,), ByVal Codigos As String()) As List(Of ComboItem.ItemTextValue)
+        Dim Itens As New List(Of ComboItem.ItemTextValue)
+        For I As Integer = 0 To Tabela.GetLength(0) - 1
+            If Codigos IsNot Nothing AndAlso Not Codigos.Contains(Tabela(I, 0)) Then Continue For
+            Itens.Add(New ComboItem.ItemTextValue(Tabela(I, 0) & "-" & Tabela(I, 1), Tabela(I, 0)))
+        Next
+        Return Itens
+    End Function
+
+    Private Shared Sub PreencheComboTabela(ByVal Combo As ComboBox, ByVal Coluna As DataGridViewComboBoxColumn, ByVal Celula As DataGridViewComboBoxCell,
+                                           ByVal Tabela As String(,), ByVal ComItemEmBranco As Boolean, ByVal Codigos As String())
+        Dim Itens As List(Of ComboItem.ItemTextValue) = ItensTabelaSPED(Tabela, Codigos)
+        If ComItemEmBranco Then Itens.Insert(0, New ComboItem.ItemTextValue("", ""))
+        If Combo IsNot Nothing Then
+            Combo.DataSource = Nothing
+            Combo.Items.Clear()
+            Combo.Items.AddRange(Itens.Select(Function(I) CObj(I.getText)).ToArray)
+        End If
+        If Coluna IsNot Nothing Then
+            Coluna.DataSource = Nothing
+            Coluna.DisplayMember = "getText"
+            Coluna.ValueMember = "getValue"
+            Coluna.DataSource = New List(Of ComboItem.ItemTextValue)(Itens)
+        End If
+        If Celula IsNot Nothing Then
+            Celula.DataSource = Nothing
+            Celula.DisplayMember = "getText"
+            Celula.ValueMember = "getValue"
+            Celula.DataSource = New List(Of ComboItem.ItemTextValue)(Itens)
+        End If
+    End Sub
+
+#End Region
+
 End Class

@@ -413,7 +413,7 @@ Partial Public Class TORROREXMonitorFuncoes
         Dim Atividade As String = If(IndAtiv, "").Trim
         If Atividade.Length = 0 Then Atividade = "1"
         Dim Prefixo As String = If(If(AliasTabela, "").Trim.Length = 0, "", AliasTabela.Trim & ".")
-        Return " and " & Prefixo & "IndAtivProd = '" & Atividade.Replace("'", "''") & "'"
+        Return " and " & Prefixo & "IndAtivProd = " & aspas(Atividade)
     End Function
 
     ''' <summary>
@@ -460,5 +460,349 @@ Partial Public Class TORROREXMonitorFuncoes
     End Function
 
 #End Region
+
+#Region "Consultas de validação"
+
+    ''' <summary>
+    ''' True when the account exists in the chart of accounts of the SPED base (register 0500).
+    ''' An empty account is nothing to check and passes.
+    ''' </summary>
+    Public Shared Function ValidaContaContabil(ByVal ContaContabil As Object, ByVal ConnectionString As String) As Boolean
+        Dim Conta As String = Convert.ToString(ContaContabil).Trim
+        If Conta.Length = 0 Then Return True
+        Using Conexao As New OleDbConnection(ConnectionString)
+            Using Comando As New OleDbCommand("select count(*) from TORROREXRegistro0500 with (nolock) where COD_CTA = ?", Conexao)
+                Comando.Parameters.AddWithValue("@COD_CTA", Conta)
+                Conexao.Open()
+                Return CInt(Comando.ExecuteScalar()) > 0
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Reads the tax flags of the inbox from TORROREXCaixaEntrada into the ByRef arguments, in
+    ''' this order: RegimeTributario, IndAtiv, UF, CaixaEntradaBaseRelacionaProduto,
+    ''' IdentificacaoVinculo, RegimeEspecialICMS, RegimeEspecialICMSDePara, RegimeEspecialICMS2,
+    ''' RegimeBenefEspICMS, CodContribuicao and VincularCaixaEntradaProdutosCB. A column the base
+    ''' lacks leaves its argument empty. Returns False when the inbox is not found. On an error
+    ''' the robots (ModoSilencioso True) get the exception; the screens get a message.
+    ''' </summary>
+    Public Shared Function RecuperaFlagsTributarias(ByVal ConnectionString As String, ByVal CaixaEntrada As String,
+                                                    ByRef RegimeTributario As String, ByRef IndAtiv As String, ByRef UF As String,
+                                                    ByRef CaixaEntradaBaseRelacionaProduto As String, ByRef IdentificacaoVinculo As String,
+                                                    ByRef RegimeEspecialICMS As String, ByRef RegimeEspecialICMSDePara As String,
+                                                    ByRef RegimeEspecialICMS2 As String, ByRef RegimeBenefEspICMS As String,
+                                                    ByRef CodContribuicao As String, ByVal ModoSilencioso As Boolean,
+                                                    ByRef VincularCaixaEntradaProdutosCB As String) As Boolean
+        Try
+            Using Conexao As New OleDbConnection(ConnectionString)
+                Using Comando As New OleDbCommand("select * from TORROREXCaixaEntrada with (nolock) where Identificacao = ?", Conexao)
+                    Comando.Parameters.AddWithValue("@Identificacao", If(CaixaEntrada, "").Trim)
+                    Conexao.Open()
+                    Using Leitor As OleDbDataReader = Comando.ExecuteReader()
+                        If Not Leitor.Read() Then Return False
+                        Dim Registro As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                        For i As Integer = 0 To Leitor.FieldCount - 1
+                            Registro(Leitor.GetName(i)) = Convert.ToString(Leitor.GetValue(i)).Trim
+                        Next
+                        Dim Campo As Func(Of String, String) = Function(Nome) If(Registro.ContainsKey(Nome), Registro(Nome), "")
+                        RegimeTributario = Campo("RegimeTributario")
+                        IndAtiv = Campo("IndAtiv")
+                        UF = Campo("UF")
+                        CaixaEntradaBaseRelacionaProduto = Campo("CaixaEntradaBaseRelacionaProduto")
+                        IdentificacaoVinculo = Campo("IdentificacaoVinculo")
+                        RegimeEspecialICMS = Campo("RegimeEspecialICMS")
+                        RegimeEspecialICMSDePara = Campo("RegimeEspecialICMSDePara")
+                        RegimeEspecialICMS2 = Campo("RegimeEspecialICMS2")
+                        RegimeBenefEspICMS = Campo("RegimeBenefEspICMS")
+                        CodContribuicao = Campo("CodContribuicao")
+                        VincularCaixaEntradaProdutosCB = Campo("VincularCaixaEntradaProdutosCB")
+                        Return True
+                    End Using
+                End Using
+            End Using
+        Catch ex As Exception
+            If ModoSilencioso Then Throw
+            MsgBox("Erro ao Recuperar as Flags Tributárias da Caixa de Entrada " & CaixaEntrada & ": " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Operacao "I" authorizes the CFOP for the FECP additional (once) and "D" removes it.
+    ''' </summary>
+    Public Shared Function SalvarCFOP_FECP(ByVal ConnectionString As String, ByVal Operacao As String, ByVal CFOP As String) As Boolean
+        Dim Codigo As String = If(CFOP, "").Trim
+        Dim Acao As String = If(Operacao, "").Trim.ToUpper
+        If Codigo.Length = 0 OrElse (Acao <> "I" AndAlso Acao <> "D") Then Return False
+        Using Conexao As New OleDbConnection(ConnectionString)
+            Using Comando As New OleDbCommand()
+                Comando.Connection = Conexao
+                If Acao = "I" Then
+                    Comando.CommandText = "if not exists (select 1 from TORROREXFECP_CFOP where CFOP = ?) insert into TORROREXFECP_CFOP (CFOP) values (?)"
+                    Comando.Parameters.AddWithValue("@CFOP", Codigo)
+                    Comando.Parameters.AddWithValue("@CFOPNovo", Codigo)
+                Else
+                    Comando.CommandText = "delete from TORROREXFECP_CFOP where CFOP = ?"
+                    Comando.Parameters.AddWithValue("@CFOP", Codigo)
+                End If
+                Conexao.Open()
+                Comando.ExecuteNonQuery()
+            End Using
+        End Using
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Brings the month's balance of each rural producer (R1400 rows of MUN P_RURAL in the SPED
+    ''' base named) up to date: the previous balance is last month's closing balance; the base
+    ''' (ValorItem) is the entries, less the returns when IncluiDevolucoes, plus the previous
+    ''' balance; a negative base is carried to the next month as the closing balance. Ano and Mes
+    ''' are compared as numbers, so "3" and "03" are the same month.
+    ''' </summary>
+    Public Shared Sub CalculaSaldoProdutorRural(ByVal DatabaseSPED As String, ByVal CaixaEntrada As String, ByVal ConnectionString As String,
+                                                ByVal Ano As String, ByVal Mes As String, ByVal IncluiDevolucoes As Boolean)
+        Dim Tabela As String = "[" & DatabaseSPED.Trim.Replace("]", "]]") & "].dbo.R1400"
+        Dim AnoNumero As Integer = CInt(Val(Ano))
+        Dim MesNumero As Integer = CInt(Val(Mes))
+        Dim Anterior As Date = New Date(AnoNumero, MesNumero, 1).AddMonths(-1)
+
+        Dim SaldoAnterior As String =
+            "update r set VL_SLD_ANTERIOR = isnull((select sum(isnull(a.VL_SLD_PERIODO,0)) from " & Tabela & " a" &
+            " where a.CaixaEntrada = r.CaixaEntrada and a.COD_ITEM = r.COD_ITEM and a.MUN = r.MUN" &
+            " and convert(int, a.Ano) = ? and convert(int, a.Mes) = ?), 0)" &
+            " from " & Tabela & " r" &
+            " where r.CaixaEntrada = ? and convert(int, r.Ano) = ? and convert(int, r.Mes) = ? and r.MUN = 'P_RURAL'"
+        Dim Base As String =
+            "update " & Tabela & " set ValorItem = isnull(VL_ENTRADA,0) - (case when ? = 'S' then isnull(VL_DEVOLUCAO,0) else 0 end) + isnull(VL_SLD_ANTERIOR,0)" &
+            " where CaixaEntrada = ? and convert(int, Ano) = ? and convert(int, Mes) = ? and MUN = 'P_RURAL'"
+        Dim SaldoPeriodo As String =
+            "update " & Tabela & " set VL_SLD_PERIODO = case when ValorItem < 0 then ValorItem else 0 end" &
+            " where CaixaEntrada = ? and convert(int, Ano) = ? and convert(int, Mes) = ? and MUN = 'P_RURAL'"
+
+        Using Conexao As New OleDbConnection(ConnectionString)
+            Conexao.Open()
+            Using Transacao As OleDbTransaction = Conexao.BeginTransaction()
+                ExecutaComParametros(Conexao, Transacao, SaldoAnterior, Anterior.Year, Anterior.Month, CaixaEntrada.Trim, AnoNumero, MesNumero)
+                ExecutaComParametros(Conexao, Transacao, Base, If(IncluiDevolucoes, "S", "N"), CaixaEntrada.Trim, AnoNumero, MesNumero)
+                ExecutaComParametros(Conexao, Transacao, SaldoPeriodo, CaixaEntrada.Trim, AnoNumero, MesNumero)
+                Transacao.Commit()
+            End Using
+        End Using
+    End Sub
+
+    ' Runs SQL whose "?" markers take the values in order.
+    Private Shared Sub ExecutaComParametros(ByVal Conexao As OleDbConnection, ByVal Transacao As OleDbTransaction, ByVal SQL As String, ByVal ParamArray Valores As Object())
+        Using Comando As New OleDbCommand(SQL, Conexao, Transacao)
+            Comando.CommandTimeout = 0
+            For i As Integer = 0 To Valores.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Valores(i))
+            Next
+            Comando.ExecuteNonQuery()
+        End Using
+    End Sub
+
+#End Region
+
+
+#Region "Cálculo do ICMS ST para a GNRE"
+
+    ''' <summary>
+    ''' Computes the ICMS ST of each item of the note from the SEFAZ product register (ProdutosSefaz
+    ''' of the inbox UF, valid on the entry date, of the inbox activity), writes the bases, values
+    ''' and the rates used into the item grid and returns the note's total ST ("0.00"), to be
+    ''' compared with the GNRE/DA typed on the screen. Items whose product CST is not one of ST
+    ''' (10, 30, 60, 70) get no ST. The codes of products not found in the register are appended
+    ''' to ProdutosNaoLocalizados, each followed by a comma.
+    ''' Per item: operation = total - discount + freight + insurance + other; ST base = (operation
+    ''' + IPI) x (1 + MVA/100) x (1 - reduction/100), where the MVA is the adjusted one for a
+    ''' purchase from another UF, and never less than the pauta times the quantity; ST = base x
+    ''' internal rate - own ICMS (operation x the item's ICMS rate), never below zero.
+    ''' </summary>
+    Public Shared Function CalculaValorICMSSTComparaGNRE(ByVal ConnectionString As String, ByVal IndAtiv As String, ByVal DataEntradaSaida As String,
+                                                         ByVal UFCaixaEntrada As String, ByVal CNPJCPFEmitente As String, ByVal UFEmitente As String,
+                                                         ByRef DataGridItens As DataGridView, ByRef ProdutosNaoLocalizados As String,
+                                                         ByVal ModoSilencioso As Boolean) As String
+        Dim Sufixo As String = SufixoAtividade(IndAtiv)
+        Dim ColunaCST As String = If(Sufixo = "", "CSTInd", If(Sufixo = "Var", "CSTVar", "CST"))
+        Dim Interestadual As Boolean = UFEmitente.Trim.ToUpper <> UFCaixaEntrada.Trim.ToUpper
+        Dim DataBase As Date = If(IsDate(DataEntradaSaida), CDate(DataEntradaSaida), Today)
+        Dim TotalST As Decimal = 0
+
+        Try
+            Using Conexao As New OleDbConnection(ConnectionString)
+                Conexao.Open()
+                For Each Linha As DataGridViewRow In DataGridItens.Rows
+                    If Linha.IsNewRow Then Continue For
+                    Dim Produto As String = ValorCelula(Linha, "CodigoProdutoEfetivado")
+                    If Produto.Length = 0 Then Continue For
+
+                    Dim Cadastro As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+                    Using Comando As New OleDbCommand("select top 1 * from ProdutosSefaz with (nolock)" &
+                                                      " where Produto = ? and UF = ? and cnpjcpfMandatorio = '99999999999999'" &
+                                                      " and ? between VigenciaInicio and VigenciaFinal" &
+                                                      AjustaAtividade(IndAtiv, "") & " order by VigenciaFinal desc", Conexao)
+                        Comando.Parameters.AddWithValue("@Produto", Produto)
+                        Comando.Parameters.AddWithValue("@UF", UFCaixaEntrada.Trim)
+                        Comando.Parameters.AddWithValue("@Data", DataBase)
+                        Using Leitor As OleDbDataReader = Comando.ExecuteReader()
+                            If Leitor.Read() Then
+                                For i As Integer = 0 To Leitor.FieldCount - 1
+                                    Cadastro(Leitor.GetName(i)) = Leitor.GetValue(i)
+                                Next
+                            End If
+                        End Using
+                    End Using
+                    If Cadastro.Count = 0 Then
+                        ProdutosNaoLocalizados &= Produto & ","
+                        Continue For
+                    End If
+
+                    Dim Numero As Func(Of String, Decimal) = Function(Nome) If(Cadastro.ContainsKey(Nome) AndAlso IsNumeric(Cadastro(Nome)), CDec(Cadastro(Nome)), 0D)
+                    Dim CST As String = If(Cadastro.ContainsKey(ColunaCST), Convert.ToString(Cadastro(ColunaCST)).Trim, "")
+                    If CST.Length = 3 Then CST = CST.Substring(1)
+                    Dim IVA As Decimal = Numero("IVAOpeInt" & Sufixo)
+                    Dim IVAAjustado As Decimal = Numero("IVAAjustado" & Sufixo)
+                    Dim Reducao As Decimal = Numero("ICMSReducOpeInt" & Sufixo)
+                    Dim Pauta As Decimal = Numero("ICMSValorPautaOpeInt" & Sufixo)
+                    Dim Aliquota As Decimal = Numero("ICMSAliqOpeInt" & Sufixo)
+                    Dim AliquotaFinal As Decimal = Numero("ICMSAliqFinalOpeInt" & Sufixo)
+
+                    Dim Operacao As Decimal = NumeroCelula(Linha, "ValTot") - NumeroCelula(Linha, "DescontoItem") + NumeroCelula(Linha, "ValorFreteItem") +
+                                              NumeroCelula(Linha, "ValorSeguroItem") + NumeroCelula(Linha, "ValorOutrasItem")
+                    Dim ICMSProprio As Decimal = Math.Round(Operacao * NumeroCelula(Linha, "ICMS") / 100D, 2)
+                    Dim BaseST As Decimal = 0, ValorST As Decimal = 0
+                    If CST = "10" OrElse CST = "30" OrElse CST = "60" OrElse CST = "70" Then
+                        Dim MVA As Decimal = If(Interestadual AndAlso IVAAjustado > 0, IVAAjustado, IVA)
+                        BaseST = (Operacao + NumeroCelula(Linha, "ValorIPI")) * (1D + MVA / 100D) * (1D - Reducao / 100D)
+                        Dim BasePauta As Decimal = Pauta * NumeroCelula(Linha, "Qtde") * If(NumeroCelula(Linha, "FatorConvEstoque") = 0, 1D, NumeroCelula(Linha, "FatorConvEstoque"))
+                        If BasePauta > BaseST Then BaseST = BasePauta
+                        BaseST = Math.Round(BaseST, 2)
+                        ValorST = Math.Max(0D, Math.Round(BaseST * If(AliquotaFinal > 0, AliquotaFinal, Aliquota) / 100D - ICMSProprio, 2))
+                    End If
+                    TotalST += ValorST
+
+                    GravaCelula(Linha, "ValorBaseICMSCalculado", Operacao)
+                    GravaCelula(Linha, "ValorICMSCalculado", ICMSProprio)
+                    GravaCelula(Linha, "ValorBaseICMSSubsCalculado", BaseST)
+                    GravaCelula(Linha, "ValorICMSSubsCalculado", ValorST)
+                    GravaCelula(Linha, "IVAOpeIntUsadoCalculo", IVA)
+                    GravaCelula(Linha, "IVAAjustadoUsadoCalculo", IVAAjustado)
+                    GravaCelula(Linha, "ICMSReducOpeIntUsadoCalculo", Reducao)
+                    GravaCelula(Linha, "ICMSAliqOpeIntUsadoCalculo", Aliquota)
+                    GravaCelula(Linha, "ICMSAliqFinalOpeIntUsadoCalculo", AliquotaFinal)
+                    GravaCelula(Linha, "ICMSValorPautaOpeIntUsadoCalculo", Pauta)
+                    GravaCelula(Linha, "CSTUsadoCalculo", CST)
+                Next
+            End Using
+        Catch ex As Exception
+            If ModoSilencioso Then Throw
+            MsgBox("Erro no Cálculo do ICMS ST: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Return ""
+        End Try
+        Return Format(TotalST, "0.00")
+    End Function
+
+    ' The suffix of the product register columns of each activity: industry none, retail "Var",
+    ' wholesale "Atc".
+    Private Shared Function SufixoAtividade(ByVal IndAtiv As String) As String
+        Select Case If(IndAtiv, "").Trim
+            Case "0" : Return ""
+            Case "2" : Return "Atc"
+            Case Else : Return "Var"
+        End Select
+    End Function
+
+    Private Shared Function ValorCelula(ByVal Linha As DataGridViewRow, ByVal Coluna As String) As String
+        If Linha.DataGridView Is Nothing OrElse Not Linha.DataGridView.Columns.Contains(Coluna) Then Return ""
+        Return Convert.ToString(Linha.Cells(Coluna).Value).Trim
+    End Function
+
+    Private Shared Function NumeroCelula(ByVal Linha As DataGridViewRow, ByVal Coluna As String) As Decimal
+        Return CDec(MyVal(ValorCelula(Linha, Coluna)))
+    End Function
+
+    Private Shared Sub GravaCelula(ByVal Linha As DataGridViewRow, ByVal Coluna As String, ByVal Valor As Object)
+        If Linha.DataGridView IsNot Nothing AndAlso Linha.DataGridView.Columns.Contains(Coluna) Then Linha.Cells(Coluna).Value = Valor
+    End Sub
+
+#End Region
+
+#Region "Referencial da matriz"
+
+    ''' <summary>
+    ''' Finds the referential product of the NCM (Capitulo + Item) in the tax matrix
+    ''' (EFDMatrizProdutos) and returns it in Referencial, with Validado True. With no referential,
+    ''' Referencial comes back empty. When the NCM has several, they are skipped if
+    ''' IgnorarMultiplosReferenciais, and otherwise the user picks one in a list titled Titulo
+    ''' (cancelling leaves Referencial empty). FiltroDescricao, when given, keeps only the
+    ''' referentials whose description contains it.
+    ''' </summary>
+    Public Shared Sub btnValidar_Click(ByRef Referencial As String, ByRef Validado As Boolean, ByVal Capitulo As String, ByVal Item As String,
+                                       ByVal Titulo As String, ByVal IgnorarMultiplosReferenciais As Boolean, ByVal FiltroDescricao As String,
+                                       ByVal ConnectionString As String, ByVal UsuarioLogin As String)
+        Referencial = ""
+        Validado = False
+        Dim Encontrados As New List(Of String)
+        Using Conexao As New OleDbConnection(ConnectionString)
+            Using Comando As New OleDbCommand("select Produto, Descricao from EFDMatrizProdutos with (nolock) where capitulo = ? and item = ?", Conexao)
+                Comando.Parameters.AddWithValue("@capitulo", If(Capitulo, "").Trim)
+                Comando.Parameters.AddWithValue("@item", If(Item, "").Trim)
+                If If(FiltroDescricao, "").Trim.Length <> 0 Then
+                    Comando.CommandText &= " and Descricao like ?"
+                    Comando.Parameters.AddWithValue("@Descricao", "%" & FiltroDescricao.Trim & "%")
+                End If
+                Comando.CommandText &= " order by Produto"
+                Conexao.Open()
+                Using Leitor As OleDbDataReader = Comando.ExecuteReader()
+                    While Leitor.Read()
+                        Encontrados.Add(Convert.ToString(Leitor("Produto")).Trim & " - " & Convert.ToString(Leitor("Descricao")).Trim)
+                    End While
+                End Using
+            End Using
+        End Using
+
+        Dim Escolhido As String = ""
+        If Encontrados.Count = 1 Then
+            Escolhido = Encontrados(0)
+        ElseIf Encontrados.Count > 1 AndAlso Not IgnorarMultiplosReferenciais Then
+            Escolhido = EscolheNaLista(Titulo, "Referenciais do NCM " & Capitulo & Item & ":", Encontrados)
+        End If
+        If Escolhido.Length <> 0 Then
+            Referencial = Escolhido.Split(New String() {" - "}, 2, StringSplitOptions.None)(0).Trim
+            Validado = True
+        End If
+    End Sub
+
+    ' A small modal list; the chosen line, or "" when cancelled.
+    Private Shared Function EscolheNaLista(ByVal Titulo As String, ByVal Rotulo As String, ByVal Linhas As List(Of String)) As String
+        Using Tela As New Form
+            Tela.Text = Titulo
+            Tela.StartPosition = FormStartPosition.CenterScreen
+            Tela.Size = New Size(640, 360)
+            Tela.MinimizeBox = False
+            Tela.MaximizeBox = False
+            Dim Texto As New Label With {.Text = Rotulo, .Dock = DockStyle.Top, .Height = 24}
+            Dim Lista As New ListBox With {.Dock = DockStyle.Fill}
+            Lista.Items.AddRange(Linhas.ToArray)
+            Lista.SelectedIndex = 0
+            Dim Painel As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 36, .FlowDirection = FlowDirection.RightToLeft}
+            Dim Cancelar As New Button With {.Text = "Cancelar", .DialogResult = DialogResult.Cancel}
+            Dim Confirmar As New Button With {.Text = "OK", .DialogResult = DialogResult.OK}
+            Painel.Controls.Add(Cancelar)
+            Painel.Controls.Add(Confirmar)
+            Tela.Controls.Add(Lista)
+            Tela.Controls.Add(Texto)
+            Tela.Controls.Add(Painel)
+            Tela.AcceptButton = Confirmar
+            Tela.CancelButton = Cancelar
+            AddHandler Lista.DoubleClick, Sub() Tela.DialogResult = DialogResult.OK
+            If Tela.ShowDialog() = DialogResult.OK AndAlso Lista.SelectedItem IsNot Nothing Then Return Lista.SelectedItem.ToString
+        End Using
+        Return ""
+    End Function
+
+#End Region
+
 
 End Class

@@ -12,11 +12,11 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Year and month are zero-padded, e.g. month 3 becomes "03".
-        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, Format(Now.Year, "0000"), Format(Now.Month, "00"))
+        Dim LMC As New LMC(CaixaEntrada, Format(Now.Year, "0000"), Format(Now.Month, "00"))
 
         ' Each call fills one target and passes Nothing for the other.
-        LMC.PopulaComboBomba(cmbBomba, Nothing)
-        LMC.PopulaComboBomba(Nothing, cmbBombaFiltro)
+        LMC.PopulaComboBomba(cmbBomba)
+        LMC.PopulaComboBombaFiltro(cmbBombaFiltro)
 
         gp.Enabled = False
         LimpaTela()
@@ -31,10 +31,10 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
 
         'carga do grid
-        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New LMC(CaixaEntrada, "", "")
         LMC.SERIE = cmbBomba.Text
         ' The grid is filtered by the toolbar combo, not by the pump picked in the edit group.
-        LMC.PopulaGridRFDBicosLMC(DataGridView1, cmbBombaFiltro.Text)
+        LMC.PopulaGridTORROREXBicosLMC(DataGridView1, cmbBombaFiltro.Text)
 
         If DataGridView1.Columns.Count > 0 Then
             FormataDataGridView()
@@ -61,7 +61,7 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
         If MsgBox("Deseja Salvar o Registro?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
 
         'atualizar
-        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New LMC(CaixaEntrada, "", "")
         LMC.SERIE = cmbBomba.Text
         LMC.NUM_BICO = txtNumeroBico.Text.Trim
         LMC.SerieAnterior = SerieAnterior.Trim
@@ -73,12 +73,12 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
         ' Acao is "I" after New and "A" after picking a grid row. Any other value, such as the
         ' initial "", saves nothing but still reloads the grid.
         If Acao = "I" Then
-            If Not LMC.IncluirRegistroRFDBicosLMC Then
+            If Not LMC.IncluirRegistroTORROREXBicosLMC Then
                 MsgBox("Inclusão Não Efetuada!", vbInformation, "MENSAGEM")
                 Exit Sub
             End If
         ElseIf Acao = "A" Then
-            If Not LMC.AlterarRegistroRFDBicosLMC Then
+            If Not LMC.AlterarRegistroTORROREXBicosLMC Then
                 MsgBox("Alteração Não Efetuada!", vbInformation, "MENSAGEM")
                 Exit Sub
             End If
@@ -98,14 +98,14 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
         If MsgBox("Deseja Excluir o Registro?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
 
         'excluir
-        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New LMC(CaixaEntrada, "", "")
 
         LMC.SERIE = cmbBomba.Text
         ' Deletion uses the values in the fields, not the grid's current row.
         LMC.NUM_BICO = txtNumeroBico.Text.Trim
         LMC.NUM_TANQUE = ""
 
-        If Not LMC.ExcluirRegistroRFDBicosLMC Then
+        If Not LMC.ExcluirRegistroTORROREXBicosLMC Then
             MsgBox("Exclusão Não Efetuada!", vbInformation, "MENSAGEM")
         End If
 
@@ -119,13 +119,13 @@ Public Class frmRFDMonitorLMCCadastroBicos_2
         If e.RowIndex < 0 Then Exit Sub
         LimpaTela()
 
-        Dim LMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim LMC As New LMC(CaixaEntrada, "", "")
         ' These column names must exist in the grid source, the same ones FormataDataGridView
         ' renames.
         LMC.SERIE = DataGridView1.Rows(e.RowIndex).Cells("SERIE").Value.ToString.Trim
         LMC.NUM_BICO = DataGridView1.Rows(e.RowIndex).Cells("NUM_BICO").Value.ToString.Trim
 
-        If Not LMC.SelectRegistroRFDBicosLMC Then Exit Sub
+        If Not LMC.SelectRegistroTORROREXBicosLMC Then Exit Sub
 
         ' The pump is matched by trimmed text. If no item matches, the combo stays at -1 from
         ' LimpaTela.

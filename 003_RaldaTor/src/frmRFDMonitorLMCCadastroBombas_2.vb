@@ -5,7 +5,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
     Dim Funcoes As New TORROREXMonitorFuncoes
 
     ''' <summary>
-    ''' Passed unchanged to every LMC2 created on this screen.
+    ''' Passed unchanged to every LMC created on this screen.
     ''' </summary>
     Public CaixaEntrada As String = ""
 
@@ -33,9 +33,9 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
 
-        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New LMC(CaixaEntrada, "", "")
 
-        objLMC.PopulaGridRFDBombasLMC(DataGridView1)
+        objLMC.PopulaGridTORROREXBombasLMC(DataGridView1)
 
         ' The formatting looks up columns by name, so it runs only once the grid has columns.
         If DataGridView1.Columns.Count > 0 Then
@@ -65,7 +65,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
 
-        Dim objLMC As TORROREXFuncoes.LMC2
+        Dim objLMC As LMC
 
         If Consistencias() = False Then
             Exit Sub
@@ -75,7 +75,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
             Exit Sub
         End If
 
-        objLMC = New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        objLMC = New LMC(CaixaEntrada, "", "")
 
         objLMC.SERIE = txtSerie.Text.Trim
         objLMC.FABRICANTE = txtFabricante.Text.Trim
@@ -86,12 +86,12 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
 
         If Acao = "I" Then
-            If objLMC.IncluirRegistroRFDBombasLMC() = False Then
+            If objLMC.IncluirRegistroTORROREXBombasLMC() = False Then
                 MsgBox("Inclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
                 Exit Sub
             End If
         ElseIf Acao = "A" Then
-            If objLMC.AlterarRegistroRFDBombasLMC() = False Then
+            If objLMC.AlterarRegistroTORROREXBombasLMC() = False Then
                 MsgBox("Alteração Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
                 Exit Sub
             End If
@@ -107,7 +107,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
     Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcluir.Click
 
-        Dim objLMC As TORROREXFuncoes.LMC2
+        Dim objLMC As LMC
 
         ' A delete needs the same three non-empty fields as a save, though only the series is
         ' sent.
@@ -119,11 +119,11 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
             Exit Sub
         End If
 
-        objLMC = New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        objLMC = New LMC(CaixaEntrada, "", "")
 
         objLMC.SERIE = txtSerie.Text.Trim
 
-        If objLMC.ExcluirRegistroRFDBombasLMC() = False Then
+        If objLMC.ExcluirRegistroTORROREXBombasLMC() = False Then
             MsgBox("Exclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
         End If
 
@@ -145,12 +145,12 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
 
         LimpaTela()
 
-        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New LMC(CaixaEntrada, "", "")
 
         ' The series from the grid row is the key used to reload the full record.
         objLMC.SERIE = DataGridView1.Rows(e.RowIndex).Cells("SERIE").Value.ToString.Trim
 
-        If objLMC.SelectRegistroRFDBombasLMC() = False Then
+        If objLMC.SelectRegistroTORROREXBombasLMC() = False Then
             Exit Sub
         End If
 
@@ -326,9 +326,9 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
         ' A width of 870 reveals the seal panel to the right of the pump panel.
         Me.Width = 870
 
-        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New LMC(CaixaEntrada, "", "")
 
-        objLMC.PopulaGridRFDLacresLMC(DataGridView2, txtSerie.Text.Trim)
+        objLMC.PopulaGridTORROREXLacresLMC(DataGridView2, txtSerie.Text.Trim)
 
         If DataGridView1.Columns.Count > 0 Then
             FormataDataGridViewLacres()
@@ -374,13 +374,13 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
             Exit Sub
         End If
 
-        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New LMC(CaixaEntrada, "", "")
 
         objLMC.NUM_LACRE = txtNUM_LACRE.Text
 
-        objLMC.ExcluirRegistroRFDLacresLMC()
+        objLMC.ExcluirRegistroTORROREXLacresLMC()
 
-        objLMC.PopulaGridRFDLacresLMC(DataGridView2, txtSerie.Text.Trim)
+        objLMC.PopulaGridTORROREXLacresLMC(DataGridView2, txtSerie.Text.Trim)
 
         If DataGridView1.Columns.Count > 0 Then
             FormataDataGridViewLacres()
@@ -409,7 +409,7 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
         End If
 
 
-        Dim objLMC As New TORROREXFuncoes.LMC2(My.Settings.ConnectionStringDB, CaixaEntrada, "", "")
+        Dim objLMC As New LMC(CaixaEntrada, "", "")
 
         objLMC.SERIE = txtSerie.Text.Trim
         objLMC.NUM_LACRE = txtNUM_LACRE.Text.Trim
@@ -417,10 +417,10 @@ Public Class frmRFDMonitorLMCCadastroBombas_2
         objLMC.DT_APLICACAO = txtDT_APLICACAO.Text.Trim
 
 
-        objLMC.IncluirRegistroRFDLacresLMC()
+        objLMC.IncluirRegistroTORROREXLacresLMC()
 
 
-        objLMC.PopulaGridRFDLacresLMC(DataGridView2, txtSerie.Text.Trim)
+        objLMC.PopulaGridTORROREXLacresLMC(DataGridView2, txtSerie.Text.Trim)
 
         If DataGridView1.Columns.Count > 0 Then
             FormataDataGridViewLacres()

@@ -242,6 +242,7 @@ Partial Public Class frmRFDMonitorConf
             Exit Sub
         End If
         Try
+            SalvarTask()
 
             If txtPathCaixaEntrada.Text.Trim.Length <> 0 Then
                 If Not System.IO.Directory.Exists(txtPathCaixaEntrada.Text) Then

@@ -12,7 +12,7 @@ using System.Net;
 
 namespace RFDRobo
 {
-	public class EmailOutlookXML
+	public partial class EmailOutlookXML
 	{
 		private object ConnectionStringMYGASGER;
 
@@ -203,7 +203,7 @@ namespace RFDRobo
 			oleDbConnection = new System.Data.OleDb.OleDbConnection ();
 			oleDbCommand = new System.Data.OleDb.OleDbCommand ();
 			string text = "";
-			oleDbConnection.ConnectionString = Diversos.RetornaProviderDatabaseMYGASGER (ServidorTelveza, "RFDRobo");
+			oleDbConnection.ConnectionString = TORROREXFuncoes.TORROREXMonitorFuncoes.RetornaProviderDatabaseMYGASGER (ServidorTelveza, "RFDRobo", "N");
 			oleDbCommand.Connection = oleDbConnection;
 			bool flag;
 			try {

@@ -63,22 +63,22 @@ namespace RFDRobo
                 }
                 else
                 {
-                    string VersaoInstalada = Strings.Trim(Diversos.INIRead(ArquivoIni, "RFDRobo", "VersaoExecutavel", ""));
-                    DataUltimaAtualizacaoDiaria = Strings.Trim(Diversos.INIRead(ArquivoIni, "RFDRobo", "DataUltimaAtualizacaoDiaria", "2014/09/30"));
-                    DataHoraUltimoLoginStr = Diversos.INIRead(ArquivoIni, "RFDMONITORSERVICES", "DataHoraUltimoLogin", "");
-                    string ServidorBanco = Diversos.INIRead(ArquivoIni, "RFDMONITORSERVICES", "ServidorTelveza", "sql.database.example");
-                    flagInstalaXML = Diversos.INIRead(ArquivoIni, "POP", "XML", "N");
-                    flagInstalaECF = Diversos.INIRead(ArquivoIni, "POP", "ECF", "N");
-                    IDServidor = Strings.Trim(Diversos.INIRead(ArquivoIni, "POP", "IDServidorAPP", ""));
-                    DestinoEnvioModo = Diversos.INIRead(ArquivoIni, "RFDMONITORSERVICES", "DestinoEnvioModo", "1");
+                    string VersaoInstalada = Strings.Trim(TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "RFDRobo", "VersaoExecutavel", ""));
+                    DataUltimaAtualizacaoDiaria = Strings.Trim(TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "RFDRobo", "DataUltimaAtualizacaoDiaria", "2014/09/30"));
+                    DataHoraUltimoLoginStr = TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "RFDMONITORSERVICES", "DataHoraUltimoLogin", "");
+                    string ServidorBanco = TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "RFDMONITORSERVICES", "ServidorTelveza", "sql.database.example");
+                    flagInstalaXML = TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "POP", "XML", "N");
+                    flagInstalaECF = TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "POP", "ECF", "N");
+                    IDServidor = Strings.Trim(TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "POP", "IDServidorAPP", ""));
+                    DestinoEnvioModo = TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "RFDMONITORSERVICES", "DestinoEnvioModo", "1");
                     myCon = new OleDbConnection();
                     command = new OleDbCommand();
-                    providerDatabase = Diversos.RetornaProviderDatabaseMYGASGER(ServidorBanco, "RFDRobo");
+                    providerDatabase = TORROREXFuncoes.TORROREXMonitorFuncoes.RetornaProviderDatabaseMYGASGER(ServidorBanco, "RFDRobo", "N");
                     myCon.ConnectionString = providerDatabase;
                     try
                     {
                         GravaLogOperacao("RFDRobo - Tentando Pingar o ValdaNoMonitor com o IDServidorAPP = " + IDServidor, ArquivoLogOperacao);
-                        Diversos.AtualizaValdaNoMonitor(providerDatabase, IDServidor, "START", DestinoEnvioModo);
+                        TORROREXFuncoes.TORROREXMonitorFuncoes.AtualizaValdaNoMonitor(providerDatabase, IDServidor, "START", DestinoEnvioModo);
                         GravaLogOperacao("RFDRobo - Ping do ValdaNoMonitor Concluido.", ArquivoLogOperacao);
                     }
                     catch (Exception ex)
@@ -151,12 +151,12 @@ namespace RFDRobo
                                 string mensagem = "RFDRobo - Versao Atual é: " + VersaoAtual + " e Versão Instalada é: " + VersaoInstalada + " - Atualização Será Iniciada";
                                 GravaLogOperacao(mensagem, ArquivoLogOperacao);
                                 Console.WriteLine("\r\nRFDMonitor - " + mensagem);
-                                string url = Strings.Trim(Diversos.INIRead(ArquivoIni, "RFDRobo", "LinkDownloadURL", ""));
+                                string url = Strings.Trim(TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "RFDRobo", "LinkDownloadURL", ""));
                                 if (url.Trim().Length == 0)
                                 {
                                     url = "https://downloads.example/download/RFDRobo/";
                                 }
-                                Diversos.INIWrite(ArquivoIni, "RFDRobo", "AndamentoDownLoad", "BEGIN");
+                                TORROREXFuncoes.TORROREXMonitorFuncoes.INIWrite(ArquivoIni, "RFDRobo", "AndamentoDownLoad", "BEGIN");
                                 bool ErroDownload = false;
                                 string fileName = "RFDRoboListDownload.TXT";
                                 MyWebClient client = new MyWebClient();
@@ -228,11 +228,11 @@ namespace RFDRobo
                                     GravaLogOperacao("RFDRobo - Aguardando Tempo de I/O em (segundos): " + segundosEspera.ToString().Trim(), ArquivoLogOperacao);
                                     Thread.Sleep((int)(segundosEspera * 0x3e8));
                                 }
-                                if (!ErroDownload) Diversos.INIWrite(ArquivoIni, "RFDRobo", "AndamentoDownLoad", "COMMIT");
+                                if (!ErroDownload) TORROREXFuncoes.TORROREXMonitorFuncoes.INIWrite(ArquivoIni, "RFDRobo", "AndamentoDownLoad", "COMMIT");
                             }
                             else
                             {
-                                Diversos.INIWrite(ArquivoIni, "RFDRobo", "AndamentoDownLoad", "COMMIT");
+                                TORROREXFuncoes.TORROREXMonitorFuncoes.INIWrite(ArquivoIni, "RFDRobo", "AndamentoDownLoad", "COMMIT");
                             }
                         }
                         else
@@ -277,7 +277,7 @@ namespace RFDRobo
             try
             {
                 GravaLogOperacao("RFDRobo - Tentando Pingar o ValdaNoMonitor com o IDServidorAPP = " + IDServidor, ArquivoLogOperacao);
-                Diversos.AtualizaValdaNoMonitor(providerDatabase, IDServidor, "START", DestinoEnvioModo);
+                TORROREXFuncoes.TORROREXMonitorFuncoes.AtualizaValdaNoMonitor(providerDatabase, IDServidor, "START", DestinoEnvioModo);
                 GravaLogOperacao("RFDRobo - Ping do ValdaNoMonitor Concluido.", ArquivoLogOperacao);
             }
             catch (Exception ex)

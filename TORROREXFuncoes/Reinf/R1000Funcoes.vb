@@ -121,10 +121,8 @@ Public Class R1000Funcoes
 
     ''' <summary>The contact of the last R-1000 kept for this CaixaEntrada.</summary>
     Public Sub BuscaDadosContato()
-        Dim Contato As DataTable = ReinfComum.Consultar(ConnectionStringMYGASGER,
-            "SELECT TOP 1 nmCtt, cpfCtt, foneFixo, foneCel, email FROM " & Tabela & " WHERE CaixaEntrada = ? ORDER BY DataHora DESC", CaixaEntrada)
-        If Contato.Rows.Count = 0 Then Exit Sub
-        Dim Linha As DataRow = Contato.Rows(0)
+        Dim Linha As DataRow = ReinfComum.ContatoR1000(ConnectionStringMYGASGER, CaixaEntrada)
+        If Linha Is Nothing Then Exit Sub
         nmCtt = ReinfComum.Campo(Linha, "nmCtt")
         cpfCtt = ReinfComum.Campo(Linha, "cpfCtt")
         foneFixo = ReinfComum.Campo(Linha, "foneFixo")

@@ -1,2 +1,3 @@
 Public Class R2010Funcoes
+
 End Class

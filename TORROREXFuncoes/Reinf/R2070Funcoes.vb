@@ -1,2 +1,3 @@
 Public Class R2070Funcoes
+
 End Class

@@ -1,2 +1,3 @@
 Public Class R4010Funcoes
+
 End Class

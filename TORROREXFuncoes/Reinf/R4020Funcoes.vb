@@ -1,2 +1,3 @@
 Public Class R4020Funcoes
+
 End Class

@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.IO
-
 ''' <summary>
 ''' What the EFD-REINF helpers share: the event XML of the public layout (v2.01.02), the event
 ''' file under the XML folder, and the parameterised access to the event tables.
@@ -126,9 +123,9 @@ Friend Module ReinfComum
     Friend Function GravarEvento(ByVal Documento As XDocument, ByVal PathXML As String, ByVal Evento As String, ByVal ID As String) As String
         Dim Texto As String = Documento.Declaration.ToString & Documento.Root.ToString(SaveOptions.DisableFormatting)
         If PathXML IsNot Nothing AndAlso PathXML.Trim <> "" Then
-            Dim Pasta As String = Path.Combine(PathXML, "REINF")
-            Directory.CreateDirectory(Pasta)
-            File.WriteAllText(Path.Combine(Pasta, Evento & "-" & ID.Trim & ".xml"), Texto, New Text.UTF8Encoding(False))
+            Dim Pasta As String = IO.Path.Combine(PathXML, "REINF")
+            IO.Directory.CreateDirectory(Pasta)
+            IO.File.WriteAllText(IO.Path.Combine(Pasta, Evento & "-" & ID.Trim & ".xml"), Texto, New Text.UTF8Encoding(False))
         End If
         Return Texto
     End Function
@@ -137,40 +134,13 @@ Friend Module ReinfComum
 
     ''' <summary>Runs a query with positional (?) parameters and returns its rows.</summary>
     Friend Function Consultar(ByVal ConnectionString As String, ByVal SQL As String, ParamArray Valores() As Object) As DataTable
-        Dim Tabela As New DataTable
-        Using DB As New OleDbConnection(ConnectionString)
-            Using cmd As New OleDbCommand(SQL, DB)
-                AdicionarParametros(cmd, Valores)
-                cmd.CommandTimeout = 0
-                DB.Open()
-                Using Adapter As New OleDbDataAdapter(cmd)
-                    Adapter.Fill(Tabela)
-                End Using
-            End Using
-        End Using
-        Return Tabela
+        Return AcessoBanco.Consultar(ConnectionString, SQL, Valores)
     End Function
 
     ''' <summary>Runs a command with positional (?) parameters; returns the rows affected.</summary>
     Friend Function Executar(ByVal ConnectionString As String, ByVal SQL As String, ParamArray Valores() As Object) As Integer
-        Using DB As New OleDbConnection(ConnectionString)
-            Using cmd As New OleDbCommand(SQL, DB)
-                AdicionarParametros(cmd, Valores)
-                cmd.CommandTimeout = 0
-                DB.Open()
-                Return cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Return AcessoBanco.Executar(ConnectionString, SQL, Valores)
     End Function
-
-    Private Sub AdicionarParametros(ByVal cmd As OleDbCommand, ByVal Valores() As Object)
-        If Valores Is Nothing Then Exit Sub
-        For i As Integer = 0 To Valores.Length - 1
-            Dim Valor As Object = Valores(i)
-            If Valor Is Nothing Then Valor = DBNull.Value
-            cmd.Parameters.AddWithValue("@p" & i.ToString, Valor)
-        Next
-    End Sub
 
     ''' <summary>Text of a column of the first row, "" when there is no row or the value is null.</summary>
     Friend Function Campo(ByVal Linha As DataRow, ByVal Coluna As String) As String
@@ -180,9 +150,9 @@ Friend Module ReinfComum
 
     ''' <summary>
     ''' Saves one event row: the row of that ID is replaced by the given columns, so a save of
-    ''' an existing ID updates it.
+    ''' an existing ID updates it. Returns the INSERT run.
     ''' </summary>
-    Friend Sub GravarLinha(ByVal ConnectionString As String, ByVal Tabela As String, ByVal ID As String, ByVal Colunas As Dictionary(Of String, Object))
+    Friend Function GravarLinha(ByVal ConnectionString As String, ByVal Tabela As String, ByVal ID As String, ByVal Colunas As Dictionary(Of String, Object)) As String
         Executar(ConnectionString, "DELETE FROM " & Tabela & " WHERE ID = ?", ID)
         Dim Nomes As New List(Of String) From {"ID"}
         Dim Valores As New List(Of Object) From {ID}
@@ -193,7 +163,16 @@ Friend Module ReinfComum
         Dim SQL As String = "INSERT INTO " & Tabela & " (" & String.Join(", ", Nomes) & ") VALUES (" &
                             String.Join(", ", Nomes.Select(Function(n) "?")) & ")"
         Executar(ConnectionString, SQL, Valores.ToArray)
-    End Sub
+        Return SQL
+    End Function
+
+    ''' <summary>The contact of the last R-1000 kept for the CaixaEntrada (Nothing when none).</summary>
+    Friend Function ContatoR1000(ByVal ConnectionString As String, ByVal CaixaEntrada As String) As DataRow
+        Dim Contato As DataTable = Consultar(ConnectionString,
+            "SELECT TOP 1 nmCtt, cpfCtt, foneFixo, foneCel, email FROM R1000REINF WHERE CaixaEntrada = ? ORDER BY DataHora DESC", CaixaEntrada)
+        If Contato.Rows.Count = 0 Then Return Nothing
+        Return Contato.Rows(0)
+    End Function
 
 #End Region
 

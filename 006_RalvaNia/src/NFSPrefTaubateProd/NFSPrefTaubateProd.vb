@@ -92,94 +92,6 @@ Namespace NFSPrefTaubateProd
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.8773"),  _
      System.SerializableAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="in_dectomados.Movimento", Namespace:="NFe")>  _
-    Partial Public Class in_dectomadosMovimento
-        
-        Public Property Ano() As Short
-            Get
-                Return Me.anoField
-            End Get
-            Set
-                Me.anoField = value
-            End Set
-        End Property
-        
-        Public Property Mes() As SByte
-            Get
-                Return Me.mesField
-            End Get
-            Set
-                Me.mesField = value
-            End Set
-        End Property
-    End Class
-    
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.8773"),  _
-     System.SerializableAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="DeclaracaoTomados.Nota", Namespace:="NFe")>  _
-    Partial Public Class DeclaracaoTomadosNota
-        
-        Public Property IdentificadorNota() As Long
-            Get
-                Return Me.identificadorNotaField
-            End Get
-            Set
-                Me.identificadorNotaField = value
-            End Set
-        End Property
-        
-        Public Property OperacaoNota() As String
-            Get
-                Return Me.operacaoNotaField
-            End Get
-            Set
-                Me.operacaoNotaField = value
-            End Set
-        End Property
-        
-        Public Property DadosNota() As DeclaracaoTomadosNotaDadosNota
-            Get
-                Return Me.dadosNotaField
-            End Get
-            Set
-                Me.dadosNotaField = value
-            End Set
-        End Property
-        
-        Public Property DadosPrestador() As DeclaracaoTomadosNotaDadosPrestador
-            Get
-                Return Me.dadosPrestadorField
-            End Get
-            Set
-                Me.dadosPrestadorField = value
-            End Set
-        End Property
-        
-        Public Property LocalPrestacaoServico() As DeclaracaoTomadosNotaLocalPrestacaoServico
-            Get
-                Return Me.localPrestacaoServicoField
-            End Get
-            Set
-                Me.localPrestacaoServicoField = value
-            End Set
-        End Property
-        
-        Public Property Servico() As DeclaracaoTomadosNotaServico
-            Get
-                Return Me.servicoField
-            End Get
-            Set
-                Me.servicoField = value
-            End Set
-        End Property
-    End Class
-    
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.8773"),  _
-     System.SerializableAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(TypeName:="DeclaracaoTomados.Nota.DadosNota", Namespace:="NFe")>  _
     Partial Public Class DeclaracaoTomadosNotaDadosNota
         
@@ -528,46 +440,6 @@ Namespace NFSPrefTaubateProd
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.8773"),  _
      System.SerializableAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute(Namespace:="NFe")>  _
-    Partial Public Class DeclaracaoTomados
-        
-        Public Property Versao() As String
-            Get
-                Return Me.versaoField
-            End Get
-            Set
-                Me.versaoField = value
-            End Set
-        End Property
-        
-        ''' <summary>
-        ''' Each array entry becomes a &lt;Nota&gt; element inside &lt;NotasFiscais&gt;. An empty
-        ''' array sends an empty wrapper, and Nothing leaves the wrapper out.
-        ''' </summary>
-        <System.Xml.Serialization.XmlArrayItemAttribute("Nota", IsNullable:=false)>  _
-        Public Property NotasFiscais() As DeclaracaoTomadosNota()
-            Get
-                Return Me.notasFiscaisField
-            End Get
-            Set
-                Me.notasFiscaisField = value
-            End Set
-        End Property
-        
-        Public Property RegistroTotalizacao() As DeclaracaoTomadosRegistroTotalizacao
-            Get
-                Return Me.registroTotalizacaoField
-            End Get
-            Set
-                Me.registroTotalizacaoField = value
-            End Set
-        End Property
-    End Class
-    
-    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.8773"),  _
-     System.SerializableAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute(TypeName:="DeclaracaoTomados.RegistroTotalizacao", Namespace:="NFe")>  _
     Partial Public Class DeclaracaoTomadosRegistroTotalizacao
         
@@ -906,48 +778,6 @@ Namespace NFSPrefTaubateProd
             Set
                 Me.mensagensField = value
             End Set
-        End Property
-    End Class
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Partial Public Class SERVICOSTOMADOSCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
-        End Sub
-        
-        Public ReadOnly Property Result() As NFSPrefTaubateProd.out_decltomados
-            Get
-                ' A failed call throws a TargetInvocationException wrapping Error, and a cancelled
-                ' one an InvalidOperationException. Either is thrown before the cast is reached.
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),NFSPrefTaubateProd.out_decltomados)
-            End Get
-        End Property
-    End Class
-    
-    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code")>  _
-    Partial Public Class MOVIMENTO_DECLCompletedEventArgs
-        Inherits System.ComponentModel.AsyncCompletedEventArgs
-        
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
-        End Sub
-        
-        Public ReadOnly Property Result() As NFSPrefTaubateProd.out_movimentodecl
-            Get
-                ' Throws on failure or cancellation before the cast. Check Error and Cancelled
-                ' first.
-                Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),NFSPrefTaubateProd.out_movimentodecl)
-            End Get
         End Property
     End Class
     

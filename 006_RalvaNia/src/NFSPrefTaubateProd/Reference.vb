@@ -127,7 +127,10 @@ Namespace NFSPrefTaubateProd
             End Set
         End Property
         
-        '''<remarks/>
+        ''' <summary>
+        ''' Each array entry becomes a &lt;Nota&gt; element inside &lt;NotasFiscais&gt;. An empty
+        ''' array sends an empty wrapper, and Nothing leaves the wrapper out.
+        ''' </summary>
         <System.Xml.Serialization.XmlArrayItemAttribute("Nota", IsNullable:=false)>  _
         Public Property NotasFiscais() As DeclaracaoTomadosNota()
             Get

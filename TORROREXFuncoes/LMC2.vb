@@ -1,2 +1,0 @@
-Public Class LMC2
-End Class

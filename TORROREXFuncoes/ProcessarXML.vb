@@ -1,2 +1,0 @@
-Public Class ProcessarXML
-End Class

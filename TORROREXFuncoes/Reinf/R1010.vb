@@ -1,2 +1,0 @@
-Public Class R1010
-End Class

@@ -1,0 +1,52 @@
+Imports System.ComponentModel
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+
+''' <summary>
+''' A versão "em cache" do sub-relatório rptSAT_MapaResumoSUB, que os designers das telas de
+''' divergências põem como componente: cada CreateReport dá um rptSAT_MapaResumoSUB novo.
+''' </summary>
+Public Class CachedrptSAT_MapaResumoSUB
+    Inherits Component
+    Implements ICachedReport
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overridable Property IsCacheable() As Boolean Implements ICachedReport.IsCacheable
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements ICachedReport.ShareDBLogonInfo
+        Get
+            Return False
+        End Get
+        Set(ByVal value As Boolean)
+        End Set
+    End Property
+
+    Public Overridable Property CacheTimeOut() As TimeSpan Implements ICachedReport.CacheTimeOut
+        Get
+            Return CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set(ByVal value As TimeSpan)
+        End Set
+    End Property
+
+    Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
+        Dim rpt As New rptSAT_MapaResumoSUB()
+        rpt.Site = Me.Site
+        Return rpt
+    End Function
+
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
+        Return Nothing
+    End Function
+
+End Class

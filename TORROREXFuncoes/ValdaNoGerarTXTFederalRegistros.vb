@@ -1,2 +1,0 @@
-Public Class ValdaNoGerarTXTFederalRegistros
-End Class
