@@ -56,7 +56,7 @@ Public Class frmGadgetGIAItem
         If CaixaEntrada.Trim.Length <> 0 Then
             Where.Add("CaixaEntrada = ?") : Valores.Add(CaixaEntrada.Trim)
         Else
-            Where.Add("LEFT(CaixaEntrada, 8) = ?") : Valores.Add(Left(CaixaEntradaMatriz.Trim, 8))
+            Where.Add("LEFT(CaixaEntrada, 8) = ?") : Valores.Add(Microsoft.VisualBasic.Left(CaixaEntradaMatriz.Trim, 8))
         End If
         Select Case TelaOrigem
             Case "GIA"
