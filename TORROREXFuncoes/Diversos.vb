@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class Diversos
 
-    ''' <summary>Connection string of the central (MYGASGER) base, set by the program that logs in.</summary>
+    ''' <summary>Connection string of the central (MYGASGER) base the program logged in; the program that logs in sets it.</summary>
     Public Shared ConnectionStringDB2 As String = ""
 
     ''' <summary>Folders where the federal and state PVA files are written.</summary>
@@ -31,6 +31,35 @@ Public Class Diversos
             Return LerIni(AppDomain.CurrentDomain.BaseDirectory & "TORROREX.INI", "RFDSINC", "taldatoSenha")
         End Get
     End Property
+
+    ''' <summary>
+    ''' At login: when a notification was released for reading (TORROREXMatrizNotificacoes) after
+    ''' the user last saw them in this system, shows the notifications and records when the user
+    ''' saw them (TORROREXMatrizNotificacoesLeitura).
+    ''' </summary>
+    Public Shared Sub GerenciadorNotificacaoLogin(ByVal ConnectionStringDB2 As String, ByVal UsuarioLogin As String, ByVal Sistema As String)
+        Try
+            Dim Novas As DataTable = AcessoBanco.Consultar(ConnectionStringDB2, _
+                "select Qtde = count(*) from TORROREXMatrizNotificacoes n (nolock)" & _
+                " where n.DataHoraLiberadoLeitura is not null and n.DataHoraLiberadoLeitura <= getdate()" & _
+                " and n.DataHoraLiberadoLeitura > isnull((select max(l.DataHoraLeitura) from TORROREXMatrizNotificacoesLeitura l (nolock)" & _
+                " where l.Usuario = ? and l.Sistema = ?), '19000101')", If(UsuarioLogin, "").Trim, If(Sistema, "").Trim)
+            If CInt(Novas.Rows(0)("Qtde")) = 0 Then Exit Sub
+
+            Dim Tela As New frmTORROREXNotificacoes
+            Tela.MySettingsConnectionStringDB2 = ConnectionStringDB2
+            Tela.MySettingsUsuarioLogin = UsuarioLogin
+            Tela.Sistema = Sistema
+            Tela.Origem = "LOGIN"
+            Tela.ShowDialog()
+
+            AcessoBanco.Executar(ConnectionStringDB2, _
+                "insert into TORROREXMatrizNotificacoesLeitura (Usuario, Sistema, DataHoraLeitura) values (?, ?, getdate())", _
+                If(UsuarioLogin, "").Trim, If(Sistema, "").Trim)
+        Catch ex As Exception
+            MsgBox("Erro ao Verificar as Notificações: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        End Try
+    End Sub
 
     ''' <summary>Version of the running program (Major.Minor.Build of the entry assembly).</summary>
     Public Shared Function VersaoExecutavel() As String

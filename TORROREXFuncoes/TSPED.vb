@@ -520,10 +520,10 @@ Public Class TSPED
         Return True
     End Function
 
-    ''' <summary>Whether the inbox's malote of the month is closed for the entry invoices.</summary>
+    ''' <summary>Whether the inbox's malote of the month is closed for the entry invoices (document NFEE, see TSPEDMalote).</summary>
     Public Function VerificaFechamentoMaloteNFEE(ByVal ConnectionStringDB2 As String, ByVal CaixaEntrada As String, ByVal Ano As Integer, ByVal Mes As Integer) As Boolean
         Dim Tabela As DataTable = AcessoBanco.Consultar(ConnectionStringDB2, _
-            "select 1 from TORROREXMaloteEntregas (nolock) where CaixaEntrada = ? and Ano = ? and Mes = ? and StatusFechamento = 'F'", _
+            "select 1 from TORROREXClienteMaloteEntregas (nolock) where CaixaEntrada = ? and Ano = ? and Mes = ? and TipoDoc = 'NFEE' and Situacao = 'F'", _
             If(CaixaEntrada, "").Trim, Format(Ano, "0000"), Format(Mes, "00"))
         Return Tabela.Rows.Count > 0
     End Function

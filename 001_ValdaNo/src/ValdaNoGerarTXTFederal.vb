@@ -1185,7 +1185,7 @@ Public Class ValdaNoGerarTXTFederal
         SQL = SQL & "NOME = ISNULL(p.razaosocial, c.Nome),"
         SQL = SQL + "CNPJ = " & Funcoes.aspas(CaixaEntradaMatriz) & ","
         SQL = SQL & "UF	 = c.UF,"
-        SQL = SQL & "COD_NUM = c.CodigoCidade,"
+        SQL = SQL & "COD_MUN = c.CodigoCidade,"
         SQL = SQL & "SUFRAMA = c.Suframa,"
         SQL = SQL & "IND_NAT_PJ = '00',"
         SQL = SQL & "IND_ATIV = c.IndAtivSPEDFederal,"

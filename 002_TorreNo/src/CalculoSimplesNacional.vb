@@ -6,8 +6,8 @@ Partial Public Class CalculoSimplesNacional
     ''' as CommandTimeout carry from one call to the next unless a method resets them.
     ''' </summary>
     Dim Funcoes As TORROREXMonitorFuncoes
-    Dim DB As OleDb.OleDbConnection
-    Dim cmd As OleDb.OleDbCommand
+    Dim DB As New OleDb.OleDbConnection
+    Dim cmd As New OleDb.OleDbCommand
     Dim SQL As String
 
 

@@ -32,14 +32,14 @@ Public Class CodigoBarraBoletos
         Dim CampoLivre As String = "0064"
         ' Days from the reference day to the due date: ten days after it gives "0010". A due date
         ' before the reference day gives "-" plus four digits, which breaks the 44-digit length.
-        Dim FatorVenc = Format(DateDiff(DateInterval.Day, FatorVencimento, DataVencto), "0000")
+        Dim FatorVenc = Format(DateDiff(DateInterval.Day, FatorVencimento, CDate(DataVencto)), "0000")
         ' "35470000006 500000015340728331070422943"
         Dim CodigoMoeda = "1"
         ' Keeps the first 12 characters, so the ID must be passed as digits only, without dots,
         ' slash or dash.
         CNPJ = Mid(CNPJ, 1, 12)
         Dim Codigo_CNPJ_CPF As String = CodigoReceitaImposto
-        Dim Periodo = Format(DateDiff(DateInterval.Day, DataReferencia, DataApuracao), "0000")
+        Dim Periodo = Format(DateDiff(DateInterval.Day, DataReferencia, CDate(DataApuracao)), "0000")
 
         Dim SegundaParteBarCode As String = ""
         SegundaParteBarCode = SegundaParteBarCode & Segmento

@@ -3,9 +3,11 @@ Imports TORROREXFuncoes.TORROREXMonitorFuncoes
 Imports System.IO
 ''' <summary>
 ''' The Shared fields hold one process-wide session state, shared by all instances. The instance
-''' fields mirror one TORROREXCaixaEntrada row filled by SelectRegistro.
+''' fields mirror one TORROREXCaixaEntrada row filled by SelectRegistro. It extends the library's
+''' Diversos, so ConnectionStringDB2 and the version of the program are one value for both names.
 ''' </summary>
 Public Class Diversos
+    Inherits TORROREXFuncoes.Diversos
 
     Public Shared CaixasEntradasRestritas As String
     Public Shared PerfilUsuario As String
@@ -15,7 +17,6 @@ Public Class Diversos
     Public Shared ConnectionStringDB As String
     Public Shared ConnectionStringDBMenuPrincipal As String
 
-    Public Shared ConnectionStringDB2 As String
     Public Shared UsuarioLogin As String
     Public Shared UsuarioNome As String
     Public Shared UsuarioEmail As String

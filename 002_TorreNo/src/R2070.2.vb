@@ -9,7 +9,7 @@ Partial Public Class R2070
     ''' defaults are not wiped by the clear. Any exception in the Try block shows its message and
     ''' skips the remaining layout steps.
     ''' </summary>
-    Private Sub R2070_Load(sender As Object, e As System.EventArgs)
+    Private Sub R2070_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
         LimpaTela()
 
@@ -236,7 +236,7 @@ Partial Public Class R2070
             txtqtdMesesRRA.Value = Val(Obj_R2070.qtdMesesRRA)
 
 
-            txtvlrDespCustasCJ.Text = Obj_R2070.vlrDespAdvogadosCJ
+            txtvlrDespCustasCJ.Text = Obj_R2070.vlrDespCustasCJ
             txtvlrDespAdvogadosCJ.Text = Obj_R2070.vlrDespAdvogadosCJ
 
             For i As Integer = 0 To cmbtpInscAdvogadoCJ.Items.Count - 1

@@ -266,7 +266,7 @@ Partial Public Class R2070
 
     End Sub
 
-    Private Sub btnSalvar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSalvar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGerar.Click
         Try
             ' A new helper is built per call, so the connection strings and context must be set on
             ' it each time before use.
@@ -466,13 +466,13 @@ Partial Public Class R2070
         End Try
     End Sub
 
-    Private Sub btnSair_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSair_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSair.Click
         Me.Close()
         ' The form is closed and then disposed, so it cannot be shown again after Sair.
         Me.Dispose()
     End Sub
 
-    Private Sub btnNovo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnNovo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNovo.Click
         ' The screen is cleared before the load handler runs again. The handler gets Nothing as
         ' its event arguments, so it must not use e.
         LimpaTela()
@@ -599,7 +599,7 @@ Partial Public Class R2070
         cmbtpInscEstab.SelectedIndex = -1
     End Sub
 
-    Private Sub btnCodPagto_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCodPagto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCodPagto.Click
         Dim buscacodpagto As New BuscaCodPagto
         buscacodpagto.ConnectionStringMYGASGER = ConnectionStringMYGASGER
         buscacodpagto.ConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR
@@ -612,7 +612,7 @@ Partial Public Class R2070
 
     End Sub
 
-    Private Sub btnFontePagad_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFontePagad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFontePagad.Click
         Dim buscacodfontepagad As New BuscaCodFontePagad
         buscacodfontepagad.ConnectionStringMYGASGER = ConnectionStringMYGASGER
         buscacodfontepagad.ConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR

@@ -1,7 +1,7 @@
 Partial Public Class R2070
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtcodPgto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtcodPgto_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtcodPgto.TextChanged
 
         If CodPagtoClass <> "Remessa Exterior" Then
             pnlinfoResidExt.Visible = False
@@ -53,7 +53,7 @@ Partial Public Class R2070
         End If
     End Sub
 
-    Private Sub txtvlrRendTributavelPJ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtvlrRendTributavelPJ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtvlrIRFPF.KeyPress, txtvlrRendTributavelPF.KeyPress, txtvlrDeducaoPF.KeyPress, txtvlrIsentoPF.KeyPress, txtvlrRendTributavelCompPF.KeyPress, txtvlrCompAnoCalendPF.KeyPress, txtvlrCompAnoAntPF.KeyPress, txtvlrDespAdvogadosCJ.KeyPress, txtvlrDespCustasCJ.KeyPress, txtvlrAdvogadoCJ.KeyPress, txtvlrDepJudicialJudDJ.KeyPress, txtvlrAdvogadoJudDJ.KeyPress, txtvlrDespAdvogadosJudDJ.KeyPress, txtvlrDespCustasJudDJ.KeyPress, txtvlrRetPJ.KeyPress, txtvlrRendTributavelPJ.KeyPress, txtvlrAdvogadoPJ.KeyPress, txtvlrDespAdvogadosPJ.KeyPress, txtvlrDespCustasPJ.KeyPress, txtvlrPgtoExt.KeyPress, txtvlrRetExt.KeyPress
 
         ' Both "." and "," are allowed as decimal separators. The count isn't limited, so the
         ' LostFocus handler must cope with text like "1.2,3".
@@ -61,7 +61,7 @@ Partial Public Class R2070
             e.Handled = True
         End If
     End Sub
-    Private Sub txtvlrRendTributavelPJ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtvlrRendTributavelPJ_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtvlrIRFPF.LostFocus, txtvlrRendTributavelPF.LostFocus, txtvlrDeducaoPF.LostFocus, txtvlrIsentoPF.LostFocus, txtvlrRendTributavelCompPF.LostFocus, txtvlrCompAnoCalendPF.LostFocus, txtvlrCompAnoAntPF.LostFocus, txtvlrDespAdvogadosCJ.LostFocus, txtvlrDespCustasCJ.LostFocus, txtvlrAdvogadoCJ.LostFocus, txtvlrDepJudicialJudDJ.LostFocus, txtvlrAdvogadoJudDJ.LostFocus, txtvlrDespAdvogadosJudDJ.LostFocus, txtvlrDespCustasJudDJ.LostFocus, txtvlrRetPJ.LostFocus, txtvlrRendTributavelPJ.LostFocus, txtvlrAdvogadoPJ.LostFocus, txtvlrDespAdvogadosPJ.LostFocus, txtvlrDespCustasPJ.LostFocus, txtvlrPgtoExt.LostFocus, txtvlrRetExt.LostFocus
         Try
             ' Casting sender lets one handler serve several amount boxes.
             Dim vtxt = CType(sender, TextBox)
@@ -73,7 +73,7 @@ Partial Public Class R2070
         End Try
     End Sub
 
-    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         Try
             Dim f = New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, _
                                                     ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
@@ -120,7 +120,7 @@ Partial Public Class R2070
         DataGridView1.RowHeadersVisible = False
     End Sub
 
-    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Try
             ' A header double-click still reads CurrentRow. An empty grid or a null ID cell throws
             ' and ends in the message box.
@@ -132,7 +132,7 @@ Partial Public Class R2070
         End Try
     End Sub
 
-    Private Sub txtnrInscBenef_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtnrInscBenef_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtnrInscBenef.LostFocus
         Try
             ' This local shadows the form's Funcoes field. It gets its own connection strings for
             ' this lookup.

@@ -412,7 +412,6 @@ Public Class RFDRegraConversaoOrigemMercadoria
         DataGridRegras.Columns.Clear()
 
         Dim ColunaCombo As DataGridViewComboBoxColumn
-        Dim NFE As New TORROREXFuncoes.ArquivoNFE
 
         'coluna da origem da mercadoria do xml
         ColunaCombo = New System.Windows.Forms.DataGridViewComboBoxColumn

@@ -1,14 +1,6 @@
 Partial Public Class TORROREXGia
     Inherits Global.System.Data.DataSet
     
-    Private DB As New System.Data.OleDb.OleDbConnection
-    
-    Private cmd As New System.Data.OleDb.OleDbCommand
-    
-    Private dtAdapter As New System.Data.OleDb.OleDbDataAdapter
-    
-    Private DataSet As New System.Data.DataSet
-    
     Public Function PegaCodigoAjusteGIA(ByVal COD_AJ_APUR As String, Centralizador As String) As String
         Dim Retorno As String = ""
         Dim Codigos As Dictionary(Of String, String) = New Dictionary(Of String, String)

@@ -438,7 +438,7 @@ Partial Public Class frmAppFilasTSped
         Dim TEXTO As String = InputBox("Digite Texto:", "FILTRAR CAIXAS DE ENTRADA", "")
         If TEXTO.Trim.Length = 0 Then Exit Sub
 
-        Dim pattern As New System.Text.RegularExpressions.Regex(TEXTO, Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim pattern As New System.Text.RegularExpressions.Regex(TEXTO, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         Dim Restos As New List(Of String)
 
         ' The items are filtered from the list kept in the Tag rather than the current items, so

@@ -462,7 +462,7 @@ Partial Public Class frmAppFilasTSped_Preto
         End If
 
         '..aplicar o filtro
-        Dim EROne As New System.Text.RegularExpressions.Regex(str, Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim EROne As New System.Text.RegularExpressions.Regex(str, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
         '..Declarações...
         Dim cxs As New List(Of String)

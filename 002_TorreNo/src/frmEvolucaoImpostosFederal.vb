@@ -20,7 +20,7 @@ Public Class frmEvolucaoImpostosFederal
 
         ' The connection is configured before any combo is filled, because each SelectedIndex
         ' assignment below raises Combos_SelectedIndexChanged, which calls btnConsultar_Click.
-        DB.ConnectionString() = ConnectionStringDB()
+        DB.ConnectionString() = ConnectionStringDB
         cmd.Connection = DB
         ' The timeout is in seconds.
         cmd.CommandTimeout = 120

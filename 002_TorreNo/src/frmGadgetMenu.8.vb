@@ -74,7 +74,7 @@ Partial Public Class frmGadgetMenu
         End If
 
 
-        Dim frmTicketsAppFilasTSped2 As New TORROREXFuncoes.frmAppFilasTSped2
+        Dim frmTicketsAppFilasTSped2 As New frmAppFilasTSped
 
         ' Only profile "6" gets the ticket list filtered to its centralizer. Other profiles leave
         ' FiltroCentralizador unset.

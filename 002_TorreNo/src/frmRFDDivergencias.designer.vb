@@ -1,4 +1,4 @@
-Partial Class frmRFDDivergencias
+Partial Class frmTORROREXDivergencias
     Inherits System.Windows.Forms.Form
 
     'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer

@@ -2,52 +2,9 @@ Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports TORROREXFuncoes
 Imports CrystalDecisions.CrystalReports.Engine
-Partial Public Class frmRFDDivergenciasICMS
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents cmbTipoDocumento As System.Windows.Forms.ToolStripComboBox
-    Friend WithEvents dtpCompetencia As System.Windows.Forms.DateTimePicker
-    Friend WithEvents btnOpcoes As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents btnGerarEstornoE113 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents btnCSTXML As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnNaoInterUF As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnICMSSTEstadual As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents txtDiferencasIgnorar As System.Windows.Forms.ToolStripTextBox
-    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuCodigosDaSituacaoTributaria As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents btnICMSSTInterEstadual As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnInterestaduaisUso3_4 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnEstornoICMSProprio As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MnuSituacaoDoSATs As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MnuStatusSATs As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnGIAInconsistenciasCFOP As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents dtg2 As System.Windows.Forms.DataGridView
-    Friend WithEvents btnNFsRecebidasdoGrupoDormenia As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnICMSSTEstadual_InterEstadual As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnFEEF As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents MnuStatusNFCs As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MnuSituacaoDoNFCs As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents tsSAT As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents btnNFC_EmissaoPropria As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnNFC_EscrituracaoVsCadastro As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnSerieNFC As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnChaveAcessoNFC As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnRelFCPRJ As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuVeiculosUsados As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnImprimir As System.Windows.Forms.ToolStripButton
-    Friend WithEvents mnuNotasVendaPJ As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuDifal_872015 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MnuCreditoOutorgado As System.Windows.Forms.ToolStripSplitButton
-    Friend WithEvents mnuNFsDivergICMSSTInter As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnReprocessarTicket As System.Windows.Forms.ToolStripButton
-    Friend WithEvents lstFiltrosSATs As System.Windows.Forms.ListBox
-    Friend WithEvents btnInterestaduaisUso3_4_7_A As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnFECP_CFOP As System.Windows.Forms.ToolStripButton
-    Friend WithEvents btnRelFOTRJ As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnDivergNFESaidaST_ProdutosProtocoSeguimento As System.Windows.Forms.ToolStripMenuItem
 
     Dim CompetenciaInicial As Date
 

@@ -6,7 +6,7 @@ Imports System.Xml
 Imports TORROREXFuncoes
 Imports System.Data.SqlClient
 
-Partial Public Class frmRFDDivergenciasICMS
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
 #Region "Relatórios"
@@ -330,73 +330,6 @@ Partial Public Class frmRFDDivergenciasICMS
                 End If
             End If
         End If
-    End Sub
-    ''' <summary>
-    ''' The query is written into sql through ByRef, and any text already in it is replaced.
-    ''' </summary>
-    Private Sub MontaSelectNotasVendaPJ(ByRef sql As String, ByVal CaixaEntrada As String, ByVal Ano As String, ByVal Mes As String)
-
-        sql = " SELECT "
-        sql = sql + " NUM_DOC as Numero,"
-        sql = sql + " SER as Serie, "
-        sql = sql + " DT_DOC as DataEmissao,"
-        sql = sql + " COD_PART as CNPJ,"
-        sql = sql + " R150_PART_NOME as RazaoSocial, "
-        sql = sql + " C170_COD_ITEM as Produto,"
-        sql = sql + " C170_DESCR_COMPL as Descricao,"
-        sql = sql + " C170_CFOP as CFOP, "
-        ' Each term is wrapped in isnull so that one null component cannot make the whole sum
-        ' null. For example, item 100, IPI 10 and ST 5 with the rest null give 115.
-        sql = sql + " ValorItem = (isnull(C170_VL_ITEM,0) + isnull(C170_VL_IPI,0) + isnull(C170_VL_ICMS_ST,0) + isnull(VL_ICMS_ST_FCP,0) + isnull(C170_VL_IPI_DEVOL,0)),"
-        ' The accounting value is item minus discount plus freight, insurance, other charges,
-        ' import tax, ST, FCP ST, returned IPI and IPI. For example, item 100, discount 10,
-        ' freight 5 and IPI 10 give 105.
-        sql = sql + " ValorContabil" & vbTab & "= "
-        sql = sql + " isnull(C170_VL_ITEM,0) - "
-        sql = sql + " isnull(C170_VL_DESC,0) +"
-        sql = sql + " isnull(C170_VL_FRT,0) +"
-        sql = sql + " isnull(C170_VL_SEG,0) +"
-        sql = sql + " isnull(C170_VL_OUT_DA,0) +"
-        sql = sql + " isnull(C170_ValorII,0) + "
-        sql = sql + " isnull(C170_VL_ICMS_ST,0) +"
-        sql = sql + " ISNULL(VL_ICMS_ST_FCP,0) +"
-        sql = sql + " isnull(C170_VL_IPI_DEVOL,0) +"
-        sql = sql + " isnull(C170_VL_IPI,0),"
-        sql = sql + " ValorFrete = isnull(C170_VL_FRT,0),"
-        sql = sql + " ValorItemFrete = isnull(C170_VL_ITEM,0) + isnull(C170_VL_FRT,0),"
-        ' This equals ValorContabil with C170_VL_FRT added a second time. For example, item 100
-        ' and freight 5 with everything else null give ValorContabil 105 and ValorContabilFrete
-        ' 110.
-        sql = sql + " ValorContabilFrete = "
-        sql = sql + " isnull(C170_VL_ITEM,0) - "
-        sql = sql + " isnull(C170_VL_DESC,0) +"
-        sql = sql + " isnull(C170_VL_FRT,0) +"
-        sql = sql + " isnull(C170_VL_SEG,0) +"
-        sql = sql + " isnull(C170_VL_OUT_DA,0) +"
-        sql = sql + " isnull(C170_ValorII,0) + "
-        sql = sql + " isnull(C170_VL_ICMS_ST,0) +"
-        sql = sql + " ISNULL(VL_ICMS_ST_FCP,0) +"
-        sql = sql + " isnull(C170_VL_IPI_DEVOL,0) +"
-        sql = sql + " isnull(C170_VL_IPI,0) +"
-        sql = sql + " isnull(C170_VL_FRT,0)"
-        sql = sql + " from Buffer_C100 "
-        sql += " WHERE CaixaEntrada          = " & Funcoes.aspas(CaixaEntrada)
-        ' The competence is the entry/exit date when present and the document date otherwise, so a
-        ' note dated in one month but entered in the next falls in the later month.
-        sql += " and    month(isnull(DT_E_S, DT_DOC)) =  " & Funcoes.aspas(Mes)
-        sql += " and    year(isnull(DT_E_S, DT_DOC)) = " & Funcoes.aspas(Ano)
-        ' Only these four CFOPs are selected.
-        sql = sql + " AND   C170_CFOP in ('5102','5405','6102','6404')"
-        sql = sql + " AND   Status = 'C'"
-        sql = sql + " AND   IND_OPER = '1'"
-        sql = sql + " AND   COD_MOD  = '55'"
-        sql = sql + " AND   COD_SIT not in ('02','03','04','05') "
-        ' A CNPJ has 14 digits and a CPF has 11, so only buyers with a CNPJ are kept.
-        sql = sql + " AND   len(COD_PART) = 14"
-        ' Buyers whose identification is registered in RfdCaixaEntrada under this economic group
-        ' are left out, so sales inside the group never appear.
-        sql = sql + " AND   not exists (select 1 from [BRANCO].[MYGASGER].DBO.RfdCaixaEntrada c where COD_PART = c.Identificacao and GrupoEconomico ='DORMENIA')"
-        sql = sql + " order by DT_DOC, NUM_DOC, R150_PART_NOME"
     End Sub
     Public Sub RelNotasVendaPJ()
         Dim competencia As String = Format(dtpCompetencia.Value.Month, "00")

@@ -8,24 +8,9 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports TorreNo.My.Resources
 Imports System.IO.DriveInfo
 
-Partial Public Class frmRFDDivergenciasICMS
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents dtg As System.Windows.Forms.DataGridView
-    Friend WithEvents btnNFeEntradaPermissaoCredito As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MnuDivergNFESaidaST_ProdutosProtocoSeguimento As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnDivergNFESaidaST_ProdutosProtocoSeguimento1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnDivergNFESaidaST_ProtocoSeguimentoSomenteTotais As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents mnuAdicionalFECP As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btn_AdicionalFECP As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btn_AdicionalFECPTotais As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnRelAjustesCombustivel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnRelAjustesDiferimento As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnNfeDevolucaoICMSST_RegE210_E220 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OptICMSSTDataEmissaoPropriaRegE210_E220 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OptICMSSTDataEntradaPropriaRegE210_E220 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnNFsRemessaDemonstracaoEntrada As System.Windows.Forms.ToolStripMenuItem
 
     Dim Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes 'instancia o objeto responsável por estabelecer a conexão com o firebird.
 
@@ -177,41 +162,6 @@ Partial Public Class frmRFDDivergenciasICMS
     Public RelAjusteDiferimentoLoop As String = ""
     Private btnNFEEntradasInsumoCreditosICMS_SomenteItensST As Boolean = 0
 
-    ''' <summary>
-    ''' Handles the form's own KeyDown, so Ctrl+S selects the grid rows only when the form receives
-    ''' the key event.
-    ''' </summary>
-    Private Sub frmImpMovDOC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' The comparison binds tighter than And, so this is Control held together with the S key;
-        ' both sides are Boolean, so And acts as a plain logical test.
-        If e.Control And e.KeyCode = Keys.S Then
-            ' On an empty grid the range 0 To -1 runs no iterations, so Ctrl+S then does nothing.
-            For i As Integer = 0 To dtg.Rows.Count - 1
-                dtg.Rows(i).Selected = True
-            Next
-        End If
-    End Sub
 
-    ''' <summary>
-    ''' The three connection strings and the inbox value are stored before InitializeComponent runs,
-    ''' so designer code and any handler it triggers already see them. Every other public setting
-    ''' stays an empty string until the caller assigns it after construction.
-    ''' </summary>
-    Public Sub New(ByVal _ConnectionStringMYGASGER As String, ByVal _ConnectionStringCENTRALIZADOR As String, ByVal _ConnectionStringSPED As String, ByVal _CaixaEntrada As String)
-        ConnectionStringSPED = _ConnectionStringSPED
-        ConnectionStringCENTRALIZADOR = _ConnectionStringCENTRALIZADOR
-        ConnectionStringMYGASGER = _ConnectionStringMYGASGER
-        CaixaEntrada = _CaixaEntrada
-        ' Only the SPED string feeds the shared connection; nothing opens it here, so each later
-        ' query has to open and close DB itself.
-        DB.ConnectionString = ConnectionStringSPED
-        ' The command reuses this single connection instead of holding its own, so every command
-        ' run through cmd goes to the SPED database.
-        cmd.Connection = DB
-        ' Reads the connection string fields assigned just above, so it has to stay after those
-        ' assignments.
-        Feriado = New Feriados(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
-        InitializeComponent()
-    End Sub
 
 End Class

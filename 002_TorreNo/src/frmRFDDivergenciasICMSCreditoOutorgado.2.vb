@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports TORROREXFuncoes.TORROREXMonitorFuncoes
-Partial Public Class frmRFDDivergenciasICMSCreditoOutorgado
+Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports System.Data.OleDb
 
-Partial Public Class frmRFDDivergenciasICMSCreditoOutorgado
+Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
     Inherits System.Windows.Forms.Form
 
     Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefresh.Click

@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Imports CrystalDecisions.CrystalReports.Engine
 
 
-Partial Public Class frmRFDDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits Form
 
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmRFDDivergenciasIPI
+Partial Class frmTORROREXDivergenciasIPI
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.

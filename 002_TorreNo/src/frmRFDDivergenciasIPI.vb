@@ -11,7 +11,7 @@ Imports System.Net
 ''' competence, document type and optional day range or invoice number. It can print the grid
 ''' through Crystal Reports and export it to Excel.
 ''' </summary>
-Public Class frmRFDDivergenciasIPI
+Partial Public Class frmTORROREXDivergenciasIPI
     Private Funcoes As New TORROREXFuncoes.TORROREXMonitorFuncoes
     Private DB As New OleDbConnection
     Private cmd As New OleDbCommand

@@ -6,8 +6,6 @@ Imports TorreNo.Relatorio
 Partial Public Class frmTORROREXDivergencias
     Inherits System.Windows.Forms.Form
 
-    Public CaixaEntrada As String
-    Public NomeCaixaEntrada As String
 
 
 #Region "Relatorio_DivergenciaCSTsFederaisXMLEscrituracao_Entradas"

@@ -5,18 +5,6 @@ Imports System.Data.OleDb
 Partial Public Class frmTORROREXDivergencias
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Shared state for the query below. IndAtiv, RegimeTributario, BaseSPED, CaixaEntrada, UF and
-    ''' DB must be set by the caller before the query runs, because the SQL reads them directly.
-    ''' </summary>
-    Dim Funcoes As TORROREXFuncoes.TORROREXMonitorFuncoes
-    Dim DB As OleDb.OleDbConnection
-    Dim cmd As OleDb.OleDbCommand
-    Dim SQL As String
-    Public UF As String
-    Public IndAtiv As String
-    Public BaseSPED As Boolean
-    Public RegimeTributario As String
 
     ''' <summary>
     ''' Builds the #t temp table from outgoing goods items and service items for the chosen month.

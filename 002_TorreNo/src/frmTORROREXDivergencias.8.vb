@@ -9,7 +9,6 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmTORROREXDivergencias
     Inherits System.Windows.Forms.Form
 
-    Dim PegaCaptionBotao As String
 
     Private Sub Divergencias_PISCOFINS_NFC()
 

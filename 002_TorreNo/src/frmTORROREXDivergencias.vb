@@ -6,11 +6,6 @@ Partial Public Class frmTORROREXDivergencias
     Inherits System.Windows.Forms.Form
 
 
-    Friend WithEvents optRelExclusaoICMS_DivergenciaBC_Calc_vs_ValorEscr As Windows.Forms.ToolStripMenuItem
-    Friend WithEvents optRelExclusaoICMS_DivergenciaVl_Calc_vs_BC_Escr As Windows.Forms.ToolStripMenuItem
-    Friend WithEvents optRelNCM_EscrituracaoVsCadastro As Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator18 As Windows.Forms.ToolStripSeparator
-    Friend WithEvents optNFEntradasComCreditoProdutoEssencial As Windows.Forms.ToolStripMenuItem
 
 
     ''' <summary>

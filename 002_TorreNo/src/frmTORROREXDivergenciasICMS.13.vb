@@ -4,7 +4,6 @@ Imports CrystalDecisions
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports
 Imports CrystalDecisions.CrystalReports.Engine
-Imports System.Data.ConnectionState
 
 Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
@@ -184,8 +183,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                                     End If
                                 End If
 
-                                Dim objE111 As New E111(ConnectionStringLANROBEX, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
-                                Dim objC195 As New C195(ConnectionStringLANROBEX, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+                                Dim objE111 As New E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+                                Dim objC195 As New C195(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
                                 Dim blnGrava114 As Boolean = True
                                 Dim blnGrava115 As Boolean = True
@@ -1604,7 +1603,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
                                 If btnNfeDevolucaoICMSST_EmissaoPropria.Checked Then
                                     'Carregando dados e gerando Registro E220
-                                    Dim objRegE220 As New E220(ConnectionStringLANROBEX, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+                                    Dim objRegE220 As New E220(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
                                     Dim strDescComplAjuste As String = ""
                                     Dim strAjusteStFcp As String = ""
@@ -1705,7 +1704,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         If CredOutorgado = "S" Then
 
-            Dim objE111 As New E111(ConnectionStringLANROBEX, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            Dim objE111 As New E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
             Dim douTotalEstorno As Double = 0
 
@@ -1747,7 +1746,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     strCodigoAjuste = "38"
                     If COD_AJ_APUR_38.Trim <> "" Then
 
-                        Dim objE111 As New E111(ConnectionStringLANROBEX, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+                        Dim objE111 As New E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
                         Dim douTotalEstorno As Double = 0
 
@@ -1782,7 +1781,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                         strCodigoAjuste = "39"
                         If COD_AJ_APUR_38.Trim <> "" Then
 
-                            Dim objE111 As New E111(ConnectionStringLANROBEX, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+                            Dim objE111 As New E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
                             Dim douTotalEstorno As Double = 0
 

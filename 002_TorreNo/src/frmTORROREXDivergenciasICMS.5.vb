@@ -25,47 +25,6 @@ Partial Public Class frmTORROREXDivergenciasICMS
     dtg.DataSource = Nothing
     dtg.Columns.Clear()
   End Sub
-  Private Sub btnLimparFiltros_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLimparFiltros.Click
-
-    txtCFOP.Text = ""
-    txtCFOPNao.Text = ""
-    txtAliqICMSXML.Text = ""
-    txtAliqICMSCAD.Text = ""
-    txtCSTCAD.Text = ""
-    txtProdutoFiltro.Text = ""
-    txtCSTXML.Text = ""
-    txtDiferencasIgnorar.Text = ""
-    txtReducXML.Text = ""
-    txtReducCAD.Text = ""
-    txtSerieNFC.Text = ""
-    txtFiltroUF.Text = ""
-    dtg.Height = 551
-    dtg2.Visible = False
-
-    ' Runs before the default is restored. A non-empty default re-enables the button through
-    ' TextChanged.
-    Call txtFiltros_Click(sender, e)
-
-
-    ' VL_PADRAO_DIVERGENCIA must be set before this runs, or Trim throws. An empty default leaves
-    ' the box editable. Otherwise the default is restored and locked.
-    If VL_PADRAO_DIVERGENCIA.Trim = "" Then
-
-    Else
-      txtDiferencasIgnorar.Text = VL_PADRAO_DIVERGENCIA
-      txtDiferencasIgnorar.Enabled = False
-
-    End If
-    optSATCancelado.Checked = False
-    optSATRegular.Checked = False
-    optSATXMLDeCancelamento.Checked = False
-
-    optNFCXMLCancelamento.Checked = False
-    optNFCCancelado.Checked = False
-    optNFCRegular.Checked = False
-    optNFCQuebraSeq.Checked = False
-    LimpaGrid()
-  End Sub
 
 
 
@@ -85,57 +44,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
   End Sub
 
-  Private Sub txtFiltros_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCFOPNao.TextChanged, txtReducCAD.TextChanged, txtReducXML.TextChanged, txtDiferencasIgnorar.TextChanged, txtProdutoFiltro.TextChanged, txtCFOP.TextChanged, txtCSTXML.TextChanged, txtCSTCAD.TextChanged, txtAliqICMSXML.TextChanged, txtAliqICMSCAD.TextChanged
-    ' The button is enabled while any of these ten boxes has non-blank text. txtSerieNFC and
-    ' txtFiltroUF are not checked, so text in them alone never enables it.
-    If Not txtCFOP.Text.Trim.Length = 0 Or Not txtCFOPNao.Text.Trim.Length = 0 Or Not txtAliqICMSXML.Text.Trim.Length = 0 Or Not txtAliqICMSCAD.Text.Trim.Length = 0 Or Not txtCSTCAD.Text.Trim.Length = 0 Or Not txtProdutoFiltro.Text.Trim.Length = 0 Or Not txtCSTXML.Text.Trim.Length = 0 Or Not txtDiferencasIgnorar.Text.Trim.Length = 0 Or Not txtReducXML.Text.Trim.Length = 0 Or Not txtReducCAD.Text.Trim.Length = 0 Then
-      btnLimparFiltros.Enabled = True
-    Else
-      btnLimparFiltros.Enabled = False
-    End If
-  End Sub
 
-  Private Sub btnProdutosAtalho_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnProdutosAtalho.Click
-    ' Every setting is copied onto the product form before it is shown, so it works with this
-    ' screen's connection strings and permissions.
-    Dim frm As New TORROREXFuncoes.frmProduto
-
-    frm.MySettingsDigitarProdutoRelacionado = MySettingsDigitarProdutoRelacionado
-    frm.MySettingsPermSincronizacaoCad = MySettingsPermSincronizacaoCad
-    frm.MySettingsUsuarioLogin = MySettingsUsuarioLogin
-    frm.MySettingsIDCentralizador = MySettingsIDCentralizador
-    frm.MySettingsNomeCentralizador = MySettingsNomeCentralizador
-    frm.MySettingsConnectionStringMYGASGER = ConnectionStringMYGASGER
-    frm.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR
-    frm.MySettingsPermCadastroProdutos = MySettingsPermCadastroProdutos
-    frm.MySettingsValidaNCM = MySettingsValidaNCM
-
-    frm.MySettingsClassificarSolicitacao = MySettingsClassificarSolicitacao
-    frm.MySettingsAtenderSolicitacao = MySettingsAtenderSolicitacao
-    frm.MySettingsCriarProdutosCAT = MySettingsCriarProdutosCAT
-    frm.Text += " -    (" & CaixaEntrada & ")"
-    frm.CaixaEntrada = CaixaEntrada
-    frm.ConnectionStringSPED = ConnectionStringSPED
-    frm.PRD = PRD
-    frm.INV = INV
-    frm.INTE = INTE
-    frm.TSPED = TSPED
-    frm.WSProducaoPRD = WSProducaoPRD
-    frm.MySettingsPerfilUsuario = MySettingsPerfilUsuario
-    frm.EstaServidorHistorico = MySettingsEstaServidorHistorico
-
-    frm.IndAtiv = IndAtiv
-    frm.NomeCaixaEntrada = NomeCaixaEntrada
-    frm.TelaOrigemNaoMenu = "M"
-
-
-    ' DoEvents lets the wait cursor paint before the modal dialog blocks. The default cursor
-    ' returns only after the dialog closes, and nothing restores it if ShowDialog throws.
-    Me.Cursor = Cursors.WaitCursor
-    Application.DoEvents()
-    frm.ShowDialog()
-    Me.Cursor = Cursors.Default
-  End Sub
 
   Public Sub RelDivergenciasECFEscrituracao()
 

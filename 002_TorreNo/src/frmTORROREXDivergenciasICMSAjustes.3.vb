@@ -3,10 +3,9 @@ Imports System.ComponentModel
 Imports System.Net
 Imports TORROREXFuncoes
 
-Partial Public Class frmTORROREXDivergenciasICMSAjustes
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
-    Private RS As OleDb.OleDbDataReader
 
     Private Sub PopularGrid(ByVal SQLString As String, ByVal StringDeConexao As String)
         Dim ds As New DataSet
@@ -164,203 +163,9 @@ Partial Public Class frmTORROREXDivergenciasICMSAjustes
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Which columns get number formats depends on the checked mode, tested in this order: GFE ST
-    ''' vs XML, then only-reversal divergences, then ECF in the document type. The columns named in
-    ''' each branch must exist in the result, because they are read without a Contains check, unlike
-    ''' the Observacao columns below.
-    ''' </summary>
-    Private Sub FormataGrid()
-        With dtg
 
-            Dim DiferencaST As Boolean = Me.btnGFE_ICMSSTvsXML.Checked
-            Dim x As Integer
 
-            If DiferencaST Then
 
-                ' "###,###,##0.00" groups thousands and always shows two decimals. For example,
-                ' 1234567.5 displays as 1,234,567.50, using the separators of the current culture.
-                .Columns("ICMSReducOpeIntUsadoCalculo").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ICMSReducOpeIntUsadoCalculo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ICMSAliqOpeIntUsadoCalculo").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ICMSAliqOpeIntUsadoCalculo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ICMSAliqFinalOpeIntUsadoCalculo").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ICMSAliqFinalOpeIntUsadoCalculo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("IVAAjustadoUsadoCalculo").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("IVAAjustadoUsadoCalculo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("IVAOpeIntUsadoCalculo").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("IVAOpeIntUsadoCalculo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorItem").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorItem").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("DescontoItem").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("DescontoItem").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorFreteItem").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorFreteItem").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorSeguroItem").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorSeguroItem").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorOutrasItem").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorOutrasItem").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorICMSSubs").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorICMSSubs").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorBaseICMSCalculado").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorBaseICMSCalculado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorICMSCalculado").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorICMSCalculado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorBaseICMSSubsCalculado").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ValorBaseICMSSubsCalculado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ValorICMSSubsCalculado").DefaultCellStyle.Format = "###,###,##0.00"
-
-                .Columns("TotalDocArrecadacao").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("TotalDocArrecadacao").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("TotalICMSSubCalculado").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("TotalICMSSubCalculado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("DiffValorICMSSubsCalculado").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("DiffValorICMSSubsCalculado").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-            ElseIf btnSomenteDivergenciaEstorno.Checked Then
-
-                .Columns("C170_VL_BC_ICMS").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("C170_VL_BC_ICMS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("C170_ALIQ_ICMS").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("C170_ALIQ_ICMS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("XML_ReducaoBaseICMS").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("XML_ReducaoBaseICMS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("VL_BC_ICMS_CADPROD").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("VL_BC_ICMS_CADPROD").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("C170_ALIQ_ICMS_CADPROD").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("C170_ALIQ_ICMS_CADPROD").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("VL_ICMS_CADPROD").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("VL_ICMS_CADPROD").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("VL_ESTORNO").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("VL_ESTORNO").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("C170_VL_ICMS").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("C170_VL_ICMS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-            ElseIf cmbTipoDocumento.Text.Contains("ECF") Then
-
-                .Columns("C470_ALIQ_ICMS").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("C470_ALIQ_ICMS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("C470_VL_BC_ICMS").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("C470_VL_BC_ICMS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("C470_VL_ICMS").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("C470_VL_ICMS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("ALIQ_ICMS_CADPROD").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("ALIQ_ICMS_CADPROD").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("VL_BC_ICMS_CADPROD").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("VL_BC_ICMS_CADPROD").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("VL_ICMS_CADPROD").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("VL_ICMS_CADPROD").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-                .Columns("SALDO").DefaultCellStyle.Format = "###,###,##0.00"
-                .Columns("SALDO").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-
-            End If
-
-            If dtg.Columns.Contains("CADPROD_CST_ICMS_Observacao") Then .Columns("CADPROD_CST_ICMS_Observacao").Visible = False
-            If dtg.Columns.Contains("CADPROD_C170_ALIQ_ICMS_Observacao") Then .Columns("CADPROD_C170_ALIQ_ICMS_Observacao").Visible = False
-            If dtg.Columns.Contains("CADPROD_VL_BC_ICMS_Observacao") Then .Columns("CADPROD_VL_BC_ICMS_Observacao").Visible = False
-            If dtg.Columns.Contains("ESTORNO_CST_ICMS_Observacao") Then .Columns("ESTORNO_CST_ICMS_Observacao").Visible = False
-            If dtg.Columns.Contains("ESTORNO_C170_ALIQ_ICMS_Observacao") Then .Columns("ESTORNO_C170_ALIQ_ICMS_Observacao").Visible = False
-            If dtg.Columns.Contains("ESTORNO_VL_BC_ICMS_Observacao") Then .Columns("ESTORNO_VL_BC_ICMS_Observacao").Visible = False
-            If dtg.Columns.Contains("VBIP_Observacao") Then .Columns("VBIP_Observacao").Visible = False
-            If dtg.Columns.Contains("IOP_Observacao") Then .Columns("IOP_Observacao").Visible = False
-            If dtg.Columns.Contains("VBIST_Observacao") Then .Columns("VBIST_Observacao").Visible = False
-            If dtg.Columns.Contains("VR_Observacao") Then .Columns("VR_Observacao").Visible = False
-
-            'Deixa as colunas largas automaticamente
-            For x = 0 To dtg.ColumnCount - 1
-                dtg.Columns(x).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
-                ' With programmatic sorting, header clicks are left to dtg_ColumnHeaderMouseClick,
-                ' which decides the direction.
-                dtg.Columns(x).SortMode = DataGridViewColumnSortMode.Programmatic
-            Next
-
-            'O grid ajusta somente vertical dessa forma abaixo
-            dtg.ScrollBars = ScrollBars.Both 'None, Horizontal, Vertical, both
-            dtg.DefaultCellStyle.WrapMode = DataGridViewTriState.True
-
-            'Bloqueia para as colunas não ficar pequena
-            dtg.AllowUserToAddRows = False
-            dtg.AllowUserToDeleteRows = False
-            dtg.AllowUserToResizeColumns = True
-            dtg.AllowUserToResizeRows = False
-
-            ' Colorizes odd rows.
-            Dim a As New DataGridViewCellStyle
-            a.BackColor = Color.FromArgb(216, 228, 248)
-            dtg.AlternatingRowsDefaultCellStyle = a
-            dtg.MultiSelect = True
-            dtg.ReadOnly = True
-
-            dtg.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-            dtg.RowHeadersVisible = False
-        End With
-    End Sub
-
-    Private Function MontaSelectGFE_ICMSST(ByVal btn As String) As String
-
-        ' The question is asked only when RelC112Loop is empty. When it holds any value,
-        ' SomenteDivergencia is set to False without asking.
-        If Me.RelC112Loop = "" Then
-            If MsgBox("Deseja relacionar somente os itens com Divergências entre o ICMS ST e o GNRE lançados na validação?", MsgBoxStyle.Question + vbYesNo, "MENSAGEM") = vbYes Then
-                Me.SomenteDivergencia = True
-            Else
-                Me.SomenteDivergencia = False
-            End If
-        Else
-            Me.SomenteDivergencia = False
-        End If
-
-        ' The period covers the whole month of dtpCompetencia. The first day is built as a
-        ' day-first string for CDate, and adding one month then subtracting one day gives the last
-        ' day. For example, March gives 01/03 to 31/03, and February gives 28 or 29.
-        MontaSelectGFE_ICMSST = Funcoes.PopulaGridValoresICMSST_DocumentosDeArrecadacao(btn, Me.CaixaEntrada, Me.txtNroNF.Text.Trim, CDate("01/" & Format(Me.dtpCompetencia.Value.Month, "00") & "/" & Format(Me.dtpCompetencia.Value.Year, "0000")), CDate("01/" & Format(Me.dtpCompetencia.Value.Month, "00") & "/" & Format(Me.dtpCompetencia.Value.Year, "0000")).AddMonths(1).AddDays(-1), Me.SomenteDivergencia, Me.COD_AJ_APUR, Me.IndAtiv, "DataEntradaSaidaApuracao")
-
-    End Function
-
-    Private Sub dtg_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dtg.ColumnHeaderMouseClick
-        Dim newColumn As DataGridViewColumn = dtg.Columns(e.ColumnIndex)
-        ' SortOrder is the grid's current order, not this column's order. After an ascending sort
-        ' on one column, the next click on any column sorts descending.
-        If dtg.SortOrder = SortOrder.Ascending Then
-            dtg.Sort(newColumn, ListSortDirection.Descending)
-        Else
-            dtg.Sort(newColumn, ListSortDirection.Ascending)
-        End If
-    End Sub
-
-    Private Sub LimpaGrid()
-        dtg.DataSource = Nothing
-        dtg.Columns.Clear()
-    End Sub
 
     Private Sub btnLimparFiltros_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLimparFiltros.Click
 
@@ -411,20 +216,6 @@ Partial Public Class frmTORROREXDivergenciasICMSAjustes
 
     End Sub
 
-    Private Sub txtDiferencas_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiferencasIgnorar.LostFocus
-        ' Commas become points because Val reads only a point as the decimal separator and stops
-        ' at the first character it cannot read. For example, "1,5" gives 1.5, while "abc" or an
-        ' empty box gives 0.
-        If Val(Me.txtDiferencasIgnorar.Text.Trim.Replace(",", ".")) < 0 Then
-            MsgBox("Valor Deste Filtro Não Pode Ser Negativo.", MsgBoxStyle.Exclamation, "MENSAGEM")
-            Me.txtDiferencasIgnorar.Text = ""
-        Else
-            ' The value is rewritten with two decimals. Leaving an empty box therefore turns it
-            ' into 0.00 (or 0,00, depending on culture), which counts as a filter in
-            ' txtFiltros_Click.
-            Me.txtDiferencasIgnorar.Text = Format(Val(Me.txtDiferencasIgnorar.Text.Trim.Replace(",", ".")), "#0.00")
-        End If
-    End Sub
 
     Private Sub txtFiltros_Click(sender As System.Object, e As System.EventArgs) Handles _
         txtCFOP.TextChanged, _

@@ -3,7 +3,7 @@ Imports TORROREXFuncoes
 Imports RaldaTor.ComandosSQLServer
 Imports System.Data.SqlClient
 
-Partial Public Class frmTORROREXDivergenciasICMSAjustes
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
     Private Function FiltroConflitante() As Boolean
@@ -17,34 +17,6 @@ Partial Public Class frmTORROREXDivergenciasICMSAjustes
 
     End Function
 
-    Private Sub txtAte_Leave_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim DtaTmp As String
-        ' Without a start day there is no range, so the end day is cleared too.
-        If txtDe.Text.Trim.Length = 0 Then
-            txtAte.Text = ""
-            Exit Sub
-        End If
-
-        If txtAte.Text.Trim.Length = 0 Then
-            ' Empty end day defaults to the last day of the competence month. Mid takes the first
-            ' two characters of the date's string form, which is the day only when the current
-            ' culture writes day first, e.g. 29/02/2024 gives "29".
-            txtAte.Text = Mid(Func_Ultimo_Dia_Mes(Format(dtpCompetencia.Value, "yyyy"), Format(dtpCompetencia.Value, "MM")), 1, 2)
-            Exit Sub
-        Else
-            DtaTmp = txtAte.Text & "/" & Format(dtpCompetencia.Value, "MM/yyyy")
-            If Not IsDate(DtaTmp) Then
-                ' A day the month lacks is replaced by its last day: competence April 2024 becomes
-                ' 01/05/2024 minus one day, so "31" turns into "30".
-                DtaTmp = Format(DateAdd(DateInterval.Day, -1, CDate("01" & "/" & Format(dtpCompetencia.Value.AddMonths(+1), "MM/yyyy"))), "dd")
-                txtAte.Text = DtaTmp
-            End If
-            ' Val compares numerically, so start 15 and end 10 clears the end day.
-            If Val(txtDe.Text) > Val(txtAte.Text) Then
-                txtAte.Text = ""
-            End If
-        End If
-    End Sub
 
     Private Sub btnGerarPlanilhaExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGerarPlanilhaExcel.Click
 
@@ -81,36 +53,7 @@ Partial Public Class frmTORROREXDivergenciasICMSAjustes
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The other box is re-enabled first, so clearing this one frees it. A single space counts as
-    ''' text here and disables the other box.
-    ''' </summary>
-    Private Sub txtCFOP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCFOP.TextChanged, txtCFOPNao.TextChanged
 
-        Select Case sender.Name
-            Case "txtCFOP"
-                txtCFOPNao.Enabled = True
-                If sender.Text.Length <> 0 Then txtCFOPNao.Enabled = False
-            Case "txtCFOPNao"
-                txtCFOP.Enabled = True
-                If sender.Text.Length <> 0 Then txtCFOP.Enabled = False
-        End Select
-
-    End Sub
-
-    ''' <summary>
-    ''' The grid is cleared first so results do not stay under a changed SAT filter. Each item flips
-    ''' its own check, and both can be checked at once.
-    ''' </summary>
-    Private Sub optSATImportado_Click(ByVal sender As Object, ByVal e As EventArgs) Handles optSATImportado.Click, optSATNaoImportado.Click
-        LimpaGrid()
-        Select Case sender.Name
-            Case "optSATImportado"
-                If optSATImportado.Checked Then optSATImportado.Checked = False Else optSATImportado.Checked = True
-            Case "optSATNaoImportado"
-                If optSATNaoImportado.Checked Then optSATNaoImportado.Checked = False Else optSATNaoImportado.Checked = True
-        End Select
-    End Sub
 
     Function Func_Ultimo_Dia_Mes(ByVal Ano As String, ByVal Mes As String) As Date 'Funcao para localizar o Ultimo Dia do Mês conforme o Mes e o Ano Informado
         ' Worked example: Ano "2024", Mes "02" gives 01/03/2024, and one day earlier is
@@ -234,120 +177,6 @@ Partial Public Class frmTORROREXDivergenciasICMSAjustes
 
     End Sub
 
-    ''' <summary>
-    ''' ECF documents print nothing. Inside the Entrada and Saída blocks only the first checked
-    ''' option prints. The GFE and NFC checks below run separately, so one click can open more than
-    ''' one report.
-    ''' </summary>
-    Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
 
 
-        Dim CapTipoNF As String
-
-        If cmbTipoDocumento.Text.Contains("ECF") Then
-            Exit Sub
-        ElseIf cmbTipoDocumento.Text.Contains("Entrada") Then
-            If Me.btnNfeDevolucaoICMSST_EmissaoPropria.Checked Then
-                RelDivergenciasICMSST(btnNfeDevolucaoICMSST_EmissaoPropria)
-            ElseIf btnSomenteDivergenciaEstorno.Checked Then
-                RelDivergenciasEstornoComplemento()
-            ElseIf btnTipoItem278.Checked Then
-                RelTipoItem278()
-            ElseIf Me.btnInterestaduaisUso3_4.Checked Then
-                RelInterestaduaisDiferencialAliquotaUso34()
-            ElseIf Me.btnInterestaduaisUso3_4_7_A.Checked Then
-                RelInterestaduaisDiferencialAliquotaUso3_4_7_A()
-            ElseIf Me.btnRelFCPRJ.Checked Then
-                Rel_FCP_RJ("E")
-            ElseIf Me.btn_FECP.Checked Then
-                Rel_FECP()
-            End If
-        ElseIf cmbTipoDocumento.Text.Contains("Saída") Then
-            If btnTipoItem278.Checked Then
-                RelTipoItem278()
-            ElseIf Me.btnDevolucao.Checked Then
-                CapTipoNF = btnDevolucao.Name
-                RelDevolucao(CapTipoNF)
-            ElseIf Me.btnSomenteDivergenciaEstorno.Checked Then
-                RelDivergenciasEstornoComplemento()
-            ElseIf Me.btnRelFCPRJ.Checked Then
-                Rel_FCP_RJ("S")
-            ElseIf Me.btnNFSaidasMateriaPrima.Checked Then
-                RelNFSaidasMateriaPrima()
-            ElseIf Me.btn_FECP.Checked Then
-                Rel_FECP()
-            ElseIf Me.btnRelFOTRJ.Checked Then
-                RelFOTRJ()
-            End If
-
-        End If
-
-        If Me.btnGFE_ICMSSTvsXML.Checked Then
-            RelDivergenciasSubsExterna()
-        End If
-
-        If cmbTipoDocumento.Text.Contains("NFC") Then
-            If btnRelFCPRJ.Checked Then
-                Rel_FCP_RJ("S")
-            End If
-        End If
-    End Sub
-
-    Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click
-        If Me.dtg.Rows.Count = 0 Then
-            MsgBox("Não há Registros na Grid para serem Exportados!", MsgBoxStyle.Exclamation, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If MsgBox("Deseja exportar as informações da Grid para Excel?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
-        Try
-            Me.Cursor = Cursors.WaitCursor
-            Funcoes.ExportToExcel(dtg, "", False, False)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-        Finally
-            ' The cursor is restored even when the export throws.
-            Me.Cursor = Cursors.Default
-        End Try
-
-    End Sub
-
-    ''' <summary>
-    ''' Both estorno options share this handler. Unchecking the other option raises its
-    ''' CheckStateChanged and runs this handler again with that sender, which rechecks
-    ''' btnSomenteDivergenciaEstorno and clears the grids again.
-    ''' </summary>
-    Private Sub OptDataDeEmissaoEstorno_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptDataDeEmissaoEstorno.CheckStateChanged, OptDataDeEntradaEstorno.CheckStateChanged
-
-        btnSomenteDivergenciaEstorno.Checked = False
-        btnNfeDevolucaoICMSST_EmissaoPropria.Checked = False
-        btnGFE_ICMSSTvsXML.Checked = False
-
-        If sender.name = "OptDataDeEmissaoEstorno" Then
-            btnSomenteDivergenciaEstorno.Checked = True
-            If OptDataDeEmissaoEstorno.Checked Then OptDataDeEntradaEstorno.Checked = False
-        End If
-
-        If sender.name = "OptDataDeEntradaEstorno" Then
-            btnSomenteDivergenciaEstorno.Checked = True
-            If OptDataDeEntradaEstorno.Checked Then OptDataDeEmissaoEstorno.Checked = False
-        End If
-
-
-        ' Column sets differ between report types, so both grids are emptied rather than left
-        ' showing results for another filter.
-        dtg.Columns.Clear()
-        dtg2.Columns.Clear()
-
-        If sender.name = "OptICMSST_DataEmissao_EmissaoPropria" Then
-            btnNfeDevolucaoICMSST_EmissaoPropria.Checked = True
-            If OptICMSST_DataEmissao_EmissaoPropria.Checked Then OptICMSST_DataEntrada_EmissaoPropria.Checked = False
-        End If
-
-        If sender.name = "OptICMSST_DataEntrada_EmissaoPropria" Then
-            btnNfeDevolucaoICMSST_EmissaoPropria.Checked = True
-            If OptICMSST_DataEntrada_EmissaoPropria.Checked Then OptICMSST_DataEmissao_EmissaoPropria.Checked = False
-        End If
-
-    End Sub
 End Class

@@ -7,7 +7,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 
-Partial Public Class frmTORROREXDivergenciasICMSAjustes
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -191,35 +191,7 @@ Partial Public Class frmTORROREXDivergenciasICMSAjustes
         GeraAjusteDiferencialAliquotaFCPRJ = True
     End Function
 
-    ''' <summary>
-    ''' Builds two guide objects with the same month, year and due date, one per group of origins;
-    ''' errors are shown here instead of being passed up.
-    ''' </summary>
-    Public Sub GeraGuiaRecolhimentoTotalAjusteDiferencialAliquotaFCPRJ()
-        Try
-            Dim E116 As New TORROREXFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
-            E116.MES = Format(dtpCompetencia.Value.Month, "00")
-            E116.ANO = Format(dtpCompetencia.Value.Year, "0000")
-            ' AddMonths(1) before formatting "MM/yyyy" moves to the next month and also rolls the
-            ' year, so a December competence gives "01/" plus the following year.
-            E116.DT_VCTO = Feriado.RetornaVencimentoUtil(CX_Data_Vencimento & "/" & Format(dtpCompetencia.Value.AddMonths(1), "MM/yyyy"))
-            E116.ReconstituiRegistroE116OrigemTela53e54()
 
-            Dim E116FCP As New TORROREXFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
-            E116FCP.MES = Format(dtpCompetencia.Value.Month, "00")
-            E116FCP.ANO = Format(dtpCompetencia.Value.Year, "0000")
-            E116FCP.DT_VCTO = Feriado.RetornaVencimentoUtil(CX_Data_Vencimento & "/" & Format(dtpCompetencia.Value.AddMonths(1), "MM/yyyy"))
-            E116.ReconstituiRegistroE116OrigemTela52()
-
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
-        End Try
-    End Sub
-
-    Private Sub btnFECP_CFOP_Click(sender As Object, e As EventArgs) Handles btnFECP_CFOP.Click
-        Dim Campos As New frmRFDFECP_CFOP
-        Campos.ShowDialog()
-    End Sub
 
     Public Sub Rel_FECP()
         Try

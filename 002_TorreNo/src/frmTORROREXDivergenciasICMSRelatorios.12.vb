@@ -6,93 +6,9 @@ Imports System.Security.Cryptography
 Imports Validações
 
 
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
-    Public Function GerarMapaContabilRJ() As Boolean
-
-        Dim raiz As String = ""
-        Dim DirStr As String = ""
-        Dim SQL As String = ""
-
-        Try
-
-            ' DoEvents lets the wait cursor paint before the query blocks the UI thread. Returning
-            ' to the default cursor repeats this.
-            Me.Cursor = Cursors.WaitCursor
-            Application.DoEvents()
-
-            ' OleDbConnection only accepts a new ConnectionString while closed, so an open
-            ' connection from an earlier run is closed first.
-            If DB.State = ConnectionState.Open Then DB.Close()
-
-            DB.ConnectionString = Me.ConnectionStringSPED
-
-            cmd.Connection = DB
-
-            If DB.State = ConnectionState.Closed Then DB.Open()
-
-            ' The command object is reused between runs, so old parameters are removed before the
-            ' single new one is added.
-            cmd.Parameters.Clear()
-
-            SQL = "EXEC PrSPEDIntFiscal "
-            ' OLE DB binds "?" markers by position, not by name. This marker takes the first and
-            ' only parameter in the collection.
-            SQL &= "@CaixaEntrada=?,"
-            ' When CaixaEntrada is Nothing, an empty string is sent instead.
-            cmd.Parameters.AddWithValue("@CaixaEntrada", If(Me.CaixaEntrada, ""))
-            SQL &= "@Ano=" & Funcoes.aspas(Me.dtpCompetencia.Value.Year) & ","
-            ' The month always goes as two digits, for example 3 becomes "03". The year is sent
-            ' without padding.
-            SQL &= "@Mes=" & Funcoes.aspas(Format(Val(Me.dtpCompetencia.Value.Month), "00")) & ","
-            SQL &= "@Sistema='E'"
-            SQL &= ", @SPED = 'N'"
-
-            ' The UI thread stays blocked for as long as the procedure runs.
-            cmd.CommandTimeout = 0 'sem limite de tempo
-            cmd.CommandText = SQL
-
-            Dim ds As New DataSet
-            ds.Tables.Clear()
-            Dim da As New OleDbDataAdapter
-            dtAdapter.SelectCommand = cmd
-            ' The connection is already open here, so Fill leaves it open. The Finally block
-            ' closes it.
-            dtAdapter.Fill(ds, "Tabela")
-
-            ' The grid is bound before the empty check, so a month with no rows clears whatever
-            ' the grid showed before.
-            Me.dtg.DataSource = ds
-            ' This must match the table name passed to Fill.
-            Me.dtg.DataMember = "Tabela"
-
-            If ds.Tables(0).Rows.Count = 0 Then
-                MsgBox("Nenhum movimento encontrado na competência selecionada!", MsgBoxStyle.Critical, "MENSAGEM")
-
-                Me.Cursor = Cursors.Default
-                Application.DoEvents()
-
-                ' Finally still runs on this early exit, so the connection is closed.
-                Exit Function
-            End If
-
-            ' Formatting needs every column it names to exist in the result. If one is missing,
-            ' the error is caught below and shown as a message.
-            Me.FormataDataGridMapaResumoRj()
-
-            Me.Cursor = Cursors.Default
-            Application.DoEvents()
-
-        Catch ex As OleDbException
-            MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-        Finally
-            If DB.State = ConnectionState.Open Then DB.Close()
-        End Try
-
-    End Function
 
 
     ''' <summary>

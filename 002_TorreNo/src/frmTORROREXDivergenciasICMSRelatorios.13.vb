@@ -3,7 +3,7 @@ Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 Imports TORROREXFuncoes
 
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -248,111 +248,4 @@ ProximoItem20:
 
     End Sub
 
-    ''' <summary>
-    ''' Lists the invoices in the grid. The layout, title and note depend on the document type, the
-    ''' logged-in user and the menu state.
-    ''' </summary>
-    Public Sub RelNFsRecebidasGrupoDormenia()
-
-        Dim NotasTbl As New Relatorio.RelNFEntradasRecebidasDORMENIADataTable
-        With NotasTbl
-            .Namespace = "Notas"
-        End With
-
-        Dim Dwn As Relatorio.RelNFEntradasRecebidasDORMENIARow
-        Dim c As Integer = 0
-
-        For c = 0 To dtg.Rows.Count - 1
-            Dwn = NotasTbl.NewRow
-
-            Dwn.NUM_DOC = dtg.Rows(c).Cells("Numero").Value.ToString
-            Dwn.DataEmissao = CDate(dtg.Rows(c).Cells("DataEmissao").Value.ToString)
-            Dwn.CNPJCPFEmitente = dtg.Rows(c).Cells("CNPJCPFEmitente").Value.ToString
-            Dwn.RazaoSocialEmitente = dtg.Rows(c).Cells("RazaoSocialEmitente").Value.ToString
-            Dwn.UFEmitente = dtg.Rows(c).Cells("UFEmitente").Value.ToString
-
-            Dwn.COD_PART = dtg.Rows(c).Cells("CnpjCpf").Value.ToString
-            Dwn.R150_PART_NOME = dtg.Rows(c).Cells("RazaoSocial").Value.ToString
-            Dwn.R150_PART_UF = dtg.Rows(c).Cells("UF").Value.ToString
-            Dwn.VL_DOC = CDec(dtg.Rows(c).Cells("ValorTotal").Value.ToString)
-            Dwn.VL_DOC = CDec(dtg.Rows(c).Cells("ValorTotal").Value.ToString)
-
-            Dwn.Operacao = dtg.Rows(c).Cells("Operacao").Value.ToString
-
-            ' The Observacao column may be absent from the grid. In that case Status is left unset
-            ' on every row.
-            If dtg.Columns.Contains("Observacao") = True Then
-                Dwn.Status = dtg.Rows(c).Cells("Observacao").Value.ToString
-            End If
-
-            NotasTbl.Rows.Add(Dwn)
-        Next
-
-        Try
-
-            Dim Noras As New DataSet
-            Noras.Tables.Add(NotasTbl)
-
-            Dim rptDocument As New CrystalDecisions.CrystalReports.Engine.ReportClass
-
-            Dim reportDocument0 As New rpt_NFEntradasRecebidasGrupoDormenia
-            Dim reportDocument As New rpt_NFSaidasRecebidasGrupoDormenia
-            Dim reportDocument2 As New rpt_NFSaidasRecebidasGrupoDormenia_COM_OBS
-
-            ' Any document type whose text contains "Saída" uses an outgoing-notes layout. The
-            ' layout with observations is used only when UsuarioHomologacaoInterna returns True
-            ' for the logged-in user.
-            If cmbTipoDocumento.Text.Contains("Saída") = True Then
-
-                rptDocument = reportDocument
-                If Funcoes.UsuarioHomologacaoInterna(Me.MySettingsUsuarioLogin) = True Then
-                    rptDocument = reportDocument2
-                End If
-            Else
-                rptDocument = reportDocument0
-
-            End If
-
-            rptDocument.SetDataSource(Noras)
-
-            If SemNotaCasada = True Then
-                rptDocument.DataDefinition.FormulaFields("Title").Text = "'17 - Notas De Saídas Emitidas pelo Grupo " & IIf(cmbTipoDocumento.Text.Contains("Saída") = True, " - Pendentes", "") & "'"
-            Else
-                rptDocument.DataDefinition.FormulaFields("Title").Text = "'17 - Notas De Saídas Emitidas pelo Grupo " & IIf(cmbTipoDocumento.Text.Contains("Saída") = True, "- Completo", "") & "'"
-            End If
-
-            ' Must stay after the title chosen above, because a checked menu item replaces that
-            ' title completely.
-            If btnNotasEmitidasSaidas.Checked = True Then
-                rptDocument.DataDefinition.FormulaFields("Title").Text = "'18 - Relatório de Notas Emitidas Saídas - Recusada Pelo Destinatário '"
-            End If
-
-
-            ' An empty table still produces a report, but with a no-data message in place of the
-            ' explanatory note.
-            If NotasTbl.Rows.Count = 0 Then
-                rptDocument.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
-            Else
-                rptDocument.DataDefinition.FormulaFields("SubMensagem").Text = "'As Notas Fiscais de Saídas que não possuírem Eventos vinculados no XML, serão confrontadas com as Notas Fiscais de Entradas ( Loja Destinatária).'"
-
-            End If
-
-
-            rptDocument.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
-            rptDocument.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
-
-
-            Dim rptDiv As New rptViewer
-            rptDiv.rptDocument = rptDocument
-            rptDiv.ShowDialog()
-
-
-        Catch ex As Exception
-            ' The full exception text, including the stack trace, is shown instead of just the
-            ' message.
-            MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "MENSGAGEM")
-
-        End Try
-
-    End Sub
 End Class

@@ -4,7 +4,7 @@ Imports TorreNo.Relatorio
 Imports System.Math
 Imports CrystalDecisions.CrystalReports.Engine
 
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -188,120 +188,5 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         sql = sql + "order by Numero, [Data da Emissao]"
     End Sub
 
-    ''' <summary>
-    ''' Copies the grid rows into the typed table. The grid must hold the columns aliased in
-    ''' MontaSelectTipoItem. A cell whose Value is Nothing makes ToString throw, which ends in the
-    ''' error message below.
-    ''' </summary>
-    Public Sub RelDivergenciaTipoItem()
-        ' Month is zero-padded to two digits (3 becomes "03") and year to four, for the Periodo
-        ' label.
-        Dim Mes = Format(dtpCompetencia.Value.Month, "00")
-        Dim Ano = Format(dtpCompetencia.Value.Year, "0000")
-        Dim Atividade As Boolean = False
-        Try
-            Dim dt As New DivergenciasTipoItemDataTable
-            dt.Namespace = "DivergenciasTipoItem"
 
-            Dim Dr As DivergenciasTipoItemRow
-            Dim c As Integer
-            For c = 0 To dtg.Rows.Count - 1
-                Dr = dt.NewRow
-                With Dr
-                    .CNPJCPFEmitente = dtg.Rows(c).Cells("CNPJ/CPF do Emitente").Value.ToString.Trim
-                    .Numero = dtg.Rows(c).Cells("Numero").Value.ToString.Trim
-                    .Serie = dtg.Rows(c).Cells("Serie").Value.ToString.Trim
-                    .DataEmissao = dtg.Rows(c).Cells("Data da Emissao").Value.ToString.Trim
-                    .Produto = dtg.Rows(c).Cells("Produto").Value.ToString.Trim
-                    .Descricao = dtg.Rows(c).Cells("Descricao").Value.ToString.Trim
-                    .CFOP = dtg.Rows(c).Cells("CFOP").Value.ToString.Trim
-                    .NCM = dtg.Rows(c).Cells("NCM").Value.ToString.Trim
-                    .TipoItemCadastro = dtg.Rows(c).Cells("Tipo do Item Cad").Value.ToString.Trim
-                    .TipoItemNota = dtg.Rows(c).Cells("Uso do Item Escrit").Value.ToString.Trim
-                    'OBSERVACAO
-                    If dtg.Columns.Contains("Observacao") Then
-                        Atividade = True
-                        .Atividade = dtg.Rows(c).Cells("Observacao").Value.ToString.Trim
-
-                    End If
-                End With
-                dt.Rows.Add(Dr)
-
-            Next
-
-            Dim ds As New DataSet
-            ds.Tables.Add(dt)
-
-            Dim rptDocument As New ReportClass
-
-            Dim Report As New rpt_Diverge_TipoItem
-            rptDocument = Report
-
-            rptDocument.SetDataSource(ds)
-            ' The text becomes a Crystal string literal inside single quotes. A quote inside
-            ' NomeCaixaEntrada would end that literal early.
-            rptDocument.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
-            rptDocument.DataDefinition.FormulaFields("Periodo").Text = "'" & Mes & "/" & Ano & "'"
-
-            Dim myRelatorio As New rptViewer
-            myRelatorio.rptDocument = rptDocument
-            myRelatorio.ShowDialog()
-
-        Catch ex As Exception
-            ' Any failure, including a missing grid column or report formula, shows only the
-            ' message, and no report is opened.
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
-            Exit Sub
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Reads the columns produced by MontaSelectDivergFatorConvxFatorXML. Both factors are stored
-    ''' as trimmed text, not numbers.
-    ''' </summary>
-    Public Sub RelDivergFatorConvxFatorXML()
-        Dim Mes = Format(dtpCompetencia.Value.Month, "00")
-        Dim Ano = Format(dtpCompetencia.Value.Year, "0000")
-
-        Try
-            Dim dt As New DivergFatorConvxFatorXMLDataTable
-            dt.Namespace = "DivergFatorConvxFatorXML"
-
-            Dim Dr As DivergFatorConvxFatorXMLRow
-            Dim c As Integer
-            For c = 0 To dtg.Rows.Count - 1
-                Dr = dt.NewRow
-                With Dr
-                    .Numero = dtg.Rows(c).Cells("Numero").Value.ToString.Trim
-                    .DatadaEmissao = dtg.Rows(c).Cells("Data da Emissao").Value.ToString.Trim
-                    .Produto = dtg.Rows(c).Cells("Produto").Value.ToString.Trim
-                    .Descricao = dtg.Rows(c).Cells("Descricao").Value.ToString.Trim
-                    .FarorEscrituracao = dtg.Rows(c).Cells("Fator Escrituracao").Value.ToString.Trim
-                    .FatorXML = dtg.Rows(c).Cells("Fator XML").Value.ToString.Trim
-                    .CodFornecedor = dtg.Rows(c).Cells("CodFornecedor").Value.ToString.Trim
-                    .Fornecedor = dtg.Rows(c).Cells("Fornecedor").Value.ToString.Trim
-
-                End With
-                dt.Rows.Add(Dr)
-
-            Next
-
-            Dim ds As New DataSet
-            ds.Tables.Add(dt)
-
-            Dim Report As New rpt_Diverg_FatorConvxFatorXML
-
-            Report.SetDataSource(ds)
-            Report.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
-            Report.DataDefinition.FormulaFields("Periodo").Text = "'" & Mes & "/" & Ano & "'"
-
-            Dim myRelatorio As New rptViewer
-            myRelatorio.rptDocument = Report
-            myRelatorio.ShowDialog()
-
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
-            Exit Sub
-        End Try
-    End Sub
 End Class

@@ -3,7 +3,7 @@ Imports CrystalDecisions
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports
 Imports CrystalDecisions.CrystalReports.Engine
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -271,96 +271,5 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
         End Try
     End Sub
 
-    ''' <summary>
-    ''' This clears and rebinds the caller's grid and DataSet, which are passed ByRef, with the SAT
-    ''' map for the selected serials and period. It then opens the map report. Errors reach the
-    ''' caller as an Exception whose message is prefixed by its source.
-    ''' </summary>
-    Public Sub PopulaGridMapaSAT_Novo(ByRef DataGridView1 As DataGridView, ByRef DataSet As DataSet, ByVal Identificacao As String, ByVal DataInicio As String, ByVal DataFinal As String, ByVal Endereco As String, ByVal IE As String, ByVal NomeCaixaEntrada As String, ByVal SomenteTotais As Boolean,
-                                        lstFiltrosSATs As ListBox)
-        Dim Conn As OleDbConnection = New OleDbConnection
-        Dim Comm As OleDbCommand = New OleDbCommand
-        Dim da As OleDbDataAdapter = New OleDbDataAdapter
-        Dim SQL As String
-        Dim item As String
-        Dim CaixaEntrada As TORROREXFuncoes.CaixaEntrada
-
-        Try
-
-            ' A bound DataGridView throws on Rows.Clear. The DataSource is detached first, then
-            ' rows and columns are cleared, so the columns are regenerated from the new result.
-            DataGridView1.DataSource = Nothing
-            DataGridView1.Rows.Clear()
-            DataGridView1.Columns.Clear()
-            ' This removes only rows and keeps the tables. The next Fill reloads the existing
-            ' "Table" instead of adding a second table.
-            DataSet.Clear()
-
-            Conn.ConnectionString = Diversos.ConnectionStringDB
-            Comm.Connection = Conn
-
-            If Conn.State = ConnectionState.Closed Then Conn.Open()
-            item = ""
-            For x As Integer = 0 To lstFiltrosSATs.SelectedItems.Count - 1
-                If lstFiltrosSATs.SelectedItems.Item(x).ToString.ToUpper = "TODOS" Then
-                    item = ""
-                    For y As Integer = 0 To lstFiltrosSATs.Items.Count - 1
-                        item += lstFiltrosSATs.Items.Item(y).ToString & ","
-                    Next
-                    Exit For
-                Else
-                    item += lstFiltrosSATs.SelectedItems.Item(x).ToString & ","
-                End If
-            Next
-
-            SQL = "exec  PrRFDSATMapaNovo "
-            SQL += " @CaixaEntrada = " & Funcoes.aspas(Identificacao) & ","
-            ' CDate parses with the current culture, so both date strings must be valid dates in
-            ' that format. Otherwise the conversion error is reported through the general catch
-            ' below.
-            SQL += " @DataInicial = " & Funcoes.SQLDate(CDate(DataInicio), "S", "smalldatetime") & ","
-            SQL += " @DataFinal = " & Funcoes.SQLDate(CDate(DataFinal), "S", "smalldatetime") & ","
-            SQL += " @NserieSAT = " & Funcoes.aspas(Mid(item, 1, item.Length - 1)).ToString.Replace("Todos,", "")
-
-            Comm.CommandText = SQL
-            ' The timeout is in seconds, so 7200 allows the procedure up to two hours before the
-            ' command fails.
-            Comm.CommandTimeout = 7200
-            da.SelectCommand = Comm
-            da.Fill(DataSet)
-            DataGridView1.DataSource = DataSet
-            ' With no table name given, Fill names the first result set "Table". The grid must
-            ' bind to that name.
-            DataGridView1.DataMember = "Table"
-
-            ' OleDbConnection refuses to change ConnectionString while open. The connection is
-            ' closed here so the same object can be pointed at the second database.
-            If Conn.State = ConnectionState.Open Then Conn.Close()
-
-            Conn.ConnectionString = Diversos.ConnectionStringDB2
-
-            If Conn.State = ConnectionState.Closed Then Conn.Open()
-
-            ' This local CaixaEntrada hides the public string field of the same name for the rest
-            ' of the method.
-            CaixaEntrada = New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
-            CaixaEntrada.Identificacao = Identificacao
-            CaixaEntrada.SelectRegistro()
-
-            ' The name, IE, address and special regime printed in the report come from the record
-            ' loaded by SelectRegistro. The Endereco, IE and NomeCaixaEntrada parameters are not
-            ' used here.
-            RelatorioSATMapa_Novo(DataSet, DataInicio, DataFinal, Identificacao, CaixaEntrada.Nome, CaixaEntrada.IE, CaixaEntrada.Endereco, CaixaEntrada.RegimeEspecialICMS2, SomenteTotais, lstFiltrosSATs)
-
-        Catch ex As OleDbException
-            Throw New Exception("Aviso do Banco de Dados: " & ex.Message)
-        Catch ex As Exception
-            Throw New Exception("Mensagem do Processamento: " & ex.Message)
-        Finally
-            ' This runs on success and on failure. It closes whichever of the two databases the
-            ' connection points at when it stops.
-            If Conn.State = ConnectionState.Open Then Conn.Close()
-        End Try
-    End Sub
 
 End Class

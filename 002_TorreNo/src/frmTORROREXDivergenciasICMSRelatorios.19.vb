@@ -1,9 +1,8 @@
 Imports System.Data.OleDb
 Imports TORROREXFuncoes
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
-    Dim RS As OleDbDataReader
 
     ''' <summary>
     ''' Builds and shows the SAT summary. DT must hold a "Table" with one row per device and day,
@@ -160,53 +159,7 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
     End Sub
 
 
-    Private Sub MnuFiltrosSATs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuFiltrosSATs.Click
-        lstFiltrosSATs.Visible = True
-    End Sub
 
-    Public Sub PopulaMnuDDNserieSAT(ByRef lstFiltrosSATs As ListBox, ByVal CaixaEntrada As String, ByVal IncluirOpcaoTodos As Boolean)
-        If IncluirOpcaoTodos = True Then
-            lstFiltrosSATs.Items.Add("Todos")
-            lstFiltrosSATs.SetSelected(0, True)
-        End If
-        Dim cn As New OleDbConnection
-        Dim cmd As New OleDbCommand
-        Dim da As New OleDbDataAdapter
-        Dim sSQL As String
-        Try
-            cn.ConnectionString = Diversos.ConnectionStringDB
-            cmd.Connection = cn
-            If cn.State = ConnectionState.Closed Then
-                cn.Open()
-            End If
-            sSQL = "select distinct nserieSAT"
-            ' WITH (NOLOCK) is a SQL Server hint that reads without shared locks, so uncommitted
-            ' rows can be listed.
-            sSQL = sSQL + " from TORROREXCaixaEntradaEquipamentoSAT  with (nolock) "
-            ' OleDb binds parameters by position to the "?" marker. The "@CaixaEntrada" name is
-            ' not used for matching.
-            sSQL += " where CaixaEntrada = ?"
-            ' A Nothing CaixaEntrada is sent as an empty string rather than as an unset value.
-            cmd.Parameters.AddWithValue("@CaixaEntrada", If(CaixaEntrada, ""))
-            sSQL = sSQL + " order by nserieSAT"
-            cmd.CommandText = sSQL
-            ' RS is a form-level field shared with other members of this class.
-            RS = cmd.ExecuteReader
-            While RS.Read()
-                lstFiltrosSATs.Items.Add(RS("nserieSAT").ToString.Trim)
-            End While
-            RS.Close()
-        Catch ex As OleDb.OleDbException
-            MsgBox("Aviso do Banco de Dados: " + ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-        Catch ex As Exception
-            MsgBox("Mensagem do Processamento: " + ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-        Finally
-            If cn.State = ConnectionState.Open Then
-                cn.Close()
-            End If
-        End Try
-
-    End Sub
 
     ''' <summary>
     ''' Prints every row currently in dtg, in grid order. The competence is formatted from the

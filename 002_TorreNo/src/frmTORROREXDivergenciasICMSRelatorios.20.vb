@@ -1,4 +1,4 @@
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
     Public Sub RelAnaliseXMLemitidoComICMSSTVazio()

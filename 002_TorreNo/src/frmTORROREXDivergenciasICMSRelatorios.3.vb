@@ -8,7 +8,7 @@ Imports CrystalDecisions
 Imports TORROREXMonitor
 Imports CrystalDecisions.CrystalReports.Engine
 
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
     Private Sub btnRefresh_Click(sender As System.Object, e As System.EventArgs) Handles btnRefresh.Click

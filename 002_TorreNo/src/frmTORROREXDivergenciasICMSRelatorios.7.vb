@@ -1,6 +1,6 @@
 Imports TORROREXFuncoes
 
-Partial Public Class frmTORROREXDivergenciasICMSRelatorios
+Partial Public Class frmTORROREXDivergenciasICMS
     Inherits System.Windows.Forms.Form
 
 
@@ -180,127 +180,6 @@ Partial Public Class frmTORROREXDivergenciasICMSRelatorios
 
         Catch ex As Exception
 
-        End Try
-    End Sub
-    ''' <summary>
-    ''' Prints every grid row as one line of the small-business credit report, choosing the RJ
-    ''' layout when UF is "RJ".
-    ''' </summary>
-    Sub RelCreditoSimplesNacional()
-        Dim Titulo As String
-        Titulo = "6 - Relatório de Crédito Simples Nacional (Entrada) - SPED"
-
-        ' The loop runs inside the Try, so one bad cell stops the whole report and shows its
-        ' message.
-        Try
-
-
-            Dim DTE113Table As New Relatorio.DTE113DataTable
-            Dim DTE113Row As Relatorio.DTE113Row
-            DTE113Table.Namespace = "DTE113"
-
-            For X = 0 To dtg.Rows.Count - 1
-
-                DTE113Row = DTE113Table.NewRow()
-
-                ' This report reverses that key and puts the document number before the partner
-                ' code.
-                DTE113Row.NumeroOrdem = dtg.Rows(X).Cells("NUM_DOC").Value.ToString & Space(20) & dtg.Rows(X).Cells("COD_PART").Value.ToString
-                DTE113Row.DT_DOC = Format(CType(dtg.Rows(X).Cells("DT_DOC").Value.ToString, Date), "dd/MM/yyyy")
-                DTE113Row.NUM_DOC = dtg.Rows(X).Cells("NUM_DOC").Value.ToString
-                DTE113Row.COD_PART = dtg.Rows(X).Cells("COD_PART").Value.ToString
-                DTE113Row.NOM_PART = dtg.Rows(X).Cells("R150_PART_NOME").Value.ToString
-                DTE113Row.COD_ITEM = dtg.Rows(X).Cells("C170_COD_ITEM").Value.ToString
-                DTE113Row.DESCR_COMPL = dtg.Rows(X).Cells("C170_DESCR_COMPL").Value.ToString
-                DTE113Row.CFOP = dtg.Rows(X).Cells("C170_CFOP").Value.ToString
-                If dtg.Columns.Contains("XML_CFOPItem") Then DTE113Row.COD_SIT = dtg.Rows(X).Cells("XML_CFOPItem").Value.ToString
-                DTE113Row.AliquotaSN = CType(dtg.Rows(X).Cells("AliquotaSN").Value.ToString, Decimal)
-                DTE113Row.CreditoSN = dtg.Rows(X).Cells("CreditoSN").Value.ToString
-                DTE113Row.DiferencaSN = CType(dtg.Rows(X).Cells("DiferencaSN").Value.ToString, Decimal)
-
-                ' An empty cell is skipped, so the field stays unset instead of the conversion
-                ' throwing.
-                If dtg.Rows(X).Cells("C170_VL_BC_ICMS").Value.ToString <> "" Then DTE113Row.VL_BC_ICMS_ST = CType(dtg.Rows(X).Cells("C170_VL_BC_ICMS").Value.ToString, Decimal)
-                If dtg.Columns.Contains("AliqCredICMSSimplesNac_XML") Then
-                    If dtg.Rows(X).Cells("AliqCredICMSSimplesNac_XML").Value.ToString <> "" Then
-                        DTE113Row.ALIQ_ST = CType(dtg.Rows(X).Cells("AliqCredICMSSimplesNac_XML").Value.ToString, Decimal)
-                    End If
-                End If
-                DTE113Row.SER = dtg.Rows(X).Cells("RegimeTributario").Value.ToString
-                If dtg.Columns.Contains("E113") Then
-                    DTE113Row.E113 = dtg.Rows(X).Cells("E113").Value.ToString
-                    ' Only an exact uppercase "S" fills VL_Diferenca. Any other value leaves it
-                    ' unset.
-                    If dtg.Rows(X).Cells("E113").Value.ToString = "S" Then
-                        DTE113Row.VL_Diferenca = CType(dtg.Rows(X).Cells("ValorCredICMSSimplesNac").Value.ToString, Decimal)
-                    End If
-                    DTE113Row.CFOP_ITEM = dtg.Rows(X).Cells("OrigemTela").Value.ToString
-                End If
-                If dtg.Columns.Contains("ValorICMSSimplesNac_XML") Then
-                    If dtg.Rows(X).Cells("ValorICMSSimplesNac_XML").Value.ToString <> "" Then
-                        DTE113Row.VL_OPR = CType(dtg.Rows(X).Cells("ValorICMSSimplesNac_XML").Value.ToString, Decimal)
-                    End If
-                End If
-                If dtg.Columns.Contains("C170_VL_BC_ICMS") Then
-                    DTE113Row.VL_BC_ICMS_Calc = CType(dtg.Rows(X).Cells("C170_VL_BC_ICMS").Value.ToString, Decimal)
-                End If
-                DTE113Row.VL_ICMS = CType(dtg.Rows(X).Cells("C170_VL_ICMS").Value.ToString, Decimal)
-
-                If dtg.Columns.Contains("ProdutoInsumoConsumoCreditoICMS") Then
-                    DTE113Row.ConvenioProtocolo = dtg.Rows(X).Cells("ProdutoInsumoConsumoCreditoICMS").Value.ToString
-                End If
-                ' OrigemTela "13" fills the reversal amount from the item ICMS, and "14" fills the
-                ' amount to credit. Any other origin leaves both unset. This column is read
-                ' without a Contains check, so the grid must have it.
-                If dtg.Rows(X).Cells("OrigemTela").Value.ToString = "13" Then
-                    DTE113Row.VL_ICMS_Estorno = CType(dtg.Rows(X).Cells("C170_VL_ICMS").Value.ToString, Decimal)
-                ElseIf dtg.Rows(X).Cells("OrigemTela").Value.ToString = "14" Then
-                    DTE113Row.VL_Creditar = CType(dtg.Rows(X).Cells("ValorCredICMSSimplesNac").Value.ToString, Decimal)
-                End If
-                DTE113Row.DiferencaTotal = CType(dtg.Rows(X).Cells("Diferenca").Value.ToString, Decimal)
-
-                If dtg.Columns.Contains("AliqCredICMSSimplesNac") Then
-                    DTE113Row.ICMSAliqFinalOpeIntVar = CType(dtg.Rows(X).Cells("AliqCredICMSSimplesNac").Value.ToString, Decimal)
-                End If
-
-                DTE113Table.Rows.Add(DTE113Row)
-            Next
-
-            Dim TabelaCompleta As New DataSet
-            TabelaCompleta.Tables.Add(DTE113Table)
-
-
-            Dim Relatorio As New CrystalDecisions.CrystalReports.Engine.ReportClass
-            Dim rpt As New rpt_Diverge_CreditoSimplesNacional_Entrada
-            Dim rptRJ As New rpt_Diverge_CreditoSimplesNacional_Entrada_RJ
-            ' Both layouts are built and only one is used. The "RJ" match is exact and
-            ' case-sensitive.
-            If UF = "RJ" Then
-                Relatorio = rptRJ
-            Else
-                Relatorio = rpt
-            End If
-            DirectCast(Relatorio, CrystalDecisions.CrystalReports.Engine.ReportDocument).SetDataSource(TabelaCompleta)
-            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
-            Relatorio.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
-            Relatorio.DataDefinition.FormulaFields("Title").Text = "'" & Titulo & "'"
-            ' RJ shows this total under C197, and every other state under E113.
-            If UF = "RJ" Then
-                Relatorio.DataDefinition.FormulaFields("ColumnTitle").Text = "'Total C197 (Origem tela 13)'"
-            Else
-                Relatorio.DataDefinition.FormulaFields("ColumnTitle").Text = "'Total E113 (Origem tela 13)'"
-            End If
-
-            If DTE113Table.Rows.Count = 0 Then
-                Relatorio.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
-            End If
-
-            Dim frmRel As New rptViewer
-            frmRel.rptDocument = Relatorio
-            frmRel.ShowDialog()
-
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
         End Try
     End Sub
 End Class

@@ -310,7 +310,7 @@ Partial Public Class Arquivos
                 rr = rptSF09_comValor
             End If
             rr.SetDataSource(dt)
-            Dim frm As New rptViewer()
+            Dim frm As New TorreNo.rptViewer()
             frm.rptDocument = rr
             If ArquivoTotalizacaoPDF.Trim.Length = 0 Then
                 frm.ShowDialog()

@@ -173,7 +173,7 @@ Partial Public Class Arquivos
             Me.RS.Close()
 
             Dim oReport As New rptArquivosAuditLogAlteracao_
-            Dim oViewer As New rptViewer
+            Dim oViewer As New TorreNo.rptViewer
 
             Dim oDS As New DataSet
             oDS.Tables.Add(ds)
@@ -245,7 +245,7 @@ Partial Public Class Arquivos
 
 
             Dim oReport As New rptECFProcotolo_
-            Dim oViewer As New rptViewer
+            Dim oViewer As New TorreNo.rptViewer
 
             Dim oDS As New DataSet
             oDS.Tables.Add(ds)
@@ -323,7 +323,7 @@ Partial Public Class Arquivos
             Me.RS.Close()
 
             Dim oReport As New rptCuponsComCPF_
-            Dim oViewer As New rptViewer
+            Dim oViewer As New TorreNo.rptViewer
 
             Dim oDS As New DataSet
             oDS.Tables.Add(ds)
@@ -493,7 +493,7 @@ Partial Public Class Arquivos
             Me.RS.Close()
 
             Dim oReport As New rptCupomSAT
-            Dim oViewer As New rptViewer
+            Dim oViewer As New TorreNo.rptViewer
 
             Dim oDS As New DataSet
             oDS.Tables.Add(ds)

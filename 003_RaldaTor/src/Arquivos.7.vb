@@ -138,7 +138,7 @@ Partial Public Class Arquivos
             RS.Close()
 
             Dim objRel As New rptCupomNFC
-            Dim objFrmRel As New rptViewer
+            Dim objFrmRel As New TorreNo.rptViewer
             Dim ds As New DataSet
 
             ds.Tables.Add(cupomNFC)

@@ -86,7 +86,7 @@ Partial Public Class TORROREXMonitorClienteSAT
             rel.DataDefinition.FormulaFields("Empresa").Text = "'" & NomeIdentificacao & "'"
             rel.DataDefinition.FormulaFields("Texto").Text = "'" & textoTop & "'"
 
-            Dim FormViewer As New rptViewer
+            Dim FormViewer As New TorreNo.rptViewer
             FormViewer.rptDocument = rel
             ' ShowDialog blocks here until the viewer is closed, so the wait cursor stays until
             ' then.

@@ -397,7 +397,7 @@ Public Class frmCertDigitalManut
         Try
             Dim WebServices As New RalvaNia.RalvaNia
 
-            Call WebServices.ConsomeWebServicesNFE(myX509, URLServidor, RalvaNia.RalvaNia.UrlWSDL.wsNFeDistribuicaoDFe, PathSaida, NomeXML, Funcoes.CodigoUFCodigo(vUF), versao)
+            Call WebServices.ConsomeWebServicesNFE(myX509, URLServidor, RalvaNia.RalvaNia.UrlWSDL.NFeDistribuicaoDFe, PathSaida, NomeXML, Funcoes.CodigoUFCodigo(vUF), versao)
 
         Catch ex As Exception
             MsgBox("Problemas ao Acessar o WebServices da SEFAZ: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
@@ -419,9 +419,9 @@ Public Class frmCertDigitalManut
         XML.XmlResolver = Nothing
         XML.Load(NomeXML)
 
-        Dim List As Xml.XmlNodeList
+        Dim List As System.Xml.XmlNodeList
 
-        List = XML.GetElementsByTagName("retTORROREXMonitor")
+        List = XML.GetElementsByTagName("retRFDMonitor")
         If List.Count <> 0 Then
             For I = 0 To List(0).ChildNodes.Count - 1
                 If List(0).ChildNodes(I).Name.ToUpper = "cStat".ToUpper Then

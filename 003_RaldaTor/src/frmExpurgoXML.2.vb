@@ -296,7 +296,7 @@ Partial Public Class frmExpurgoXML
         ' closed at once.
         Relat.ExportToDisk(CrystalDecisions.[Shared].ExportFormatType.PortableDocFormat, ArquivoPDF)
 
-        Dim Rel As New rptViewer
+        Dim Rel As New TorreNo.rptViewer
 
         Rel.rptDocument = Relat
         ' ShowDialog blocks, so the success line is logged only after the user closes the viewer.

@@ -702,7 +702,7 @@ Partial Public Class frmMenu
         Dim QtdReenvio As Integer = 0
         Dim NotaExiste As Boolean = False
 
-        Dim ProcessarXML As New TORROREXFuncoes.ProcessarXML
+        Dim ProcessarXML As New BACALHAU_ProcessarXML
 
         ' The same routine is called for every model, including CT-e, SAT, NF3e and NFCom. Only
         ' NotaExiste is read afterwards to decide success; the other output variables are not used

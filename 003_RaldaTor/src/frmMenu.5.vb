@@ -533,7 +533,7 @@ Partial Public Class frmMenu
                 PossuiDACTEImpresso = False
 
                 Funcoes.GravaLogOperacao(Arquivo, CaixaEntradaSelecionada, "----Arquivo Validado com Sucesso! ----", Format(Now(), "ddMMyyyy") & "LOG_AdHoc.TXT")
-                Dim objProcessaXML As New TORROREXFuncoes.ProcessarXML
+                Dim objProcessaXML As New BACALHAU_ProcessarXML
 
                 ' The second-to-last flag is EhModelo57Ou55, so _BaseARC runs reach the processor
                 ' marked as such. The count of files settled so far is passed as well.

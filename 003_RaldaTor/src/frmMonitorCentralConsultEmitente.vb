@@ -247,7 +247,7 @@ Public Class frmMonitorCentralConsultEmitente
         rptCadastroEmitente.DataDefinition.FormulaFields("CNPJ").Text = "'" & CaixaEntrada & "'"
         rptCadastroEmitente.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & NomeCaixaEntrada & "'"
 
-        Dim rv As New rptViewer
+        Dim rv As New TorreNo.rptViewer
         rv.rptDocument = rptCadastroEmitente
         rv.ShowDialog()
 

@@ -311,7 +311,7 @@ Public Class frmMonitorCentralNFCVisaoSit
                 Relatorio.DataDefinition.FormulaFields.Item("SubMensagem").Text = "'Não existem registros a serem impressos.'"
             End If
 
-            Dim rptView As New rptViewer
+            Dim rptView As New TorreNo.rptViewer
             rptView.rptDocument = Relatorio
             rptView.ShowDialog()
 
@@ -415,7 +415,7 @@ Public Class frmMonitorCentralNFCVisaoSit
             rptdemo.DataDefinition.FormulaFields.Item("Data").Text = "'" + txtCompetencia.Text.Trim + "'"
             rptdemo.DataDefinition.FormulaFields.Item("NomeEmpresa").Text = "'" + "( " + Identificacao + " ) - " + NomeCaixaEntrada + "              " + "Filtro/Critério: " + cmbFiltros.Text + "'"
 
-            Dim rptView As New rptViewer
+            Dim rptView As New TorreNo.rptViewer
             rptView.rptDocument = rptdemo
             rptView.ShowDialog()
 
@@ -483,7 +483,7 @@ Public Class frmMonitorCentralNFCVisaoSit
             ' shows columns 3 to 33, while February 2009 stops at day 28 and leaves d29 to d31
             ' hidden.
             Do While Format(Data, "yyyyMM") = Format(txtCompetencia.Value, "yyyyMM")
-                d = 2 + Day(Data)
+                d = 2 + DateAndTime.Day(Data)
                 DataGridView1.Columns(d).Width = 32
                 DataGridView1.Columns(d).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
                 DataGridView1.Columns(d).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter

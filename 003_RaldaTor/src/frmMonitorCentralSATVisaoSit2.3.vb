@@ -453,7 +453,7 @@ Partial Public Class frmMonitorCentralSATVisaoSit2
                 rpt.DataDefinition.FormulaFields("SubMensagem").Text = "'Não existem registros a serem impressos.'"
             End If
 
-            Dim Viewer As rptViewer = New rptViewer
+            Dim Viewer As TorreNo.rptViewer = New TorreNo.rptViewer
 
             Viewer.rptDocument = rpt
             Viewer.ShowDialog()

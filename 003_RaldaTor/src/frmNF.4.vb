@@ -86,7 +86,7 @@ Partial Public Class frmNF
             rpt.DataDefinition.FormulaFields.Item("Texto").Text = "'" & textoTitulo & "'"
 
 
-            Dim rptExibir As New rptViewer
+            Dim rptExibir As New TorreNo.rptViewer
 
             rptExibir.rptDocument = rpt
             rptExibir.ShowDialog()

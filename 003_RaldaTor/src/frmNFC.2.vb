@@ -95,7 +95,7 @@ Partial Public Class frmNFC
             rptA.DataDefinition.FormulaFields.Item("Empresa").Text = "'" & NomeIdentificacao & "'"
             rptA.DataDefinition.FormulaFields.Item("Texto").Text = "'" & desc & "'"
 
-            Dim rptV As New rptViewer
+            Dim rptV As New TorreNo.rptViewer
             rptV.rptDocument = rptA
             ' ShowDialog blocks until the viewer closes, so the wait cursor stays until then.
             Call rptV.ShowDialog()

@@ -320,7 +320,7 @@ Public Class frmRFDListExtratoNFE
 
             ' The report layout must match the query branch, because each layout reads a different
             ' set of filled columns.
-            Dim Rel As New rptViewer
+            Dim Rel As New TorreNo.rptViewer
             If opcAnalítico.Checked Then
                 Dim RelNF As New rptExtratoNFE
                 RelNF.SetDataSource(DataSetAgregado)

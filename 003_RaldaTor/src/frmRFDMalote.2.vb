@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Partial Public Class frmRFDMalote
+Partial Public Class frmTORROREXMalote
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

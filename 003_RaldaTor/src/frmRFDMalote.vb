@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports TORROREXFuncoes
-Partial Public Class frmRFDMalote
+Partial Public Class frmTORROREXMalote
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

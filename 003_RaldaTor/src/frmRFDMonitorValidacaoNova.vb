@@ -14,7 +14,6 @@ Partial Public Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
     'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
 
     ''' <summary>
     ''' Each control field is declared WithEvents so Handles clauses can bind to it. Assigning a
@@ -208,43 +207,23 @@ Partial Public Class frmRFDMonitorValidacaoNova
     ''' These three Private product-code strings are Nothing until assigned. Calling a String method
     ''' on one of them before that throws a NullReferenceException.
     ''' </summary>
-    Dim CodigoProdutoEfetivadoUsoConsumo As String
-    Dim CodigoProdutoEfetivadoAtivo As String
-    Dim CodigoProdutoEfetivadoFormulacao As String
     ''' <summary>
     ''' These Private Booleans start False and act as off until code in this form sets them.
     ''' </summary>
-    Private DataEntradaDefaultHoje As Boolean
-    Private VirarStatusC As Boolean
 
-    Private MsgCompartilhaCadastro As Boolean
 
     '---------A PARTIR DAQUI
     'Variáveis Públicas do Módulo
     'Variáveis Windows Form
-    Public TipoDOCOperacao As String
 
     ''' <summary>
     ''' Everything from here to the closing marker is Public, so any code holding a reference to the
     ''' form can read and write it. Nothing in these declarations gives them values: the Booleans
     ''' start False and the Strings start Nothing.
     ''' </summary>
-    Public SomenteConsulta As Boolean
-    Public SomenteConsultaCadEmitente As Boolean
-    Public ConnectionStringDBCentralizador As String
-    Public MySettingsConnectionStringSPED As String
-    Public NomeDatabaseSPED As String
-    Public ConnectionStringDB2 As String
-
-    Public OpcaoCertificadoPublico As String
 
 
-    Public Identificacao As String
-    Public WorkStation As String
-    Public OrigemChamada As String
-    Public MySettingsIDCentralizador As String
-    Public MySettingsDigitarProdutoRelacionado As String
-    Public MySettingsPermCadastroProdutos As String
+
 
     ''' <summary>
     ''' These flags default to False, so each check they govern stays off unless it is turned on
@@ -252,87 +231,40 @@ Partial Public Class frmRFDMonitorValidacaoNova
     ''' </summary>
     Public ObrigatorioProdutoValidacao As Boolean
     Public ObrigatorioDigitarDataApuracao As Boolean
-    Public MySettingsBloqueioAplicacao As String
-    Public MySettingsCfopBloqueio As String
     Public BloqueiaSemGNRE As Boolean
     Public BloqueiaProdutorRural As Boolean
     Public BloqueiaSemReferenciada As Boolean
     '-----TERMINA AQUI
 
-    Private NfeXMLInnerXml As String
-    Private CadEmitXMLInnerXml As String
-    Private NCMCorrente As String
-    Private EANCorrente As String
-    Private EANTribCorrente As String
-    Private EANTrib As String
-    Private DescricaoCorrente As String
-    Private UnidadeCorrente As String
-    Private ConteudoXML As String
     ''' <summary>
     ''' Starts at 0, which is also a valid grid row index. A value of 0 alone does not show that a
     ''' row was ever chosen.
     ''' </summary>
-    Private LinhaCorrente As Integer
-    Private msgAlertaNaoRegular As String
 
     'Variáveis Novas
-    Public VinculaManifestacaoValidacao As String
     ''' <summary>
     ''' These Public Strings are Nothing until assigned. A caller that leaves one unset supplies
     ''' Nothing, not an empty string, to whatever reads it.
     ''' </summary>
-    Public GCD As String
-    Public TSPED As String
-    Public WSProducaoPRD As String
-    Public SPK As String
-    Public INV As String
-    Public Manifestacao As String
-    Public MinhaCaixaEntradaBaseRelacionaProduto As String
-    Public UFCaixaEntrada As String
     ''' <summary>
     ''' The day limits are typed as String, so they must be converted before any arithmetic.
     ''' Non-numeric text makes CInt throw an InvalidCastException.
     ''' </summary>
-    Public LimiteDiasManifestValidEstadual As String
-    Public LimiteDiasManifestValidInterEstadual As String
-    Public IndAtiv As String
     Public FlagCod9999 As Boolean
-    Public NomeCaixaEntrada As String
-    Public NomeCentralizador As String
 
-    Public MySettingsPathNFeWSDL As String
-    Public MySettingsCertificadoSerial As String
-    Public MySettingsleiauteConsSitNFe As String
-    Public MySettingsleiauteConsultaCadastro As String
-    Public MySettingsPathNFeXML As String
-    Public MySettingsUsuarioLogin As String
-    Public MySettingsPermSincronizacaoCad As String
-    Public MySettingsNotaFiscalSQL As String
-    Public AssumirZerosPLU As String
-    Public MySettingsPRD As String
-    Public MySettingsTSPED As String
-    Public MySettingsINTE As String
 
     ''' <summary>
     ''' Unlike its Public neighbours, this field is declared with Dim and is therefore Private. Only
     ''' this form's own code can set it.
     ''' </summary>
-    Dim UsarBaseFisicaSPED As Boolean
-    Public ObrigatorioValidarDuplicata As Boolean
-    Public IE As String
-    Public ModoSilenciosoChaveAcessoNFE As String
-    Public ModoSilenciosoCNPJEmitente As String
     ''' <summary>
     ''' This Boolean is False by default. The two silent-mode Strings above it are Nothing until a
     ''' caller fills them in.
     ''' </summary>
-    Public ModoSilencioso As Boolean
     ''' <summary>
     ''' Declared with Dim at class level, so it is Private to this form like the other Dim fields.
     ''' It holds Nothing rather than an empty string until something assigns it.
     ''' </summary>
-    Dim DataEntradaSaidaOriginal As String
-    Dim DataEmissaoNFE As String
 
     ''' <summary>
     ''' These three transaction fields live as long as the form, so a transaction started in one
@@ -342,35 +274,15 @@ Partial Public Class frmRFDMonitorValidacaoNova
     Dim objTran As OleDbTransaction
     Dim objTran2 As OleDbTransaction
     Dim objTran3 As OleDbTransaction
-    Dim Ambiente As String
-    Dim StatusConsultaNFe As String
-    Dim CodMsgSefaz As String
-    Dim MsgSefaz As String
     ''' <summary>
     ''' Funcoes is Nothing until an instance is assigned. No member can be reached through it before
     ''' then.
     ''' </summary>
-    Private Funcoes As TORROREXFuncoes.TORROREXMonitorFuncoes
-    Private TipoXML As String
-    Private UF As String
-    Public MySettingsValidaNCM As String
-    Public MySettingsTicketCompetenciaFechada As String
-    Dim FuncaoTicket As String
-    Public RelacionarProdutosNaoCadastrados As String
-    Public ImportarNotasBarradasProxDiaUtil As String
-    Public RevalidarNotasJaImportadasTSPED As String
 
     ''' <summary>
     ''' Private and False by default. It reads as False until code in this form sets it.
     ''' </summary>
-    Dim VeioCFOP As Boolean
 
-    Private Dormenia As Boolean
-    Private ValidacaoNegativaPrevia As Boolean
 
-    Public UFEmitente As String
-    Public ModoCalculoGNRE As Boolean
-    Public NomeComputador As String
-    Private ChaveAcessoPesquisada As String
 
 End Class

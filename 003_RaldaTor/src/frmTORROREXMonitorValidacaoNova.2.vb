@@ -1,4 +1,4 @@
-Partial Public Class frmTORROREXMonitorValidacaoNova
+Partial Public Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
     Public Sub btnConsultaNF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConsultaNF.Click

@@ -11,7 +11,7 @@ Imports CrystalDecisions.Shared
 
 Imports RalvaNia.wsPlanilhaExcel
 
-Partial Public Class frmTORROREXMonitorValidacaoNova
+Partial Public Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
 #Region "Metodos Responsabilidade"

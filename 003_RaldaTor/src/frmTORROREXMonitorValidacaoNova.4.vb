@@ -8,7 +8,7 @@ Imports System.Collections.Generic
 Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
 
-Partial Public Class frmTORROREXMonitorValidacaoNova
+Partial Public Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

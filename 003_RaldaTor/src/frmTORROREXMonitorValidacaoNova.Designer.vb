@@ -1,4 +1,4 @@
-Partial Class frmTORROREXMonitorValidacaoNova
+Partial Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
     'NOTA: o procedimento a seguir é exigido pelo Windows Form Designer
@@ -12,7 +12,7 @@ Partial Class frmTORROREXMonitorValidacaoNova
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmTORROREXMonitorValidacaoNova))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRFDMonitorValidacaoNova))
         DataGridViewCellStyle4 = New System.Windows.Forms.DataGridViewCellStyle()
         DataGridViewCellStyle5 = New System.Windows.Forms.DataGridViewCellStyle()
         DataGridViewCellStyle6 = New System.Windows.Forms.DataGridViewCellStyle()
@@ -2147,7 +2147,7 @@ Partial Class frmTORROREXMonitorValidacaoNova
         Me.lblPathSalvarXML.TabIndex = 155
         Me.lblPathSalvarXML.Text = "lblPathSalvarXML"
         '
-        'frmTORROREXMonitorValidacaoNova
+        'frmRFDMonitorValidacaoNova
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -2161,7 +2161,7 @@ Partial Class frmTORROREXMonitorValidacaoNova
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmTORROREXMonitorValidacaoNova"
+        Me.Name = "frmRFDMonitorValidacaoNova"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "(ConsultaNFE) - Consultar Chave Acesso DANFE Recebida"
         Me.TabControl1.ResumeLayout(False)

@@ -11,7 +11,7 @@ Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.CrystalReports.Engine
 Imports System.Net.Security
 
-Partial Class frmTORROREXMonitorValidacaoNova
+Partial Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
 #Region "Declaracao de Variaveis"

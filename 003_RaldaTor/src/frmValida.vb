@@ -448,7 +448,7 @@ Public Class frmValida
         Rpt.DataDefinition.FormulaFields.Item("Centralizador").Text = "'" & frmMenu.lblCentralizador.Text & "'"
         Rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & frmMenu.cmbCaixaEntrada.Text & "'"
 
-        Dim f As New rptViewer
+        Dim f As New TorreNo.rptViewer
         f.rptDocument = Rpt
 
         f.ShowDialog()

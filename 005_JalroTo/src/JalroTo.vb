@@ -11,6 +11,7 @@ Module JalroTo
     Public BaseCentralizadorEmManutencao As Boolean = False
     Public LogadoAmbienteHomologacao As String = ""
     Public ServidorTelveza As String = ""
+    Public ServidorCelera As String = ""
     Public Microcomputador As String = ""
     Public IDServidorAPP As String = ""
     Public Centralizador As String = ""
@@ -164,7 +165,7 @@ Module JalroTo
 
         ' A new transmission object is built on every run, so no state from it survives between
         ' runs.
-        Dim objRFDMonitorServices As New RFDMonitorTransmissao.RFDMonitorTransmissao()
+        Dim objRFDMonitorServices As New RFDMonitorTransmissao()
 
         ' Executar runs with no Try block, so an exception from it ends the job and the completion
         ' message below is never written.

@@ -225,7 +225,7 @@ Partial Public Class RFDMonitorTransmissao
                 Funcoes.GravaLogOperacao("", "", "Chamando  processar.ProcessaXMLNFe() - ConnectionStringMYGASGER: " & Regex.Replace(If(ConnectionStringMYGASGER, ""), "(?i)(password|pwd)\s*=[^;]*", "$1=********"), tLogOperacao)
                 Funcoes.GravaLogOperacao("", "", "Chamando  processar.ProcessaXMLNFe() - ConnectionStringDBCentralizador: " & Regex.Replace(If(ConnectionStringDBCentralizador, ""), "(?i)(password|pwd)\s*=[^;]*", "$1=********"), tLogOperacao)
                 Dim NroArquivos As Integer = 0
-                Dim processar As New TORROREXFuncoes.ProcessarXML
+                Dim processar As New RaldaTor.BACALHAU_ProcessarXML
                 processar.ProcessaXMLNFe(PathCaixaEntradaXML, "", False, IDServidorAPP, _
                                        tLogOperacao, QtdeLimiteArquivosXMLSubir, RodandoLocalmenteTelveza, PathErros, _
                                        SubPastaErros, PathBackupEnviados, SubPastaBackupEnviados, EmailGerenciamentoDestinatario, TORROREXFuncoes.Diversos.VersaoExecutavel(), ServidorTelveza, _

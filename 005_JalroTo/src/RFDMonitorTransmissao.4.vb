@@ -101,6 +101,7 @@ Partial Public Class RFDMonitorTransmissao
         Funcoes.GravaLogOperacao("", "", "Parametro PrecisaAtualizacaoDiaria = " & PrecisaAtualizacaoDiaria.ToString.Trim, ArquivoLogOperacao)
 
         ServidorTelveza = Trim(Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "ServidorTelveza", "sql.servidor.example"))
+        ServidorCelera = Trim(Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "ServidorCelera", ""))
 
         IDServidorAPP = Trim(Funcoes.INIRead(IniFile, "POP", "IDServidorAPP", ""))
 

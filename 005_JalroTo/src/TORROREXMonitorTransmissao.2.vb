@@ -5,11 +5,7 @@ Imports System.IO
 Imports System.IO.Directory
 Imports System.Xml
 
-Partial Public Class TORROREXMonitorTransmissao
-
-    Dim Funcoes As TORROREXFuncoes.TORROREXMonitorFuncoes
-
-    Dim IniFile As String
+Partial Public Class RFDMonitorTransmissao
 
 #Region "Sub -> ProcessarDownloadExtracaoSAT"
     ''' <summary>

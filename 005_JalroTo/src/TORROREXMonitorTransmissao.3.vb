@@ -7,7 +7,7 @@ Imports System.Net.Security
 Imports System.Net.Mail
 Imports Ionic.Utils.Zip
 
-Partial Public Class TORROREXMonitorTransmissao
+Partial Public Class RFDMonitorTransmissao
 
     ''' <summary>
     ''' Runs one extraction pass over every store the user may access. PLANILHA mode collects

@@ -7,7 +7,7 @@ Imports JalroTo.WebReferenceTORROREXTelas
 Imports Microsoft.Win32
 Imports System.Data.SqlClient
 
-Partial Public Class TORROREXMonitorTransmissao
+Partial Public Class RFDMonitorTransmissao
 
 #Region "Funções Excel"
 

@@ -56,11 +56,11 @@ Partial Public Class MatrizProdutos
     End Function
 
     Public Function SelectReferencial(ByVal Produto As String _
-                                    , ByRef DescricaoCapitulo As String _
-                                    , ByRef DescricaoItem As String _
-                                    , ByRef flagBebidas As String _
-                                    , ByRef OBS As String _
-                                    , ByRef DataHoraRevisaoIntegral As String) As Boolean
+                                    , Optional ByRef DescricaoCapitulo As String = "" _
+                                    , Optional ByRef DescricaoItem As String = "" _
+                                    , Optional ByRef flagBebidas As String = "" _
+                                    , Optional ByRef OBS As String = "" _
+                                    , Optional ByRef DataHoraRevisaoIntegral As String = "") As Boolean
         Dim MeuStatus As Integer
         Dim DataDrComando As Data.OleDb.OleDbDataReader
         Dim ConexaoDB As New Data.OleDb.OleDbConnection

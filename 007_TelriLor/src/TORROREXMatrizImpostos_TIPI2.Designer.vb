@@ -846,4 +846,51 @@ Partial Class TORROREXMatrizImpostos_TIPI2
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnBrowse As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnConsultarAdHocWS As System.Windows.Forms.Button
+    Friend WithEvents btnEditar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnExcluir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnExcluirRegistrosSelecionadosGestaoNCM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnExportExcel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnIniciarProcessamentoWS As System.Windows.Forms.Button
+    Friend WithEvents btnNovo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSalvar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents chkComData As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSemData As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSomenteReferenciais As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbFiltro As System.Windows.Forms.ToolStripComboBox
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents grpProcessamento As System.Windows.Forms.GroupBox
+    Friend WithEvents lblPlanilha As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents optIBPTAtual As System.Windows.Forms.RadioButton
+    Friend WithEvents optIBPTDivergencia As System.Windows.Forms.RadioButton
+    Friend WithEvents optIBPTProcessado As System.Windows.Forms.RadioButton
+    Friend WithEvents rdComEan As System.Windows.Forms.RadioButton
+    Friend WithEvents rdSemEan As System.Windows.Forms.RadioButton
+    Friend WithEvents rdTodos As System.Windows.Forms.RadioButton
+    Friend WithEvents sfd As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents tbWebServiceIBPT As System.Windows.Forms.TabPage
+    Friend WithEvents ts As System.Windows.Forms.ToolStrip
+    Friend WithEvents txtFiltro As System.Windows.Forms.ToolStripTextBox
 End Class

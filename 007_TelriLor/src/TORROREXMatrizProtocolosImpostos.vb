@@ -19,10 +19,4 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
     ''' </summary>
     Private i As Integer
 
-    'PÚBLICAS
-    ''' <summary>
-    ''' These are kept as text, so "3" and "03" compare unequal. Both start as Nothing until
-    ''' assigned.
-    ''' </summary>
-    Public ImpostoSolicitacaoMes As String
 End Class

@@ -106,7 +106,7 @@ Partial Public Class frmComparativoRevisao
         ' item makes a click load an empty table.
         If sender.name = "btnImportarXML" Then
 
-            Dim findxml As New frmTORROREXLerProdutosXML
+            Dim findxml As New frmRFDLerProdutosXML
             findxml.ShowDialog()
             dt = findxml.Tabela
 

@@ -245,7 +245,7 @@ Partial Public Class frmComparativoRevisao
         Dim RowItem As Relatorio.ComparativoRow
         Dim DT As Relatorio.ComparativoDataTable
         Dim Rpt As rpt_Comparativo 'CrystalDecisions.CrystalReports.Engine.ReportDocument
-        Dim frm As rptViewer
+        Dim frm As TorreNo.rptViewer
 
         '###########################################################################################
         'VALIDA
@@ -340,7 +340,7 @@ Partial Public Class frmComparativoRevisao
         ' e.g. Projeto X and box Y give '( X ) - Y'.
         Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & Projeto & " ) - " & CaixaEntrada & "'"
 
-        frm = New rptViewer
+        frm = New TorreNo.rptViewer
         frm.rptDocument = Rpt
         ' ShowDialog blocks until the viewer is closed.
         frm.ShowDialog()

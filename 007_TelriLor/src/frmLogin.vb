@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Public Class frmLogin
 
     Dim Funcoes As New Global.TORROREXFuncoes.GarbeBexFuncoes
-    Dim DB As New OleDbConnection
+    Dim DB As OleDbConnection
     Dim cmd As New OleDbCommand
     Dim SenhaDigitada As String
 
@@ -27,8 +27,6 @@ Public Class frmLogin
         Diversos.ConnectionStringRFDCAT = Funcoes.RetornaProviderDatabaseRFDCAT("", txtUsuarioLogin.Text.Trim())
         Diversos.ConnectionStringDB2 = Funcoes.RetornaProviderDatabaseMYGASGER("", txtUsuarioLogin.Text.Trim(), "")
 
-        DB.ConnectionString = Diversos.ConnectionStringDB2
-        cmd.Connection = DB
         cmd.CommandTimeout = 120
 
         Me.Text = Me.Text & " - Versão: " & VersaoExecutavelTelriLor()
@@ -73,6 +71,9 @@ Public Class frmLogin
         Dim sql As String = ""
         Dim reg As OleDbDataReader
         Try
+            ' The connection is made here, at the sign-in, and not with the form.
+            DB = New OleDbConnection(Diversos.ConnectionStringDB2)
+            cmd.Connection = DB
             If DB.State = ConnectionState.Closed Then
                 DB.Open()
             End If
@@ -180,7 +181,7 @@ Public Class frmLogin
         End Try
         reg = Nothing
         cmd = Nothing
-        If DB.State = ConnectionState.Open Then
+        If DB?.State = ConnectionState.Open Then
             DB.Close()
         End If
 

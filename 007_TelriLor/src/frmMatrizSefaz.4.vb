@@ -270,7 +270,7 @@ VerificaErro:
     ''' Runs only on chkInter changes. All the segment boxes are passed in, so column activation
     ''' uses their current states.
     ''' </summary>
-    Private Sub chkIndustria_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkInter.CheckedChanged
+    Private Sub chkIndustria_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkInter.CheckedChanged, chkIndustria.CheckedChanged, chkAtacado.CheckedChanged, chkVarejo.CheckedChanged, chkIndustriaInter.CheckedChanged, chkAtacadoInter.CheckedChanged, chkVarejoInter.CheckedChanged
         Dim MatrizProdutos As New MatrizProdutos(Diversos.ConnectionStringRFDCAT)
         MatrizProdutos.AtivarColunasGrid(DataGridView1, chkInter, chkIndustria, chkAtacado, chkVarejo, chkIndustriaInter, chkVarejoInter, chkAtacadoInter)
 

@@ -371,8 +371,7 @@ Continua:
 
 
                 Dim Itens As Integer
-                ' Starts at 1, so row 0 of tabItens is not read. The SAT loop below does the same.
-                For Itens = 1 To NFeLida.tabItens.Rows.Count - 1
+                For Itens = 0 To NFeLida.tabItens.Rows.Count - 1
                     Codigo = NFeLida.tabItens.Rows(Itens)("CodigoProduto").ToString.Trim
                     CodigoBarras = NFeLida.tabItens.Rows(Itens)("EAN").ToString.Trim
 
@@ -438,7 +437,7 @@ ProxItem:
                 Dim CodigoBarrasCalculado As String
 
                 Dim Itens As Integer
-                For Itens = 1 To SATLido.tabItens.Rows.Count - 1
+                For Itens = 0 To SATLido.tabItens.Rows.Count - 1
                     Codigo = SATLido.tabItens.Rows(Itens)("CodigoProduto").ToString.Trim
                     CodigoBarras = SATLido.tabItens.Rows(Itens)("EAN").ToString.Trim
 

@@ -8,6 +8,7 @@ Imports System.Security.Cryptography
 Partial Public Class frmSolicitacao3
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents btnGerarPrilaVo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnGerarPrilaVoEAN As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents chkOcultarOBVOLIX As CheckBox
 

@@ -198,15 +198,16 @@ namespace RFDRobo
 		private bool GravarLogTrafegoEmailRobo (string ServidorTelveza, string Centralizador, string Identificacao, string EmailDestino, string EmailOrigem, string Anexo, string Mensagem)
 		{
 			System.Data.OleDb.OleDbCommand oleDbCommand;
-			System.Data.OleDb.OleDbConnection oleDbConnection;
+			System.Data.OleDb.OleDbConnection oleDbConnection = null;
 			bool result = false;
-			oleDbConnection = new System.Data.OleDb.OleDbConnection ();
-			oleDbCommand = new System.Data.OleDb.OleDbCommand ();
 			string text = "";
-			oleDbConnection.ConnectionString = TORROREXFuncoes.TORROREXMonitorFuncoes.RetornaProviderDatabaseMYGASGER (ServidorTelveza, "RFDRobo", "N");
-			oleDbCommand.Connection = oleDbConnection;
 			bool flag;
 			try {
+				// Made here, where a failure is caught: without OLE DB (Mono) the constructor already throws.
+				oleDbConnection = new System.Data.OleDb.OleDbConnection ();
+				oleDbCommand = new System.Data.OleDb.OleDbCommand ();
+				oleDbConnection.ConnectionString = TORROREXFuncoes.TORROREXMonitorFuncoes.RetornaProviderDatabaseMYGASGER (ServidorTelveza, "RFDRobo", "N");
+				oleDbCommand.Connection = oleDbConnection;
 				flag = (oleDbConnection.State == System.Data.ConnectionState.Closed);
 				if (flag) {
 					oleDbConnection.Open ();
@@ -230,6 +231,7 @@ namespace RFDRobo
 				oleDbCommand.Parameters.AddWithValue ("@Mensagem", Mensagem ?? "");
 				oleDbCommand.CommandText = text;
 				oleDbCommand.ExecuteNonQuery ();
+				result = true;
 			} catch (System.Exception ex) {
 				ProjectData.SetProjectError (ex);
 				System.Exception ex2 = ex;
@@ -241,7 +243,7 @@ namespace RFDRobo
 				}));
 				ProjectData.ClearProjectError ();
 			} finally {
-				flag = (oleDbConnection.State == System.Data.ConnectionState.Open);
+				flag = (oleDbConnection != null && oleDbConnection.State == System.Data.ConnectionState.Open);
 				if (flag) {
 					oleDbConnection.Close ();
 				}

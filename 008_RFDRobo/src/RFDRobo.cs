@@ -28,10 +28,10 @@ namespace RFDRobo
         {
             Console.WriteLine("\r\nRFDMonitor - RFDRobo Iniciado e em Andamento ...");
             string ArquivoLogOperacao = ("LogOperacao_" + Microsoft.VisualBasic.Strings.Format(Microsoft.VisualBasic.DateAndTime.Now, "yyyyMMdd") + ".txt");
-            OleDbCommand command;
+            OleDbCommand command = null;
             string providerDatabase = "";
             string DataUltimaAtualizacaoDiaria;
-            OleDbConnection myCon;
+            OleDbConnection myCon = null;
             string DestinoEnvioModo = "";
             string IDServidor = "";
             string flagInstalaXML;
@@ -71,10 +71,7 @@ namespace RFDRobo
                     flagInstalaECF = TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "POP", "ECF", "N");
                     IDServidor = Strings.Trim(TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "POP", "IDServidorAPP", ""));
                     DestinoEnvioModo = TORROREXFuncoes.TORROREXMonitorFuncoes.INIRead(ArquivoIni, "RFDMONITORSERVICES", "DestinoEnvioModo", "1");
-                    myCon = new OleDbConnection();
-                    command = new OleDbCommand();
                     providerDatabase = TORROREXFuncoes.TORROREXMonitorFuncoes.RetornaProviderDatabaseMYGASGER(ServidorBanco, "RFDRobo", "N");
-                    myCon.ConnectionString = providerDatabase;
                     try
                     {
                         GravaLogOperacao("RFDRobo - Tentando Pingar o ValdaNoMonitor com o IDServidorAPP = " + IDServidor, ArquivoLogOperacao);
@@ -99,6 +96,10 @@ namespace RFDRobo
                             string VersaoAtual = "";
                             try
                             {
+                                // Made here, where a failure is caught: without OLE DB (Mono) the constructor already throws.
+                                myCon = new OleDbConnection();
+                                command = new OleDbCommand();
+                                myCon.ConnectionString = providerDatabase;
                                 if (myCon.State == ConnectionState.Closed) myCon.Open();
                                 string stringSQL = "select * from BRANCO.MYGASGER.dbo.RFDParametro";
                                 command.Connection = myCon;
@@ -116,7 +117,7 @@ namespace RFDRobo
                             }
                             finally
                             {
-                                if (myCon.State == ConnectionState.Open) myCon.Close();
+                                if (myCon != null && myCon.State == ConnectionState.Open) myCon.Close();
                             }
                             GravaLogOperacao("RFDRobo - Ultima DataUltimaAtualizacaoDiaria detectada: " + DataUltimaAtualizacaoDiaria, ArquivoLogOperacao);
                             bool PrecisaAtualizarVersao = false;

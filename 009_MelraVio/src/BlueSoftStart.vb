@@ -91,7 +91,7 @@ Public Class BlueSoftStart
                             Else
                                 Funcoes.GravaLogOperacao("", "", "Iniciando Inclusão/Alteração do Produto BlueSoft GTIN: " & ProdutoItem.gtinPrincipal & " [ProdutoKey: " & ProdutoItem.produtoKey.ToString() & "]", ArquivoLogOperacao)
 
-                                Dim objTORROREXProdutoWS As New TORROREXProdutoWS.TORROREXProdutoWS
+                                Dim objTORROREXProdutoWS As New RFDProdutoWS.RFDProdutoWS
                                 objTORROREXProdutoWS.Url = UrlWs
 
                                 'carrega objeto WS para preenchimento do Cadastro de Produtos BlueSoft

@@ -231,7 +231,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
                             End If
                         End If
 
-                        Dim NF0 As New TORROREXFuncoes.NF1Entrada(ConnectionStringSPED, TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim, "MELRAVIO")
+                        Dim NF0 As New TorreNo.NF1Entrada(ConnectionStringSPED, TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim, "MELRAVIO")
 
                         NumeroAnterior = TabelaNF0.Tables("NF0").Rows.Item(i)("NUMERO").ToString.Trim
                         NF0.CaixaEntrada = TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim
@@ -395,7 +395,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
                             Dim UsoNFEntrada As String
                             UsoNFEntrada = NF0.SelectCaixaEntradaUF(CaixaEntradaUF)
 
-                            If NF0.BuscaDadosProdutosVIEW(vetor(1), "", "S", UsoNFEntrada, "N", "N", "S", CaixaEntradaUF, DtaEntradaIncorporada) = True Then
+                            If NF0.BuscaDadosProdutosVIEW(vetor(1), "", "S", UsoNFEntrada, CaixaEntradaUF, DtaEntradaIncorporada) = True Then
 
                                 vetor(2) = NF0.Descricao.Trim
                                 vetor(0) = NF0.TipoItem

@@ -456,7 +456,7 @@ Module MelraVio
                 Funcoes.GravaLogOperacao("", "", vbCrLf & "===================== >>>>>>>>>>>>", ArquivoLogOperacao)
                 Try
                     Dim BS1 As New BlueSoftStart(BlueSoftAmbiente, BlueSoftAPIKey, ConnectionStringSPED, TabelaBasesSPED, NomeDatabaseSPED, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
-                    If BS1.CadastroProdutosBlueSoftParaPrisaro(BlueSoftDataHoraUltimaExecucaoProdutos) = False Then
+                    If BS1.CadastroProdutosBlueSoftParaEmalote(BlueSoftDataHoraUltimaExecucaoProdutos) = False Then
                         AtualizaDataSincronizacao = False
                     Else
                         ' The BlueSoft checkpoint lives in the INI and moves only on success. A
@@ -542,6 +542,23 @@ Module MelraVio
                 End If
             End If
 
+            ' ******************************************************************************************
+            ' *** Sincronizar FERIADOS
+            ' ******************************************************************************************
+            If ExecutarSincFeriados = "S" Then
+                Funcoes.GravaLogOperacao("", "", vbCrLf & "===================== >>>>>>>>>>>>", ArquivoLogOperacao)
+                Funcoes.GravaLogOperacao("", "", "Iniciando Processamento da MelraVioFeriados() ...", ArquivoLogOperacao)
+                Console.WriteLine(vbCrLf & "Iniciando Processamento da MelraVioFeriados() ...")
+
+                Dim ClasseSincFeriados As New MelraVioFeriados(ConnectionStringSPED, TabelaBasesSPED, NomeDatabaseSPED)
+                If ClasseSincFeriados.SincRFDFeriados(ArquivoLogOperacao) = False Then
+                    AtualizaDataSincronizacao = False
+                End If
+
+                Volumetria.GravaVolumetria("DadosSincFeriados.SincRFDFeriados")
+                PingarAtualizaValdaNoMonitor()
+            End If
+
             '***************************************************************
             '* Processar Impostos de Produtos x BlueSoft *
             '***************************************************************
@@ -550,7 +567,7 @@ Module MelraVio
                 Funcoes.GravaLogOperacao("", "", vbCrLf & "===================== >>>>>>>>>>>>", ArquivoLogOperacao)
                 Try
                     Dim BS1 As New BlueSoftStart(BlueSoftAmbiente, BlueSoftAPIKey, ConnectionStringSPED, TabelaBasesSPED, NomeDatabaseSPED, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
-                    If BS1.AtualizaImpostosProdutosPrisaroParaBlueSoft(BlueSoftDataHoraUltimaExecucaoImpostos) = False Then
+                    If BS1.AtualizaImpostosProdutosEmaloteParaBlueSoft(BlueSoftDataHoraUltimaExecucaoImpostos) = False Then
                         AtualizaDataSincronizacao = False
                     Else
                         Funcoes.INIWrite(IniFile, "RFDSINC", "BlueSoftDataHoraUltimaExecucaoImpostos", DataHoraAgoraDeFinal)

@@ -1,6 +1,3 @@
-Imports System.ComponentModel
-Imports System.Net
-
 ''' <summary>
 ''' Janela de progresso que baixa o arquivo de URLArquivoDownload para PathArquivoDestino assim que
 ''' aparece e se fecha sozinha ao terminar. Depois do ShowDialog o chamador lê DownloadOK e, quando
@@ -16,7 +13,7 @@ Public Class DisplayDownload
     Public DownloadOK As Boolean = False
     Public MensagemErro As String = ""
 
-    Private WithEvents Cliente As WebClient
+    Private WithEvents Cliente As System.Net.WebClient
     Private Interrompido As Boolean = False
 
     ''' <summary>O título da janela.</summary>
@@ -41,14 +38,14 @@ Public Class DisplayDownload
             If PathArquivoDestino.Trim.Length = 0 Then Throw New Exception("Caminho de Destino do Download Não Informado")
             Dim Pasta As String = IO.Path.GetDirectoryName(PathArquivoDestino)
             If Not String.IsNullOrEmpty(Pasta) AndAlso Not IO.Directory.Exists(Pasta) Then IO.Directory.CreateDirectory(Pasta)
-            Cliente = New WebClient()
+            Cliente = New System.Net.WebClient()
             Cliente.DownloadFileAsync(New Uri(URLArquivoDownload.Trim), PathArquivoDestino)
         Catch ex As Exception
             Terminar(ex)
         End Try
     End Sub
 
-    Private Sub Cliente_DownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs) Handles Cliente.DownloadProgressChanged
+    Private Sub Cliente_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles Cliente.DownloadProgressChanged
         If e.TotalBytesToReceive > 0 Then
             barProgresso.Value = Math.Max(0, Math.Min(100, e.ProgressPercentage))
             lblBytes.Text = Format(e.BytesReceived / 1024, "#,##0") & " KB de " & Format(e.TotalBytesToReceive / 1024, "#,##0") & " KB"
@@ -57,7 +54,7 @@ Public Class DisplayDownload
         End If
     End Sub
 
-    Private Sub Cliente_DownloadFileCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs) Handles Cliente.DownloadFileCompleted
+    Private Sub Cliente_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles Cliente.DownloadFileCompleted
         If e.Cancelled OrElse Interrompido Then
             Terminar(New Exception("Download Interrompido Pelo Usuário"))
         ElseIf e.Error IsNot Nothing Then

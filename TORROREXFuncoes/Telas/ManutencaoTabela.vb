@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' A gravação das telas de manutenção da biblioteca: transforma as linhas incluídas, alteradas e
 ''' excluídas de uma DataTable em INSERT, UPDATE e DELETE com parâmetros posicionais e os executa
@@ -70,12 +68,12 @@ Friend NotInheritable Class ManutencaoTabela
     ''' <summary>Executa os comandos numa transação: ou todos valem, ou nenhum.</summary>
     Public Shared Sub Executar(ByVal ConnectionString As String, ByVal Comandos As List(Of Comando))
         If Comandos.Count = 0 Then Exit Sub
-        Using Conexao As New OleDbConnection(ConnectionString)
+        Using Conexao As New System.Data.OleDb.OleDbConnection(ConnectionString)
             Conexao.Open()
-            Dim Transacao As OleDbTransaction = Conexao.BeginTransaction()
+            Dim Transacao As System.Data.OleDb.OleDbTransaction = Conexao.BeginTransaction()
             Try
                 For Each c As Comando In Comandos
-                    Using cmd As New OleDbCommand(c.SQL, Conexao, Transacao)
+                    Using cmd As New System.Data.OleDb.OleDbCommand(c.SQL, Conexao, Transacao)
                         cmd.CommandTimeout = 0
                         For i As Integer = 0 To c.Valores.Count - 1
                             cmd.Parameters.AddWithValue("@p" & i, If(c.Valores(i), DBNull.Value))

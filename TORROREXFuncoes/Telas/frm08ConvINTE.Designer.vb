@@ -52,7 +52,6 @@ Partial Class frm08ConvINTE
         'DataGridView1
         '
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colCFOP, Me.colCST, Me.colAplicacao, Me.colCFOPPara, Me.colCSTPara, Me.colAplicacaoComportamento, Me.colCodContIntegracao, Me.colCodContAux1, Me.colUsuarioManutencao, Me.colDataHoraManutencao})
-        Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

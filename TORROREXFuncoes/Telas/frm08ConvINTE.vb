@@ -21,6 +21,7 @@ Public Class frm08ConvINTE
     Private Shared ReadOnly Chaves() As String = {"TipoImposto", "NomeRegra", "CFOP", "CST", "Aplicacao"}
     Private Shared ReadOnly Colunas() As String = {"CFOP", "CST", "Aplicacao", "CFOPPara", "CSTPara", "AplicacaoComportamento", "CodContIntegracao", "CodContAux1", "UsuarioManutencao", "DataHoraManutencao"}
     Private Dados As DataTable
+    Private Abrindo As Boolean = False
 
     Public Shared Function NovaTabela() As DataTable
         Dim Tabela As New DataTable("TORROREXRegrasConvCFOP")
@@ -70,7 +71,9 @@ Public Class frm08ConvINTE
 
     Private Sub frm08ConvINTE_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         DataGridView1.AutoGenerateColumns = False
+        Abrindo = True
         cmbTipoImposto.SelectedIndex = Math.Max(0, cmbTipoImposto.Items.IndexOf(TipoImpostoIntegracao.Trim))
+        Abrindo = False
         cmbNomeRegra.Text = NomeRegraIntegracao.Trim
         Dados = NovaTabela()
         DataGridView1.DataSource = Dados
@@ -113,7 +116,7 @@ Public Class frm08ConvINTE
     End Sub
 
     Private Sub cmbTipoImposto_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTipoImposto.SelectedIndexChanged
-        If Me.Visible AndAlso MySettingsConnectionStringDB.Trim.Length <> 0 Then CarregarNomesRegras()
+        If Not Abrindo AndAlso MySettingsConnectionStringDB.Trim.Length <> 0 Then CarregarNomesRegras()
     End Sub
 
     Private Sub btnPesquisar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPesquisar.Click

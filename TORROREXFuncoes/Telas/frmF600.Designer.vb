@@ -52,7 +52,6 @@ Partial Class frmF600
         'DataGridView1
         '
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colIND_NAT_RET, Me.colDT_RET, Me.colVL_BC_RET, Me.colVL_RET, Me.colCOD_REC, Me.colIND_NAT_REC, Me.colCNPJ, Me.colVL_RET_PIS, Me.colVL_RET_COFINS, Me.colIND_DEC})
-        Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -1,5 +1,3 @@
-Imports System.Globalization
-
 ''' <summary>
 ''' Registro F600 da EFD Contribuições (contribuição retida na fonte) da caixa de entrada e
 ''' competência: consulta, inclusão, alteração e exclusão das retenções. Aberta de uma nota de
@@ -30,7 +28,7 @@ Public Class frmF600
         If TypeOf Valor Is String Then
             Dim Texto As String = DirectCast(Valor, String).Trim
             If Texto.Length = 0 Then Return 0D
-            Return Decimal.Parse(Texto, NumberStyles.Number, New CultureInfo("pt-BR"))
+            Return Decimal.Parse(Texto, Globalization.NumberStyles.Number, New Globalization.CultureInfo("pt-BR"))
         End If
         Return Convert.ToDecimal(Valor)
     End Function

@@ -70,7 +70,6 @@ Partial Class frmFilasAPP
         'dgvServidores
         '
         Me.dgvServidores.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colIDServidorAPP, Me.colStatus, Me.colDataHoraAtualizacao, Me.colObservacao})
-        Me.dgvServidores.AutoGenerateColumns = False
         Me.dgvServidores.AllowUserToAddRows = False
         Me.dgvServidores.AllowUserToDeleteRows = False
         Me.dgvServidores.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -113,7 +112,6 @@ Partial Class frmFilasAPP
         'DataGridView1
         '
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colIDSolicitacao, Me.colTarefa, Me.colOrigemSolicitacao, Me.colSituacao, Me.colDataHoraStatus, Me.colNomeCentralizador, Me.colNomeCaixaentrada, Me.colMsgErro})
-        Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -6,11 +6,14 @@
 Public Class frmFilasAPP
 
     Public ConnectionStringDB2 As String = ""
+    Private Abrindo As Boolean = False
 
     Private Sub frmFilasAPP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         dgvServidores.AutoGenerateColumns = False
         DataGridView1.AutoGenerateColumns = False
+        Abrindo = True
         cmbStatus.SelectedIndex = 0
+        Abrindo = False
         If ConnectionStringDB2.Trim.Length <> 0 Then Carregar()
     End Sub
 
@@ -48,11 +51,11 @@ Public Class frmFilasAPP
     End Sub
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
-        Carregar()
+        If ConnectionStringDB2.Trim.Length <> 0 Then Carregar()
     End Sub
 
     Private Sub cmbStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbStatus.SelectedIndexChanged
-        If Me.Visible Then Carregar()
+        If Not Abrindo AndAlso ConnectionStringDB2.Trim.Length <> 0 Then Carregar()
     End Sub
 
     Private Sub btnReiniciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReiniciar.Click

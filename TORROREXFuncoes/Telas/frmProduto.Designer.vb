@@ -55,7 +55,6 @@ Partial Class frmProduto
         'DataGridView1
         '
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProduto, Me.colCB, Me.colDescricao, Me.colApelido, Me.colcapitulo, Me.colitem, Me.colUnidadeEstoque, Me.colTipoItem, Me.colCodigoServico, Me.colProdutoEssencial, Me.colContaContabil, Me.colContaContabilEntradas, Me.colProdutoReferencialSPED, Me.colDesativado})
-        Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -47,7 +47,6 @@ Partial Class frmR1601
         'DataGridView1
         '
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colCOD_PART_IP, Me.colCOD_PART_IT, Me.colTOT_VS, Me.colTOT_ISS, Me.colTOT_OUTROS})
-        Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -38,7 +38,6 @@ Partial Class frmSuperFiltro
         '
         Me.dgvFiltros.AllowUserToAddRows = False
         Me.dgvFiltros.AllowUserToDeleteRows = False
-        Me.dgvFiltros.AutoGenerateColumns = False
         Me.dgvFiltros.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvFiltros.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colDescricao, Me.colOperador, Me.colValor})
         Me.dgvFiltros.Dock = System.Windows.Forms.DockStyle.Fill

@@ -69,6 +69,7 @@ Public Class frmSuperFiltro
     End Sub
 
     Private Sub frmSuperFiltro_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        dgvFiltros.AutoGenerateColumns = False
         dgvFiltros.DataSource = TabelaFiltro
     End Sub
 

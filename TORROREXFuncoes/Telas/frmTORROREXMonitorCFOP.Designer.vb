@@ -45,7 +45,6 @@ Partial Class frmTORROREXMonitorCFOP
         'DataGridView1
         '
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colCFOP, Me.colDescricao, Me.colContaContabilDebito, Me.colContaContabilCredito, Me.colCodigoHistoricoPadrao, Me.colComplementoHistoricoPadrao, Me.colMovimentaEstoque})
-        Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

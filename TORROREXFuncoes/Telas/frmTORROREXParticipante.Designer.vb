@@ -57,7 +57,6 @@ Partial Class frmTORROREXParticipante
         'DataGridView1
         '
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colCNPJCPF, Me.colRazaoSocial, Me.colIE, Me.colUF, Me.colCodigoCidade, Me.colCidade, Me.colEndereco, Me.colNro, Me.colComplemento, Me.colBairro, Me.colCEP, Me.colCodigoPais, Me.colPais, Me.colSuframa, Me.colTelefone})
-        Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -7,22 +7,15 @@ Namespace Global.Microsoft.Office.Interop.Outlook
 
     Public Enum OlDefaultFolders
         olFolderDeletedItems = 3
-        olFolderOutbox = 4
-        olFolderSentMail = 5
         olFolderInbox = 6
-        olFolderDrafts = 16
     End Enum
 
-    <System.Runtime.InteropServices.ComVisible(True), System.Runtime.InteropServices.ProgId("Outlook.Application")>
     Public Class Application
 
         ' Type is "MAPI", the only kind Outlook has.
         Public Function GetNamespace(Type As String) As [NameSpace]
             Return New [NameSpace]()
         End Function
-
-        Public Sub Quit()
-        End Sub
 
     End Class
 
@@ -41,21 +34,11 @@ Namespace Global.Microsoft.Office.Interop.Outlook
         Public Sub Logoff()
         End Sub
 
-        ' The folders at the top of the store.
-        Public ReadOnly Property Folders As Folders
-            Get
-                Return New Folders(PastaRaiz)
-            End Get
-        End Property
-
         Public Function GetDefaultFolder(FolderType As OlDefaultFolders) As MAPIFolder
             Dim Nome As String
             Select Case FolderType
                 Case OlDefaultFolders.olFolderInbox : Nome = "Caixa de Entrada"
                 Case OlDefaultFolders.olFolderDeletedItems : Nome = "Itens Excluídos"
-                Case OlDefaultFolders.olFolderSentMail : Nome = "Itens Enviados"
-                Case OlDefaultFolders.olFolderOutbox : Nome = "Caixa de Saída"
-                Case OlDefaultFolders.olFolderDrafts : Nome = "Rascunhos"
                 Case Else : Throw New ArgumentOutOfRangeException(NameOf(FolderType))
             End Select
             Return New MAPIFolder(System.IO.Directory.CreateDirectory(System.IO.Path.Combine(PastaRaiz, Nome)).FullName)
@@ -65,79 +48,23 @@ Namespace Global.Microsoft.Office.Interop.Outlook
 
     Public Class MAPIFolder
 
-        Friend Sub New(Diretorio As String)
-            FolderPath = Diretorio
-        End Sub
-
         ' The directory that holds this folder's items.
-        Public ReadOnly Property FolderPath As String
-
-        Public ReadOnly Property Name As String
-            Get
-                Return System.IO.Path.GetFileName(FolderPath)
-            End Get
-        End Property
-
-        Public ReadOnly Property Folders As Folders
-            Get
-                Return New Folders(FolderPath)
-            End Get
-        End Property
-
-        Public ReadOnly Property Items As Items
-            Get
-                Return New Items(FolderPath)
-            End Get
-        End Property
-
-    End Class
-
-    ' The subfolders of a folder, read afresh at each call, as Outlook shows them live.
-    Public Class Folders
-        Implements IEnumerable
-
-        Private ReadOnly Diretorio As String
+        Friend ReadOnly Diretorio As String
 
         Friend Sub New(Diretorio As String)
             Me.Diretorio = Diretorio
         End Sub
 
-        Private Function Lista() As List(Of MAPIFolder)
-            If Not System.IO.Directory.Exists(Diretorio) Then Return New List(Of MAPIFolder)
-            Return System.IO.Directory.GetDirectories(Diretorio).OrderBy(Function(d) d, StringComparer.OrdinalIgnoreCase).Select(Function(d) New MAPIFolder(d)).ToList()
-        End Function
-
-        Public ReadOnly Property Count As Integer
+        Public ReadOnly Property Items As Items
             Get
-                Return Lista().Count
+                Return New Items(Diretorio)
             End Get
         End Property
-
-        ' Index is the folder's name, or its position counted from 1. A missing folder throws, as in Outlook.
-        Default Public ReadOnly Property Item(Index As Object) As MAPIFolder
-            Get
-                If TypeOf Index Is String Then
-                    Dim Achada = Lista().FirstOrDefault(Function(p) String.Equals(p.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If Achada Is Nothing Then Throw New System.Runtime.InteropServices.COMException("Pasta não encontrada: " & CStr(Index))
-                    Return Achada
-                End If
-                Return Lista()(CInt(Index) - 1)
-            End Get
-        End Property
-
-        Public Function Add(Name As String, Optional Type As Object = Nothing) As MAPIFolder
-            Return New MAPIFolder(System.IO.Directory.CreateDirectory(System.IO.Path.Combine(Diretorio, Name)).FullName)
-        End Function
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Lista().GetEnumerator()
-        End Function
 
     End Class
 
     ' The mails of a folder: one MailItem for each file in its directory, by file name, read afresh at each call.
     Public Class Items
-        Implements IEnumerable
 
         Private ReadOnly Diretorio As String
 
@@ -163,41 +90,23 @@ Namespace Global.Microsoft.Office.Interop.Outlook
             End Get
         End Property
 
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Lista().GetEnumerator()
-        End Function
-
     End Class
 
     Public Class MailItem
 
-        Private Arquivo As String
+        Private ReadOnly Arquivo As String
 
         Friend Sub New(Arquivo As String)
             Me.Arquivo = Arquivo
         End Sub
 
-        ' The file's name stands for the subject; the store keeps no sender, recipients or body.
-        Public ReadOnly Property Subject As String
-            Get
-                Return System.IO.Path.GetFileName(Arquivo)
-            End Get
-        End Property
-
+        ' The store keeps no sender or recipients.
         Public ReadOnly Property SenderEmailAddress As String = ""
         Public ReadOnly Property [To] As String = ""
-        Public ReadOnly Property Body As String = ""
-        Public Property UnRead As Boolean = True
 
         Public ReadOnly Property EntryID As String
             Get
                 Return Arquivo
-            End Get
-        End Property
-
-        Public ReadOnly Property ReceivedTime As Date
-            Get
-                Return System.IO.File.GetLastWriteTime(Arquivo)
             End Get
         End Property
 
@@ -207,50 +116,42 @@ Namespace Global.Microsoft.Office.Interop.Outlook
             End Get
         End Property
 
-        Public Function Move(DestFldr As MAPIFolder) As Object
-            Dim Destino As String = System.IO.Path.Combine(DestFldr.FolderPath, System.IO.Path.GetFileName(Arquivo))
-            If System.IO.File.Exists(Destino) Then System.IO.File.Delete(Destino)
-            System.IO.File.Move(Arquivo, Destino)
-            Return New MailItem(Destino)
-        End Function
-
         ' As in Outlook, a deleted mail goes to the deleted items folder; deleted there, it is gone.
         Public Sub Delete()
-            Dim Excluidos As MAPIFolder = New [NameSpace]().GetDefaultFolder(OlDefaultFolders.olFolderDeletedItems)
-            If String.Equals(System.IO.Path.GetDirectoryName(Arquivo).TrimEnd(System.IO.Path.DirectorySeparatorChar), Excluidos.FolderPath.TrimEnd(System.IO.Path.DirectorySeparatorChar), StringComparison.OrdinalIgnoreCase) Then
+            Dim Excluidos As String = New [NameSpace]().GetDefaultFolder(OlDefaultFolders.olFolderDeletedItems).Diretorio
+            If String.Equals(System.IO.Path.GetDirectoryName(Arquivo).TrimEnd(System.IO.Path.DirectorySeparatorChar), Excluidos.TrimEnd(System.IO.Path.DirectorySeparatorChar), StringComparison.OrdinalIgnoreCase) Then
                 System.IO.File.Delete(Arquivo)
             Else
-                Arquivo = DirectCast(Move(Excluidos), MailItem).Arquivo
+                Dim Destino As String = System.IO.Path.Combine(Excluidos, System.IO.Path.GetFileName(Arquivo))
+                If System.IO.File.Exists(Destino) Then System.IO.File.Delete(Destino)
+                System.IO.File.Move(Arquivo, Destino)
             End If
         End Sub
 
     End Class
 
     Public Class Attachments
-        Implements IEnumerable
 
-        Private ReadOnly Lista As New List(Of Attachment)
+        Private ReadOnly Arquivo As String
 
         Friend Sub New(Arquivo As String)
-            Lista.Add(New Attachment(Arquivo))
+            Me.Arquivo = Arquivo
         End Sub
 
+        ' Each mail of the store has one attachment.
         Public ReadOnly Property Count As Integer
             Get
-                Return Lista.Count
+                Return 1
             End Get
         End Property
 
         ' Index counts from 1, as in Outlook.
         Default Public ReadOnly Property Item(Index As Object) As Attachment
             Get
-                Return Lista(CInt(Index) - 1)
+                If CInt(Index) <> 1 Then Throw New IndexOutOfRangeException()
+                Return New Attachment(Arquivo)
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Lista.GetEnumerator()
-        End Function
 
     End Class
 

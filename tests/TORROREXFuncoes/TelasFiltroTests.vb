@@ -1,7 +1,5 @@
-Imports Xunit
-
 ''' <summary>O filtro montado pelo usuário sobre uma grade (frmSuperFiltro), com grade ligada a dados e sem fonte.</summary>
-<Collection("Telas sob Xvfb")>
+<Xunit.Collection("Telas sob Xvfb")>
 Public Class TelasFiltroTests
 
     Private Shared Function TabelaProdutos() As DataTable
@@ -22,7 +20,7 @@ Public Class TelasFiltroTests
         Linha("Valor") = Valor
     End Sub
 
-    <Fact>
+    <Xunit.Fact>
     Public Sub MontaEstruturaFiltros_ListaAsColunasMenosAsExcluidasELigaOBotao()
         Using Tela As New Form, Grade As New DataGridView, Barra As New ToolStrip, Botao As New ToolStripButton("Filtros"), Filtro As New TORROREXFuncoes.frmSuperFiltro
             Tela.Controls.Add(Grade)
@@ -31,12 +29,12 @@ Public Class TelasFiltroTests
             Grade.DataSource = TabelaProdutos()
             Tela.Show()
             Filtro.MontaEstruturaFiltros(Botao, Grade, "UF|FlagSalvar|")
-            Assert.Equal(New String() {"Produto", "Aliquota"}, Filtro.TabelaFiltro.Rows.Cast(Of DataRow).Select(Function(r) r("Campo").ToString).ToArray())
-            Assert.Equal("Filtros", Botao.ToolTipText)
+            Xunit.Assert.Equal(New String() {"Produto", "Aliquota"}, Filtro.TabelaFiltro.Rows.Cast(Of DataRow).Select(Function(r) r("Campo").ToString).ToArray())
+            Xunit.Assert.Equal("Filtros", Botao.ToolTipText)
         End Using
     End Sub
 
-    <Fact>
+    <Xunit.Fact>
     Public Sub AplicarFiltro_UneOsCamposPreenchidosComANDEFiltraAVisaoDaGrade()
         Using Tela As New Form, Grade As New DataGridView, Filtro As New TORROREXFuncoes.frmSuperFiltro
             Tela.Controls.Add(Grade)
@@ -47,15 +45,15 @@ Public Class TelasFiltroTests
             Preenche(Filtro, "UF", "=", "sp")
             Preenche(Filtro, "Aliquota", ">", "15")
             Filtro.AplicarFiltro()
-            Assert.Equal("[UF] = 'sp' AND CONVERT([Aliquota], 'System.String') > '15'", Filtro.ExpressaoLogicaSQLFiltro)
+            Xunit.Assert.Equal("[UF] = 'sp' AND CONVERT([Aliquota], 'System.String') > '15'", Filtro.ExpressaoLogicaSQLFiltro)
             Preenche(Filtro, "Aliquota", "", "")
             Preenche(Filtro, "Produto", "Começa com", "220")
             Filtro.AplicarFiltro()
-            Assert.Equal(New String() {"22030000"}, dt.DefaultView.Cast(Of DataRowView).Select(Function(r) r("Produto").ToString).ToArray())
+            Xunit.Assert.Equal(New String() {"22030000"}, dt.DefaultView.Cast(Of DataRowView).Select(Function(r) r("Produto").ToString).ToArray())
         End Using
     End Sub
 
-    <Fact>
+    <Xunit.Fact>
     Public Sub AplicarFiltro_NumaGradeSemFonteEscondeAsLinhasQueNaoAtendem()
         Using Tela As New Form, Grade As New DataGridView, Filtro As New TORROREXFuncoes.frmSuperFiltro
             Tela.Controls.Add(Grade)
@@ -69,11 +67,11 @@ Public Class TelasFiltroTests
             Filtro.MontaEstruturaFiltros(Nothing, Grade, "")
             Preenche(Filtro, "Aliquota", ">=", "12")
             Filtro.AplicarFiltro()
-            Assert.Equal(New Boolean() {True, False, True}, Grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Visible).ToArray())
+            Xunit.Assert.Equal(New Boolean() {True, False, True}, Grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Visible).ToArray())
             Preenche(Filtro, "Aliquota", "=", "")
             Preenche(Filtro, "Produto", "Contém", "069")
             Filtro.AplicarFiltro()
-            Assert.Equal(New Boolean() {False, False, True}, Grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Visible).ToArray())
+            Xunit.Assert.Equal(New Boolean() {False, False, True}, Grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Visible).ToArray())
         End Using
     End Sub
 
