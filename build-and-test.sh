@@ -1,12 +1,13 @@
 #!/usr/bin/env bash
-# Builds every project of the solution and runs the tests under Mono (and Xvfb, for the forms).
+# Builds every project of the solution and runs the tests under Mono (and Xvfb, for the forms), in
+# the Brazilian locale that the programs require (they check the dd/MM/yyyy date format).
 # Ends with a plain line "N passed, N failed" taken from the runner's summary.
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build TORROREX.sln -nologo -v q -clp:NoSummary
 runner="$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)"
 set +e
-MONO_IOMAP=all timeout 1800 xvfb-run -a mono "$runner" tests/bin/Debug/Tests.dll -noshadow -parallel none | tee /tmp/xunit-summary.$$
+LANG=pt_BR.UTF-8 MONO_IOMAP=all timeout 1800 xvfb-run -a mono "$runner" tests/bin/Debug/Tests.dll -noshadow -parallel none | tee /tmp/xunit-summary.$$
 rc=${PIPESTATUS[0]}
 set -e
 line="$(grep -E 'Total: [0-9]+' /tmp/xunit-summary.$$ | tail -1)"

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Text
-Imports System.Xml
 
 ''' <summary>
 ''' INI files, the operation logs and the files the robots read and write (ECF and XML inboxes,

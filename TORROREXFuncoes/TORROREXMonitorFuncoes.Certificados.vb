@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Security.Cryptography.X509Certificates
-Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Digital certificates (ICP-Brasil A1): the holder's CNPJ and name, and the certificates kept

@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Globalization
-Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
 ''' Combos, grids and report filling: the fixed lists of the fiscal tables (UF, CFOP, CST, origin,

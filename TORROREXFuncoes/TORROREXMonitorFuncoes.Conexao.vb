@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Globalization
-Imports System.IO
-Imports System.Text
 
 ''' <summary>
 ''' Connection strings, servers and the database helpers: the OLE DB strings the callers open

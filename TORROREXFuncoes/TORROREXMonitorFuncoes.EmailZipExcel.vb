@@ -1,11 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Globalization
-Imports System.IO
-Imports System.IO.Compression
-Imports System.Net.Mail
-Imports DocumentFormat.OpenXml
-Imports DocumentFormat.OpenXml.Packaging
-Imports DocumentFormat.OpenXml.Spreadsheet
 
 ''' <summary>
 ''' E-mail (System.Net.Mail), compressed files (GZip/Zip) and spreadsheets: the export of grids
@@ -270,26 +262,26 @@ Partial Public Class TORROREXMonitorFuncoes
                 Exit Sub
             End If
             If File.Exists(Arquivo) Then File.Delete(Arquivo)
-            Using Documento As SpreadsheetDocument = SpreadsheetDocument.Create(Arquivo, SpreadsheetDocumentType.Workbook)
+            Using Documento As SpreadsheetDocument = SpreadsheetDocument.Create(Arquivo, OXML.SpreadsheetDocumentType.Workbook)
                 Dim Pasta As WorkbookPart = Documento.AddWorkbookPart()
-                Pasta.Workbook = New Workbook()
+                Pasta.Workbook = New OX.Workbook()
                 Dim Estilos As WorkbookStylesPart = Pasta.AddNewPart(Of WorkbookStylesPart)()
                 Estilos.Stylesheet = FolhaDeEstilos()
-                Dim Planilhas As Sheets = Pasta.Workbook.AppendChild(New Sheets())
+                Dim Planilhas As OX.Sheets = Pasta.Workbook.AppendChild(New OX.Sheets())
                 Dim Numero As UInteger = 1
                 For Each Tabela As DataTable In Tabelas
                     Dim Parte As WorksheetPart = Pasta.AddNewPart(Of WorksheetPart)()
-                    Dim Dados As New SheetData()
+                    Dim Dados As New OX.SheetData()
                     Dim LinhaAtual As UInteger = 1
                     EscreveTabela(Dados, Tabela, LinhaAtual)
                     If Numero = 1 AndAlso Abaixo IsNot Nothing Then
                         LinhaAtual += 1UI
                         EscreveTabela(Dados, Abaixo, LinhaAtual)
                     End If
-                    Parte.Worksheet = New Worksheet(Dados)
+                    Parte.Worksheet = New OX.Worksheet(Dados)
                     Dim Nome As String = If(String.IsNullOrEmpty(Tabela.TableName), "Plan" & Numero, Tabela.TableName)
                     If Nome.Length > 31 Then Nome = Nome.Substring(0, 31)
-                    Planilhas.Append(New Sheet() With {.Id = Pasta.GetIdOfPart(Parte), .SheetId = Numero, .Name = Nome})
+                    Planilhas.Append(New OX.Sheet() With {.Id = Pasta.GetIdOfPart(Parte), .SheetId = Numero, .Name = Nome})
                     Numero += 1UI
                 Next
                 Pasta.Workbook.Save()
@@ -297,15 +289,15 @@ Partial Public Class TORROREXMonitorFuncoes
         End Sub
 
         ' Header row (bold, style 1) and then the rows; LinhaAtual ends on the next free row.
-        Private Shared Sub EscreveTabela(ByVal Dados As SheetData, ByVal Tabela As DataTable, ByRef LinhaAtual As UInteger)
-            Dim Cabecalho As New Row() With {.RowIndex = LinhaAtual}
+        Private Shared Sub EscreveTabela(ByVal Dados As OX.SheetData, ByVal Tabela As DataTable, ByRef LinhaAtual As UInteger)
+            Dim Cabecalho As New OX.Row() With {.RowIndex = LinhaAtual}
             For i As Integer = 0 To Tabela.Columns.Count - 1
                 Cabecalho.Append(CelulaTexto(i, LinhaAtual, Tabela.Columns(i).ColumnName, 1UI))
             Next
             Dados.Append(Cabecalho)
             LinhaAtual += 1UI
             For Each Registro As DataRow In Tabela.Rows
-                Dim Linha As New Row() With {.RowIndex = LinhaAtual}
+                Dim Linha As New OX.Row() With {.RowIndex = LinhaAtual}
                 For i As Integer = 0 To Tabela.Columns.Count - 1
                     Linha.Append(CelulaValor(i, LinhaAtual, Registro(i)))
                 Next
@@ -314,12 +306,12 @@ Partial Public Class TORROREXMonitorFuncoes
             Next
         End Sub
 
-        Private Shared Function CelulaValor(ByVal Coluna As Integer, ByVal Linha As UInteger, ByVal Valor As Object) As Cell
+        Private Shared Function CelulaValor(ByVal Coluna As Integer, ByVal Linha As UInteger, ByVal Valor As Object) As OX.Cell
             If Valor Is Nothing OrElse TypeOf Valor Is DBNull Then Return CelulaTexto(Coluna, Linha, "", 0UI)
             If TypeOf Valor Is Decimal OrElse TypeOf Valor Is Double OrElse TypeOf Valor Is Single OrElse TypeOf Valor Is Integer OrElse
                TypeOf Valor Is Long OrElse TypeOf Valor Is Short OrElse TypeOf Valor Is Byte Then
-                Return New Cell() With {.CellReference = Referencia(Coluna, Linha), .DataType = CellValues.Number,
-                                        .CellValue = New CellValue(Convert.ToDecimal(Valor).ToString(CultureInfo.InvariantCulture))}
+                Return New OX.Cell() With {.CellReference = Referencia(Coluna, Linha), .DataType = OX.CellValues.Number,
+                                        .CellValue = New OX.CellValue(Convert.ToDecimal(Valor).ToString(CultureInfo.InvariantCulture))}
             End If
             If TypeOf Valor Is Date Then
                 Dim Data As Date = CDate(Valor)
@@ -328,9 +320,9 @@ Partial Public Class TORROREXMonitorFuncoes
             Return CelulaTexto(Coluna, Linha, Convert.ToString(Valor), 0UI)
         End Function
 
-        Private Shared Function CelulaTexto(ByVal Coluna As Integer, ByVal Linha As UInteger, ByVal Texto As String, ByVal Estilo As UInteger) As Cell
-            Return New Cell(New InlineString(New Text(Texto) With {.Space = SpaceProcessingModeValues.Preserve})) With {
-                .CellReference = Referencia(Coluna, Linha), .DataType = CellValues.InlineString, .StyleIndex = Estilo}
+        Private Shared Function CelulaTexto(ByVal Coluna As Integer, ByVal Linha As UInteger, ByVal Texto As String, ByVal Estilo As UInteger) As OX.Cell
+            Return New OX.Cell(New OX.InlineString(New OX.Text(Texto) With {.Space = OXML.SpaceProcessingModeValues.Preserve})) With {
+                .CellReference = Referencia(Coluna, Linha), .DataType = OX.CellValues.InlineString, .StyleIndex = Estilo}
         End Function
 
         ' A1-style reference of a 0-based column.
@@ -346,13 +338,13 @@ Partial Public Class TORROREXMonitorFuncoes
         End Function
 
         ' Style 0 plain, style 1 bold (the header).
-        Private Shared Function FolhaDeEstilos() As Stylesheet
-            Return New Stylesheet(
-                New Fonts(New DocumentFormat.OpenXml.Spreadsheet.Font(), New DocumentFormat.OpenXml.Spreadsheet.Font(New Bold())) With {.Count = 2UI},
-                New Fills(New Fill(New PatternFill() With {.PatternType = PatternValues.None}),
-                          New Fill(New PatternFill() With {.PatternType = PatternValues.Gray125})) With {.Count = 2UI},
-                New Borders(New Border()) With {.Count = 1UI},
-                New CellFormats(New CellFormat(), New CellFormat() With {.FontId = 1UI, .ApplyFont = True}) With {.Count = 2UI})
+        Private Shared Function FolhaDeEstilos() As OX.Stylesheet
+            Return New OX.Stylesheet(
+                New OX.Fonts(New OX.Font(), New OX.Font(New OX.Bold())) With {.Count = 2UI},
+                New OX.Fills(New OX.Fill(New OX.PatternFill() With {.PatternType = OX.PatternValues.None}),
+                          New OX.Fill(New OX.PatternFill() With {.PatternType = OX.PatternValues.Gray125})) With {.Count = 2UI},
+                New OX.Borders(New OX.Border()) With {.Count = 1UI},
+                New OX.CellFormats(New OX.CellFormat(), New OX.CellFormat() With {.FontId = 1UI, .ApplyFont = True}) With {.Count = 2UI})
         End Function
 
         Private Shared Sub GravaTexto(ByVal Arquivo As String, ByVal Tabela As DataTable, ByVal Abaixo As DataTable, ByVal Separador As String)

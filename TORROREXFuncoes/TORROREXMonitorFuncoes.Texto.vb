@@ -1,5 +1,3 @@
-Imports System.Globalization
-Imports System.Text
 
 ''' <summary>
 ''' Text and numbers: the SQL literals (aspas, SQLDecimal, SQLDate), the reading of numbers in

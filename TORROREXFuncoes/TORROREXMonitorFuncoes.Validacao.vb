@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Validation and fiscal rules: CNPJ/CPF and Inscrição Estadual check digits, UF codes, tax

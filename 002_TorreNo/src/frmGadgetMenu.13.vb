@@ -15,74 +15,6 @@ Partial Public Class frmGadgetMenu
 
 #Region "SPED CONTABIL"
 
-    ''' <summary>
-    ''' Opens the period-locking screen for the selected inbox. Besides the shared guards, it also
-    ''' requires PermGestaoCompetencia to be something other than "N".
-    ''' </summary>
-    Private Sub btnBloqueioTicketsTurboSped_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBloqueioTicketsTurboSped.Click
-        Try
-            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            ' The clicked menu item is passed as sender, so permission is decided per screen. Any
-            ' exception raised by the check is shown and treated as a denial.
-            If Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        ' The combo holds a sentinel entry that stands for all permitted inboxes. These screens
-        ' work on one inbox only, so both the sentinel and no selection (index -1) are rejected.
-        If Me.cmbCaixaEntrada.SelectedIndex = -1 Or Me.cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        ' A locked inbox is refused silently. The user gets no prompt here, unlike the checks
-        ' above.
-        If Me.CaixaEntradaBloqueada = True Then
-            Exit Sub
-        End If
-
-        ' This is an extra per-user switch on top of the screen permission. Only the exact value
-        ' "N" blocks. An empty or any other value lets the user through.
-        If My.Settings.PermGestaoCompetencia = "N" Then
-            MsgBox("Seu Usuário Não Possui Permissão Para Esta Funcionalidade", MsgBoxStyle.Exclamation, "MENSAGEM")
-            Exit Sub
-        End If
-
-        Dim frmBloqueio As New RaldaTor.frmTORROREXBloqueioCompTurboSped
-
-        ' The inbox name is appended to the title so the dialog shows which inbox it is working
-        ' on.
-        frmBloqueio.Text = frmBloqueio.Text & "   (" & Me.cmbCaixaEntrada.Text.Trim & ")"
-        frmBloqueio.CaixaEntrada = Me.CaixaEntradaSelecionada
-        frmBloqueio.NomeCaixaEntrada = Me.cmbCaixaEntrada.Text.Trim
-        frmBloqueio.ConnectionStringSPED = Me.ConnectionStringSPED
-        frmBloqueio.ConnectionStringDB2 = ConnectionStringDB2
-        frmBloqueio.MySettingsPermGestaoCompetencia = My.Settings.PermGestaoCompetencia
-        frmBloqueio.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
-        frmBloqueio.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
-        frmBloqueio.MySettingsConnectionStringDB = ConnectionStringDB
-        frmBloqueio.MySettingsIDCentralizador = IDCentralizador
-        frmBloqueio.MySettingsAdminUser = PerfilUsuario
-        frmBloqueio.MySettingsCaixasEntradasRestritas = CaixasEntradasRestritas
-        frmBloqueio.GCD = Me.GCD
-        frmBloqueio.MySettingsPathNFeXML = My.Settings.PathNFeXML
-        ' The wait cursor is set before DoEvents so it is painted before the modal dialog starts
-        ' its own loading.
-        Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
-        frmBloqueio.ShowDialog()
-
-    End Sub
 
     Private Sub mnuConversaoSintegra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuConversaoSintegra.Click
         Try
@@ -231,7 +163,7 @@ Partial Public Class frmGadgetMenu
             Exit Sub
         End If
 
-        Dim frm As New TORROREXApuracaoImpostos
+        Dim frm As New RFDApuracaoImpostos
         frm.ConnectionStringMYGASGER = ConnectionStringDB2
         frm.ConnectionStringCENTRALIZADOR = ConnectionStringDB
         frm.ShowDialog()
@@ -311,45 +243,6 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    Private Sub mnuR2010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuR2010.Click
-        Try
-            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        If Me.cmbCaixaEntrada.SelectedIndex = -1 Or Me.cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If Me.CaixaEntradaBloqueada = True Then
-            Exit Sub
-        End If
-
-        Dim frm As New R2010
-        frm.ConnectionStringMYGASGER = ConnectionStringDB2
-        frm.ConnectionStringCENTRALIZADOR = ConnectionStringDB
-        frm.CaixaEntrada = Me.CaixaEntradaSelecionada
-        frm.MySettingsUsuarioLogin = UsuarioLogin
-        frm.MySettingsNomeCentralizador = NomeCentralizador
-        frm.MySettingsCentralizador = IDCentralizador
-        ' The same R2010 form also backs the R2020 menu item. TipoServico is the only value that
-        ' tells the two apart here ("T" here, "P" there).
-        frm.TipoServico = "T"
-        frm.ShowDialog()
-
-    End Sub
 
     Private Sub btnParametrosContasSpedCFOP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParametrosContasSpedCFOP.Click
         Try
@@ -422,44 +315,6 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ''' <summary>
-    ''' Opens the R2010 form with TipoServico "P". Unlike the R2010 handler, it sets only the
-    ''' connection strings and the inbox.
-    ''' </summary>
-    Private Sub mnuR2020_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuR2020.Click
-        Try
-            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        If Me.cmbCaixaEntrada.SelectedIndex = -1 Or Me.cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If Me.CaixaEntradaBloqueada = True Then
-            Exit Sub
-        End If
-
-        Dim frm2010 As New R2010
-        frm2010.ConnectionStringMYGASGER = ConnectionStringDB2
-        frm2010.ConnectionStringCENTRALIZADOR = ConnectionStringDB
-        frm2010.CaixaEntrada = Me.CaixaEntradaSelecionada
-        frm2010.TipoServico = "P"
-
-        frm2010.ShowDialog()
-    End Sub
 
     Private Sub mnuR2070_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuR2070.Click
         Try

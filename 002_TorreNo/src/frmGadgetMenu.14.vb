@@ -55,44 +55,6 @@ Partial Public Class frmGadgetMenu
 
 #Region "EFD REINF"
 
-    Private Sub mnu711_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu711.Click
-        ' Any exception from the permission lookup counts as a refusal: its text is shown and the
-        ' screen does not open. This check runs before the inbox checks, so a user without access
-        ' never sees the inbox prompts.
-        Try
-            Dim AutorizacaoUsuario As New TORROREXFuncoes.Seguranca(My.MySettings.Default.UsuarioLogin)
-            If Not AutorizacaoUsuario.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaBloqueada Then
-            Exit Sub
-        End If
-
-        Dim frmSpedReinf As New TORROREXReinfPrincipal
-
-        frmSpedReinf.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        frmSpedReinf.ConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-
-        frmSpedReinf.CaixaEntrada = CaixaEntradaSelecionada
-        ' GCD is passed only to the Reinf screen.
-        frmSpedReinf.GCD = GCD
-        frmSpedReinf.ShowDialog()
-    End Sub
 
 #End Region
 
@@ -249,64 +211,6 @@ Partial Public Class frmGadgetMenu
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub RelatoriosDeServicosMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RelatoriosDeServicosMenuItem.Click
-        Try
-            Dim AutorizacaoUsuario As New TORROREXFuncoes.Seguranca(My.MySettings.Default.UsuarioLogin)
-            If Not AutorizacaoUsuario.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaBloqueada Then
-            Exit Sub
-        End If
-
-        Dim frmDivergenciaServicos As New frmTORROREXDivergenciasServicos
-        frmDivergenciaServicos.Text = "Relatório de Serviços - (" & cmbCaixaEntrada.Text.Trim & ")"
-        frmDivergenciaServicos.CaixaEntrada = CaixaEntradaSelecionada
-        frmDivergenciaServicos.ConnectionStringSPED = ConnectionStringSPED
-        frmDivergenciaServicos.NomeCaixaEntrada = NomeCaixaEntrada
-        frmDivergenciaServicos.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        frmDivergenciaServicos.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-        frmDivergenciaServicos.MySettingsEstaServidorHistorico = My.MySettings.Default.EstaServidorHistorico
-        frmDivergenciaServicos.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
-        frmDivergenciaServicos.TSPED = TSPED
-        frmDivergenciaServicos.MySettingsUsuarioLogin = My.MySettings.Default.UsuarioLogin
-        frmDivergenciaServicos.RegimeTributario = RegimeTributario
-
-        ' IndAtiv and UF are read fresh from the inbox record rather than taken from this form's
-        ' fields. If the record is missing, the already-configured form is dropped without being
-        ' shown and without a message.
-        Dim ClsCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
-        ' The record is read through ConnectionStringDB, which is set explicitly here after
-        ' construction.
-        ClsCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
-        ClsCaixaEntrada.Identificacao = CaixaEntradaSelecionada
-        If Not ClsCaixaEntrada.SelectRegistro Then
-            Return
-        End If
-        frmDivergenciaServicos.IndAtiv = ClsCaixaEntrada.IndAtiv
-        frmDivergenciaServicos.UF = ClsCaixaEntrada.UF
-
-        Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
-        frmDivergenciaServicos.ShowDialog()
-        Me.Cursor = Cursors.Default
-
-    End Sub
 
 #End Region
 
@@ -342,41 +246,6 @@ Partial Public Class frmGadgetMenu
 
 #Region "APURACAO CENTRALIZADA"
 
-    ''' <summary>
-    ''' This screen is gated only by TSPED and the inbox's CentralizaValores flag, not by the
-    ''' permission and selection checks the other menu items run.
-    ''' </summary>
-    Private Sub mnuApuracaoCentralizada_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuApuracaoCentralizada.Click
-
-        ' Only the exact value "N" refuses here. The billing screen instead requires "S", so an
-        ' empty or other TSPED opens this screen but not that one.
-        If TSPED = "N" Then
-            MsgBox("Funcionalidade não Disponível!", MsgBoxStyle.Exclamation, "HOMOLOGACAO")
-            Exit Sub
-        End If
-
-        Dim ClsCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
-        ClsCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
-        ClsCaixaEntrada.Identificacao = CaixaEntradaSelecionada
-        ' When the inbox record is not found, the click ends without a message.
-        If Not ClsCaixaEntrada.SelectRegistro Then
-            Return
-        End If
-
-        If ClsCaixaEntrada.CentralizaValores = False Then
-            MsgBox("Operação Permitida Somente na Caixa de Entrada Centralizadora!", MsgBoxStyle.Exclamation, "ERRO")
-            Exit Sub
-        End If
-
-        Dim frmApuracaoCentralizada As New TORROREXCentralizaValores
-
-        frmApuracaoCentralizada.MySettingsConnectionString = Diversos.ConnectionStringDB2
-        frmApuracaoCentralizada.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-        frmApuracaoCentralizada.MySettingsUsuarioLogin = My.MySettings.Default.UsuarioLogin
-        frmApuracaoCentralizada.CaixaEntrada = CaixaEntradaSelecionada
-        frmApuracaoCentralizada.ShowDialog()
-
-    End Sub
 
 #End Region
 

@@ -553,61 +553,6 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    Private Sub mnuManutProdutoEmitente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuManutProdutoEmitente.Click
-
-        Try
-
-            Dim oSeg As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If Not oSeg.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) Then
-
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-
-            End If
-
-        Catch ex As Exception
-
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-
-        End Try
-
-        ' Unlike btnManutCadProd, this screen does not check PermCadastroProdutos, the regime or
-        ' the activity indicator.
-        If cmbCaixaEntrada.SelectedIndex = -1 Or (cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>") Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-
-        End If
-
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-
-        End If
-
-        If CaixaEntradaBloqueada Then
-
-            Exit Sub
-
-        End If
-
-        Dim fProdEmitente As New frmProdutoEmitente
-
-        ' The label shows the combo text, while the form's CaixaEntrada property gets the inbox
-        ' id.
-        fProdEmitente.lblCaixaEntrada.Text = cmbCaixaEntrada.Text.Trim
-
-        fProdEmitente.DefaulUsoNFEntrada = DefaulUsoNFEntrada
-        fProdEmitente.CaixaEntrada = CaixaEntradaSelecionada
-        fProdEmitente.ConnectionStringSPED = ConnectionStringSPED
-        fProdEmitente.TSPED = TSPED
-        fProdEmitente.PRD = PRD
-        fProdEmitente.MinhaCaixaEntradaBaseRelacionaProduto = MinhaCaixaEntradaBaseRelacionaProduto
-        fProdEmitente.ShowDialog()
-
-    End Sub
 
 
 End Class

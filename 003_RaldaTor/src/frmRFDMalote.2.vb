@@ -7,26 +7,6 @@ Partial Public Class frmTORROREXMalote
     ''' combo. The handlers below keep each pair consistent when one side becomes "Não se Aplica" or
     ''' blank.
     ''' </summary>
-    Friend WithEvents cmbOrigemInformacaoUSU As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorUSU As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoRPRD As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorRPRD As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoPRD As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorPRD As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoCAT As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorCAT As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoEMLT As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorEMLT As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoSPK As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorSPK As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoMFST As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorMFST As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoGCD As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorGCD As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoINTF As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorINTF As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbOrigemInformacaoCIAP As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbExecutorCIAP As System.Windows.Forms.ComboBox
 
     ''' <summary>
     ''' Executor "Não se Aplica" forces the source to "Não se Aplica". Any other executor value

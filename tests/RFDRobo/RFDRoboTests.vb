@@ -66,6 +66,10 @@ Public Class RFDRoboTests
         Inicio.RedirectStandardError = True
         Inicio.WorkingDirectory = Pasta
         Inicio.EnvironmentVariables("MONO_IOMAP") = "all"
+        ' The robot writes its messages, accents included, in UTF-8 whatever locale the runner has.
+        Inicio.EnvironmentVariables("LC_ALL") = "C.UTF-8"
+        Inicio.StandardOutputEncoding = Text.Encoding.UTF8
+        Inicio.StandardErrorEncoding = Text.Encoding.UTF8
         Dim Saida As String
         Using Robo As Process = Process.Start(Inicio)
             Dim Erros = Robo.StandardError.ReadToEndAsync()

@@ -1,0 +1,287 @@
+Partial Public Class frmMenu
+
+    ' from frmMenu.6.vb
+    Private Sub mnuCAT42IxsaLor_Click(sender As Object, e As EventArgs) Handles mnuCAT42IxsaLor.Click
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If My.Settings.EstaServidorHistorico = "S" Then
+            MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim frmCAT42IxsaLorOBJ As New frmCAT42IxsaLor
+        frmCAT42IxsaLorOBJ.CaixaEntrada = CaixaEntradaSelecionada
+        frmCAT42IxsaLorOBJ.NomeCaixaEntrada = NomeCaixaEntradaSelecionada
+        frmCAT42IxsaLorOBJ.Text = frmCAT42IxsaLorOBJ.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        frmCAT42IxsaLorOBJ.ShowDialog()
+
+    End Sub
+
+    ' from frmMenu.6.vb
+    Private Sub mnuNFServico_Click(sender As Object, e As EventArgs) Handles mnuNFServico.Click
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Not Seguranca.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada Then
+            Exit Sub
+        End If
+
+        Dim CaixaEntradaObj As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        CaixaEntradaObj.DB.ConnectionString = My.Settings.ConnectionStringDB
+        CaixaEntradaObj.Identificacao = CaixaEntradaSelecionada
+        If Not CaixaEntradaObj.SelectRegistro Then Exit Sub
+
+        If CaixaEntradaObj.RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim frmNFServicoObj As New TORROREXFuncoes.frmNFServico
+        frmNFServicoObj.Text = "Notas Fiscais de Serviço (Série A) -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNFServicoObj.CaixaEntrada = CaixaEntradaSelecionada
+        frmNFServicoObj.BaseSPED = False
+        frmNFServicoObj.ConnectionStringSPED = ConnectionStringSPED
+        frmNFServicoObj.TSPED = TSPED
+        frmNFServicoObj.GCD = GCD
+        frmNFServicoObj.MySettingsPermNotaServico = My.Settings.PermNotaServico
+        frmNFServicoObj.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmNFServicoObj.MySettingsExercicioEscolhido = My.Settings.ExercicioEscolhido
+
+        frmNFServicoObj.MySettingsConnectionStringMYGASGER = My.Settings.ConnectionStringDB2
+        frmNFServicoObj.MySettingsConnectionStringCENTRALIZADOR = My.Settings.ConnectionStringDB
+        frmNFServicoObj.MySettingsIDCentralizador = My.Settings.IDCentralizador
+        frmNFServicoObj.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        frmNFServicoObj.MySettingsPathNFeXML = My.Settings.PathNFeXML
+        frmNFServicoObj.OpcaoCertificadoPublico = My.Settings.OpcaoCertificadoPublico
+        frmNFServicoObj.MySettingsCertificadoSerial = My.Settings.CertificadoSerial
+        frmNFServicoObj.CodContribuicao = CaixaEntradaObj.CodContribuicao
+
+        frmNFServicoObj.CodigoCidadeCaixaEntrada = CaixaEntradaObj.CodigoCidadeCaixaEntrada
+        frmNFServicoObj.InscricaoMunicipal = CaixaEntradaObj.InscricaoMunicipal
+        If CaixaEntradaObj.CodigoGenericoNFServico.Trim.Length = 0 Then
+            frmNFServicoObj.CodigoGenericoNFServicoPrestado = CaixaEntradaObj.CodigoGenericoNFServico
+        End If
+        frmNFServicoObj.CodigoGenericoNFServicoContratado = CaixaEntradaObj.CodigoGenericoNFServicoContratado
+
+        If frmNFServicoObj.CodContribuicao.Trim.Length = 0 Then
+            MsgBox("Codigo de Contribuição PIS/COFINS Default Não Especificado na Caixa de Entrada", MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End If
+
+        frmNFServicoObj.CpfResponsavel = CaixaEntradaObj.CpfResponsavel
+        frmNFServicoObj.NomeResponsavel = CaixaEntradaObj.NomeResponsavel
+        frmNFServicoObj.EMailResponsavel = CaixaEntradaObj.EMailResponsavel
+        frmNFServicoObj.CodigoUsuario = CaixaEntradaObj.CodigoUsuario
+        frmNFServicoObj.CodigoContribuinte = CaixaEntradaObj.CodigoContribuinte
+        frmNFServicoObj.NatRendPadraoR4080 = CaixaEntradaObj.NatRendPadraoR4080
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+
+        frmNFServicoObj.ShowDialog()
+
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub mnuValidarECF_Click(sender As Object, e As EventArgs) Handles mnuValidarECF.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmValidaObj As New frmValida
+        frmValidaObj.Identificacao = CaixaEntradaSelecionada
+        frmValidaObj.ShowDialog()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub mnuValidarNF_Click(sender As Object, e As EventArgs) Handles mnuValidarNF.Click, btnAtalhoValidarNF.Click, mnuValidarCTE.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmValidacao As New frmRFDMonitorValidacaoNova
+        frmValidacao.ConnectionStringDBCentralizador = My.Settings.ConnectionStringDB
+        frmValidacao.ConnectionStringDB2 = My.Settings.ConnectionStringDB2
+        frmValidacao.OpcaoCertificadoPublico = My.Settings.OpcaoCertificadoPublico
+        frmValidacao.Identificacao = CaixaEntradaSelecionada
+        frmValidacao.GCD = GCD : frmValidacao.TSPED = TSPED : frmValidacao.INV = INV
+        frmValidacao.WSProducaoPRD = WSProducaoPRD
+        frmValidacao.ShowDialog()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub mnuExtracaoXMLECF_Click(sender As Object, e As EventArgs) Handles mnuExtracaoXMLECF.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmExpurgo As New frmExpurgoXML
+        frmExpurgo.CaixaEntrada = CaixaEntradaSelecionada
+        frmExpurgo.NomeCaixaEntradaSelecionada = NomeCaixaEntradaSelecionada
+        frmExpurgo.ShowDialog()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnConsultaCadEmitente_Click(sender As Object, e As EventArgs) Handles btnConsultaCadEmitente.Click, btnConsultarCadEmitente.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmConsulta As New frmMonitorCentralConsultEmitente
+        frmConsulta.CaixaEntrada = CaixaEntradaSelecionada
+        frmConsulta.NomeCaixaEntrada = NomeCaixaEntradaSelecionada
+        frmConsulta.ConnectionStringSPED = ConnectionStringSPED
+        frmConsulta.ShowDialog()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnSATRecebido_Click(sender As Object, e As EventArgs) Handles btnSATRecebido.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmSAT As New TORROREXMonitorClienteSAT
+        frmSAT.Text = frmSAT.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmSAT.NomeIdentificacao = NomeCaixaEntradaSelecionada
+        frmSAT.Show()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnVisaoSituacionalSAT_Click(sender As Object, e As EventArgs) Handles btnVisaoSituacionalSAT.Click, btnListagemSAT.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmVisao As New frmMonitorCentralSATVisaoSit2
+        frmVisao.Text = frmVisao.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmVisao.Identificacao = CaixaEntradaSelecionada
+        frmVisao.GrupoEconomico = cmbGrupoEconomico.Text
+        frmVisao.Show()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnVisaoSituacionalNFC_Click(sender As Object, e As EventArgs) Handles btnVisaoSituacionalNFC.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmVisao As New frmMonitorCentralNFCVisaoSit
+        frmVisao.Text = frmVisao.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmVisao.Identificacao = CaixaEntradaSelecionada
+        frmVisao.Show()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnNFServicos_Click(sender As Object, e As EventArgs) Handles btnNFServicos.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmNFSEObj As New frmNFSE
+        frmNFSEObj.Text = frmNFSEObj.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNFSEObj.CaixaEntrada = CaixaEntradaSelecionada
+        frmNFSEObj.Centralizador = My.Settings.IDCentralizador
+        frmNFSEObj.InscricaoMunicipal = InscricaoMunicipal
+        frmNFSEObj.CodigoCidadeCX = CodigoCidadeCaixaEntrada
+        frmNFSEObj.GCD = GCD : frmNFSEObj.PRD = PRD : frmNFSEObj.TSPED = TSPED
+        frmNFSEObj.Workstation = lblWorkstation.Text
+        frmNFSEObj.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        frmNFSEObj.MySettingsIDCentralizador = My.Settings.IDCentralizador
+        frmNFSEObj.MySettingsPathNFeXML = My.Settings.PathNFeXML
+        frmNFSEObj.MySettingsCertificadoSerial = My.Settings.CertificadoSerial
+        frmNFSEObj.OpcaoCertificadoPublico = My.Settings.OpcaoCertificadoPublico
+        frmNFSEObj.ShowDialog()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnNFCom_Click(sender As Object, e As EventArgs) Handles btnNFCom.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmNFComObj As New frmNFCom
+        frmNFComObj.Text = frmNFComObj.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNFComObj.Identificacao = CaixaEntradaSelecionada
+        frmNFComObj.NomeIdentificacao = NomeCaixaEntradaSelecionada
+        frmNFComObj.WorkStation = lblWorkstation.Text
+        frmNFComObj.ConnectionStringSPED = ConnectionStringSPED
+        frmNFComObj.NomeDatabaseSPED = NomeDatabaseSPED
+        frmNFComObj.TSPED = TSPED
+        frmNFComObj.Show()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnNF3e_Click(sender As Object, e As EventArgs) Handles btnNF3e.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmNF3eObj As New frmNF3e
+        frmNF3eObj.Text = frmNF3eObj.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNF3eObj.Identificacao = CaixaEntradaSelecionada
+        frmNF3eObj.NomeIdentificacao = NomeCaixaEntradaSelecionada
+        frmNF3eObj.WorkStation = lblWorkstation.Text
+        frmNF3eObj.ConnectionStringSPED = ConnectionStringSPED
+        frmNF3eObj.NomeDatabaseSPED = NomeDatabaseSPED
+        frmNF3eObj.TSPED = TSPED
+        frmNF3eObj.Show()
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnVisualizarCTE_Click(sender As Object, e As EventArgs) Handles btnVisualizarCTE.Click, C155ListagemDeCteToolStripMenuItem.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmCTEObj As New frmCTE
+        frmCTEObj.Text = frmCTEObj.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmCTEObj.Identificacao = CaixaEntradaSelecionada
+        frmCTEObj.WorkStation = lblWorkstation.Text
+        frmCTEObj.ConnectionStringSPED = ConnectionStringSPED
+        frmCTEObj.NomeDatabaseSPED = NomeDatabaseSPED
+        frmCTEObj.BAK = BAK : frmCTEObj.INTE = INTE : frmCTEObj.PRD = PRD : frmCTEObj.TSPED = TSPED
+        frmCTEObj.INV = INV : frmCTEObj.WSProducaoPRD = WSProducaoPRD : frmCTEObj.INTENativ = INTENativ : frmCTEObj.GCD = GCD
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        frmCTEObj.Show()
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnNFRecebidaNFC_Click(sender As Object, e As EventArgs) Handles btnNFRecebidaNFC.Click, btnListagemNFCe.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmNFCObj As New frmNFC
+        frmNFCObj.Text = frmNFCObj.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNFCObj.Identificacao = CaixaEntradaSelecionada
+        frmNFCObj.NomeIdentificacao = NomeCaixaEntradaSelecionada
+        frmNFCObj.WorkStation = lblWorkstation.Text
+        frmNFCObj.ConnectionStringSPED = ConnectionStringSPED
+        frmNFCObj.NomeDatabaseSPED = NomeDatabaseSPED
+        frmNFCObj.GCD = GCD
+        frmNFCObj.TSPED = TSPED
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        frmNFCObj.Show()
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub btnNFRecebidaNFE_Click(sender As Object, e As EventArgs) Handles btnNFRecebidaNFE.Click, btnAtalhoNFRecebidaNFE.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmNFObj As New frmNF
+        frmNFObj.Text = frmNFObj.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNFObj.Identificacao = CaixaEntradaSelecionada
+        frmNFObj.NomeIdentificacao = NomeCaixaEntradaSelecionada
+        frmNFObj.WorkStation = lblWorkstation.Text
+        frmNFObj.ConnectionStringSPED = ConnectionStringSPED
+        frmNFObj.NomeDatabaseSPED = NomeDatabaseSPED
+        frmNFObj.BAK = BAK : frmNFObj.PRD = PRD : frmNFObj.INTE = INTE : frmNFObj.GCD = GCD : frmNFObj.SPK = SPK
+        frmNFObj.INV = INV : frmNFObj.TSPED = TSPED : frmNFObj.WSProducaoPRD = WSProducaoPRD
+        frmNFObj.MySettingsIDCentralizador = My.Settings.IDCentralizador
+        frmNFObj.MySettingsPathNFeXML = My.Settings.PathNFeXML
+        frmNFObj.MySettingsCertificadoSerial = My.Settings.CertificadoSerial
+        frmNFObj.OpcaoCertificadoPublico = My.Settings.OpcaoCertificadoPublico
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        frmNFObj.Show()
+        Me.Cursor = Cursors.Default
+    End Sub
+
+End Class
