@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 ''' <summary>
 ''' The inbox (TORROREXCaixaEntrada row of the centralizer's base) as the product screens read
 ''' it: SelectRegistro fills the members from the row's columns of the same name (flags as the

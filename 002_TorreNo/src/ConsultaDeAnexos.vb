@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 ''' <summary>
 ''' The Simples Nacional annex tables of the central base, as the annex screens show them: the
 ''' brackets of one annex (TORROREXAnexoSN: FaixaDe, FaixaAte, Aliquota, Deducao and the share of

@@ -1,3 +1,8 @@
+''' <summary>
+''' Handlers moved here verbatim from the pieces named above each one, because the screen they open
+''' is still left out of the build or exists nowhere (the line above each says which). This piece stays
+''' in the left-out block; once the screen builds, the handler goes back to its piece.
+''' </summary>
 Partial Public Class frmAppFilasTSped
 
     ' DataGridView1_CellDoubleClick, from frmAppFilasTSped.4.vb: opens a screen still left out: frmTurboSpedImpMovDOC

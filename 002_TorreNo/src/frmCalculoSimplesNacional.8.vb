@@ -121,7 +121,7 @@ Partial Public Class frmCalculoSimplesNacional
     End Sub
 
 #End Region
-    Private Sub btnCalcularTotais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalcularTotais.Click
+    Private Sub btnCalcularTotais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalcularTotais.Click, btnCalcular.Click
 
         ' Competences from 2018 on use CalculaTotais2018; earlier ones use this screen's own
         ' calculation.

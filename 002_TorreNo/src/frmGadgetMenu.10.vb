@@ -4,6 +4,76 @@ Imports TORROREXFuncoes.Functions
 Partial Public Class frmGadgetMenu
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Opens competence management. Besides the usual permission and inbox checks, it needs the
+    ''' GestaoCompetencia setting and the "&lt;matriz&gt;" group. It passes connections and flags
+    ''' from the loaded inbox record.
+    ''' </summary>
+    Private Sub btnGestaoCompTSPED_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGestaoCompTSPED.Click
+        '--------------- Verifica Segurança do Usuário para esta Tela -------------
+        Try
+            Dim mSEG As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim mUsuAut As Boolean = mSEG.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario)
+            If mUsuAut = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        '----------- Verifica Se Caixa de Entrada é Válida para Executar Processo -----------
+        Dim mCxaEntradaValida As Boolean
+        mCxaEntradaValida = cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>"
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        mCxaEntradaValida = CaixaEntradaSelecionada.Trim.Length = 0
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' A blocked inbox stops here before the settings and group checks run.
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        '----------------------------------------------------------------------------------
+        If My.Settings.GestaoCompetencia <> "S" Then
+            MsgBox("Seu Usuário Não Possui Permissão Para Esta Funcionalidade", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        '--------
+        If cmbGrupoEconomico.Text.Trim <> "<matriz>" Then
+            MsgBox("As Caixas de Entrada Devem Estar Selecionadas com o Grupo '<MATRIZ>'", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        '--------------------------------------------------------------------------------
+        Dim mCaixaEnt = New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        ' The connection must be assigned before SelectRegistro on the next lines.
+        mCaixaEnt.DB.ConnectionString = Diversos.ConnectionStringDB
+
+        mCaixaEnt.Identificacao = CaixaEntradaSelecionada
+        ' If the inbox record cannot be loaded, the click ends silently.
+        If mCaixaEnt.SelectRegistro = False Then Exit Sub
+
+        Dim mGestao_Comp As New frmGestaoCompTurboSped
+
+        mGestao_Comp.UsuarioLogin = Diversos.UsuarioLogin
+        mGestao_Comp.ConnectionStringDB = Diversos.ConnectionStringDB
+        mGestao_Comp.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        mGestao_Comp.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        mGestao_Comp.ConsiderarComoMatrizFederal = mCaixaEnt.ConsiderarComoMatrizFederal
+        mGestao_Comp.OptanteSimplesNacional = mCaixaEnt.OptanteSimplesNacional
+        mGestao_Comp.OptanteCIAP = mCaixaEnt.CriterioPeriodoCalculoBlocoG
+        mGestao_Comp.GestaoCompetencia = My.Settings.GestaoCompetencia
+
+        mGestao_Comp.ShowDialog()
+    End Sub
 #Region "MENSAGENS / ANOTAÇÕES REGISTRO 1900 "
 #End Region
 

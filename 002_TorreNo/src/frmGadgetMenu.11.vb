@@ -95,6 +95,41 @@ Partial Public Class frmGadgetMenu
         Form.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' The GARE form gets no window title suffix and no historical-server flag, unlike the CFOP and
+    ''' billing screens.
+    ''' </summary>
+    Private Sub mnuGARE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuGARE.Click
+        Dim Form As frmGareICMS
+        Try
+            Dim oSeguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Not oSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaBloqueada Then Exit Sub
+        Form = New frmGareICMS
+        Form.Text = "GARE ICMS"
+        Form.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        Form.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        Form.CaixaEntrada = Me.CaixaEntradaSelecionada
+        Form.TSPED = Me.TSPED
+        Form.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        Form.ShowDialog()
+    End Sub
+
 
 
 

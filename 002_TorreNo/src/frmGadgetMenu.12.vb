@@ -9,6 +9,83 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmGadgetMenu
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Opens the IPI DARF form. The gates run in this order: screen permission, a specific inbox, a
+    ''' non-blank inbox code, an unlocked inbox, then the '&lt;matriz&gt;' group.
+    ''' </summary>
+    Private Sub DARFIPI_Click(sender As Object, e As EventArgs) Handles DARFIPI.Click
+
+        Try
+            Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            ' The clicked control is passed as sender along with the profile. Any exception from
+            ' the lookup is shown and the handler exits, so a failed check never falls through to
+            ' opening the screen.
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                Dim texto As String = "Usuário Sem Permissão de Acesso!"
+                MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        'VERIFICA SE TEM CAIXA DE ENTRADA SELECIONADA:
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            ' This is reached when no item is selected or the all-inboxes placeholder is chosen.
+            ' The comparison uses the untrimmed combo text, so the placeholder string must match
+            ' the item exactly.
+            Dim texto As String = "Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+
+        ' This runs outside the Try, so CaixaEntradaSelecionada must already hold a string,
+        ' because Trim on Nothing would throw with no handler. A value of only spaces counts as no
+        ' selection.
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            Dim texto As String = "Selecione Uma Caixa de Entrada"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' A locked inbox ends the handler without any message. The check comes after the selection
+        ' checks, so a missing selection is still reported first.
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+
+        ' Only the '<matriz>' group, after trimming, lets the form open. A locked inbox has
+        ' already exited silently before this check.
+        If cmbGrupoEconomico.Text.Trim <> "<matriz>" Then
+            Dim texto As String = "As Caixas de Entrada Devem Estar Selecionadas com o Grupo '<MATRIZ>'"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim frm As New frmDarfIPI
+        frm.Text = "DARF - IPI"
+        frm.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        frm.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        frm.CaixaEntrada = CaixaEntradaSelecionada
+        ' Takes the first 8 characters as CaixaEntradaMatriz. A 14-character value such as
+        ' 12345678000190 gives 12345678, and a value shorter than 8 characters is passed whole.
+        frm.CaixaEntradaMatriz = Mid(CaixaEntradaSelecionada, 1, 8)
+        frm.CaixaEntradaUF = CaixaEntradaUF
+        frm.CaixaEntradaCodigoCidade = CaixaEntradaCodigoCidade
+        frm.TSPED = TSPED
+        frm.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        frm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        ' ShowDialog is modal, so this handler waits until the form closes. Every click builds a
+        ' new form.
+        frm.ShowDialog()
+        Exit Sub
+
+
+    End Sub
+
 
     ''' <summary>
     ''' Opens the stock-position report. Besides the common gates, it refuses historical-database
@@ -120,6 +197,56 @@ Partial Public Class frmGadgetMenu
         Dim frm As New frmTORROREXInvRelatorios
         frm.CaixaEntrada = CaixaEntradaSelecionada
         frm.Opcao = "MOVIMENTO"
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the ICMS ST GARE form after the common gates only, with no group, history or contract
+    ''' check.
+    ''' </summary>
+    Private Sub MnuGAREST_Click(sender As Object, e As EventArgs) Handles MnuGAREST.Click
+        'VERIFICAÇÃO SE O USUÁRIO POSSUI PERMISSÃO DE ACESSO NA TELA
+
+        Try
+            Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                Dim texto As String = "Usuário Sem Permissão de Acesso!"
+                MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        'VERIFICA SE TEM CAIXA DE ENTRADA SELECIONADA:
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            Dim texto As String = "Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            Dim texto As String = "Selecione Uma Caixa de Entrada"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+
+
+        Dim frm As New frmGareICMS
+        frm.Text = "GARE ICMS ST"
+        frm.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        frm.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        frm.CaixaEntrada = CaixaEntradaSelecionada
+        frm.TSPED = TSPED
+        frm.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        frm.ST = "S"
         frm.ShowDialog()
     End Sub
 

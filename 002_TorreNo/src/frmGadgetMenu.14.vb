@@ -242,6 +242,42 @@ Partial Public Class frmGadgetMenu
         End If
     End Sub
 
+    ''' <summary>
+    ''' This screen is gated only by TSPED and the inbox's CentralizaValores flag, not by the
+    ''' permission and selection checks the other menu items run.
+    ''' </summary>
+    Private Sub mnuApuracaoCentralizada_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuApuracaoCentralizada.Click
+
+        ' Only the exact value "N" refuses here. The billing screen instead requires "S", so an
+        ' empty or other TSPED opens this screen but not that one.
+        If TSPED = "N" Then
+            MsgBox("Funcionalidade não Disponível!", MsgBoxStyle.Exclamation, "HOMOLOGACAO")
+            Exit Sub
+        End If
+
+        Dim ClsCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        ClsCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
+        ClsCaixaEntrada.Identificacao = CaixaEntradaSelecionada
+        ' When the inbox record is not found, the click ends without a message.
+        If Not ClsCaixaEntrada.SelectRegistro Then
+            Return
+        End If
+
+        If ClsCaixaEntrada.CentralizaValores = False Then
+            MsgBox("Operação Permitida Somente na Caixa de Entrada Centralizadora!", MsgBoxStyle.Exclamation, "ERRO")
+            Exit Sub
+        End If
+
+        Dim frmApuracaoCentralizada As New TORROREXCentralizaValores
+
+        frmApuracaoCentralizada.MySettingsConnectionString = Diversos.ConnectionStringDB2
+        frmApuracaoCentralizada.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        frmApuracaoCentralizada.MySettingsUsuarioLogin = My.MySettings.Default.UsuarioLogin
+        frmApuracaoCentralizada.CaixaEntrada = CaixaEntradaSelecionada
+        frmApuracaoCentralizada.ShowDialog()
+
+    End Sub
+
 #End Region
 
 #Region "APURACAO CENTRALIZADA"

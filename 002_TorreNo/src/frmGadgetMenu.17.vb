@@ -56,4 +56,13 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
+    Private Sub TicktsImportacao_SPEDReverso_Click(sender As Object, e As EventArgs) Handles TicktsImportacao_SPEDReverso.Click
+        Dim SPED As New frmAppFilasTSped_Preto
+        SPED.PerfilUsuario = PerfilUsuario
+        SPED.WSProducaoPRD = WSProducaoPRD
+        SPED.PRD = PRD
+        SPED.INV = INV
+        SPED.ConnectionStringSPED = ConnectionStringSPED
+        SPED.ShowDialog()
+    End Sub
 End Class

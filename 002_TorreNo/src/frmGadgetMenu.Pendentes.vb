@@ -1,3 +1,8 @@
+''' <summary>
+''' Handlers moved here verbatim from the pieces named above each one, because the screen they open
+''' is still left out of the build or exists nowhere (the line above each says which). This piece stays
+''' in the left-out block; once the screen builds, the handler goes back to its piece.
+''' </summary>
 Partial Public Class frmGadgetMenu
 
     ' btnZalsaLixImpMovDOC_Click, from frmGadgetMenu.10.vb: opens a screen that exists nowhere: frmTORROREXGadGetGestaoDoc
@@ -94,78 +99,6 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         mGestaoDoc.ShowDialog()
-    End Sub
-
-    ' btnGestaoCompTSPED_Click, from frmGadgetMenu.10.vb: opens a screen still left out: frmGestaoCompTurboSped
-    ''' <summary>
-    ''' Opens competence management. Besides the usual permission and inbox checks, it needs the
-    ''' GestaoCompetencia setting and the "&lt;matriz&gt;" group. It passes connections and flags
-    ''' from the loaded inbox record.
-    ''' </summary>
-    Private Sub btnGestaoCompTSPED_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGestaoCompTSPED.Click
-        '--------------- Verifica Segurança do Usuário para esta Tela -------------
-        Try
-            Dim mSEG As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            Dim mUsuAut As Boolean = mSEG.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario)
-            If mUsuAut = False Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        '----------- Verifica Se Caixa de Entrada é Válida para Executar Processo -----------
-        Dim mCxaEntradaValida As Boolean
-        mCxaEntradaValida = cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>"
-        If mCxaEntradaValida = True Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        mCxaEntradaValida = CaixaEntradaSelecionada.Trim.Length = 0
-        If mCxaEntradaValida = True Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        ' A blocked inbox stops here before the settings and group checks run.
-        If CaixaEntradaBloqueada = True Then Exit Sub
-
-        '----------------------------------------------------------------------------------
-        If My.Settings.GestaoCompetencia <> "S" Then
-            MsgBox("Seu Usuário Não Possui Permissão Para Esta Funcionalidade", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        '--------
-        If cmbGrupoEconomico.Text.Trim <> "<matriz>" Then
-            MsgBox("As Caixas de Entrada Devem Estar Selecionadas com o Grupo '<MATRIZ>'", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        '--------------------------------------------------------------------------------
-        Dim mCaixaEnt = New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
-        ' The connection must be assigned before SelectRegistro on the next lines.
-        mCaixaEnt.DB.ConnectionString = Diversos.ConnectionStringDB
-
-        mCaixaEnt.Identificacao = CaixaEntradaSelecionada
-        ' If the inbox record cannot be loaded, the click ends silently.
-        If mCaixaEnt.SelectRegistro = False Then Exit Sub
-
-        Dim mGestao_Comp As New frmGestaoCompTurboSped
-
-        mGestao_Comp.UsuarioLogin = Diversos.UsuarioLogin
-        mGestao_Comp.ConnectionStringDB = Diversos.ConnectionStringDB
-        mGestao_Comp.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        mGestao_Comp.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
-        mGestao_Comp.ConsiderarComoMatrizFederal = mCaixaEnt.ConsiderarComoMatrizFederal
-        mGestao_Comp.OptanteSimplesNacional = mCaixaEnt.OptanteSimplesNacional
-        mGestao_Comp.OptanteCIAP = mCaixaEnt.CriterioPeriodoCalculoBlocoG
-        mGestao_Comp.GestaoCompetencia = My.Settings.GestaoCompetencia
-
-        mGestao_Comp.ShowDialog()
     End Sub
 
     ' mnu1921_Click, from frmGadgetMenu.10.vb: opens a screen still left out: frmR1921
@@ -529,42 +462,6 @@ Partial Public Class frmGadgetMenu
         mTela.ShowDialog()
     End Sub
 
-    ' mnuGARE_Click, from frmGadgetMenu.11.vb: opens a screen still left out: frmGareICMS
-    ''' <summary>
-    ''' The GARE form gets no window title suffix and no historical-server flag, unlike the CFOP and
-    ''' billing screens.
-    ''' </summary>
-    Private Sub mnuGARE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuGARE.Click
-        Dim Form As frmGareICMS
-        Try
-            Dim oSeguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If Not oSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-        If Me.CaixaEntradaBloqueada Then Exit Sub
-        Form = New frmGareICMS
-        Form.Text = "GARE ICMS"
-        Form.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        Form.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-        Form.CaixaEntrada = Me.CaixaEntradaSelecionada
-        Form.TSPED = Me.TSPED
-        Form.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
-        Form.ShowDialog()
-    End Sub
-
     ' MnuDARF_Click, from frmGadgetMenu.11.vb: opens a screen still left out: frmDarfPisCofins
     Private Sub MnuDARF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDARFPISCOFINS.Click
         Dim Form As frmDarfPisCofins
@@ -796,135 +693,6 @@ Partial Public Class frmGadgetMenu
         End If
     End Sub
 
-    ' DARFIPI_Click, from frmGadgetMenu.12.vb: opens a screen still left out: frmDarfIPI
-    ''' <summary>
-    ''' Opens the IPI DARF form. The gates run in this order: screen permission, a specific inbox, a
-    ''' non-blank inbox code, an unlocked inbox, then the '&lt;matriz&gt;' group.
-    ''' </summary>
-    Private Sub DARFIPI_Click(sender As Object, e As EventArgs) Handles DARFIPI.Click
-
-        Try
-            Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            ' The clicked control is passed as sender along with the profile. Any exception from
-            ' the lookup is shown and the handler exits, so a failed check never falls through to
-            ' opening the screen.
-            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
-                Dim texto As String = "Usuário Sem Permissão de Acesso!"
-                MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        'VERIFICA SE TEM CAIXA DE ENTRADA SELECIONADA:
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            ' This is reached when no item is selected or the all-inboxes placeholder is chosen.
-            ' The comparison uses the untrimmed combo text, so the placeholder string must match
-            ' the item exactly.
-            Dim texto As String = "Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas"
-            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-
-        ' This runs outside the Try, so CaixaEntradaSelecionada must already hold a string,
-        ' because Trim on Nothing would throw with no handler. A value of only spaces counts as no
-        ' selection.
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-            Dim texto As String = "Selecione Uma Caixa de Entrada"
-            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        ' A locked inbox ends the handler without any message. The check comes after the selection
-        ' checks, so a missing selection is still reported first.
-        If CaixaEntradaBloqueada = True Then
-            Exit Sub
-        End If
-
-
-        ' Only the '<matriz>' group, after trimming, lets the form open. A locked inbox has
-        ' already exited silently before this check.
-        If cmbGrupoEconomico.Text.Trim <> "<matriz>" Then
-            Dim texto As String = "As Caixas de Entrada Devem Estar Selecionadas com o Grupo '<MATRIZ>'"
-            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        Dim frm As New frmDarfIPI
-        frm.Text = "DARF - IPI"
-        frm.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
-        frm.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
-        frm.CaixaEntrada = CaixaEntradaSelecionada
-        ' Takes the first 8 characters as CaixaEntradaMatriz. A 14-character value such as
-        ' 12345678000190 gives 12345678, and a value shorter than 8 characters is passed whole.
-        frm.CaixaEntradaMatriz = Mid(CaixaEntradaSelecionada, 1, 8)
-        frm.CaixaEntradaUF = CaixaEntradaUF
-        frm.CaixaEntradaCodigoCidade = CaixaEntradaCodigoCidade
-        frm.TSPED = TSPED
-        frm.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
-        frm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
-        ' ShowDialog is modal, so this handler waits until the form closes. Every click builds a
-        ' new form.
-        frm.ShowDialog()
-        Exit Sub
-
-
-    End Sub
-
-    ' MnuGAREST_Click, from frmGadgetMenu.12.vb: opens a screen still left out: frmGareICMS
-    ''' <summary>
-    ''' Opens the ICMS ST GARE form after the common gates only, with no group, history or contract
-    ''' check.
-    ''' </summary>
-    Private Sub MnuGAREST_Click(sender As Object, e As EventArgs) Handles MnuGAREST.Click
-        'VERIFICAÇÃO SE O USUÁRIO POSSUI PERMISSÃO DE ACESSO NA TELA
-
-        Try
-            Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
-                Dim texto As String = "Usuário Sem Permissão de Acesso!"
-                MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        'VERIFICA SE TEM CAIXA DE ENTRADA SELECIONADA:
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            Dim texto As String = "Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas"
-            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-            Dim texto As String = "Selecione Uma Caixa de Entrada"
-            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-
-        If CaixaEntradaBloqueada = True Then
-            Exit Sub
-        End If
-
-
-
-        Dim frm As New frmGareICMS
-        frm.Text = "GARE ICMS ST"
-        frm.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
-        frm.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
-        frm.CaixaEntrada = CaixaEntradaSelecionada
-        frm.TSPED = TSPED
-        frm.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
-        frm.ST = "S"
-        frm.ShowDialog()
-    End Sub
-
     ' mnuEvolucaoImpostosSefaz_Click, from frmGadgetMenu.12.vb: opens a screen that exists nowhere: frmEvolucaoImpostosSefaz
     ''' <summary>
     ''' Opens the ICMS evolution chart for the selected inbox after the common gates.
@@ -1146,7 +914,7 @@ Partial Public Class frmGadgetMenu
         frm.ShowDialog()
     End Sub
 
-    ' btnBloqueioTicketsTurboSped_Click, from frmGadgetMenu.13.vb: opens a screen of 003, which 002 cannot reference: RaldaTor.frmTORROREXBloqueioCompTurboSped
+    ' btnBloqueioTicketsTurboSped_Click, from frmGadgetMenu.13.vb: opens RaldaTor.frmTORROREXBloqueioCompTurboSped: 002 cannot reference 003, and the screen exists nowhere in 003 either
     ''' <summary>
     ''' Opens the period-locking screen for the selected inbox. Besides the shared guards, it also
     ''' requires PermGestaoCompetencia to be something other than "N".
@@ -1394,43 +1162,6 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
         frmDivergenciaServicos.ShowDialog()
         Me.Cursor = Cursors.Default
-
-    End Sub
-
-    ' mnuApuracaoCentralizada_Click, from frmGadgetMenu.14.vb: opens a screen still left out: TORROREXCentralizaValores
-    ''' <summary>
-    ''' This screen is gated only by TSPED and the inbox's CentralizaValores flag, not by the
-    ''' permission and selection checks the other menu items run.
-    ''' </summary>
-    Private Sub mnuApuracaoCentralizada_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuApuracaoCentralizada.Click
-
-        ' Only the exact value "N" refuses here. The billing screen instead requires "S", so an
-        ' empty or other TSPED opens this screen but not that one.
-        If TSPED = "N" Then
-            MsgBox("Funcionalidade não Disponível!", MsgBoxStyle.Exclamation, "HOMOLOGACAO")
-            Exit Sub
-        End If
-
-        Dim ClsCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
-        ClsCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
-        ClsCaixaEntrada.Identificacao = CaixaEntradaSelecionada
-        ' When the inbox record is not found, the click ends without a message.
-        If Not ClsCaixaEntrada.SelectRegistro Then
-            Return
-        End If
-
-        If ClsCaixaEntrada.CentralizaValores = False Then
-            MsgBox("Operação Permitida Somente na Caixa de Entrada Centralizadora!", MsgBoxStyle.Exclamation, "ERRO")
-            Exit Sub
-        End If
-
-        Dim frmApuracaoCentralizada As New TORROREXCentralizaValores
-
-        frmApuracaoCentralizada.MySettingsConnectionString = Diversos.ConnectionStringDB2
-        frmApuracaoCentralizada.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-        frmApuracaoCentralizada.MySettingsUsuarioLogin = My.MySettings.Default.UsuarioLogin
-        frmApuracaoCentralizada.CaixaEntrada = CaixaEntradaSelecionada
-        frmApuracaoCentralizada.ShowDialog()
 
     End Sub
 
@@ -2356,17 +2087,6 @@ Partial Public Class frmGadgetMenu
         SPED.ShowDialog()
     End Sub
 
-    ' TicktsImportacao_SPEDReverso_Click, from frmGadgetMenu.17.vb: sets a member the screen lacks: frmAppFilasTSped_Preto.ConnectionStringSPED; sets a member the screen lacks: frmAppFilasTSped_Preto.INV; sets a member the screen lacks: frmAppFilasTSped_Preto.PRD; sets a member the screen lacks: frmAppFilasTSped_Preto.PerfilUsuario; sets a member the screen lacks: frmAppFilasTSped_Preto.WSProducaoPRD
-    Private Sub TicktsImportacao_SPEDReverso_Click(sender As Object, e As EventArgs) Handles TicktsImportacao_SPEDReverso.Click
-        Dim SPED As New frmAppFilasTSped_Preto
-        SPED.PerfilUsuario = PerfilUsuario
-        SPED.WSProducaoPRD = WSProducaoPRD
-        SPED.PRD = PRD
-        SPED.INV = INV
-        SPED.ConnectionStringSPED = ConnectionStringSPED
-        SPED.ShowDialog()
-    End Sub
-
     ' mnuManutProdutoEmitente_Click, from frmGadgetMenu.2.vb: opens a screen that exists nowhere: frmProdutoEmitente
     Private Sub mnuManutProdutoEmitente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuManutProdutoEmitente.Click
 
@@ -2696,7 +2416,7 @@ Partial Public Class frmGadgetMenu
         frmPISCOFINs.ShowDialog()
     End Sub
 
-    ' mnuNFServico_Click, from frmGadgetMenu.4.vb: opens a screen still left out: frmNFServico
+    ' mnuNFServico_Click, from frmGadgetMenu.4.vb: opens a screen that exists nowhere: frmNFServico (TORROREXFuncoes.frmNFServico in 003 and 009)
     ''' <summary>
     ''' Opens the service invoice screen for the selected inbox. Unlike the F-record screens, this
     ''' one does not require the activity indicator. It does require the default PIS/COFINS
@@ -3984,7 +3704,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' btnAcompanhamentoTicketTurboSPEDNFEEnt_Click, from frmGadgetMenu.8.vb: sets a member the screen lacks: frmAppFilasTSped.AdminUser; sets a member the screen lacks: frmAppFilasTSped.AssumirCNPJPLU; sets a member the screen lacks: frmAppFilasTSped.ConnectionStringDB2; sets a member the screen lacks: frmAppFilasTSped.MySettingsAtenderSolicitacao; sets a member the screen lacks: frmAppFilasTSped.MySettingsClassificarSolicitacao; sets a member the screen lacks: frmAppFilasTSped.MySettingsCriarProdutosCAT; sets a member the screen lacks: frmAppFilasTSped.MySettingsDigitarProdutoRelacionado; sets a member the screen lacks: frmAppFilasTSped.MySettingsEstaServidorHistorico; sets a member the screen lacks: frmAppFilasTSped.MySettingsExercicioEscolhido; sets a member the screen lacks: frmAppFilasTSped.MySettingsHabilitarAutoRefreshDashTicketTSPED; sets a member the screen lacks: frmAppFilasTSped.MySettingsIPServerHist; sets a member the screen lacks: frmAppFilasTSped.MySettingsMinutosAutoRefreshDashTicketTSPED; sets a member the screen lacks: frmAppFilasTSped.MySettingsPermCadastroProdutos; sets a member the screen lacks: frmAppFilasTSped.MySettingsPermSincronizacaoCad; sets a member the screen lacks: frmAppFilasTSped.MySettingsUsuarioLogin; sets a member the screen lacks: frmAppFilasTSped.MySettingsValidaNCM; sets a member the screen lacks: frmAppFilasTSped.UsuarioLogin
+    ' btnAcompanhamentoTicketTurboSPEDNFEEnt_Click, from frmGadgetMenu.8.vb: opens a screen that exists nowhere: TORROREXFuncoes.frmAppFilasTSped2 (002's frmAppFilasTSped, which btnAcompanhamentoTicketTurboSPED_Click opens, takes none of the members set here)
     ''' <summary>
     ''' Opens the product-registration ticket screen. The guards run in order: screen permission,
     ''' then a specific inbox, then the inbox record, then the centralizer, then the
@@ -4054,7 +3774,7 @@ Partial Public Class frmGadgetMenu
         End If
 
 
-        Dim frmTicketsAppFilasTSped2 As New frmAppFilasTSped
+        Dim frmTicketsAppFilasTSped2 As New TORROREXFuncoes.frmAppFilasTSped2
 
         ' Only profile "6" gets the ticket list filtered to its centralizer. Other profiles leave
         ' FiltroCentralizador unset.
@@ -4671,5 +4391,151 @@ Partial Public Class frmGadgetMenu
             Me.Cursor = Cursors.WaitCursor : Application.DoEvents()
             Tela.ShowDialog()
         End If
+    End Sub
+
+    ' frmMenu_Load, from frmGadgetMenu.2.vb: calls btnCentralizador_Click, which opens FRMTrocaCentralizador2, a screen that exists nowhere
+    Private Sub frmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        TimerVerificaBaseParada.Enabled = False
+        TimerVerificaBaseParada.Stop()
+
+        tmrPiscarBotao.Enabled = False
+        tmrPiscarBotao.Stop()
+        ' With a 1000 ms interval the button toggles once per second once the timer starts.
+        tmrPiscarBotao.Interval = 1000
+
+        pnlAlertaHomologacao.Visible = False
+
+
+        lblAmbienteLogado.Text = "PRODUÇÃO"
+
+        If Diversos.LogadoAmbienteHomologacao = "S" Then
+            lblAmbienteLogado.Text = "HOMOLOGAÇÃO"
+            pnlAlertaHomologacao.Visible = True
+        End If
+
+
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+            mnuLanctoD737.Visible = True
+        Else
+            mnuLanctoD737.Visible = False
+        End If
+
+        pctPowered.Visible = False
+        lblCentralizador.Text = ""
+        lblMensagemCaixaBloqueada.Visible = False
+
+
+        Dim sNodes() As String
+        ' Only the first DNS label is shown, e.g. "ws01.corp.local" becomes "ws01".
+        sNodes = (NomeComputador.HostName).Split("."c)
+
+        lblWorkstation.Text = "Estação: " & sNodes(0).Trim
+
+        lblVersao.Text = "Versão: " & Diversos.VersaoExecutavel() & "-" & Diversos.VersaoBuildExecutavel()
+        lblDataHoraUltimoPacoteSetupAtualizacao.Text = "Ultimo Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao()
+
+        lblServidorValidacao.Text = "Autenticação: (DEFAULT)"
+
+        ' The check ignores case, so any connection string containing "preto" in any casing shows
+        ' the contingency label.
+        If Diversos.ConnectionStringDB2.ToUpper().IndexOf("PRETO") >= 0 Then
+
+            lblServidorValidacao.Text = "Autenticação: (CONTINGÊNCIA)"
+
+        End If
+
+        ' Val returns 0 for an empty or non-numeric AdminUser, so only a nonzero numeric prefix
+        ' grants admin; Or evaluates both sides.
+        If (UCase(Diversos.UsuarioLogin.Trim()) = "ADMSUP" Or Val(Diversos.AdminUser) <> 0) Then
+
+            btnCentralizador.Enabled = True
+            ' The click handler runs directly with the Load event args, so it must not depend on a
+            ' real click.
+            btnCentralizador_Click(btnCentralizador, e)
+
+        Else
+
+            btnCentralizador.Enabled = False
+
+            If (Diversos.ConnectionStringDB.Trim() = "") Then
+
+                MsgBox("Usuário não Cadastrado! Entre em contato com o Suporte Técnico!", MsgBoxStyle.Exclamation, "ERRO")
+
+                ' There is no Exit Sub after Close, so AjustaSelecaoCentralizador and the rest of
+                ' Load still run.
+                Me.Close()
+
+            End If
+
+            AjustaSelecaoCentralizador()
+
+        End If
+
+        Me.Cursor = Cursors.Default
+
+
+        btnHelpCaixasEntrada.Visible = False
+        pnlConsultaCaixaEntrada.Visible = False
+
+        btnAcompanhamentoPVAServidorAPP.Enabled = False
+        If (Funcoes.UsuarioInternoAutorizado(Diversos.UsuarioLogin, Diversos.AdminUser)) Then
+
+            btnHelpCaixasEntrada.Visible = True
+            btnAcompanhamentoPVAServidorAPP.Enabled = True
+
+        End If
+
+
+        ' This reads the login from My.Settings, while the other checks read
+        ' Diversos.UsuarioLogin; the two must hold the same value for consistent menus.
+        If Funcoes.UsuarioHomologacaoInterna(My.Settings.UsuarioLogin) Then
+            btnCalculoFEEF.Visible = True
+        End If
+
+        ' This comparison is case-sensitive and untrimmed, unlike the UCase and Trim check on the
+        ' same login above.
+        If My.Settings.UsuarioLogin <> "admsup" Then
+            mnuApuracaoImpCSLL.Visible = False
+        End If
+
+        mnuLanctoC597.Visible = False
+
+        mnuLivrosFiscais.Visible = False
+
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+            mnuLanctoC597.Visible = True
+
+        End If
+
+        mnuR2055.Visible = True
+
+        mnuR2060.Visible = False
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+            mnuR2060.Visible = True
+        End If
+
+
+        ' The label switch depends on the local machine clock at load time.
+        If Now < CDate("2023/01/01") Then
+            btnTabelaObsAjustes.Text = "(T310) - Tabela de Observações para Ajustes C195/C595/D195"
+            btnZalsaLixImpMovDOC.Text = "(T102) - Gestão de Observações Registros C195/C595/D195"
+
+        Else
+            btnTabelaObsAjustes.Text = "(T310) - Tabela de Observações para Ajustes C195/C595/D195/C855/C895"
+            btnZalsaLixImpMovDOC.Text = "(T102) - Gestão de Observações Registros C195/C595/D195/C855/C895"
+
+        End If
+
+        SPEDReverso.Visible = False
+        TicktsImportacao_SPEDReverso.Visible = False
+
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+
+            SPEDReverso.Visible = True
+            TicktsImportacao_SPEDReverso.Visible = True
+
+        End If
+
     End Sub
 End Class

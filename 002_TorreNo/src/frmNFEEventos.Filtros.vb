@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' The grid fill, the filter menu, the document type and the print button of the NF-e events
 ''' screen: the manifestation events (confirmação, ciência, desconhecimento, não realizada) may be

@@ -336,7 +336,7 @@ Public Class GeracaoRelatorios
             oTab11.DataDefinition.FormulaFields("Marca").Text = "'" & xmarcalaser & "'"
             oTab11.DataDefinition.FormulaFields("Modelo").Text = "'" & xmodelolaser & "'"
 
-            Dim rptViewer As New rptViewer
+            Dim rptViewer As New TorreNo.rptViewer
             rptViewer.rptDocument = oTab11
             rptViewer.ShowDialog()
 
@@ -531,7 +531,7 @@ Public Class GeracaoRelatorios
             oItens.SetDataSource(Itens)
             oItens.DataDefinition.FormulaFields("CaixaEntrada").Text = "''"
 
-            Dim oViewer As New rptViewer
+            Dim oViewer As New TorreNo.rptViewer
             oViewer.rptDocument = oItens
             oViewer.ShowDialog()
 
@@ -566,7 +566,7 @@ Public Class GeracaoRelatorios
         Dim rwSub As ZALSALIX_Relatorios.ZALSALIX_OperacoesNaoFiscaisSUBRow
         Dim oRelatorio As rptECF_OperacoesNaoFiscais
         Dim oRelatorioSub As rptECF_OperacoesNaoFiscaisSUB
-        Dim oViewer As rptViewer
+        Dim oViewer As TorreNo.rptViewer
         Dim oTabela As ZALSALIX_Relatorios.ZALSALIX_OperacoesNaoFiscaisDataTable
         Dim oTabelaSub As ZALSALIX_Relatorios.ZALSALIX_OperacoesNaoFiscaisSUBDataTable
         Dim i As Integer, iOp As Integer, iSub As Integer
@@ -689,7 +689,7 @@ ProximaOperacao:
             oRelatorio.Subreports("rptECF_OperacoesNaoFiscaisSUB").DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Identificacao & " (" & NomeCaixaEntrada & ") '"
             oRelatorio.Subreports("rptECF_OperacoesNaoFiscaisSUB").DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
 
-            oViewer = New rptViewer
+            oViewer = New TorreNo.rptViewer
             oViewer.rptDocument = oRelatorio
             oViewer.ShowDialog()
 
@@ -735,7 +735,7 @@ ProximaOperacao:
         Dim oMapaRJ As TORROREXFuncoes.rptECF_MapaResumo_RJ
         Dim oMapaSP As rptECF_MapaResumoZALSALIX
         Dim oMapaSub As TORROREXFuncoes.rptECF_MapaResumoSUB
-        Dim oViewer As rptViewer
+        Dim oViewer As TorreNo.rptViewer
         Dim oTabelaSub As TorreNo.Relatorio.MapaResumoSubDataTable
         Dim dvSub As DataView, dvMapa As DataView
         Dim iLinha As Integer, iTab As Integer, iReg As Integer, iMapa As Integer, iSub As Integer
@@ -1081,7 +1081,7 @@ ProximaECF:
                 End If
             End If
 
-            oViewer = New rptViewer
+            oViewer = New TorreNo.rptViewer
             oViewer.rptDocument = oRelatorio
             oViewer.ShowDialog()
 

@@ -38,7 +38,7 @@ Public Class RaldaTorSATMapaRes
     Public ValorICMS11 As String
     Public AliquotaVariavel As String
     Private Sub btnSATRecebido_Click(sender As System.Object, e As System.EventArgs) Handles btnSATRecebido.Click
-        Dim frm As New RFDMonitorClienteSAT
+        Dim frm As New TORROREXMonitorClienteSAT
         frm.Text = "RFDMonitor.NET Central - Visão Situacional das SAT's - " & frmMenu.m_ChildFormNumber & "   (" & NomeCaixaEntrada & ")"
         frm.Identificacao = CaixaEntrada
         frm.VisaoSit = True

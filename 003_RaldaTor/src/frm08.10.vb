@@ -282,7 +282,7 @@ Partial Public Class frm08
             Mreport.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & "'"
 
 
-            Dim rptViewer As New rptViewer
+            Dim rptViewer As New TorreNo.rptViewer
             rptViewer.rptDocument = Mreport
 
             ' This is modal: the method does not return until the viewer is closed.
@@ -385,7 +385,7 @@ Partial Public Class frm08
             Mreport.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & "'"
 
 
-            Dim rptViewer As New rptViewer
+            Dim rptViewer As New TorreNo.rptViewer
             rptViewer.rptDocument = Mreport
 
             rptViewer.ShowDialog()

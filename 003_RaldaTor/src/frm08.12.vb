@@ -115,7 +115,7 @@ Partial Public Class frm08
             CR_Relatorio.DataDefinition.FormulaFields("Filtro").Text = "'Competência: " & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & " até " & Mid(txtAte.Text, 4, 2) & "/" & Mid(txtAte.Text, 7, 4) & " - " & IIf(Divergencias = "S", "Somente Divergências'", "Completo'")
             CR_Relatorio.DataDefinition.FormulaFields("Title").Text = "'17 - Relatório de Grupo de Pagamentos (Notas de Saída Modelo 55)'"
 
-            Dim View As New rptViewer
+            Dim View As New TorreNo.rptViewer
             View.rptDocument = CR_Relatorio
             View.ShowDialog()
         Catch ex As Exception
@@ -238,7 +238,7 @@ Partial Public Class frm08
 
             CR_Relatorio.DataDefinition.FormulaFields("Title").Text = "'23 - Analise XMLs Emitidos com as Tags de Retenções de ICMS-ST Não Preenchidas (Saídas)'"
 
-            Dim View As New rptViewer
+            Dim View As New TorreNo.rptViewer
             View.rptDocument = CR_Relatorio
             View.ShowDialog()
         Catch ex As Exception
@@ -341,7 +341,7 @@ Partial Public Class frm08
             CR_Relatorio.DataDefinition.FormulaFields("Competencia").Text = "'Competência: " & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & " até " & Mid(txtAte.Text, 4, 2) & "/" & Mid(txtAte.Text, 7, 4) & "'"
             CR_Relatorio.DataDefinition.FormulaFields("Title").Text = "'18 - Relatório de Notas Emitidas Saídas - Recusada Pelo Destinatário '"
 
-            Dim View As New rptViewer
+            Dim View As New TorreNo.rptViewer
             View.rptDocument = CR_Relatorio
             View.ShowDialog()
         Catch ex As Exception

@@ -100,7 +100,7 @@ Partial Public Class frm08
             rptRetencoesNaoPreenchidas.DataDefinition.FormulaFields("Filtro").Text = "'Competência: " & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & " até " & Mid(txtAte.Text, 4, 2) & "/" & Mid(txtAte.Text, 7, 4) & "'"
             rptRetencoesNaoPreenchidas.DataDefinition.FormulaFields("Title").Text = "'18 - Analise XMLs Emitidos com as Tags de Retenções de ICMS-ST Não Preenchidas (Entradas)'"
 
-            Dim frmView As New rptViewer
+            Dim frmView As New TorreNo.rptViewer
             frmView.rptDocument = rptRetencoesNaoPreenchidas
             frmView.ShowDialog()
 

@@ -160,7 +160,7 @@ Partial Public Class frm08
 
 
         ' A new form is created on each click and shown modally.
-        Dim TORROREXMonitorRelGnre As New TORROREXMonitorRelGnre
+        Dim TORROREXMonitorRelGnre As New RFDMonitorRelGnre
 
         TORROREXMonitorRelGnre.Text = TORROREXMonitorRelGnre.Text & " - (" & Me.Identificacao & ")"
         TORROREXMonitorRelGnre.CaixaEntrada = Me.Identificacao

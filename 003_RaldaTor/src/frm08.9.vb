@@ -141,7 +141,7 @@ Partial Public Class frm08
                 report.DataDefinition.FormulaFields("Filtro2").Text = "'(Sem Período Específico de Validação) - " & txtFiltroDeDataValidacao.Text & " até " & txtFiltroAteDataValidacao.Text & "'"
             End If
 
-            Dim rptViewer As New rptViewer
+            Dim rptViewer As New TorreNo.rptViewer
             rptViewer.rptDocument = report
             ' ShowDialog blocks until the viewer is closed.
             rptViewer.ShowDialog()

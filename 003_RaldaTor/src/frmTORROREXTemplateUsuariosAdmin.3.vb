@@ -450,7 +450,7 @@ Handles chkAbaSPED.CheckedChanged, chkDigitarProdutoRelacionado.CheckedChanged, 
             End If
 
             'chamar a janela de permissao
-            Dim frmPermissao As New frmTORROREXPermissaoTelas
+            Dim frmPermissao As New frmRFDPermissaoTelas
             'passar o cod do usuario
             frmPermissao.CPF = txtCPF.Text.Trim
             'passar o perfil

@@ -248,12 +248,12 @@ Partial Public Class frmUsuariosAdmin
     End Sub
 
     Private Sub btnPermissaoTelas_Click(sender As Object, e As EventArgs) Handles btnPermissaoTelas.Click
-        Dim formTelas As frmTORROREXPermissaoTelas
+        Dim formTelas As frmRFDPermissaoTelas
 
         ' A CPF and at least one grid row are required before screen permissions are opened.
         If Me.txtCPF.Text.Trim.Length = 0 Then Exit Sub
         If Me.DataGridView1.Rows.Count = 0 Then Exit Sub
-        formTelas = New frmTORROREXPermissaoTelas
+        formTelas = New frmRFDPermissaoTelas
         formTelas.CPF = Me.txtCPF.Text.Trim
         ' The profile is read from the PerfilUsuario column of the first selected grid row.
         formTelas.perfilusu = Me.DataGridView1.SelectedRows(0).Cells("PerfilUsuario").Value

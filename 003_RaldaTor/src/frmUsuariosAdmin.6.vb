@@ -177,7 +177,7 @@ Partial Public Class frmUsuariosAdmin
             MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation, "MENSAGEM")
             Exit Sub
         End If
-        Dim F As New frmTORROREXManutencoesEspeciais
+        Dim F As New frmRFDManutencoesEspeciais
         ' Keeps the text before the first hyphen, untrimmed. "12 - Hub" gives "12 ", and text with
         ' no hyphen is passed whole.
         F.Centralizador = cmbLocalidade.Text.ToString.Split("-")(0)

@@ -35,7 +35,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     Friend WithEvents tbEFDGestaoNCM As System.Windows.Forms.TabPage
     Friend WithEvents lblQuantidadeGridGestaoNCM As System.Windows.Forms.Label
 
-    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
         ofd.FileName = ""
         ofd.DefaultExt = ""
@@ -276,7 +276,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     ''' <summary>
     ''' Runs only while a cell is being edited. The "&lt;digite&gt;" placeholder passes untouched.
     ''' </summary>
-    Private Sub dgvEFDMatrizNCM_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub dgvEFDMatrizNCM_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvEFDMatrizNCM.CellValidating
 
         Dim Capitulo As String = ""
         Dim Descricao As String = ""
@@ -353,19 +353,19 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
         End If
     End Sub
 
-    Private Sub dgvEFDMatrizNCM_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvEFDMatrizNCM_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEFDMatrizNCM.CellEndEdit
         ' Clears any error left from validation once editing ends.
         dgvEFDMatrizNCM.Rows(e.RowIndex).ErrorText = String.Empty
     End Sub
 
-    Private Sub dgvEFDMatrizNCM_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub dgvEFDMatrizNCM_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvEFDMatrizNCM.DataError
         Try
             e.Cancel = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub dgvEFDMatrizNCM_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvEFDMatrizNCM_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEFDMatrizNCM.CellClick
 
         ' Clicks on the column header row arrive with RowIndex -1 and are ignored.
         If e.RowIndex < 0 Then Exit Sub
@@ -375,7 +375,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     ''' Same rules as the item grid, but a failed lookup unlocks nothing. Descricao is only trimmed,
     ''' with no placeholder check.
     ''' </summary>
-    Private Sub dgvEFDMatrizNCMCapitulo_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub dgvEFDMatrizNCMCapitulo_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvEFDMatrizNCMCapitulo.CellValidating
 
         Dim Capitulo As String = ""
         Dim Descricao As String = ""
@@ -417,17 +417,17 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
             dgvEFDMatrizNCMCapitulo.RefreshEdit()
         End If
     End Sub
-    Private Sub dgvEFDMatrizNCMCapitulo_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvEFDMatrizNCMCapitulo_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEFDMatrizNCMCapitulo.CellEndEdit
         dgvEFDMatrizNCMCapitulo.Rows(e.RowIndex).ErrorText = String.Empty
     End Sub
-    Private Sub dgvEFDMatrizNCMCapitulo_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub dgvEFDMatrizNCMCapitulo_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvEFDMatrizNCMCapitulo.DataError
         Try
             e.Cancel = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub dgvEFDMatrizNCMCapitulo_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvEFDMatrizNCMCapitulo_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEFDMatrizNCMCapitulo.CellClick
 
         If e.RowIndex < 0 Then Exit Sub
 
@@ -482,7 +482,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     ''' The permission check runs before anything else, so users without MatrizManutencaoReferencial
     ''' change no grid state.
     ''' </summary>
-    Private Sub btnEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEditar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditar.Click
 
         If Not MatrizManutencaoReferencial Then
             MsgBox("Seu Usuário Não Tem Permissão Para esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")

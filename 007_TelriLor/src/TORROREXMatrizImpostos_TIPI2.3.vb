@@ -5,7 +5,7 @@ Imports System.Net
 Partial Public Class TORROREXMatrizImpostos_TIPI2
     Inherits System.Windows.Forms.Form
 
-    Dim Crono As Stopwatch
+    Dim Crono As New Stopwatch
     Dim URLRaiz As String
 
     Friend WithEvents lstUF As System.Windows.Forms.ListBox
@@ -312,7 +312,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
 
     End Sub
 
-    Private Sub Cronometro_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Cronometro_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cronometro.Tick
         If Crono.IsRunning Then
             Dim ts As TimeSpan = Me.Crono.Elapsed
             ' Uses the Hours component, which drops whole days; 1 h 2 min 3 s shows as "01:02:03".
@@ -380,7 +380,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     ''' Queries one grid row using its own Ex value instead of 0 and shows the raw reply. Nothing is
     ''' written to the database.
     ''' </summary>
-    Private Sub btnConsultarAdHocWS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnConsultarAdHocWS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConsultarAdHocWS.Click
         If dgvEFDMatrizNCMIBPT2.SelectedRows.Count <> 1 Then
             MsgBox("Selecione um NCM para a Consulta", MsgBoxStyle.Information, "MENSAGEM")
             Exit Sub
@@ -425,7 +425,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     ''' Copies the buffered rates of the selected marked UFs into EFDMatrizNCMIBPT and then clears
     ''' their buffer rows.
     ''' </summary>
-    Private Sub btnEfetivarProcessamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEfetivarProcessamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEfetivarProcessamento.Click
         If MatrizManutencaoReferencial = False Then
             MsgBox("Seu Usuário Não Tem Permissão Para esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
             Exit Sub

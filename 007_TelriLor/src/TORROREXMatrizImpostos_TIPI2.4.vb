@@ -17,7 +17,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
 
 #Region "EVENTOS"
 
-    Private Sub Form_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         'BLOQUEAR O COPIA CRTL+C
         If e.Control And e.KeyCode = Keys.C Then
             Try
@@ -40,7 +40,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     ''' Overwrites the clipboard whenever the form loses focus, so text copied some other way does
     ''' not get out.
     ''' </summary>
-    Private Sub Form_Deactivate(sender As Object, e As System.EventArgs)
+    Private Sub Form_Deactivate(sender As Object, e As System.EventArgs) Handles MyBase.Deactivate
         'BLOQUEIO DO COPIA AO ALT+TABE
         Clipboard.Clear()
         Application.DoEvents()
@@ -48,7 +48,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
         Application.DoEvents()
     End Sub
 
-    Private Sub btnExportExcel_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnExportExcel_Click(sender As System.Object, e As System.EventArgs) Handles btnExportExcel.Click
 
         If (MatrizExportarFederal = False) Then
             MsgBox("Voce Não Tem Permissão para esta Funcionalidade.", MsgBoxStyle.Information, "MENSAGEM")
@@ -84,7 +84,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
 
     End Sub
 
-    Private Sub btnRevisado_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnRevisado_Click(sender As System.Object, e As System.EventArgs) Handles btnRevisado.Click, btnRemoverRevisado.Click
         Dim sRevisado As String = ""
         Dim sTexto As String = ""
 
@@ -143,7 +143,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     End Sub
 
 
-    Private Sub ExptTeampleateGestaoNCM_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ExptTeampleateGestaoNCM_Click(sender As System.Object, e As System.EventArgs) Handles ExptTeampleateGestaoNCM.Click
         If tc.SelectedTab.Name = "tbEFDGestaoNCM" Then
             ' The template rows are loaded, exported, then the columns are cleared so they do not
             ' stay in the grid.
@@ -153,7 +153,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
         End If
     End Sub
 
-    Private Sub tc_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub tc_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles tc.SelectedIndexChanged
         ExptTeampleateGestaoNCM.Visible = False
 
         If tc.SelectedTab.Name = "tbEFDGestaoNCM" Then
@@ -163,20 +163,20 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
 
     End Sub
 
-    Private Sub rds_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub rds_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rdComEan.CheckedChanged, rdSemEan.CheckedChanged, rdTodos.CheckedChanged
         ' Any option change clears the grid, so results from the previous option cannot be deleted
         ' by mistake.
         Me.dgvEFDGestaoNCM.Columns.Clear()
     End Sub
 
-    Private Sub dgvEFDGestaoNCM_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub dgvEFDGestaoNCM_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles dgvEFDGestaoNCM.MouseDown
         'abrir menu contexto Pesquisa
         If e.Button = MouseButtons.Right AndAlso Me.dgvEFDGestaoNCM.Rows.Count > 0 AndAlso Me.dgvEFDGestaoNCM.SelectedCells.Count > 0 Then
             Me.MenuGestaoNCM.Show(dgvEFDGestaoNCM, New System.Drawing.Point(e.X, e.Y))
         End If
     End Sub
 
-    Private Sub btnExcluirRegistrosSelecionadosGestaoNCM_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnExcluirRegistrosSelecionadosGestaoNCM_Click(sender As System.Object, e As System.EventArgs) Handles btnExcluirRegistrosSelecionadosGestaoNCM.Click
         'excluir arquivos selecionados no Grid
         If Not MsgBox("Os registros serão excluídos permanentemente. Deseseja realmente EXCLUIR os registros selecionados?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.Yes Then
             Exit Sub

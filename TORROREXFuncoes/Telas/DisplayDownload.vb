@@ -46,6 +46,11 @@ Public Class DisplayDownload
     End Sub
 
     Private Sub Cliente_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles Cliente.DownloadProgressChanged
+        ' O WebClient avisa pelo contexto de sincronização de quem o chamou, que pode não ser o da janela.
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Action(Of Object, System.Net.DownloadProgressChangedEventArgs)(AddressOf Cliente_DownloadProgressChanged), sender, e)
+            Exit Sub
+        End If
         If e.TotalBytesToReceive > 0 Then
             barProgresso.Value = Math.Max(0, Math.Min(100, e.ProgressPercentage))
             lblBytes.Text = Format(e.BytesReceived / 1024, "#,##0") & " KB de " & Format(e.TotalBytesToReceive / 1024, "#,##0") & " KB"
@@ -55,6 +60,10 @@ Public Class DisplayDownload
     End Sub
 
     Private Sub Cliente_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles Cliente.DownloadFileCompleted
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Action(Of Object, System.ComponentModel.AsyncCompletedEventArgs)(AddressOf Cliente_DownloadFileCompleted), sender, e)
+            Exit Sub
+        End If
         If e.Cancelled OrElse Interrompido Then
             Terminar(New Exception("Download Interrompido Pelo Usuário"))
         ElseIf e.Error IsNot Nothing Then

@@ -1,5 +1,3 @@
-Imports Xunit
-
 <Collection("INIs da pasta do programa")>
 Public Class DiversosTests
 

@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class ExportarExcelUsingOpenXmlTests
 
     Private Shared Function Celula(ByVal Referencia As String, ByVal Valor As String, ByVal Tipo As DocumentFormat.OpenXml.Spreadsheet.CellValues) As DocumentFormat.OpenXml.Spreadsheet.Cell

@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class NFEAssinaturaDigitalXMLTests
 
     ' Self-signed test certificate (2048-bit RSA, password "teste", valid 100 years), made with openssl for

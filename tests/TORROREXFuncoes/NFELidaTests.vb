@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class NFELidaTests
 
     Private Const Chave As String = "35240112345678000195550010000012341000012345"

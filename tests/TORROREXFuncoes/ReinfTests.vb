@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class ReinfTests
 
     Private Const CaixaEntrada As String = "12345678000195"

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Xml
-Imports Xunit
-Imports TORROREXFuncoes
-
 ''' <summary>
 ''' Keeps the INI files of the program's folder (RFD.INI, TORROREX.INI) as they were around the
 ''' tests that write them, and runs those tests one at a time.

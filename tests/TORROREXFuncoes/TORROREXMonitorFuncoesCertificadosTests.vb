@@ -1,7 +1,3 @@
-Imports System.Security.Cryptography.X509Certificates
-Imports Xunit
-Imports TORROREXFuncoes
-
 ''' <summary>
 ''' The ICP-Brasil holder read from a certificate, and the checks SalvarCertificado makes on the
 ''' file before it writes to the base.

@@ -1,6 +1,3 @@
-Imports Xunit
-Imports TORROREXFuncoes
-
 ''' <summary>
 ''' The combos, grids and report SQL of TORROREXMonitorFuncoes: the fixed fiscal lists as the
 ''' forms read them (ComboItem text/value), the instalment, DI and ECF grids with their text

@@ -1,7 +1,3 @@
-Imports System.IO
-Imports Xunit
-Imports TORROREXFuncoes
-
 ''' <summary>
 ''' Connection strings, servers, users, permissions and the database helpers of
 ''' TORROREXMonitorFuncoes, as far as they run without a database: the strings the callers open,

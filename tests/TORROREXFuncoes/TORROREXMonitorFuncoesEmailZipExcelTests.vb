@@ -1,9 +1,3 @@
-Imports System.IO
-Imports Xunit
-Imports TORROREXFuncoes
-Imports DocumentFormat.OpenXml.Packaging
-Imports DocumentFormat.OpenXml.Spreadsheet
-
 ''' <summary>
 ''' Spreadsheets written from grids, the OLE DB strings that read them, compressed files and
 ''' the checks EnviaEmail makes before it reaches the mail server.
@@ -38,10 +32,10 @@ Public Class TORROREXMonitorFuncoesEmailZipExcelTests
     Private Shared Function LePlanilha(ByVal Arquivo As String, ByVal Nome As String) As List(Of String())
         Dim Linhas As New List(Of String())
         Using Documento As SpreadsheetDocument = SpreadsheetDocument.Open(Arquivo, False)
-            Dim Folha As Sheet = Documento.WorkbookPart.Workbook.Descendants(Of Sheet).First(Function(s) s.Name.Value = Nome)
+            Dim Folha As OX.Sheet = Documento.WorkbookPart.Workbook.Descendants(Of OX.Sheet).First(Function(s) s.Name.Value = Nome)
             Dim Parte As WorksheetPart = DirectCast(Documento.WorkbookPart.GetPartById(Folha.Id.Value), WorksheetPart)
-            For Each Linha As Row In Parte.Worksheet.Descendants(Of Row)
-                Linhas.Add(Linha.Elements(Of Cell).Select(Function(c) If(c.CellValue IsNot Nothing, c.CellValue.Text, c.InnerText)).ToArray)
+            For Each Linha As OX.Row In Parte.Worksheet.Descendants(Of OX.Row)
+                Linhas.Add(Linha.Elements(Of OX.Cell).Select(Function(c) If(c.CellValue IsNot Nothing, c.CellValue.Text, c.InnerText)).ToArray)
             Next
         End Using
         Return Linhas

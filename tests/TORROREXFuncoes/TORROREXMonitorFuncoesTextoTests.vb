@@ -1,6 +1,3 @@
-Imports Xunit
-Imports TORROREXFuncoes
-
 ''' <summary>
 ''' Text and numbers of TORROREXMonitorFuncoes: the SQL literals the given SQL expects, the
 ''' numbers read in the Brazilian and in the SQL format, the text helpers and the code tables

@@ -1,6 +1,3 @@
-Imports Xunit
-Imports TORROREXFuncoes
-
 ''' <summary>
 ''' The validation and fiscal rules of TORROREXMonitorFuncoes: check digits of CNPJ/CPF, IE and
 ''' EAN, the UF table, the tax situation tables and the SQL pieces the screens append.

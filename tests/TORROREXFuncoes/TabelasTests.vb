@@ -1,5 +1,3 @@
-Imports Xunit
-
 <Collection("Telas sob Xvfb")>
 Public Class TabelasTests
 

@@ -1,5 +1,3 @@
-Imports Xunit
-
 ''' <summary>
 ''' TalveZo.exe: a tela de configuração frmRFDMonitorConf, que lê e grava o RFD.INI da pasta do programa
 ''' (o mesmo que o frmLogin do TorreNo lê). Salvar termina o programa (End), e o RFD.INI fica na pasta do

@@ -56,33 +56,4 @@ Public Class LerProdutosXMLTests
         End Try
     End Sub
 
-    ''' <summary>Answers each message box opened on this thread, keeping its text.</summary>
-    Private NotInheritable Class RespostasMensagens
-        Implements IDisposable
-
-        Public ReadOnly Mensagens As New List(Of String)
-        Private ReadOnly Relogio As New Timer With {.Interval = 100}
-        Private ReadOnly Resposta As DialogResult
-
-        Public Sub New(ByVal Resposta As DialogResult)
-            Me.Resposta = Resposta
-            AddHandler Relogio.Tick, AddressOf Responde
-            Relogio.Start()
-        End Sub
-
-        Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
-            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                If Caixa.InvokeRequired OrElse Not Caixa.Modal OrElse Caixa.GetType.Name <> "MessageBoxForm" Then Continue For
-                Dim Campo = Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Mensagens.Add(If(Campo Is Nothing, "", CStr(Campo.GetValue(Caixa))))
-                Caixa.DialogResult = Resposta
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Relogio.Stop()
-            Relogio.Dispose()
-        End Sub
-    End Class
-
 End Class

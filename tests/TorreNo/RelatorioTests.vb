@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class RelatorioTests
 
     ' The tables that the screens of 002 and 003 fill through TorreNo.Relatorio.

@@ -1,0 +1,38 @@
+''' <summary>
+''' Report class of the embedded rptArquivosAuditLogAlteracao .rpt layout for the audit log of changed records (Arquivos prints it): the callers create it, give it its data
+''' source and show or export it.
+''' </summary>
+Public Class rptArquivosAuditLogAlteracao_
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptArquivosAuditLogAlteracao .rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "RaldaTor.rptArquivosAuditLogAlteracao .rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+End Class

@@ -1,0 +1,70 @@
+''' <summary>
+''' Screens of TelriLor opened as the main menu opens them, and the spreadsheet export of the NCM
+''' tables screen run on rows of the test's own.
+''' </summary>
+Public Class TelasTests
+
+    ''' <summary>A control or component of a screen, by the name the screen's code gives it.</summary>
+    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
+        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim Propriedade = Tela.GetType.GetProperty(Nome, Campos)
+        If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
+        Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
+    End Function
+
+    <Fact>
+    Public Sub Alertas_AbreComAsTresLuzesDaImageList()
+        Dim Tela As New TelriLor.frmAlertas
+        Try
+            Using Respostas As New RespostasMensagens(DialogResult.OK)
+                Tela.Show()
+                Application.DoEvents()
+            End Using
+            Assert.True(Tela.Visible)
+            Assert.Equal(3, Membro(Of ImageList)(Tela, "ImageList1").Images.Count)
+            Assert.Equal("ico-ball-red.png", Membro(Of ImageList)(Tela, "ImageList1").Images.Keys(2))
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MatrizNCM_ExportaOsCapitulosDaGridParaPlanilha()
+        Dim Pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "h29_xls_" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(Pasta)
+        Dim Arquivo As String = IO.Path.Combine(Pasta, "capitulos.xlsx")
+
+        Dim Capitulos As New DataTable
+        Capitulos.Columns.Add("Capitulo")
+        Capitulos.Columns.Add("Descricao")
+        Capitulos.Rows.Add("2202", "AGUAS, INCLUINDO AS AGUAS MINERAIS")
+        Capitulos.Rows.Add("2203", "CERVEJAS DE MALTE")
+
+        Dim Tela As New TelriLor.TORROREXMatrizImpostos_TIPI2
+        Try
+            Tela.Show()
+            Application.DoEvents()
+            Dim Abas As TabControl = Membro(Of TabControl)(Tela, "tc")
+            Dim Aba As TabPage = Membro(Of TabPage)(Tela, "tpEFDMatrizNCMCapitulo")
+            Abas.SelectedTab = Aba
+            Membro(Of DataGridView)(Tela, "dgvEFDMatrizNCMCapitulo").DataSource = Capitulos
+            Application.DoEvents()
+            Using Respostas As New RespostasMensagens(DialogResult.Yes)
+                Respostas.ArquivoSalvar = Arquivo
+                Membro(Of ToolStripButton)(Tela, "btnExportExcel").PerformClick()
+            End Using
+
+            Dim Lida As New DataTable
+            Call New TORROREXFuncoes.ExportarExcelUsingOpenXml().ImportExcel(Lida, Arquivo)
+            Assert.Equal(2, Lida.Rows.Count)
+            Assert.Equal("2203", Lida.Rows(1)("Capitulo").ToString)
+            Assert.Equal("CERVEJAS DE MALTE", Lida.Rows(1)("Descricao").ToString)
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+            IO.Directory.Delete(Pasta, True)
+        End Try
+    End Sub
+
+End Class
