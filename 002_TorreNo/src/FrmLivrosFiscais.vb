@@ -152,4 +152,45 @@ Partial Public Class frmLivrosFiscais
     Public Sub New()
         InitializeComponent()
     End Sub
+
+    ''' <summary>
+    ''' Starts a blank line of the book (QtdeColunas wide) in LinhaDetalhe.
+    ''' </summary>
+    Private Sub NovaLinha()
+        LinhaDetalhe = LivroFiscalTexto.NovaLinha(QtdeColunas)
+    End Sub
+
+    ''' <summary>
+    ''' Puts Texto into the current line from column Coluna on (the first column is 1).
+    ''' </summary>
+    Private Sub MontaLinha(ByVal Texto As String, ByVal Coluna As Integer, ByVal Formato As String)
+        LinhaDetalhe = LivroFiscalTexto.MontaLinha(LinhaDetalhe, Texto, Coluna)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the current line, after the left margin, on the current page (PagSEQ). The page
+    ''' line count (ContadorDeLinhas) is kept by the callers.
+    ''' </summary>
+    Private Sub GravaLinha()
+        Linha = LivroFiscalTexto.GravaLinha(Tabela, PagSEQ, MargemEsquerda & LinhaDetalhe)
+        ContadorGeralDeLinhas += 1
+    End Sub
+
+    ''' <summary>
+    ''' Writes a line of dashes across the book.
+    ''' </summary>
+    Private Sub Tracejado()
+        LinhaDetalhe = LivroFiscalTexto.Tracejado(QtdeColunas)
+        GravaLinha()
+    End Sub
+
+    ''' <summary>
+    ''' Writes Quantidade blank lines (none when Quantidade is zero or less).
+    ''' </summary>
+    Private Sub AvancaLinhas(ByVal Quantidade As Integer)
+        For i As Integer = 1 To Quantidade
+            NovaLinha()
+            GravaLinha()
+        Next
+    End Sub
 End Class

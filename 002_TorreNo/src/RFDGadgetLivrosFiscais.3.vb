@@ -3,7 +3,7 @@ Imports CrystalDecisions.Shared
 Imports CrystalDecisions.Windows.Forms
 Imports System.Data.OleDb
 
-Partial Public Class RFDGadgetLivrosFiscais
+Partial Public Class TORROREXGadgetLivrosFiscais
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -91,7 +91,7 @@ Partial Public Class RFDGadgetLivrosFiscais
 
     End Sub
 
-    Private Sub RegistroDe_E_S_(sender As Object, e As System.EventArgs) Handles btnApuracaoIPI.Click
+    Private Sub RegistroDe_E_S_(sender As Object, e As System.EventArgs) Handles btnApuracaoIPI.Click, btnTermoRegistroDeEntradas.Click, btnTermoRegistroDeSaidas.Click, btnTermoApuracaoDoICMS.Click, btnTermoApuracaoDoIPI.Click
 
         ' sender is an Object, so reading .Text and .Name here relies on late binding.
         Dim sBotaoClicado As String = sender.Text
@@ -148,7 +148,7 @@ Partial Public Class RFDGadgetLivrosFiscais
                     rpt = New rpt_Livro
                     rpt.SetDataSource(ds)
                     frm = New rptViewer
-                    frm.CrystalReportViewer.DisplayGroupTree = False
+                    frm.CrystalReportViewer1.DisplayGroupTree = False
                     frm.rptDocument = rpt
                     frm.ShowDialog()
 

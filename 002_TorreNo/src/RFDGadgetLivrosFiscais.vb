@@ -3,81 +3,12 @@ Imports System.Data.OleDb
 Imports TORROREXFuncoes.NumericFormat
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class RFDGadgetLivrosFiscais
+Partial Public Class TORROREXGadgetLivrosFiscais
     Inherits System.Windows.Forms.Form
 
     'Exigido pelo Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
-    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
-    Friend WithEvents DSLivrosFiscais As System.Data.DataSet
-    Friend WithEvents tc As System.Windows.Forms.TabControl
-    Friend WithEvents tpLivros As System.Windows.Forms.TabPage
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents txtQtdeLinhasUteis As System.Windows.Forms.TextBox
-    Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents txtMargemEsquerda As System.Windows.Forms.TextBox
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents cbTermoAutomatico As System.Windows.Forms.CheckBox
-    Friend WithEvents txtCompetenciaAte As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents txtCompetenciaDe As System.Windows.Forms.DateTimePicker
-    Friend WithEvents txtPrimeiraFolha As System.Windows.Forms.TextBox
-    Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents txtUltimaFolha As System.Windows.Forms.TextBox
-    Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents tpTermos As System.Windows.Forms.TabPage
-    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents txtRegistroNumero As System.Windows.Forms.TextBox
-    Friend WithEvents cmbContador As System.Windows.Forms.ComboBox
-    Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDoArquivamento As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label16 As System.Windows.Forms.Label
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtOrgao As System.Windows.Forms.TextBox
-    Friend WithEvents Label12 As System.Windows.Forms.Label
-    Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtNumeroDaOrdem As System.Windows.Forms.TextBox
-    Friend WithEvents txtSocioResponsavelCPF As System.Windows.Forms.TextBox
-    Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents txtSocioResponsavelNome As System.Windows.Forms.TextBox
-    Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDoEncerramento As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label14 As System.Windows.Forms.Label
-    Friend WithEvents txtFolhaEncerramento As System.Windows.Forms.TextBox
-    Friend WithEvents Label13 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDeAbertura As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents gbModelos As System.Windows.Forms.GroupBox
-    Friend WithEvents rbComercio As System.Windows.Forms.RadioButton
-    Friend WithEvents rbIndustria As System.Windows.Forms.RadioButton
-    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
-    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
-    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents cbTrocarExpressao As System.Windows.Forms.CheckBox
-    Friend WithEvents btnOpcoes As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents mnuLivros As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnImprimirRegistroDeEntradas As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnImprimirRegistroDeSaidas As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnuTermos As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnTermoRegistroDeEntradas As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnTermoRegistroDeSaidas As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents btnTermoApuracaoDoICMS As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnTermoApuracaoDoIPI As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnImprimirRegistroDeEntradasExcel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
-    Friend WithEvents dtgExpExcel As System.Windows.Forms.DataGridView
-    Friend WithEvents btnImprimirRegistroDeSaidasExcel As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btnApuracaoIPI As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnApuracaoICMS As System.Windows.Forms.ToolStripMenuItem
 
@@ -224,4 +155,50 @@ Partial Public Class RFDGadgetLivrosFiscais
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Starts a blank line of the book (QtdeColunas wide) in LinhaDetalhe.
+    ''' </summary>
+    Private Sub NovaLinha()
+        LinhaDetalhe = LivroFiscalTexto.NovaLinha(QtdeColunas)
+    End Sub
+
+    ''' <summary>
+    ''' Puts Texto into the current line from column Coluna on (the first column is 1).
+    ''' </summary>
+    Private Sub MontaLinha(ByVal Texto As String, ByVal Coluna As Integer, ByVal Formato As String)
+        LinhaDetalhe = LivroFiscalTexto.MontaLinha(LinhaDetalhe, Texto, Coluna)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the current line, after the left margin, on the current page (PagSEQ). The page
+    ''' line count (ContadorDeLinhas) is kept by the callers.
+    ''' </summary>
+    Private Sub GravaLinha()
+        Linha = LivroFiscalTexto.GravaLinha(Tabela, PagSEQ, MargemEsquerda & LinhaDetalhe)
+        ContadorGeralDeLinhas += 1
+        ' The spreadsheet copy of the book exists only when the Excel items asked for one.
+        If TabelaExcel IsNot Nothing Then
+            LinhaTabelaExcel = TabelaExcel.NewRow
+            LinhaTabelaExcel("Texto") = Linha.Texto
+            TabelaExcel.Rows.Add(LinhaTabelaExcel)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes a line of dashes across the book.
+    ''' </summary>
+    Private Sub Tracejado()
+        LinhaDetalhe = LivroFiscalTexto.Tracejado(QtdeColunas)
+        GravaLinha()
+    End Sub
+
+    ''' <summary>
+    ''' Writes Quantidade blank lines (none when Quantidade is zero or less).
+    ''' </summary>
+    Private Sub AvancaLinhas(ByVal Quantidade As Integer)
+        For i As Integer = 1 To Quantidade
+            NovaLinha()
+            GravaLinha()
+        Next
+    End Sub
 End Class

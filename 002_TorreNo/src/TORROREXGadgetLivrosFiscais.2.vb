@@ -3,13 +3,6 @@ Imports System.Data
 Partial Public Class TORROREXGadgetLivrosFiscais
     Inherits Form
 
-    Private Linha As Relatorio.Livro_E_SRow
-    ''' <summary>
-    ''' Stored as strings and read back through MyVal. COL01–COL05 are page totals, COL06–COL10
-    ''' running totals, COL11 discount and COL12 ST.
-    ''' </summary>
-    Private COL11 As String
-    Private COL12 As String
 
     Private Sub RegistroDeSaidas_AdicionaLinha(ByVal PeriodoCorrente As Date, ByVal ArrLinhas() As DataRow)
 

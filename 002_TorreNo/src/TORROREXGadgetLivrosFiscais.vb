@@ -3,42 +3,6 @@ Imports CrystalDecisions
 Partial Public Class TORROREXGadgetLivrosFiscais
     Inherits System.Windows.Forms.Form
 
-    Dim Funcoes As TORROREXMonitorFuncoes
-    Dim DB As OleDb.OleDbConnection
-    Dim cmd As OleDb.OleDbCommand
-    Public CaixaEntrada As String
-    Public Ano As String
-    Public Mes As String
-    Public ConnectionStringCENTRALIZADOR As String
-    Public CaixaEntradaNome As String
-    Public CaixaEntradaIE As String
-    Dim IND_OPER As String
-    Public PeriodoDe As Date
-    Public PeriodoAte As Date
-    Dim Competencia As String
-    Dim ContadorDeLinhas As Integer
-    Dim Pagina As Integer
-    Dim PagSEQ As Integer
-    Dim QtdeLinhasUteis As Integer
-    Dim NumeroDaOrdem As Integer
-    Dim UltimaFolha As Integer
-    Dim PaginaAdicional As Integer
-    Dim COL01 As String
-    Dim COL02 As String
-    Dim COL03 As String
-    Dim COL04 As String
-    Dim COL05 As String
-    Dim COL06 As String
-    Dim COL07 As String
-    Dim COL08 As String
-    Dim COL09 As String
-    Dim COL10 As String
-    Dim TermoUtilizado As String
-    Dim AlinhamentoDoTermoUtilizado As Integer
-    Dim DS As DataSet
-    Dim DA As OleDb.OleDbDataAdapter
-    Dim Relatorio As String
-
 #Region " Tratamento do RegistroDeSaidas "
 
     Private Sub RegistroDeSaidas()

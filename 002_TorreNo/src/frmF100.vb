@@ -165,7 +165,7 @@ Public Class frmF100
             Exit Sub
         End If
 
-        Dim Currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim Currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         Currf100.REG = "F100"
 
@@ -253,7 +253,7 @@ Public Class frmF100
             Exit Sub
         End If
 
-        Dim Currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim Currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         Currf100.MES = Format(dtpCompetencia.Value.Month, "00")
         Currf100.ANO = dtpCompetencia.Value.Year
         Currf100.IND_OPER = Mid(cmbIND_OPER.Text, 1, 1)
@@ -272,7 +272,7 @@ Public Class frmF100
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         LimpaTela("F100")
-        Dim Currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim Currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         Currf100.MES = Format(dtpCompetencia.Value.Month, "00")
         Currf100.ANO = dtpCompetencia.Value.Year
 
@@ -296,7 +296,7 @@ Public Class frmF100
         LimpaTela("F100")
 
 
-        Dim Currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim Currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         Currf100.MES = Format(dtpCompetencia.Value.Month, "00")
         Currf100.ANO = dtpCompetencia.Value.Year
 
@@ -914,7 +914,7 @@ Public Class frmF100
             CodSQL = "S"
         End If
 
-        Dim currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         currf100.MES = Format(dtpCompetencia.Value.Month, "00")
         currf100.ANO = dtpCompetencia.Value.Year
@@ -1047,7 +1047,7 @@ Public Class frmF100
             NaoUtilizado = "X"
         End If
 
-        Dim currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         Try
             currf100.MES = Format(dtpCompetencia.Value.Month, "00")
             currf100.ANO = Format(dtpCompetencia.Value.Year, "0000")
@@ -1078,7 +1078,7 @@ Public Class frmF100
             ' For acquisitions without a base code, account and description stay empty.
             If Mid(cmbIND_OPER.Text, 1, 1) = "0" And Mid(cmbNAT_BC_CRED.Text, 1, 2) = "" Then Exit Sub
 
-            Dim currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            Dim currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
             currf100.BuscaUltimaCOD_CTA(Mid(cmbNAT_BC_CRED.Text, 1, 2), cmbCOD_CTA, Mid(cmbIND_OPER.Text, 1, 1))
             ' The first suggestion is skipped, and item 1 is chosen only when at least two came
             ' back. Lookup errors are swallowed and leave the lists as cleared above.
@@ -1098,7 +1098,7 @@ Public Class frmF100
             cmbDESC_DOC_OPER.Text = ""
             cmbDESC_DOC_OPER.Items.Clear()
 
-            Dim currf100 As New TORROREXFuncoes.F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            Dim currf100 As New F100(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
             ' Descriptions are looked up for the typed account in the competence month. Item 1 is
             ' chosen under the same rule as the account list.
             currf100.BuscaUltimaCOD_CTADescricao(cmbCOD_CTA.Text, cmbDESC_DOC_OPER, dtpCompetencia.Value.Month, dtpCompetencia.Value.Year)

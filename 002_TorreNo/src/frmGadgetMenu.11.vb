@@ -155,6 +155,81 @@ Partial Public Class frmGadgetMenu
 
 
     ''' <summary>
+    ''' Both RegimeTributario and IndAtivSPEDFederal must be non-empty before any Simples Nacional
+    ''' form opens. A Nothing value in either one throws outside the Try.
+    ''' </summary>
+    Private Sub btnCalculoSimplesNacional_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculoSimplesNacional.Click
+        Dim Form1 As frmCalculoSimplesNacional
+        Dim Form2 As frmCalculoSimplesNacional2018
+        Dim Form3 As frmCalculoSimplesNacional
+        Dim AnoAcessoSN As TORROREXAnoAcessoSN
+        Try
+            Dim oSeguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Not oSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaBloqueada Then Exit Sub
+        If Me.RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.IndAtivSPEDFederal.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Indicador de Atividade. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+        ' This compares Diversos.UsuarioLogin, while the permission check above uses
+        ' My.Settings.UsuarioLogin. Only the login matched here gets the year/month prompt and the
+        ' form picked by year.
+        If Diversos.UsuarioLogin = "usuarioteste1" Then
+            AnoAcessoSN = New TORROREXAnoAcessoSN
+            AnoAcessoSN.ShowDialog()
+            ' CDbl parses the chosen year. "2017" or earlier opens frmCalculoSimplesNacional, and
+            ' "2018" or later opens frmCalculoSimplesNacional2018. A non-numeric Ano throws here,
+            ' outside the Try.
+            If CDbl(AnoAcessoSN.Ano) <= 2017 Then
+                Form1 = New frmCalculoSimplesNacional
+                Form1.CaixaEntrada = Me.CaixaEntradaSelecionada
+                Form1.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+                Form1.Text = "Simples Nacional - (" & Me.cmbCaixaEntrada.Text.Trim & ")"
+                Form1.MySettingsUsuarioLogin = Diversos.UsuarioLogin
+                Form1.Ano = AnoAcessoSN.Ano
+                Form1.Mes = AnoAcessoSN.Mes
+                Form1.ShowDialog()
+            Else
+                Form2 = New frmCalculoSimplesNacional2018
+                Form2.CaixaEntrada = Me.CaixaEntradaSelecionada
+                Form2.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+                Form2.Text = "Simples Nacional - (" & Me.cmbCaixaEntrada.Text.Trim & ")"
+                Form2.MySettingsUsuarioLogin = Diversos.UsuarioLogin
+                Form2.Ano = AnoAcessoSN.Ano
+                Form2.Mes = AnoAcessoSN.Mes
+                Form2.ShowDialog()
+            End If
+        Else
+            Form3 = New frmCalculoSimplesNacional
+            Form3.CaixaEntrada = Me.CaixaEntradaSelecionada
+            Form3.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+            Form3.Text = "Simples Nacional - (" & Me.cmbCaixaEntrada.Text.Trim & ")"
+            Form3.MySettingsUsuarioLogin = Diversos.UsuarioLogin
+            Form3.Producao = "N"
+            Form3.ShowDialog()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The FEEF form receives the inbox's name, regime and activity indicator plus PRD, TSPED and
     ''' INV. Unlike the Simples Nacional screen, empty regime or activity values are not checked
     ''' here.

@@ -46,6 +46,151 @@ Partial Public Class frmGadgetMenu
     End Sub
 
 
+    Private Sub frmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        TimerVerificaBaseParada.Enabled = False
+        TimerVerificaBaseParada.Stop()
+
+        tmrPiscarBotao.Enabled = False
+        tmrPiscarBotao.Stop()
+        ' With a 1000 ms interval the button toggles once per second once the timer starts.
+        tmrPiscarBotao.Interval = 1000
+
+        pnlAlertaHomologacao.Visible = False
+
+
+        lblAmbienteLogado.Text = "PRODUÇÃO"
+
+        If Diversos.LogadoAmbienteHomologacao = "S" Then
+            lblAmbienteLogado.Text = "HOMOLOGAÇÃO"
+            pnlAlertaHomologacao.Visible = True
+        End If
+
+
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+            mnuLanctoD737.Visible = True
+        Else
+            mnuLanctoD737.Visible = False
+        End If
+
+        pctPowered.Visible = False
+        lblCentralizador.Text = ""
+        lblMensagemCaixaBloqueada.Visible = False
+
+
+        Dim sNodes() As String
+        ' Only the first DNS label is shown, e.g. "ws01.corp.local" becomes "ws01".
+        sNodes = (NomeComputador.HostName).Split("."c)
+
+        lblWorkstation.Text = "Estação: " & sNodes(0).Trim
+
+        lblVersao.Text = "Versão: " & Diversos.VersaoExecutavel() & "-" & Diversos.VersaoBuildExecutavel()
+        lblDataHoraUltimoPacoteSetupAtualizacao.Text = "Ultimo Setup: " & Funcoes.DataHoraUltimoPacoteSetupAtualizacao()
+
+        lblServidorValidacao.Text = "Autenticação: (DEFAULT)"
+
+        ' The check ignores case, so any connection string containing "preto" in any casing shows
+        ' the contingency label.
+        If Diversos.ConnectionStringDB2.ToUpper().IndexOf("PRETO") >= 0 Then
+
+            lblServidorValidacao.Text = "Autenticação: (CONTINGÊNCIA)"
+
+        End If
+
+        ' Val returns 0 for an empty or non-numeric AdminUser, so only a nonzero numeric prefix
+        ' grants admin; Or evaluates both sides.
+        If (UCase(Diversos.UsuarioLogin.Trim()) = "ADMSUP" Or Val(Diversos.AdminUser) <> 0) Then
+
+            btnCentralizador.Enabled = True
+            ' The click handler runs directly with the Load event args, so it must not depend on a
+            ' real click.
+            btnCentralizador_Click(btnCentralizador, e)
+
+        Else
+
+            btnCentralizador.Enabled = False
+
+            If (Diversos.ConnectionStringDB.Trim() = "") Then
+
+                MsgBox("Usuário não Cadastrado! Entre em contato com o Suporte Técnico!", MsgBoxStyle.Exclamation, "ERRO")
+
+                ' There is no Exit Sub after Close, so AjustaSelecaoCentralizador and the rest of
+                ' Load still run.
+                Me.Close()
+
+            End If
+
+            AjustaSelecaoCentralizador()
+
+        End If
+
+        Me.Cursor = Cursors.Default
+
+
+        btnHelpCaixasEntrada.Visible = False
+        pnlConsultaCaixaEntrada.Visible = False
+
+        btnAcompanhamentoPVAServidorAPP.Enabled = False
+        If (Funcoes.UsuarioInternoAutorizado(Diversos.UsuarioLogin, Diversos.AdminUser)) Then
+
+            btnHelpCaixasEntrada.Visible = True
+            btnAcompanhamentoPVAServidorAPP.Enabled = True
+
+        End If
+
+
+        ' This reads the login from My.Settings, while the other checks read
+        ' Diversos.UsuarioLogin; the two must hold the same value for consistent menus.
+        If Funcoes.UsuarioHomologacaoInterna(My.Settings.UsuarioLogin) Then
+            btnCalculoFEEF.Visible = True
+        End If
+
+        ' This comparison is case-sensitive and untrimmed, unlike the UCase and Trim check on the
+        ' same login above.
+        If My.Settings.UsuarioLogin <> "admsup" Then
+            mnuApuracaoImpCSLL.Visible = False
+        End If
+
+        mnuLanctoC597.Visible = False
+
+        mnuLivrosFiscais.Visible = False
+
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+            mnuLanctoC597.Visible = True
+
+        End If
+
+        mnuR2055.Visible = True
+
+        mnuR2060.Visible = False
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+            mnuR2060.Visible = True
+        End If
+
+
+        ' The label switch depends on the local machine clock at load time.
+        If Now < CDate("2023/01/01") Then
+            btnTabelaObsAjustes.Text = "(T310) - Tabela de Observações para Ajustes C195/C595/D195"
+            btnZalsaLixImpMovDOC.Text = "(T102) - Gestão de Observações Registros C195/C595/D195"
+
+        Else
+            btnTabelaObsAjustes.Text = "(T310) - Tabela de Observações para Ajustes C195/C595/D195/C855/C895"
+            btnZalsaLixImpMovDOC.Text = "(T102) - Gestão de Observações Registros C195/C595/D195/C855/C895"
+
+        End If
+
+        SPEDReverso.Visible = False
+        TicktsImportacao_SPEDReverso.Visible = False
+
+        If Funcoes.UsuarioHomologacaoInterna(Diversos.UsuarioLogin) Then
+
+            SPEDReverso.Visible = True
+            TicktsImportacao_SPEDReverso.Visible = True
+
+        End If
+
+    End Sub
+
     Private Sub AjustaMenuPermissoes()
 
         btnGestaoAppFilas.Visible = True

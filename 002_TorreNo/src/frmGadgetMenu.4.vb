@@ -115,4 +115,111 @@ Partial Public Class frmGadgetMenu
     End Sub
 
 
+    ''' <summary>
+    ''' Opens the service invoice screen for the selected inbox. Unlike the F-record screens, this
+    ''' one does not require the activity indicator. It does require the default PIS/COFINS
+    ''' contribution code.
+    ''' </summary>
+    Private Sub mnuNFServico_Click(sender As Object, e As EventArgs) Handles mnuNFServico.Click
+
+        ' Only the permission check is inside the Try. Any exception it raises is shown and the
+        ' action ends, so a failed check never opens the screen. Exceptions from later steps are
+        ' not caught here.
+        Try
+            Dim objSeguranca As Seguranca = New Seguranca(My.Settings.UsuarioLogin)
+            If objSeguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        ' The "all inboxes" entry cannot drive a single-company screen. The literal must match the
+        ' combo entry's text exactly, in every handler, or that entry passes this test. Because Or
+        ' does not short-circuit, Text is read even when nothing is selected.
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' CaixaEntradaSelecionada, RegimeTributario and IndAtivSPEDFederal must not be Nothing
+        ' here. Calling Trim on Nothing throws, and this point is outside the Try.
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' A blocked inbox ends the action with no message from this handler.
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        If RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' This reloads the inbox record from the database. The screen needs details that the
+        ' cached fields do not hold, such as the responsible person and the generic service codes.
+        ' If SelectRegistro returns False, the action ends with no message here.
+        Dim clasCaixaEntrada As CaixaEntrada = New CaixaEntrada(ConnectionStringDB2, ConnectionStringDB)
+        clasCaixaEntrada.DB.ConnectionString = ConnectionStringDB
+        clasCaixaEntrada.Identificacao = CaixaEntradaSelecionada
+        If clasCaixaEntrada.SelectRegistro = False Then Exit Sub
+
+        Dim prgNFServico As frmNFServico = New frmNFServico
+
+        ' The title carries the inbox name shown in the combo, so each open dialog shows which
+        ' company it works on.
+        prgNFServico.Text = "Notas Fiscais de Serviço (Série A) -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        prgNFServico.CaixaEntrada = CaixaEntradaSelecionada
+        prgNFServico.BaseSPED = False
+        prgNFServico.ConnectionStringSPED = ConnectionStringSPED
+        prgNFServico.TSPED = TSPED
+        prgNFServico.GCD = GCD
+        prgNFServico.MySettingsPermNotaServico = My.Settings.PermNotaServico
+        prgNFServico.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        prgNFServico.MySettingsExercicioEscolhido = ExercicioEscolhido
+
+        prgNFServico.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        prgNFServico.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        prgNFServico.MySettingsIDCentralizador = IDCentralizador
+        prgNFServico.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        prgNFServico.MySettingsPathNFeXML = My.Settings.PathNFeXML
+        prgNFServico.OpcaoCertificadoPublico = My.Settings.OpcaoCertificadoPublico
+        prgNFServico.MySettingsCertificadoSerial = My.Settings.CertificadoSerial
+
+        prgNFServico.CodContribuicao = CodContribuicao
+        prgNFServico.CodigoCidadeCaixaEntrada = CodigoCidadeCaixaEntrada
+        prgNFServico.InscricaoMunicipal = InscricaoMunicipal
+
+        If clasCaixaEntrada.CodigoGenericoNFServico.Trim.Length = 0 Then
+            prgNFServico.CodigoGenericoNFServicoPrestado = clasCaixaEntrada.CodigoGenericoNFServico
+        End If
+        prgNFServico.CodigoGenericoNFServicoContratado = clasCaixaEntrada.CodigoGenericoNFServicoContratado
+
+        ' This test reads the form's CodContribuicao, which was copied from the cached field
+        ' above, not from the record just loaded. An empty code stops the action after the form is
+        ' built but before it is shown.
+        If prgNFServico.CodContribuicao.Trim.Length = 0 Then
+            MsgBox("Codigo de Contribuição PIS/COFINS Default Não Especificado na Caixa de Entrada", MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End If
+
+        prgNFServico.CpfResponsavel = clasCaixaEntrada.CpfResponsavel
+        prgNFServico.NomeResponsavel = clasCaixaEntrada.NomeResponsavel
+        prgNFServico.EMailResponsavel = clasCaixaEntrada.EMailResponsavel
+        prgNFServico.CodigoUsuario = clasCaixaEntrada.CodigoUsuario
+        prgNFServico.CodigoContribuinte = clasCaixaEntrada.CodigoContribuinte
+
+        prgNFServico.NatRendPadraoR4080 = clasCaixaEntrada.NatRendPadraoR4080
+
+        Me.Cursor = Cursors.WaitCursor
+        ' DoEvents lets the wait cursor paint before ShowDialog blocks this form's message loop.
+        Application.DoEvents()
+        ' The dialog is modal, so this handler does not return until the screen is closed.
+        prgNFServico.ShowDialog()
+    End Sub
+
 End Class

@@ -7,6 +7,121 @@ Partial Public Class frmGadgetMenu
 
 
     ''' <summary>
+    ''' Opens the product-registration ticket screen. The guards run in order: screen permission,
+    ''' then a specific inbox, then the inbox record, then the centralizer, then the
+    ''' product-registration setting. Each failing guard ends the handler before anything is opened.
+    ''' </summary>
+    Private Sub btnAcompanhamentoTicketTurboSPEDNFEEnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcompanhamentoTicketTurboSPEDNFEEnt.Click
+        'Usado para tratar permissão de usuário
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            ' Passing sender makes the permission check apply to this menu item or button, not to
+            ' the form as a whole.
+            If Seguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            ' Any exception from the permission check aborts the handler, so an error while
+            ' checking counts as no access.
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        ' The "all inboxes" entry is an ordinary combo item with a valid index, so only the text
+        ' comparison rejects it. The literal must match that item's text exactly.
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' The combo can show a specific inbox while the stored key is still blank, so the key is
+        ' checked as well.
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' A blocked inbox ends the handler with no message.
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+
+        'Baseada na Chave da Caixa de Entrada
+        Dim logCxEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+
+        logCxEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
+        logCxEntrada.Identificacao = CaixaEntradaSelecionada
+        ' If the inbox record cannot be loaded, the handler exits without a message of its own.
+        ' AssumirCNPJPLU below is read from this record.
+        If logCxEntrada.SelectRegistro = False Then
+            Exit Sub
+        End If
+
+        ' Only this screen requires a centralizer label before opening.
+        If lblCentralizador.Text.Trim.Length = 0 Then
+            MsgBox("Selecione um Centralizador", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' Only the setting value "S" enables this screen, even after the screen permission has
+        ' passed.
+        If My.Settings.PermCadastroProdutos <> "S" Then
+            MsgBox("Seu Usuário Não Possui Permissão Para a Funcionalidade de Manutenção Cadastro de Produtos/Relacionamento" & vbCrLf & vbCrLf & "Funcionalidade Indisponível!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+
+        Dim frmTicketsAppFilasTSped2 As New frmAppFilasTSped
+
+        ' Only profile "6" gets the ticket list filtered to its centralizer. Other profiles leave
+        ' FiltroCentralizador unset.
+        If PerfilUsuario = "6" Then frmTicketsAppFilasTSped2.FiltroCentralizador = NomeCentralizador.Trim
+        frmTicketsAppFilasTSped2.ConnectionStringDB2 = ConnectionStringDB2
+        frmTicketsAppFilasTSped2.UsuarioLogin = Diversos.UsuarioLogin
+        frmTicketsAppFilasTSped2.PerfilUsuario = Diversos.PerfilUsuario
+        frmTicketsAppFilasTSped2.AdminUser = Diversos.AdminUser
+        frmTicketsAppFilasTSped2.MySettingsHabilitarAutoRefreshDashTicketTSPED = My.Settings.HabilitarAutoRefreshDashTicketTSPED
+        frmTicketsAppFilasTSped2.MySettingsMinutosAutoRefreshDashTicketTSPED = My.Settings.MinutosAutoRefreshDashTicketTSPED
+        frmTicketsAppFilasTSped2.MySettingsPermCadastroProdutos = My.Settings.PermCadastroProdutos
+        frmTicketsAppFilasTSped2.MySettingsDigitarProdutoRelacionado = My.Settings.DigitarProdutoRelacionado
+        frmTicketsAppFilasTSped2.MySettingsPermSincronizacaoCad = My.Settings.PermSincronizacaoCad
+        frmTicketsAppFilasTSped2.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        frmTicketsAppFilasTSped2.MySettingsValidaNCM = My.Settings.ValidaNCM
+        frmTicketsAppFilasTSped2.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmTicketsAppFilasTSped2.MySettingsIPServerHist = Diversos.IPServerHist
+        frmTicketsAppFilasTSped2.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
+        frmTicketsAppFilasTSped2.MySettingsClassificarSolicitacao = My.Settings.ClassificarSolicitacao
+        frmTicketsAppFilasTSped2.MySettingsAtenderSolicitacao = My.Settings.AtenderSolicitacao
+        frmTicketsAppFilasTSped2.MySettingsCriarProdutosCAT = My.Settings.CriarProdutosCAT
+
+        'tem caso onde a connection string do centralizador é substituida por outra connection string e quando retorna para esta tela tem que ser ajustada para a inicial
+        Diversos.ConnectionStringDBMenuPrincipal = Diversos.ConnectionStringDB
+
+        ' CStr turns the inbox record's flag into the string the ticket form expects.
+        frmTicketsAppFilasTSped2.AssumirCNPJPLU = CStr(logCxEntrada.AssumirCNPJPLU)
+
+        ' ShowDialog blocks until the ticket screen closes. Everything below runs only after that,
+        ' including restoring Diversos.ConnectionStringDB, which the screen may replace while
+        ' open.
+        frmTicketsAppFilasTSped2.ShowDialog()
+
+        'tem caso onde a connection string do centralizador é substituida por outra connection string e quando retorna para esta tela tem que ser ajustada para a inicial
+        Diversos.ConnectionStringDB = Diversos.ConnectionStringDBMenuPrincipal
+
+        ' Para trabalhar com configurações em tempo de execução
+        My.Settings.HabilitarAutoRefreshDashTicketTSPED = frmTicketsAppFilasTSped2.MySettingsHabilitarAutoRefreshDashTicketTSPED
+        ' The auto-refresh choices made inside the ticket screen are copied back and saved. This
+        ' keeps them for the next time the screen opens.
+        My.Settings.MinutosAutoRefreshDashTicketTSPED = frmTicketsAppFilasTSped2.MySettingsMinutosAutoRefreshDashTicketTSPED
+        My.Settings.Save()
+
+    End Sub
+
+    ''' <summary>
     ''' Opens the IPI divergence screen for the selected inbox. It uses the same permission and
     ''' inbox guards as the other menu actions.
     ''' </summary>
@@ -135,5 +250,91 @@ Partial Public Class frmGadgetMenu
 
 
 
+
+    ''' <summary>
+    ''' Opens manual entry of non-electronic invoices for the selected inbox.
+    ''' </summary>
+    Private Sub mnuNF1Digitar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNF1Digitar.Click
+        'Usado para tratar permissão de usuário
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            If Seguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim frmNF1Entrada As New TorreNo.frmNF1Entrada
+
+        'Essas Propriedades São Encontradas Em Frms e Passadas Para Os Botões Que Executam as Telas de Subfrms
+        frmNF1Entrada.Text = "Lançamento NF/Documentos Não Eletronicos-     (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNF1Entrada.Identificacao = CaixaEntradaSelecionada
+        frmNF1Entrada.PRD = PRD
+        frmNF1Entrada.INTE = INTE
+        frmNF1Entrada.TSPED = TSPED
+        frmNF1Entrada.INV = INV
+        frmNF1Entrada.WSProducaoPRD = WSProducaoPRD
+        frmNF1Entrada.ConnectionStringSPED = ConnectionStringSPED
+        frmNF1Entrada.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmNF1Entrada.MySettingsExcluirNF1 = My.Settings.ExcluirNF1
+        frmNF1Entrada.MySettingsClassificarSolicitacao = My.Settings.ClassificarSolicitacao
+        frmNF1Entrada.MySettingsAtenderSolicitacao = My.Settings.AtenderSolicitacao
+        frmNF1Entrada.MySettingsCriarProdutosCAT = My.Settings.CriarProdutosCAT
+        frmNF1Entrada.MySettingsConnectionStringDB2 = ConnectionStringDB2
+        frmNF1Entrada.MySettingsConnectionStringDB = ConnectionStringDB
+        frmNF1Entrada.MySettingsUsuarioLogin = UsuarioLogin
+        frmNF1Entrada.MySettingsAdminUser = AdminUser
+        frmNF1Entrada.MySettingsDigitarProdutoRelacionado = My.Settings.DigitarProdutoRelacionado
+        frmNF1Entrada.MySettingsPermSincronizacaoCad = My.Settings.PermSincronizacaoCad
+        frmNF1Entrada.MySettingsIDCentralizador = IDCentralizador
+        frmNF1Entrada.MySettingsNomeCentralizador = NomeCentralizador
+        frmNF1Entrada.MySettingsPermCadastroProdutos = My.Settings.PermCadastroProdutos
+        frmNF1Entrada.MySettingsValidaNCM = My.Settings.ValidaNCM
+        frmNF1Entrada.MySettingsPerfilUsuario = PerfilUsuario
+        frmNF1Entrada.MySettingsleiauteConsultaCadastro = ""
+        frmNF1Entrada.MySettingsPathNFeXML = ""
+        frmNF1Entrada.MySettingsPathNFeWSDL = ""
+        frmNF1Entrada.CaixaEntradaUF = UFCaixaEntrada
+        frmNF1Entrada.TicketCompetenciaFechada = My.Settings.TicketCompetenciaFechada
+        frmNF1Entrada.CaixaEntrada = CaixaEntradaSelecionada
+
+        'Baseada na Chave da Caixa de Entrada
+        Dim logCxEntrada As New TORROREXFuncoes.CaixaEntrada(ConnectionStringDB2, ConnectionStringDB)
+
+        logCxEntrada.DB.ConnectionString = ConnectionStringDB
+        logCxEntrada.Identificacao = CaixaEntradaSelecionada
+        If logCxEntrada.SelectRegistro = False Then
+            Exit Sub
+        End If
+        ' These three values are set after the lookup, so they always reflect the loaded inbox
+        ' record. They are never set when the lookup fails.
+        frmNF1Entrada.IndAtiv = logCxEntrada.IndAtiv
+        frmNF1Entrada.MySettingsNomeCaixaEntrada = NomeCaixaEntrada
+        frmNF1Entrada.LiminarEnergia = logCxEntrada.LiminarEnergia
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+
+        frmNF1Entrada.ShowDialog()
+    End Sub
 
 End Class

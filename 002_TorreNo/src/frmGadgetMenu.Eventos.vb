@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Menu items that the designer declares but no method handled: Sair closes the menu (its
 ''' FormClosed ends the program) and Participante opens the participants' register of the selected
-''' inbox, with the same gates as the other inbox screens.
+''' inbox, with the same gates as the other inbox screens. A click on the centralizer's label
+''' opens the centralizer choice, as its button does, for whom the button is enabled.
 ''' </summary>
 Partial Public Class frmGadgetMenu
 
@@ -46,6 +47,10 @@ Partial Public Class frmGadgetMenu
         frm.ConnectionStringSPED = ConnectionStringSPED
         frm.TSPED = TSPED
         frm.ShowDialog()
+    End Sub
+
+    Private Sub lblCentralizador_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblCentralizador.Click
+        If btnCentralizador.Enabled Then btnCentralizador_Click(btnCentralizador, e)
     End Sub
 
 End Class

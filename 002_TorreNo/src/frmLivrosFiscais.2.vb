@@ -332,7 +332,7 @@ Partial Public Class frmLivrosFiscais
 
             Dim Apresentar As New rptViewer
 
-            Apresentar.CrystalReportViewer.DisplayGroupTree = False
+            Apresentar.CrystalReportViewer1.DisplayGroupTree = False
             Apresentar.rptDocument = Documento
             ' Modal, so the delivery batch below is sent only after the viewer closes.
             Apresentar.ShowDialog()

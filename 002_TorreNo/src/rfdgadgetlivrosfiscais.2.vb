@@ -6,7 +6,7 @@ Imports CrystalDecisions.Shared
 Imports System.Windows.Forms.DataVisualization
 Imports System.Windows.Forms.DataVisualization.Charting
 
-Partial Public Class RFDGadgetLivrosFiscais
+Partial Public Class TORROREXGadgetLivrosFiscais
     Inherits System.Windows.Forms.Form
 
     Private Sub RFDGadgetLivrosFiscais_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -18,22 +18,22 @@ Partial Public Class RaldaTorSimuladorTributario
     End Sub
 
 
-    Private Sub btnMVAIVA_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnMVAIVA_Click(sender As System.Object, e As System.EventArgs) Handles btnMVAIVA.Click
         MsgBox("Indicar com a MVA - Margem de Valor Agregado, prevista para o cálculo da substituição tributária relativamente à mercadoria em questão. Os percentuais da MVA estão previstos no Anexo I do Livro II do RICMS/RJ. ", 64 + 0, "Ajuda")
     End Sub
 
 
-    Private Sub btnRBICMSST_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnRBICMSST_Click(sender As System.Object, e As System.EventArgs) Handles btnRBICMSST.Click
         MsgBox("Indicar o percentual de redução de base de cálculo, aplicável ao cálculo da substituição tributária. Por exemplo, se a base de cálculo é reduzida para 73,33%, será indicado o percentual de redução de 26,67% (100% - 26,67% = 73,33%). Caso não haja previsão de redução, este campo estará preenchido com zero. As hipóteses de redução de base de cálculo estão previstas no Decreto Decreto nº 27.815/2001 (Manual de Benefícios Fiscais). ", 64 + 0, "Ajuda")
     End Sub
 
 
-    Private Sub btnBaseICMSST_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnBaseICMSST_Click(sender As System.Object, e As System.EventArgs) Handles btnBaseICMSST.Click
         MsgBox("Nesta linha, o simulador irá preencher com o valor da base de cálculo do ICMS da substituição tributária. Preenchimento automático.", 64 + 0, "Ajuda")
     End Sub
 
 
-    Private Sub btnAliquotaICMSST_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnAliquotaICMSST_Click(sender As System.Object, e As System.EventArgs) Handles btnAliquotaICMSST.Click
         MsgBox("Indicar a alíquota do ICMS aplicável à operação interna, que será utilizada para o cálculo da substituição tributária. As alíquotas internas, no Estado do Rio de Janeiro, podem ser verificadas no artigo 14 da Leinº 2.657/96. Deve ser acrescido ainda o valor correspondente ao FECP, previsto na Lei nº 4.056/2002. ", 64 + 0, "Ajuda")
     End Sub
 
@@ -53,7 +53,7 @@ Partial Public Class RaldaTorSimuladorTributario
     End Sub
 
 
-    Private Sub btnAliquotaFCPST_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnAliquotaFCPST_Click(sender As System.Object, e As System.EventArgs) Handles btnAliquotaFCPST.Click
         MsgBox("Indicar a alíquota do ICMS aplicável à operação interna, que será utilizada para o cálculo da substituição tributária. As alíquotas internas, no Estado do Rio de Janeiro, podem ser verificadas no artigo 14 da Lei nº 2.657/96. Deve ser acrescido ainda o valor correspondente ao FECP, previsto na Lei nº 4.056/2002.", 64 + 0, "Ajuda")
     End Sub
 
@@ -68,7 +68,7 @@ Partial Public Class RaldaTorSimuladorTributario
     ''' includes it. Worked case: products 1000, no freight, insurance, expenses or discount, no
     ''' reductions, ICMS 18%, FCP 2%, IPI 10%, MVA 40%, ST rate 18%, FCP-ST 2%.
     ''' </summary>
-    Private Sub btnCalcular_Click(sender As Object, e As EventArgs)
+    Private Sub btnCalcular_Click(sender As Object, e As EventArgs) Handles btnCalcular.Click
 
         Dim ValProdCalc As Decimal = "0"
         Dim ValFretCalc As Decimal = "0"

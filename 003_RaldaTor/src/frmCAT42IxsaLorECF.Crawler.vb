@@ -69,7 +69,7 @@ Partial Public Class frmCAT42IxsaLorECF
         ''' One String() per C470, in the order of Colunas (FILIAL ... NCM). Fields are split on "|",
         ''' so index 1 is the record code.
         ''' </summary>
-        Friend Function LerItensPVA(ByVal linhas() As String) As List(Of String())
+        Public Function LerItensPVA(ByVal linhas() As String) As List(Of String())
 
             Dim Itens As New List(Of String())
             Dim NCMProduto As New Dictionary(Of String, String)

@@ -326,4 +326,86 @@ Partial Public Class frmMenu
         frmPOCObj.ShowDialog()
     End Sub
 
+    Private Sub mnuNFServico_Click(sender As Object, e As EventArgs) Handles mnuNFServico.Click
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Not Seguranca.TelaAutorizada(My.Settings.ConnectionStringDB2, sender, My.Settings.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada Then
+            Exit Sub
+        End If
+
+        Dim CaixaEntradaObj As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
+        CaixaEntradaObj.DB.ConnectionString = My.Settings.ConnectionStringDB
+        CaixaEntradaObj.Identificacao = CaixaEntradaSelecionada
+        If Not CaixaEntradaObj.SelectRegistro Then Exit Sub
+
+        If CaixaEntradaObj.RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim frmNFServicoObj As New TorreNo.frmNFServico
+        frmNFServicoObj.Text = "Notas Fiscais de Serviço (Série A) -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmNFServicoObj.CaixaEntrada = CaixaEntradaSelecionada
+        frmNFServicoObj.BaseSPED = False
+        frmNFServicoObj.ConnectionStringSPED = ConnectionStringSPED
+        frmNFServicoObj.TSPED = TSPED
+        frmNFServicoObj.GCD = GCD
+        frmNFServicoObj.MySettingsPermNotaServico = My.Settings.PermNotaServico
+        frmNFServicoObj.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmNFServicoObj.MySettingsExercicioEscolhido = My.Settings.ExercicioEscolhido
+
+        frmNFServicoObj.MySettingsConnectionStringMYGASGER = My.Settings.ConnectionStringDB2
+        frmNFServicoObj.MySettingsConnectionStringCENTRALIZADOR = My.Settings.ConnectionStringDB
+        frmNFServicoObj.MySettingsIDCentralizador = My.Settings.IDCentralizador
+        frmNFServicoObj.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        frmNFServicoObj.MySettingsPathNFeXML = My.Settings.PathNFeXML
+        frmNFServicoObj.OpcaoCertificadoPublico = My.Settings.OpcaoCertificadoPublico
+        frmNFServicoObj.MySettingsCertificadoSerial = My.Settings.CertificadoSerial
+        frmNFServicoObj.CodContribuicao = CaixaEntradaObj.CodContribuicao
+
+        frmNFServicoObj.CodigoCidadeCaixaEntrada = CaixaEntradaObj.CodigoCidadeCaixaEntrada
+        frmNFServicoObj.InscricaoMunicipal = CaixaEntradaObj.InscricaoMunicipal
+        If CaixaEntradaObj.CodigoGenericoNFServico.Trim.Length = 0 Then
+            frmNFServicoObj.CodigoGenericoNFServicoPrestado = CaixaEntradaObj.CodigoGenericoNFServico
+        End If
+        frmNFServicoObj.CodigoGenericoNFServicoContratado = CaixaEntradaObj.CodigoGenericoNFServicoContratado
+
+        If frmNFServicoObj.CodContribuicao.Trim.Length = 0 Then
+            MsgBox("Codigo de Contribuição PIS/COFINS Default Não Especificado na Caixa de Entrada", MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End If
+
+        frmNFServicoObj.CpfResponsavel = CaixaEntradaObj.CpfResponsavel
+        frmNFServicoObj.NomeResponsavel = CaixaEntradaObj.NomeResponsavel
+        frmNFServicoObj.EMailResponsavel = CaixaEntradaObj.EMailResponsavel
+        frmNFServicoObj.CodigoUsuario = CaixaEntradaObj.CodigoUsuario
+        frmNFServicoObj.CodigoContribuinte = CaixaEntradaObj.CodigoContribuinte
+        frmNFServicoObj.NatRendPadraoR4080 = CaixaEntradaObj.NatRendPadraoR4080
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+
+        frmNFServicoObj.ShowDialog()
+
+    End Sub
+
 End Class

@@ -541,20 +541,4 @@ Partial Public Class frmManutencaoReferenciaisEAN
         dgvEAN.CurrentRow.Cells("ProdutoReferencialSPED").Value = dgvUF.CurrentRow.Cells("ProdutoReferencialSPED").Value.ToString.Trim
     End Sub
 
-    Private Sub btnExplorarReferenciais_Click(sender As Object, e As System.EventArgs) Handles btnExplorarReferenciais.Click
-        If dgvDicas.Rows.Count = 0 Then
-            Exit Sub
-        End If
-
-        Dim tela As New frmMatrizExplorarReferenciais
-
-        ' The explorer gets only the first 8 characters of the referential code.
-        tela.FiltroNCM = Mid(dgvDicas.CurrentRow.Cells("ProdutoReferencialSPED").Value.ToString.Trim, 1, 8)
-
-        Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
-
-        tela.ShowDialog()
-    End Sub
-
 End Class

@@ -159,37 +159,6 @@ Public Class frmTelriLor
         frmAtendSoli.ShowDialog()
     End Sub
 
-    Private Sub mnuTAG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTAG.Click
-        If Diversos.MatrizManutencaoReferencial = False Then
-            MsgBox("Seu Usuário Não Tem Permissão Para Nenhuma da Opções desta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        'atualiza as TAGs com os indicadores de imposto pela matriz de imposto do federal
-        Dim frmtag As New frmMatrizTag
-        ' Set before ShowDialog so the TAG form already has its caller's origin when it loads.
-        frmtag.OrigemTela = "MENU"
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-        frmtag.ShowDialog()
-    End Sub
-
-    Private Sub btnGestaoMudanca_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGestaoMudanca.Click
-        If Diversos.AberturaMudanca = False Then
-            MsgBox("Seu Usuário Não Tem Permissão Para Esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim FrmMudanca As New frmMudancaAbertura
-
-        FrmMudanca.Text = "(TelriLor) - Gestão de Mudança"
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        FrmMudanca.ShowDialog()
-    End Sub
-
     Private Sub mnuImpostoCertoSolicitacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImpostoCertoSolicitacao.Click
         If Diversos.SolicImpostoCerto = False Then
             MsgBox("Seu Usuário Não Tem Permissão Para Esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
@@ -238,28 +207,6 @@ Public Class frmTelriLor
         frmComparativoRev.ShowDialog()
     End Sub
 
-    Private Sub mnuCadastrarFLV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCadastrarFLV.Click
-        If Diversos.CadastrarFLV = False Then
-
-            MsgBox("Seu Usuário Não Tem Permissão Para Esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim FrmGeraEANITWorks As frmGeraEANITWorks
-
-        FrmGeraEANITWorks = New frmGeraEANITWorks()
-        FrmGeraEANITWorks.Text = "(TelriLor) - Cadastrar FLV"
-        ' This form is shared with the "Cadastrar Produtos EAN ITWorks" entry. The series value
-        ' passed before ShowDialog is the only thing that distinguishes the two uses. Both entries
-        ' are gated by the same CadastrarFLV flag.
-        FrmGeraEANITWorks.SerieOrigem = "995"
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        FrmGeraEANITWorks.ShowDialog()
-    End Sub
-
     ''' <summary>
     ''' No permission flag is checked before opening the collection query. Any user who can see the
     ''' item can open it.
@@ -267,25 +214,6 @@ Public Class frmTelriLor
     Private Sub ConsultaGeralToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsultaGeralToolStripMenuItem.Click
         Dim frmColecao As New frmTORROREXConsultaColecao
         frmColecao.ShowDialog()
-    End Sub
-
-    Private Sub mnuManutencaoMatrizReferenciais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManutencaoMatrizReferenciais.Click
-        ' The same rule applies to every check that joins flags with And: a user who can only
-        ' consult, and not maintain, still gets in. The opened form has to limit what that user
-        ' can do.
-        If Diversos.MatrizConsultarReferencial = False And Diversos.MatrizManutencaoReferencial = False Then
-            MsgBox("Seu Usuário Não Tem Permissão Para Nenhuma da Opções desta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim FrmMatrizRef As New frmMatrizReferenciais
-
-        FrmMatrizRef.Text = "(TelriLor) - Manutenção da Matriz de Referenciais"
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        FrmMatrizRef.ShowDialog()
     End Sub
 
     Private Sub mnuManutencaoMatrizFederal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManutencaoMatrizFederal.Click
@@ -325,26 +253,6 @@ Public Class frmTelriLor
         frmMatrizSefaz.ShowDialog()
     End Sub
 
-    Private Sub mnuManutAssociarProtocolosReferenciais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProtocolosReferenciaias.Click
-
-        ' This protocol screen is gated by the SEFAZ maintenance flag, not by the protocol flag
-        ' used for the protocol and UF registration screens.
-        If Diversos.MatrizManutencaoSefaz = False Then
-
-            MsgBox("Seu Usuário Não Tem Permissão Para esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim frmMatrizPR As New TORROREXMatrizProtocolosProdutos
-
-        frmMatrizPR.Text = "(TelriLor) - Cadastro de Referenciais ref. Protocolos"
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        frmMatrizPR.ShowDialog()
-    End Sub
-
     Private Sub mnuManutProtocolos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProtocolos.Click
 
         ' The protocol registration screens are gated by MatrizManutencaoProtocolos. Associations
@@ -364,26 +272,13 @@ Public Class frmTelriLor
         frmTORROREXMatrizProtocolos.ShowDialog()
     End Sub
 
-    Private Sub btnReferenciaisSemUF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReferenciaisSemUF.Click
-
-        If Diversos.MatrizManutencaoSefaz = False Then
-            MsgBox("Seu Usuário Não Tem Permissão Para Nenhuma da Opções desta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim frmRef As New frmReferenClientesSemUF
-
-        frmRef.Text = "(TelriLor) - Referenciais Existentes no Cadastro do Cliente Sem Imposto para a UF do Mesmo"
-        frmRef.ShowDialog()
-    End Sub
-
     Private Sub btnReferenciaisEntreUF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Diversos.MatrizManutencaoSefaz = False Then
             MsgBox("Seu Usuário Não Tem Permissão Para Nenhuma da Opções desta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
             Return
         End If
 
-        Dim FrmInexUFRef As New frmReferenInexistentesEntreUF
+        Dim FrmInexUFRef As New MatrizConsultaRefInexistentesUF
         FrmInexUFRef.ShowDialog()
     End Sub
 
@@ -424,27 +319,6 @@ Public Class frmTelriLor
 
     End Sub
 
-    Private Sub mnuCadastrarEANITworks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCadastrarEANITworks.Click
-        If Diversos.CadastrarFLV = False Then
-
-            MsgBox("Seu Usuário Não Tem Permissão Para Esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim FrmGeraEANITWorks As frmGeraEANITWorks
-
-        FrmGeraEANITWorks = New frmGeraEANITWorks()
-        FrmGeraEANITWorks.Text = "(TelriLor) - Cadastrar Produtos EAN ITWorks"
-        ' Same form as "Cadastrar FLV", with a different series value. Set it before ShowDialog so
-        ' the form has it during its Load.
-        FrmGeraEANITWorks.SerieOrigem = "996"
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        FrmGeraEANITWorks.ShowDialog()
-    End Sub
-
     Private Sub btnManutAliqICMSValidas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnManutAliqICMSValidas.Click
         ' Export rights alone do not open the rate matrix, unlike the SEFAZ matrix itself.
         If Diversos.MatrizConsultarSefaz = False And Diversos.MatrizManutencaoSefaz = False Then
@@ -460,22 +334,6 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizAliq.ShowDialog()
-    End Sub
-
-    Private Sub mnuManutAssociarProtocolosUF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProtocolosUFs.Click
-        If Diversos.MatrizManutencaoProtocolos = False Then
-            MsgBox("Seu Usuário Não Tem Permissão Para esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim frmTORROREXMatrizProtocolosUF As New TORROREXMatrizProtocolosUF
-
-        frmTORROREXMatrizProtocolosUF.Text = "(TelriLor) - Cadastro UFs ref. Protocolos"
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        frmTORROREXMatrizProtocolosUF.ShowDialog()
     End Sub
 
     Private Sub mnuManutencaoMatrizTIPI2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManutencaoMatrizTIPI2.Click
@@ -494,22 +352,6 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizTIPI.ShowDialog()
-    End Sub
-
-    Private Sub mnuAssociarReferenciaisUFs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAssociarReferenciaisUFs.Click
-        If Diversos.MatrizManutencaoSefaz = False Then
-            MsgBox("Seu Usuário Não Tem Permissão Para esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim frmMatrizPR As New TORROREXMatrizProtocolosProdutosUF
-
-        frmMatrizPR.Text = "(TelriLor) - Associação de Produtos Referenciais a UFs"
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        frmMatrizPR.ShowDialog()
     End Sub
 
     Private Sub btnPautaTemporaria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPautaTemporaria.Click
@@ -542,19 +384,6 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmAlertas.ShowDialog()
-    End Sub
-
-    ''' <summary>
-    ''' No permission flag is checked, and the dialog keeps its own title.
-    ''' </summary>
-    Private Sub btnExplorarReferenciais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExplorarReferenciais.Click
-
-        Dim frmExplorar As New frmMatrizExplorarReferenciais
-
-        Me.Cursor = Cursors.WaitCursor
-        Windows.Forms.Application.DoEvents()
-
-        frmExplorar.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -637,53 +466,6 @@ Public Class frmTelriLor
         frmMatrizConsultaRefxUFs.ShowDialog()
     End Sub
 
-    Private Sub ParametrosCenariosToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParametrosCenariosToolStripMenuItem.Click
-        Dim frmEFDParametros As New EFDParametrosCenario
-
-        frmEFDParametros.Text = "(EFDParametrosCenario) - Manutenção Parâmetros Cenários"
-
-        Me.Cursor = Cursors.Default
-        Windows.Forms.Application.DoEvents()
-
-        frmEFDParametros.ShowDialog()
-    End Sub
-
-    Private Sub CadastroCenariosPISCOFINSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CadastroCenariosPISCOFINSToolStripMenuItem.Click
-        Dim frmEFDMatrizCenariosPISCOFINS As New EFDMatrizCenariosPISCOFINS
-
-        frmEFDMatrizCenariosPISCOFINS.Text = "(EFDMatrizCenáriosPISCOFINS) - Manutenção de Cenários PIS / COFINS"
-
-        Me.Cursor = Cursors.Default
-        Windows.Forms.Application.DoEvents()
-
-        frmEFDMatrizCenariosPISCOFINS.ShowDialog()
-    End Sub
-
-    Private Sub ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CadastroCenariosIPIToolStripMenuItem.Click
-        Dim frmEFDMatrizCenariosIPI As New EFDMatrizCenariosIPI
-
-        frmEFDMatrizCenariosIPI.Text = "(EFDMatrizCenáriosIPI) - Manutenção de Cenários IPI"
-
-        Me.Cursor = Cursors.Default
-        Windows.Forms.Application.DoEvents()
-
-        frmEFDMatrizCenariosIPI.ShowDialog()
-    End Sub
-
-    Private Sub btnProdutividadeCAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProdutividadeCAT.Click
-
-        ' Only two fixed logins pass this check. The second is compared after ToUpper, so any
-        ' casing matches. The first must match exactly.
-        If My.Settings.UsuarioLogin <> "12345678900" And My.Settings.UsuarioLogin.ToUpper <> "USRA" Then
-
-            MsgBox("Seiu Usuário Não Tem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MESNAGEM")
-            Return
-        End If
-
-        Dim frmProdCAD As New frmRFDprodutividadeEquipeCAT
-        frmProdCAD.ShowDialog()
-    End Sub
-
     Private Sub MnuManutencaoSegmentos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuManutencaoSegmentos.Click
         If Diversos.MatrizConsultarSefaz = False And Diversos.MatrizManutencaoSefaz = False And Diversos.MatrizExportarSefaz = False Then
             MsgBox("Seu Usuário Não Tem Permissão Para Nenhuma da Opções desta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
@@ -714,25 +496,5 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizPR.ShowDialog()
-    End Sub
-
-    ''' <summary>
-    ''' Gated by the SEFAZ maintenance flag, not by the Imposto Certo request flag used under
-    ''' Imposto Certo.
-    ''' </summary>
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuTORROREXSolicitacoesImposto.Click
-        If Diversos.MatrizManutencaoSefaz = False Then
-            MsgBox("Seu Usuário Não Tem Permissão Para esta Funcionalidade!", MsgBoxStyle.Critical, "MENSAGEM")
-            Return
-        End If
-
-        Dim FrmSolImposto As New frmSolicitacaoImposto
-
-        FrmSolImposto.Text = "(TelriLor) - Atendimento de Solicitações do ImpostoGrama e ImpostoCerto"
-
-        Me.Cursor = Cursors.Default
-        Windows.Forms.Application.DoEvents()
-
-        FrmSolImposto.ShowDialog()
     End Sub
 End Class

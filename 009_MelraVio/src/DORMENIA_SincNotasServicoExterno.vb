@@ -75,7 +75,7 @@ Public Class DORMENIA_SincNotasServicoExterno
         Dim i As Integer
         Dim j As Integer
         Dim DataHoraInicio As DateTime
-        Dim ForNotasServico As frmNFServico
+        Dim ForNotasServico As TorreNo.frmNFServico
         Dim PathLogErrosImportacao As String
         Dim MensagemLog As String
         Dim k As Integer
@@ -270,7 +270,7 @@ Public Class DORMENIA_SincNotasServicoExterno
 
                         ' A new form per inbox keeps one inbox's settings and grid from
                         ' carrying into the next.
-                        ForNotasServico = New TORROREXFuncoes.frmNFServico
+                        ForNotasServico = New TorreNo.frmNFServico
                         ForNotasServico.CaixaEntrada = CaixaEntrada.Tables("CaixaEntrada").Rows(k).Item("Identificacao").ToString.Trim
                         ForNotasServico.BaseSPED = False
                         ' Both the SPED and the centralizer strings point to the database

@@ -25,23 +25,76 @@ Public Class InicioMenuTests
     End Sub
 
     <Fact>
-    Public Sub frmGadgetMenu_AbreQuandoMostrada()
-        ' Closing the menu ends the program (FormClosed runs End), so the test only hides it.
-        Dim Menu As New TorreNo.frmGadgetMenu
-        Menu.Show()
+    Public Sub frmGadgetMenu_AbreComOLoadDaSessao()
+        ' An operational user (no administrator profile) keeps the centralizer frmLogin chose: the
+        ' Load fills the labels, locks the centralizer button, shows the centralizer and reads its
+        ' inboxes, where it reaches the database (Mono has no OLE DB) and the menu stays open.
+        Dim Erros As New List(Of Exception)
+        Dim Menu As TorreNo.frmGadgetMenu = MenuAberto("N", Erros)
         Try
             Assert.True(Menu.Visible)
+            Assert.Equal("PRODUÇÃO", Controle(Menu, "lblAmbienteLogado").Text)
+            Assert.StartsWith("Estação: ", Controle(Menu, "lblWorkstation").Text)
+            Assert.False(Controle(Menu, "btnCentralizador").Enabled)
+            Assert.Equal("C1 - Centralizador Um", Controle(Menu, "lblCentralizador").Text)
+            Assert.Contains("AjustaSelecaoCentralizador", Assert.IsType(Of NotImplementedException)(Assert.Single(Erros)).StackTrace)
         Finally
             Menu.Hide()
         End Try
     End Sub
 
     <Fact>
+    Public Sub frmGadgetMenu_AdministradorEscolheOCentralizadorNoLoad()
+        ' An administrator profile opens the centralizer choice from the Load, which first looks
+        ' the centralizers up in the central base.
+        Dim Erros As New List(Of Exception)
+        Dim Menu As TorreNo.frmGadgetMenu = MenuAberto("5", Erros)
+        Try
+            Assert.True(Menu.Visible)
+            Assert.True(Controle(Menu, "btnCentralizador").Enabled)
+            Assert.Contains("btnCentralizador_Click", Assert.IsType(Of NotImplementedException)(Assert.Single(Erros)).StackTrace)
+        Finally
+            Menu.Hide()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the menu after the session values frmLogin leaves in Diversos, keeping what the Load
+    ''' throws (the message loop's handler gets it, as on Windows, and the menu still opens).
+    ''' Closing the menu ends the program (FormClosed runs End), so the tests only hide it.
+    ''' </summary>
+    Private Shared Function MenuAberto(ByVal AdminUser As String, ByVal Erros As List(Of Exception)) As TorreNo.frmGadgetMenu
+        TorreNo.Diversos.UsuarioLogin = "usuario"
+        TorreNo.Diversos.AdminUser = AdminUser
+        TorreNo.Diversos.PerfilUsuario = AdminUser
+        TorreNo.Diversos.IDCentralizador = "C1"
+        TorreNo.Diversos.NomeCentralizador = "Centralizador Um"
+        TorreNo.Diversos.CaixasEntradasRestritas = ""
+        TorreNo.Diversos.ExercicioEscolhido = ""
+        TorreNo.Diversos.IPServerHist = ""
+        TorreNo.Diversos.ConnectionStringDB2 = "Provider=SQLOLEDB;Data Source=servidor.do.ini;Initial Catalog=MYGASGER"
+        TorreNo.Diversos.ConnectionStringDB = "Provider=SQLOLEDB;Data Source=servidor.do.ini;Initial Catalog=C1"
+        Dim Menu As New TorreNo.frmGadgetMenu
+        Dim Registra As Threading.ThreadExceptionEventHandler = Sub(s, ev) Erros.Add(ev.Exception)
+        AddHandler Application.ThreadException, Registra
+        Try
+            Menu.Show()
+        Finally
+            RemoveHandler Application.ThreadException, Registra
+        End Try
+        Return Menu
+    End Function
+
+    ''' <summary>A control of the menu by its name (the designer's members are Friend).</summary>
+    Private Shared Function Controle(ByVal Menu As TorreNo.frmGadgetMenu, ByVal Nome As String) As Object
+        Return GetType(TorreNo.frmGadgetMenu).GetProperty(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Menu)
+    End Function
+
+    <Fact>
     Public Sub frmGadgetMenu_ParticipantesPedeUmaCaixaDeEntrada()
         ' The menu item is joined to its handler, which opens the register only for a chosen inbox.
-        Dim Menu As New TorreNo.frmGadgetMenu
-        Dim Item As ToolStripMenuItem = CType(GetType(TorreNo.frmGadgetMenu).GetProperty("mnuParticipante", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Menu), ToolStripMenuItem)
-        Menu.Show()
+        Dim Menu As TorreNo.frmGadgetMenu = MenuAberto("N", New List(Of Exception))
+        Dim Item As ToolStripMenuItem = CType(Controle(Menu, "mnuParticipante"), ToolStripMenuItem)
         Try
             Using Respostas As New RespostasMensagens(DialogResult.OK)
                 Item.PerformClick()

@@ -1,0 +1,121 @@
+''' <summary>
+''' The service invoice screen (002's menu, 003's menu, 009's robot) and the manual invoice entry
+''' screen: shown without a database, and the robot's import of the external view's rows.
+''' </summary>
+Public Class NotasServicoTests
+
+    <Fact>
+    Public Sub TelaNotasServico_AbreNoMesCorrenteEEdicaoSoComPermissao()
+        Using Tela As New TorreNo.frmNFServico
+            Tela.CaixaEntrada = "12345678000199"
+            Tela.MySettingsPermNotaServico = "N"
+            Tela.Show()
+            Application.DoEvents()
+
+            Assert.Equal(Format(Now, "yyyy"), Controle(Of TextBox)(Tela, "txtAno").Text)
+            Assert.Equal(Format(Now, "MM"), Controle(Of TextBox)(Tela, "txtMes").Text)
+            Assert.StartsWith("0-", Controle(Of ComboBox)(Tela, "cmbTipoOperacao").Text)
+            Assert.False(Controle(Of Button)(Tela, "btnNovo").Enabled)
+            Assert.False(Controle(Of Button)(Tela, "btnSalvar").Enabled)
+            Assert.False(Controle(Of Button)(Tela, "btnExcluir").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TelaNotasServico_SalvarSemNotaEscolhidaPedeUmaNota()
+        Using Tela As New TorreNo.frmNFServico
+            Tela.MySettingsPermNotaServico = "S"
+            Tela.Show()
+            Application.DoEvents()
+            Assert.True(Controle(Of Button)(Tela, "btnSalvar").Enabled)
+
+            Using Respostas As New RespostasMensagens()
+                Controle(Of Button)(Tela, "btnSalvar").PerformClick()
+                Assert.Equal("Selecione uma Nota na Lista ou Clique em Novo", Assert.Single(Respostas.Mensagens))
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The rows of one note of the view are its items; a note lacking an item column stops before
+    ''' any database object is made, and its error goes to the log with the company and the number.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportaViewConsinco_NotaComErroVaiParaOLogComEmpresaENumero()
+        Dim PathLog As String = AppDomain.CurrentDomain.BaseDirectory & "LogErrosImportacaoConsinco.txt"
+        IO.File.Delete(PathLog)
+        Dim Notas As New DataTable("Notas")
+        For Each Coluna As String In {"ANO", "MES", "CAIXAENTRADA", "IND_OPER", "COD_PART", "COD_SIT", "SER", "SUB", "NUM_DOC", "DESC_COMPL"}
+            Notas.Columns.Add(Coluna)
+        Next
+        Notas.Rows.Add("2024", "05", "12345678000199", "0", "11222333000144", "00", "A", "", "123", "Consultoria")
+        Notas.Rows.Add("2024", "05", "12345678000199", "0", "11222333000144", "00", "A", "", "123", "Consultoria, parte 2")
+        Try
+            Using Tela As New TorreNo.frmNFServico
+                Tela.CaixaEntrada = "12345678000199"
+                Tela.NomeCaixaEntrada = "EMPRESA TESTE"
+                Tela.BaseSPED = False
+                Tela.DataGridView1.DataSource = Notas
+                Tela.ImportaViewConsinco()
+            End Using
+
+            Dim Linhas() As String = IO.File.ReadAllLines(PathLog)
+            ' The two rows are the items of one note, so one line for the note.
+            Dim Linha As String = Assert.Single(Linhas)
+            Assert.StartsWith("Empresa: 12345678000199 - EMPRESA TESTE | Nota: 123 | Erro: ", Linha)
+        Finally
+            IO.File.Delete(PathLog)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TelaNF1Entrada_AbreComOMesCorrenteETodosOsModelos()
+        Using Tela As New TorreNo.frmNF1Entrada
+            Tela.CaixaEntrada = "12345678000199"
+            Tela.Show()
+            Application.DoEvents()
+
+            Assert.Equal(New Date(Now.Year, Now.Month, 1), Controle(Of DateTimePicker)(Tela, "dtpDataInicio").Value.Date)
+            Assert.Equal(New Date(Now.Year, Now.Month, Date.DaysInMonth(Now.Year, Now.Month)), Controle(Of DateTimePicker)(Tela, "dtpDataFinal").Value.Date)
+            Assert.Equal("<todos>", Controle(Of ComboBox)(Tela, "cmbModelo").Text)
+            Assert.True(Controle(Of RadioButton)(Tela, "rbEntrada").Checked)
+
+            Using Respostas As New RespostasMensagens()
+                Controle(Of Button)(Tela, "btnSalvar").PerformClick()
+                Assert.Equal("Selecione uma Nota na Lista ou Clique em Novo", Assert.Single(Respostas.Mensagens))
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function Controle(Of T As Control)(ByVal Tela As Form, ByVal Nome As String) As T
+        Return CType(Tela.Controls.Find(Nome, True)(0), T)
+    End Function
+
+    ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
+    Private NotInheritable Class RespostasMensagens
+        Implements IDisposable
+
+        Public ReadOnly Mensagens As New List(Of String)
+        Private ReadOnly Relogio As New Timer With {.Interval = 100}
+
+        Public Sub New()
+            AddHandler Relogio.Tick, AddressOf Responde
+            Relogio.Start()
+        End Sub
+
+        Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
+            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If Caixa.GetType.Name <> "MessageBoxForm" Then Continue For
+                Dim Campo = Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Mensagens.Add(If(Campo Is Nothing, "", CStr(Campo.GetValue(Caixa))))
+                Caixa.DialogResult = DialogResult.OK
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Relogio.Stop()
+            Relogio.Dispose()
+        End Sub
+    End Class
+
+End Class
