@@ -4,40 +4,7 @@ Imports CrystalDecisions.Windows.Forms
 Imports System.Data.OleDb
 
 Partial Public Class TORROREXGadgetLivrosFiscais
-    Inherits System.Windows.Forms.Form
-
-    ''' <summary>
-    ''' Prints the totals row for COL06 to COL10 and then zeroes all ten accumulators, so the next
-    ''' block starts from nothing. Each value is right-aligned in 23 characters, and the start
-    ''' columns 8, 31, 54, 77 and 100 are 23 apart. For example, 1234.5 becomes "1,234.50" padded on
-    ''' the left to 23 characters.
-    ''' </summary>
-    Private Sub RegistroDeSaidas_Sumario_Apuracao_Final()
-
-        NovaLinha()
-        MontaLinha("Total", 1, "")
-        MontaLinha(Format(Funcoes.MyVal(COL06), "###,###,##0.00").PadLeft(23, Space(1)), 8, "")
-        MontaLinha(Format(Funcoes.MyVal(COL07), "###,###,##0.00").PadLeft(23, Space(1)), 31, "")
-        MontaLinha(Format(Funcoes.MyVal(COL08), "###,###,##0.00").PadLeft(23, Space(1)), 54, "")
-        MontaLinha(Format(Funcoes.MyVal(COL09), "###,###,##0.00").PadLeft(23, Space(1)), 77, "")
-        MontaLinha(Format(Funcoes.MyVal(COL10), "###,###,##0.00").PadLeft(23, Space(1)), 100, "")
-        GravaLinha()
-        NovaLinha()
-
-        Tracejado()
-        ' COL01 to COL10 are Strings, so assigning 0 stores "0" through implicit conversion.
-        COL01 = 0
-        COL02 = 0
-        COL03 = 0
-        COL04 = 0
-        COL05 = 0
-        COL06 = 0
-        COL07 = 0
-        COL08 = 0
-        COL09 = 0
-        COL10 = 0
-
-    End Sub
+    Inherits LivrosFiscaisBase
 
     Private Sub cmbContador_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbContador.SelectedIndexChanged
 

@@ -1,5 +1,5 @@
 Partial Class TORROREXGadgetLivrosFiscais
-    Inherits System.Windows.Forms.Form
+    Inherits LivrosFiscaisBase
 
     Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
@@ -8,47 +8,30 @@ Partial Class TORROREXGadgetLivrosFiscais
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents DSLivrosFiscais As System.Data.DataSet
-    Friend WithEvents tc As System.Windows.Forms.TabControl
     Friend WithEvents tpLivros As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents txtQtdeLinhasUteis As System.Windows.Forms.TextBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents txtMargemEsquerda As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents cbTermoAutomatico As System.Windows.Forms.CheckBox
     Friend WithEvents txtCompetenciaAte As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents txtCompetenciaDe As System.Windows.Forms.DateTimePicker
-    Friend WithEvents txtPrimeiraFolha As System.Windows.Forms.TextBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents txtUltimaFolha As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents tpTermos As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents txtRegistroNumero As System.Windows.Forms.TextBox
-    Friend WithEvents cmbContador As System.Windows.Forms.ComboBox
     Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDoArquivamento As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtOrgao As System.Windows.Forms.TextBox
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents txtNumeroDaOrdem As System.Windows.Forms.TextBox
-    Friend WithEvents txtSocioResponsavelCPF As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents txtSocioResponsavelNome As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDoEncerramento As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label14 As System.Windows.Forms.Label
-    Friend WithEvents txtFolhaEncerramento As System.Windows.Forms.TextBox
     Friend WithEvents Label13 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDeAbertura As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents gbModelos As System.Windows.Forms.GroupBox
-    Friend WithEvents rbComercio As System.Windows.Forms.RadioButton
-    Friend WithEvents rbIndustria As System.Windows.Forms.RadioButton
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel

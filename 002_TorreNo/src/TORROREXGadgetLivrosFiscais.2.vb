@@ -1,10 +1,10 @@
 Imports System.Data
 
-Partial Public Class TORROREXGadgetLivrosFiscais
-    Inherits Form
+Partial Public Class LivrosFiscaisBase
+    Inherits System.Windows.Forms.Form
 
 
-    Private Sub RegistroDeSaidas_AdicionaLinha(ByVal PeriodoCorrente As Date, ByVal ArrLinhas() As DataRow)
+    Protected Sub RegistroDeSaidas_AdicionaLinha(ByVal PeriodoCorrente As Date, ByVal ArrLinhas() As DataRow)
 
         Try
 
@@ -176,7 +176,7 @@ FimIncrementoDoValorContabil2:
     ''' Always returns an empty string. Its only effect is adding positive VL_DESC and VALOR_ST to
     ''' the discount and ST totals printed by Sumario_Final.
     ''' </summary>
-    Private Function RegistroDeSaidas_Observacoes(ByVal Linha As DataRow, ByRef PegouCanceladas As Boolean) As String
+    Protected Function RegistroDeSaidas_Observacoes(ByVal Linha As DataRow, ByRef PegouCanceladas As Boolean) As String
         Dim Saida As String = ""
 
         If Funcoes.MyVal(Linha.Item("VL_DESC").ToString.Trim) > 0 Then
@@ -193,7 +193,7 @@ FimIncrementoDoValorContabil2:
     ''' Builds the observations text. The cancelled amount is shown once per group because the ByRef
     ''' flag is set on the first call, so the caller must pass the same variable for every row.
     ''' </summary>
-    Private Function RegistroDeSaidas_VerificaObservacoes(ByVal Linha As DataRow, ByRef PegouCanceladas As Boolean) As String
+    Protected Function RegistroDeSaidas_VerificaObservacoes(ByVal Linha As DataRow, ByRef PegouCanceladas As Boolean) As String
         Dim Saida As String = ""
 
         If PegouCanceladas = False Then
@@ -224,7 +224,7 @@ FimIncrementoDoValorContabil2:
         Return Saida
     End Function
 
-    Private Sub RegistroDeSaidas_ConferenciaDasLinhas(ByVal PeriodoCorrente As Date)
+    Protected Sub RegistroDeSaidas_ConferenciaDasLinhas(ByVal PeriodoCorrente As Date)
         ' When the line limit is reached on the sheet before UltimaFolha, the book is closed. The
         ' page summary is printed, then the optional closing term on the next page number.
         ' Numbering then restarts from txtPrimeiraFolha in a new book. Pagina restarts there,
@@ -254,7 +254,7 @@ FimIncrementoDoValorContabil2:
         End If
     End Sub
 
-    Private Sub RegistroDeSaidas_SumarioInc(ByVal VALOR_CONTABIL As String, ByVal Linha As DataRow)
+    Protected Sub RegistroDeSaidas_SumarioInc(ByVal VALOR_CONTABIL As String, ByVal Linha As DataRow)
         COL01 = Funcoes.MyVal(COL01) + Funcoes.MyVal(VALOR_CONTABIL)
         COL02 = Funcoes.MyVal(COL02) + Funcoes.MyVal(Linha.Item("VALOR_BASE").ToString.Trim)
         COL03 = Funcoes.MyVal(COL03) + Funcoes.MyVal(Linha.Item("VALOR_ICMS").ToString.Trim)
@@ -267,7 +267,7 @@ FimIncrementoDoValorContabil2:
     ''' Prints this page's totals, adds them to COL06–COL10 and clears COL01–COL05, so each footer
     ''' shows only its own page. A second call with no new rows prints zeros and adds nothing.
     ''' </summary>
-    Private Sub RegistroDeSaidas_Sumario()
+    Protected Sub RegistroDeSaidas_Sumario()
         NovaLinha()
         Tracejado()
         NovaLinha()
@@ -308,7 +308,7 @@ FimIncrementoDoValorContabil2:
     ''' run first. Everything, including discount and ST, is cleared afterwards so the next register
     ''' starts from zero.
     ''' </summary>
-    Private Sub RegistroDeSaidas_Sumario_Final()
+    Protected Sub RegistroDeSaidas_Sumario_Final()
         NovaLinha()
 
         MontaLinha("Contabil", 34, "")
@@ -360,7 +360,7 @@ FimIncrementoDoValorContabil2:
     ''' Prints nothing when all five page totals are zero. Unlike Sumario, it clears the amounts
     ''' without carrying them into COL06–COL10.
     ''' </summary>
-    Private Sub RegistroDeSaidas_Sumario_Apuracao()
+    Protected Sub RegistroDeSaidas_Sumario_Apuracao()
 
         If COL01 = 0 And COL02 = 0 And COL03 = 0 And COL04 = 0 And COL05 = 0 Then
             Exit Sub

@@ -1,5 +1,5 @@
 Partial Class TORROREXGadgetLivrosFiscais
-    Inherits System.Windows.Forms.Form
+    Inherits LivrosFiscaisBase
 
     'OBSERVAÇÃO: o procedimento a seguir é exigido pelo Windows Form Designer
     'Pode ser modificado usando o Windows Form Designer.  

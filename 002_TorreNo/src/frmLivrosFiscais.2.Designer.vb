@@ -1,5 +1,5 @@
 Partial Class frmLivrosFiscais
-    Inherits System.Windows.Forms.Form
+    Inherits LivrosFiscaisBase
 
     Friend WithEvents ToolBar1 As System.Windows.Forms.ToolStrip
     Friend WithEvents btnSair As System.Windows.Forms.ToolStripButton
@@ -8,7 +8,6 @@ Partial Class frmLivrosFiscais
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents txtUltimaFolha As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents txtCompetenciaAte As System.Windows.Forms.DateTimePicker
     Friend WithEvents txtCompetenciaDe As System.Windows.Forms.DateTimePicker
@@ -17,8 +16,6 @@ Partial Class frmLivrosFiscais
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents btnOpcoes As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents gbModelos As System.Windows.Forms.GroupBox
-    Friend WithEvents rbComercio As System.Windows.Forms.RadioButton
-    Friend WithEvents rbIndustria As System.Windows.Forms.RadioButton
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtMargemEsquerda As System.Windows.Forms.TextBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
@@ -30,39 +27,25 @@ Partial Class frmLivrosFiscais
     Friend WithEvents btnTermoApuracaoDoICMS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnTermoApuracaoDoIPI As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents txtPrimeiraFolha As System.Windows.Forms.TextBox
-    Friend WithEvents cbTermoAutomatico As System.Windows.Forms.CheckBox
     Friend WithEvents btnTermoRegistroDeSaidas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents tc As System.Windows.Forms.TabControl
-    Friend WithEvents tpTermos As System.Windows.Forms.TabPage
     Friend WithEvents tpLivros As System.Windows.Forms.TabPage
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDeAbertura As System.Windows.Forms.DateTimePicker
-    Friend WithEvents txtFolhaEncerramento As System.Windows.Forms.TextBox
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
-    Friend WithEvents txtSocioResponsavelCPF As System.Windows.Forms.TextBox
-    Friend WithEvents txtSocioResponsavelNome As System.Windows.Forms.TextBox
-    Friend WithEvents txtRegistroNumero As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents txtOrgao As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents txtNumeroDaOrdem As System.Windows.Forms.TextBox
     Friend WithEvents mnuLivros As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnImprimirRegistroDeEntradas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnImprimirRegistroDeSaidas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btnApuracaoICMS As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnApuracaoIPI As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents txtDataDoEncerramento As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents cbTrocarExpressao As System.Windows.Forms.CheckBox
-    Friend WithEvents cmbContador As System.Windows.Forms.ComboBox
     Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents txtDataDoArquivamento As System.Windows.Forms.DateTimePicker
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents btnCalc As System.Windows.Forms.ToolStripButton

@@ -3,7 +3,7 @@ Imports System.Data
 Imports System.Data.OleDb
 Imports System.Math
 Partial Public Class frmLivrosFiscais
-    Inherits System.Windows.Forms.Form
+    Inherits LivrosFiscaisBase
 
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Partial Public Class frmLivrosFiscais
+Partial Public Class LivrosFiscaisBase
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -6,7 +6,7 @@ Partial Public Class frmLivrosFiscais
     ''' Ramo_Ind_Com, Pagina, NumeroDaOrdem, TermoUtilizado and the CaixaEntrada fields must already
     ''' be set before the call.
     ''' </summary>
-    Private Sub RegistroDe_E_S_TermosDe_A_E()
+    Protected Sub RegistroDe_E_S_TermosDe_A_E()
 
         Dim Ramo_Ind_Com As String = ""
         Dim Texto_Primeiro As String = ""
@@ -259,7 +259,7 @@ Partial Public Class frmLivrosFiscais
     ''' message, moves the user to that field and returns False. It returns True only when every
     ''' applicable check passes.
     ''' </summary>
-    Private Function Consistencias(ByVal SomenteOsTermos As Boolean) As Boolean
+    Protected Function Consistencias(ByVal SomenteOsTermos As Boolean) As Boolean
 
         ' This is the default result, so each Exit Function below returns False.
         Consistencias = False

@@ -1,10 +1,10 @@
-Partial Public Class frmLivrosFiscais
+Partial Public Class LivrosFiscaisBase
     Inherits System.Windows.Forms.Form
 
 #Region " REGISTRO DE ENTRADA "
 
 
-    Private Sub RegistroDeEntradas_CriacaoDeLivro(ByVal PeriodoCorrente As Date)
+    Protected Sub RegistroDeEntradas_CriacaoDeLivro(ByVal PeriodoCorrente As Date)
 
         ' Each new book advances the order number by one, and the page count restarts from the
         ' first-sheet box.
@@ -17,7 +17,7 @@ Partial Public Class frmLivrosFiscais
 
     End Sub
 
-    Private Sub RegistroDeEntradas_Header(ByVal PeriodoCorrente As Date)
+    Protected Sub RegistroDeEntradas_Header(ByVal PeriodoCorrente As Date)
 
         NovaLinha()
         Tracejado()
@@ -86,7 +86,7 @@ Partial Public Class frmLivrosFiscais
     End Sub
 
 
-    Private Sub RegistroDeEntradas_Header_Apuracao(ByVal PeriodoCorrente As Date)
+    Protected Sub RegistroDeEntradas_Header_Apuracao(ByVal PeriodoCorrente As Date)
 
         NovaLinha()
         Tracejado()
@@ -142,7 +142,7 @@ Partial Public Class frmLivrosFiscais
     ''' This prints only the section heading and column titles, with no company, page or period
     ''' lines.
     ''' </summary>
-    Private Sub RegistroDeEntradas_Header_Apuracao_UF(ByVal PeriodoCorrente As Date)
+    Protected Sub RegistroDeEntradas_Header_Apuracao_UF(ByVal PeriodoCorrente As Date)
 
         NovaLinha()
         Tracejado()
@@ -169,7 +169,7 @@ Partial Public Class frmLivrosFiscais
     ''' The company, IE, page and period block repeats the summary header line for line, so edits to
     ''' one should be mirrored in the other.
     ''' </summary>
-    Private Sub RegistroDeEntradas_Header_ST(ByVal PeriodoCorrente As Date)
+    Protected Sub RegistroDeEntradas_Header_ST(ByVal PeriodoCorrente As Date)
 
         NovaLinha()
         Tracejado()

@@ -3,7 +3,7 @@ Imports TORROREXFuncoes
 Imports TorreNo.Relatorio
 Imports System.Drawing.Printing
 
-Partial Public Class frmLivrosFiscais
+Partial Public Class LivrosFiscaisBase
     Inherits System.Windows.Forms.Form
 
 #Region "Variaveis Globais"
@@ -18,7 +18,7 @@ Partial Public Class frmLivrosFiscais
     ''' second carries the partner name, the IE and the second item, and every later item gets a
     ''' line of its own. An empty ArrLinhas prints nothing.
     ''' </summary>
-    Private Sub RegistroDeEntradas_AdicionaLinha(ByVal PeriodoCorrente As Date, ByVal ArrLinhas() As System.Data.DataRow, ByVal ArrLinhas2() As System.Data.DataRow)
+    Protected Sub RegistroDeEntradas_AdicionaLinha(ByVal PeriodoCorrente As Date, ByVal ArrLinhas() As System.Data.DataRow, ByVal ArrLinhas2() As System.Data.DataRow)
         Dim Primeira As Boolean = False
         Dim Segunda As Boolean = False
         Dim TERCEIRALINHA As Boolean = False
@@ -369,7 +369,7 @@ Final:
     ''' calls per item decides those totals. The parameter Linha hides the form field of the same
     ''' name.
     ''' </summary>
-    Private Function RegistroDeEntradas_Observacoes(ByVal Linha As DataRow) As String
+    Protected Function RegistroDeEntradas_Observacoes(ByVal Linha As DataRow) As String
         Dim RetornoObservacoes As String = ""
         Dim RetornoC195 As Boolean = False
         Dim CFOP As String

@@ -1,11 +1,11 @@
-Partial Public Class frmLivrosFiscais
-    Inherits Form
+Partial Public Class LivrosFiscaisBase
+    Inherits System.Windows.Forms.Form
 
 #Region " Definições das variáveis globais que irão controlar as novas opções do Relatório de Livros Fiscais "
 
 #Region " Globais para o registro A - Entrada (Original) "
 
-    Private Function RegistroDeEntradas_VerificaObservacoes(ByVal Linha As DataRow) As String
+    Protected Function RegistroDeEntradas_VerificaObservacoes(ByVal Linha As DataRow) As String
 
         Dim Observacoes As String = ""
         Dim Codigo As String
@@ -28,7 +28,7 @@ Partial Public Class frmLivrosFiscais
 
     End Function
 
-    Private Sub RegistroDeEntradas_ConferenciaDasLinhas(ByVal PeriodoCorrente As Date, ByVal ConcluiuUltimoRegistro As Boolean)
+    Protected Sub RegistroDeEntradas_ConferenciaDasLinhas(ByVal PeriodoCorrente As Date, ByVal ConcluiuUltimoRegistro As Boolean)
 
         ' A full page that is one before UltimaFolha closes the book. The page totals are printed,
         ' the optional closing-term page follows, and a new book restarts at the first-sheet
@@ -64,7 +64,7 @@ Partial Public Class frmLivrosFiscais
     End Sub
 
 
-    Private Sub RegistroDeEntradas_SumarioInc(ByVal CodigoDeValoresFiscais As String, ByVal ValorContabil As String, _
+    Protected Sub RegistroDeEntradas_SumarioInc(ByVal CodigoDeValoresFiscais As String, ByVal ValorContabil As String, _
                                               ByVal Linha As DataRow)
 
         ' The contábil value and the tax always accumulate. The base value goes to COL02-COL04
@@ -84,7 +84,7 @@ Partial Public Class frmLivrosFiscais
 
     End Sub
 
-    Private Sub RegistroDeEntradas_Sumario()
+    Protected Sub RegistroDeEntradas_Sumario()
 
         NovaLinha()
         Tracejado()
@@ -143,7 +143,7 @@ Partial Public Class frmLivrosFiscais
 
     End Sub
 
-    Private Sub RegistroDeEntradas_Sumario_Final()
+    Protected Sub RegistroDeEntradas_Sumario_Final()
 
         ' The positions match the page summary, so the running totals line up under the same
         ' headings.
@@ -190,7 +190,7 @@ Partial Public Class frmLivrosFiscais
 
     End Sub
 
-    Private Sub RegistroDeEntradas_Sumario_Apuracao()
+    Protected Sub RegistroDeEntradas_Sumario_Apuracao()
 
         ' A "Parcial" block is skipped when all five sums are zero.
         If COL01 = 0 And COL02 = 0 And COL03 = 0 And COL04 = 0 And COL05 = 0 Then Exit Sub
@@ -222,7 +222,7 @@ Partial Public Class frmLivrosFiscais
 
     End Sub
 
-    Private Sub RegistroDeEntradas_Sumario_Apuracao_Final()
+    Protected Sub RegistroDeEntradas_Sumario_Apuracao_Final()
 
         NovaLinha()
 

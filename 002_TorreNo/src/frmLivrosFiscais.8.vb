@@ -1,7 +1,7 @@
 Imports TORROREXFuncoes
 
 Partial Public Class frmLivrosFiscais
-    Inherits System.Windows.Forms.Form
+    Inherits LivrosFiscaisBase
 
 #Region " Variaveis "
 

@@ -7,7 +7,7 @@ Imports System.Windows.Forms.DataVisualization
 Imports System.Windows.Forms.DataVisualization.Charting
 
 Partial Public Class TORROREXGadgetLivrosFiscais
-    Inherits System.Windows.Forms.Form
+    Inherits LivrosFiscaisBase
 
     Private Sub RFDGadgetLivrosFiscais_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both pickers start on the first day of the current month, so the default range covers

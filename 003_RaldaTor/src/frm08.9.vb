@@ -31,9 +31,9 @@ Partial Public Class frm08
             Exit Sub
         End If
 
-        Dim rowRelNFe As Relatorio.RelNFeRow
-        Dim tabelaDados As Relatorio.RelNFeDataTable
-        tabelaDados = New Relatorio.RelNFeDataTable()
+        Dim rowRelNFe As TorreNo.Relatorio.RelNFeRow
+        Dim tabelaDados As TorreNo.Relatorio.RelNFeDataTable
+        tabelaDados = New TorreNo.Relatorio.RelNFeDataTable()
         tabelaDados.Namespace = "RelNFe"
 
         ' Copies every grid row into the typed RelNFe table. Every column named below must exist

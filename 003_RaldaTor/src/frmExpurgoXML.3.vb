@@ -194,8 +194,7 @@ Partial Public Class frmExpurgoXML
                     End If
                 End If
             End If
-            ' Only grid rows whose TipoDocumento is "NFC" are exported here.
-            If DataGridView1.Rows(i).Cells("TipoDocumento").Value.ToString().Trim() = "NFC" Then
+            If DataGridView1.Rows(i).Cells("TipoDocumento").Value.ToString().Trim() = "CTE" Then
                 GravaLOG("Chave de Acesso: " + DataGridView1.Rows(i).Cells("ChaveAcessoNFE").Value.ToString() + "  - Dia: " + Format(CDate(DataGridView1.Rows(i).Cells("DataEmissao").Value.ToString().Trim()), "dd/MM/yyyy") + " ...", ArquivoLOG)
                 Try
                     'XML Original

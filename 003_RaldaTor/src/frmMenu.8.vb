@@ -27,6 +27,14 @@ Partial Public Class frmMenu
         frmCertificados.ShowDialog()
     End Sub
 
+    Private Sub mnuExtracaoXMLECF_Click(sender As Object, e As EventArgs) Handles mnuExtracaoXMLECF.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmExpurgo As New frmExpurgoXML
+        frmExpurgo.CaixaEntrada = CaixaEntradaSelecionada
+        frmExpurgo.NomeCaixaEntradaSelecionada = NomeCaixaEntradaSelecionada
+        frmExpurgo.ShowDialog()
+    End Sub
+
     Private Sub btnConsultaCadEmitente_Click(sender As Object, e As EventArgs) Handles btnConsultaCadEmitente.Click, btnConsultarCadEmitente.Click
         If Not CaixaEntradaPronta(sender) Then Exit Sub
         Dim frmConsulta As New frmMonitorCentralConsultEmitente

@@ -30,23 +30,6 @@ Partial Public Class frmMenu
     End Sub
 
     ' from frmMenu.8.vb
-    Private Sub mnuValidarECF_Click(sender As Object, e As EventArgs) Handles mnuValidarECF.Click
-        If Not CaixaEntradaPronta(sender) Then Exit Sub
-        Dim frmValidaObj As New frmValida
-        frmValidaObj.Identificacao = CaixaEntradaSelecionada
-        frmValidaObj.ShowDialog()
-    End Sub
-
-    ' from frmMenu.8.vb
-    Private Sub mnuExtracaoXMLECF_Click(sender As Object, e As EventArgs) Handles mnuExtracaoXMLECF.Click
-        If Not CaixaEntradaPronta(sender) Then Exit Sub
-        Dim frmExpurgo As New frmExpurgoXML
-        frmExpurgo.CaixaEntrada = CaixaEntradaSelecionada
-        frmExpurgo.NomeCaixaEntradaSelecionada = NomeCaixaEntradaSelecionada
-        frmExpurgo.ShowDialog()
-    End Sub
-
-    ' from frmMenu.8.vb
     Private Sub btnSATRecebido_Click(sender As Object, e As EventArgs) Handles btnSATRecebido.Click
         If Not CaixaEntradaPronta(sender) Then Exit Sub
         Dim frmSAT As New TORROREXMonitorClienteSAT
@@ -159,6 +142,14 @@ Partial Public Class frmMenu
         Application.DoEvents()
         frmNFObj.Show()
         Me.Cursor = Cursors.Default
+    End Sub
+
+    ' from frmMenu.8.vb
+    Private Sub mnuValidarECF_Click(sender As Object, e As EventArgs) Handles mnuValidarECF.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmValidaObj As New frmValida
+        frmValidaObj.Identificacao = CaixaEntradaSelecionada
+        frmValidaObj.ShowDialog()
     End Sub
 
 End Class

@@ -1,0 +1,51 @@
+''' <summary>The REINF screens of 002 (R-4020) as the main menu opens them, without a database.</summary>
+Public Class FederalReinfTelasTests
+
+    Public Sub New()
+        ' The program runs in the Brazilian locale (decimal comma).
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+    End Sub
+
+    Private Shared Function AbreR4020() As TorreNo.R4020
+        Dim Tela As New TorreNo.R4020 With {.CaixaEntrada = "12345678000195"}
+        Tela.Show()
+        Application.DoEvents()
+        Return Tela
+    End Function
+
+    Private Shared Function Controle(Of T As Control)(ByVal Tela As Form, ByVal Nome As String) As T
+        Return CType(Tela.Controls.Find(Nome, True).Single, T)
+    End Function
+
+    <Fact>
+    Public Sub R4020_Abre_NovoEventoComIDDaCaixaECombosPreenchidos()
+        Dim Tela As TorreNo.R4020 = AbreR4020()
+        Try
+            Dim ID As String = Controle(Of TextBox)(Tela, "txtID").Text
+            Assert.Equal(34, ID.Length)
+            Assert.StartsWith("11234567800000", ID)
+            Assert.Equal("12345678000195", Controle(Of TextBox)(Tela, "txtnrInscEstab").Text)
+            Assert.Equal("1", Controle(Of ComboBox)(Tela, "cmbIndRetif").SelectedValue.ToString)
+            Assert.True(Controle(Of ComboBox)(Tela, "cmbnatRend").Items.Count > 30)
+            Assert.False(Controle(Of GroupBox)(Tela, "grpInfoPgto").Enabled)
+            Assert.Equal(18, Controle(Of DataGridView)(Tela, "DataGridInfoProcRet").Columns.Count)
+        Finally
+            Tela.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub R4020_ValorDigitado_AoSairDoCampo_FicaComDuasCasas()
+        Dim Tela As TorreNo.R4020 = AbreR4020()
+        Try
+            Dim Campo As TextBox = Controle(Of TextBox)(Tela, "txtvlrIR_retencoes")
+            Campo.Text = "1234,5"
+            Dim Handler = Tela.GetType.GetMethod("txtValor_LostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Handler.Invoke(Tela, {Campo, EventArgs.Empty})
+            Assert.Equal("1.234,50", Campo.Text)
+        Finally
+            Tela.Close()
+        End Try
+    End Sub
+
+End Class
