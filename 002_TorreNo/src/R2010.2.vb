@@ -180,7 +180,7 @@ Partial Public Class R2010
         End Try
     End Sub
 
-    Private Sub btnExportar_Click(sender As Object, e As EventArgs)
+    Private Sub btnExportar_Click(sender As Object, e As EventArgs) Handles btnExportar.Click
         Try
             Dim pathMonitor As String = ""
 
@@ -224,7 +224,7 @@ Partial Public Class R2010
         End Try
     End Sub
 
-    Private Sub btnExportarExcel_Click(sender As Object, e As EventArgs)
+    Private Sub btnExportarExcel_Click(sender As Object, e As EventArgs) Handles btnExportarExcel.Click
         Try
             ' An empty grid exports nothing and shows no message.
             If dtgNotas.Rows.Count = 0 Then
@@ -236,7 +236,7 @@ Partial Public Class R2010
         End Try
     End Sub
 
-    Private Sub btnImprimir_Click(sender As Object, e As EventArgs)
+    Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click
         Try
             Dim ApenasEnviados As Boolean = False
 
@@ -286,7 +286,7 @@ Partial Public Class R2010
         End Try
     End Sub
 
-    Private Sub btnNovoItem_Click(sender As Object, e As EventArgs)
+    Private Sub btnNovoItem_Click(sender As Object, e As EventArgs) Handles btnNovoItem.Click
         txtserie.ReadOnly = False
         txtnumDocto.ReadOnly = False
 
@@ -294,8 +294,8 @@ Partial Public Class R2010
 
         txtserie.Text = ""
         txtnumDocto.Text = ""
-        ' Date.Now is converted to text here and read back by the picker.
-        dtpdtEmissaoNF.Text = Date.Now
+        ' The picker starts at today (set as a date: Mono's picker reads its Text only in its own format).
+        dtpdtEmissaoNF.Value = Date.Now
         ' The numeric boxes are reset to 0 and then each is passed through
         ' txtvlrTotalBruto_LostFocus. The reset values get the same handling as values the user
         ' typed.
@@ -324,20 +324,7 @@ Partial Public Class R2010
         txtvlrTotalBruto_LostFocus(txtvlrNRetAdic, e)
     End Sub
 
-    Private Sub mnuLogsR2010_Click(sender As Object, e As EventArgs)
-        Try
-            Dim REINFLogs1 As New REINFLogs
-            REINFLogs1.Evento = "R2010"
-            REINFLogs1.ConnectionStringCENTRALIZADOR = ConnectionStringCENTRALIZADOR
-            REINFLogs1.ConnectionStringMYGASGER = ConnectionStringMYGASGER
-            REINFLogs1.CaixaEntrada = CaixaEntrada
-            REINFLogs1.ShowDialog()
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Sub
-
-    Private Sub btnExcluirReg_Click(sender As Object, e As EventArgs)
+    Private Sub btnExcluirReg_Click(sender As Object, e As EventArgs) Handles btnExcluirReg.Click
         Try
             If DataGridView1.SelectedRows.Count = 0 Then
                 MsgBox("Não existem linhas para excluir!", MsgBoxStyle.Critical, "ERRO")

@@ -1,6 +1,6 @@
 Imports TORROREXFuncoes
 
-Partial Public Class RFDConferenciaLivroApuracao
+Partial Public Class TORROREXConferenciaLivroApuracao
     Inherits System.Windows.Forms.Form
 
     Private Sub btnAjustarNotasSelecionadas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjustarNotasSelecionadas.Click

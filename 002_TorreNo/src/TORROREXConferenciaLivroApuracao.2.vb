@@ -4,7 +4,7 @@ Imports TORROREXFuncoes.Funcoes
 Partial Public Class TORROREXConferenciaLivroApuracao
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnExecutar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExecutar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecutar.Click
 
         If MySettingsEstaServidorHistorico = "S" Then
 

@@ -4,14 +4,20 @@ Imports System.Data.OleDb
 Partial Public Class TORROREXConferenciaLivroApuracao
     Inherits System.Windows.Forms.Form
 
-    Private DB As OleDbConnection
-    Private cmd As OleDbCommand
+    Private ReadOnly Property DB As OleDbConnection
+        Get
+            If _DB Is Nothing Then _DB = New OleDbConnection
+            Return _DB
+        End Get
+    End Property
+    Private _DB As OleDbConnection
+    Private cmd As New OleDbCommand
     Private SQL As String
     Public Ano, Mes As String
     Public ConnectionStringSPED As String
 
 
-    Private Sub btnGerarTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGerarTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGerarTemplate.Click
 
         Dim DS As New DataSet
         Dim DA As New OleDbDataAdapter
@@ -60,7 +66,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
 
     End Sub
 
-    Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportar.Click
         Dim i, totalLinhas As Integer
         If DataGridView1.Rows.Count = 0 Then : MsgBox("Não Há Registros Listados/Selecionados Para Exportar", MsgBoxStyle.Information, "MENSAGEM") : Exit Sub : End If
 
@@ -82,7 +88,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
 
     End Sub
 
-    Private Sub txtCompetencia_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCompetencia_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCompetencia.ValueChanged
         ' The Integer month and year are stored as text without padding; March gives "3", not
         ' "03".
         Mes = txtCompetencia.Value.Month

@@ -24,7 +24,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
     Public CompetenciaInicial As String
 
 
-    Private Sub TORROREXConferenciaLivroApuracao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TORROREXConferenciaLivroApuracao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Builds the first day of the current month as dd/MM/yyyy. CDate parses it with the
             ' current culture.
@@ -39,7 +39,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
 
     End Sub
 
-    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         Dim OFD As New OpenFileDialog
 
         OFD.FileName = ""
@@ -169,7 +169,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
         DataGridView1.RowHeadersVisible = False
     End Sub
 
-    Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
         Me.Close()
         Me.Dispose()
     End Sub

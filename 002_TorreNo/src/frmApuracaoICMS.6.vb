@@ -155,7 +155,7 @@ Partial Class frmApuracaoICMS
 
     Private Sub btnSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvar.Click
 
-        If sender.name = "btnSalvar_Click" Then
+        If sender.name = "btnSalvar" Then
             Dim TotalColuna As String = ""
             Dim dif As Boolean
             For item As Integer = 0 To Me.dtgE116.Rows.Count - 1

@@ -103,22 +103,6 @@ Partial Public Class frmDarfPisCofins
 
     End Function
 
-    Private Sub BtnVizualizarDarfs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVizualizarDarfs.Click
-
-        Dim Vizualizar As New frmDarfDetalhes
-
-        Vizualizar.Text = "Vizualizar Status Darfs Anteriores (" & CaixaEntrada & ")"
-
-        Vizualizar.CaixaEntrada = CaixaEntrada
-        Me.Cursor = Cursors.WaitCursor
-
-        ' Lets the wait cursor appear before the modal dialog opens.
-        Application.DoEvents()
-
-        Vizualizar.ShowDialog()
-
-    End Sub
-
     Private Sub EdicaoCamposPIS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblValorPis.LostFocus, lblCompetenciaPIS.LostFocus, lblCodReceitaPIS.LostFocus, lblDataVencimentoPIS.LostFocus
 
         ' Fields are cleared first, so invalid input never leaves an old code on screen.

@@ -10,7 +10,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
     ''' chkRefletirSalvar unchecked it handles the current CaixaEntrada in Centralizador. With it
     ''' checked it consolidates every inbox selected in lstCaixasEntrada.
     ''' </summary>
-    Private Sub relatoriorural_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub relatoriorural_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles relatoriorural.Click
 
         ' The flag is True when returns are included. Answering No sets it to False, which adds
         ' the CFOP exclusion to #T3.

@@ -28,7 +28,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
 
     End Sub
 
-    Private Sub mnuRelConsolidado_Click(sender As Object, e As EventArgs)
+    Private Sub mnuRelConsolidado_Click(sender As Object, e As EventArgs) Handles mnuRelConsolidado.Click
 
         Dim frmRelProdutosConsilidado As New TORROREXProdutorRuralConsolidado
 
@@ -50,7 +50,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
 
     End Sub
 
-    Private Sub btnAssocciaCaixaEntradaAPDATA_Click(sender As Object, e As EventArgs)
+    Private Sub btnAssocciaCaixaEntradaAPDATA_Click(sender As Object, e As EventArgs) Handles btnAssocciaCaixaEntradaAPDATA.Click
 
         Dim frm As New frmDivergenciasProdutorRuralAPDATA
 
@@ -65,7 +65,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
         frm.ShowDialog()
 
     End Sub
-    Private Sub TabelaDeVigênciaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TabelaDeVigênciaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TabelaDeVigênciaToolStripMenuItem.Click
 
         Dim frm As New frmClassificacaoProdutorRural
 
@@ -83,7 +83,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
         frm.ShowDialog()
 
     End Sub
-    Private Sub mnuREINF_Click(sender As Object, e As EventArgs)
+    Private Sub mnuREINF_Click(sender As Object, e As EventArgs) Handles mnuREINF.Click
 
         Dim CPFProdutor As String
         Dim RazaoSocialProdutor As String

@@ -119,7 +119,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
         End Try
     End Sub
 
-    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         If DataGridView1.SelectedRows.Count = 0 Then Exit Sub
         ' A header click gives RowIndex -1.
         If e.RowIndex < 0 Then Exit Sub
@@ -130,7 +130,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
         PopulaGridNotas(DataGridView1.Rows(e.RowIndex).Cells("COD_ITEM").Value.ToString.Trim)
     End Sub
 
-    Private Sub brtnExcel_Click(sender As Object, e As EventArgs)
+    Private Sub brtnExcel_Click(sender As Object, e As EventArgs) Handles brtnExcel.Click
 
         If DataGridView1.SelectedRows.Count = 0 Then
             MsgBox("Selecione pelo menos 1 (um) participante para exportar.", vbInformation, "MENSAGEM")

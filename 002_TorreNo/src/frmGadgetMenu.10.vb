@@ -83,4 +83,86 @@ Partial Public Class frmGadgetMenu
 #Region " AJUSTES DE PERDAS - PIS / PASEP / COFINS "
 #End Region
 
+
+    ''' <summary>
+    ''' The three sub-assessment handlers in this region follow the same checks. They differ only in
+    ''' the screen type and its title, and each passes the inbox id, both connection strings and the
+    ''' historical flag.
+    ''' </summary>
+    Private Sub mnu1921_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1921.Click
+        '--------------- Verifica Segurança do Usuário para esta Tela -------------
+        Try
+            Dim mSEG As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim mUsuAut As Boolean = mSEG.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario)
+            If mUsuAut = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        '----------- Verifica Se Caixa de Entrada é Válida para Executar Processo -----------
+        Dim mCxaEntradaValida As Boolean
+        mCxaEntradaValida = cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>"
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        mCxaEntradaValida = CaixaEntradaSelecionada.Trim.Length = 0
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+        If CaixaEntradaBloqueada = True Then Exit Sub
+        '-------------------------------------------------------------------------------------
+        Dim mTela As frmR1921
+        mTela = New frmR1921
+        mTela.Text = "Ajustes, Benefícios e Incentivos - Sub-Apuração ICMS  -  (" & cmbCaixaEntrada.Text.Trim & ")"
+
+        mTela.CaixaEntrada = CaixaEntradaSelecionada
+        mTela.ConnectionStringSPED = ConnectionStringSPED
+        mTela.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        mTela.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        mTela.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        mTela.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Opens CFOP maintenance for the fiscal inventory. It is refused on the historical server or
+    ''' when INV is not "S".
+    ''' </summary>
+    Private Sub btnInvFiscalManutCFOP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInvFiscalManutCFOP.Click
+        '--------------- Verifica Segurança do Usuário para esta Tela -------------
+        Try
+            Dim mSEG As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim mUsuAut As Boolean = mSEG.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario)
+            If mUsuAut = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        '---------------------------------------------------------------------------
+        If My.Settings.EstaServidorHistorico = "S" Then
+            MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+        If INV <> "S" Then
+            MsgBox("Caixa de Entrada Não Possui Contratado Esta Funcionalidade", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim TelaCFOP As New frmRFDInvGestaoCFOP
+        TelaCFOP.ShowDialog()
+    End Sub
 End Class

@@ -308,4 +308,52 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
+
+    Private Sub mnuRegraConversaoOrigemMercadoria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRegraConversaoOrigemMercadoria.Click
+        Try
+            Dim Permissao As New Seguranca(My.Settings.UsuarioLogin)
+            If Permissao.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation + vbOKOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        ElseIf CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        ' The loaded record is not used below; the lookup only stops the screen from opening for
+        ' an inbox that cannot be read.
+        Dim Perfil As New TORROREXFuncoes.CaixaEntrada(ConnectionStringDB2, ConnectionStringDB)
+        Perfil.Identificacao = CaixaEntradaSelecionada
+        If Perfil.SelectRegistro = False Then
+            Exit Sub
+        End If
+
+        Dim RegraOrigemConversaoMerc As New RFDRegraConversaoOrigemMercadoria
+        RegraOrigemConversaoMerc.CaixaEntrada = CaixaEntradaSelecionada
+        ' Appends the inbox name to the title set at design time instead of replacing it.
+        RegraOrigemConversaoMerc.Text &= "   (" + cmbCaixaEntrada.Text.Trim + ")"
+        RegraOrigemConversaoMerc.ConnectionStringSPED = ConnectionStringSPED
+        RegraOrigemConversaoMerc.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        RegraOrigemConversaoMerc.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        RegraOrigemConversaoMerc.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        RegraOrigemConversaoMerc.MySettingsNomeUsuarioLogin = UsuarioNome
+
+        Me.Cursor = Cursors.WaitCursor
+        System.Windows.Forms.Application.DoEvents()
+
+        RegraOrigemConversaoMerc.ShowDialog()
+    End Sub
 End Class

@@ -221,4 +221,177 @@ Proximo:
         CaixaEntradaSelecionada = ""
     End Sub
 
+
+    ''' <summary>
+    ''' Opens the fiscal document import for the selected company. Each check below stops the action
+    ''' on its own, in order: screen permission, a specific company, not blocked, the user's answer
+    ''' to the Sefaz warning, tax regime, activity indicator, and a readable company record.
+    ''' </summary>
+    Private Sub btnGFEDImpDOC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGFEDImpDOC.Click
+        Try
+
+            ' Permission is checked again on every click against the user's profile. Any exception
+            ' is shown and aborts, so a failed lookup never falls through to open the screen.
+            Dim ClasseSeguranca As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            If ClasseSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Return
+        End Try
+
+        ' The "all companies" entry and an empty selection are refused here, because the screens
+        ' below work on one company identifier.
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' The flag is True unless the last company selection passed the block check. No message is
+        ' shown here because the status label already reports the block.
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim Msg As String = ""
+
+        If VerificarSeIgnoraSefaz = True Then
+            Beep()
+            Msg = "ALERTA:" & vbNewLine
+            Msg = Msg & vbNewLine & "Caixa de Entrada Esta Com o Indicador 'Ignorar Sefaz' como 'SIM'." & vbNewLine
+            Msg = Msg & vbNewLine & "Se esta Importação é feita também para atender a obrigação do EFD/ICMS, importar com esta condição implica que NÃO SERÃO FEITAS verificações que Ajudam Garantir a integridade do processamento para o PVA."
+            Msg = Msg & vbNewLine & "Deseja Prosseguir ?"
+            ' The default button is No, so pressing Enter cancels an import that would skip the
+            ' Sefaz consistency checks.
+            If MsgBox(Msg, vbQuestion + vbYesNo + vbDefaultButton2, "MENSAGEM") = vbNo Then
+                Exit Sub
+            End If
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", vbExclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If IndAtivSPEDFederal.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Indicador de Atividade. Impossivel Prosseguir o Processamento!", vbExclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' The company record is read again here. If it is not found, the action stops silently.
+        Dim cxe As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        cxe.DB.ConnectionString = Diversos.ConnectionStringDB
+        cxe.Identificacao = CaixaEntradaSelecionada
+        If cxe.SelectRegistro = False Then
+            Exit Sub
+        End If
+
+        ' The import screen opens only when TSPED is "S". For any other value, the click ends
+        ' after the checks with no screen shown.
+        If TSPED = "S" Then
+            Dim frmTurboSped As New frmTurboSpedImpMovDOC
+
+            frmTurboSped.WorkStation = lblWorkstation.Text
+            frmTurboSped.DefaulUsoNFEntrada = DefaulUsoNFEntrada
+            frmTurboSped.IndAtivSPEDFederal = IndAtivSPEDFederal
+            frmTurboSped.OptanteSimplesNacional = OptanteSimplesNacional
+            frmTurboSped.RegimeTributario = RegimeTributario
+            frmTurboSped.CaixaEntrada = CaixaEntradaSelecionada
+            frmTurboSped.NomeCaixaEntrada = cmbCaixaEntrada.Text.Trim
+            frmTurboSped.NomeRegraConversaoICMS = NomeRegraConversaoICMS
+            frmTurboSped.NomeRegraConversaoIPI = NomeRegraConversaoIPI
+            frmTurboSped.CodContribuicaoDefault = CodContribuicao
+            frmTurboSped.MinhaCaixaEntradaBaseRelacionaProduto = MinhaCaixaEntradaBaseRelacionaProduto
+            frmTurboSped.MySettingsUsuarioLogin = Diversos.UsuarioLogin
+            frmTurboSped.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+            frmTurboSped.ConnectionStringSPED = ConnectionStringSPED
+            frmTurboSped.TSPED = TSPED
+            frmTurboSped.INV = INV
+            frmTurboSped.WSProducaoPRD = WSProducaoPRD
+            frmTurboSped.GCD = GCD
+            frmTurboSped.CriterioPeriodoCalculoBlocoG = cxe.CriterioPeriodoCalculoBlocoG
+            frmTurboSped.COD_AJ_APUR = cxe.COD_AJ_APUR_11
+            frmTurboSped.COD_AJ_APUR_ENTRADA = cxe.COD_AJ_APUR_12
+            frmTurboSped.COD_AJ_APUR_13 = cxe.COD_AJ_APUR_13
+            frmTurboSped.IndAtiv = cxe.IndAtiv
+            frmTurboSped.UF = cxe.UF
+            frmTurboSped.COD_AJ_APUR_19 = cxe.COD_AJ_APUR_19
+            frmTurboSped.COD_AJ_APUR_36 = cxe.COD_AJ_APUR_36
+            frmTurboSped.COD_AJ_APUR_37 = cxe.COD_AJ_APUR_37
+            frmTurboSped.PRD = PRD
+            frmTurboSped.PerfilUsuario = Diversos.PerfilUsuario
+            frmTurboSped.NomeDatabaseSPED = NomeDatabaseSPED
+            frmTurboSped.AssumirCNPJPLU = cxe.AssumirCNPJPLU
+            frmTurboSped.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub btnPVAFederal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPVAFederal.Click
+        Try
+
+            Dim ClasseSeguranca As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            If ClasseSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Return
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        If cmbGrupoEconomico.Text.Trim() <> "<matriz>" Then
+            MsgBox("As Caixas de Entrada Devem Estar Selecionadas com o Grupo '<MATRIZ>'", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' CodIncTrib and CodTipoCont are always required. IndAproCred is required only when the
+        ' regime is not "P".
+        If CodIncTrib.Trim.Length = 0 Or (IndAproCred.Trim.Length = 0 And RegimeTributario.Trim() <> "P") Or CodTipoCont.Trim.Length = 0 Then
+            MsgBox("Campos Referentes ao Registro 0110 na aba SPED da Caixa de Entrada Não Configurados.", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' This reminder is shown on every run, whatever the value of BlocoP.
+        MsgBox("ATENÇÃO: Se a empresa esta obrigada a Declarar o Bloco 'P' (Contribuição Previdenciaria Sobre a Receita Bruta), não se esqueça de Gerar os Registros P100 no Menu Federal antes de gerar o arquivo para o PVA.", vbExclamation, "MENSAGEM")
+        Dim frmPISCOFINs As New frmTORROREXGerarTXTFederal
+
+        frmPISCOFINs.Text = "Geração do PVA do PIS/PASEP & COFINS -     (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmPISCOFINs.CaixaEntradaMatriz = CaixaEntradaSelecionada
+        frmPISCOFINs.TSPED = TSPED
+
+        Me.Cursor = Cursors.WaitCursor
+
+        Application.DoEvents()
+        frmPISCOFINs.ShowDialog()
+    End Sub
 End Class

@@ -222,4 +222,137 @@ Partial Public Class frmGadgetMenu
         prgNFServico.ShowDialog()
     End Sub
 
+
+    ''' <summary>
+    ''' Opens the F100 screen. This requires permission, one specific unblocked inbox, a tax regime
+    ''' and an activity indicator. It also loads the inbox record to get the contribution code.
+    ''' </summary>
+    Private Sub mnuF100_Click(sender As Object, e As EventArgs) Handles mnuF100.Click
+
+        Try
+            Dim objSeguranca As Seguranca = New Seguranca(My.Settings.UsuarioLogin)
+            If objSeguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        ' F100 and the later F screens share these configuration checks. The order fixes which
+        ' message appears when several settings are missing.
+        If RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If IndAtivSPEDFederal.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Indicador de Atividade. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim clasCaixaEntrada As CaixaEntrada = New CaixaEntrada(ConnectionStringDB2, ConnectionStringDB)
+        clasCaixaEntrada.DB.ConnectionString = ConnectionStringDB
+        clasCaixaEntrada.Identificacao = CaixaEntradaSelecionada
+        If clasCaixaEntrada.SelectRegistro = False Then Exit Sub
+
+        Dim prgBlocoF100_Compilado As frmF100 = New frmF100
+
+        prgBlocoF100_Compilado.CaixaEntrada = CaixaEntradaSelecionada
+        prgBlocoF100_Compilado.RegimeTributario = RegimeTributario
+        ' Unlike the cached CodContribuicao field that the service invoice screen gets, F100 takes
+        ' the code from the inbox record loaded just above.
+        prgBlocoF100_Compilado.CodContribuicao = clasCaixaEntrada.CodContribuicao
+        prgBlocoF100_Compilado.TSPED = TSPED
+        prgBlocoF100_Compilado.PRD = PRD
+        prgBlocoF100_Compilado.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        prgBlocoF100_Compilado.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        prgBlocoF100_Compilado.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        prgBlocoF100_Compilado.MySettingsExercicioEscolhido = ExercicioEscolhido
+        prgBlocoF100_Compilado.MySettingsIDCentralizador = IDCentralizador
+        ' This passes the UsuarioLogin member, while the service invoice screen and the permission
+        ' check use My.Settings.UsuarioLogin.
+        prgBlocoF100_Compilado.MySettingsUsuarioLogin = UsuarioLogin
+
+        prgBlocoF100_Compilado.ConnectionStringSPED = ConnectionStringSPED
+        prgBlocoF100_Compilado.ShowDialog()
+
+    End Sub
+
+    ''' <summary>
+    ''' Opens the F120 depreciation and amortization screen. The same checks as F100 apply, and
+    ''' Lucro Presumido inboxes are refused.
+    ''' </summary>
+    Private Sub mnuF120_Click(sender As Object, e As EventArgs) Handles mnuF120.Click
+
+        Try
+            Dim objSeguranca As Seguranca = New Seguranca(My.Settings.UsuarioLogin)
+            If objSeguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        If RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' Lucro Presumido inboxes, with regime "P", have no F120 data. This test runs before the
+        ' activity indicator test, so a "P" inbox with no indicator gets this message.
+        If RegimeTributario.Trim = "P" Then
+            MsgBox("Clientes de Lucro Presumido não Possuem Informação no Registro F120!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If IndAtivSPEDFederal.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Indicador de Atividade. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' No inbox record is loaded for this screen. It gets only the cached fields and the
+        ' connection strings.
+        Dim prgBlocoF120_Compilado As frmF120 = New frmF120
+
+        prgBlocoF120_Compilado.Text = "Depreciação e Amortização dos Bens Incorporados ao Ativo Imobilizado -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        prgBlocoF120_Compilado.CaixaEntrada = CaixaEntradaSelecionada
+        prgBlocoF120_Compilado.ConnectionStringSPED = ConnectionStringSPED
+        prgBlocoF120_Compilado.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        prgBlocoF120_Compilado.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        prgBlocoF120_Compilado.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        prgBlocoF120_Compilado.MySettingsExercicioEscolhido = ExercicioEscolhido
+        prgBlocoF120_Compilado.TSPED = TSPED
+        prgBlocoF120_Compilado.ShowDialog()
+
+    End Sub
 End Class

@@ -337,4 +337,70 @@ Partial Public Class frmGadgetMenu
         frmNF1Entrada.ShowDialog()
     End Sub
 
+
+    ''' <summary>
+    ''' Opens the PIS/COFINS divergence screen for the selected inbox.
+    ''' </summary>
+    Private Sub mnuDivergencias_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDivergencias.Click
+        'Usado para tratar permissão de usuário
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            If Seguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim frmDivergencia As New frmTORROREXDivergencias
+        frmDivergencia.Text = "Divergências PIS/COFINS -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmDivergencia.CaixaEntrada = CaixaEntradaSelecionada
+        frmDivergencia.ConnectionStringSPED = ConnectionStringSPED
+        frmDivergencia.NomeCaixaEntrada = NomeCaixaEntrada
+        frmDivergencia.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        frmDivergencia.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        frmDivergencia.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmDivergencia.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
+        frmDivergencia.TSPED = TSPED
+        frmDivergencia.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        frmDivergencia.RegimeTributario = RegimeTributario
+
+        'Baseada na Chave da Caixa de Entrada
+        Dim logCxEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+
+        logCxEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
+        logCxEntrada.Identificacao = CaixaEntradaSelecionada
+        If logCxEntrada.SelectRegistro = False Then
+            Exit Sub
+        End If
+        ' IndAtiv and UF come from the inbox record just loaded, not from this form's own fields.
+        frmDivergencia.IndAtiv = logCxEntrada.IndAtiv
+        frmDivergencia.UF = logCxEntrada.UF
+
+        ' DoEvents lets the wait cursor paint before the modal screen starts its loading work.
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+
+        frmDivergencia.ShowDialog()
+
+
+    End Sub
 End Class

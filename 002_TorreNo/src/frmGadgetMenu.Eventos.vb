@@ -53,4 +53,110 @@ Partial Public Class frmGadgetMenu
         If btnCentralizador.Enabled Then btnCentralizador_Click(btnCentralizador, e)
     End Sub
 
+    ''' <summary>
+    ''' Opens the card-operation totals (R1600) of the selected inbox, with the gates of its sibling
+    ''' item R1601 (permission, a specific unblocked inbox, 'Ignorar Sefaz' off).
+    ''' </summary>
+    Private Sub mnuTotaisOperacoesCartoes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTotaisOperacoesCartoes.Click
+        Try
+            Dim Permissao As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Permissao.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation + vbOKOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        ElseIf CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        If VerificarSeIgnoraSefaz = True Then
+            Beep()
+            MsgBox("Caixa de Entrada Esta Com o Indicador 'Ignorar Sefaz' como 'SIM'." + vbCrLf + "Impossível Operar Esta Funcionalidade!", vbExclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim Gestao As New frmR1600
+        Gestao.Text = "Totais das Operações com Cartões de Crédito/Débito (R1600) -     (" + Me.cmbCaixaEntrada.Text.Trim + ")"
+        Gestao.CaixaEntrada = CaixaEntradaSelecionada
+        Gestao.NomeCaixaEntrada = NomeCaixaEntrada
+        Gestao.ConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        Gestao.ConnectionStringSPED = Diversos.ConnectionStringDB
+        Gestao.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        Gestao.INTENativ = INTENativ
+        Gestao.TSPED = TSPED
+        Gestao.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        Gestao.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
+
+        Me.Cursor = Cursors.WaitCursor
+        System.Windows.Forms.Application.DoEvents()
+
+        Gestao.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' (T330) opens the ICMS/IPI assessment (E100/E210/E310) of the selected inbox, as the E111
+    ''' screen opens it: the inbox record read first gives its IE, block G criterion, due date,
+    ''' revenue code and the ST-in-books flag.
+    ''' </summary>
+    Private Sub mnuGIA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGIA.Click
+        Try
+            Dim Seg As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Seg.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        ElseIf CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        Dim CX As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        CX.DB.ConnectionString = Diversos.ConnectionStringDB
+        CX.Identificacao = CaixaEntradaSelecionada
+        If CX.SelectRegistro = False Then Exit Sub
+
+        Dim Apuracao As New frmApuracaoICMS()
+        Apuracao.Text = "Apuração de Impostos ICMS/IPI (E100/E210/E310) -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        Apuracao.CaixaEntrada = CaixaEntradaSelecionada
+        Apuracao.ConnectionStringSPED = ConnectionStringSPED
+        Apuracao.NomeCaixaEntrada = NomeCaixaEntrada
+        Apuracao.IE = CX.IE
+        Apuracao.CriterioPeriodoCalculoBlocoG = CX.CriterioPeriodoCalculoBlocoG
+        Apuracao.Dt_vencimento = CX.Dt_vencimento
+        Apuracao.Cod_Receita = CX.Cod_Receita
+        Apuracao.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        Apuracao.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        Apuracao.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        Apuracao.MySettingsNomeUsuarioLogin = Diversos.UsuarioNome
+        Apuracao.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
+        Apuracao.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        Apuracao.TSPED = TSPED
+        Apuracao.IncluirSTLivroFiscal = CX.IncluirSTLivroFiscal
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        Apuracao.ShowDialog()
+    End Sub
+
 End Class

@@ -22,6 +22,8 @@ Partial Public Class LivrosFiscaisBase
             Ramo_Ind_Com = "Modelo P1"
         ElseIf Relatorio = "Registro de Saídas" And rbIndustria.Checked = True Then
             Ramo_Ind_Com = "Modelo P2"
+        ElseIf ModeloDoTermo.Length > 0 Then
+            Ramo_Ind_Com = ModeloDoTermo
         End If
 
         ' PagSEQ goes up once per printed term page, so one call adds 2.

@@ -155,7 +155,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Me.CX_COD_AJ_APUR_41 = Me.COD_AJ_APUR_41
         Me.CX_COD_AJ_APUR_42 = Me.COD_AJ_APUR_42
         Me.CX_COD_AJ_APUR_43 = Me.COD_AJ_APUR_43
-        Me.CX_COD_AJ_APUR_43 = Me.COD_AJ_APUR_44 '--- 383
+        Me.CX_COD_AJ_APUR_44 = Me.COD_AJ_APUR_44 '--- 383
         '
         Try
             ' Each call passes the same field as source and target. If any call throws, the rest

@@ -228,15 +228,15 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     ElseIf btnNFEEntradasInsumoCreditosICMS.Checked Then
                         RelNFEEntradasInsumoCreditosICMS()
                     ElseIf btn_AdicionalFECP.Checked = True Then
-                        Rel_AdicionalFECP_Completo()
+                        Rel_FECP()
                     ElseIf btn_AdicionalFECPTotais.Checked = True Then
-                        Rel_AdicionalFECP_Totais()
+                        Rel_FECP()
                     ElseIf btnNFeEntradaPermissaoCredito.Checked = True Then
                         RelNFeEntradaPermissaoCredito()
                     ElseIf btnRelAjustesCombustivel.Checked Then
                         RelAjusteCombustivel()
                     ElseIf btnAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida.Checked Then
-                        RelAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida_Entrada()
+                        RelAnaliseXMLemitidoComICMSSTVazio()
                     End If
                 End If
             ElseIf cmbTipoDocumento.Text.Contains("Saída") Then
@@ -292,7 +292,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 ElseIf btnDivergNFESaidaST_ProdutosProtocoSeguimento.Checked Or MnuDivergNFESaidaST_ProdutosProtocoSeguimento.Checked Then
                     RelbtnDivergNFESaidaST_ProdutosProtocoSeguimento()
                 ElseIf btnAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida.Checked Then
-                    RelAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida_Saida()
+                    RelAnaliseXMLemitidoComICMSSTVazio()
                 ElseIf btnRelAjustesDiferimento.Checked Then
                     RelNFeDiferimentoSaida()
                 End If

@@ -1814,7 +1814,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         End If
 
         If btn_AdicionalFECP.Checked = True Or btn_AdicionalFECPTotais.Checked = True Then
-            GeraAjusteAdicionalFECP(blnGravouC113)
+            GeraAjusteFECP(blnGravouC113)
             If blnGravouC113 = False Then
                 strMensagem = "Erro ao Incluir ajustes automáticos!"
                 Exit Sub

@@ -69,7 +69,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         ' If an E220 already exists, its value is replaced by the total of the stored E240 items
         ' rather than by valorAjuste. Only a new E220 takes valorAjuste, the sum of the current
         ' selection.
-        If objE220.ConsultaE220() = True Then
+        If objE220.SelectRegistroE220() = True Then
             objE220.VL_AJ_APUR = objE220.TotalValorAjusteE240()
             If objE220.AlterarRegistroE220() = False Then MsgBox("Inclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM") : Exit Sub
             MsgBox("Ajuste gravado com sucesso!", MsgBoxStyle.Information, "Informação")

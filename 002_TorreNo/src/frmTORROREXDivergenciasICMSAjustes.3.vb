@@ -153,6 +153,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 x.ShowDialog()
             End If
 
+            ' Parameters a query builder added (MontaSelect_RelGnre) go with this query only.
+            cmd.Parameters.Clear()
             ' Closing here, even after an error, lets the next call change ConnectionString.
             If DB.State = ConnectionState.Open Then DB.Close()
 

@@ -90,7 +90,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     btnNotasEmitidasSaidas.Checked = False And _
                     btnDivergFatorConvxFatorXML.Checked = False And _
                     btnNFEEntradasInsumoCreditosICMS.Checked = False And _
-                    btnAnaliseXMLemitidoComICMSSTVazio.Checked = False Then
+                    btnAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida.Checked = False Then
                     MsgBox("Nenhuma Opção de Divergência Selecionada!", MsgBoxStyle.Exclamation, "MENSAGEM")
                     Exit Sub
                 End If
@@ -364,7 +364,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
 
                     SQLString = Funcoes.PopulaGridAnaliseICMSProprio(CaixaEntrada, Ano, Mes, txtDe.Text.Trim, txtAte.Text.Trim, COD_MOD, UF, txtNroNF.Text.Trim, txtDiferencasIgnorar.Text, DataParaBusca)
-                ElseIf btnAnaliseXMLemitidoComICMSSTVazio.Checked = True Then
+                ElseIf btnAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida.Checked = True Then
                     ConnectionString = ConnectionStringSPED
                     SQLString = "  SELECT "
                     SQLString += "  n.NumeroNFE,"
@@ -923,7 +923,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     End If
 
                 ElseIf btnMapaResumo.Checked = True Then
-                    GerarMapaContabil(ProgressBar1, lblStatus, UF, RegimeEspecialICMS2)
+                    GerarMapaContabilRJ()
                 End If
             ElseIf btnGIAInconsistenciasCFOP.Checked = True Then
 

@@ -21,7 +21,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         btnDevolucao_ST.Click, btnNFsVendasCarne.Click, btnDevolucao_ProdutosComST.Click,
         btnEstornoICMSProprio.Click, btnAnaliseICMSProprio.Click,
         btnEmissaoPropria.Click, btnSomenteDivergenciaEstornoXML.Click, btnNecessitamNotaComplementar.Click, btnDivergenciaECF.Click,
-        btnCreditoSimplesNacional.Click, btnDevolucaoSimplesNacional.Click, btnAnaliseXMLemitidoComICMSSTVazio.Click,
+        btnCreditoSimplesNacional.Click, btnDevolucaoSimplesNacional.Click, btnAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida.Click,
         btnGFE_ICMSSTNaoCalculados.Click,
         btnRelGnre.Click, btnGFE_ValEntSimpl.Click, btnGFE_ValEntCompl.Click, btnGFE_NFeSaiSimpl.Click, btnGFE_NFeSaiCompl.Click,
         btnSAT_EmissaoPropria.Click, btnSAT_EscrituracaoVsCadastro.Click, btnMapaResumo.Click, btnMapaResumoNovo.Click, btnNotasEmitidasSaidas.Click,
@@ -54,7 +54,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         btnEstornoICMSProprio.Checked = False
         btnCreditoSimplesNacional.Checked = False
         btnDevolucaoSimplesNacional.Checked = False
-        btnAnaliseXMLemitidoComICMSSTVazio.Checked = False
+        btnAnaliseXMLEmitidos_Tag_Retencoes_ICMSST_Nao_Preenchida.Checked = False
 
         btnGFE_ICMSSTNaoCalculados.Checked = False
         btnGFE_ValEntSimpl.Checked = False
@@ -80,6 +80,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         btnNotasEmitidasSaidas.Checked = False
         btnDivergFatorConvxFatorXML.Checked = False
         btnNFEEntradasInsumoCreditosICMS.Checked = False
+        DesmarcaOpcoesAjustes()
 
         ' All filters start disabled; reports with no branch below, such as NFs Complementar e
         ' CIAP, Crédito Simples Nacional, GNRE, the GFE reports and the Mapa Resumo reports, run

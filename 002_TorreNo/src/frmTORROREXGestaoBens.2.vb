@@ -87,7 +87,7 @@ Partial Public Class frmTORROREXGestaoBens
 #End Region
 
 #Region "Botões"
-    Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcluir.Click
         'Verifica se é condição normal de excluir
         If txtAlteracao.Text.Trim <> "" Then
             ' Deletion is refused once installments have moved past the initial one, or when the
@@ -125,11 +125,11 @@ Partial Public Class frmTORROREXGestaoBens
             ' untrimmed text, so leading spaces count toward the 250.
             If Justificativa.Trim.Length > 250 Then Justificativa = Justificativa.Substring(0, 250)
 
-            Dim gG110 As New G110(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            Dim gG110 As New CIAP(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
             gG110.CodigoBem = DataGridView1.CurrentRow.Cells("CodigoBem").Value.ToString
             gG110.CaixaEntrada = CaixaEntrada
 
-            Dim gG125 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            Dim gG125 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
             gG125.CaixaEntrada = CaixaEntrada
             gG125.COD_IND_BEM = txtCodigoBem.Text.ToString
             ' Combo items start with the two-letter movement code, which is the same prefix
@@ -169,7 +169,7 @@ Partial Public Class frmTORROREXGestaoBens
 
     End Sub
 
-    Private Sub btnNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNovo.Click
         LimpaTela()
         LiberaCampos(True)
 
@@ -199,7 +199,7 @@ Partial Public Class frmTORROREXGestaoBens
 
 #Region "Demais Eventos e controles"
 
-    Private Sub ddlTipo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ddlTipo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddlTipo.SelectedIndexChanged
         txtBemPrincipal.Enabled = False
         ' Index 0 has no principal asset, so the link is cleared. The other types may reference
         ' one.
@@ -211,7 +211,7 @@ Partial Public Class frmTORROREXGestaoBens
         End If
     End Sub
 
-    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' RowIndex is -1 for a header click, and there is no asset to load then.
         If e.RowIndex >= 0 Then
             LiberaCampos(True)
@@ -379,10 +379,10 @@ Partial Public Class frmTORROREXGestaoBens
     ''' <summary>
     ''' This runs on every change, so each keystroke checks the chart of accounts.
     ''' </summary>
-    Private Sub txtContaContabil_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtContaContabil_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtContaContabil.TextChanged
         If txtContaContabil.Text.Trim.Length = 0 Then Exit Sub
 
-        Dim gG110 As New G110(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim gG110 As New CIAP(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         gG110.CaixaEntrada = CaixaEntrada
         If gG110.PesquisaContaContabil(txtContaContabil.Text.Trim) = False Then
             MsgBox("Conta Contábil não existe no Plano de Contas!", MsgBoxStyle.Information, "MENSAGEM")
@@ -393,7 +393,7 @@ Partial Public Class frmTORROREXGestaoBens
         End If
     End Sub
 
-    Private Sub DataGridView1_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridView1_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.ColumnHeaderMouseClick
         Try
             ' Only the asset code column toggles sorting. Ascending starts False, so the first
             ' click sorts ascending.
@@ -415,7 +415,7 @@ Partial Public Class frmTORROREXGestaoBens
     ''' <summary>
     ''' Keeps the 0600 cost center equal to the asset's cost center.
     ''' </summary>
-    Private Sub txtCentroCusto_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCentroCusto_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCentroCusto.LostFocus
         txtCentroCusto0600.Text = txtCentroCusto.Text
     End Sub
 

@@ -157,7 +157,7 @@ Partial Public Class frmTORROREXGestaoBens
         Return ReturnValue
     End Function
 
-    Private Sub txtG130CHV_NFE_CTE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtG130CHV_NFE_CTE_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtG130CHV_NFE_CTE.LostFocus
         If txtG130CHV_NFE_CTE.Text.Trim.Length = 0 Then Exit Sub
         ' The lookup runs only while the asset code can still be edited and a key is present.
         If Not txtCodigoBem.Enabled Then Exit Sub
@@ -270,7 +270,7 @@ Partial Public Class frmTORROREXGestaoBens
     ''' which jumps straight to the message and leaves the remaining fields and the instalment
     ''' untouched.
     ''' </summary>
-    Private Sub txtG125VL_IMOB_ICMS_OP_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtG125VL_IMOB_ICMS_OP_LostFocus(sender As Object, e As EventArgs) Handles txtG125VL_IMOB_ICMS_OP.LostFocus, txtG125VL_IMOB_ICMS_ST.LostFocus, txtG125VL_IMOB_ICMS_FRT.LostFocus, txtG125VL_IMOB_ICMS_DIF.LostFocus
         Try
             If txtG125VL_IMOB_ICMS_OP.Text.Trim.Length = 0 Then
                 txtG125VL_IMOB_ICMS_OP.Text = Format(Val("0"), "#,0.00")

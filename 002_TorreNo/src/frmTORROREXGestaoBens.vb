@@ -6,7 +6,7 @@ Imports TORROREXFuncoes
 Partial Public Class frmTORROREXGestaoBens
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnSalvar_Click(sender As Object, e As EventArgs)
+    Private Sub btnSalvar_Click(sender As Object, e As EventArgs) Handles btnSalvar.Click
         Dim TSPEDCompetencia As TSPEDCompetencia
         Try
 
@@ -217,7 +217,7 @@ Partial Public Class frmTORROREXGestaoBens
                 End If
 
                 If CriterioPeriodoCalculoBlocoG = "A" Or (CriterioPeriodoCalculoBlocoG = "P" And FoiApropriado = "S") Then
-                    Dim G110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, MySettingsConnectionStringCENTRALIZADOR, CaixaEntrada)
+                    Dim G110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, MySettingsConnectionStringCENTRALIZADOR, CaixaEntrada)
                     Dim MesAnterior As String
                     Dim AnoAnterior As String
                     ' This is the month before the open period, and January rolls back to December

@@ -98,7 +98,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim oG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim oG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         oG110.MES = Format(dtpCompetencia.Value.Month, "00")
         oG110.ANO = dtpCompetencia.Value.Year
@@ -174,7 +174,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
         LimpaTela("G125")
 
-        Dim oG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim oG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         oG110.MES = Format(dtpCompetencia.Value.Month, "00")
 
@@ -207,7 +207,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
         LimpaTela("G125")
 
-        Dim oG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim oG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         oG110.MES = Format(dtpCompetencia.Value.Month, "00")
         oG110.ANO = dtpCompetencia.Value.Year
         oG110.CaixaEntrada = CaixaEntrada
@@ -316,7 +316,7 @@ Partial Public Class frmTORROREXGestaoCIAP
         Dim DtFimAnterior As String = CDate("01/" & Format(dtpCompetencia.Value.Month, "00") & "/" & dtpCompetencia.Value.Year).AddMonths(-1)
         Dim DtFimAtual As String = CDate("01/" & Format(dtpCompetencia.Value.Month, "00") & "/" & dtpCompetencia.Value.Year).AddDays(-1)
 
-        Dim oG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim oG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         oG110.REG = "G126"
         oG110.MES = Format(dtpCompetencia.Value.Month, "00")
@@ -379,7 +379,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
         If MsgBox("Deseja Excluir o Registro?", vbYesNo + vbQuestion, "MENSAGEM") = vbNo Then Exit Sub
 
-        Dim oG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim oG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         oG110.MES = Format(dtpCompetencia.Value.Month, "00")
         oG110.ANO = dtpCompetencia.Value.Year
         oG110.CaixaEntrada = CaixaEntrada
@@ -409,7 +409,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
         LimpaTela("G126")
 
-        Dim oG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim oG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         oG110.MES = Format(dtpCompetencia.Value.Month, "00")
 
@@ -438,7 +438,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
         LimpaTela("G126")
 
-        Dim oG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim oG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         oG110.MES = Format(dtpCompetencia.Value.Month, "00")
         oG110.ANO = dtpCompetencia.Value.Year
         oG110.CaixaEntrada = CaixaEntrada

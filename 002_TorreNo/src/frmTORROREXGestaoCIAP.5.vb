@@ -33,7 +33,7 @@ Partial Public Class frmTORROREXGestaoCIAP
             Exit Sub
         End If
 
-        Dim objG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim objG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         objG110.REG = "G130"
         ' The month is padded to two digits, so March becomes "03". The year is passed as a
@@ -115,7 +115,7 @@ Partial Public Class frmTORROREXGestaoCIAP
             Exit Sub
         End If
 
-        Dim objG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim objG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
         ' Delete fills only the key fields. REG, the document date and the LRE fields are left
         ' unset.
@@ -142,7 +142,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
     Private Sub btnG130Refresh_Click(sender As System.Object, e As System.EventArgs) Handles btnG130Refresh.Click
         LimpaTela("G130")
-        Dim objG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim objG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         objG110.MES = Format(dtpCompetencia.Value.Month, "00")
         objG110.ANO = dtpCompetencia.Value.Year
         objG110.CaixaEntrada = CaixaEntrada
@@ -175,7 +175,7 @@ Partial Public Class frmTORROREXGestaoCIAP
         ' inserting.
         Acao = "A"
         LimpaTela("G130")
-        Dim objG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim objG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         objG110.MES = Format(dtpCompetencia.Value.Month, "00")
         objG110.ANO = dtpCompetencia.Value.Year
         objG110.CaixaEntrada = CaixaEntrada

@@ -286,7 +286,7 @@ Partial Public Class frmTORROREXGestaoCIAP
         If txtG125COD_IND_BEM.Text.Trim.Length() = 0 Then
             Exit Sub
         End If
-        Dim G110tb As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        Dim G110tb As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         Dim Retorno As String = ""
         ' SelectBem returns the description and fills Retorno, which is shown as the instalment
         ' count. An empty description means the code was not found.
@@ -425,7 +425,7 @@ Partial Public Class frmTORROREXGestaoCIAP
         ' The grid row is updated only when a G130 row is selected. Without one, only the item
         ' code is validated.
         If dtgG130.SelectedRows.Count() > 0 Then
-            Dim tabG110 As New G110(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            Dim tabG110 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
             ' The period is sent as a two-digit month and a numeric year. The movement type is
             ' taken from the G125 combo, not from the G130 row.
             tabG110.MES = Format(dtpCompetencia.Value.Month, "00")

@@ -159,49 +159,6 @@ Partial Public Class frmTurboSpedImpMovDOC
         End Try
     End Sub
 
-    Private Sub btnAjustarECF_Click(sender As Object, e As EventArgs) Handles btnAjustarECF.Click
-        If OperacaoProibida = True Then
-            MsgBox("Operação Não Permitida! Competência Selecionada JÁ se Encontra Fechada/Encerrada", MsgBoxStyle.Exclamation, "MENSAGEM")
-            Exit Sub
-        End If
-
-        ' This runs the same handling as leaving txtAte, so the day range is settled before the
-        ' dialog opens. The "59" SEFAZ dialog reads txtDe and txtAte.
-        txtAte_Leave_LostFocus(Nothing, Nothing)
-        ' TipoDocumento "59" and "65" each open their own dialog. Any other value, including
-        ' empty, falls through to frmECFAjus.
-        If TipoDocumento = "59" Then
-            Dim frmECFAjusFederalNaoCumulativo As New TorreNoATAjusFederal
-            frmECFAjusFederalNaoCumulativo.Text = frmECFAjusFederalNaoCumulativo.Text & " - Reclassificação Manual de CST PIS/COFINS"
-            frmECFAjusFederalNaoCumulativo.CaixaEntrada = CaixaEntrada
-            frmECFAjusFederalNaoCumulativo.RegimeTributario = RegimeTributario
-            ' Ano and Mes are passed as zero-padded strings. For example, month 3 is sent as "03".
-            frmECFAjusFederalNaoCumulativo.Ano = Format(txtCompetencia.Value.Year, "0000")
-            frmECFAjusFederalNaoCumulativo.Mes = Format(txtCompetencia.Value.Month, "00")
-            frmECFAjusFederalNaoCumulativo.ConnectionStringDB = ConnectionStringDB
-            frmECFAjusFederalNaoCumulativo.ShowDialog()
-        Else
-            If TipoDocumento = "65" Then
-                Dim frmECFAjusFederalNaoCumulativo As New TORROREXGadgetNFCAjusFederal
-                frmECFAjusFederalNaoCumulativo.Text = frmECFAjusFederalNaoCumulativo.Text & " - Reclassificação Manual de CST PIS/COFINS"
-                frmECFAjusFederalNaoCumulativo.CaixaEntrada = CaixaEntrada
-                frmECFAjusFederalNaoCumulativo.RegimeTributario = RegimeTributario
-                frmECFAjusFederalNaoCumulativo.Ano = Format(txtCompetencia.Value.Year, "0000")
-                frmECFAjusFederalNaoCumulativo.Mes = Format(txtCompetencia.Value.Month, "00")
-                frmECFAjusFederalNaoCumulativo.ConnectionStringDB = ConnectionStringDB
-                frmECFAjusFederalNaoCumulativo.ShowDialog()
-            Else
-                Dim frmECFAjusFederalNaoCumulativo As New frmECFAjus
-                frmECFAjusFederalNaoCumulativo.Text = frmECFAjusFederalNaoCumulativo.Text & " - Reclassificação Manual de CST PIS/COFINS"
-                frmECFAjusFederalNaoCumulativo.CaixaEntrada = CaixaEntrada
-                frmECFAjusFederalNaoCumulativo.RegimeTributario = RegimeTributario
-                frmECFAjusFederalNaoCumulativo.Ano = Format(txtCompetencia.Value.Year, "0000")
-                frmECFAjusFederalNaoCumulativo.Mes = Format(txtCompetencia.Value.Month, "00")
-                frmECFAjusFederalNaoCumulativo.ConnectionStringDB = ConnectionStringDB
-                frmECFAjusFederalNaoCumulativo.ShowDialog()
-            End If
-        End If
-    End Sub
 
     Private Sub btnSalvarProdutosInexistentesNoCadastro_Click(sender As Object, e As EventArgs) Handles btnSalvarProdutosInexistentesNoCadastro.Click
         Dim COD_PART As String
@@ -350,67 +307,6 @@ Partial Public Class frmTurboSpedImpMovDOC
         MsgBox("Alteração Confirmada! Salve ao Final das Correções", MsgBoxStyle.Information, "MENSAGEM")
     End Sub
 
-    Private Sub ReclassificaçãoManualDeCSTToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles btnAjustarECFSEFAZ.Click
-        If OperacaoProibida = True Then
-            MsgBox("Operação Não Permitida! Competência Selecionada JÁ se Encontra Fechada/Encerrada", MsgBoxStyle.Exclamation, "MENSAGEM")
-            Exit Sub
-        End If
 
-        txtAte_Leave_LostFocus(Nothing, Nothing)
-        If TipoDocumento = "59" Then
-            Dim frmECFAjusFederalNaoCumulativo As New frmImpMovSATAjusSefaz
-            ' Text is replaced here rather than appended to the form's own caption, as the
-            ' PIS/COFINS dialogs do.
-            frmECFAjusFederalNaoCumulativo.Text = " - Reclassificação Manual de CST SEFAZ"
-            frmECFAjusFederalNaoCumulativo.CaixaEntrada = CaixaEntrada
-            frmECFAjusFederalNaoCumulativo.CaixaEntradaUF = UF
-            frmECFAjusFederalNaoCumulativo.RegimeTributario = RegimeTributario
-            frmECFAjusFederalNaoCumulativo.Ano = Format(txtCompetencia.Value.Year, "0000")
-            frmECFAjusFederalNaoCumulativo.Mes = Format(txtCompetencia.Value.Month, "00")
-            frmECFAjusFederalNaoCumulativo.ConnectionStringSPED = ConnectionStringSPED
-            frmECFAjusFederalNaoCumulativo.MySettingsConnectionStringCENTRALIZADOR = MySettingsConnectionStringCENTRALIZADOR
-            frmECFAjusFederalNaoCumulativo.TSPED = TSPED
-            frmECFAjusFederalNaoCumulativo.IndAtiv = IndAtiv
-            ' Only the "59" dialog receives the day range. The other dialog gets the whole
-            ' competence month.
-            frmECFAjusFederalNaoCumulativo.DiaDe = txtDe.Text
-            frmECFAjusFederalNaoCumulativo.DiaAte = txtAte.Text
-
-            frmECFAjusFederalNaoCumulativo.ShowDialog()
-        Else
-            Dim frmECFAjusFederalNaoCumulativo As New frmImpMovECFAjusSefaz
-            frmECFAjusFederalNaoCumulativo.Text = " - Reclassificação Manual de CST SEFAZ"
-            frmECFAjusFederalNaoCumulativo.CaixaEntrada = CaixaEntrada
-            frmECFAjusFederalNaoCumulativo.CaixaEntradaUF = UF
-            frmECFAjusFederalNaoCumulativo.RegimeTributario = RegimeTributario
-            frmECFAjusFederalNaoCumulativo.Ano = Format(txtCompetencia.Value.Year, "0000")
-            frmECFAjusFederalNaoCumulativo.Mes = Format(txtCompetencia.Value.Month, "00")
-            frmECFAjusFederalNaoCumulativo.ConnectionStringSPED = ConnectionStringSPED
-            frmECFAjusFederalNaoCumulativo.MySettingsConnectionStringCENTRALIZADOR = MySettingsConnectionStringCENTRALIZADOR
-            frmECFAjusFederalNaoCumulativo.TSPED = TSPED
-            frmECFAjusFederalNaoCumulativo.IndAtiv = IndAtiv
-            frmECFAjusFederalNaoCumulativo.ShowDialog()
-        End If
-    End Sub
-
-    Private Sub SubstituirC170CODITEMPorNovoCódigoDeProdutoRelacionadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SubstituirC170CODITEMPorNovoCódigoDeProdutoRelacionadoToolStripMenuItem.Click
-        If OperacaoProibida = True Then
-            MsgBox("Operação Não Permitida! Competência Selecionada JÁ se Encontra Fechada/Encerrada", MsgBoxStyle.Exclamation, "MENSAGEM")
-            Exit Sub
-        End If
-
-        Dim frmSubsCodProd As New frmSubsCodProd
-        frmSubsCodProd.Text = " - Reclassificação de Código de Produto Real"
-        frmSubsCodProd.CaixaEntrada = CaixaEntrada
-        frmSubsCodProd.RegimeTributario = RegimeTributario
-        ' This dialog takes the competence as a DateTime, not as separate Ano and Mes strings.
-        frmSubsCodProd.Competencia = txtCompetencia.Value
-        frmSubsCodProd.ConnectionStringSPED = ConnectionStringSPED
-        frmSubsCodProd.IndAtiv = IndAtiv
-        frmSubsCodProd.PRD = PRD
-        frmSubsCodProd.INV = INV
-        frmSubsCodProd.ShowDialog()
-
-    End Sub
 
 End Class

@@ -253,53 +253,6 @@ Partial Public Class frmTurboSpedImpMovDOC
 
     End Sub
 
-    Private Sub btnEditaC113_Click(sender As Object, e As EventArgs) Handles btnEditaC113.Click
-
-        ' A closed month still opens the editor. CompetenciaFechada tells it that changes are not
-        ' allowed.
-        Dim CompetenciaFechada As Boolean = False
-
-        If OperacaoProibida Then
-            MsgBox("Competência Selecionada JÁ se Encontra Fechada/Encerrada, Alterações Não Serão Permitidas!", MsgBoxStyle.Information, "MENSAGEM")
-            CompetenciaFechada = True
-        End If
-
-        Dim frm As New TORROREXAjustaC113
-
-
-        frm.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        frm.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-        frm.MySettingsIDCentralizador = Diversos.IDCentralizador
-        frm.MySettingsUsuarioLogin = Diversos.UsuarioLogin
-        frm.EstaServidorHistorico = My.Settings.EstaServidorHistorico
-        frm.Ano = txtCompetencia.Value.Year
-        frm.Mes = txtCompetencia.Value.Month
-
-        frm.Text = "Edição do Registro C113 / C116 -     (" + NomeCaixaEntrada + ")"
-
-        frm.CaixaEntrada = CaixaEntrada
-        frm.Competencia = txtCompetencia.Value
-        frm.IND_OPER = IND_OPER
-        frm.CompetenciaFechada = CompetenciaFechada
-
-        ' Corretos is set only for the "Corretos" view. Otherwise it keeps the editor's own
-        ' default.
-        If cmbStatus.Text = "Corretos" Then
-            frm.Corretos = "S"
-        End If
-
-        Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
-        frm.ShowDialog()
-
-        ' After editing, documents are validated again unless only correct ones were shown.
-        ' Nothing is passed as sender and e.
-        If cmbStatus.Text <> "Corretos" Then
-            Call btnRevalidar_Click(Nothing, Nothing)
-        End If
-
-
-    End Sub
 
 
 End Class

@@ -150,14 +150,6 @@ Partial Public Class frmTurboSpedImpMovDOC
         cmd.Parameters.Add("?", System.Data.OleDb.OleDbType.VarChar).Value = If(valor, "")
     End Sub
 
-    Private Sub btnConsultaLog_Click(sender As System.Object, e As System.EventArgs) Handles btnConsultaLog.Click
-        Dim H As New frmSPEDConsultaLOGAlteracaoBuffer(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB, ConnectionStringSPED)
-        H.CaixaEntrada = CaixaEntrada
-        H.NomeCaixaEntrada = NomeCaixaEntrada
-        H.TSPED = TSPED
-        H.Competencia = txtCompetencia.Text
-        H.ShowDialog()
-    End Sub
 
     Private Sub btnAssumirPLUCodigoProduto_Click(sender As System.Object, e As System.EventArgs) Handles btnAssumirPLUCodigoProduto.Click
         If OperacaoProibida Then
@@ -286,28 +278,4 @@ Partial Public Class frmTurboSpedImpMovDOC
 
     End Sub
 
-    Private Sub btnCriaCIAP_Click(sender As System.Object, e As System.EventArgs) Handles btnCriaCIAP.Click
-        Dim D As New RFDAjustaBlocoG
-        D.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        D.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-        D.MySettingsIDCentralizador = Diversos.IDCentralizador
-        D.MySettingsUsuarioLogin = Diversos.UsuarioLogin
-        D.EstaServidorHistorico = My.Settings.EstaServidorHistorico
-        D.CriterioPeriodoCalculoBlocoG = CriterioPeriodoCalculoBlocoG
-        D.IndAtiv = IndAtiv
-
-        ' The period comes from the date picker, not from the Ano and Mes fields.
-        D.Ano = txtCompetencia.Value.Year
-        D.Mes = txtCompetencia.Value.Month
-        D.UF = UF
-        ' No closed-period check is made here. The flag is handed to the RFDAjustaBlocoG form
-        ' instead.
-        D.OperacaoProibida = OperacaoProibida
-        D.Text = "Registro 0300/Bloco G (CIAP) - " & "(" & NomeCaixaEntrada & ")"
-        D.CaixaEntrada = CaixaEntrada
-        D.Competencia = txtCompetencia.Value
-        Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
-        D.ShowDialog()
-    End Sub
 End Class

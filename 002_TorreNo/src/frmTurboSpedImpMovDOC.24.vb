@@ -252,14 +252,6 @@ Partial Public Class frmTurboSpedImpMovDOC
     End Sub
 
 
-    Private Sub btnRelatorioAlteracoesEscrituracao_Click(sender As Object, e As EventArgs) Handles btnRelatorioAlteracoesEscrituracao.Click
-        Dim frm As New TORROREXAlteracoesEscrituracao(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB, ConnectionStringSPED)
-        frm.CaixaEntrada = Me.CaixaEntrada
-        frm.NomeCaixaEntrada = Me.NomeCaixaEntrada
-        ' The period is passed as the picker's displayed text, not as a Date.
-        frm.Competencia = Me.txtCompetencia.Text
-        frm.ShowDialog()
-    End Sub
 
     Private Sub ToolStripMenuItem49_Click(sender As Object, e As EventArgs) Handles btnExclusaoICMS_BasePisCofins.Click
 

@@ -63,4 +63,53 @@ Public Class ArquivoSAT
         End Try
     End Function
 
+    ''' <summary>
+    ''' Lista na grid os CF-e SAT da Caixa de Entrada emitidos entre De e Ate, com o status ("&lt;" =
+    ''' todos), o número de série do equipamento e o número do cupom quando informados ("" = todos).
+    ''' </summary>
+    Public Sub PopulaGridSAT(ByRef Grid As DataGridView, ByVal CaixaEntrada As String, ByVal Status As String, ByVal NSerieSAT As String,
+                             ByVal NumeroEspecifico As String, ByVal De As Date, ByVal Ate As Date)
+        Dim SQL As String = "select n.nserieSAT, n.NumeroNFE, n.DataEmissao, n.CnpjCpf, n.RazaoSocial, n.ValorTotal, n.ChaveAcessoNFE, n.Status," &
+            " n.CFeCanc, n.DataHoraGravacao, n.DataHoraImpSPED, n.UsuarioImpSPED, n.DataHoraUltimaExclusao" &
+            " from RFDSAT n with (nolock) where n.CaixaEntrada = ? and n.DataEmissao >= ? and n.DataEmissao < ?"
+        Dim Comando As New OleDb.OleDbCommand
+        Comando.Parameters.AddWithValue("@CaixaEntrada", If(CaixaEntrada, ""))
+        Comando.Parameters.AddWithValue("@DataInicial", De.Date)
+        Comando.Parameters.AddWithValue("@DataFinal", Ate.Date.AddDays(1))
+        If Status <> "<" Then
+            SQL &= " and n.Status = ?"
+            Comando.Parameters.AddWithValue("@Status", If(Status, ""))
+        End If
+        If If(NSerieSAT, "").Trim.Length > 0 Then
+            SQL &= " and n.nserieSAT = ?"
+            Comando.Parameters.AddWithValue("@nserieSAT", NSerieSAT.Trim)
+        End If
+        If Val(NumeroEspecifico) > 0 Then
+            SQL &= " and n.NumeroNFE = ?"
+            Comando.Parameters.AddWithValue("@NumeroNFE", CInt(Val(NumeroEspecifico)))
+        End If
+        Comando.CommandText = SQL & " order by n.nserieSAT, n.NumeroNFE"
+        PreencheGrid(Grid, Comando)
+    End Sub
+
+    ''' <summary>Lista na grid os itens do CF-e SAT da chave de acesso na Caixa de Entrada.</summary>
+    Public Sub PopulaGridItensSAT(ByRef Grid As DataGridView, ByVal CaixaEntrada As String, ByVal ChaveAcessoNFE As String)
+        Dim Comando As New OleDb.OleDbCommand("select * from RFDSATITEM with (nolock) where CaixaEntrada = ? and ChaveAcessoNFE = ?")
+        Comando.Parameters.AddWithValue("@CaixaEntrada", If(CaixaEntrada, ""))
+        Comando.Parameters.AddWithValue("@ChaveAcessoNFE", If(ChaveAcessoNFE, ""))
+        PreencheGrid(Grid, Comando)
+    End Sub
+
+    Private Sub PreencheGrid(ByRef Grid As DataGridView, ByVal Comando As OleDb.OleDbCommand)
+        Grid.DataSource = Nothing
+        Grid.Columns.Clear()
+        Dim Tabela As New DataTable("Tabela")
+        Using Conexao As New OleDb.OleDbConnection(My.Settings.ConnectionStringDB)
+            Comando.Connection = Conexao
+            Dim Adaptador As New OleDb.OleDbDataAdapter(Comando)
+            Adaptador.Fill(Tabela)
+        End Using
+        Grid.DataSource = Tabela
+    End Sub
+
 End Class

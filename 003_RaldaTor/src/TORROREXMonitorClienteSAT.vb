@@ -21,7 +21,7 @@ Partial Public Class TORROREXMonitorClienteSAT
     Public NomeIdentificacao As String
 
     Dim NumeroEspecifico As String  'filtra coluna numeronfe grid
-    Private Sub btnRelatorioGrid_Click(sender As Object, e As EventArgs)
+    Private Sub btnRelatorioGrid_Click(sender As Object, e As EventArgs) Handles btnRelatorioGrid.Click
 
 
         ' An empty grid gives nothing to print, so the report is not built.
@@ -100,13 +100,13 @@ Partial Public Class TORROREXMonitorClienteSAT
         End Try
 
     End Sub
-    Private Sub txtDe_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub txtDe_ValueChanged(sender As Object, e As EventArgs) Handles txtDe.ValueChanged
         ' Picking a start date moves the end date to the same day, so the period is one day until
         ' the end date is chosen again.
         txtAte.Value = txtDe.Value
     End Sub
 
-    Private Sub btnNumero_Click(sender As Object, e As EventArgs)
+    Private Sub btnNumero_Click(sender As Object, e As EventArgs) Handles btnNumero.Click
 
         NumeroEspecifico = ""
         NumeroEspecifico = InputBox("Entre Com o Número da NFE para Pesquisar:", "Filtrar Número NFE")

@@ -356,13 +356,13 @@ Partial Public Class frm02
     End Sub
 
     Private Sub btn_HELP_chkAssumirCNPJPLU_Click(sender As Object, e As EventArgs) Handles btn_HELP_chkAssumirCNPJPLU.Click
-        Dim x As New chkAssumir70_PisCofins_ProdutorRural_Help
+        Dim x As New chkAssumirCNPJPLU_Help
 
         x.ShowDialog()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles chkAssumir70_PisCofins_ProdutorRural_Help.Click
-        Dim x As New chkAssumirCNPJPLU_Help
+        Dim x As New chkAssumir70_PisCofins_ProdutorRural_Help
 
         x.ShowDialog()
     End Sub

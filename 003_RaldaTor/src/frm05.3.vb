@@ -639,6 +639,7 @@ ProximoEAD1:
                     tab21.Columns(ColumnName).ReadOnly = True
                 End If
             Next
+            GuardaLeiauteColunas(Tipo, Inicio, Tamanho, Formato)
 
             ' Columns.Count - 1 is the SeqRegistro column, which was appended last.
             tab00.Columns(tab00.Columns.Count - 1).ReadOnly = True

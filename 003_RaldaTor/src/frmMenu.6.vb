@@ -408,4 +408,32 @@ Partial Public Class frmMenu
 
     End Sub
 
+    Private Sub mnuCAT42IxsaLor_Click(sender As Object, e As EventArgs) Handles mnuCAT42IxsaLor.Click
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If My.Settings.EstaServidorHistorico = "S" Then
+            MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim frmCAT42IxsaLorOBJ As New frmCAT42IxsaLor
+        frmCAT42IxsaLorOBJ.CaixaEntrada = CaixaEntradaSelecionada
+        frmCAT42IxsaLorOBJ.NomeCaixaEntrada = NomeCaixaEntradaSelecionada
+        frmCAT42IxsaLorOBJ.Text = frmCAT42IxsaLorOBJ.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        frmCAT42IxsaLorOBJ.ShowDialog()
+
+    End Sub
+
 End Class

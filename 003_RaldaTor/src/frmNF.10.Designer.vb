@@ -49,8 +49,8 @@ Partial Class frmNF
     Friend WithEvents txtIndicadorCredenciamentoNFE As System.Windows.Forms.TextBox
     Friend WithEvents Label122 As System.Windows.Forms.Label
     Friend WithEvents btnGerarTicketTSPED As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents grpManifPrilaVo As System.Windows.Forms.GroupBox
-    Friend WithEvents chkManifestacaoPrilaVo As System.Windows.Forms.CheckBox
+    Friend WithEvents grpManifITWorks As System.Windows.Forms.GroupBox
+    Friend WithEvents chkManifestacaoItWorks As System.Windows.Forms.CheckBox
     Friend WithEvents Label124 As System.Windows.Forms.Label
     Friend WithEvents txtJustificativaManual As System.Windows.Forms.TextBox
     Friend WithEvents txtIdentificacaoUsuarioConsultaNFe As System.Windows.Forms.TextBox

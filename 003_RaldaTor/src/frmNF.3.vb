@@ -189,7 +189,7 @@ Partial Public Class frmNF
 
         ' Only the exact value "S" shows these options; anything else leaves them hidden.
         If My.Settings.RespeitaDataLimite = "S" Then
-            chkManifestacaoPrilaVo.Visible = True
+            chkManifestacaoItWorks.Visible = True
             Me.ChkPorResponsabilidade.Visible = True
         End If
 

@@ -43,7 +43,7 @@ Partial Public Class frmNF
                     MsgBox("Somente Notas Validadas Com Data de Entrada de Apuração Podem Ser Processadas", MsgBoxStyle.Exclamation, "MENSAGEM")
                     Exit Sub
                 Else
-                    Dim objfrmRFDMonitorLMC171_2 As New frmRFDMonitorLMC171_2
+                    Dim objfrmRFDMonitorLMC171_2 As New frmTORROREXMonitorLMC171_2
 
                     ' The year is padded to four digits and the month to two, so month 3 becomes
                     ' "03".

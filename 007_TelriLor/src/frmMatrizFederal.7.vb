@@ -62,8 +62,8 @@ Partial Public Class frmMatrizFederal
             cmd.Parameters.Clear()
             SQL = New MatrizProdutos(Diversos.ConnectionStringRFDCAT).MontaColunasSelectSQLProdutosFederal("")
             SQL &= " from EFDMatrizProdutosFederal f (nolock)"
-            SQL &= " where f.Produto like ?"
-            cmd.Parameters.AddWithValue("@Produto", txtNCM.Text.Trim & "%")
+            SQL &= " where 1 = 1"
+            SQL &= FiltroReferenciaisSQL(cmd)
             SQL &= FiltroDataSQL(cmd)
             If cmbFiltroData.Text = "Não Aplicados para Produção" Then
                 SQL &= " and isnull(f.FlagProducao, '') <> 'S'"
@@ -114,6 +114,51 @@ Partial Public Class frmMatrizFederal
         End Select
         Comando.Parameters.AddWithValue("@Data", Data)
         Return Condicao
+    End Function
+
+    ''' <summary>
+    ''' The referential condition of the search: those that start with the NCM typed, or with one
+    ''' of the list read by btnMultiplos (txtNCM "&lt;multiplos&gt;"); leaving out those that start
+    ''' with the NCM of txtNCMDesconsiderar or one of the list read by btnDesconsiderar.
+    ''' </summary>
+    Private Function FiltroReferenciaisSQL(ByVal Comando As OleDb.OleDbCommand) As String
+        Dim Condicao As String = ""
+        Dim Lista As New List(Of String)
+        If txtNCM.Text.Trim = "<multiplos>" Then
+            Lista = ValoresPrimeiraColuna(DataGridView2)
+        Else
+            Lista.Add(txtNCM.Text.Trim)
+        End If
+        If Lista.Count <> 0 Then
+            Condicao &= " and (1 = 0"
+            For Each Produto As String In Lista
+                Condicao &= " or f.Produto like ?"
+                Comando.Parameters.AddWithValue("@Produto", Produto & "%")
+            Next
+            Condicao &= ")"
+        End If
+        Lista = New List(Of String)
+        If txtNCMDesconsiderar.Text.Trim = "<multiplos>" Then
+            Lista = ValoresPrimeiraColuna(DataGridView3)
+        ElseIf txtNCMDesconsiderar.Text.Trim.Length <> 0 Then
+            Lista.Add(txtNCMDesconsiderar.Text.Trim)
+        End If
+        For Each Produto As String In Lista
+            Condicao &= " and f.Produto not like ?"
+            Comando.Parameters.AddWithValue("@Desconsiderar", Produto & "%")
+        Next
+        Return Condicao
+    End Function
+
+    ''' <summary>The non-blank values of the first column of a sheet grid, trimmed.</summary>
+    Private Function ValoresPrimeiraColuna(ByVal Grid As DataGridView) As List(Of String)
+        Dim Valores As New List(Of String)
+        If Grid.Columns.Count = 0 Then Return Valores
+        For Each Linha As DataGridViewRow In Grid.Rows
+            If Linha.IsNewRow OrElse Linha.Cells(0).Value Is Nothing Then Continue For
+            If Linha.Cells(0).Value.ToString.Trim.Length <> 0 Then Valores.Add(Linha.Cells(0).Value.ToString.Trim)
+        Next
+        Return Valores
     End Function
 
     ''' <summary>

@@ -3,6 +3,11 @@ Public Class FederalReinfTests
     Private Shared ReadOnly n As XNamespace = XNamespace.Get("http://www.reinf.esocial.gov.br/schemas/evtPgtosDivs/v1_03_02")
     Private Const ID As String = "1123456780000002024011510300000001"
 
+    Public Sub New()
+        ' The program runs in the Brazilian locale: the screens' amounts are typed as "1.500,00".
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+    End Sub
+
     ''' <summary>The fields of a payment to a resident person, as R2070's "Gerar" (btnSalvar_Click) sets them.</summary>
     Private Shared Function PagamentoPF() As TORROREXFuncoes.R2070Funcoes
         Return New TORROREXFuncoes.R2070Funcoes With {

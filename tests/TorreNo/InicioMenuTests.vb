@@ -106,6 +106,31 @@ Public Class InicioMenuTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub frmGadgetMenu_TurboSpedCartoesEApuracaoPedemUmaCaixaDeEntrada()
+        ' The e-Malote bookkeeping (frmTurboSpedImpMovDOC), the card totals (frmR1600) and the
+        ' ICMS/IPI assessment (frmApuracaoICMS) are joined to their menu items and open only for
+        ' a chosen inbox.
+        Dim Menu As TorreNo.frmGadgetMenu = MenuAberto("N", New List(Of Exception))
+        Try
+            For Each Nome As String In New String() {"btnGFEDImpDOC", "mnuTotaisOperacoesCartoes", "mnuGIA"}
+                Using Respostas As New RespostasMensagens(DialogResult.OK)
+                    CType(Controle(Menu, Nome), ToolStripMenuItem).PerformClick()
+                    Assert.StartsWith("Selecione Uma Caixa de Entrada", Assert.Single(Respostas.Mensagens))
+                End Using
+            Next
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is TorreNo.frmTurboSpedImpMovDOC OrElse TypeOf f Is TorreNo.frmR1600 OrElse TypeOf f Is TorreNo.frmApuracaoICMS)
+        Finally
+            Menu.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub frmTurboSpedImpMovDOC_ATelaJaNasceComAConexaoDoBanco()
+        ' The screen creates its OLE DB connection with the form; here OLE DB cannot be had.
+        Assert.IsType(Of NotImplementedException)(Record.Exception(Function() New TorreNo.frmTurboSpedImpMovDOC))
+    End Sub
+
     ''' <summary>Answers each message box opened on this thread, keeping its text.</summary>
     Private NotInheritable Class RespostasMensagens
         Implements IDisposable

@@ -1,0 +1,83 @@
+''' <summary>
+''' The document screens that frmMenu opens (NF-e, NFC-e, NFCom, NF3e, CF-e SAT): each opens with
+''' the filters its refresh reads, and the rules of their period and series filters.
+''' </summary>
+Public Class TelasDocumentosTests
+
+    Private Const Privado As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+
+    Private Shared Function Controle(Of T)(ByVal Tela As Object, ByVal Nome As String) As T
+        Return DirectCast(Tela.GetType().GetProperty(Nome, Privado).GetValue(Tela), T)
+    End Function
+
+    Private Shared Function Valor(ByVal Tela As Object, ByVal Nome As String) As Object
+        Return Tela.GetType().GetField(Nome, Privado).GetValue(Tela)
+    End Function
+
+    <Fact>
+    Public Sub NFC_AbreComMovimentoStatusEPeriodoDoMes()
+        Using Tela As New RaldaTor.frmNFC
+            Tela.Show()
+            Application.DoEvents()
+            Assert.Equal("Saída", Controle(Of ToolStripComboBox)(Tela, "cmbTipoMovimento").Text)
+            Assert.Equal("4-Processadas pela SEFAZ", Controle(Of ToolStripComboBox)(Tela, "cmbStatus").Text)
+            Assert.Contains("I-Números Inutilizados", Controle(Of ToolStripComboBox)(Tela, "cmbStatus").Items.Cast(Of String))
+            Assert.Equal(New Date(Now.Year, Now.Month, 1), Controle(Of DateTimePicker)(Tela, "txtDe").Value.Date)
+            Assert.Equal(Now.Date, Controle(Of DateTimePicker)(Tela, "txtAte").Value.Date)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SAT_AbreComOsStatusDoRelatorio()
+        Using Tela As New RaldaTor.TORROREXMonitorClienteSAT
+            Tela.Show()
+            Application.DoEvents()
+            Dim Status As ToolStripComboBox = Controle(Of ToolStripComboBox)(Tela, "cmbStatus")
+            Assert.Equal(New String() {"4-Processadas pela SEFAZ", "7-Canceladas", "<todos os status>"}, Status.Items.Cast(Of String).ToArray)
+            Assert.Equal(0, Status.SelectedIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NF_MontaAsAbasDeIdentificacaoItensETotais()
+        Using Tela As New RaldaTor.frmNF
+            Assert.Same(Controle(Of TabPage)(Tela, "tabIdentificacao"), Controle(Of GroupBox)(Tela, "GroupBox18").Parent)
+            Assert.Same(Controle(Of GroupBox)(Tela, "GroupBox18"), Controle(Of TextBox)(Tela, "txtRazaoSocial").Parent)
+            Assert.Same(Controle(Of TabPage)(Tela, "tabItens"), Controle(Of DataGridView)(Tela, "DataGridItens").Parent)
+            Assert.Same(Controle(Of TabPage)(Tela, "tabTotais"), Controle(Of GroupBox)(Tela, "GroupBox13").Parent)
+            Assert.Same(Controle(Of GroupBox)(Tela, "grpManifestacao"), Controle(Of CheckBox)(Tela, "chkManifestacaoItWorks").Parent)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Periodo_DataInicialLevaAFinal()
+        Using Tela As New RaldaTor.frmNFCom
+            Controle(Of DateTimePicker)(Tela, "txtDe").Value = New Date(2024, 3, 15)
+            Assert.Equal(New Date(2024, 3, 15), Controle(Of DateTimePicker)(Tela, "txtAte").Value.Date)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Serie_TodosNaoFiltraEOutraSerieFiltra()
+        Using Tela As New RaldaTor.frmNF3e
+            Dim Serie As ToolStripComboBox = Controle(Of ToolStripComboBox)(Tela, "cmbSerieFiltro")
+            Serie.Items.AddRange(New Object() {"<todos>", "001"})
+            Serie.SelectedIndex = 1
+            Assert.Equal("001", Tela.SerieEspecifico)
+            Serie.SelectedIndex = 0
+            Assert.Equal("", Tela.SerieEspecifico)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NF3e_LimpaTelaEsvaziaOsCamposDaNotaAnterior()
+        Using Tela As New RaldaTor.frmNF3e
+            Dim Finalidade As ComboBox = Controle(Of ComboBox)(Tela, "cmbFinalidadeNF3e")
+            Finalidade.Items.Add("Normal")
+            Finalidade.SelectedIndex = 0
+            Tela.GetType().GetMethod("LimpaTela", Privado).Invoke(Tela, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal(-1, Finalidade.SelectedIndex)
+        End Using
+    End Sub
+
+End Class

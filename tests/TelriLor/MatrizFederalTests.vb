@@ -1,0 +1,64 @@
+''' <summary>
+''' The federal matrix screen (without its database) with a row of the test's own in its grid: the
+''' check of a rate typed in a cell.
+''' </summary>
+Public Class MatrizFederalTests
+
+    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
+        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Return CType(Tela.GetType.GetProperty(Nome, Campos).GetValue(Tela), T)
+    End Function
+
+    ''' <summary>
+    ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
+    ''' screen's own InitializeComponent alone (so its Load, which searches the database, is not
+    ''' joined), and takes off the row-enter handler, which reads the referential from the database.
+    ''' </summary>
+    Private Shared Function AbreComLinha() As TelriLor.frmMatrizFederal
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.frmMatrizFederal)), TelriLor.frmMatrizFederal)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        GetType(TelriLor.frmMatrizFederal).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Grid As DataGridView = Membro(Of DataGridView)(Tela, "DataGridView1")
+        GetType(DataGridView).GetEvent("RowEnter").RemoveEventHandler(Grid, [Delegate].CreateDelegate(GetType(DataGridViewCellEventHandler), Tela, "DataGridView1_RowEnter"))
+        Dim Linhas As New DataTable
+        For Each Coluna As String In New String() {"Produto", "VigenciaInicioPK", "FlagSalvar", "FlagProducao", "VigenciaInicio", "VigenciaFinal", "IPI"}
+            Linhas.Columns.Add(Coluna)
+        Next
+        Linhas.Rows.Add("22030000", "01/01/2024", "N", "S", "01/01/2024", "31/12/2099", "6.50")
+        Grid.AllowUserToAddRows = False
+        Grid.DataSource = Linhas
+        Tela.Show()
+        Application.DoEvents()
+        Return Tela
+    End Function
+
+    ''' <summary>Types a value in the IPI cell and ends the edit as leaving the cell does.</summary>
+    Private Shared Function Digita(ByVal Grid As DataGridView, ByVal Valor As String) As Boolean
+        Grid.CurrentCell = Grid.Rows(0).Cells("IPI")
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = Valor
+        Return Grid.EndEdit()
+    End Function
+
+    <Fact>
+    Public Sub AliquotaNegativa_ERecusadaComAviso_EAPositivaEAceita()
+        Dim Tela = AbreComLinha()
+        Try
+            Dim Grid As DataGridView = Membro(Of DataGridView)(Tela, "DataGridView1")
+            Using Respostas As New RespostasMensagens(DialogResult.OK)
+                Assert.False(Digita(Grid, "-5"))
+                Assert.Contains("maior que zero", String.Join("|", Respostas.Mensagens))
+            End Using
+            Grid.CancelEdit()
+            Grid.EndEdit()
+            Assert.Equal("6.50", Grid.Rows(0).Cells("IPI").Value.ToString)
+
+            Assert.True(Digita(Grid, "5"))
+            Assert.Equal(5.0, TORROREXMonitorFuncoes.MyVal(Grid.Rows(0).Cells("IPI").Value))
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,136 @@
+''' <summary>
+''' The ICMS divergence screen (frmTORROREXDivergenciasICMS): a report printed from the grid, the
+''' single-choice group of its options and its situation filters.
+''' </summary>
+Public Class DivergenciasIcmsTests
+
+    ''' <summary>
+    ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
+    ''' screen's own InitializeComponent alone, so the controls and their Handles are the program's.
+    ''' </summary>
+    Private Shared Function TelaSemConexao(ByVal Tipo As String) As TorreNo.frmTORROREXDivergenciasICMS
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TorreNo.frmTORROREXDivergenciasICMS)), TorreNo.frmTORROREXDivergenciasICMS)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        ' The text fields start empty, as their initializers leave them.
+        For Each Texto In GetType(TorreNo.frmTORROREXDivergenciasICMS).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+            If Texto.FieldType Is GetType(String) Then Texto.SetValue(Tela, "")
+        Next
+        Chama(Tela, "InitializeComponent")
+        Tela.CaixaEntrada = "0001"
+        Tela.NomeCaixaEntrada = "LOJA"
+        Membro(Of DateTimePicker)(Tela, "dtpCompetencia").Value = New Date(2023, 5, 1)
+        Dim Tipos = Membro(Of ToolStripComboBox)(Tela, "cmbTipoDocumento")
+        Tipos.Items.Add(Tipo)
+        Tipos.SelectedIndex = 0
+        Return Tela
+    End Function
+
+    Private Shared Function Chama(ByVal Tela As Form, ByVal Nome As String, ParamArray Argumentos() As Object) As Object
+        Return GetType(TorreNo.frmTORROREXDivergenciasICMS).GetMethod(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(Tela, Argumentos)
+    End Function
+
+    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
+        Return CType(Tela.GetType.GetProperty(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tela), T)
+    End Function
+
+    Private Shared Function Campo(ByVal Tela As Form, ByVal Nome As String) As Object
+        Return GetType(TorreNo.frmTORROREXDivergenciasICMS).GetField(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tela)
+    End Function
+
+    ''' <summary>Clicks a menu option as the user does (enabled first, since Load enables by UF).</summary>
+    Private Shared Sub Clica(ByVal Tela As Form, ByVal Nome As String)
+        Dim Opcao = Membro(Of ToolStripMenuItem)(Tela, Nome)
+        Opcao.Enabled = True
+        Opcao.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ImprimirFEEF_LevaAGradeAoRelatorioComOTituloDaOpcao()
+        Dim Tela = TelaSemConexao("55-NFe (Saída) ")
+        Clica(Tela, "btnFEEF")
+        Dim Grade As New DataTable
+        Grade.Columns.Add("NUM_DOC")
+        Grade.Columns.Add("COD_PART")
+        Grade.Rows.Add("123", "PART1")
+        Dim Dtg As DataGridView = Membro(Of DataGridView)(Tela, "dtg")
+        Dtg.BindingContext = New BindingContext()
+        Dtg.AllowUserToAddRows = False
+        Dtg.DataSource = Grade
+
+        Dim Relatorio As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Using Visor As New FechaVisualizador(Sub(v) Relatorio = CType(v.rptDocument, CrystalDecisions.CrystalReports.Engine.ReportDocument))
+            Chama(Tela, "btnImprimir_Click", Nothing, EventArgs.Empty)
+        End Using
+
+        Assert.IsType(Of TorreNo.rpt_Diverge_FEEF)(Relatorio)
+        Assert.Equal("'NFs do Fundo Estadual de Equilíbrio Fiscal - FEEF'", Relatorio.DataDefinition.FormulaFields("Titulo").Text)
+        Assert.Equal("'LOJA (0001) '", Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text)
+        Assert.Equal("'05/2023'", Relatorio.DataDefinition.FormulaFields("Competencia").Text)
+    End Sub
+
+    <Theory>
+    <InlineData("btnFEEF", "btnTipoItem278")>
+    <InlineData("btnTipoItem278", "btnFEEF")>
+    <InlineData("btnRelFOTRJ", "btnTipoItem278")>
+    Public Sub Opcoes_SoAUltimaClicadaFicaMarcada(ByVal Primeira As String, ByVal Segunda As String)
+        Dim Tela = TelaSemConexao("55-NFe (Saída) ")
+        Clica(Tela, Primeira)
+        Clica(Tela, Segunda)
+        Assert.False(Membro(Of ToolStripMenuItem)(Tela, Primeira).Checked)
+        Assert.True(Membro(Of ToolStripMenuItem)(Tela, Segunda).Checked)
+    End Sub
+
+    <Fact>
+    Public Sub SomenteQuebras_DesmarcaComQuebrasEGuardaOEstado()
+        Dim Tela = TelaSemConexao("55-NFe (Saída) ")
+        Clica(Tela, "btnEmissaoPropria")
+        Assert.True(Membro(Of ToolStripMenuItem)(Tela, "btnComQuebras").Checked)
+
+        Clica(Tela, "btnSomenteQuebras")
+        Clica(Tela, "btnCOD_SITCanceladas")
+
+        Assert.False(Membro(Of ToolStripMenuItem)(Tela, "btnComQuebras").Checked)
+        Assert.Equal("ON", Campo(Tela, "Controle_btnSomenteQuebras"))
+        Assert.Equal("OFF", Campo(Tela, "Controle_btnCOD_SITCanceladas"))
+        Assert.Equal("ON", Campo(Tela, "Controle_btnCOD_SITValidadas"))
+    End Sub
+
+    <Fact>
+    Public Sub SituacaoDoSAT_AlternaACadaClique()
+        Dim Tela = TelaSemConexao("SAT")
+        Dim Regular = Membro(Of ToolStripMenuItem)(Tela, "optSATRegular")
+        Dim Antes As Boolean = Regular.Checked
+        Clica(Tela, "optSATRegular")
+        Assert.NotEqual(Antes, Regular.Checked)
+        Clica(Tela, "optSATRegular")
+        Assert.Equal(Antes, Regular.Checked)
+    End Sub
+
+    ''' <summary>Closes each report viewer opened modally on this thread, handing it over first.</summary>
+    Private NotInheritable Class FechaVisualizador
+        Implements IDisposable
+
+        Private ReadOnly Relogio As New Timer With {.Interval = 100}
+        Private ReadOnly AoAbrir As Action(Of TorreNo.rptViewer)
+
+        Public Sub New(ByVal AoAbrir As Action(Of TorreNo.rptViewer))
+            Me.AoAbrir = AoAbrir
+            AddHandler Relogio.Tick, AddressOf Fecha
+            Relogio.Start()
+        End Sub
+
+        Private Sub Fecha(ByVal sender As Object, ByVal e As EventArgs)
+            For Each Visor In Application.OpenForms.OfType(Of TorreNo.rptViewer)().ToArray()
+                If Not Visor.Modal Then Continue For
+                AoAbrir(Visor)
+                Visor.DialogResult = DialogResult.OK
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Relogio.Stop()
+            Relogio.Dispose()
+        End Sub
+    End Class
+
+End Class
