@@ -21,26 +21,31 @@ Public Class DadosSPED
     ''' <summary>
     ''' Fills the combo with the 8-character adjustment codes (table 5.1.1, E111/E311) of the UF,
     ''' or with the 10-character ones (table 5.3) when Registro is "C197"; any other Registro
-    ''' gives both. The text is "code - description", the value the code's key (CodigoAjuste).
+    ''' gives both. Each item is the text "code - description" (the screens compare the items'
+    ''' first characters with a register's code).
     ''' </summary>
     Public Sub CriaTabela8Digitos(ByVal Combo As ComboBox, ByVal UF As String, ByVal Registro As String)
         Dim Tamanho As Integer = 0
         If Registro = "E111" Or Registro = "E311" Then Tamanho = 8
         If Registro = "C197" Then Tamanho = 10
-        PreencherCodigosAjuste(Combo, UF, Tamanho)
+        PreencherCodigosAjuste(Combo, UF, Tamanho, False)
     End Sub
 
-    ''' <summary>The same list as CriaTabela8Digitos, used by the inbox screen for its default codes.</summary>
+    ''' <summary>The same list as CriaTabela8Digitos, bound to the table, used by the inbox screen for
+    ''' its default codes: the text is "code - description", the value the code's key (CodigoAjuste).</summary>
     Public Sub CriaTabela8Digitos_Novo(ByVal Combo As ComboBox, ByVal UF As String, ByVal Registro As String)
-        CriaTabela8Digitos(Combo, UF, Registro)
+        Dim Tamanho As Integer = 0
+        If Registro = "E111" Or Registro = "E311" Then Tamanho = 8
+        If Registro = "C197" Then Tamanho = 10
+        PreencherCodigosAjuste(Combo, UF, Tamanho, True)
     End Sub
 
     ''' <summary>The 10-character adjustment codes (table 5.3, C197/D197) of the UF.</summary>
     Public Sub CriaTabela10Digitos(ByVal Combo As ComboBox, ByVal UF As String)
-        PreencherCodigosAjuste(Combo, UF, 10)
+        PreencherCodigosAjuste(Combo, UF, 10, False)
     End Sub
 
-    Private Sub PreencherCodigosAjuste(ByVal Combo As ComboBox, ByVal UF As String, ByVal Tamanho As Integer)
+    Private Sub PreencherCodigosAjuste(ByVal Combo As ComboBox, ByVal UF As String, ByVal Tamanho As Integer, ByVal Vincular As Boolean)
         Dim SQL As String = "select CodigoAjuste, Descricao = rtrim(COD_AJ_APUR) + ' - ' + rtrim(isnull(DescricaoPropria,''))"
         SQL &= " from TORROREXCodAjusteE111 (nolock)"
         SQL &= " where substring(COD_AJ_APUR, 1, 2) = ?"
@@ -48,9 +53,16 @@ Public Class DadosSPED
         SQL &= " order by COD_AJ_APUR"
         Dim Tabela As DataTable = AcessoBanco.Consultar(ConnectionStringMYGASGER, SQL, If(UF, "").Trim)
         Combo.DataSource = Nothing
-        Combo.DisplayMember = "Descricao"
-        Combo.ValueMember = "CodigoAjuste"
-        Combo.DataSource = Tabela
+        If Vincular Then
+            Combo.DisplayMember = "Descricao"
+            Combo.ValueMember = "CodigoAjuste"
+            Combo.DataSource = Tabela
+        Else
+            Combo.Items.Clear()
+            For Each Linha As DataRow In Tabela.Rows
+                Combo.Items.Add(Linha("Descricao").ToString)
+            Next
+        End If
         Combo.SelectedIndex = -1
     End Sub
 

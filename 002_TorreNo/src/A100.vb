@@ -199,6 +199,35 @@ Public Class A100
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The product of the SPED base for an item of a note of the operation (_IND_OPER "1" rendered
+    ''' takes the exit CSTs and account, else the entry ones): its description, PIS and COFINS CST
+    ''' and rate (the single-phase rate before the common one) and accounting account, with the
+    ''' taxes as of the first day of the period. False when the product is not registered.
+    ''' </summary>
+    Public Function BuscaDescricaoProdutos(ByVal TSPED As String, ByVal _IND_OPER As String, ByVal _COD_ITEM As String, ByRef _DESCR_COMPL As String,
+                                           ByRef _CST_PIS As String, ByRef _ALIQ_PIS As String, ByRef _CST_COFINS As String, ByRef _ALIQ_COFINS As String,
+                                           ByRef _COD_CTA As String, ByRef _NAT_BC_CRED As String) As Boolean
+        Dim Saida As Boolean = (_IND_OPER = "1")
+        Dim Produtos As DataTable = Consultar("SELECT Descricao, " & If(Saida, "ContaContabil", "ContaContabilEntradas AS ContaContabil") &
+                                              " FROM Produtos WITH (NOLOCK) WHERE Produto = ?", _COD_ITEM.Trim)
+        If Produtos.Rows.Count = 0 Then Return False
+        _DESCR_COMPL = Texto(Produtos.Rows(0), "Descricao")
+        _COD_CTA = Texto(Produtos.Rows(0), "ContaContabil")
+        Dim Impostos As DataTable = Consultar("EXEC PrTORROREXRecuperaImpostos2 @Tipo = 'F', @Produto = ?, @DataReferencia = ?, @IndAtivProd = ''",
+                                              _COD_ITEM.Trim, New Date(Ano, Mes, 1))
+        If Impostos.Rows.Count > 0 Then
+            Dim Linha As DataRow = Impostos.Rows(0)
+            Dim Aliquota = Function(Monofasico As String, Comum As String) Format(If(Valor(Texto(Linha, Monofasico)) <> 0, Valor(Texto(Linha, Monofasico)), Valor(Texto(Linha, Comum))), "#0.00")
+            _CST_PIS = Texto(Linha, If(Saida, "CSTPisSaida", "CSTPis"))
+            _CST_COFINS = Texto(Linha, If(Saida, "CSTCofinsSaida", "CSTCofins"))
+            _ALIQ_PIS = Aliquota("LRealPISMonofasico", "LRealPISAliqSaida")
+            _ALIQ_COFINS = Aliquota("LRealCOFINSMonofasico", "LRealCOFINSAliqSaida")
+            If Linha.Table.Columns.Contains("NAT_BC_CRED") Then _NAT_BC_CRED = Texto(Linha, "NAT_BC_CRED")
+        End If
+        Return True
+    End Function
+
     ''' <summary>A date typed or shown ("dd/MM/yyyy ...") as a date; DBNull when blank.</summary>
     Private Shared Function Data(ByVal Texto As String) As Object
         If IsDate(Texto) Then Return CDate(Texto).Date

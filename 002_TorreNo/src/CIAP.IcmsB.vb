@@ -242,4 +242,9 @@ Partial Public Class CIAP
         Return True
     End Function
 
+    ''' <summary>The asset CodigoBem leaves the register's movement: its last movement becomes the disposal TIPO_MOV.</summary>
+    Public Function RegistraBaixaBem() As Boolean
+        Return ExecutarComandoCIAP("UPDATE Buffer_Bem SET Ultimo_TIPO_MOV = ? WHERE CaixaEntrada = ? AND CodigoBem = ?", TIPO_MOV, CaixaEntrada, CodigoBem)
+    End Function
+
 End Class

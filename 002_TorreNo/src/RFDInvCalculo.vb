@@ -3,7 +3,7 @@
 ''' CFOPs whose documents move the inventory; frmRFDInvGestaoCFOP moves CFOPs of the CFOP table
 ''' (rfdcfop) in and out of it.
 ''' </summary>
-Public Class RFDInvCalculo
+Partial Public Class RFDInvCalculo
 
     Private ConnectionStringDB As String = Diversos.ConnectionStringDB
 

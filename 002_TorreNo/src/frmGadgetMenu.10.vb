@@ -165,4 +165,54 @@ Partial Public Class frmGadgetMenu
         Dim TelaCFOP As New frmRFDInvGestaoCFOP
         TelaCFOP.ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Opens fiscal inventory management after the permission, inbox and INV checks. It hands over
+    ''' the SPED connection, the database name and the product flags.
+    ''' </summary>
+    Private Sub btnInvFiscalGestao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInvFiscalGestao.Click
+        '--------------- Verifica Segurança do Usuário para esta Tela -------------
+        Try
+            Dim mSEG As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim mUsuAut As Boolean = mSEG.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario)
+            If mUsuAut = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        '----------- Verifica Se Caixa de Entrada é Válida para Executar Processo -----------
+        Dim mCxaEntradaValida As Boolean
+        mCxaEntradaValida = cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>"
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        mCxaEntradaValida = CaixaEntradaSelecionada.Trim.Length = 0
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        '------------------------------------------------------------------------------------
+        If INV <> "S" Then
+            MsgBox("Caixa de Entrada Não Possui Contratado Esta Funcionalidade", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+        Dim mInv As New frmTORROREXInvGestao
+        mInv.CaixaEntrada = CaixaEntradaSelecionada
+        mInv.ConnectionStringSPED = ConnectionStringSPED
+        mInv.PRD = PRD
+        mInv.INTE = INTE
+        mInv.TSPED = TSPED
+        mInv.NomeDatabaseSPED = NomeDatabaseSPED
+
+        mInv.ShowDialog()
+    End Sub
 End Class

@@ -268,4 +268,85 @@ Partial Public Class frmGadgetMenu
         Form.ShowDialog()
     End Sub
 
+
+    Private Sub MnuDARF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuDARFPISCOFINS.Click
+        Dim Form As frmDarfPisCofins
+        Try
+            Dim oSeguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Not oSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaBloqueada Then Exit Sub
+        ' Exact, case-sensitive match against the lowercase text. The message shows "<MATRIZ>" in
+        ' uppercase, but only "<matriz>" passes.
+        If Me.cmbGrupoEconomico.Text.Trim <> "<matriz>" Then
+            MsgBox("As Caixas de Entrada Devem Estar Selecionadas com o Grupo '<MATRIZ>'", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        Form = New frmDarfPisCofins
+        Form.Text = "DARF - PIS/COFINS"
+        Form.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        Form.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        Form.CaixaEntrada = Me.CaixaEntradaSelecionada
+        ' Mid is 1-based and takes the first 8 characters, for example "12345678000199" gives
+        ' "12345678". A shorter id is returned whole.
+        Form.CaixaEntradaMatriz = Mid(Me.CaixaEntradaSelecionada, 1, 8)
+        Form.CaixaEntradaCodigoCidade = Me.CaixaEntradaCodigoCidade
+        Form.CaixaEntradaUF = Me.CaixaEntradaUF
+        Form.TSPED = Me.TSPED
+        Form.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        Form.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        Form.ShowDialog()
+    End Sub
+
+    Private Sub btnInvFiscalAjuste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInvFiscalAjuste.Click
+        Dim Form As frmRFDInvAjustes
+        Try
+            Dim oSeguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Not oSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If Me.CaixaEntradaBloqueada Then Exit Sub
+        ' "S" marks a connection to the historical database. This screen is refused there, while
+        ' other screens receive the flag and open anyway.
+        If My.Settings.EstaServidorHistorico = "S" Then
+            MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+        ' Only an exact "S" enables the screen. Empty or any other value is refused.
+        If Me.INV <> "S" Then
+            MsgBox("Caixa de Entrada Não Possui Contratado Esta Funcionalidade", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+        Form = New frmRFDInvAjustes
+        Form.CaixaEntrada = Me.CaixaEntradaSelecionada
+        Form.CaixaEntrada = Me.CaixaEntradaSelecionada
+        Form.ShowDialog()
+    End Sub
 End Class

@@ -332,4 +332,58 @@ Partial Public Class frmGadgetMenu
 
 
 
+
+    ''' <summary>
+    ''' Opens the ledger comparison after the common gates and refuses historical-database
+    ''' connections.
+    ''' </summary>
+    Private Sub btnConfrontarLivroApuracao_Click(sender As Object, e As EventArgs) Handles btnConfrontarLivroApuracao.Click
+        'VERIFICAÇÃO SE O USUÁRIO POSSUI PERMISSÃO DE ACESSO NA TELA
+
+        Try
+            Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                Dim texto As String = "Usuário Sem Permissão de Acesso!"
+                MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        'VERIFICA SE TEM CAIXA DE ENTRADA SELECIONADA:
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            Dim texto As String = "Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            Dim texto As String = "Selecione Uma Caixa de Entrada"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        If My.Settings.EstaServidorHistorico = "S" Then
+            Dim texto As String = "Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!"
+            MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim frm As New TORROREXConferenciaLivroApuracao
+        frm.TSPED = TSPED
+        frm.CaixaEntrada = CaixaEntradaSelecionada
+        ' Both the SPED and the centralizer connections use ConnectionStringDB here.
+        frm.ConnectionStringSPED = ConnectionStringDB
+        frm.ConnectionStringCENTRALIZADOR = ConnectionStringDB
+        frm.ConnectionStringMYGASGER = ConnectionStringDB2
+        frm.UsuarioLogin = My.Settings.UsuarioLogin
+        frm.ShowDialog()
+    End Sub
 End Class

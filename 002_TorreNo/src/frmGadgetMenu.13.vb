@@ -354,4 +354,83 @@ Partial Public Class frmGadgetMenu
 
 #End Region
 
+
+    Private Sub mnuR2010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuR2010.Click
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If Me.cmbCaixaEntrada.SelectedIndex = -1 Or Me.cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If Me.CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim frm As New R2010
+        frm.ConnectionStringMYGASGER = ConnectionStringDB2
+        frm.ConnectionStringCENTRALIZADOR = ConnectionStringDB
+        frm.CaixaEntrada = Me.CaixaEntradaSelecionada
+        frm.MySettingsUsuarioLogin = UsuarioLogin
+        frm.MySettingsNomeCentralizador = NomeCentralizador
+        frm.MySettingsCentralizador = IDCentralizador
+        ' The same R2010 form also backs the R2020 menu item. TipoServico is the only value that
+        ' tells the two apart here ("T" here, "P" there).
+        frm.TipoServico = "T"
+        frm.ShowDialog()
+
+    End Sub
+
+    ''' <summary>
+    ''' Opens the R2010 form with TipoServico "P". Unlike the R2010 handler, it sets only the
+    ''' connection strings and the inbox.
+    ''' </summary>
+    Private Sub mnuR2020_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuR2020.Click
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If Me.cmbCaixaEntrada.SelectedIndex = -1 Or Me.cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If Me.CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim frm2010 As New R2010
+        frm2010.ConnectionStringMYGASGER = ConnectionStringDB2
+        frm2010.ConnectionStringCENTRALIZADOR = ConnectionStringDB
+        frm2010.CaixaEntrada = Me.CaixaEntradaSelecionada
+        frm2010.TipoServico = "P"
+
+        frm2010.ShowDialog()
+    End Sub
 End Class

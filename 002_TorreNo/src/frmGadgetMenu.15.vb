@@ -325,4 +325,99 @@ Partial Public Class frmGadgetMenu
 
         frm.ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Opens CIAP asset-credit entries for the selected inbox. This screen also refuses inboxes
+    ''' flagged 'Ignorar Sefaz'.
+    ''' </summary>
+    Private Sub btnNovoCIAP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNovoCIAP.Click
+        Try
+            Dim Seguranca As New Seguranca(My.Settings.UsuarioLogin)
+
+            If Not Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch Ex As Exception
+            MsgBox(Ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada Then
+            Exit Sub
+        End If
+
+        If Me.VerificarSeIgnoraSefaz Then
+            Beep()
+            MsgBox("Caixa de Entrada Esta Com o Indicador 'Ignorar Sefaz' como 'SIM'." & vbCrLf & "Impossível Operar Esta Funcionalidade!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim objCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        objCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
+
+        objCaixaEntrada.Identificacao = CaixaEntradaSelecionada
+        If Not objCaixaEntrada.SelectRegistro Then
+            Exit Sub
+        End If
+
+        Dim frm As New frmTORROREXGestaoCIAP
+
+        frm.TSPED = Me.TSPED
+        frm.INV = Me.INV
+        frm.WSProducaoPRD = Me.WSProducaoPRD
+
+        ' The title shows the trimmed inbox id and the name from the freshly loaded record.
+        frm.Text = "Lançamentos do CIAP    -    (" & CaixaEntradaSelecionada.Trim & " - " & objCaixaEntrada.Nome & ")"
+
+        frm.CaixaEntrada = CaixaEntradaSelecionada
+        frm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frm.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
+        frm.ConnectionStringSPED = ConnectionStringSPED
+        frm.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        frm.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        frm.MySettingsDigitarProdutoRelacionado = My.Settings.DigitarProdutoRelacionado
+        frm.MySettingsPermSincronizacaoCad = My.Settings.PermSincronizacaoCad
+        frm.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        ' lblCentralizador must read as "id - name", for example "12 - Matriz" gives "12" and
+        ' "Matriz". Without a hyphen, index 1 throws. A name that contains a hyphen keeps only the
+        ' part before it.
+        frm.MySettingsIDCentralizador = lblCentralizador.Text.Split("-")(0).ToString.Trim
+        frm.MySettingsNomeCentralizador = lblCentralizador.Text.Split("-")(1).ToString.Trim
+        frm.MySettingsPermCadastroProdutos = My.Settings.PermCadastroProdutos
+        frm.MySettingsValidaNCM = My.Settings.ValidaNCM
+        frm.MySettingsPerfilUsuario = Diversos.PerfilUsuario
+        frm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+
+        ' The Bloco G calculation period criterion is taken from the inbox record.
+        frm.CriterioPeriodoCalculoBlocoG = objCaixaEntrada.CriterioPeriodoCalculoBlocoG
+
+        frm.CaixaEntradaNome = objCaixaEntrada.Nome
+        ' The IE comes from this form's field, while name, UF and city come from the loaded
+        ' record.
+        frm.CaixaEntradaIE = CaixaEntradaIE
+        frm.CaixaEntradaUF = objCaixaEntrada.UF
+        frm.CaixaEntradaMunicipio = objCaixaEntrada.Cidade
+
+        frm.MySettingsClassificarSolicitacao = My.Settings.ClassificarSolicitacao
+        frm.MySettingsAtenderSolicitacao = My.Settings.AtenderSolicitacao
+        frm.MySettingsCriarProdutosCAT = My.Settings.CriarProdutosCAT
+
+        frm.IndAtiv = objCaixaEntrada.IndAtiv
+
+        frm.ShowDialog()
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+    End Sub
 End Class

@@ -356,4 +356,38 @@ Partial Public Class frmGadgetMenu
 
         RegraOrigemConversaoMerc.ShowDialog()
     End Sub
+
+    Private Sub mnuR4010_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuR4010.Click
+        Try
+            Dim Permissao As New Seguranca(My.Settings.UsuarioLogin)
+            If Permissao.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation + vbOKOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        ElseIf CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim R4010 As New R4010
+
+        R4010.ConnectionStringMYGASGER = ConnectionStringDB2
+        R4010.ConnectionStringCENTRALIZADOR = ConnectionStringDB
+        R4010.CaixaEntrada = CaixaEntradaSelecionada
+        R4010.MySettingsUsuarioLogin = UsuarioLogin
+        R4010.ShowDialog()
+
+    End Sub
 End Class

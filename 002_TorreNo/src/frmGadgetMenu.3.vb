@@ -394,4 +394,100 @@ Proximo:
         Application.DoEvents()
         frmPISCOFINs.ShowDialog()
     End Sub
+
+    Private Sub mnuPISCOFINS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPISCOFINS.Click
+        Try
+
+            Dim ClasseSeguranca As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            If ClasseSeguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Return
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        ' PIS/COFINS work requires the "<matriz>" group.
+        If cmbGrupoEconomico.Text.Trim() <> "<matriz>" Then
+            MsgBox("As Caixas de Entrada Devem Estar Selecionadas com o Grupo '<MATRIZ>'", vbInformation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", vbExclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If IndAtivSPEDFederal.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Indicador de Atividade. Impossivel Prosseguir o Processamento!", vbExclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim CaixaEntradaMatriz As String = ""
+
+        ' When this check returns True, the selected company must equal CaixaEntradaMatriz after
+        ' the call. Otherwise any company in the group may continue.
+        If VerificaConsiderarComoMatrizFederal(CaixaEntradaMatriz) = True Then
+            If CaixaEntradaMatriz <> CaixaEntradaSelecionada Then
+                MsgBox("Caixa de Selecionada não é a Matriz do Grupo!", vbExclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        End If
+
+        Dim frmPISCOFINs As New frmTORROREXCadgetApurPisCofins3
+
+        frmPISCOFINs.Text = "Apuração do PIS/PASEP & COFINS -     (" & cmbCaixaEntrada.Text.Trim & ")"
+        ' An empty SPED connection falls back to the main database connection.
+        If ConnectionStringSPED = "" Then
+            frmPISCOFINs.ConnectionStringSPED = Diversos.ConnectionStringDB
+        Else
+            frmPISCOFINs.ConnectionStringSPED = ConnectionStringSPED
+        End If
+
+        Dim CXE As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        CXE.DB.ConnectionString = Diversos.ConnectionStringDB
+        CXE.Identificacao = CaixaEntradaSelecionada
+        If CXE.SelectRegistro = False Then
+            Exit Sub
+        End If
+        ' Only the first eight characters are passed. For the CNPJ "12345678000190" this is
+        ' "12345678", the root shared by all of a company's establishments.
+        frmPISCOFINs.CaixaEntradaMatriz = Mid(CaixaEntradaSelecionada, 1, 8)
+        frmPISCOFINs.RegimeTributario = RegimeTributario
+        frmPISCOFINs.CaixaEntradaCNPJ = CaixaEntradaSelecionada
+        frmPISCOFINs.NomeCaixaEntrada = NomeCaixaEntrada
+        frmPISCOFINs.CodContribuicaoDefault = CodContribuicao
+        frmPISCOFINs.TSPED = TSPED
+        frmPISCOFINs.PRD = PRD
+        frmPISCOFINs.NomeDatabaseSPED = NomeDatabaseSPED
+        frmPISCOFINs.IPServidorSPED = IPServidorSPED
+        frmPISCOFINs.IndAtiv = IndAtiv
+        frmPISCOFINs.ConsiderarIPInoPISCOFINS = CXE.ConsiderarIPInoPISCOFINS
+        frmPISCOFINs.DeduzirICMSdePisConfins = CXE.DeduzirICMSdePisConfins
+        frmPISCOFINs.GerarEstornoDevulucaoVendas = CXE.GerarEstornoDevulucaoVendas
+
+        ' The wait cursor is not reset here. It stays until another step sets the cursor again.
+        Me.Cursor = Cursors.WaitCursor
+
+        Application.DoEvents()
+        frmPISCOFINs.ShowDialog()
+
+    End Sub
 End Class

@@ -289,4 +289,76 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
+
+    Private Sub mnuIntFisc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuIntFisc.Click
+
+        Try
+
+            Dim Seguranca As New Seguranca(My.Settings.UsuarioLogin)
+            If (Not Seguranca.TelaAutorizada(ConnectionStringDB2, sender, Diversos.PerfilUsuario)) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If (cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>") Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        ElseIf CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If Me.CaixaEntradaBloqueada Then
+            Exit Sub
+        End If
+
+        Dim FormIntFisc As New frmIntFisc
+        Dim TORROREXCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(ConnectionStringDB2, ConnectionStringDB)
+
+        TORROREXCaixaEntrada.DB.ConnectionString = ConnectionStringDB
+        TORROREXCaixaEntrada.Identificacao = CaixaEntradaSelecionada
+        ' If the inbox record cannot be loaded, the screen is not opened and no message is shown
+        ' here.
+        If Not (TORROREXCaixaEntrada.SelectRegistro) Then Exit Sub
+
+        FormIntFisc.CaixaEntradaNome = TORROREXCaixaEntrada.Nome
+        ' Only IE and Telefone are trimmed; the other inbox fields pass through as read.
+        FormIntFisc.CaixaEntradaIE = TORROREXCaixaEntrada.IE.Trim
+        FormIntFisc.CaixaEntradaCidade = TORROREXCaixaEntrada.Cidade
+        FormIntFisc.CaixaEntradaUF = TORROREXCaixaEntrada.UF
+        FormIntFisc.CaixaEntradaFone = TORROREXCaixaEntrada.Telefone.Trim
+        FormIntFisc.CaixaEntradaEndereco = TORROREXCaixaEntrada.Endereco
+        FormIntFisc.CaixaEntradaNro = TORROREXCaixaEntrada.Nro
+        FormIntFisc.CaixaEntradaComplemento = TORROREXCaixaEntrada.Complemento
+        FormIntFisc.CaixaEntradaBairro = TORROREXCaixaEntrada.Bairro
+        FormIntFisc.CaixaEntradaCEP = TORROREXCaixaEntrada.CEP
+        FormIntFisc.CaixaEntradaContato = TORROREXCaixaEntrada.Contato
+
+        FormIntFisc.Text = FormIntFisc.Text & " -    " & "(" & cmbCaixaEntrada.Text.Trim() & ")"
+        FormIntFisc.CaixaEntrada = CaixaEntradaSelecionada
+        FormIntFisc.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        FormIntFisc.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        FormIntFisc.ConnectionStringSPED = ConnectionStringSPED
+        FormIntFisc.RegimeTributario = RegimeTributario
+
+        FormIntFisc.ConnectionString = ConnectionStringDB
+        FormIntFisc.Centralizador = IDCentralizador
+        FormIntFisc.TSPED = TSPED
+        FormIntFisc.PRD = PRD
+
+        FormIntFisc.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+        FormIntFisc.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        FormIntFisc.MySettingsExercicioEscolhido = ExercicioEscolhido
+
+        Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        FormIntFisc.ShowDialog()
+        Exit Sub
+
+    End Sub
 End Class

@@ -357,4 +357,69 @@ Partial Public Class frmGadgetMenu
         myForm.ShowDialog()
 
     End Sub
+
+    ''' <summary>
+    ''' Unlike the other tools, no inbox record is loaded here. The GIA form gets only the inbox
+    ''' fields this menu already holds, so it opens even if the record could not be read.
+    ''' </summary>
+    Private Sub mnuGeraGIA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGeraGIA.Click
+        Dim UsuarioNaoTemAcesso As Boolean
+
+        Try
+            ' VERIFICAR PERMISSÃO DE ACESSO A ESTA FUNCIONALIDADE
+            Dim oSeg As Seguranca = New Seguranca(My.Settings.UsuarioLogin)
+
+            UsuarioNaoTemAcesso = Not oSeg.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario)
+
+            If UsuarioNaoTemAcesso = True Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        'VERIFICA SE ESTÁ SELECIONADA UMA CAIXA DE ENTRADA 
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If Me.CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim myForm As frmGia2 = New frmGia2()
+        myForm.ConnectionStringDB = ConnectionStringDB
+        myForm.ConnectionStringSPED = ConnectionStringSPED
+        myForm.ConnectionStringCENTRALIZADOR = ConnectionStringDB
+        myForm.ConnectionStringMyGASGER = ConnectionStringDB2
+        myForm.CaixaEntradaNome = CaixaEntradaNome
+        myForm.CaixaEntradaEndereco = CaixaEntradaEndereco
+        myForm.CaixaEntradaNumero = CaixaEntradaNumero
+        myForm.CaixaEntradaBairro = CaixaEntradaBairro
+        myForm.CaixaEntradaCidade = CaixaEntradaCidade
+        myForm.CaixaEntradaUF = CaixaEntradaUF
+        myForm.CaixaEntradaIE = CaixaEntradaIE
+        myForm.CaixaEntrada = CaixaEntradaSelecionada
+        myForm.CaixaEntradaSegmento = CaixaEntradaSegmento
+        myForm.CaixaEntradaCNAE = CaixaEntradaCNAE
+        myForm.TSPED = TSPED
+        myForm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        myForm.MySettingsExercicioEscolhido = ExercicioEscolhido
+        myForm.Centralizador = IDCentralizador
+        myForm.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
+
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+
+        myForm.ShowDialog()
+    End Sub
 End Class

@@ -159,4 +159,38 @@ Partial Public Class frmGadgetMenu
         Apuracao.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' Every tick of the timer the Load starts (9 s) asks the central base for the status of the
+    ''' centralizer in use and keeps the time of the question. A centralizer put in maintenance
+    ''' (status "M") stops the timer, shows the maintenance message of the centralizer choice and
+    ''' closes the menu, which ends the program. A question the base does not answer changes
+    ''' nothing; the next tick asks again.
+    ''' </summary>
+    Private Sub TimerVerificaBaseParada_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerVerificaBaseParada.Tick
+        Dim Status As String = ""
+        Try
+            Using Conexao As New OleDb.OleDbConnection(Diversos.ConnectionStringDB2)
+                Using Comando As New OleDb.OleDbCommand("select StatusCentralizador = c.status from TORROREXCentralizador c (nolock) where c.Identificacao = ? AND isnull(c.TipoRegistro,'C') = 'C'", Conexao)
+                    Comando.Parameters.AddWithValue("@Identificacao", Diversos.IDCentralizador)
+                    Conexao.Open()
+                    Dim Resultado As Object = Comando.ExecuteScalar()
+                    If Resultado IsNot Nothing AndAlso Not IsDBNull(Resultado) Then Status = Resultado.ToString.Trim
+                End Using
+            End Using
+        Catch ex As Exception
+            Exit Sub
+        Finally
+            UltimaConsultaSeCentralizadorManutencao = Now
+        End Try
+
+        If Status = "M" Then
+            TimerVerificaBaseParada.Stop()
+            TimerVerificaBaseParada.Enabled = False
+            MsgBox("Desculpe! A Base de Dados do Centralizador se encontra neste momento em Manutenção/Upgrade." & vbNewLine & vbNewLine & _
+                "Tente conexão mais tarde ou entre em contato com o Departamento de Suporte para previsão de conclusão dos trabalhos de Manutenção/Upgrade!" _
+                , MsgBoxStyle.Exclamation, "MENSAGEM")
+            Me.Close()
+        End If
+    End Sub
+
 End Class

@@ -17,7 +17,7 @@ Partial Public Class frmGia2
             ' "Todas" expands to every item in the combo box. Remove then drops the first "Todas"
             ' entry so it is not emitted as a state.
             If cmbUF.Text = "Todas" Then
-                For Each UF In cmbUF.Items
+                For Each UF As Object In cmbUF.Items
                     AUF.Add(UF.ToString)
                 Next
                 AUF.Remove("Todas")
@@ -38,7 +38,7 @@ Partial Public Class frmGia2
             ' Each state is appended as soon as it is built, so a failure partway leaves the
             ' earlier states' records in the file. The file is never cleared here, so running it
             ' again adds duplicate records.
-            For Each UF In AUF
+            For Each UF As String In AUF
                 Dim OCaixaEntrada As New CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
                 OCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
                 OCaixaEntrada.Identificacao = CaixaEntrada
@@ -143,7 +143,7 @@ Partial Public Class frmGia2
     Private Sub btnSalvarDeclaranteGIAST_Click(sender As System.Object, e As System.EventArgs) Handles btnSalvarDeclaranteGIAST.Click
         Try
             If Not ConsistenciasDeclaranteGIAST() Then Exit Sub
-            RFDGia.AtualizaDeclarante(txtNomeDeclarante.Text, txtCPFDeclarante.Text, txtCargoDeclante.Text, txtDDDeclarante.Text, txtTelefoneDeclarente.Text, txtDDDFaxDeclarante.Text, txtFaxDeclarante.Text, txtEmailDeclarante.Text, txtLocalDeclarante.Text)
+            TORROREXGia.AtualizaDeclarante(txtNomeDeclarante.Text, txtCPFDeclarante.Text, txtCargoDeclante.Text, txtDDDeclarante.Text, txtTelefoneDeclarente.Text, txtDDDFaxDeclarante.Text, txtFaxDeclarante.Text, txtEmailDeclarante.Text, txtLocalDeclarante.Text)
             MsgBox("Dados do Declarante salvos com sucesso!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
         Catch ex As Exception
             MsgBox("Erro ao Salvar Dados do Declarante: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")

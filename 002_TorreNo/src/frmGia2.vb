@@ -184,10 +184,6 @@ Partial Public Class frmGia2
     Private ConnectionString As String = ""
     Private Registro As String = ""
     Private ArquivoSaida As String = ""
-    ''' <summary>
-    ''' The field has the same name as its type. It is Nothing until an instance is assigned.
-    ''' </summary>
-    Private RFDGia As RFDGia
     Private ANO As String = ""
     Private MES As String = ""
     Private CodigosGeradoas As String = ""

@@ -23,7 +23,7 @@ Partial Public Class frmTORROREXInvGestao
 
         Dim AnoMesAbertoInicial As String = ""
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         cINV.BuscaH010Anterior(AnoMesAbertoInicial, CaixaEntrada, Now())
         If AnoMesAbertoInicial.Trim.Length <> 0 Then
             lblAnterior.Text = AnoMesAbertoInicial
@@ -119,7 +119,7 @@ Partial Public Class frmTORROREXInvGestao
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
         Call LimpaTela()
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         cINV.PopulaGrid(DataGridView1, CaixaEntrada)
 
         ' The grid is formatted only when PopulaGrid returned columns. With no result set, the
@@ -312,10 +312,10 @@ Partial Public Class frmTORROREXInvGestao
             Exit Sub
         End If
 
-        Dim AnoIni As String = Format(txtFIN.Value, "yyyy")
-        Dim MesIni As String = Format(txtFIN.Value, "MM")
-        Dim AnoFim As String = Format(txtINI.Value, "yyyy")
-        Dim MesFim As String = Format(txtINI.Value, "MM")
+        Dim AnoIni As String = Format(txtINI.Value, "yyyy")
+        Dim MesIni As String = Format(txtINI.Value, "MM")
+        Dim AnoFim As String = Format(txtFIN.Value, "yyyy")
+        Dim MesFim As String = Format(txtFIN.Value, "MM")
 
         Dim AnoH010 As String = Format(txtFIN.Value, "yyyy")
         Dim MesH010 As String = Format(txtFIN.Value, "MM")
@@ -344,7 +344,7 @@ Partial Public Class frmTORROREXInvGestao
         Dim MarkupGeral As String = txtMarkupGeral.Text
         Dim MarkupDefault As String = txtMarkupDefault.Text
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         If Not cINV.SalvarParametros(CaixaEntrada, AnoIni, MesIni, AnoFim, MesFim, AnoH010, MesH010, TipoBaseValUni, TipoMarkup, MarkupGeral, MarkupDefault) Then
             Exit Sub
         End If
@@ -380,7 +380,7 @@ Partial Public Class frmTORROREXInvGestao
         ' The month is padded to two digits, so 3 becomes "03".
         Dim Mes As String = Format(Val(DataGridView1.SelectedRows.Item(0).Cells("Mes").Value.ToString.Trim), "00")
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         If Not cINV.ExecutarCalculo(CaixaEntrada, Ano, Mes) Then
             MsgBox("Processamento Interrompido", MsgBoxStyle.Exclamation, "MENSAGEM")
         Else
@@ -398,7 +398,7 @@ Partial Public Class frmTORROREXInvGestao
         ' With no CaixaEntrada, the start stays locked at whatever value it already holds.
         If CaixaEntrada.Trim.Length = 0 Then Exit Sub
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         Dim AnoMesAberto As String = ""
         cINV.BuscaUltimaCompetenciaFechada(AnoMesAberto, CaixaEntrada)
 
@@ -470,7 +470,7 @@ Partial Public Class frmTORROREXInvGestao
         Dim Ano As String = DataGridView1.SelectedRows.Item(0).Cells("Ano").Value.ToString.Trim
         Dim Mes As String = Format(Val(DataGridView1.SelectedRows.Item(0).Cells("Mes").Value.ToString.Trim), "00")
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         If Not cINV.ExcluirCalculo(CaixaEntrada, Ano, Mes) Then
             MsgBox("Processamento Interrompido", MsgBoxStyle.Exclamation, "MENSAGEM")
         Else
@@ -540,7 +540,7 @@ Partial Public Class frmTORROREXInvGestao
         Dim Ano As String = DataGridView1.SelectedRows.Item(0).Cells("Ano").Value.ToString.Trim
         Dim Mes As String = Format(Val(DataGridView1.SelectedRows.Item(0).Cells("Mes").Value.ToString.Trim), "00")
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         If Not cINV.AlterarStatusFechamento(CaixaEntrada, "A", Ano, Mes) Then
             MsgBox("Processamento Interrompido", MsgBoxStyle.Exclamation, "MENSAGEM")
         Else
@@ -586,7 +586,7 @@ Partial Public Class frmTORROREXInvGestao
             Exit Sub
         End If
 
-        Dim cINV As New TORROREXInvCalculo
+        Dim cINV As New RFDInvCalculo
         If Not cINV.ExcluirH010(CaixaEntrada, TSPED, PRD, INTE, NomeDatabaseSPED, AnoINV, MesINV, AnoH010, MesH010) Then
             MsgBox("Processamento Interrompido", MsgBoxStyle.Exclamation, "MENSAGEM")
         Else

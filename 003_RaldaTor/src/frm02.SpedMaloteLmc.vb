@@ -158,7 +158,7 @@ Partial Public Class frm02
     ''' ECF 2); entries option 1 takes the XML as reference and SAT/NFC option 3 the registration's
     ''' view (frm02's save checks), options 1 and 2 of SAT/NFC the XML's view.
     ''' </summary>
-    Friend Shared Function OpcoesDeduzirICMSdePisConfins(ByVal NaoAplicar As String, ByVal ParamArray Descricoes() As String) As DataTable
+    Public Shared Function OpcoesDeduzirICMSdePisConfins(ByVal NaoAplicar As String, ByVal ParamArray Descricoes() As String) As DataTable
         Dim Tabela As New DataTable("Opcoes")
         Tabela.Columns.Add("Codigo", GetType(String))
         Tabela.Columns.Add("Descricao", GetType(String))
@@ -210,9 +210,15 @@ Partial Public Class frm02
     End Sub
 
     ''' <summary>A validity date is either left blank or a real date (dd/MM/yyyy).</summary>
-    Friend Shared Function VigenciaValida(ByVal Texto As String) As Boolean
+    Public Shared Function VigenciaValida(ByVal Texto As String) As Boolean
         If Texto.Replace("/", "").Trim.Length = 0 Then Return True
-        Return Texto.Trim.Length = 10 AndAlso IsDate(Texto.Trim)
+        Return DataVigencia(Texto).HasValue
+    End Function
+
+    Private Shared Function DataVigencia(ByVal Texto As String) As Date?
+        Dim Data As Date
+        If Date.TryParseExact(Texto.Trim, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Data) Then Return Data
+        Return Nothing
     End Function
 
     Private Sub txtDeduzirICMSdePisConfins_Vigencia_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDeduzirICMSdePisConfins_VigenciaInicialEntradas.LostFocus, txtDeduzirICMSdePisConfins_VigenciaFinalEntradas.LostFocus, txtDeduzirICMSdePisConfins_VigenciaInicialSaidas.LostFocus, txtDeduzirICMSdePisConfins_VigenciaFinalSaidas.LostFocus
@@ -224,7 +230,7 @@ Partial Public Class frm02
         End If
         For Each Par() As MaskedTextBox In {New MaskedTextBox() {txtDeduzirICMSdePisConfins_VigenciaInicialEntradas, txtDeduzirICMSdePisConfins_VigenciaFinalEntradas},
                                            New MaskedTextBox() {txtDeduzirICMSdePisConfins_VigenciaInicialSaidas, txtDeduzirICMSdePisConfins_VigenciaFinalSaidas}}
-            If Array.IndexOf(Par, Campo) >= 0 AndAlso IsDate(Par(0).Text) AndAlso IsDate(Par(1).Text) AndAlso CDate(Par(1).Text) < CDate(Par(0).Text) Then
+            If Array.IndexOf(Par, Campo) >= 0 AndAlso DataVigencia(Par(0).Text).HasValue AndAlso DataVigencia(Par(1).Text).HasValue AndAlso DataVigencia(Par(1).Text).Value < DataVigencia(Par(0).Text).Value Then
                 MsgBox("A Vigência Final Não Pode Ser Anterior à Inicial", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Campo.Focus()
             End If

@@ -178,22 +178,33 @@ Partial Public Class frm05
         End Try
     End Sub
 
-    ''' <summary>A value typed in a register grid must fit its field's layout; the CPF/CNPJ of the E14 holds 11 or 14 digits.</summary>
+    ''' <summary>
+    ''' A value changed in a register grid must fit its field's layout, and the CPF/CNPJ of the E14
+    ''' must hold 11 or 14 digits (AtualizaCPF writes it padded to 14); the row is then marked as
+    ''' changed.
+    ''' </summary>
     Private Sub tab_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles tab02.CellValidating, tab12.CellValidating, tab13.CellValidating, tab14.CellValidating
         Dim Grid As DataGridView = CType(sender, DataGridView)
         If Grid.Columns(e.ColumnIndex).ReadOnly Then Exit Sub
         Dim Valor As String = If(e.FormattedValue, "").ToString.Trim
-        Dim Valido As Boolean = ValorValidoLeiaute(Valor, TryCast(Grid.Columns(e.ColumnIndex).Tag, CampoLeiaute))
-        If Valido AndAlso Grid Is tab14 Then Valido = Valor.Length = 0 OrElse ((Valor.Length = 11 OrElse Valor.Length = 14) AndAlso Valor.All(Function(c) Char.IsDigit(c)))
-        If Not Valido Then
+        If Valor = If(Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, "").ToString.Trim Then Exit Sub
+        If Not ValorValidoAlterado(Valor, TryCast(Grid.Columns(e.ColumnIndex).Tag, CampoLeiaute), Grid Is tab14) Then
             MsgBox("Valor Inválido Para o Campo " & Grid.Columns(e.ColumnIndex).HeaderText, MsgBoxStyle.Exclamation, "MENSAGEM")
             e.Cancel = True
+            Exit Sub
         End If
+        Grid.Rows(e.RowIndex).Tag = "Alterada"
     End Sub
 
-    ''' <summary>An edited row turns red: it is what btnSalvar (E02, E12, E13) and, for the E14 CPFs, btnSair save.</summary>
+    Public Shared Function ValorValidoAlterado(ByVal Valor As String, ByVal Campo As CampoLeiaute, ByVal CPFCNPJ As Boolean) As Boolean
+        If Not CPFCNPJ Then Return ValorValidoLeiaute(Valor, Campo)
+        Return (Valor.Length = 11 OrElse Valor.Length = 14) AndAlso Valor.All(Function(c) Char.IsDigit(c))
+    End Function
+
+    ''' <summary>A changed row turns red: it is what btnSalvar (E02, E12, E13) and, for the E14 CPFs, btnSair save.</summary>
     Private Sub tab_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles tab02.CellEndEdit, tab12.CellEndEdit, tab13.CellEndEdit, tab14.CellEndEdit
-        CType(sender, DataGridView).Rows(e.RowIndex).DefaultCellStyle.ForeColor = Color.Red
+        Dim Linha As DataGridViewRow = CType(sender, DataGridView).Rows(e.RowIndex)
+        If CStr(Linha.Tag) = "Alterada" Then Linha.DefaultCellStyle.ForeColor = Color.Red
     End Sub
 
     ''' <summary>

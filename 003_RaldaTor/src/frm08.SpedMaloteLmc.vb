@@ -39,7 +39,7 @@ Partial Public Class frm08
         lblNomeRegraConversaoPISCOFINS.Text = "Regra PIS/COFINS: " & If(NomeRegraConversaoPISCOFINS, "")
 
         cmbModelo.Items.Clear()
-        cmbModelo.Items.AddRange(New Object() {"NFe", "CTe", "CTe+NFe", "CTe+NFe+NF3e", "NF3e", "NFCom", "NFC", "SAT", "ECF"})
+        cmbModelo.Items.AddRange(New Object() {"NFe", "NF", "CTe", "CTe+NFe", "CTe+NFe+NF3e", "NF3e", "NFCom", "NFC", "SAT", "ECF"})
         cmbTipoMovimento.Items.Clear()
         cmbTipoMovimento.Items.AddRange(New Object() {"Entradas", "Saídas"})
         cmbModelo.SelectedIndex = 0
@@ -148,7 +148,7 @@ Partial Public Class frm08
     ''' SEFAZ, 7 cancelled (portal), E cancelled by event, W imported from the web portal, 5
     ''' denied; the general extraction (G) lists every status.
     ''' </summary>
-    Friend Shared Function StatusMarcados(ByVal Status4 As Boolean, ByVal Status7 As Boolean, ByVal StatusE As Boolean, ByVal StatusW As Boolean,
+    Public Shared Function StatusMarcados(ByVal Status4 As Boolean, ByVal Status7 As Boolean, ByVal StatusE As Boolean, ByVal StatusW As Boolean,
                                           ByVal ExtracaoGeral As Boolean, ByVal Denegadas As Boolean) As List(Of String)
         If ExtracaoGeral Then Return New List(Of String) From {"G"}
         Dim Lista As New List(Of String)
@@ -174,7 +174,7 @@ Partial Public Class frm08
     ''' The validation filter of the NF-e listed: the validated ones (StatusConsultaNFe other than
     ''' "N"), the ones not validated ("N"), or all when both or neither are checked.
     ''' </summary>
-    Friend Shared Function FiltroValidacao(ByVal Validadas As Boolean, ByVal NaoValidadas As Boolean) As String
+    Public Shared Function FiltroValidacao(ByVal Validadas As Boolean, ByVal NaoValidadas As Boolean) As String
         If Validadas = NaoValidadas Then Return ""
         Return If(Validadas, "StatusConsultaNFe <> 'N'", "StatusConsultaNFe = 'N'")
     End Function
@@ -222,6 +222,10 @@ Partial Public Class frm08
                         NF3e.PopulaGridNF3eIntFiscal(DataGridView1, Identificacao, De, Ate, TipoMovimento, Razao, Numero)
                         JuntaResultado(Resultado)
                     End If
+                Case "NF"
+                    Dim Arquivo As New ArquivoNF1
+                    Arquivo.PopulaGridNotas(DataGridView1, txtDe, True, My.Settings.NotaFiscalSQL, Identificacao, "", Numero, True, De, Ate, TipoMovimento)
+                    JuntaResultado(Resultado)
                 Case "NF3e"
                     Dim Arquivo As New ArquivoNF3e
                     Arquivo.PopulaGridNF3eIntFiscal(DataGridView1, Identificacao, De, Ate, TipoMovimento, Razao, Numero)
@@ -432,7 +436,7 @@ Partial Public Class frm08
     ''' Copies the NF-e listed (PopulaGridNotasIntFiscal's columns) into the RelNFe table of the
     ''' NF-e reports; a column the listing lacks leaves its field empty.
     ''' </summary>
-    Friend Shared Function TabelaRelNFe(ByVal Grid As DataGridView) As TorreNo.Relatorio.RelNFeDataTable
+    Public Shared Function TabelaRelNFe(ByVal Grid As DataGridView) As TorreNo.Relatorio.RelNFeDataTable
         Dim Tabela As New TorreNo.Relatorio.RelNFeDataTable
         Tabela.Namespace = "RelNFe"
         Dim Valor = Function(Linha As DataGridViewRow, Coluna As String) As String

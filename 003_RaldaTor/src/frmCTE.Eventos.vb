@@ -6,8 +6,8 @@ Partial Public Class frmCTE
     Private Sub frmCTE_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         ' The default period runs from the first day of the current month to today.
-        txtDe.Value = CDate("01/" & Format(Now, "MM/yyyy"))
-        txtAte.Value = CDate(Format(Now, "dd/MM/yyyy"))
+        txtDe.Value = New Date(Now.Year, Now.Month, 1)
+        txtAte.Value = Now.Date
 
         DataGridView1.AutoGenerateColumns = True
 

@@ -87,6 +87,15 @@ Partial Public Class frmMenu
         frmVisao.Show()
     End Sub
 
+    Private Sub btnVisaoSituacionalSAT_Click(sender As Object, e As EventArgs) Handles btnVisaoSituacionalSAT.Click, btnListagemSAT.Click
+        If Not CaixaEntradaPronta(sender) Then Exit Sub
+        Dim frmVisao As New frmMonitorCentralSATVisaoSit2
+        frmVisao.Text = frmVisao.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmVisao.Identificacao = CaixaEntradaSelecionada
+        frmVisao.GrupoEconomico = cmbGrupoEconomico.Text
+        frmVisao.Show()
+    End Sub
+
     Private Sub btnNFRecebidaNFC_Click(sender As Object, e As EventArgs) Handles btnNFRecebidaNFC.Click, btnListagemNFCe.Click
         If Not CaixaEntradaPronta(sender) Then Exit Sub
         Dim frmNFCObj As New frmNFC

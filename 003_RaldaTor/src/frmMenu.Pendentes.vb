@@ -1,16 +1,6 @@
 Partial Public Class frmMenu
 
     ' from frmMenu.8.vb
-    Private Sub btnVisaoSituacionalSAT_Click(sender As Object, e As EventArgs) Handles btnVisaoSituacionalSAT.Click, btnListagemSAT.Click
-        If Not CaixaEntradaPronta(sender) Then Exit Sub
-        Dim frmVisao As New frmMonitorCentralSATVisaoSit2
-        frmVisao.Text = frmVisao.Text & "   (" & cmbCaixaEntrada.Text.Trim & ")"
-        frmVisao.Identificacao = CaixaEntradaSelecionada
-        frmVisao.GrupoEconomico = cmbGrupoEconomico.Text
-        frmVisao.Show()
-    End Sub
-
-    ' from frmMenu.8.vb
     Private Sub btnNFServicos_Click(sender As Object, e As EventArgs) Handles btnNFServicos.Click
         If Not CaixaEntradaPronta(sender) Then Exit Sub
         Dim frmNFSEObj As New frmNFSE

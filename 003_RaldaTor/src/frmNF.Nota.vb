@@ -211,4 +211,43 @@ Partial Public Class frmNF
         formBrowseXML.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' The time line tab shows, when chosen, the stages the note loaded by the grid click went
+    ''' through (ArquivoNF1.PopulaGridTimeLine, by its access key).
+    ''' </summary>
+    Private Sub tabDadosNF_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tabDadosNF.SelectedIndexChanged
+        If tabDadosNF.SelectedTab IsNot tabTimeLine OrElse txtChaveAcessoNFE.Text.Trim.Length = 0 Then Exit Sub
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            Dim Nota As New ArquivoNF1
+            Nota.DB.ConnectionString = My.Settings.ConnectionStringDB
+            Nota.ChaveAcessoNFE = txtChaveAcessoNFE.Text.Trim
+            Nota.PopulaGridTimeLine(DataGridTimeLine, Identificacao)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes the original XML of each note selected in the grid into a folder the user picks
+    ''' (ArquivoNFE.NF_MontaArquivoXMLOriginal, which names each file by its access key).
+    ''' </summary>
+    Private Sub btnExportarXML_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExportarXML.Click
+        If DataGridView1.SelectedRows.Count = 0 Then
+            MsgBox("Selecione na Grid as Notas Para Exportar", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        Dim Pasta As New FolderBrowserDialog
+        Pasta.Description = "Pasta Para Salvar os XMLs das NFE Selecionadas"
+        If Pasta.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        Dim Arquivo As New ArquivoNFE
+        Arquivo.NF_MontaArquivoXMLOriginal(DataGridView1, Identificacao, Pasta.SelectedPath & "\NFE.XML", False, False)
+        Me.Cursor = Cursors.Default
+        MsgBox("XMLs Exportados Para a Pasta: " & Pasta.SelectedPath, MsgBoxStyle.Information, "MENSAGEM")
+    End Sub
+
 End Class

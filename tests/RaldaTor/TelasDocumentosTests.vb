@@ -80,4 +80,27 @@ Public Class TelasDocumentosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CTE_CliqueNaGradeMostraOCTeDaLinha()
+        Using Tela As New RaldaTor.frmCTE
+            Tela.Show()
+            Application.DoEvents()
+            Dim Dados As New DataTable
+            Dados.Columns.Add("NumeroCTE")
+            Dados.Columns.Add("RazaoSocialEmitente")
+            Dados.Columns.Add("ChaveAcessoCTE")
+            Dados.Rows.Add("1234", "TRANSPORTES LTDA", "35240112345678000195570010000012341000012345")
+            Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridView1")
+            Grade.DataSource = Dados
+            Application.DoEvents()
+            Controle(Of TextBox)(Tela, "txtCFOP").Text = "5353"
+            Tela.GetType().GetMethod("DataGridView1_CellClick", Privado).Invoke(Tela, New Object() {Grade, New DataGridViewCellEventArgs(0, 0)})
+            Assert.Equal("1234", Controle(Of TextBox)(Tela, "txtNumeroCTE").Text)
+            Assert.Equal("TRANSPORTES LTDA", Controle(Of TextBox)(Tela, "txtRazaoSocialEmitente").Text)
+            Assert.Equal("35240112345678000195570010000012341000012345", Controle(Of TextBox)(Tela, "txtChaveAcessoCTE").Text)
+            ' The summary grid has no CFOP column: the field of the note shown before is emptied.
+            Assert.Equal("", Controle(Of TextBox)(Tela, "txtCFOP").Text)
+        End Using
+    End Sub
+
 End Class

@@ -82,6 +82,9 @@ Public Class InicioMenuTests
         Finally
             RemoveHandler Application.ThreadException, Registra
         End Try
+        ' The Load starts the 9-second check of the centralizer's maintenance status; the hidden
+        ' menus of the tests must not keep asking the central base.
+        CType(Controle(Menu, "TimerVerificaBaseParada"), Timer).Stop()
         Return Menu
     End Function
 
