@@ -27,9 +27,11 @@ Public Class RFDNFS
     Public Sub CriarTabelaImportacaoGINFES()
         TabelaRFDNFS = New DataTable("RFDNFS")
         For Each Coluna As String In New String() {"CaixaEntrada", "TipoOperacao", "CNPJCPFEmitente", "RazaoSocialEmitente", "InscricaoMunicipalEmitente",
-                                                   "CNPJCPFTomador", "RazaoSocialTomador", "NumeroNFe", "Serie", "CodigoVerificacao", "DataEmissao",
-                                                   "CodigoMunicipio", "ItemListaServico", "Discriminacao", "ValorServicos", "ValorDeducoes", "BaseCalculo",
-                                                   "Aliquota", "ValorIss", "IssRetido", "ValorLiquidoNfse", "StatusNFe", "DataCancelamento", "ArquivoXML"}
+                                                   "CNPJCPFTomador", "RazaoSocialTomador", "CPFCNPJ", "RazaoSocial", "Endereco", "NumeroEndereco",
+                                                   "ComplementoEndereco", "Bairro", "Cidade", "UF", "CEP", "NumeroNFe", "Serie", "CodigoVerificacao", "DataEmissao",
+                                                   "CodigoMunicipio", "CodigoServico", "Discriminacao", "TributacaoNFe", "OpcaoSimples", "ValorServicos",
+                                                   "ValorDeducoes", "ValorPIS", "ValorCOFINS", "ValorINSS", "ValorIR", "ValorCSLL", "BaseCalculo",
+                                                   "AliquotaServicos", "ValorISS", "ISSRetido", "ValorCredito", "ValorLiquidoNfse", "StatusNFe", "DataCancelamento", "ArquivoXML"}
             TabelaRFDNFS.Columns.Add(Coluna, GetType(String))
         Next
     End Sub
@@ -82,21 +84,42 @@ Public Class RFDNFS
                 Linha("InscricaoMunicipalEmitente") = Texto(Nota, "PrestadorServico/InscricaoMunicipal")
                 Linha("CNPJCPFTomador") = Tomador
                 Linha("RazaoSocialTomador") = Texto(Nota, "TomadorServico/RazaoSocial")
+                ' CPFCNPJ, RazaoSocial and the address are the other party's: the taker of a service
+                ' rendered, the provider of a service taken (as the NFS-e screen shows them).
+                Dim Outro As String = If(Tipo = "1", "TomadorServico", "PrestadorServico")
+                Linha("CPFCNPJ") = If(Tipo = "1", Tomador, Prestador)
+                Linha("RazaoSocial") = Texto(Nota, Outro & "/RazaoSocial")
+                Linha("Endereco") = Texto(Nota, Outro & "/Endereco/Endereco")
+                Linha("NumeroEndereco") = Texto(Nota, Outro & "/Endereco/Numero")
+                Linha("ComplementoEndereco") = Texto(Nota, Outro & "/Endereco/Complemento")
+                Linha("Bairro") = Texto(Nota, Outro & "/Endereco/Bairro")
+                Linha("Cidade") = Texto(Nota, Outro & "/Endereco/CodigoMunicipio")
+                Linha("UF") = Texto(Nota, Outro & "/Endereco/Uf")
+                Linha("CEP") = Texto(Nota, Outro & "/Endereco/Cep")
                 Linha("NumeroNFe") = Texto(Nota, "Numero")
                 Linha("Serie") = Texto(Nota, "IdentificacaoRps/Serie")
                 Linha("CodigoVerificacao") = Texto(Nota, "CodigoVerificacao")
                 Linha("DataEmissao") = NFE.DataHora(Texto(Nota, "DataEmissao"))
                 Linha("CodigoMunicipio") = Texto(Nota, "Servico/CodigoMunicipio")
-                Linha("ItemListaServico") = Texto(Nota, "Servico/ItemListaServico")
+                Linha("CodigoServico") = Texto(Nota, "Servico/ItemListaServico")
                 Linha("Discriminacao") = Texto(Nota, "Servico/Discriminacao")
+                Linha("TributacaoNFe") = Texto(Nota, "NaturezaOperacao")
+                Linha("OpcaoSimples") = Texto(Nota, "OptanteSimplesNacional")
                 Linha("ValorServicos") = Texto(Nota, "Valores/ValorServicos")
                 Linha("ValorDeducoes") = Texto(Nota, "Valores/ValorDeducoes")
+                Linha("ValorPIS") = Texto(Nota, "Valores/ValorPis")
+                Linha("ValorCOFINS") = Texto(Nota, "Valores/ValorCofins")
+                Linha("ValorINSS") = Texto(Nota, "Valores/ValorInss")
+                Linha("ValorIR") = Texto(Nota, "Valores/ValorIr")
+                Linha("ValorCSLL") = Texto(Nota, "Valores/ValorCsll")
                 Linha("BaseCalculo") = Texto(Nota, "Valores/BaseCalculo")
-                Linha("Aliquota") = Texto(Nota, "Valores/Aliquota")
-                Linha("ValorIss") = Texto(Nota, "Valores/ValorIss")
-                Linha("IssRetido") = Texto(Nota, "Valores/IssRetido")
+                Linha("AliquotaServicos") = Texto(Nota, "Valores/Aliquota")
+                Linha("ValorISS") = Texto(Nota, "Valores/ValorIss")
+                ' The layout's IssRetido is 1 (retained) or 2 (not); the table keeps S or N.
+                Linha("ISSRetido") = If(Texto(Nota, "Valores/IssRetido") = "1", "S", "N")
+                Linha("ValorCredito") = Texto(Nota, "ValorCredito")
                 Linha("ValorLiquidoNfse") = Texto(Nota, "Valores/ValorLiquidoNfse")
-                Linha("StatusNFe") = "A"
+                Linha("StatusNFe") = "N"
                 Linha("DataCancelamento") = ""
                 Linha("ArquivoXML") = IO.Path.GetFileName(Arquivo)
                 Dim Comp As Xml.XmlNode = Nota.ParentNode
@@ -140,18 +163,24 @@ Public Class RFDNFS
                         Apaga.Parameters.AddWithValue("@p3", Linha("CodigoVerificacao"))
                         Apaga.ExecuteNonQuery()
                     End Using
-                    Using Insere As New OleDb.OleDbCommand("INSERT INTO RFDNFS (CaixaEntrada, TipoOperacao, CNPJCPFEmitente, RazaoSocialEmitente, InscricaoMunicipalEmitente," &
-                                                           " CNPJCPFTomador, RazaoSocialTomador, NumeroNFe, Serie, CodigoVerificacao, DataEmissao, CodigoMunicipio, ItemListaServico," &
-                                                           " Discriminacao, ValorServicos, ValorDeducoes, BaseCalculo, Aliquota, ValorIss, IssRetido, ValorLiquidoNfse, StatusNFe," &
-                                                           " DataCancelamento, ArquivoXML, Microcomputador, DataHoraImportacao)" &
-                                                           " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, GETDATE())", Conexao, Transacao)
-                        Dim Valores As Object() = {CaixaEntrada, Linha("TipoOperacao"), Linha("CNPJCPFEmitente"), Linha("RazaoSocialEmitente"), Linha("InscricaoMunicipalEmitente"),
-                                                   Linha("CNPJCPFTomador"), Linha("RazaoSocialTomador"), Linha("NumeroNFe"), Linha("Serie"), Linha("CodigoVerificacao"),
-                                                   DataOuNulo(Linha("DataEmissao")), Linha("CodigoMunicipio"), Linha("ItemListaServico"), Linha("Discriminacao"),
-                                                   Numero(Linha("ValorServicos")), Numero(Linha("ValorDeducoes")), Numero(Linha("BaseCalculo")), Numero(Linha("Aliquota")),
-                                                   Numero(Linha("ValorIss")), Linha("IssRetido"), Numero(Linha("ValorLiquidoNfse")), Linha("StatusNFe"),
-                                                   DataOuNulo(Linha("DataCancelamento")), Linha("ArquivoXML"), If(Workstation, "")}
-                        For i As Integer = 0 To Valores.Length - 1
+                    Dim Colunas As New List(Of String)
+                    Dim Valores As New List(Of Object)
+                    For Each Coluna As DataColumn In TabelaRFDNFS.Columns
+                        Colunas.Add(Coluna.ColumnName)
+                        If Coluna.ColumnName = "CaixaEntrada" Then
+                            Valores.Add(CaixaEntrada)
+                        ElseIf Coluna.ColumnName.StartsWith("Data") Then
+                            Valores.Add(DataOuNulo(Linha(Coluna)))
+                        ElseIf Coluna.ColumnName.StartsWith("Valor") Or Coluna.ColumnName = "BaseCalculo" Or Coluna.ColumnName = "AliquotaServicos" Then
+                            Valores.Add(Numero(Linha(Coluna)))
+                        Else
+                            Valores.Add(Linha(Coluna))
+                        End If
+                    Next
+                    Colunas.Add("Microcomputador") : Valores.Add(If(Workstation, ""))
+                    Using Insere As New OleDb.OleDbCommand("INSERT INTO RFDNFS (" & String.Join(", ", Colunas) & ", DataHoraGravacao) VALUES (" &
+                                                           String.Join(", ", Colunas.Select(Function(c) "?")) & ", GETDATE())", Conexao, Transacao)
+                        For i As Integer = 0 To Valores.Count - 1
                             Insere.Parameters.AddWithValue("@p" & i, Valores(i))
                         Next
                         Insere.ExecuteNonQuery()

@@ -118,9 +118,17 @@ Public Class M110M510
 
     Private Sub PopulaGrid(ByVal Tabela As String, ByVal Aliquota As String, ByVal dgv As DataGridView)
         Dim Valores As New List(Of Object)
-        Dim Dados As DataTable = Executa("SELECT COD_CRED, IND_CRED_ORI, " & Aliquota & ", COD_AJ, NUM_DOC, IND_AJ, VL_AJ, DT_REF, DESCR_AJ FROM " & Tabela & " (nolock)" &
+        Dim Colunas() As String = {"COD_CRED", "IND_CRED_ORI", Aliquota, "COD_AJ", "NUM_DOC", "IND_AJ", "VL_AJ", "DT_REF", "DESCR_AJ"}
+        Dim Dados As DataTable = Executa("SELECT " & String.Join(", ", Colunas) & " FROM " & Tabela & " (nolock)" &
                                          Onde(Valores, False, Aliquota) & " ORDER BY COD_CRED, COD_AJ, NUM_DOC", True, Valores)
-        dgv.DataSource = If(Dados, New DataTable)
+        If Dados Is Nothing Then
+            ' A reading that failed (its error already shown) leaves the grid empty, with its columns.
+            Dados = New DataTable
+            For Each Coluna As String In Colunas
+                Dados.Columns.Add(Coluna)
+            Next
+        End If
+        dgv.DataSource = Dados
     End Sub
 
     Public Function SelectRegistroM110() As Boolean

@@ -176,7 +176,7 @@ Partial Public Class R4010
 
 #End Region
 
-    ''' <summary>Puts the suspended deduction of the current row into its fields; its kind stays fixed while it is edited.</summary>
+    ''' <summary>Puts the suspended deduction of the current row into its fields (its kind stays fixed while it is edited) and lists its beneficiaries.</summary>
     Private Sub CarregarDedSuspSelecionado()
         Try
             txtSequencial_dedSusp.Text = DataGridDedSusp.CurrentRow.Cells("Sequencial").Value.ToString.Trim
@@ -184,6 +184,7 @@ Partial Public Class R4010
             txtvlrDedSusp.Text = DataGridDedSusp.CurrentRow.Cells("vlrDedSusp").Value.ToString.Trim
             AcaoDedSusp = "A"
             cmbindTpDeducao.Enabled = False
+            CarregarBenefPen_DedSusp()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         End Try

@@ -154,9 +154,9 @@ Partial Public Class R4020
         cmbisenImun.SelectedIndex = 0
 
         CriarColunasDataGridInfoProcRet()
-        DataGridIdePgto.Rows.Clear()
-        DataGridInfoPgto.Rows.Clear()
-        DataGridIdeAdv_InfoProcJud.Rows.Clear()
+        CriarColunasDataGridIdePgto()
+        CriarColunasDataGridInfoPgto()
+        CriarColunasDataGridIdeAdv_InfoProcJud()
 
         grpInfoPgto.Enabled = False
         grpRetencoes.Enabled = False

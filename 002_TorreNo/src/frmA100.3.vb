@@ -295,6 +295,20 @@ Partial Public Class frmA100
         End If
     End Sub
 
+    Private Sub btnImportar_Click(sender As System.Object, e As System.EventArgs) Handles btnImportar.Click
+        If CodigoCidadeCaixaEntrada <> "3550308" Then
+            MsgBox("Não Existe Importação para o Municipio da Caixa de Entrada", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If MsgBox("Iniciar o Processo de Importação das Notas Fiscais de Serviço para a Caixa de Entrada Selecionada?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
+
+        Dim NFS As New NFSCidade
+        If CodigoCidadeCaixaEntrada = "3550308" Then
+            NFS.ProcessaSaoPaulo(Me, CaixaEntrada, InscricaoMunicipal, RegimeTributario, TSPED)
+        End If
+    End Sub
+
     Private Function EspacosDireita(ByVal Conteudo As String, ByVal Tamanho As Integer) As String
         Return Mid(Conteudo.Trim & Space(Tamanho), 1, Tamanho)
     End Function

@@ -568,7 +568,7 @@ Partial Public Class frmRFDM220M620
 
         ' Only a description equal to this text, character for character, enables the button. Any
         ' change to it, even a trailing space, leaves the button disabled.
-        If txtDESCR_AJM220.Text = "Estorno gerado automaticamente pela tela RFDEstornoNFDevolucao" Then
+        If txtDESCR_AJM220.Text = "Estorno gerado automaticamente pela tela TORROREXEstornoNFDevolucao" Then
             btnNaoUtilizarM220.Enabled = True
         End If
     End Sub
@@ -635,7 +635,7 @@ Partial Public Class frmRFDM220M620
         TrataCamposChaveM620(True)
         btnNaoUtilizarM620.Enabled = False
 
-        If txtDESCR_AJM620.Text = "Estorno gerado automaticamente pela tela RFDEstornoNFDevolucao" Then
+        If txtDESCR_AJM620.Text = "Estorno gerado automaticamente pela tela TORROREXEstornoNFDevolucao" Then
             btnNaoUtilizarM620.Enabled = True
         End If
     End Sub

@@ -362,10 +362,11 @@ Partial Public Class frmTurboSpedImpMovDOC
     End Sub
 
     ''' <summary>
-    ''' Lists the ICMS or IPI conversion rules (the inbox's rule for that tax) that the incoming
-    ''' invoices of the day range lack, and offers the screen that adds them.
+    ''' Lists the ICMS, ICMS-SN or IPI conversion rules (the inbox's rule for that tax; the ICMS-SN
+    ''' rules, for a 3-digit CST, stand under the ICMS rule's name) that the incoming invoices of the
+    ''' day range lack, and offers the screen that adds them.
     ''' </summary>
-    Private Sub ConsultarRegrasConversao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConsultarRegrasConversaoICMS.Click, btnConsultarRegrasConversaoIPI.Click
+    Private Sub ConsultarRegrasConversao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConsultarRegrasConversaoICMS.Click, btnConsultarRegrasConversaoIPI.Click, btnConsultarRegrasConversaoICMSSN.Click
         If My.Settings.EstaServidorHistorico = "S" Then
             MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
             Exit Sub
@@ -386,6 +387,8 @@ Partial Public Class frmTurboSpedImpMovDOC
         If sender Is btnConsultarRegrasConversaoIPI Then
             CodigoImposto = "IPI"
             NomeRegraIntegracao = If(NomeRegraConversaoIPI, "")
+        ElseIf sender Is btnConsultarRegrasConversaoICMSSN Then
+            CodigoImposto = "ICMS-SN"
         End If
 
         If NomeRegraIntegracao.Trim.Length = 0 Then

@@ -88,6 +88,11 @@ Partial Public Class frmMenu
         If My.Settings.EstaServidorHistorico = "S" Then
             Me.Text = Me.Text & "    (BASE HISTÓRICA: " & My.Settings.ExercicioEscolhido & ")"
         End If
+
+        ' From here on the centralizer's base is asked every 9 s whether it was stopped for maintenance.
+        Me.TimerVerificaBaseParada.Interval = 9000
+        Me.TimerVerificaBaseParada.Enabled = True
+        Me.TimerVerificaBaseParada.Start()
     End Sub
 
     ''' <summary>

@@ -164,13 +164,13 @@ Public Class R4020Funcoes
 
     ''' <summary>Deletes the event of ID with everything kept under it.</summary>
     Public Sub ExcluiRegistroIDR4020()
-        For Each Filha As String In {TabelaInfoProcRet, TabelaRetencoes, TabelaInfoPgto, TabelaIdePgto}
+        For Each Filha As String In TabelasDoInfoPgto.Concat({TabelaInfoPgto, TabelaIdePgto})
             ReinfGrade.Exclui(Base(), Filha, ID, {}, {})
         Next
         SQL = ReinfGrade.Exclui(Base(), Tabela, ID, {}, {})
     End Sub
 
-    ''' <summary>Loads the event of ID with its payments, infoPgto, retentions and processes.</summary>
+    ''' <summary>Loads the event of ID with its payments, infoPgto, retentions, processes, court processes with their lawyers and payments abroad.</summary>
     Public Sub BuscaRegistroIDR4020()
         Dim Registro As DataTable = ReinfComum.Consultar(Base(), "SELECT * FROM " & Tabela & " WHERE ID = ?", ID.Trim)
         If Registro.Rows.Count = 0 Then Throw New Exception("Evento R-4020 " & ID & " não encontrado.")
@@ -193,6 +193,7 @@ Public Class R4020Funcoes
         DataSetRetencoes = New DataSet
         DataSetRetencoes.Tables.Add(ReinfComum.Consultar(Base(), "SELECT * FROM " & TabelaRetencoes & " WHERE ID = ?", ID.Trim))
         DataSetInfoProcRet = ReinfGrade.Busca(Base(), TabelaInfoProcRet, ID, {}, {})
+        BuscaSecoesEvento()
     End Sub
 
     ''' <summary>Lists in the grid the R-4020 events kept for the month (Ano, Mes).</summary>
@@ -279,6 +280,7 @@ Public Class R4020Funcoes
                                               ReinfComum.Opc(ns + "codSusp", ReinfComum.Campo(pr, "codSusp")),
                                               ColunasInfoProcRet.Skip(3).Select(Function(c) ReinfGrade.ValorOpc(ns + c, ReinfComum.Campo(pr, c)))))
                 Next
+                SecoesInfoPgtoXML(ns, infoPgto, Valores)
                 idePgto.Add(infoPgto)
             Next
             ideBenef.Add(idePgto)

@@ -63,7 +63,7 @@ Friend Module ReinfGrade
         Todos.AddRange(Valores)
         Todos.Add(Usuario)
         Todos.Add(Now)
-        Dim SQL As String = "INSERT INTO " & Tabela & " (" & String.Join(", ", Nomes) & ") VALUES (" & String.Join(", ", Nomes.Select(Function(n) "?")) & ")"
+        Dim SQL As String = "INSERT INTO " & Tabela & " (" & String.Join(", ", Nomes.Select(Function(n) "[" & n & "]")) & ") VALUES (" & String.Join(", ", Nomes.Select(Function(n) "?")) & ")"
         ReinfComum.Executar(ConnectionString, SQL, Todos.ToArray)
         Return SQL
     End Function

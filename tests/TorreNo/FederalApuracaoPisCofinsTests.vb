@@ -97,6 +97,17 @@ Public Class FederalApuracaoPisCofinsTests
     End Sub
 
     <Fact>
+    Public Sub AjusteCredito_Abre_ComAsListasDoAjusteEOAvisoDaChave()
+        Using Respostas As New RespostasMensagens, Tela As New TorreNo.frmRFDM110M510 With {.Ano = "2024", .Mes = "03", .Competencia = New Date(2024, 3, 1), .CaixaEntradaMatriz = "12345678000195"}
+            Tela.Show()
+            Application.DoEvents()
+            Assert.Equal(9, Controle(Of ComboBox)(Tela, "cmbCOD_AJM510").Items.Count)
+            Assert.Equal(0, Controle(Of DataGridView)(Tela, "dgvM115").Rows.Count)
+            Assert.StartsWith("Atenção! Os Campos Desabilitados", Respostas.Mensagens.Last)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AjusteCredito_DetalheM115DaGrade_VaiParaOsCampos()
         Using Tela As New TorreNo.frmRFDM110M510
             Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "dgvM115")

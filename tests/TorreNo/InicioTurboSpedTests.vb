@@ -158,6 +158,25 @@ Public Class InicioTurboSpedTests
 
 #End Region
 
+#Region "Filas do TurboSPED"
+
+    <Fact>
+    Public Sub FilasTSped_OsRecursosDasTelasTemAsImagensDasFilas()
+        ' Both queue screens read their ImageList (the red, yellow and green status balls, keyed 0
+        ' to 2) from their resources while they are built. (Under Mono the screens themselves stop
+        ' earlier, at their Chart, which Mono does not implement.)
+        For Each Tipo As Type In New Type() {GetType(TorreNo.frmAppFilasTSped), GetType(TorreNo.frmAppFilasTSped_Preto)}
+            Dim Recursos As New System.ComponentModel.ComponentResourceManager(Tipo)
+            Using Imagens As New ImageList
+                Imagens.ImageStream = CType(Recursos.GetObject("ImageList1.ImageStream"), ImageListStreamer)
+                Imagens.Images.SetKeyName(2, "ico-ball-green.png")
+                Assert.Equal(16, Imagens.Images(2).Width)
+            End Using
+        Next
+    End Sub
+
+#End Region
+
     ''' <summary>Answers each message box opened on this thread, keeping its text.</summary>
     Private NotInheritable Class RespostasMensagens
         Implements IDisposable
