@@ -397,9 +397,9 @@ Public Class R1400
             dtAdapter.Fill(Dataset, "TabelaR1400")
 
             SQL = "SELECT * FROM R1400"
-            SQL = SQL & " WHERE ANO                         =" & Funcoes.aspas(ANO)
+            SQL = SQL & " WHERE ANO                         =" & Funcoes.aspas(IIf(Val(MES) = 1, Val(ANO) - 1, ANO))
 
-            SQL = SQL & " AND   MES                         =" & Funcoes.aspas(MES - 1)
+            SQL = SQL & " AND   MES                         =" & Funcoes.aspas(IIf(Val(MES) = 1, 12, MES - 1))
             SQL = SQL & " AND   CaixaEntrada                =" & Funcoes.aspas(CaixaEntrada)
             SQL = SQL & " AND   Origem                      ='I'"
             SQL = SQL & " AND   ISNULL(VL_SLD_PERIODO,0)    >0"

@@ -215,4 +215,93 @@ Partial Public Class frmGadgetMenu
 
         mInv.ShowDialog()
     End Sub
+
+    Private Sub mnu1925_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1925.Click
+        '--------------- Verifica Segurança do Usuário para esta Tela -------------
+        Try
+            Dim mSEG As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim mUsuAut As Boolean = mSEG.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario)
+            If mUsuAut = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        '----------- Verifica Se Caixa de Entrada é Válida para Executar Processo -----------
+        Dim mCxaEntradaValida As Boolean
+        mCxaEntradaValida = cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>"
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        mCxaEntradaValida = CaixaEntradaSelecionada.Trim.Length = 0
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+        If CaixaEntradaBloqueada = True Then Exit Sub
+        '-------------------------------------------------------------------------------------
+        Dim mTela As New frmR1925
+        mTela.Text = "Informações Adicionais - Sub-Apuração ICMS  -  (" & cmbCaixaEntrada.Text.Trim & ")"
+
+        mTela.CaixaEntrada = CaixaEntradaSelecionada
+        mTela.ConnectionStringSPED = ConnectionStringSPED
+        mTela.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        mTela.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        mTela.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        mTela.ShowDialog()
+    End Sub
+
+    Private Sub mnu1926_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1926.Click
+        '--------------- Verifica Segurança do Usuário para esta Tela -------------
+        Try
+            Dim mSEG As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            Dim mUsuAut As Boolean = mSEG.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario)
+            If mUsuAut = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        '----------- Verifica Se Caixa de Entrada é Válida para Executar Processo -----------
+        Dim mCxaEntradaValida As Boolean
+        mCxaEntradaValida = cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>"
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        mCxaEntradaValida = CaixaEntradaSelecionada.Trim.Length = 0
+        If mCxaEntradaValida = True Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+        If CaixaEntradaBloqueada = True Then Exit Sub
+        '-------------------------------------------------------------------------------------
+        Dim mTela As New frmR1926
+        mTela.Text = "Obrigações do ICMS a Recolher - Sub-Apuração ICMS  -  (" & cmbCaixaEntrada.Text.Trim & ")"
+
+        mTela.CaixaEntrada = CaixaEntradaSelecionada
+        mTela.ConnectionStringSPED = ConnectionStringSPED
+        mTela.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        mTela.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        mTela.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        mTela.ShowDialog()
+    End Sub
+
 End Class

@@ -355,4 +355,113 @@ Partial Public Class frmGadgetMenu
         prgBlocoF120_Compilado.ShowDialog()
 
     End Sub
+
+    ''' <summary>
+    ''' Opens the F700 screen for miscellaneous deductions. It has the same checks as F130.
+    ''' </summary>
+    Private Sub mnuF700_Click(sender As Object, e As EventArgs) Handles mnuF700.Click
+
+        Try
+            Dim objSeguranca As Seguranca = New Seguranca(My.Settings.UsuarioLogin)
+            If objSeguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        If RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If IndAtivSPEDFederal.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Indicador de Atividade. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim prgBlocoF700 As frmF700 = New frmF700
+
+        prgBlocoF700.Text = "Deduções Diversas -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        prgBlocoF700.CaixaEntrada = CaixaEntradaSelecionada
+        prgBlocoF700.ConnectionStringSPED = ConnectionStringSPED
+        prgBlocoF700.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        prgBlocoF700.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        prgBlocoF700.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        prgBlocoF700.MySettingsExercicioEscolhido = ExercicioEscolhido
+        prgBlocoF700.TSPED = TSPED
+        prgBlocoF700.ShowDialog()
+
+    End Sub
+
+    ''' <summary>
+    ''' Opens the F800 screen for credits from incorporation, merger and split events. It has the
+    ''' same checks as F130.
+    ''' </summary>
+    Private Sub mnuF800_Click(sender As Object, e As EventArgs) Handles mnuF800.Click
+
+        Try
+            Dim objSeguranca As Seguranca = New Seguranca(My.Settings.UsuarioLogin)
+            If objSeguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then Exit Sub
+
+        If RegimeTributario.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Regime Tributário. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If IndAtivSPEDFederal.Trim.Length = 0 Then
+            MsgBox("Caixa de Entrada Não Possui Configurado o Indicador de Atividade. Impossivel Prosseguir o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+
+        Dim prgF800_Compilado As frmF800 = New frmF800
+
+        prgF800_Compilado.Text = "Créditos Decorrentes de Eventos de Incorporação, Fusão e Cisão -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        prgF800_Compilado.CaixaEntrada = CaixaEntradaSelecionada
+        prgF800_Compilado.ConnectionStringSPED = ConnectionStringSPED
+        prgF800_Compilado.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        prgF800_Compilado.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        prgF800_Compilado.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        prgF800_Compilado.MySettingsExercicioEscolhido = ExercicioEscolhido
+        prgF800_Compilado.TSPED = TSPED
+        prgF800_Compilado.ShowDialog()
+
+
+    End Sub
+
 End Class

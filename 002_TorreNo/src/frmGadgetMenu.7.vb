@@ -422,4 +422,86 @@ Partial Public Class frmGadgetMenu
 
         myForm.ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Every handler runs the same gates in the same order: screen permission, a specific inbox
+    ''' chosen in the combo, a non-blank inbox id, and the inbox not blocked. Most handlers then
+    ''' load the inbox record and open the tool as a modal dialog.
+    ''' </summary>
+    Private Sub mnuInfoSobreValoresAgregados_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuInfoSobreValoresAgregados.Click
+        Dim UsuarioNaoTemAcesso As Boolean
+
+        ' Only the permission check is inside this Try. Any error while checking shows the message
+        ' and exits, so a failed check never opens the screen.
+        Try
+            ' VERIFICAR PERMISSÃO DE ACESSO A ESTA FUNCIONALIDADE
+            Dim oSeg As Seguranca = New Seguranca(My.Settings.UsuarioLogin)
+
+            ' The clicked menu item is passed as sender, so the permission is decided per item and
+            ' not per form.
+            UsuarioNaoTemAcesso = Not oSeg.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario)
+
+            If UsuarioNaoTemAcesso = True Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        'VERIFICA SE ESTÁ SELECIONADA UMA CAIXA DE ENTRADA 
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            ' The placeholder entry stands for all permitted inboxes. It is treated the same as
+            ' having nothing selected, because these tools work on a single inbox.
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        ' This runs outside the Try, so it relies on CaixaEntradaSelecionada already being set
+        ' (possibly to an empty string). Trim on Nothing would throw.
+        If Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If Me.CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim myForm As frmR1400 = New frmR1400()
+
+        Dim oCX As CaixaEntrada = New CaixaEntrada(ConnectionStringDB2, ConnectionStringDB)
+        ' The DB connection string is set again after construction, so the record is read from
+        ' ConnectionStringDB whatever the constructor chose.
+        oCX.DB.ConnectionString = ConnectionStringDB
+        oCX.Identificacao = CaixaEntradaSelecionada
+        ' If the inbox record cannot be loaded, the form built above is dropped without being
+        ' shown and without a message.
+        If oCX.SelectRegistro = False Then
+            Exit Sub
+        End If
+
+        myForm.Text = "Informação sobre valores agregados -   (" & cmbCaixaEntrada.Text.Trim & ")"
+        myForm.CaixaEntrada = CaixaEntradaSelecionada
+        myForm.NomeCaixaEntrada = NomeCaixaEntrada
+        myForm.MySettingsConnectionStringSPED = ConnectionStringDB
+        myForm.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        myForm.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        myForm.MySettingsIDCentralizador = IDCentralizador
+        myForm.MySettingsUsuarioLogin = UsuarioLogin
+        myForm.Origem = "T" 'tsped
+        myForm.BaseSPED = "N"
+        myForm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        myForm.MySettingsExercicioEscolhido = ExercicioEscolhido
+        myForm.UF = oCX.UF
+        myForm.COD_AJ_APUR_36 = oCX.COD_AJ_APUR_36
+        ' DoEvents lets the wait cursor paint before ShowDialog blocks this thread until the tool
+        ' is closed.
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+        myForm.ShowDialog()
+
+    End Sub
+
 End Class

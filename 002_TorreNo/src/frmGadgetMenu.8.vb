@@ -403,4 +403,106 @@ Partial Public Class frmGadgetMenu
 
 
     End Sub
+
+    ''' <summary>
+    ''' Opens the PIS/PASEP withheld-at-source register (1300).
+    ''' </summary>
+    Private Sub mnu1300_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu1300.Click
+        'Usado para tratar permissão de usuário
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            If Seguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        ' The same form class serves both withheld-tax registers. Tabela picks the table, here
+        ' "R1300F".
+        Dim frmFrmR1300F As New frmR1300F
+        frmFrmR1300F.Tabela = "R1300F"
+        frmFrmR1300F.Text = "Valores Retidos na Fonte - PIS/PASEP (1300) -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmFrmR1300F.CaixaEntrada = CaixaEntradaSelecionada
+        frmFrmR1300F.ConnectionStringSPED = ConnectionStringSPED
+        frmFrmR1300F.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        frmFrmR1300F.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        frmFrmR1300F.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmFrmR1300F.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
+        frmFrmR1300F.TSPED = TSPED
+
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+
+        frmFrmR1300F.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the COFINS withheld-at-source register (1700). It differs from the 1300 action only in
+    ''' Tabela and the window title.
+    ''' </summary>
+    Private Sub mnu1700_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu1700.Click
+        'Usado para tratar permissão de usuário
+        Try
+            Dim Seguranca As New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+
+            If Seguranca.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim frmFrmR1700F As New frmR1300F
+        ' Same form class as the 1300 register, pointed at table "R1700F".
+        frmFrmR1700F.Tabela = "R1700F"
+        frmFrmR1700F.Text = "Valores Retidos na Fonte - COFINS (1700) -    (" & cmbCaixaEntrada.Text.Trim & ")"
+        frmFrmR1700F.CaixaEntrada = CaixaEntradaSelecionada
+        frmFrmR1700F.ConnectionStringSPED = ConnectionStringSPED
+        frmFrmR1700F.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        frmFrmR1700F.MySettingsConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        frmFrmR1700F.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmFrmR1700F.MySettingsExercicioEscolhido = Diversos.ExercicioEscolhido
+        frmFrmR1700F.TSPED = TSPED
+        Me.Cursor = Cursors.WaitCursor
+        Application.DoEvents()
+
+        frmFrmR1700F.ShowDialog()
+    End Sub
+
 End Class

@@ -291,4 +291,86 @@ Partial Public Class frmGadgetMenu
             Tela.ShowDialog()
         End If
     End Sub
+
+    Private Sub MnuBlocoK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBlocoK.Click
+        Dim Tela As frmBlocoK, CX As CaixaEntrada
+        Try
+            Dim Seg As New Seguranca(My.Settings.UsuarioLogin)
+            If Seg.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If Me.cmbCaixaEntrada.SelectedIndex = -1 Or Me.cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+        ElseIf Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+        Else
+            If Me.CaixaEntradaBloqueada = True Then Exit Sub
+            ' The record is needed for TipoLeiauteK010. If the lookup fails, the handler exits
+            ' without any message.
+            CX = New CaixaEntrada(ConnectionStringDB2, ConnectionStringDB)
+            CX.DB.ConnectionString = ConnectionStringDB
+            CX.Identificacao = Me.CaixaEntradaSelecionada
+            If CX.SelectRegistro = False Then Exit Sub
+            Tela = New frmBlocoK
+            Tela.Text = "Inventário Bloco K -    (" & Me.cmbCaixaEntrada.Text.Trim & ")"
+            Tela.CaixaEntrada = Me.CaixaEntradaSelecionada
+            ' This assignment changes the form's own field, so once it runs, every later screen
+            ' opened from this menu receives ConnectionStringDB as its SPED connection whenever
+            ' the SPED string started out empty.
+            If ConnectionStringSPED.ToString.Length = 0 Then ConnectionStringSPED = ConnectionStringDB
+            Tela.ConnectionStringSPED = Me.ConnectionStringSPED
+            Tela.PRD = Me.PRD : Tela.INTE = Me.INTE
+            Tela.TSPED = Me.TSPED
+            Tela.UsuarioLogin = My.Settings.UsuarioLogin
+            Tela.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+            Tela.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+            Tela.TelaOrigem = "GADGETS"
+            Tela.EstaServidorHistorico = My.Settings.EstaServidorHistorico
+            Tela.TipoLeiauteK010 = CX.TipoLeiauteK010
+            Me.Cursor = Cursors.WaitCursor : Application.DoEvents()
+            Tela.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub btnTabelaObsAjustes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTabelaObsAjustes.Click
+        Dim Tela As frmObservacoes
+        Try
+            Dim Seg As New Seguranca(My.Settings.UsuarioLogin)
+            If Seg.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If Me.cmbCaixaEntrada.SelectedIndex = -1 Or Me.cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+        ElseIf Me.CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+        Else
+            If Me.CaixaEntradaBloqueada = True Then Exit Sub
+            Tela = New frmObservacoes
+            ' The inbox name is appended to the title set in the designer rather than replacing
+            ' it.
+            Tela.Text = Tela.Text & " -    (" & Me.cmbCaixaEntrada.Text.Trim & ")"
+            Tela.CaixaEntrada = Me.CaixaEntradaSelecionada
+            ' This screen receives ConnectionStringDB as its SPED connection, not
+            ' Me.ConnectionStringSPED.
+            Tela.ConnectionStringSPED = ConnectionStringDB
+            Tela.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+            Tela.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+            Tela.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+            Me.Cursor = Cursors.WaitCursor : Application.DoEvents()
+            Tela.ShowDialog()
+        End If
+    End Sub
+
 End Class

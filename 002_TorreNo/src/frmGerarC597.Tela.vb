@@ -17,6 +17,8 @@ Partial Public Class frmGerarC597
     ''' </summary>
     Private Sub DataGridView1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         If e.RowIndex < 0 Then Exit Sub
+        ' Deleting takes the processed rows of the list.
+        btnExcluir.Enabled = (cmbStatus.Text = "Processados")
         Dim Linha As System.Windows.Forms.DataGridViewRow = DataGridView1.Rows(e.RowIndex)
 
         VL_BC_ICMS = ValorDaCelula(Linha, "C170_VL_BC_ICMSOriginal", "VL_BC_ICMS")

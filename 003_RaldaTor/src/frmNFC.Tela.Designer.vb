@@ -33,6 +33,12 @@ Partial Class frmNFC
         Me.DataGridItens = New System.Windows.Forms.DataGridView()
         Me.BarraStatus = New System.Windows.Forms.StatusStrip()
         Me.lblStatusProgressBar = New System.Windows.Forms.ToolStripProgressBar()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.btnNumeroNFInexistentes = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.lblSerie = New System.Windows.Forms.ToolStripLabel()
+        Me.cmbSerie = New System.Windows.Forms.ToolStripComboBox()
+        Me.btnSerieEspecifica = New System.Windows.Forms.ToolStripButton()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ToolStrip1.SuspendLayout()
         Me.tabDadosNF.SuspendLayout()
@@ -53,7 +59,7 @@ Partial Class frmNFC
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnSair, Me.ToolStripSeparator1, Me.btnRefresh, Me.btnNumero, Me.ToolStripSeparator6, Me.btnOpcoes, Me.SeparatorbtnOpcoes, Me.Label111, Me.cmbTipoMovimento, Me.ToolStripSeparator2, Me.lblStatus, Me.cmbStatus})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnSair, Me.ToolStripSeparator1, Me.btnRefresh, Me.btnNumero, Me.ToolStripSeparator6, Me.btnOpcoes, Me.SeparatorbtnOpcoes, Me.Label111, Me.cmbTipoMovimento, Me.ToolStripSeparator2, Me.lblStatus, Me.cmbStatus, Me.ToolStripSeparator5, Me.lblSerie, Me.cmbSerie, Me.btnSerieEspecifica})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(1075, 25)
@@ -76,7 +82,7 @@ Partial Class frmNFC
         '
         'btnOpcoes
         '
-        Me.btnOpcoes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnRelatorioGrid, Me.btnExcel, Me.sepBuscarEventosSefaz, Me.btnBuscarEventosSefaz, Me.sepGerarTicketTSPED, Me.btnGerarTicketTSPED})
+        Me.btnOpcoes.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnRelatorioGrid, Me.btnExcel, Me.sepBuscarEventosSefaz, Me.btnBuscarEventosSefaz, Me.sepGerarTicketTSPED, Me.btnGerarTicketTSPED, Me.ToolStripSeparator4, Me.btnNumeroNFInexistentes})
         Me.btnOpcoes.Name = "btnOpcoes"
         Me.btnOpcoes.Text = "Opções"
         '
@@ -99,6 +105,29 @@ Partial Class frmNFC
         '
         Me.btnGerarTicketTSPED.Name = "btnGerarTicketTSPED"
         Me.btnGerarTicketTSPED.Text = "Gerar Ticket TSPED"
+        '
+        'btnNumeroNFInexistentes
+        '
+        Me.btnNumeroNFInexistentes.Name = "btnNumeroNFInexistentes"
+        Me.btnNumeroNFInexistentes.Text = "Verificar Número NFC-e Inexistente"
+        '
+        'lblSerie
+        '
+        Me.lblSerie.Name = "lblSerie"
+        Me.lblSerie.Text = "Série"
+        '
+        'cmbSerie
+        '
+        Me.cmbSerie.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbSerie.Items.AddRange(New Object() {"<todos>"})
+        Me.cmbSerie.Name = "cmbSerie"
+        Me.cmbSerie.Size = New System.Drawing.Size(70, 25)
+        '
+        'btnSerieEspecifica
+        '
+        Me.btnSerieEspecifica.Name = "btnSerieEspecifica"
+        Me.btnSerieEspecifica.Text = "Série"
+        Me.btnSerieEspecifica.ToolTipText = "Filtrar Série Específica"
         '
         'Label111
         '

@@ -17,4 +17,9 @@ Partial Public Class frmRFDMonitorValidacaoNova
         If e.RowIndex >= 0 Then DataGridItens.Rows(e.RowIndex).ErrorText = "Valor Não Permitido em " & DataGridItens.Columns(e.ColumnIndex).HeaderText
     End Sub
 
+    ''' <summary>The error a typed value left on the row goes once the edit ends with a value taken.</summary>
+    Private Sub DataGridItens_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridItens.CellEndEdit
+        DataGridItens.Rows(e.RowIndex).ErrorText = ""
+    End Sub
+
 End Class
