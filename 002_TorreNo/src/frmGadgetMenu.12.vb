@@ -386,4 +386,58 @@ Partial Public Class frmGadgetMenu
         frm.UsuarioLogin = My.Settings.UsuarioLogin
         frm.ShowDialog()
     End Sub
+
+    ''' <summary>
+    ''' Opens the ICMS evolution chart for the selected inbox after the common gates.
+    ''' </summary>
+    Private Sub mnuEvolucaoImpostosSefaz_Click(sender As Object, e As EventArgs) Handles mnuEvolucaoImpostosSefaz.Click
+        'VERIFICAÇÃO SE O USUÁRIO POSSUI PERMISSÃO DE ACESSO NA TELA
+
+        Try
+            Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
+            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                Dim texto As String = "Usuário Sem Permissão de Acesso!"
+                MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        'VERIFICA SE TEM CAIXA DE ENTRADA SELECIONADA:
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            Dim texto As String = "Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            Dim texto As String = "Selecione Uma Caixa de Entrada"
+            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim frm As New frmEvolucaoImpostosSefaz
+        frm.Text = "Evolução do ICMS Apurado -  (" + cmbCaixaEntrada.Text.Trim + ")"
+        frm.CaixaEntrada = CaixaEntradaSelecionada
+
+        ' VB compares Nothing as equal to "", so an unset ConnectionStringSPED also falls back to
+        ' ConnectionStringDB.
+        If (ConnectionStringSPED = "") Then
+            frm.ConnectionStringSPED = ConnectionStringDB
+        Else
+            frm.ConnectionStringSPED = ConnectionStringSPED
+        End If
+
+        frm.MySettingsExercicioEscolhido = ExercicioEscolhido
+        frm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frm.TSPED = TSPED
+        frm.ShowDialog()
+    End Sub
 End Class

@@ -437,4 +437,42 @@ Partial Public Class frmGadgetMenu
 
 #End Region
 
+    Private Sub mnu711_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu711.Click
+        ' Any exception from the permission lookup counts as a refusal: its text is shown and the
+        ' screen does not open. This check runs before the inbox checks, so a user without access
+        ' never sees the inbox prompts.
+        Try
+            Dim AutorizacaoUsuario As New TORROREXFuncoes.Seguranca(My.MySettings.Default.UsuarioLogin)
+            If Not AutorizacaoUsuario.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada Then
+            Exit Sub
+        End If
+
+        Dim frmSpedReinf As New TORROREXReinfPrincipal
+
+        frmSpedReinf.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        frmSpedReinf.ConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+
+        frmSpedReinf.CaixaEntrada = CaixaEntradaSelecionada
+        ' GCD is passed only to the Reinf screen.
+        frmSpedReinf.GCD = GCD
+        frmSpedReinf.ShowDialog()
+    End Sub
 End Class

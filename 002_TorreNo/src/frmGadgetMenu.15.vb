@@ -420,4 +420,54 @@ Partial Public Class frmGadgetMenu
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
     End Sub
+
+    ''' <summary>
+    ''' Opens R-2055 for the selected inbox. The login is passed from Diversos.UsuarioLogin, not
+    ''' from My.Settings.
+    ''' </summary>
+    Private Sub mnuR2055_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuR2055.Click
+        Try
+            Dim Seguranca As New Seguranca(My.Settings.UsuarioLogin)
+
+            If Not Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch Ex As Exception
+            MsgBox(Ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada Then
+            Exit Sub
+        End If
+
+        Dim objCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
+        objCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
+        objCaixaEntrada.Identificacao = Me.CaixaEntradaSelecionada
+        If Not objCaixaEntrada.SelectRegistro Then
+            Exit Sub
+        End If
+
+        Dim objfrmR2055 As New R2055
+
+        objfrmR2055.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
+        objfrmR2055.ConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
+        objfrmR2055.CaixaEntrada = Me.CaixaEntradaSelecionada
+        objfrmR2055.MySettingsUsuarioLogin = Diversos.UsuarioLogin
+        ' The economic group comes from the loaded inbox record.
+        objfrmR2055.GrupoEconomico = objCaixaEntrada.GrupoEconomico
+
+        objfrmR2055.ShowDialog()
+    End Sub
 End Class

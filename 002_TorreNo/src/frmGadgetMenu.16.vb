@@ -390,4 +390,48 @@ Partial Public Class frmGadgetMenu
         R4010.ShowDialog()
 
     End Sub
+
+    Private Sub mnuLanctoD737_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLanctoD737.Click
+        Try
+            Dim Permissao As New Seguranca(My.Settings.UsuarioLogin)
+            If Permissao.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
+                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation + vbOKOnly, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End Try
+
+        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
+            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        ElseIf CaixaEntradaSelecionada.Trim.Length = 0 Then
+            MsgBox("Selecione Uma Caixa de Entrada", vbInformation + vbOKOnly, "MENSAGEM")
+            Exit Sub
+        End If
+
+        If CaixaEntradaBloqueada = True Then
+            Exit Sub
+        End If
+
+        Dim Gestao As New frmGerarD737
+        Gestao.Text = "Lanctos. de Ajustes em NF/Documento Específicos (D737) -    (" + cmbCaixaEntrada.Text.Trim + ")"
+        Gestao.Bloco = "C"
+        Gestao.CaixaEntrada = CaixaEntradaSelecionada
+        Gestao.ConnectionStringSPED = ConnectionStringSPED
+        Gestao.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
+        Gestao.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
+        Gestao.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        Gestao.MySettingsExercicioEscolhido = ExercicioEscolhido
+        Gestao.TSPED = TSPED
+        Gestao.NomeCaixaEntrada = NomeCaixaEntrada
+        Gestao.MySettingsUsuarioLogin = UsuarioLogin
+
+        Me.Cursor = Cursors.WaitCursor
+        System.Windows.Forms.Application.DoEvents()
+
+        Gestao.ShowDialog()
+
+    End Sub
 End Class

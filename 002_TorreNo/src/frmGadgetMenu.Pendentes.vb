@@ -309,61 +309,6 @@ Partial Public Class frmGadgetMenu
         Divergencias.ShowDialog()
     End Sub
 
-    ' mnuEvolucaoImpostosSefaz_Click, from frmGadgetMenu.12.vb: opens a screen that exists nowhere: frmEvolucaoImpostosSefaz
-    ''' <summary>
-    ''' Opens the ICMS evolution chart for the selected inbox after the common gates.
-    ''' </summary>
-    Private Sub mnuEvolucaoImpostosSefaz_Click(sender As Object, e As EventArgs) Handles mnuEvolucaoImpostosSefaz.Click
-        'VERIFICAÇÃO SE O USUÁRIO POSSUI PERMISSÃO DE ACESSO NA TELA
-
-        Try
-            Dim verificaSenha As TORROREXFuncoes.Seguranca = New TORROREXFuncoes.Seguranca(My.Settings.UsuarioLogin)
-            If verificaSenha.TelaAutorizada(Diversos.ConnectionStringDB2, sender, PerfilUsuario) = False Then
-                Dim texto As String = "Usuário Sem Permissão de Acesso!"
-                MsgBox(texto, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        'VERIFICA SE TEM CAIXA DE ENTRADA SELECIONADA:
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            Dim texto As String = "Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas"
-            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-            Dim texto As String = "Selecione Uma Caixa de Entrada"
-            MsgBox(texto, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-
-        If CaixaEntradaBloqueada = True Then
-            Exit Sub
-        End If
-
-        Dim frm As New frmEvolucaoImpostosSefaz
-        frm.Text = "Evolução do ICMS Apurado -  (" + cmbCaixaEntrada.Text.Trim + ")"
-        frm.CaixaEntrada = CaixaEntradaSelecionada
-
-        ' VB compares Nothing as equal to "", so an unset ConnectionStringSPED also falls back to
-        ' ConnectionStringDB.
-        If (ConnectionStringSPED = "") Then
-            frm.ConnectionStringSPED = ConnectionStringDB
-        Else
-            frm.ConnectionStringSPED = ConnectionStringSPED
-        End If
-
-        frm.MySettingsExercicioEscolhido = ExercicioEscolhido
-        frm.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
-        frm.TSPED = TSPED
-        frm.ShowDialog()
-    End Sub
-
     ' mnuRegistro0500_Click, from frmGadgetMenu.12.vb: opens a screen that exists nowhere: frmTORROREXRegistro0500
     ''' <summary>
     ''' Opens the chart-of-accounts (0500) form after the common gates and passes the inbox settings
@@ -545,46 +490,6 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' mnu711_Click, from frmGadgetMenu.14.vb: opens a screen that exists nowhere: TORROREXReinfPrincipal
-    Private Sub mnu711_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu711.Click
-        ' Any exception from the permission lookup counts as a refusal: its text is shown and the
-        ' screen does not open. This check runs before the inbox checks, so a user without access
-        ' never sees the inbox prompts.
-        Try
-            Dim AutorizacaoUsuario As New TORROREXFuncoes.Seguranca(My.MySettings.Default.UsuarioLogin)
-            If Not AutorizacaoUsuario.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaBloqueada Then
-            Exit Sub
-        End If
-
-        Dim frmSpedReinf As New TORROREXReinfPrincipal
-
-        frmSpedReinf.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        frmSpedReinf.ConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-
-        frmSpedReinf.CaixaEntrada = CaixaEntradaSelecionada
-        ' GCD is passed only to the Reinf screen.
-        frmSpedReinf.GCD = GCD
-        frmSpedReinf.ShowDialog()
-    End Sub
-
     ' RelatoriosDeServicosMenuItem_Click, from frmGadgetMenu.14.vb: opens a screen that exists nowhere: frmTORROREXDivergenciasServicos
     Private Sub RelatoriosDeServicosMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RelatoriosDeServicosMenuItem.Click
         Try
@@ -643,57 +548,6 @@ Partial Public Class frmGadgetMenu
         frmDivergenciaServicos.ShowDialog()
         Me.Cursor = Cursors.Default
 
-    End Sub
-
-    ' mnuR2055_Click, from frmGadgetMenu.15.vb: opens a screen that exists nowhere: R2055
-    ''' <summary>
-    ''' Opens R-2055 for the selected inbox. The login is passed from Diversos.UsuarioLogin, not
-    ''' from My.Settings.
-    ''' </summary>
-    Private Sub mnuR2055_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuR2055.Click
-        Try
-            Dim Seguranca As New Seguranca(My.Settings.UsuarioLogin)
-
-            If Not Seguranca.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) Then
-                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch Ex As Exception
-            MsgBox(Ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", MsgBoxStyle.Information, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaBloqueada Then
-            Exit Sub
-        End If
-
-        Dim objCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
-        objCaixaEntrada.DB.ConnectionString = Diversos.ConnectionStringDB
-        objCaixaEntrada.Identificacao = Me.CaixaEntradaSelecionada
-        If Not objCaixaEntrada.SelectRegistro Then
-            Exit Sub
-        End If
-
-        Dim objfrmR2055 As New R2055
-
-        objfrmR2055.ConnectionStringMYGASGER = Diversos.ConnectionStringDB2
-        objfrmR2055.ConnectionStringCENTRALIZADOR = Diversos.ConnectionStringDB
-        objfrmR2055.CaixaEntrada = Me.CaixaEntradaSelecionada
-        objfrmR2055.MySettingsUsuarioLogin = Diversos.UsuarioLogin
-        ' The economic group comes from the loaded inbox record.
-        objfrmR2055.GrupoEconomico = objCaixaEntrada.GrupoEconomico
-
-        objfrmR2055.ShowDialog()
     End Sub
 
     ' mnuRelNFArmazenGeral_Click, from frmGadgetMenu.15.vb: opens a screen that exists nowhere: frmRelNFArmazenGeral
@@ -821,51 +675,6 @@ Partial Public Class frmGadgetMenu
         Gestao.NomeCaixaEntrada = NomeCaixaEntrada
         Gestao.MySettingsUsuarioLogin = UsuarioLogin
         Gestao.PerfilCX = Perfil.Perfil
-
-        Me.Cursor = Cursors.WaitCursor
-        System.Windows.Forms.Application.DoEvents()
-
-        Gestao.ShowDialog()
-
-    End Sub
-
-    ' mnuLanctoD737_Click, from frmGadgetMenu.16.vb: opens a screen that exists nowhere: frmGerarD737
-    Private Sub mnuLanctoD737_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLanctoD737.Click
-        Try
-            Dim Permissao As New Seguranca(My.Settings.UsuarioLogin)
-            If Permissao.TelaAutorizada(ConnectionStringDB2, sender, PerfilUsuario) = False Then
-                MsgBox("Usuário Sem Permissão de Acesso!", vbExclamation + vbOKOnly, "MENSAGEM")
-                Exit Sub
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, vbCritical + vbOKOnly, "MENSAGEM")
-            Exit Sub
-        End Try
-
-        If cmbCaixaEntrada.SelectedIndex = -1 Or cmbCaixaEntrada.Text = "<todas as caixas de entrada que tenho permissão>" Then
-            MsgBox("Selecione Uma Caixa de Entrada Específica na Barra de Ferramentas", vbInformation + vbOKOnly, "MENSAGEM")
-            Exit Sub
-        ElseIf CaixaEntradaSelecionada.Trim.Length = 0 Then
-            MsgBox("Selecione Uma Caixa de Entrada", vbInformation + vbOKOnly, "MENSAGEM")
-            Exit Sub
-        End If
-
-        If CaixaEntradaBloqueada = True Then
-            Exit Sub
-        End If
-
-        Dim Gestao As New frmGerarD737
-        Gestao.Text = "Lanctos. de Ajustes em NF/Documento Específicos (D737) -    (" + cmbCaixaEntrada.Text.Trim + ")"
-        Gestao.Bloco = "C"
-        Gestao.CaixaEntrada = CaixaEntradaSelecionada
-        Gestao.ConnectionStringSPED = ConnectionStringSPED
-        Gestao.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
-        Gestao.MySettingsConnectionStringCENTRALIZADOR = ConnectionStringDB
-        Gestao.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
-        Gestao.MySettingsExercicioEscolhido = ExercicioEscolhido
-        Gestao.TSPED = TSPED
-        Gestao.NomeCaixaEntrada = NomeCaixaEntrada
-        Gestao.MySettingsUsuarioLogin = UsuarioLogin
 
         Me.Cursor = Cursors.WaitCursor
         System.Windows.Forms.Application.DoEvents()

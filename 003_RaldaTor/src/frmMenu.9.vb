@@ -48,6 +48,7 @@ Partial Public Class frmMenu
         frmPainel.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
         frmPainel.MySettingsCaixasEntradasRestritas = My.Settings.CaixasEntradasRestritas
         frmPainel.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
+        frmPainel.MySettingsPermGestaoCompetencia = My.Settings.PermGestaoProcesso
         frmPainel.TipoClienteGestaoEmalote = TipoClienteGestaoEmalote
         frmPainel.TSPED = TSPED
         frmPainel.ShowDialog()
@@ -67,6 +68,7 @@ Partial Public Class frmMenu
         frmEntregas.MySettingsCaixasEntradasRestritas = My.Settings.CaixasEntradasRestritas
         frmEntregas.MySettingsEstaServidorHistorico = My.Settings.EstaServidorHistorico
         frmEntregas.MySettingsPerfilUsuario = My.Settings.PerfilUsuario
+        frmEntregas.MySettingsPermGestaoCompetencia = My.Settings.PermGestaoProcesso
         frmEntregas.MySettingsNomeCentralizador = My.Settings.NomeCentralizador
         frmEntregas.TipoClienteGestaoEmalote = TipoClienteGestaoEmalote
         frmEntregas.TSPED = TSPED
