@@ -39,6 +39,12 @@ Public Class R1921
     Public DT_DOC As String = ""
     Public COD_ITEM As String = ""
     Public VL_AJ_ITEM As String = ""
+    ''' <summary>The typed value as a decimal parameter, read as SQLDecimal reads it; empty gives NULL.</summary>
+    Private Function ValorDecimal(ByVal Valor As String) As Object
+        Dim Texto As String = Funcoes.SQLDecimal(Valor)
+        If Texto = "NULL" Then Return DBNull.Value
+        Return Decimal.Parse(Texto, Globalization.CultureInfo.InvariantCulture)
+    End Function
 #End Region
 #Region "Campos de Controle"
     Public MES As String = ""
@@ -167,17 +173,19 @@ Public Class R1921
     End Function
     Public Function IncluirRegistroR1921() As Boolean
         SQL = "INSERT INTO R1921 (CaixaEntrada, ANO, MES, IND_APUR_ICMS, DT_INI, DT_FIN, COD_AJ_APUR, REG, DESCR_COMPL_AJ, VL_AJ_APUR)"
-        SQL = SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, " & Funcoes.SQLDecimal(VL_AJ_APUR) & ")"
+        SQL = SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
         cmd.Parameters.Clear()
         ChaveR1921()
         cmd.Parameters.AddWithValue("@REG", REG)
         cmd.Parameters.AddWithValue("@DESCR_COMPL_AJ", DESCR_COMPL_AJ)
+        cmd.Parameters.AddWithValue("@VL_AJ_APUR", ValorDecimal(VL_AJ_APUR))
         Return Executa()
     End Function
     Public Function AlterarRegistroR1921() As Boolean
-        SQL = "UPDATE R1921 SET DESCR_COMPL_AJ=?, VL_AJ_APUR=" & Funcoes.SQLDecimal(VL_AJ_APUR) & WhereR1921()
+        SQL = "UPDATE R1921 SET DESCR_COMPL_AJ=?, VL_AJ_APUR=?" & WhereR1921()
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@DESCR_COMPL_AJ", DESCR_COMPL_AJ)
+        cmd.Parameters.AddWithValue("@VL_AJ_APUR", ValorDecimal(VL_AJ_APUR))
         ChaveR1921()
         Return Executa()
     End Function
@@ -266,17 +274,19 @@ Public Class R1921
     End Function
     Public Function IncluirRegistroR1923() As Boolean
         SQL = "INSERT INTO R1923 (CaixaEntrada, ANO, MES, IND_APUR_ICMS, DT_INI, DT_FIN, COD_AJ_APUR, COD_PART, COD_MOD, SER, SUB, NUM_DOC, COD_ITEM, REG, DT_DOC, VL_AJ_ITEM)"
-        SQL = SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, " & Funcoes.SQLDecimal(VL_AJ_ITEM) & ")"
+        SQL = SQL & " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
         cmd.Parameters.Clear()
         ChaveR1923()
         cmd.Parameters.AddWithValue("@REG", REG)
         cmd.Parameters.AddWithValue("@DT_DOC", Format(CDate(DT_DOC), "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@VL_AJ_ITEM", ValorDecimal(VL_AJ_ITEM))
         Return Executa()
     End Function
     Public Function AlterarRegistroR1923() As Boolean
-        SQL = "UPDATE R1923 SET DT_DOC=?, VL_AJ_ITEM=" & Funcoes.SQLDecimal(VL_AJ_ITEM) & WhereR1923()
+        SQL = "UPDATE R1923 SET DT_DOC=?, VL_AJ_ITEM=?" & WhereR1923()
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@DT_DOC", Format(CDate(DT_DOC), "yyyy/MM/dd"))
+        cmd.Parameters.AddWithValue("@VL_AJ_ITEM", ValorDecimal(VL_AJ_ITEM))
         ChaveR1923()
         Return Executa()
     End Function

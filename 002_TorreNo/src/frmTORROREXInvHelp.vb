@@ -41,11 +41,11 @@ Public Class frmTORROREXInvHelp
             Case "MEDIA"
                 Return "Média do Valor Unitário de Venda no Período" & vbCrLf & vbCrLf &
                        "O valor unitário de cada produto é a média dos valores unitários das saídas do período, " &
-                       "dividida pelo markup (geral, ou o do sub-grupo do produto, com o default para produtos não classificados)."
+                       "subtraindo o markup (geral, ou o do sub-grupo do produto, com o default para produtos não classificados)."
             Case "ULTIMO"
                 Return "Último Valor Unitário de Venda no Período" & vbCrLf & vbCrLf &
                        "O valor unitário de cada produto é o valor unitário da última saída do período, " &
-                       "dividido pelo markup (geral, ou o do sub-grupo do produto, com o default para produtos não classificados)."
+                       "subtraindo o markup (geral, ou o do sub-grupo do produto, com o default para produtos não classificados)."
         End Select
         Return ""
     End Function

@@ -70,6 +70,8 @@ Partial Public Class frmTurboSpedImpMovDOC
 			End If
 
 			PopularGrid(SQL, sender)
+			' The ECF and SAT queries bind their values on the shared cmd; they go with that read only.
+			cmd.Parameters.Clear()
 
 			Msg = ""
 			If cmbStatus.Text = "<não importados>" Then

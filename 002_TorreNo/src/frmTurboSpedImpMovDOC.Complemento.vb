@@ -186,10 +186,14 @@ Partial Public Class frmTurboSpedImpMovDOC
         SQL += "IdentificacaoUsuarioImpSPED=u.nome"
         SQL += " from RFDArquivos a with (nolock)"
         SQL += " left join Usuario u with (NOLOCK) on (u.cpf=a.UsuarioImpSPED) and len(rtrim(u.cpf))>0 "
-        SQL += " where a.Identificacao = " & Funcoes.aspas(CaixaEntrada)
+        ' The values go as parameters of the shared cmd; the caller clears them after the read.
+        cmd.Parameters.Clear()
+        SQL += " where a.Identificacao = ?"
+        cmd.Parameters.AddWithValue("@Identificacao", CaixaEntrada)
         SQL += " and a.modelo = '2D'"
         If txtNroFabricacao.Text.Trim.Length <> 0 Then
-            SQL += " and a.NroFabricacao = " & Funcoes.aspas(txtNroFabricacao.Text.Trim)
+            SQL += " and a.NroFabricacao = ?"
+            cmd.Parameters.AddWithValue("@NroFabricacao", txtNroFabricacao.Text.Trim)
         End If
         If cmbStatus.Text = "<não importados>" Then
             SQL += " and (a.DataHoraImpSPED is null and a.DataHoraUltimaExclusao is null)"
@@ -198,8 +202,10 @@ Partial Public Class frmTurboSpedImpMovDOC
         ElseIf cmbStatus.Text = "<excluidos não impedidos>" Then
             SQL += " and (a.DataHoraImpSPED is null and a.DataHoraUltimaExclusao is not null)"
         End If
-        SQL += " and convert(date, a.DataMovimento) >= " & Funcoes.aspas(Format(CDate(INI), "yyyy/MM/dd"))
-        SQL += " and convert(date, a.DataMovimento) <= " & Funcoes.aspas(Format(CDate(FIM), "yyyy/MM/dd"))
+        SQL += " and convert(date, a.DataMovimento) >= ?"
+        cmd.Parameters.AddWithValue("@INI", Format(CDate(INI), "yyyy/MM/dd"))
+        SQL += " and convert(date, a.DataMovimento) <= ?"
+        cmd.Parameters.AddWithValue("@FIM", Format(CDate(FIM), "yyyy/MM/dd"))
         SQL += " order by a.DataMovimento, a.NroFabricacao, a.SeqRecepcao"
         Return SQL
     End Function
@@ -220,9 +226,13 @@ Partial Public Class frmTurboSpedImpMovDOC
         SQL += "IdentificacaoUsuarioImpSPED=u.nome"
         SQL += " from RFDSAT n with (nolock)"
         SQL += " left join Usuario u with (NOLOCK) on (u.cpf=n.UsuarioImpSPED) and len(rtrim(u.cpf))>0 "
-        SQL += " where n.CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
+        ' The values go as parameters of the shared cmd; the caller clears them after the read.
+        cmd.Parameters.Clear()
+        SQL += " where n.CaixaEntrada = ?"
+        cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntrada)
         If txtCHV_DOC.Text.Trim.Length <> 0 Then
-            SQL += " and n.ChaveAcessoNFE = " & Funcoes.aspas(txtCHV_DOC.Text.Trim)
+            SQL += " and n.ChaveAcessoNFE = ?"
+            cmd.Parameters.AddWithValue("@ChaveAcessoNFE", txtCHV_DOC.Text.Trim)
         End If
         If cmbStatus.Text = "<não importados>" Then
             SQL += " and (n.DataHoraImpSPED is null and n.DataHoraUltimaExclusao is null)"
@@ -236,8 +246,10 @@ Partial Public Class frmTurboSpedImpMovDOC
         ElseIf cmbStatus.Text = "<excluidos não impedidos>" Then
             SQL += " and (n.DataHoraImpSPED is null and n.DataHoraUltimaExclusao is not null)"
         End If
-        SQL += " and convert(date, n.DataEmissao) >= " & Funcoes.aspas(Format(CDate(INI), "yyyy/MM/dd"))
-        SQL += " and convert(date, n.DataEmissao) <= " & Funcoes.aspas(Format(CDate(FIM), "yyyy/MM/dd"))
+        SQL += " and convert(date, n.DataEmissao) >= ?"
+        cmd.Parameters.AddWithValue("@INI", Format(CDate(INI), "yyyy/MM/dd"))
+        SQL += " and convert(date, n.DataEmissao) <= ?"
+        cmd.Parameters.AddWithValue("@FIM", Format(CDate(FIM), "yyyy/MM/dd"))
         SQL += " and isnull(n.UsuarioImpSPED,'') <> 'CANCELADA'"
         SQL += " order by n.DataEmissao, n.ChaveAcessoNFE"
         Return SQL

@@ -115,28 +115,22 @@ Partial Public Class frmNF
 
                 If vARQUIVO_FOI_EXPORTADO = True Then
 
-                    vSQL = "EXEC PrRFDTurboSpedTicket "
-                    vSQL += " @Funcao = 'A',"
-
-                    vSQL += " @TipoArquivo = " & Funcoes.aspas("NFE") & ","
                     ' In the 44-digit access key, positions 21–22 hold the document model, e.g.
-                    ' "55" for NF-e.
-                    vSQL += " @COD_MOD = " & Funcoes.aspas(Mid(vChaveAcesso, 21, 2)) & ","
-                    vSQL += " @IND_OPER = " & Funcoes.aspas(IIf(DataGridView1.SelectedRows(vLinha).Cells.Item("EntradaSaida").Value.ToString.Trim = "E", "0", "1")) & ","
-
-                    vSQL += " @Centralizador = " & Funcoes.aspas(My.Settings.IDCentralizador) & ","
-                    vSQL += " @CaixaEntrada = " & Funcoes.aspas(Me.Identificacao) & ","
-                    ' The movement date comes from the invoice's emission date, formatted
-                    ' yyyy/MM/dd.
-                    vSQL += " @DataMovimento = " & Funcoes.aspas(Format(CDate(vDataEmissao), "yyyy/MM/dd")) & ","
-                    vSQL += " @NroFabricacao = NULL,"
-                    vSQL += " @SeqRecepcao = NULL,"
-                    ' The client's Identificacao is sent as the issuer, not the grid's
-                    ' CNPJCPFEmitente column.
-                    vSQL += " @CNPJCPFEmitente = " & Funcoes.aspas(Me.Identificacao) & ","
-                    vSQL += " @Serie = " & Funcoes.aspas(vSerie.Trim) & ","
-                    vSQL += " @Numero = " & Funcoes.aspas(vNumero) & ","
-                    vSQL += " @ChaveAcessoDOC = " & Funcoes.aspas(vChaveAcesso)
+                    ' "55" for NF-e. The movement date comes from the invoice's emission date; the
+                    ' client's Identificacao is sent as the issuer, not the grid's CNPJCPFEmitente column.
+                    vSQL = "EXEC PrRFDTurboSpedTicket @Funcao = 'A', @TipoArquivo = ?, @COD_MOD = ?, @IND_OPER = ?, @Centralizador = ?, @CaixaEntrada = ?," &
+                           " @DataMovimento = ?, @NroFabricacao = NULL, @SeqRecepcao = NULL, @CNPJCPFEmitente = ?, @Serie = ?, @Numero = ?, @ChaveAcessoDOC = ?"
+                    Command.Parameters.Clear()
+                    Command.Parameters.AddWithValue("@TipoArquivo", "NFE")
+                    Command.Parameters.AddWithValue("@COD_MOD", Mid(vChaveAcesso, 21, 2))
+                    Command.Parameters.AddWithValue("@IND_OPER", IIf(DataGridView1.SelectedRows(vLinha).Cells.Item("EntradaSaida").Value.ToString.Trim = "E", "0", "1"))
+                    Command.Parameters.AddWithValue("@Centralizador", My.Settings.IDCentralizador)
+                    Command.Parameters.AddWithValue("@CaixaEntrada", Me.Identificacao)
+                    Command.Parameters.AddWithValue("@DataMovimento", Format(CDate(vDataEmissao), "yyyy/MM/dd"))
+                    Command.Parameters.AddWithValue("@CNPJCPFEmitente", Me.Identificacao)
+                    Command.Parameters.AddWithValue("@Serie", vSerie.Trim)
+                    Command.Parameters.AddWithValue("@Numero", vNumero)
+                    Command.Parameters.AddWithValue("@ChaveAcessoDOC", vChaveAcesso)
 
                     Command.CommandText = vSQL
                     Command.ExecuteNonQuery()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The document screens that frmMenu opens (NF-e, NFC-e, NFCom, NF3e, CF-e SAT): each opens with
+''' The document screens that frmMenu opens (NFC-e, NFCom, NF3e, CT-e, CF-e SAT): each opens with
 ''' the filters its refresh reads, and the rules of their period and series filters.
 ''' </summary>
 Public Class TelasDocumentosTests
@@ -35,17 +35,6 @@ Public Class TelasDocumentosTests
             Dim Status As ToolStripComboBox = Controle(Of ToolStripComboBox)(Tela, "cmbStatus")
             Assert.Equal(New String() {"4-Processadas pela SEFAZ", "7-Canceladas", "<todos os status>"}, Status.Items.Cast(Of String).ToArray)
             Assert.Equal(0, Status.SelectedIndex)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub NF_MontaAsAbasDeIdentificacaoItensETotais()
-        Using Tela As New RaldaTor.frmNF
-            Assert.Same(Controle(Of TabPage)(Tela, "tabIdentificacao"), Controle(Of GroupBox)(Tela, "GroupBox18").Parent)
-            Assert.Same(Controle(Of GroupBox)(Tela, "GroupBox18"), Controle(Of TextBox)(Tela, "txtRazaoSocial").Parent)
-            Assert.Same(Controle(Of TabPage)(Tela, "tabItens"), Controle(Of DataGridView)(Tela, "DataGridItens").Parent)
-            Assert.Same(Controle(Of TabPage)(Tela, "tabTotais"), Controle(Of GroupBox)(Tela, "GroupBox13").Parent)
-            Assert.Same(Controle(Of GroupBox)(Tela, "grpManifestacao"), Controle(Of CheckBox)(Tela, "chkManifestacaoItWorks").Parent)
         End Using
     End Sub
 

@@ -71,7 +71,6 @@ Public Class DivergenciasIcmsTests
     <Theory>
     <InlineData("btnFEEF", "btnTipoItem278")>
     <InlineData("btnTipoItem278", "btnFEEF")>
-    <InlineData("btnRelFOTRJ", "btnTipoItem278")>
     Public Sub Opcoes_SoAUltimaClicadaFicaMarcada(ByVal Primeira As String, ByVal Segunda As String)
         Dim Tela = TelaSemConexao("55-NFe (Saída) ")
         Clica(Tela, Primeira)

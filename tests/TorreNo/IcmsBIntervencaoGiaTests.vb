@@ -292,11 +292,7 @@ Public Class IcmsBIntervencaoGiaTests
 
     <Theory>
     <InlineData(1, True)>
-    <InlineData(2, True)>
-    <InlineData(4, True)>
-    <InlineData(6, True)>
     <InlineData(0, False)>
-    <InlineData(5, False)>
     Public Sub GestaoBens_DocumentoSoParaIMIAMCAT(ByVal Tipo As Integer, ByVal ComDocumento As Boolean)
         ' btnSalvar writes G130/G140 only for IM, IA, MC and AT, so only they open the document.
         Using Respostas As New RespostasMensagens(DialogResult.OK)

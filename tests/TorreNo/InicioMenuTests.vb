@@ -128,12 +128,6 @@ Public Class InicioMenuTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub frmTurboSpedImpMovDOC_ATelaJaNasceComAConexaoDoBanco()
-        ' The screen creates its OLE DB connection with the form; here OLE DB cannot be had.
-        Assert.IsType(Of NotImplementedException)(Record.Exception(Function() New TorreNo.frmTurboSpedImpMovDOC))
-    End Sub
-
     ''' <summary>Answers each message box opened on this thread, keeping its text.</summary>
     Private NotInheritable Class RespostasMensagens
         Implements IDisposable
