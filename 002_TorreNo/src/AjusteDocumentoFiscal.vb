@@ -56,6 +56,33 @@ Friend Class AjusteDocumentoFiscal
         OrigemTela = Celula(Linha, "OrigemTela", OrigemTela)
     End Sub
 
+    ''' <summary>
+    ''' The adjustment of a row of the screen's grid for the inbox and competence: the document key
+    ''' (and the item) from the row.
+    ''' </summary>
+    Public Shared Function DaLinha(ByVal Bloco As String, ByVal Registro As String, ByVal CaixaEntrada As String,
+                                   ByVal Competencia As Date, ByVal Linha As System.Windows.Forms.DataGridViewRow) As AjusteDocumentoFiscal
+        Dim Ajuste As New AjusteDocumentoFiscal(Bloco, Registro)
+        Ajuste.CaixaEntrada = CaixaEntrada
+        Ajuste.Ano = Format(Competencia.Year, "0000")
+        Ajuste.Mes = Format(Competencia.Month, "00")
+        Ajuste.PreencheDaLinha(Linha)
+        Return Ajuste
+    End Function
+
+    ''' <summary>
+    ''' The adjustment code and the observation chosen on the screen, each "code - text": the code
+    ''' goes to COD_AJ/COD_OBS, the text to DESCR_COMPL_AJ/TXT_COMPL.
+    ''' </summary>
+    Public Sub DefineCodigoEObservacao(ByVal Codigo As String, ByVal Observacao As String)
+        Dim Partes As String() = Codigo.Split(New String() {" - "}, 2, StringSplitOptions.None)
+        COD_AJ = Partes(0).Trim
+        DESCR_COMPL_AJ = If(Partes.Length > 1, Partes(1).Trim, "")
+        Partes = Observacao.Split(New String() {" - "}, 2, StringSplitOptions.None)
+        COD_OBS = Partes(0).Trim
+        TXT_COMPL = If(Partes.Length > 1, Partes(1).Trim, "")
+    End Sub
+
     Private Shared Function Celula(ByVal Linha As System.Windows.Forms.DataGridViewRow, ByVal Coluna As String, ByVal Atual As String) As String
         If Not Linha.DataGridView.Columns.Contains(Coluna) Then Return Atual
         Dim Valor As Object = Linha.Cells(Coluna).Value

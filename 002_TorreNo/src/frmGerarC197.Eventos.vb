@@ -109,17 +109,8 @@ Partial Public Class frmGerarC197
     ''' the code and observation from the screen, the origin "0" of the adjustments typed here.
     ''' </summary>
     Private Function AjusteDaLinha(ByVal Linha As DataGridViewRow) As AjusteDocumentoFiscal
-        Dim Ajuste As New AjusteDocumentoFiscal(Bloco, "19")
-        Ajuste.CaixaEntrada = CaixaEntrada
-        Ajuste.Ano = Format(txtCompetencia.Value.Year, "0000")
-        Ajuste.Mes = Format(txtCompetencia.Value.Month, "00")
-        Ajuste.PreencheDaLinha(Linha)
-        Dim Codigo As String() = cmbCOD_AJ.Text.Split(New String() {" - "}, 2, StringSplitOptions.None)
-        Ajuste.COD_AJ = Codigo(0).Trim
-        Ajuste.DESCR_COMPL_AJ = If(Codigo.Length > 1, Codigo(1).Trim, "")
-        Dim Observacao As String() = cmbObservacoesC195.Text.Split(New String() {" - "}, 2, StringSplitOptions.None)
-        Ajuste.COD_OBS = Observacao(0).Trim
-        Ajuste.TXT_COMPL = If(Observacao.Length > 1, Observacao(1).Trim, "")
+        Dim Ajuste As AjusteDocumentoFiscal = AjusteDocumentoFiscal.DaLinha(Bloco, "19", CaixaEntrada, txtCompetencia.Value, Linha)
+        Ajuste.DefineCodigoEObservacao(cmbCOD_AJ.Text, cmbObservacoesC195.Text)
         Ajuste.OrigemTela = If(OrigemTela.Trim.Length = 0, "0", OrigemTela.Trim)
         Ajuste.UF = If(cmbUF.SelectedValue, cmbUF.Text).ToString.Trim
         If DataGridView1.SelectedRows.Count = 1 Then
@@ -159,12 +150,7 @@ Partial Public Class frmGerarC197
             conn.ConnectionString = MySettingsConnectionStringCENTRALIZADOR
             If conn.State = ConnectionState.Closed Then conn.Open()
             For Each Linha As DataGridViewRow In DataGridView1.SelectedRows
-                Dim Ajuste As New AjusteDocumentoFiscal(Bloco, "19")
-                Ajuste.CaixaEntrada = CaixaEntrada
-                Ajuste.Ano = Format(txtCompetencia.Value.Year, "0000")
-                Ajuste.Mes = Format(txtCompetencia.Value.Month, "00")
-                Ajuste.PreencheDaLinha(Linha)
-                Ajuste.Excluir(cmd)
+                AjusteDocumentoFiscal.DaLinha(Bloco, "19", CaixaEntrada, txtCompetencia.Value, Linha).Excluir(cmd)
             Next
         Catch ex As System.Data.OleDb.OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
