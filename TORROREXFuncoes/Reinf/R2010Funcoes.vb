@@ -139,7 +139,7 @@ Public Class R2010Funcoes
         Dim Tomados As Boolean = TipoServico.Trim = "T"
         Dim ns As XNamespace = ReinfComum.EspacoNomes(If(Tomados, "evtTomadorServicos", "evtPrestadorServicos"))
         Dim Campo = Function(c As String) ReinfComum.Campo(Registro, c)
-        Dim Soma = Function(c As String) Notas.Rows.Cast(Of DataRow).Sum(Function(r) Valor(ReinfComum.Campo(r, c))).ToString(Globalization.CultureInfo.InvariantCulture)
+        Dim Soma = Function(c As String) Notas.Rows.Cast(Of DataRow).Sum(Function(r) Valor(ReinfComum.Campo(r, c)))
 
         Dim TotaisXML As New List(Of XElement) From {
             ReinfGrade.ValorObr(ns + "vlrTotalBruto", NotasBrutas()),
@@ -181,8 +181,8 @@ Public Class R2010Funcoes
     End Sub
 
     ''' <summary>A note's values for the layout: vlrBruto counts once per note, whatever its service types.</summary>
-    Private Function NotasBrutas() As String
-        Return Notas.Rows.Cast(Of DataRow).GroupBy(Function(r) ChaveNota(r)).Sum(Function(g) Valor(ReinfComum.Campo(g.First, "vlrBruto"))).ToString(Globalization.CultureInfo.InvariantCulture)
+    Private Function NotasBrutas() As Decimal
+        Return Notas.Rows.Cast(Of DataRow).GroupBy(Function(r) ChaveNota(r)).Sum(Function(g) Valor(ReinfComum.Campo(g.First, "vlrBruto")))
     End Function
 
     Private Shared Function ChaveNota(ByVal r As DataRow) As String
@@ -212,7 +212,7 @@ Public Class R2010Funcoes
 
     ''' <summary>A value typed on the screen ("1.234,50") or kept by the base, as a number.</summary>
     Private Shared Function Valor(ByVal Texto As String) As Decimal
-        Dim Layout As String = ReinfGrade.ValorLayout(Texto)
+        Dim Layout As String = ReinfComum.ValorLayout(Texto)
         If Layout = "" Then Return 0D
         Return Decimal.Parse(Layout.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
     End Function

@@ -525,7 +525,7 @@ Public Class R4010Funcoes
                                   ReinfGrade.ValorOpc(ns + "vlrAdv", ReinfComum.Campo(a, "vlrAdv"))))
             ComAdvogado = True
         Next
-        If Not ComAdvogado AndAlso ReinfGrade.ValorLayout(ReinfComum.Campo(Linha, "vlrDespCustas")) & ReinfGrade.ValorLayout(ReinfComum.Campo(Linha, "vlrDespAdvogados")) = "" Then Return Nothing
+        If Not ComAdvogado AndAlso ReinfComum.ValorLayout(ReinfComum.Campo(Linha, "vlrDespCustas")) & ReinfComum.ValorLayout(ReinfComum.Campo(Linha, "vlrDespAdvogados")) = "" Then Return Nothing
         Return Desp
     End Function
 

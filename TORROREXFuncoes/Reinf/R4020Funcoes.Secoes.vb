@@ -110,7 +110,7 @@ Partial Public Class R4020Funcoes
                                       ReinfGrade.ValorOpc(ns + "vlrAdv", ReinfComum.Campo(a, "vlrAdv"))))
             Next
             Dim SemDespesa As Boolean = Desp.Elements(ns + "ideAdv").Count = 0 AndAlso
-                ReinfGrade.ValorLayout(ReinfComum.Campo(j, "vlrDespCustas")) & ReinfGrade.ValorLayout(ReinfComum.Campo(j, "vlrDespAdvogados")) = ""
+                ReinfComum.ValorLayout(ReinfComum.Campo(j, "vlrDespCustas")) & ReinfComum.ValorLayout(ReinfComum.Campo(j, "vlrDespAdvogados")) = ""
             infoPgto.Add(New XElement(ns + "infoProcJud",
                                       ReinfComum.Obr(ns + "nrProc", ReinfComum.Campo(j, "nrProc")),
                                       ReinfComum.Obr(ns + "indOrigRec", ReinfComum.Campo(j, "indOrigRec")),

@@ -65,15 +65,17 @@ Friend Module ReinfComum
         Return Format(CDate(d), "yyyy-MM-dd")
     End Function
 
-    ''' <summary>A value for the layout: decimal comma, two places ("1234,50").</summary>
+    ''' <summary>
+    ''' A value as the layout writes it ("1234,50"). A text is read in the Brazilian form the
+    ''' screens type and show ("1.234,50", "1.000"), whatever the machine's culture; a number from
+    ''' the base is taken as it is. "" when empty.
+    ''' </summary>
     Friend Function ValorLayout(ByVal Valor As Object) As String
         If Valor Is Nothing OrElse IsDBNull(Valor) OrElse Valor.ToString.Trim = "" Then Return ""
         Dim v As Decimal
         If TypeOf Valor Is String Then
             Dim Texto As String = CStr(Valor).Trim
-            If Not Decimal.TryParse(Texto, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, v) Then
-                v = Decimal.Parse(Texto, Globalization.CultureInfo.InvariantCulture)
-            End If
+            v = Decimal.Parse(Texto, Globalization.NumberStyles.Number, New Globalization.CultureInfo("pt-BR"))
         Else
             v = Convert.ToDecimal(Valor)
         End If

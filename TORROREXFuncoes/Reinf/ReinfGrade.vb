@@ -116,33 +116,16 @@ Friend Module ReinfGrade
         Return ReinfComum.PeriodoLayout(Texto)
     End Function
 
-    ''' <summary>
-    ''' A value as the layout writes it ("1234,50"): the screens type "1.234,50" (the Brazilian
-    ''' form, whatever the machine's culture); a text without a comma and a number from the base are
-    ''' read with the point as decimal separator. "" when empty.
-    ''' </summary>
-    Friend Function ValorLayout(ByVal Valor As String) As String
-        If Valor Is Nothing OrElse Valor.Trim = "" Then Return ""
-        Dim Texto As String = Valor.Trim
-        Dim v As Decimal
-        If Texto.Contains(",") Then
-            v = Decimal.Parse(Texto, Globalization.NumberStyles.Number, New Globalization.CultureInfo("pt-BR"))
-        Else
-            v = Decimal.Parse(Texto, Globalization.NumberStyles.Number, Globalization.CultureInfo.InvariantCulture)
-        End If
-        Return v.ToString("0.00", Globalization.CultureInfo.InvariantCulture).Replace(".", ",")
-    End Function
-
     ''' <summary>A value for the layout ("1234,50"), or Nothing when empty or zero (optional values).</summary>
-    Friend Function ValorOpc(ByVal Nome As XName, ByVal Valor As String) As XElement
-        Dim Texto As String = ValorLayout(Valor)
+    Friend Function ValorOpc(ByVal Nome As XName, ByVal Valor As Object) As XElement
+        Dim Texto As String = ReinfComum.ValorLayout(Valor)
         If Texto = "" OrElse Texto = "0,00" Then Return Nothing
         Return New XElement(Nome, Texto)
     End Function
 
     ''' <summary>A value the layout requires ("0,00" when empty).</summary>
-    Friend Function ValorObr(ByVal Nome As XName, ByVal Valor As String) As XElement
-        Dim Texto As String = ValorLayout(Valor)
+    Friend Function ValorObr(ByVal Nome As XName, ByVal Valor As Object) As XElement
+        Dim Texto As String = ReinfComum.ValorLayout(Valor)
         Return New XElement(Nome, If(Texto = "", "0,00", Texto))
     End Function
 

@@ -118,7 +118,7 @@ Public Class ReinfR2010R4010Tests
         Dim t As DataTable = Tabela({"serie", "numDocto", "dtEmissaoNF", "tpServico", "vlrBruto", "vlrBaseRet", "vlrRetencao", "vlrAdicional"},
                                     {"1", "100", "05/03/2024", "100000003", "1.000,00", "600", "66", ""},
                                     {"1", "100", "05/03/2024", "100000005", "1.000,00", "400", "44", "10"},
-                                    {"", "200", "06/03/2024", "100000003", "500", "500", "55", ""}).Tables(0)
+                                    {"", "200", "06/03/2024", "100000003", "1.500", "500", "55", ""}).Tables(0)
         t.DataSet.Tables.Remove(t)
         Return t
     End Function
@@ -138,8 +138,8 @@ Public Class ReinfR2010R4010Tests
         Dim n As XNamespace = Ns("evtTomadorServicos")
         Dim Prest As XElement = XDocument.Parse(R.XMLEvt).Root.Element(n + "evtServTom").Element(n + "infoServTom").Element(n + "ideEstabObra").Element(n + "idePrestServ")
         Xunit.Assert.Equal("11222333000181", Prest.Element(n + "cnpjPrestador").Value)
-        ' the gross value of a note counts once, whatever its service types
-        Xunit.Assert.Equal("1500,00", Prest.Element(n + "vlrTotalBruto").Value)
+        ' the gross value of a note counts once, whatever its service types; "1.500" is typed as on the screen
+        Xunit.Assert.Equal("2500,00", Prest.Element(n + "vlrTotalBruto").Value)
         Xunit.Assert.Equal("165,00", Prest.Element(n + "vlrTotalRetPrinc").Value)
         Xunit.Assert.Equal("10,00", Prest.Element(n + "vlrTotalRetAdic").Value)
         Xunit.Assert.Null(Prest.Element(n + "vlrTotalNRetPrinc"))
