@@ -59,15 +59,17 @@ Public Class TSPEDCompetencia
     ''' <summary>
     ''' Status of the inbox's competence: StatusFederal and StatusSefaz ("A" open, "F" closed),
     ''' a text describing both in Descricao and StatusCIAP. A month without a row counts as
-    ''' closed when a later or equal month is closed, else as open.
+    ''' closed when a later or equal month is closed, else as open. Without a connection string
+    ''' (the screens' date events run while they are built, before their callers hand them the
+    ''' connection strings) no base is read and the month counts as open.
     ''' </summary>
     Public Sub RetornarStatusCompetencia(ByVal CaixaEntrada As String, ByVal Ano As String, ByVal Mes As String, _
                                          ByRef StatusFederal As String, ByRef StatusSefaz As String, _
                                          Optional ByRef Descricao As String = "", Optional ByRef StatusCIAP As String = "")
         Dim AnoMes As String = Format(CInt(Val(Ano)), "0000") & Format(CInt(Val(Mes)), "00")
-        Dim Tabela As DataTable = AcessoBanco.Consultar(ConnectionString, _
+        Dim Tabela As DataTable = If(If(ConnectionString, "").Trim.Length = 0, New DataTable, AcessoBanco.Consultar(ConnectionString, _
             "select Ano, Mes, Status, StatusSefaz, StatusCIAP from TSPEDCompetencia (nolock) where CaixaEntrada = ? order by Ano, Mes", _
-            If(CaixaEntrada, "").Trim)
+            If(CaixaEntrada, "").Trim))
 
         Dim Linhas As New List(Of String())
         For Each Linha As DataRow In Tabela.Rows

@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Adjustment screens and books of the ICMS (frmE220, frmE311, the fiscal books): the jobs that run
 ''' without the base (the ICMS book's sheets, the terms of the assessment books, the observations of
-''' the entries book) and the rules they rest on. frmApuracaoICMS and frmLivrosFiscais themselves
-''' cannot be created under Mono (they reach OLE DB while being built).
+''' the entries book) and the rules they rest on. frmLivrosFiscais itself cannot be created under
+''' Mono (it holds an OLE DB connection).
 ''' </summary>
 Public Class IcmsAAjustesLivrosTests
 
@@ -17,6 +17,27 @@ Public Class IcmsAAjustesLivrosTests
         If Campo IsNot Nothing Then Return CType(Campo.GetValue(Objeto), T)
         Return CType(Objeto.GetType.GetProperty(Nome, Membros).GetValue(Objeto), T)
     End Function
+
+    <Fact>
+    Public Sub ApuracaoICMS_ComoOMenuAbre_SeCriaSemConexaoEOLoadChegaABase()
+        ' The menu builds the screen before handing it the connection strings: the date event runs
+        ' while it is built and reads no base then. The Load reaches the base (none here).
+        Dim Tela As New TorreNo.frmApuracaoICMS()
+        Tela.CaixaEntrada = "12345678000199"
+        Tela.ConnectionStringSPED = "Provider=SQLOLEDB;Data Source=servidor.do.ini;Initial Catalog=SPED"
+        Tela.MySettingsConnectionStringMYGASGER = Tela.ConnectionStringSPED
+        Tela.MySettingsConnectionStringCENTRALIZADOR = Tela.ConnectionStringSPED
+        Dim Erros As New List(Of Exception)
+        Dim Registra As Threading.ThreadExceptionEventHandler = Sub(s, ev) Erros.Add(ev.Exception)
+        AddHandler Application.ThreadException, Registra
+        Try
+            Tela.Show()
+            Assert.IsType(Of NotImplementedException)(Assert.Single(Erros))
+        Finally
+            RemoveHandler Application.ThreadException, Registra
+            Tela.Close()
+        End Try
+    End Sub
 
     <Fact>
     Public Sub LivroICMS_ConjuntosDoProcedimentoViramFolhasELayouts()
