@@ -35,6 +35,8 @@ Public Class frmR1921
         Dim tDadosSPED As TORROREXFuncoes.DadosSPED
 
         'Preenche com a Competência Inicial do Arquivo SPED Fiscal
+        Dim Competencia As New TORROREXFuncoes.TSPEDCompetencia(MySettingsConnectionStringCENTRALIZADOR)
+        Competencia.CompetenciaAtual(CaixaEntrada, Ano, Mes)
         dtpCompetencia.Text = "01" & "/" & Mes & "/" & Ano
         dtpCompetencia.Enabled = False
 

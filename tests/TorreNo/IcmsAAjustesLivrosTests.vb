@@ -18,25 +18,42 @@ Public Class IcmsAAjustesLivrosTests
         Return CType(Objeto.GetType.GetProperty(Nome, Membros).GetValue(Objeto), T)
     End Function
 
+    Private Const Base As String = "Provider=SQLOLEDB;Data Source=servidor.do.ini;Initial Catalog=SPED"
+
+    ''' <summary>Shows a screen as its menu item does and returns what its Load threw (to the message loop's handler, as on Windows).</summary>
+    Private Shared Function ErrosAoAbrir(ByVal Tela As Form) As List(Of Exception)
+        Dim Erros As New List(Of Exception)
+        Dim Registra As Threading.ThreadExceptionEventHandler = Sub(s, ev) Erros.Add(ev.Exception)
+        AddHandler Application.ThreadException, Registra
+        Try
+            Tela.Show()
+        Finally
+            RemoveHandler Application.ThreadException, Registra
+            Tela.Close()
+        End Try
+        Return Erros
+    End Function
+
     <Fact>
     Public Sub ApuracaoICMS_ComoOMenuAbre_SeCriaSemConexaoEOLoadChegaABase()
         ' The menu builds the screen before handing it the connection strings: the date event runs
         ' while it is built and reads no base then. The Load reaches the base (none here).
         Dim Tela As New TorreNo.frmApuracaoICMS()
         Tela.CaixaEntrada = "12345678000199"
-        Tela.ConnectionStringSPED = "Provider=SQLOLEDB;Data Source=servidor.do.ini;Initial Catalog=SPED"
-        Tela.MySettingsConnectionStringMYGASGER = Tela.ConnectionStringSPED
-        Tela.MySettingsConnectionStringCENTRALIZADOR = Tela.ConnectionStringSPED
-        Dim Erros As New List(Of Exception)
-        Dim Registra As Threading.ThreadExceptionEventHandler = Sub(s, ev) Erros.Add(ev.Exception)
-        AddHandler Application.ThreadException, Registra
-        Try
-            Tela.Show()
-            Assert.IsType(Of NotImplementedException)(Assert.Single(Erros))
-        Finally
-            RemoveHandler Application.ThreadException, Registra
-            Tela.Close()
-        End Try
+        Tela.ConnectionStringSPED = Base
+        Tela.MySettingsConnectionStringMYGASGER = Base
+        Tela.MySettingsConnectionStringCENTRALIZADOR = Base
+        Assert.IsType(Of NotImplementedException)(Assert.Single(ErrosAoAbrir(Tela)))
+    End Sub
+
+    <Fact>
+    Public Sub R1921_ComoOMenuAbre_ComecaNaCompetenciaAbertaDaCaixa()
+        ' The menu hands over no competence: the screen reads the inbox's first open one from the base (none here).
+        Dim Tela As New TorreNo.frmR1921 With {.CaixaEntrada = "12345678000199", .ConnectionStringSPED = Base,
+                                               .MySettingsConnectionStringCENTRALIZADOR = Base, .MySettingsConnectionStringMYGASGER = Base}
+        Dim Erro As Exception = Assert.Single(ErrosAoAbrir(Tela))
+        Assert.IsType(Of NotImplementedException)(Erro)
+        Assert.Contains("CompetenciaAtual", Erro.StackTrace)
     End Sub
 
     <Fact>
