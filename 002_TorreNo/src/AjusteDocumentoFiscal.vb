@@ -164,4 +164,20 @@ Friend Class AjusteDocumentoFiscal
         Cmd.ExecuteNonQuery()
     End Sub
 
+    ''' <summary>
+    ''' Writes (or, with Exclusao, deletes) each adjustment on one connection, opened and closed here.
+    ''' </summary>
+    Public Shared Sub Gravar(ByVal ConnectionString As String, ByVal Ajustes As IEnumerable(Of AjusteDocumentoFiscal), ByVal Exclusao As Boolean)
+        Dim conn As New System.Data.OleDb.OleDbConnection(ConnectionString)
+        Dim cmd As New System.Data.OleDb.OleDbCommand With {.Connection = conn}
+        Try
+            conn.Open()
+            For Each Ajuste As AjusteDocumentoFiscal In Ajustes
+                If Exclusao Then Ajuste.Excluir(cmd) Else Ajuste.Incluir(cmd)
+            Next
+        Finally
+            If conn.State = ConnectionState.Open Then conn.Close()
+        End Try
+    End Sub
+
 End Class

@@ -79,17 +79,9 @@ Partial Public Class frmGerarC597
             Exit Sub
         End If
 
-        Dim conn As New System.Data.OleDb.OleDbConnection
-        Dim cmd As New System.Data.OleDb.OleDbCommand
-        cmd.Connection = conn
         Try
             Me.Cursor = Cursors.WaitCursor
-            conn.ConnectionString = MySettingsConnectionStringCENTRALIZADOR
-            If conn.State = ConnectionState.Closed Then conn.Open()
-            For Each Linha As DataGridViewRow In DataGridView1.SelectedRows
-                Dim Ajuste As AjusteDocumentoFiscal = AjusteDaLinha(Linha)
-                Ajuste.Incluir(cmd)
-            Next
+            AjusteDocumentoFiscal.Gravar(MySettingsConnectionStringCENTRALIZADOR, DataGridView1.SelectedRows.Cast(Of DataGridViewRow).Select(Function(Linha) AjusteDaLinha(Linha)).ToList, False)
             MsgBox("Registros Gravados Com Sucesso!", MsgBoxStyle.Information, "MENSAGEM")
         Catch ex As System.Data.OleDb.OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
@@ -99,7 +91,6 @@ Partial Public Class frmGerarC597
             Exit Sub
         Finally
             Me.Cursor = Cursors.Default
-            If conn.State = ConnectionState.Open Then conn.Close()
         End Try
         btnRefresh_Click(Nothing, Nothing)
     End Sub
@@ -143,16 +134,9 @@ Partial Public Class frmGerarC597
         End If
         If MsgBox("Excluir " & DataGridView1.SelectedRows.Count & " Registro(s)?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
 
-        Dim conn As New System.Data.OleDb.OleDbConnection
-        Dim cmd As New System.Data.OleDb.OleDbCommand
-        cmd.Connection = conn
         Try
             Me.Cursor = Cursors.WaitCursor
-            conn.ConnectionString = MySettingsConnectionStringCENTRALIZADOR
-            If conn.State = ConnectionState.Closed Then conn.Open()
-            For Each Linha As DataGridViewRow In DataGridView1.SelectedRows
-                AjusteDocumentoFiscal.DaLinha(Bloco, "59", CaixaEntrada, txtCompetencia.Value, Linha).Excluir(cmd)
-            Next
+            AjusteDocumentoFiscal.Gravar(MySettingsConnectionStringCENTRALIZADOR, DataGridView1.SelectedRows.Cast(Of DataGridViewRow).Select(Function(Linha) AjusteDocumentoFiscal.DaLinha(Bloco, "59", CaixaEntrada, txtCompetencia.Value, Linha)).ToList, True)
         Catch ex As System.Data.OleDb.OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
@@ -161,7 +145,6 @@ Partial Public Class frmGerarC597
             Exit Sub
         Finally
             Me.Cursor = Cursors.Default
-            If conn.State = ConnectionState.Open Then conn.Close()
         End Try
         btnRefresh_Click(Nothing, Nothing)
     End Sub
