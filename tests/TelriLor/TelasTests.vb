@@ -1,6 +1,6 @@
 ''' <summary>
-''' Screens of TelriLor opened as the main menu opens them, and the spreadsheet export of the NCM
-''' tables screen run on rows of the test's own.
+''' The start of TelriLor.exe (My.Application opens frmLogin), screens of TelriLor opened as the main
+''' menu opens them, and the spreadsheet export of the NCM tables screen run on rows of the test's own.
 ''' </summary>
 Public Class TelasTests
 
@@ -11,6 +11,17 @@ Public Class TelasTests
         If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
         Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
     End Function
+
+    <Fact>
+    Public Sub Inicio_MyApplicationAbreFrmLogin()
+        Dim Programa As Reflection.Assembly = GetType(TelriLor.frmLogin).Assembly
+        Dim TipoAplicacao As Type = Programa.GetType("TelriLor.My.MyApplication", True)
+        Dim Aplicacao As Object = Activator.CreateInstance(TipoAplicacao, True)
+        TipoAplicacao.GetMethod("OnCreateMainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Aplicacao, Nothing)
+        Dim Principal As Object = TipoAplicacao.GetProperty("MainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Aplicacao)
+        Assert.IsType(Of TelriLor.frmLogin)(Principal)
+        DirectCast(Principal, Form).Dispose()
+    End Sub
 
     <Fact>
     Public Sub Alertas_AbreComAsTresLuzesDaImageList()
