@@ -92,4 +92,15 @@ Public Class TelasDocumentosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Monitoramento_TelaSeMontaComAsCincoLuzesDaImageList()
+        ' The screen holds OleDb fields, whose constructor throws under Mono: Form's constructor and its InitializeComponent alone.
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(RaldaTor.frmMonitoramento)), RaldaTor.frmMonitoramento)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        GetType(RaldaTor.frmMonitoramento).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Luzes = CType(GetType(RaldaTor.frmMonitoramento).GetProperty("ImageList1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tela), ImageList)
+        Assert.Equal({"ico-ball-red.png", "ico-ball-yel.png", "ico-ball-green.png", "ico-ball-blue.png", "ico-ball-orange.png"}, Luzes.Images.Keys.Cast(Of String).ToArray)
+        Tela.Dispose()
+    End Sub
+
 End Class
