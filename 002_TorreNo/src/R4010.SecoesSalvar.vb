@@ -25,44 +25,15 @@ Partial Public Class R4010
     End Sub
 
     ''' <summary>
-    ''' Applies the section's action to its grid: "I" adds a row (its Sequencial the next of the
-    ''' grid, its parent keys and fields; refused when the value of the column Unico stands
-    ''' already), "A" rewrites the fields of the chosen row, "E" deletes the chosen row; then the
-    ''' grid is kept (after I and A) and the change logged.
+    ''' Applies the section's action to its grid (SecaoReinf.AplicaNaGrade); then the grid is kept
+    ''' (after I and A) and the change logged.
     ''' </summary>
     Private Function SalvarLinhaSecao(ByVal Grade As DataGridView, ByVal Acao As String, ByVal Chaves As Dictionary(Of String, String), ByVal Campos As Dictionary(Of String, String),
                                       ByVal Unico As String, ByVal Salva As Action(Of TORROREXFuncoes.R4010Funcoes),
                                       ByVal Exclui As Action(Of TORROREXFuncoes.R4010Funcoes, DataGridViewRow), ByVal Descricao As String) As Boolean
         Try
             Dim R4010 As TORROREXFuncoes.R4010Funcoes = NovoR4010Funcoes()
-            If Acao = "I" Then
-                If Unico <> "" AndAlso Grade.Rows.Cast(Of DataGridViewRow).Any(Function(r) If(r.Cells(Unico).Value, "").ToString.Trim = Campos(Unico)) Then
-                    MsgBox(Grade.Columns(Unico).HeaderText & " já informado!", vbInformation, "ATENÇÃO")
-                    Return False
-                End If
-                Dim Sequencial As Integer = ProximoSequencialGrid(Grade)
-                Dim Linha As DataGridViewRow = Grade.Rows(Grade.Rows.Add())
-                Linha.Cells("Sequencial").Value = Sequencial
-                For Each Par In Chaves.Concat(Campos)
-                    Linha.Cells(Par.Key).Value = Par.Value
-                Next
-                Descricao &= " incluída manualmente"
-            Else
-                If Grade.SelectedRows.Count = 0 OrElse Grade.CurrentRow Is Nothing Then
-                    MsgBox("Nenhum item selecionado para " & If(Acao = "E", "Excluir", "Salvar") & "!", vbInformation, "ATENÇÃO")
-                    Return False
-                End If
-                If Acao = "A" Then
-                    For Each Par In Campos
-                        Grade.CurrentRow.Cells(Par.Key).Value = Par.Value
-                    Next
-                    Descricao &= " alterada manualmente"
-                Else
-                    Exclui(R4010, Grade.CurrentRow)
-                    Descricao &= " excluída manualmente. Sequencial: " & Grade.CurrentRow.Cells("Sequencial").Value.ToString
-                    Grade.Rows.RemoveAt(Grade.CurrentRow.Index)
-                End If
-            End If
+            If Not AplicaNaGrade(Grade, Acao, Chaves, Campos, Unico, AddressOf ProximoSequencialGrid, Sub(Linha) Exclui(R4010, Linha), Descricao) Then Return False
             If Acao <> "E" Then Salva(R4010)
             GravaLogSecao(R4010, Descricao, Acao)
             Return True
@@ -70,10 +41,6 @@ Partial Public Class R4010
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Return False
         End Try
-    End Function
-
-    Private Shared Function Celula(ByVal Linha As DataGridViewRow, ByVal Coluna As String) As String
-        Return If(Linha.Cells(Coluna).Value, "").ToString.Trim
     End Function
 
     ''' <summary>A registration typed (CNPJ of 14 digits, CPF of 11) must be a registered participant; otherwise it is cleared.</summary>
