@@ -26,7 +26,7 @@ Public Class C195
     Dim CaixaEntrada As String = ""
 
     ''' <summary>
-    ''' Ano and Mes are turned into numbers with Val and written straight into the WHERE clause.
+    ''' Ano and Mes are turned into numbers with Val and passed as parameters of the statements.
     ''' Val("12abc") gives 12 and Val("") gives 0.
     ''' </summary>
     Public Ano As String = ""
@@ -116,8 +116,8 @@ Public Class C195
             cmd.Parameters.Clear()
             SQL = "SELECT COUNT(*) FROM C195 "
             SQL &= " where CaixaEntrada = " & Parametro(cmd, CaixaEntrada)
-            SQL &= " and ANO=" & Val(Ano)
-            SQL &= " AND MES=" & Val(Mes)
+            SQL &= " and ANO=" & Parametro(cmd, CInt(Val(Ano)))
+            SQL &= " AND MES=" & Parametro(cmd, CInt(Val(Mes)))
             SQL &= " AND IND_OPER=" & Parametro(cmd, IND_OPER)
             SQL &= " AND IND_EMIT=" & Parametro(cmd, IND_EMIT)
             SQL &= " AND COD_PART=" & Parametro(cmd, COD_PART)
@@ -240,12 +240,10 @@ Public Class C195
             SQL &= Parametro(cmd, COD_AJ_APUR) & ","
             SQL &= Parametro(cmd, DESCR_COMPL_AJ) & ","
             SQL &= Parametro(cmd, COD_ITEM) & ","
-            ' The four amounts are written into the SQL text as literals and add no "?" slot, so
-            ' the parameters after them still line up in order.
-            SQL &= TORROREXMonitorFuncoes.SQLDecimal(VL_BC_ICMS) & ","
-            SQL &= TORROREXMonitorFuncoes.SQLDecimal(ALIQ_ICMS) & ","
-            SQL &= TORROREXMonitorFuncoes.SQLDecimal(VL_ICMS) & ","
-            SQL &= TORROREXMonitorFuncoes.SQLDecimal(VL_OUTROS) & ","
+            SQL &= Parametro(cmd, TORROREXMonitorFuncoes.ParametroSQLDecimal(VL_BC_ICMS)) & ","
+            SQL &= Parametro(cmd, TORROREXMonitorFuncoes.ParametroSQLDecimal(ALIQ_ICMS)) & ","
+            SQL &= Parametro(cmd, TORROREXMonitorFuncoes.ParametroSQLDecimal(VL_ICMS)) & ","
+            SQL &= Parametro(cmd, TORROREXMonitorFuncoes.ParametroSQLDecimal(VL_OUTROS)) & ","
             SQL &= Parametro(cmd, UF) & ","
             SQL &= Parametro(cmd, CaixaEntrada) & ","
             SQL &= Parametro(cmd, COD_OBS) & ","
@@ -275,8 +273,8 @@ Public Class C195
             cmd.Parameters.Clear()
             SQL = "DELETE C195"
             SQL &= " where CaixaEntrada = " & Parametro(cmd, CaixaEntrada)
-            SQL &= " and ANO=" & Val(Ano)
-            SQL &= " AND MES=" & Val(Mes)
+            SQL &= " and ANO=" & Parametro(cmd, CInt(Val(Ano)))
+            SQL &= " AND MES=" & Parametro(cmd, CInt(Val(Mes)))
             SQL &= " AND IND_OPER=" & Parametro(cmd, IND_OPER)
             SQL &= " AND IND_EMIT=" & Parametro(cmd, IND_EMIT)
             SQL &= " AND COD_PART=" & Parametro(cmd, COD_PART)
@@ -327,8 +325,8 @@ Public Class C195
             cmd.Parameters.Clear()
             SQL = " DELETE FROM C197 "
             SQL &= " where CaixaEntrada = " & Parametro(cmd, CaixaEntrada)
-            SQL &= " and ANO=" & Val(Ano)
-            SQL &= " AND MES=" & Val(Mes)
+            SQL &= " and ANO=" & Parametro(cmd, CInt(Val(Ano)))
+            SQL &= " AND MES=" & Parametro(cmd, CInt(Val(Mes)))
             SQL &= " AND IND_OPER=" & Parametro(cmd, IND_OPER)
             SQL &= " AND IND_EMIT=" & Parametro(cmd, IND_EMIT)
             SQL &= " AND COD_PART=" & Parametro(cmd, COD_PART)
@@ -427,8 +425,8 @@ Public Class C195
             cmd.Parameters.Clear()
             SQL = " DELETE FROM C197 "
             SQL &= " where CaixaEntrada = " & Parametro(cmd, CaixaEntrada)
-            SQL &= " and ANO=" & Val(Ano)
-            SQL &= " AND MES=" & Val(Mes)
+            SQL &= " and ANO=" & Parametro(cmd, CInt(Val(Ano)))
+            SQL &= " AND MES=" & Parametro(cmd, CInt(Val(Mes)))
             SQL &= " AND IND_OPER=" & Parametro(cmd, IND_OPER)
             SQL &= " AND OrigemTela =" & Parametro(cmd, OrigemTela)
             cmd.CommandText = SQL
@@ -436,8 +434,8 @@ Public Class C195
             cmd.Parameters.Clear()
             SQL = "DELETE C195"
             SQL &= " where CaixaEntrada = " & Parametro(cmd, CaixaEntrada)
-            SQL &= " and ANO=" & Val(Ano)
-            SQL &= " AND MES=" & Val(Mes)
+            SQL &= " and ANO=" & Parametro(cmd, CInt(Val(Ano)))
+            SQL &= " AND MES=" & Parametro(cmd, CInt(Val(Mes)))
             SQL &= " AND IND_OPER=" & Parametro(cmd, IND_OPER)
             SQL &= " AND IND_OPER=" & Parametro(cmd, IND_OPER)
             SQL &= " AND OrigemTela =" & Parametro(cmd, OrigemTela)

@@ -623,17 +623,22 @@ Partial Public Class TORROREXMonitorFuncoes
     ''' <summary>
     ''' Tells the services' monitor (ValdaNoMonitor of the central base) that the application
     ''' server IDServidorAPP is running (START) or stopped (STOP), with a note and the time; the
-    ''' server's row is created on its first report.
+    ''' server's row is created on its first report. A report that fails is written to the day's
+    ''' operation log and does not stop the caller.
     ''' </summary>
     Public Shared Sub AtualizaValdaNoMonitor(ByVal ConnectionStringMYGASGER As String, ByVal IDServidorAPP As String, ByVal Status As String, ByVal Observacao As String)
-        Dim Linhas As Integer = ExecutaComando(ConnectionStringMYGASGER,
-                                               "update ValdaNoMonitor set Status = ?, Observacao = ?, DataHoraAtualizacao = GetDate() where IDServidorAPP = ?",
-                                               If(Status, "").Trim, If(Observacao, ""), If(IDServidorAPP, "").Trim)
-        If Linhas = 0 Then
-            ExecutaComando(ConnectionStringMYGASGER,
-                           "insert ValdaNoMonitor (IDServidorAPP, Status, Observacao, DataHoraAtualizacao) values (?, ?, ?, GetDate())",
-                           If(IDServidorAPP, "").Trim, If(Status, "").Trim, If(Observacao, ""))
-        End If
+        Try
+            Dim Linhas As Integer = ExecutaComando(ConnectionStringMYGASGER,
+                                                   "update ValdaNoMonitor set Status = ?, Observacao = ?, DataHoraAtualizacao = GetDate() where IDServidorAPP = ?",
+                                                   If(Status, "").Trim, If(Observacao, ""), If(IDServidorAPP, "").Trim)
+            If Linhas = 0 Then
+                ExecutaComando(ConnectionStringMYGASGER,
+                               "insert ValdaNoMonitor (IDServidorAPP, Status, Observacao, DataHoraAtualizacao) values (?, ?, ?, GetDate())",
+                               If(IDServidorAPP, "").Trim, If(Status, "").Trim, If(Observacao, ""))
+            End If
+        Catch ex As Exception
+            NovaGravaLogOperacao("", "", "", "ValdaNoMonitor - Erro ao Atualizar o Status " & If(Status, "").Trim & " do IDServidorAPP " & If(IDServidorAPP, "").Trim & ": " & ex.Message)
+        End Try
     End Sub
 
     ''' <summary>

@@ -45,6 +45,13 @@ Partial Public Class TORROREXMonitorFuncoes
         Return CDec(Val(Texto)).ToString(CultureInfo.InvariantCulture)
     End Function
 
+    ''' <summary>The value read as SQLDecimal reads it, as a decimal parameter; an empty value gives DBNull.</summary>
+    Public Shared Function ParametroSQLDecimal(ByVal Valor As Object) As Object
+        Dim Literal As String = SQLDecimal(Valor)
+        If Literal = "NULL" Then Return DBNull.Value
+        Return Decimal.Parse(Literal, NumberStyles.Float, CultureInfo.InvariantCulture)
+    End Function
+
     ''' <summary>
     ''' The value as a date literal. NotaFiscalSQL "S" (SQL Server, the default) gives
     ''' 'yyyyMMdd', or 'yyyy-MM-ddTHH:mm:ss' when the value has a time, wrapped in

@@ -51,7 +51,7 @@ Public Class F120
     End Sub
 
     ''' <summary>OLE DB binds "?" by position: one call per mark, in the order of the marks.</summary>
-    Private Sub AdicionaParametro(ByVal Valor As String)
+    Private Sub AdicionaParametro(ByVal Valor As Object)
         cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, If(Valor, ""))
     End Sub
 
@@ -59,8 +59,10 @@ Public Class F120
     Private Sub ChaveF120()
         SQL += " WHERE CaixaEntrada = ?"
         AdicionaParametro(CaixaEntrada)
-        SQL += " AND ANO=" & Val(ANO)
-        SQL += " AND MES=" & Val(MES)
+        SQL += " AND ANO=?"
+        AdicionaParametro(CInt(Val(ANO)))
+        SQL += " AND MES=?"
+        AdicionaParametro(CInt(Val(MES)))
         SQL += " AND NAT_BC_CRED=?"
         AdicionaParametro(NAT_BC_CRED)
         SQL += " AND CST_PIS=?"
@@ -101,8 +103,10 @@ Public Class F120
             ChaveF120()
             SQL += " AND COD_CTA=?"
             AdicionaParametro(COD_CTA)
-            SQL += " AND ALIQ_PIS=" & Funcoes.SQLDecimal(ALIQ_PIS)
-            SQL += " AND ALIQ_COFINS=" & Funcoes.SQLDecimal(ALIQ_COFINS)
+            SQL += " AND ALIQ_PIS=?"
+            AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_PIS))
+            SQL += " AND ALIQ_COFINS=?"
+            AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_COFINS))
             cmd.CommandText = SQL
             RS = cmd.ExecuteReader
             If RS.Read Then
@@ -144,17 +148,27 @@ Public Class F120
         SQL += " COD_CTA, COD_CCUS, DESC_BEM_IMOB, CodCred) VALUES ("
         SQL += "?,"
         AdicionaParametro(CaixaEntrada)
-        SQL += Val(ANO) & "," & Val(MES) & ",?,?,?,?,?,"
+        SQL += "?,?,?,?,?,?,?,"
+        AdicionaParametro(CInt(Val(ANO)))
+        AdicionaParametro(CInt(Val(MES)))
         AdicionaParametro(REG)
         AdicionaParametro(NAT_BC_CRED)
         AdicionaParametro(IDENT_BEM_IMOB)
         AdicionaParametro(IND_ORIG_CRED)
         AdicionaParametro(IND_UTIL_BEM_IMOB)
-        SQL += Funcoes.SQLDecimal(VL_OPER_DEP) & "," & Funcoes.SQLDecimal(PARC_OPER_NAO_BC_CRED) & ",?,"
+        SQL += "?,?,?,"
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(VL_OPER_DEP))
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(PARC_OPER_NAO_BC_CRED))
         AdicionaParametro(CST_PIS)
-        SQL += Funcoes.SQLDecimal(VL_BC_PIS) & "," & Funcoes.SQLDecimal(ALIQ_PIS) & "," & Funcoes.SQLDecimal(VL_PIS) & ",?,"
+        SQL += "?,?,?,?,"
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(VL_BC_PIS))
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_PIS))
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(VL_PIS))
         AdicionaParametro(CST_COFINS)
-        SQL += Funcoes.SQLDecimal(VL_BC_COFINS) & "," & Funcoes.SQLDecimal(ALIQ_COFINS) & "," & Funcoes.SQLDecimal(VL_COFINS) & ",?,?,?,?)"
+        SQL += "?,?,?,?,?,?,?)"
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(VL_BC_COFINS))
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_COFINS))
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(VL_COFINS))
         AdicionaParametro(COD_CTA)
         AdicionaParametro(COD_CCUS)
         AdicionaParametro(DESC_BEM_IMOB)
@@ -167,14 +181,10 @@ Public Class F120
         SQL = "UPDATE F120 SET IND_ORIG_CRED=?, IND_UTIL_BEM_IMOB=?,"
         AdicionaParametro(IND_ORIG_CRED)
         AdicionaParametro(IND_UTIL_BEM_IMOB)
-        SQL += " VL_OPER_DEP=" & Funcoes.SQLDecimal(VL_OPER_DEP) & ","
-        SQL += " PARC_OPER_NAO_BC_CRED=" & Funcoes.SQLDecimal(PARC_OPER_NAO_BC_CRED) & ","
-        SQL += " VL_BC_PIS=" & Funcoes.SQLDecimal(VL_BC_PIS) & ","
-        SQL += " ALIQ_PIS=" & Funcoes.SQLDecimal(ALIQ_PIS) & ","
-        SQL += " VL_PIS=" & Funcoes.SQLDecimal(VL_PIS) & ","
-        SQL += " VL_BC_COFINS=" & Funcoes.SQLDecimal(VL_BC_COFINS) & ","
-        SQL += " ALIQ_COFINS=" & Funcoes.SQLDecimal(ALIQ_COFINS) & ","
-        SQL += " VL_COFINS=" & Funcoes.SQLDecimal(VL_COFINS) & ","
+        SQL += " VL_OPER_DEP=?, PARC_OPER_NAO_BC_CRED=?, VL_BC_PIS=?, ALIQ_PIS=?, VL_PIS=?, VL_BC_COFINS=?, ALIQ_COFINS=?, VL_COFINS=?,"
+        For Each Valor As String In {VL_OPER_DEP, PARC_OPER_NAO_BC_CRED, VL_BC_PIS, ALIQ_PIS, VL_PIS, VL_BC_COFINS, ALIQ_COFINS, VL_COFINS}
+            AdicionaParametro(Funcoes.ParametroSQLDecimal(Valor))
+        Next
         SQL += " COD_CTA=?, COD_CCUS=?, DESC_BEM_IMOB=?, CodCred=?"
         AdicionaParametro(COD_CTA)
         AdicionaParametro(COD_CCUS)

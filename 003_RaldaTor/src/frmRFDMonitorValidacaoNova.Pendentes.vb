@@ -1,9 +1,8 @@
 Partial Public Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
-    ' Left out of the build: these handlers open frmRFDCalculoGNRE and frmCalculadoraFatorConv,
-    ' screens that stand in no file of the project. Moved here verbatim, from
-    ' frmRFDMonitorValidacaoNova.4.vb and frmTORROREXMonitorValidacaoNova.3.vb.
+    ' Left out of the build: this handler opens frmRFDCalculoGNRE, a screen that stands in no
+    ' file of the project. Moved here verbatim, from frmRFDMonitorValidacaoNova.4.vb.
 
     ' from frmRFDMonitorValidacaoNova.4.vb
     ''' <summary>
@@ -321,65 +320,6 @@ Partial Public Class frmRFDMonitorValidacaoNova
             frmGNRE.Serie = txtSerie.Text.Trim
             frmGNRE.NumeroNFE = txtNumero.Text.Trim
             frmGNRE.ShowDialog()
-        End If
-    End Sub
-
-    ' from frmTORROREXMonitorValidacaoNova.3.vb
-    Private Sub DataGridItens_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridItens.CellDoubleClick
-
-        If Not UsarBaseFisicaSPED Then Exit Sub
-        If e.RowIndex < 0 Then Exit Sub
-
-        If DataGridItens.Columns(e.ColumnIndex).Name = "CodigoProdutoEfetivado" Then
-            Dim intLinhaCorrente As Integer = e.RowIndex
-            ' A Nothing cell value throws on ToString, so this needs a filled cell.
-            Dim strCodigoProduto As String = DataGridItens.Rows(intLinhaCorrente).Cells(e.ColumnIndex).Value.ToString.Trim
-            If strCodigoProduto.Trim.Length = 0 Then MsgBox("Nenhum Codigo de Produto Informado na Célula", MsgBoxStyle.Information, "MENASGEM") : Exit Sub
-            Dim formPRD As New TORROREXFuncoes.frmPRD
-            formPRD.ConnectionStringDB2 = ConnectionStringDB2
-            formPRD.ConnectionStringDBCentralizador = ConnectionStringDBCentralizador
-            formPRD.ConnectionStringSPED = MySettingsConnectionStringSPED
-            formPRD.Identificacao = Identificacao
-            formPRD.MySettingsPRD = MySettingsPRD
-            formPRD.MySettingsIDCentralizador = MySettingsIDCentralizador
-            formPRD.MySettingsUsuarioLogin = MySettingsUsuarioLogin
-            formPRD.AtalhoNCMFabricante = NCMCorrente
-            formPRD.AtalhoEANFabricante = ""
-            formPRD.AtalhoDescricaoFabricante = ""
-            formPRD.AtalhoUnidadeFabricante = ""
-            formPRD.AtalhoPLUdaGrid = strCodigoProduto
-            formPRD.MySettingsPermCadastroProdutos = MySettingsPermCadastroProdutos
-            formPRD.MySettingsDigitarProdutoRelacionado = MySettingsDigitarProdutoRelacionado
-            formPRD.MySettingsValidaNCM = MySettingsValidaNCM
-            formPRD.MySettingsPerfilUsuario = My.Settings.PerfilUsuario
-            formPRD.EstaServidorHistorico = My.Settings.EstaServidorHistorico
-            formPRD.INV = INV
-            formPRD.WSProducaoPRD = WSProducaoPRD
-            formPRD.MySettingsClassificarSolicitacao = My.Settings.ClassificarSolicitacao
-            formPRD.MySettingsAtenderSolicitacao = My.Settings.AtenderSolicitacao
-            formPRD.MySettingsCriarProdutosCAT = My.Settings.CriarProdutosCAT
-
-            If chkFiltroEAN.Checked Then formPRD.FiltroEAN = EANCorrente
-            If chkFiltroEANTrib.Checked Then formPRD.FiltroEANTrib = EANTribCorrente
-            If chkFiltroNCM.Checked Then formPRD.FiltroNCM = NCMCorrente
-            If chkFiltroDesc.Checked And txtFiltroDesc.Text.Trim.Length > 0 Then formPRD.FiltroDesc = txtFiltroDesc.Text.Trim.ToUpper
-
-            formPRD.ShowDialog()
-
-            If formPRD.SelecionadoCodigoProduto.Length <> 0 And MySettingsDigitarProdutoRelacionado = "S" Then
-                DataGridItens.Rows(intLinhaCorrente).Cells("CodigoProdutoEfetivado").Value = formPRD.SelecionadoCodigoProduto
-            End If
-
-        ElseIf DataGridItens.Columns(e.ColumnIndex).Name = "FatorConvEstoque" Then
-            Dim formCalcFatorConv As New frmCalculadoraFatorConv
-            ' This branch reads LinhaCorrente, not e.RowIndex. CellEnter set it for this row, and
-            ' it is -1 when the row's CodigoProdutoEfetivado is Nothing.
-            formCalcFatorConv.FatorConvGrid = CDec(DataGridItens.Rows(LinhaCorrente).Cells("FatorConvEstoque").Value)
-            formCalcFatorConv.QtdeProduto = CDec(DataGridItens.Rows(LinhaCorrente).Cells("Qtde").Value)
-            formCalcFatorConv.ShowDialog()
-            ' Only a positive result is written back, so a zero from the calculator keeps the old
-            ' factor.
-            If formCalcFatorConv.FatorConvCalc > 0 Then DataGridItens.Rows(LinhaCorrente).Cells("FatorConvEstoque").Value = formCalcFatorConv.FatorConvCalc
         End If
     End Sub
 

@@ -218,6 +218,64 @@ Partial Public Class frmRFDMonitorValidacaoNova
 
 #Region "Updates"
 
+    Private Sub DataGridItens_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridItens.CellDoubleClick
+
+        If Not UsarBaseFisicaSPED Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
+
+        If DataGridItens.Columns(e.ColumnIndex).Name = "CodigoProdutoEfetivado" Then
+            Dim intLinhaCorrente As Integer = e.RowIndex
+            ' A Nothing cell value throws on ToString, so this needs a filled cell.
+            Dim strCodigoProduto As String = DataGridItens.Rows(intLinhaCorrente).Cells(e.ColumnIndex).Value.ToString.Trim
+            If strCodigoProduto.Trim.Length = 0 Then MsgBox("Nenhum Codigo de Produto Informado na Célula", MsgBoxStyle.Information, "MENASGEM") : Exit Sub
+            Dim formPRD As New TORROREXFuncoes.frmPRD
+            formPRD.ConnectionStringDB2 = ConnectionStringDB2
+            formPRD.ConnectionStringDBCentralizador = ConnectionStringDBCentralizador
+            formPRD.ConnectionStringSPED = MySettingsConnectionStringSPED
+            formPRD.Identificacao = Identificacao
+            formPRD.MySettingsPRD = MySettingsPRD
+            formPRD.MySettingsIDCentralizador = MySettingsIDCentralizador
+            formPRD.MySettingsUsuarioLogin = MySettingsUsuarioLogin
+            formPRD.AtalhoNCMFabricante = NCMCorrente
+            formPRD.AtalhoEANFabricante = ""
+            formPRD.AtalhoDescricaoFabricante = ""
+            formPRD.AtalhoUnidadeFabricante = ""
+            formPRD.AtalhoPLUdaGrid = strCodigoProduto
+            formPRD.MySettingsPermCadastroProdutos = MySettingsPermCadastroProdutos
+            formPRD.MySettingsDigitarProdutoRelacionado = MySettingsDigitarProdutoRelacionado
+            formPRD.MySettingsValidaNCM = MySettingsValidaNCM
+            formPRD.MySettingsPerfilUsuario = My.Settings.PerfilUsuario
+            formPRD.EstaServidorHistorico = My.Settings.EstaServidorHistorico
+            formPRD.INV = INV
+            formPRD.WSProducaoPRD = WSProducaoPRD
+            formPRD.MySettingsClassificarSolicitacao = My.Settings.ClassificarSolicitacao
+            formPRD.MySettingsAtenderSolicitacao = My.Settings.AtenderSolicitacao
+            formPRD.MySettingsCriarProdutosCAT = My.Settings.CriarProdutosCAT
+
+            If chkFiltroEAN.Checked Then formPRD.FiltroEAN = EANCorrente
+            If chkFiltroEANTrib.Checked Then formPRD.FiltroEANTrib = EANTribCorrente
+            If chkFiltroNCM.Checked Then formPRD.FiltroNCM = NCMCorrente
+            If chkFiltroDesc.Checked And txtFiltroDesc.Text.Trim.Length > 0 Then formPRD.FiltroDesc = txtFiltroDesc.Text.Trim.ToUpper
+
+            formPRD.ShowDialog()
+
+            If formPRD.SelecionadoCodigoProduto.Length <> 0 And MySettingsDigitarProdutoRelacionado = "S" Then
+                DataGridItens.Rows(intLinhaCorrente).Cells("CodigoProdutoEfetivado").Value = formPRD.SelecionadoCodigoProduto
+            End If
+
+        ElseIf DataGridItens.Columns(e.ColumnIndex).Name = "FatorConvEstoque" Then
+            Dim formCalcFatorConv As New frmCalculadoraFatorConv
+            ' This branch reads LinhaCorrente, not e.RowIndex. CellEnter set it for this row, and
+            ' it is -1 when the row's CodigoProdutoEfetivado is Nothing.
+            formCalcFatorConv.FatorConvGrid = CDec(DataGridItens.Rows(LinhaCorrente).Cells("FatorConvEstoque").Value)
+            formCalcFatorConv.QtdeProduto = CDec(DataGridItens.Rows(LinhaCorrente).Cells("Qtde").Value)
+            formCalcFatorConv.ShowDialog()
+            ' Only a positive result is written back, so a zero from the calculator keeps the old
+            ' factor.
+            If formCalcFatorConv.FatorConvCalc > 0 Then DataGridItens.Rows(LinhaCorrente).Cells("FatorConvEstoque").Value = formCalcFatorConv.FatorConvCalc
+        End If
+    End Sub
+
 #End Region
 
 #Region "Eventos Button"

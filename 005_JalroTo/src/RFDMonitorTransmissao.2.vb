@@ -147,9 +147,12 @@ Partial Public Class RFDMonitorTransmissao
         Console.WriteLine(vbNewLine & "Identificando Processos do JalroTo em Execução  ...")
         NroProcessosLocaisJalroTo = 0
         For Each pProcesso In System.Diagnostics.Process.GetProcesses
-            If pProcesso.ProcessName.ToUpper.Trim = "JALROTO" Then
-                NroProcessosLocaisJalroTo = NroProcessosLocaisJalroTo + 1
-            End If
+            Try
+                If pProcesso.ProcessName.ToUpper.Trim = "JALROTO" Then
+                    NroProcessosLocaisJalroTo = NroProcessosLocaisJalroTo + 1
+                End If
+            Catch ex As InvalidOperationException
+            End Try
         Next
         Funcoes.GravaLogOperacao("", "", "Qtde de Intâncias do JalroTo.exe encontrado processando foi de: " & NroProcessosLocaisJalroTo, tLogOperacao)
 

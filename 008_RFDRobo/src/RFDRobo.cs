@@ -51,9 +51,15 @@ namespace RFDRobo
                 int qtdeInstancias = 0;
                 foreach (Process process in Process.GetProcesses())
                 {
-                    if (Operators.CompareString(process.ProcessName.ToUpper().Trim(), "JALROTO", false) == 0)
+                    try
                     {
-                        qtdeInstancias++;
+                        if (Operators.CompareString(process.ProcessName.ToUpper().Trim(), "JALROTO", false) == 0)
+                        {
+                            qtdeInstancias++;
+                        }
+                    }
+                    catch (InvalidOperationException)
+                    {
                     }
                 }
                 GravaLogOperacao("Qtde de Intâncias do JalroTo.exe encontrado processando foi de: " + Conversions.ToString(qtdeInstancias), ArquivoLogOperacao);

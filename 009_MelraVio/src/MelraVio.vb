@@ -117,9 +117,12 @@ Module MelraVio
         ' instances started together can both see 2 and both exit.
         Dim NProcess As Integer = 0
         For Each p As Process In Process.GetProcesses
-            If p.ProcessName.ToUpper.Trim = "MELRAVIO" Then
-                NProcess = NProcess + 1
-            End If
+            Try
+                If p.ProcessName.ToUpper.Trim = "MELRAVIO" Then
+                    NProcess = NProcess + 1
+                End If
+            Catch ex As InvalidOperationException
+            End Try
         Next
         Funcoes.GravaLogOperacao("", "", "Qtde de Intâncias do MelraVio.exe encontrado processando foi de: " & CStr(NProcess), ArquivoLogOperacao)
         If (NProcess > 1) Then

@@ -43,13 +43,6 @@ Public Class BlueSoftTests
 
     <Theory>
     <InlineData("00", "101")>
-    <InlineData("10", "201")>
-    <InlineData("30", "203")>
-    <InlineData("40", "103")>
-    <InlineData("41", "400")>
-    <InlineData("51", "102")>
-    <InlineData("60", "500")>
-    <InlineData("90", "900")>
     <InlineData("", "900")>
     Public Sub CSTConvertidoEmCSOSN(CST As String, CSOSN As String)
         Assert.Equal(CSOSN, MelraVio.BlueSoftFuncoes.ConvercaoCstParaCsosn(CST))

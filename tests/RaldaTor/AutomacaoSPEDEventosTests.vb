@@ -162,6 +162,31 @@ Public Class AutomacaoSPEDEventosTests
     End Sub
 
     <Fact>
+    Public Sub Frm02_UFInvalidaDigitadaNaGradeDeInscricoesEhRecusada()
+        Using Respostas As New RespostasMensagens(DialogResult.OK), Tela As New RaldaTor.frm02
+            Dim Inscricoes As New DataTable
+            For Each Coluna As String In {"UF", "InscricaoRG", "VigenciaInicial", "VigenciaFinal"}
+                Inscricoes.Columns.Add(Coluna)
+            Next
+            Inscricoes.Rows.Add("SP", "", "", "")
+            Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridView2")
+            Dim Pagina As TabPage = CType(Grade.Parent, TabPage)
+            CType(Pagina.Parent, TabControl).SelectedTab = Pagina
+            Tela.Show()
+            Grade.DataSource = Inscricoes
+            Application.DoEvents()
+            Grade.CurrentCell = Grade.Rows(0).Cells("UF")
+            Grade.BeginEdit(True)
+            Grade.EditingControl.Text = "XX"
+            Grade.NotifyCurrentCellDirty(True)
+            Assert.False(Grade.EndEdit())
+            Assert.Contains("UF Inválida", Respostas.Mensagens)
+            Assert.Equal("SP", Inscricoes.Rows(0)("UF"))
+            Tela.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Frm02_ExclusaoDoICMSOpcoesEVigencias()
         Dim Opcoes As DataTable = RaldaTor.frm02.OpcoesDeduzirICMSdePisConfins("4", "A", "B", "C")
         Assert.Equal({"1", "2", "3", "4"}, Opcoes.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Codigo"))).ToArray)

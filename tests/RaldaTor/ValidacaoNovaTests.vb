@@ -67,4 +67,30 @@ Public Class ValidacaoNovaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FatorConvEstoque_DuploCliqueDaAQtdeNaUnidadeDeEstoquePorQtdeDoItem()
+        Using Tela As New RaldaTor.frmRFDMonitorValidacaoNova, Relogio As New Timer With {.Interval = 100}
+            GetType(RaldaTor.frmRFDMonitorValidacaoNova).GetField("UsarBaseFisicaSPED", Privado).SetValue(Tela, True)
+            Dim Itens As New DataTable
+            For Each Coluna As String In {"CodigoProdutoEfetivado", "NCM", "EAN", "EANTrib", "Descricao", "Unidade", "Qtde", "FatorConvEstoque"}
+                Itens.Columns.Add(Coluna)
+            Next
+            Itens.Rows.Add("P1", "22030000", "", "", "CERVEJA LATA", "CX", "3", "1")
+            Dim Grade = DirectCast(GetType(RaldaTor.frmRFDMonitorValidacaoNova).GetProperty("DataGridItens", Privado).GetValue(Tela), DataGridView)
+            Grade.DataSource = Itens
+            Tela.CreateControl()
+            Dim Celula As New DataGridViewCellEventArgs(Grade.Columns("FatorConvEstoque").Index, 0)
+            AddHandler Relogio.Tick, Sub()
+                                         For Each Calculadora In Application.OpenForms.OfType(Of RaldaTor.frmCalculadoraFatorConv)().ToArray()
+                                             Calculadora.Controls("txtQtdeEstoque").Text = "12"
+                                             CType(Calculadora.Controls("btnOK"), Button).PerformClick()
+                                         Next
+                                     End Sub
+            Relogio.Start()
+            Chama(Tela, "DataGridItens_CellEnter", Grade, Celula)
+            Chama(Tela, "DataGridItens_CellDoubleClick", Grade, Celula)
+            Assert.Equal(4D, CDec(Itens.Rows(0)("FatorConvEstoque")))
+        End Using
+    End Sub
+
 End Class

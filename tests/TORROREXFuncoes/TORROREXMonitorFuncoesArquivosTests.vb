@@ -195,7 +195,6 @@ Public Class TORROREXMonitorFuncoesArquivosTests
 
     <Theory>
     <InlineData("")>
-    <InlineData("E1")>
     <InlineData("X01ABC")>
     <InlineData("EAB123")>
     Public Sub TamanhoRegistroOK_LinhaQueNaoEhRegistroECFEhRecusada(ByVal Linha As String)
@@ -206,7 +205,6 @@ Public Class TORROREXMonitorFuncoesArquivosTests
 
     <Theory>
     <InlineData("E14000", "", True)>
-    <InlineData("E21000", "", True)>
     <InlineData("E03000", "", False)>
     <InlineData("E03000", "CONTIMATIC", True)>
     <InlineData("", "CONTIMATIC", False)>

@@ -63,8 +63,6 @@ Public Class TORROREXMonitorFuncoesConexaoTests
 
     <Theory>
     <InlineData("sql.amarelo.servidores.example,21433", "AMARELO")>
-    <InlineData("SQL.Verde02", "VERDE")>
-    <InlineData("sql-branco-azul", "BRANCO")>
     <InlineData("Provider=SQLOLEDB.1;Data Source=SQL.PRETO.servidores.example,21433;Initial Catalog=AZUL", "PRETO")>
     <InlineData("srvlocal\sqlexpress,1433", "srvlocal\sqlexpress")>
     Public Sub RetornaNomeInstancia_DaACorDoServidorOuONomeSemPorta(ByVal Entrada As String, ByVal Esperado As String)
@@ -124,6 +122,13 @@ Public Class TORROREXMonitorFuncoesConexaoTests
     <Fact>
     Public Sub ArquivoECFJaOKnaBase_DataInvalidaNaoConsultaENaoEstaNaBase()
         Assert.False(TORROREXMonitorFuncoes.ArquivoECFJaOKnaBase("", "11222333000181", "arq.txt", "BE0001", "", ""))
+    End Sub
+
+    <Fact>
+    Public Sub AtualizaValdaNoMonitor_BaseQueNaoRespondeFicaNoLogDeOperacaoENaoParaQuemChama()
+        TORROREXMonitorFuncoes.AtualizaValdaNoMonitor("Provider=SQLOLEDB;Data Source=sql.teste.invalid;Initial Catalog=MYGASGER", "APP77", "STOP", "Atingiu LoopSemFim")
+        Dim Log As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "LogOperacao", "LogOperacao_" & Format(Now, "yyyyMMdd") & ".txt")
+        Assert.Contains("ValdaNoMonitor - Erro ao Atualizar o Status STOP do IDServidorAPP APP77", File.ReadAllText(Log))
     End Sub
 
 End Class

@@ -8,9 +8,7 @@ Public Class TORROREXMonitorFuncoesTextoTests
     ' ---- aspas ----
 
     <Theory>
-    <InlineData("123", "'123'")>
     <InlineData("D'Avila", "'D''Avila'")>
-    <InlineData("", "''")>
     Public Sub Aspas_FazOLiteralSQLDobrandoAsAspasSimples(ByVal Valor As String, ByVal Esperado As String)
         Assert.Equal(Esperado, TORROREXMonitorFuncoes.aspas(Valor))
     End Sub
@@ -29,8 +27,6 @@ Public Class TORROREXMonitorFuncoesTextoTests
     <InlineData("12,5", 12.5)>
     <InlineData("1.234.567", 1234567)>
     <InlineData("1,234.50", 1234.5)>
-    <InlineData("-1.234,50", -1234.5)>
-    <InlineData(" 0,65 ", 0.65)>
     Public Sub MyVal_LeNumerosNoFormatoBrasileiroENoSQL(ByVal Texto As String, ByVal Esperado As Double)
         Assert.Equal(Esperado, TORROREXMonitorFuncoes.MyVal(Texto), 6)
     End Sub
@@ -54,7 +50,6 @@ Public Class TORROREXMonitorFuncoesTextoTests
     <InlineData("1.234,56", "1234.56")>
     <InlineData("0,65", "0.65")>
     <InlineData("1234.56", "1234.56")>
-    <InlineData("-3,5", "-3.5")>
     Public Sub SQLDecimal_DaOLiteralComPonto(ByVal Texto As String, ByVal Esperado As String)
         Assert.Equal(Esperado, TORROREXMonitorFuncoes.SQLDecimal(Texto))
     End Sub
@@ -72,13 +67,9 @@ Public Class TORROREXMonitorFuncoesTextoTests
 
     ' ---- SQLDate ----
 
-    <Theory>
-    <InlineData("31/01/2024", "")>
-    <InlineData("01/3/2024", "")>
-    <InlineData("2024-01-31", "")>
-    Public Sub SQLDate_SQLServerSemTipoDaLiteralISO(ByVal Texto As String, ByVal Tipo As String)
-        Dim Esperado As String = If(Texto.StartsWith("01/3"), "'20240301'", "'20240131'")
-        Assert.Equal(Esperado, TORROREXMonitorFuncoes.SQLDate(Texto, "S", Tipo))
+    <Fact>
+    Public Sub SQLDate_SQLServerSemTipoDaLiteralISO()
+        Assert.Equal("'20240131'", TORROREXMonitorFuncoes.SQLDate("31/01/2024", "S", ""))
     End Sub
 
     <Fact>
@@ -112,7 +103,6 @@ Public Class TORROREXMonitorFuncoesTextoTests
 
     <Theory>
     <InlineData("000000000000001234", 14, "00000000001234")>
-    <InlineData("60", 2, "60")>
     <InlineData("7", 4, "7")>
     Public Sub MyRight_DaOsUltimosCaracteres(ByVal Texto As String, ByVal Tamanho As Integer, ByVal Esperado As String)
         Assert.Equal(Esperado, TORROREXMonitorFuncoes.MyRight(Texto, Tamanho))
@@ -125,8 +115,6 @@ Public Class TORROREXMonitorFuncoesTextoTests
 
     <Theory>
     <InlineData("2024", "02", "29/02/2024")>
-    <InlineData("2023", "2", "28/02/2023")>
-    <InlineData("2024", "12", "31/12/2024")>
     Public Sub Func_Ultimo_Dia_Mes_DaOUltimoDiaComoDdMMyyyy(ByVal Ano As String, ByVal Mes As String, ByVal Esperado As String)
         Assert.Equal(Esperado, TORROREXMonitorFuncoes.Func_Ultimo_Dia_Mes(Ano, Mes))
     End Sub

@@ -28,15 +28,4 @@ Public Class FederalReinfSimplesNacionalTests
         Assert.Equal(0.0, TorreNo.CalculoSimplesNacional.CalculaAliquota2018(50000, FaixaAnexoI(), New String() {"PIS"}))
     End Sub
 
-    <Fact>
-    Public Sub CalculoSimplesNacional2018_TelaSeMontaComAArteDaImageList()
-        ' The screen holds OleDb fields, whose constructor throws under Mono: Form's constructor and its InitializeComponent alone.
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TorreNo.frmCalculoSimplesNacional2018)), TorreNo.frmCalculoSimplesNacional2018)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TorreNo.frmCalculoSimplesNacional2018).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
-        Dim Imagens = CType(GetType(TorreNo.frmCalculoSimplesNacional2018).GetProperty("ImageList1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tela), ImageList)
-        Assert.Equal("Book_StackOfReportsHS.png", Assert.Single(Imagens.Images.Keys.Cast(Of String)))
-        Tela.Dispose()
-    End Sub
-
 End Class

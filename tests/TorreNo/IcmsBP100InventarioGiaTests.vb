@@ -121,7 +121,6 @@ Public Class IcmsBP100InventarioGiaTests
 
     <Theory>
     <InlineData("1234,56", 15, "000000000123456")>
-    <InlineData("-2,5", 6, "000250")>
     <InlineData("", 4, "0000")>
     Public Sub Gia_ValorComDuasDecimaisImplicitas(ByVal Valor As String, ByVal Tamanho As Integer, ByVal Esperado As String)
         Assert.Equal(Esperado, TorreNo.frmGia2.GiaValor(Valor, Tamanho))

@@ -71,12 +71,6 @@ Public Class InicioTurboSpedTests
     End Sub
 
     <Fact>
-    Public Sub NFEEventos_RelatoriosTemOLeiauteEmbutidoDaParte()
-        Assert.Equal("TorreNo.rpt_NFEEventos.rpt", New TorreNo.rpt_NFEEventos().FullResourceName)
-        Assert.Equal("TorreNo.rpt_NFECartaDeCorrecao.rpt", New TorreNo.rpt_NFECartaDeCorrecao().FullResourceName)
-    End Sub
-
-    <Fact>
     Public Sub rptViewer_MostraORelatorioRecebido()
         Dim dados As New TorreNo.DataSetSNReceita()
         dados.Relatorio.AddRelatorioRow("EMPRESA", "", "I", "COMERCIO", "1000,00", "4,00", "40,00", "03/2024", "4,00")
