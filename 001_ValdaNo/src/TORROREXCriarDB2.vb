@@ -224,7 +224,7 @@ Public Class TORROREXCriarDB2
 
             ' All deletes and reloads go to the server as one batch, between BEGIN TRAN and
             ' COMMIT.
-            Sql = " BEGIN TRAN"
+            Sql = " SET XACT_ABORT ON BEGIN TRAN"
 
             Sql = Sql & " delete	TORROREXCfop" & vbCrLf
             Sql = Sql & " insert	TORROREXCfop (CFOP,descricao)" & vbCrLf
