@@ -968,6 +968,7 @@ Public Class ValdaNoGerarTXTFederal
 
         Dim SQL As String = ""
         Dim ret As Boolean = False
+        Dim sr As StreamReader = Nothing
 
         Try
 
@@ -997,7 +998,7 @@ Public Class ValdaNoGerarTXTFederal
             cmd.CommandText = SQL + "('9001'),('9990'),('9999')"
             cmd.ExecuteNonQuery()
 
-            Dim sr As StreamReader = New StreamReader(PathArquivoGeracao, System.Text.Encoding.Default)
+            sr = New StreamReader(PathArquivoGeracao, System.Text.Encoding.Default)
             Dim TotReg As Long = 0
             Dim Linha As String
 
@@ -1095,6 +1096,8 @@ Public Class ValdaNoGerarTXTFederal
 
         Catch ex As Exception
             Throw New Exception(ex.Message)
+        Finally
+            If sr IsNot Nothing Then sr.Close()
         End Try
 
         Return ret
@@ -1140,6 +1143,7 @@ Public Class ValdaNoGerarTXTFederal
         Dim DT_INI As String
         Dim i As Integer, j As Integer, k As Integer
         Dim ContR0145 As Integer
+        Dim Cont0120 As Integer
         Dim ContP100 As Integer
         Dim ContP200 As Integer
         Dim ContP300 As Integer
@@ -1158,6 +1162,8 @@ Public Class ValdaNoGerarTXTFederal
         If DB.State = ConnectionState.Closed Then
             DB.Open()
         End If
+
+        Try
 
         Try
             If File.Exists(PathArquivoGeracao) Then
@@ -1262,8 +1268,9 @@ Public Class ValdaNoGerarTXTFederal
 
         If COD_VER >= "003" Then
             Registro = "|0120|" + Mes + Ano + "|04|" + vbCrLf
+            File.AppendAllText(PathArquivoGeracao, Registro, System.Text.Encoding.Default)
+            Cont0120 = 1
         End If
-        File.AppendAllText(PathArquivoGeracao, Registro, System.Text.Encoding.Default)
 
         '0140: TABELA DE CADASTRO DE ESTABELECIMENTOS 
 
@@ -1310,7 +1317,7 @@ Public Class ValdaNoGerarTXTFederal
         Next i
 
         'Registro 0990: Encerramento Bloco 0.
-        Registro = "|0990|" + Str(6 + regC190Count + ContR0145).Trim + "|" + vbCrLf
+        Registro = "|0990|" + Str(5 + Cont0120 + regC190Count + ContR0145).Trim + "|" + vbCrLf
         File.AppendAllText(PathArquivoGeracao, Registro, System.Text.Encoding.Default)
 
         'Registro A001: ABERTURA DO BLOCO A
@@ -1435,7 +1442,9 @@ Public Class ValdaNoGerarTXTFederal
         Registro += "|9900|0001|1|" & vbCrLf
         Registro += "|9900|0100|1|" & vbCrLf
         Registro += "|9900|0110|1|" & vbCrLf
-        Registro += "|9900|0120|1|" & vbCrLf
+        If Cont0120 > 0 Then
+            Registro += "|9900|0120|1|" & vbCrLf
+        End If
         Registro += "|9900|0140|" + Str(regC190Count).Trim + "|" & vbCrLf
         If ContR0145 > 0 Then
             Registro += "|9900|0145|" + Str(ContR0145).Trim + "|" & vbCrLf
@@ -1444,7 +1453,7 @@ Public Class ValdaNoGerarTXTFederal
         Registro += "|9900|1001|1|" & vbCrLf
         Registro += "|9900|1990|1|" & vbCrLf
         Registro += "|9900|9001|1|" & vbCrLf
-        Registro += "|9900|9900|24|" & vbCrLf
+        Registro += "|9900|9900|" + Str(24 + Cont0120 + If(ContR0145 > 0, 1, 0) + If(ContP500 > 0, 5, 0)).Trim + "|" & vbCrLf
         Registro += "|9900|9990|1|" & vbCrLf
         Registro += "|9900|9999|1|" & vbCrLf
         Registro += "|9900|A001|1|" & vbCrLf
@@ -1472,22 +1481,27 @@ Public Class ValdaNoGerarTXTFederal
 
 
         If ContR0145 = 0 Then
-            Registro = "|9990|28|" & vbCrLf
+            Registro = "|9990|" + Str(27 + Cont0120).Trim + "|" & vbCrLf
         Else
-            Registro = "|9990|" + Str(34).Trim + "|" & vbCrLf
+            Registro = "|9990|" + Str(33 + Cont0120).Trim + "|" & vbCrLf
         End If
 
         File.AppendAllText(PathArquivoGeracao, Registro, System.Text.Encoding.Default)
 
         If SomenteBlocoP = False Then
-            Registro = "|9999|" + Str(48 + regC190Count + ContR0145 + ContP100 + ContP200 + ContP300).Trim + "|" & vbCrLf
+            Registro = "|9999|" + Str(46 + 2 * Cont0120 + regC190Count + ContR0145 + ContP100 + ContP200 + ContP300).Trim + "|" & vbCrLf
         Else
-            Registro = "|9999|" + Str(56 + regC190Count + ContR0145 + ContP100 + ContP200 + ContP300).Trim + "|" & vbCrLf
+            Registro = "|9999|" + Str(54 + 2 * Cont0120 + regC190Count + ContR0145 + ContP100 + ContP200 + ContP300).Trim + "|" & vbCrLf
         End If
 
         File.AppendAllText(PathArquivoGeracao, Registro, System.Text.Encoding.Default)
 
         ret = True
+
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
 
         Return (ret)
 
