@@ -209,6 +209,7 @@ Public Class ValdaNoSolicitacoes
             cmd.Connection = DB
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
+            GravarSolicitacao = True
 
 
         Catch ex As OleDb.OleDbException
