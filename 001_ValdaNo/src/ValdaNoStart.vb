@@ -149,6 +149,7 @@ Module ValdaNoStart
         WindowsNotInteractive = True
         Do While 1 = 1
             FILE_NAME = "LogOperacao_" & Format(Now, "yyyyMMdd") & ".txt"
+            PesquisaSolicitacoes.Tables.Clear()
             Try
                 ' The connection string is rebuilt on every pass, and the monitor calls below use
                 ' it.
