@@ -185,20 +185,29 @@ Partial Public Class BlocoK
                             & "(" & Funcoes.aspas(DataGridView1.Rows(j).Cells("COD_ITEM_K291").Value.ToString.Trim) & "),"
             ValoresInsert1 = ValoresInsert1 _
                             & "(" & Funcoes.aspas(DataGridView1.Rows(j).Cells("COD_ITEM").Value.ToString.Trim) & "),"
+            If (j + 1) Mod 1000 = 0 Then
+                cmd.CommandText = "insert #t   (COD_ITEM_K291) values " & ValoresInsert.Substring(0, ValoresInsert.Length - 1)
+                cmd.ExecuteNonQuery()
+                cmd.CommandText = "insert #t   (COD_ITEM) values " & ValoresInsert1.Substring(0, ValoresInsert1.Length - 1)
+                cmd.ExecuteNonQuery()
+                ValoresInsert = ""
+                ValoresInsert1 = ""
+            End If
         Next
-        ' At least one grid row is needed: with none, the strings are empty and Substring is
-        ' called with length -1, which throws. SQL Server also accepts at most 1000 rows in one
-        ' VALUES list, so larger grids make the inserts fail.
-        ValoresInsert = ValoresInsert.Substring(0, ValoresInsert.Length - 1)
-        ValoresInsert1 = ValoresInsert1.Substring(0, ValoresInsert1.Length - 1)
+        ' SQL Server accepts at most 1000 rows in one VALUES list, so full blocks of 1000 are
+        ' inserted inside the loop and only the remainder, if any, is inserted here.
+        If ValoresInsert.Length > 0 Then
+            ValoresInsert = ValoresInsert.Substring(0, ValoresInsert.Length - 1)
+            ValoresInsert1 = ValoresInsert1.Substring(0, ValoresInsert1.Length - 1)
 
-        ' Each grid row becomes two rows of #t: this one holds only COD_ITEM_K291 with COD_ITEM
-        ' NULL, and the next insert holds only COD_ITEM. The checks below rely on that split:
-        ' count(COD_ITEM) skips the NULLs, so the duplicate check sees only COD_ITEM values.
-        cmd.CommandText = "insert #t   (COD_ITEM_K291) values " & ValoresInsert
-        cmd.ExecuteNonQuery()
-        cmd.CommandText = "insert #t   (COD_ITEM) values " & ValoresInsert1
-        cmd.ExecuteNonQuery()
+            ' Each grid row becomes two rows of #t: this one holds only COD_ITEM_K291 with COD_ITEM
+            ' NULL, and the next insert holds only COD_ITEM. The checks below rely on that split:
+            ' count(COD_ITEM) skips the NULLs, so the duplicate check sees only COD_ITEM values.
+            cmd.CommandText = "insert #t   (COD_ITEM_K291) values " & ValoresInsert
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "insert #t   (COD_ITEM) values " & ValoresInsert1
+            cmd.ExecuteNonQuery()
+        End If
 
         Dim Produtos As String
         Produtos = ""
@@ -253,7 +262,7 @@ Partial Public Class BlocoK
 
         If Not ProdutosDUP.Trim.Length = 0 Then
             Dim vProd() As String = ProdutosDUP.Split("|")
-            For i As Integer = 0 To vProd.Length - 1
+            For i As Integer = 0 To vProd.Length - 2
                 For j As Integer = 0 To DataGridView1.Rows.Count - 1
                     If vProd(i).ToString.Trim = DataGridView1.Rows(j).Cells("COD_ITEM").Value.ToString.Trim Then
                         If DataGridView1.Rows(j).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
@@ -277,7 +286,7 @@ Partial Public Class BlocoK
         SQL += " where	p.cnpjcpfMandatorio = '99999999999999'"
         SQL += " and	p.Produto = #t.COD_ITEM"
         If PRD = "S" Then SQL += " and	isnull(p.ProdutoReferencialSPED,'') <> ''"
-        SQL += " select * from #t"
+        SQL += " select * from #t where COD_ITEM is not null"
         cmd.CommandText = SQL
         RS = cmd.ExecuteReader
         Do While RS.Read

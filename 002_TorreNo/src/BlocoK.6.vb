@@ -232,7 +232,7 @@ Partial Public Class BlocoK
 
         If ProdDuplic.Trim.Length <> 0 Then
             Dim VETOR = ProdDuplic.Split("|"c)
-            For A = 0 To VETOR.Length - 1
+            For A = 0 To VETOR.Length - 2
                 For B As Integer = 0 To DataGridView1.Rows.Count - 1
                     ' Only the first grid row holding a duplicated COD_ITEM is marked.
                     If VETOR(A).ToString.Trim = DataGridView1.Rows(B).Cells("COD_ITEM").Value.ToString.Trim Then
@@ -260,7 +260,7 @@ Partial Public Class BlocoK
             SQL += " and	isnull(p.ProdutoReferencialSPED,'') <> ''"
         End If
 
-        SQL += " select * from #t"
+        SQL += " select * from #t where COD_ITEM is not null"
 
         cmd.CommandText = SQL
 

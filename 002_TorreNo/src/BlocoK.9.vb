@@ -173,7 +173,9 @@ Partial Public Class BlocoK
 
         DataSQL1$ = DataSQL1$.Substring(0, DataSQL1$.Length - 1)
 
-        cmd.CommandText = ("insert #t   (COD_ITEM) values " + DataSQL1$)
+        ' The list is read as a derived table, where the 1000-row limit of INSERT VALUES does not
+        ' apply.
+        cmd.CommandText = ("insert #t   (COD_ITEM) select COD_ITEM from (values " + DataSQL1$ + ") v (COD_ITEM)")
         cmd.ExecuteNonQuery()
 
 
@@ -191,7 +193,7 @@ Partial Public Class BlocoK
         If ProdutosDuplicados$.Trim.Length <> 0 Then
             Dim Vetor4 As String() = ProdutosDuplicados$.Split("|")
 
-            For k = 0 To Vetor4.Length - 1
+            For k = 0 To Vetor4.Length - 2
                 For i = 0 To DataGridView1.Rows.Count - 1
                     If Vetor4(k).ToString.Trim = DataGridView1.Rows(i).Cells("COD_ITEM").Value.ToString.Trim Then
                         If DataGridView1.Rows(i).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
