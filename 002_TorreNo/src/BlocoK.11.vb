@@ -171,16 +171,18 @@ Partial Public Class BlocoK
 
 
         For X = 0 To DataGridView1.Rows.Count - 1
-            ' Builds one VALUES list with one tuple per grid row. SQL Server accepts at most 1000
-            ' tuples in such a list, so the grid is limited to that many rows.
-            Produto = Produto & "(" & Funcoes.aspas(DataGridView1.Rows(X).Cells("COD_ITEM").Value.ToString.Trim) & "),"
+            ' Builds one VALUES list with one tuple per grid row whose code fits char(60). The list
+            ' is read as a derived table, where the 1000-tuple limit of INSERT VALUES does not apply.
+            If DataGridView1.Rows(X).Cells("COD_ITEM").Value.ToString.Trim.Length <= 60 Then Produto = Produto & "(" & Funcoes.aspas(DataGridView1.Rows(X).Cells("COD_ITEM").Value.ToString.Trim) & "),"
         Next
 
-        ' Drops the trailing comma, so "(a),(b)," becomes "(a),(b)". With no rows the string is
-        ' empty and Substring(0, -1) throws.
-        Produto = Produto.Substring(0, Produto.Length - 1)
-        cmd.CommandText = "insert #t   (COD_ITEM) values " & Produto
-        cmd.ExecuteNonQuery()
+        ' Drops the trailing comma, so "(a),(b)," becomes "(a),(b)". When no code fits, the string
+        ' is empty and nothing is inserted.
+        If Produto.Length > 0 Then
+            Produto = Produto.Substring(0, Produto.Length - 1)
+            cmd.CommandText = "insert #t   (COD_ITEM) select COD_ITEM from (values " & Produto & ") v (COD_ITEM)"
+            cmd.ExecuteNonQuery()
+        End If
 
         'Verificando Produto Duplicado no Arquivo
         InconsiProd = ""
@@ -202,7 +204,7 @@ Partial Public Class BlocoK
 
             ' Only the first grid row holding a duplicated code is marked, because of the Exit
             ' For.
-            For x = 0 To InconsiProd.Split("|").Length - 1
+            For x = 0 To InconsiProd.Split("|").Length - 2
                 For xx = 0 To DataGridView1.Rows.Count - 1
                     If InconsiProd.Split("|")(x).ToString.Trim = DataGridView1.Rows(xx).Cells("COD_ITEM").Value.ToString.Trim Then
                         If DataGridView1.Rows(xx).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
@@ -404,21 +406,25 @@ Partial Public Class BlocoK
         Produto = ""
 
         For X = 0 To DataGridView1.Rows.Count - 1
-            Produto301 = Produto301 & "(" & Funcoes.aspas(DataGridView1.Rows(X).Cells("COD_ITEM_K301").Value.ToString.Trim) & "),"
-            Produto = Produto & "(" & Funcoes.aspas(DataGridView1.Rows(X).Cells("COD_ITEM").Value.ToString.Trim) & "),"
+            If DataGridView1.Rows(X).Cells("COD_ITEM_K301").Value.ToString.Trim.Length <= 60 Then Produto301 = Produto301 & "(" & Funcoes.aspas(DataGridView1.Rows(X).Cells("COD_ITEM_K301").Value.ToString.Trim) & "),"
+            If DataGridView1.Rows(X).Cells("COD_ITEM").Value.ToString.Trim.Length <= 60 Then Produto = Produto & "(" & Funcoes.aspas(DataGridView1.Rows(X).Cells("COD_ITEM").Value.ToString.Trim) & "),"
         Next
 
-        Produto301 = Produto301.Substring(0, Produto301.Length - 1)
-        Produto = Produto.Substring(0, Produto.Length - 1)
+        If Produto301.Length > 0 Then Produto301 = Produto301.Substring(0, Produto301.Length - 1)
+        If Produto.Length > 0 Then Produto = Produto.Substring(0, Produto.Length - 1)
 
         ' The two inserts add separate rows. Each grid row gives one #t row with only
-        ' COD_ITEM_K301 and one with only COD_ITEM, the other column left NULL, so the pairing of
-        ' child and parent is not kept in #t.
-        cmd.CommandText = "insert #t   (COD_ITEM_K301) values " & Produto301
-        cmd.ExecuteNonQuery()
+        ' COD_ITEM_K301 and one with only COD_ITEM, codes over 60 characters left out, the other
+        ' column left NULL, so the pairing of child and parent is not kept in #t.
+        If Produto301.Length > 0 Then
+            cmd.CommandText = "insert #t   (COD_ITEM_K301) select COD_ITEM_K301 from (values " & Produto301 & ") v (COD_ITEM_K301)"
+            cmd.ExecuteNonQuery()
+        End If
 
-        cmd.CommandText = "insert #t   (COD_ITEM) values " & Produto
-        cmd.ExecuteNonQuery()
+        If Produto.Length > 0 Then
+            cmd.CommandText = "insert #t   (COD_ITEM) select COD_ITEM from (values " & Produto & ") v (COD_ITEM)"
+            cmd.ExecuteNonQuery()
+        End If
 
         'Verificando Se Produto Pai já Existe no Banco de Dados
         InconsiProd = ""
@@ -473,7 +479,7 @@ Partial Public Class BlocoK
 
         If Not InconsiProd.Trim.Length = 0 Then
 
-            For x = 0 To InconsiProd.Split("|").Length - 1
+            For x = 0 To InconsiProd.Split("|").Length - 2
                 For xx = 0 To DataGridView1.Rows.Count - 1
                     If InconsiProd.Split("|")(x).ToString.Trim = DataGridView1.Rows(xx).Cells("COD_ITEM").Value.ToString.Trim Then
                         If DataGridView1.Rows(xx).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
@@ -495,7 +501,7 @@ Partial Public Class BlocoK
         SQL = SQL & " and	p.Produto = #t.COD_ITEM"
         If PRD = "S" Then SQL = SQL & " and	isnull(p.ProdutoReferencialSPED,'') <> ''"
 
-        SQL = SQL & " select * from #t"
+        SQL = SQL & " select * from #t where COD_ITEM is not null"
 
         cmd.CommandText = SQL
         RS = cmd.ExecuteReader
