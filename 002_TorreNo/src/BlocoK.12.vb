@@ -449,7 +449,7 @@ Partial Public Class BlocoK
          SQL += "COD_ITEM       = '123321',"
          SQL += "DT_SAIDA       = '31/12/2018',"
          SQL += "QTD_SAIDA      = '20,999992',"
-         SQL += "DT_RET         = '2010.12.31',"
+         SQL += "DT_RET         = '31/12/2018',"
          SQL += "QTD_RET      = '20,999992'"
 
          cmd.CommandText = SQL
