@@ -133,7 +133,7 @@ Partial Public Class BlocoK
                     ' day/month/year culture.
                     DataAux2 = DataAux(0) & DataAux(1) & DataAux(2) & DataAux(3) & DataAux(4)
 
-                    If CDate(DataGridView1.Rows(W).Cells("DT_EST").Value.ToString()) <> CDate(DataAux2) Then
+                    If IsDate(DataGridView1.Rows(W).Cells("DT_EST").Value.ToString()) AndAlso CDate(DataGridView1.Rows(W).Cells("DT_EST").Value.ToString()) <> CDate(DataAux2) Then
                         a = a & vbCrLf & "Conteúdo em [" & DataGridView1.Columns(y).Name & "] Inválido, o valor informado o último dia da competência "
                     End If
 
@@ -149,8 +149,8 @@ Partial Public Class BlocoK
                         a = a & vbCrLf & "Conteúdo em [" & DataGridView1.Columns(y).Name & "] Inválido "
                     End If
                 End If
-                ' CDbl throws on non-numeric IND_EST. The catch only shows a message and does not
-                ' mark the row.
+                ' CDbl throws on non-numeric IND_EST. The catch shows a message and marks the
+                ' row.
                 Try
                     'Validando IND_EST
                     If DataGridView1.Columns(y).Name.ToUpper = "IND_EST".ToUpper Then
@@ -162,6 +162,7 @@ Partial Public Class BlocoK
                     End If
                 Catch ex As Exception
                     MsgBox("Erro Na Leitura do XLS: Coluna 'IND_EST' Ausente ou de Conteúdo Ausente.", vbCritical, "MENSAGEM")
+                    a = a & vbCrLf & "Conteúdo em [" & DataGridView1.Columns(y).Name & "] Inválido "
                 End Try
 
                 'Validando COD_PART
@@ -257,8 +258,13 @@ Partial Public Class BlocoK
         RS.Close()
         cmd.Parameters.Clear()
         For W As Integer = 0 To DataGridView1.Rows.Count - 1
-            If IsDate(DataGridView1.Rows(W).Cells("DT_EST").Value.ToString.Trim) > IsDate(DataAux2) Then
-                DataGridView1.Rows(W).Cells("InconsitImp").Value = "Data fora do período do Registro K100"
+            If IsDate(DataGridView1.Rows(W).Cells("DT_EST").Value.ToString.Trim) AndAlso IsDate(DataAux2) AndAlso CDate(DataGridView1.Rows(W).Cells("DT_EST").Value.ToString.Trim) > CDate(DataAux2) Then
+                If DataGridView1.Rows(W).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
+                    DataGridView1.Rows(W).Cells("InconsitImp").Value = "Data fora do período do Registro K100"
+                Else
+                    DataGridView1.Rows(W).Cells("InconsitImp").Value = DataGridView1.Rows(W).Cells("InconsitImp").Value.ToString.Trim & "/" & "Data fora do período do Registro K100"
+                End If
+                ValidaImportacaoK200 = False
             End If
         Next
 
@@ -279,13 +285,9 @@ Partial Public Class BlocoK
             Insert = ""
             For X As Integer = 0 To DataGridView1.Rows.Count - 1
                 cmd.Parameters.Clear()
-                cmd.CommandText = "insert #t   (COD_ITEM , IND_EST) values (?, ?)"
+                cmd.CommandText = "insert #t   (COD_ITEM , IND_EST, COD_PART) values (?, ?, ?)"
                 cmd.Parameters.AddWithValue("@COD_ITEM", DataGridView1.Rows(X).Cells("COD_ITEM").Value.ToString.Trim)
                 cmd.Parameters.AddWithValue("@IND_EST", DataGridView1.Rows(X).Cells("IND_EST").Value.ToString.Trim)
-                cmd.ExecuteNonQuery()
-
-                cmd.Parameters.Clear()
-                cmd.CommandText = "insert #t    (COD_PART) values (?)"
                 cmd.Parameters.AddWithValue("@COD_PART", DataGridView1.Rows(X).Cells("COD_PART").Value.ToString.Trim)
                 cmd.ExecuteNonQuery()
                 cmd.Parameters.Clear()
@@ -295,6 +297,9 @@ Partial Public Class BlocoK
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
+            cmd.Parameters.Clear()
+            ValidaImportacaoK200 = False
+            Exit Function
         End Try
 
         cmd.Parameters.Clear()
@@ -317,7 +322,7 @@ Partial Public Class BlocoK
         RS.Close()
         If Not DataAux2.Trim.Length = 0 Then
             DataAux = DataAux2.Split("|")
-            For X As Integer = 0 To DataAux.Length - 1
+            For X As Integer = 0 To DataAux.Length - 2
                 For Y As Integer = 0 To DataGridView1.Rows.Count - 1
                     If DataAux(X).ToString.Trim = DataGridView1.Rows(Y).Cells("COD_PART").Value.ToString.Trim Then
                         If DataGridView1.Rows(Y).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then

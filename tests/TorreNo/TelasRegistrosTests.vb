@@ -253,4 +253,38 @@ Public Class TelasRegistrosTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The Bloco K checks that frmBlocoK's Validar runs, on a BlocoK made without its OleDb fields
+    ''' (Mono has no OLE DB): the row rules run in full, and the database step that follows them
+    ''' stops at the missing connection.
+    ''' </summary>
+    Private Shared Function BlocoKSemBanco() As TorreNo.BlocoK
+        Dim K As TorreNo.BlocoK = SemBanco(Of TorreNo.BlocoK)()
+        GetType(TorreNo.BlocoK).GetField("DataSet", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(K, New DataSet)
+        Return K
+    End Function
+
+    ''' <summary>A grid as frmBlocoK's Importar fills it: the columns given, then InconsitImp.</summary>
+    Private Shared Function GradeBlocoK(ByVal Colunas As String(), ParamArray Linhas As String()()) As DataGridView
+        Dim Tabela As New DataTable
+        For Each Coluna As String In Colunas
+            Tabela.Columns.Add(Coluna)
+        Next
+        Tabela.Columns.Add("InconsitImp")
+        For Each Linha As String() In Linhas
+            Tabela.Rows.Add(Linha.Cast(Of Object).ToArray)
+        Next
+        Dim Grade As New DataGridView With {.AllowUserToAddRows = False, .BindingContext = New BindingContext()}
+        Grade.DataSource = Tabela
+        Return Grade
+    End Function
+
+    <Fact>
+    Public Sub BlocoK_K200_DataDeEstoqueQueNaoEhDataEhApontadaNaLinha()
+        Dim Grade As DataGridView = GradeBlocoK({"Ano", "Mes", "COD_ITEM", "DT_EST", "QTD", "IND_EST", "COD_PART"},
+                                                {"2024", "03", "P1", "", "10", "0", ""})
+        Assert.Throws(Of NullReferenceException)(Sub() BlocoKSemBanco().ValidaImportacaoK200(Grade, "03", "2024", New ToolStripProgressBar, "S"))
+        Assert.Equal("Conteúdo em [DT_EST] Inválido", Grade.Rows(0).Cells("InconsitImp").Value)
+    End Sub
+
 End Class
