@@ -147,9 +147,9 @@ Partial Public Class BlocoK
             Codice2 = Codice2.Substring(0, Codice2.Length - 1)
             ' The two inserts add separate rows, so each row of #t holds either a source code or a
             ' destination code, never both.
-            cmd.CommandText = "insert #t   (COD_ITEM_ORI_K210) values " & Codice
+            cmd.CommandText = "insert #t   (COD_ITEM_ORI_K210) select v.c from (values " & Codice & ") v(c)"
             cmd.ExecuteNonQuery()
-            cmd.CommandText = "insert #t   (COD_ITEM_DES) values " & Codice2
+            cmd.CommandText = "insert #t   (COD_ITEM_DES) select v.c from (values " & Codice2 & ") v(c)"
             cmd.ExecuteNonQuery()
             Dim Produtos As String = ""
             SQL = "Select COD_ITEM_ORI_K210 from #t with(nolock) "
@@ -201,7 +201,7 @@ Partial Public Class BlocoK
             If Not Produtos.Trim.Length = 0 Then
                 'updata datagrid com produtos Duplicados
                 Dim Campos() As String = Produtos.Split("|"c)
-                For c = 0 To Campos.Length - 1
+                For c = 0 To Campos.Length - 2
                     For l = 0 To DataGridView1.Rows.Count - 1
                         If Campos(c).ToString.Trim = DataGridView1.Rows(l).Cells("COD_ITEM_DES").Value.ToString.Trim Then
                             If DataGridView1.Rows(l).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
@@ -216,8 +216,8 @@ Partial Public Class BlocoK
                 Next
             End If
 
-            ' Destination codes found among the known products are removed. Whatever stays in #t
-            ' is reported as unknown by the select sent in the same batch.
+            ' Destination codes found among the known products are removed. Destination codes that
+            ' stay in #t are reported as unknown by the select sent in the same batch.
             SQL = "delete #t "
             SQL = SQL & " from	Produtos p with (nolock)"
             ' Only products registered under this fixed cnpjcpfMandatorio count as known.
@@ -226,13 +226,13 @@ Partial Public Class BlocoK
             ' With PRD "S", a product also needs a non-empty ProdutoReferencialSPED to count as
             ' known.
             If PRD = "S" Then SQL = SQL & " and	isnull(p.ProdutoReferencialSPED,'') <> ''"
-            SQL = SQL & " select * from #t"
+            SQL = SQL & " select * from #t where COD_ITEM_DES is not null"
 
             cmd.CommandText = SQL
             RS = cmd.ExecuteReader
             Do While RS.Read
                 For l = 0 To DataGridView1.Rows.Count - 1
-                    If RS("COD_ITEM_DES").ToString.Trim = DataGridView1.Rows(l).Cells("COD_ITEM_DES").Value.ToString.Trim Then
+                    If RS("COD_ITEM_DES").ToString.Trim = DataGridView1.Rows(l).Cells("COD_ITEM_DES").Value.ToString.Trim AndAlso Not DataGridView1.Rows(l).Cells("InconsitImp").Value.ToString.Contains("Produto Inexistente na Base ou Sem Código Referencial SPED") Then
                         ' The " / " separator is always added, even when the cell was empty.
                         DataGridView1.Rows(l).Cells("InconsitImp").Value = DataGridView1.Rows(l).Cells("InconsitImp").Value.ToString.Trim & " / Produto Inexistente na Base ou Sem Código Referencial SPED"
                         Inconsist = False
