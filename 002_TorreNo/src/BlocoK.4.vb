@@ -177,19 +177,27 @@ Partial Public Class BlocoK
             For index2 = 0 To DataGridView1.Rows.Count - 1
                 sqlInsert = sqlInsert & "(" & Funcoes.aspas(DataGridView1.Rows(index2).Cells("COD_ITEM_ORI").Value.ToString.Trim) & "),"
                 Str4 = Str4 & "(" & Funcoes.aspas(DataGridView1.Rows(index2).Cells("COD_ITEM_DEST").Value.ToString.Trim) & "),"
+                ' SQL Server accepts at most 1000 rows in one VALUES list, so rows are sent in
+                ' batches of that size.
+                If (index2 + 1) Mod 1000 = 0 Then
+                    cmd.CommandText = "insert #t   (COD_ITEM_ORI) values " & sqlInsert.Substring(0, sqlInsert.Length - 1)
+                    cmd.ExecuteNonQuery()
+                    cmd.CommandText = "insert #t   (COD_ITEM_DEST) values " & Str4.Substring(0, Str4.Length - 1)
+                    cmd.ExecuteNonQuery()
+                    sqlInsert = "" : Str4 = ""
+                End If
             Next
-            ' This drops the trailing comma. It needs at least one grid row, otherwise Substring
-            ' gets length -1 and throws.
-            sqlInsert = sqlInsert.Substring(0, sqlInsert.Length - 1)
-            Str4 = Str4.Substring(0, Str4.Length - 1)
-            ' SQL Server accepts at most 1000 rows in one VALUES list, so each insert holds only
-            ' for grids up to that size.
-            cmd.CommandText = "insert #t   (COD_ITEM_ORI) values " & sqlInsert
-            cmd.ExecuteNonQuery()
-            ' Origin and destination codes go in as separate rows, so each row of #t has one
-            ' column filled and the other NULL.
-            cmd.CommandText = "insert #t   (COD_ITEM_DEST) values " & Str4
-            cmd.ExecuteNonQuery()
+            ' This drops the trailing comma of the rows still pending, if any.
+            If sqlInsert.Length > 0 Then
+                sqlInsert = sqlInsert.Substring(0, sqlInsert.Length - 1)
+                Str4 = Str4.Substring(0, Str4.Length - 1)
+                cmd.CommandText = "insert #t   (COD_ITEM_ORI) values " & sqlInsert
+                cmd.ExecuteNonQuery()
+                ' Origin and destination codes go in as separate rows, so each row of #t has one
+                ' column filled and the other NULL.
+                cmd.CommandText = "insert #t   (COD_ITEM_DEST) values " & Str4
+                cmd.ExecuteNonQuery()
+            End If
             'Verifica produtos duplicados na planilha
             '-------------------------------
             Duplicados = ""
@@ -206,7 +214,7 @@ Partial Public Class BlocoK
             RS.Close()
             If Duplicados.Trim.Length <> 0 Then
                 Dim Str2() As String = Duplicados.Split("|"c)
-                For index3 = 0 To Str2.Length - 1
+                For index3 = 0 To Str2.Length - 2
                     For index2 = 0 To DataGridView1.Rows.Count - 1
                         If Str2(index3).ToString.Trim = DataGridView1.Rows(index2).Cells("COD_ITEM_ORI").Value.ToString.Trim Then
                             If DataGridView1.Rows(index2).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
