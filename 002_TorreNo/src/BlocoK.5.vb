@@ -104,16 +104,16 @@ Partial Public Class BlocoK
                         End If
                     End If
                     ' When DT_FIN_OP is filled, DT_INI_OP must be a date no later than it. When
-                    ' DT_FIN_OP is empty, a valid date in DT_INI_OP is flagged.
+                    ' DT_FIN_OP is empty, a filled DT_INI_OP must be a date.
                     If DataGridView1.Columns(j).Name.ToUpper = "DT_INI_OP".ToUpper Then
                         If DataGridView1.Rows(i).Cells("DT_FIN_OP").Value.ToString.Length > 0 Then
                             If Not IsDate(DataGridView1.Rows(i).Cells("DT_INI_OP").Value.ToString) Then
                                 strInconsist &= vbCrLf & "Conteúdo em [" & DataGridView1.Columns(j).Name & "] Inválido "
-                            ElseIf CDate(DataGridView1.Rows(i).Cells("DT_INI_OP").Value.ToString) > CDate(DataGridView1.Rows(i).Cells("DT_FIN_OP").Value.ToString) Then
+                            ElseIf IsDate(DataGridView1.Rows(i).Cells("DT_FIN_OP").Value.ToString) AndAlso CDate(DataGridView1.Rows(i).Cells("DT_INI_OP").Value.ToString) > CDate(DataGridView1.Rows(i).Cells("DT_FIN_OP").Value.ToString) Then
                                 strInconsist &= vbCrLf & "Conteúdo em [" & DataGridView1.Columns(j).Name & "] Inválido, DT_INI_OP maior que DT_FIN_OP"
                             End If
                         ElseIf DataGridView1.Rows(i).Cells("DT_INI_OP").Value.ToString.Length > 0 Then
-                            If IsDate(DataGridView1.Rows(i).Cells("DT_INI_OP").Value.ToString) Then
+                            If Not IsDate(DataGridView1.Rows(i).Cells("DT_INI_OP").Value.ToString) Then
                                 strInconsist &= vbCrLf & "Conteúdo em [" & DataGridView1.Columns(j).Name & "] Inválido "
                             End If
                         End If
@@ -186,10 +186,15 @@ Partial Public Class BlocoK
             cmd.ExecuteNonQuery()
             Dim strinsert As String = ""
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                ' Every row's COD_ITEM goes into one multi-row insert. An empty grid leaves this
-                ' string empty, and Substring then gets a length of -1 and throws. SQL Server
-                ' accepts at most 1000 rows in one VALUES list.
+                ' Every row's COD_ITEM goes into multi-row inserts of at most 1000 rows each. An
+                ' empty grid leaves this string empty, and Substring then gets a length of -1 and
+                ' throws. SQL Server accepts at most 1000 rows in one VALUES list.
                 strinsert &= "(" & Funcoes.aspas(DataGridView1.Rows(i).Cells("COD_ITEM").Value.ToString.Trim) & "),"
+                If (i + 1) Mod 1000 = 0 AndAlso i < DataGridView1.Rows.Count - 1 Then
+                    cmd.CommandText = "insert #t   (COD_ITEM) values " & strinsert.Substring(0, strinsert.Length - 1)
+                    cmd.ExecuteNonQuery()
+                    strinsert = ""
+                End If
             Next
             strinsert = strinsert.Substring(0, strinsert.Length - 1)
             cmd.CommandText = "insert #t   (COD_ITEM) values " & strinsert
@@ -209,7 +214,7 @@ Partial Public Class BlocoK
             RS.Close()
             If Not strduplicado.Trim.Length = 0 Then
                 Dim TDuplicado As String() = strduplicado.Split("|"c)
-                For w As Integer = 0 To TDuplicado.Length - 1
+                For w As Integer = 0 To TDuplicado.Length - 2
                     ' Exit For means only the first row with each repeated code is marked.
                     For i As Integer = 0 To DataGridView1.Rows.Count - 1
                         If TDuplicado(w).ToString.Trim = DataGridView1.Rows(i).Cells("COD_ITEM").Value.ToString.Trim Then

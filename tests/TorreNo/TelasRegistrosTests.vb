@@ -287,4 +287,15 @@ Public Class TelasRegistrosTests
         Assert.Equal("Conteúdo em [DT_EST] Inválido", Grade.Rows(0).Cells("InconsitImp").Value)
     End Sub
 
+    <Fact>
+    Public Sub BlocoK_K230_OrdemAbertaPassaEDataFinalQueNaoEhDataEhApontada()
+        ' An order still open (no DT_FIN_OP) with a valid start, and one whose end is not a date.
+        Dim Grade As DataGridView = GradeBlocoK({"Ano", "Mes", "DT_INI_OP", "DT_FIN_OP", "COD_DOC_OP", "COD_ITEM", "QTD_ENC"},
+                                                {"2024", "03", "10/03/2024", "", "OP1", "P1", "10"},
+                                                {"2024", "03", "10/03/2024", "xyz", "OP2", "P2", "10"})
+        Assert.Throws(Of NullReferenceException)(Sub() BlocoKSemBanco().ValidaImportacaoK230(Grade, "03", "2024", New ToolStripProgressBar, "S"))
+        Assert.Equal("", Grade.Rows(0).Cells("InconsitImp").Value)
+        Assert.Equal("Conteúdo em [DT_FIN_OP] Inválido", Grade.Rows(1).Cells("InconsitImp").Value)
+    End Sub
+
 End Class
