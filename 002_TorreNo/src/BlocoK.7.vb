@@ -163,6 +163,16 @@ Partial Public Class BlocoK
         Dim Values As String = ""
         Dim Values1 As String = ""
         For linha = 0 To DataGridView1.Rows.Count - 1
+            ' SQL Server accepts at most 1000 rows in one VALUES list, so each full block is
+            ' inserted before the next row is added.
+            If linha > 0 AndAlso linha Mod 1000 = 0 Then
+                cmd.CommandText = "insert #t   (COD_ITEM_K250) values " & Values.Substring(0, Values.Length - 1)
+                cmd.ExecuteNonQuery()
+                cmd.CommandText = "insert #t   (COD_ITEM) values " & Values1.Substring(0, Values1.Length - 1)
+                cmd.ExecuteNonQuery()
+                Values = ""
+                Values1 = ""
+            End If
             Values += "(" & Funcoes.aspas(DataGridView1.Rows(linha).Cells("COD_ITEM_K250").Value.ToString.Trim) & "),"
             Values1 += "(" & Funcoes.aspas(DataGridView1.Rows(linha).Cells("COD_ITEM").Value.ToString.Trim) & "),"
         Next
@@ -231,7 +241,7 @@ Partial Public Class BlocoK
 
         If Not TemProdutoDuplicado.Trim.Length = 0 Then
             Dim Result() As String = TemProdutoDuplicado.Split("|")
-            For Itens = 0 To Result.Length - 1
+            For Itens = 0 To Result.Length - 2
                 For linha = 0 To DataGridView1.Rows.Count - 1
                     If Result(Itens).ToString.Trim = DataGridView1.Rows(linha).Cells("COD_ITEM").Value.ToString.Trim Then
                         If DataGridView1.Rows(linha).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
@@ -261,7 +271,7 @@ Partial Public Class BlocoK
             SQL += " and	isnull(p.ProdutoReferencialSPED,'') <> ''"
         End If
 
-        SQL += " select * from #t"
+        SQL += " select * from #t where COD_ITEM is not null"
         cmd.CommandText = SQL
         RS = cmd.ExecuteReader
         While RS.Read
