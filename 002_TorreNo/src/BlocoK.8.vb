@@ -177,9 +177,9 @@ Partial Public Class BlocoK
 
                 If DataGridView1.Columns(i).Name.ToUpper = "QTD_COR_NEG".ToUpper Then
 
-                    ' QTD_COR_NEG must be above zero, so a zero value is flagged here. A negative
-                    ' value gets a message both here and above.
-                    If Format(Val(DataGridView1.Rows(r).Cells("QTD_COR_NEG").Value.ToString.Replace(",", ".")), "#0.000") <= 0 Then
+                    ' A zero value is accepted here. A negative value gets a message both here and
+                    ' above.
+                    If Format(Val(DataGridView1.Rows(r).Cells("QTD_COR_NEG").Value.ToString.Replace(",", ".")), "#0.000") < 0 Then
                         Reg = Reg & vbNewLine & "Conteúdo em [" & DataGridView1.Columns(i).Name & "] Inválido "
                     End If
 
@@ -228,24 +228,25 @@ Partial Public Class BlocoK
         ListaItem = ""
         ListaCodPart = ""
 
-        ' Codes and partners go into separate rows of #t, so #t holds two rows per grid row. The
-        ' other column of each row is NULL. This needs at least one grid row, or the Substring
-        ' below fails.
+        ' Codes and partners go into separate rows of #t, so #t holds one item row per grid row
+        ' and one partner row per non-blank partner code. The other column of each row is NULL.
         For r = 0 To DataGridView1.Rows.Count - 1
 
             ListaItem = ListaItem & "(" & Funcoes.aspas(DataGridView1.Rows(r).Cells("COD_ITEM").Value.ToString.Trim) & "),"
 
-            ListaCodPart = ListaCodPart & "(" & Funcoes.aspas(DataGridView1.Rows(r).Cells("COD_PART").Value.ToString.Trim) & "),"
+            If DataGridView1.Rows(r).Cells("COD_PART").Value.ToString.Trim.Length > 0 Then
+                ListaCodPart = ListaCodPart & "(" & Funcoes.aspas(DataGridView1.Rows(r).Cells("COD_PART").Value.ToString.Trim) & "),"
+            End If
+
+            ' SQL Server accepts at most 1000 rows in one VALUES list.
+            If (r + 1) Mod 1000 = 0 Then
+                InsereValoresK280("COD_ITEM", ListaItem)
+                InsereValoresK280("COD_PART", ListaCodPart)
+            End If
         Next
 
-        ListaItem = ListaItem.Substring(0, ListaItem.Length - 1)
-        ' SQL Server accepts at most 1000 rows in one VALUES list.
-        cmd.CommandText = "insert #t   (COD_ITEM) values " & ListaItem
-        cmd.ExecuteNonQuery()
-
-        ListaCodPart = ListaCodPart.Substring(0, ListaCodPart.Length - 1)
-        cmd.CommandText = "insert #t    (COD_PART) values " & ListaCodPart
-        cmd.ExecuteNonQuery()
+        InsereValoresK280("COD_ITEM", ListaItem)
+        InsereValoresK280("COD_PART", ListaCodPart)
 
         '-----COD_PART IN 
         ListaReg = ""
@@ -261,7 +262,7 @@ Partial Public Class BlocoK
         Loop
         RS.Close()
         If ListaReg.Trim.Length <> 0 Then
-            For idx = 0 To ListaReg.Split("|").Length - 1
+            For idx = 0 To ListaReg.Split("|").Length - 2
                 'inconsistência na linha
                 For i = 0 To DataGridView1.Rows.Count - 1
 
@@ -303,7 +304,7 @@ Partial Public Class BlocoK
         RS.Close()
 
         If ListaRegDesc.Trim.Length <> 0 Then
-            For idx = 0 To ListaRegDesc.Split("|").Length - 1
+            For idx = 0 To ListaRegDesc.Split("|").Length - 2
                 'inconsistência na linha
                 For i = 0 To DataGridView1.Rows.Count - 1
                     ' Only the first grid row holding a duplicated code is marked.
@@ -324,8 +325,8 @@ Partial Public Class BlocoK
         End If
 
         ' This batch removes codes found in Produtos for that cnpjcpfMandatorio, then returns
-        ' whatever is left in #t. Partner rows are never deleted, and their NULL COD_ITEM reads as
-        ' empty text.
+        ' the codes left in #t. Partner rows are never deleted, and their NULL COD_ITEM keeps them
+        ' out of the select.
         SQL = "delete #t "
         SQL += " from" & vbTab & "Produtos p with (nolock)"
         SQL += " where" & vbTab & "p.cnpjcpfMandatorio = '99999999999999'"
@@ -337,7 +338,7 @@ Partial Public Class BlocoK
 
         End If
 
-        SQL += " select * from #t"
+        SQL += " select * from #t where COD_ITEM is not null"
 
         cmd.CommandText = SQL
         RS = cmd.ExecuteReader
@@ -347,7 +348,11 @@ Partial Public Class BlocoK
             For i = 0 To DataGridView1.Rows.Count - 1
                 If RS("COD_ITEM").ToString.Trim = DataGridView1.Rows(i).Cells("COD_ITEM").Value.ToString.Trim Then
 
-                    DataGridView1.Rows(i).Cells("InconsitImp").Value = DataGridView1.Rows(i).Cells("InconsitImp").Value.ToString.Trim & " / " & "Produto Inexistente na Base ou Sem Código Referencial SPED"
+                    If DataGridView1.Rows(i).Cells("InconsitImp").Value.ToString.Trim.Length = 0 Then
+                        DataGridView1.Rows(i).Cells("InconsitImp").Value = "Produto Inexistente na Base ou Sem Código Referencial SPED"
+                    Else
+                        DataGridView1.Rows(i).Cells("InconsitImp").Value = DataGridView1.Rows(i).Cells("InconsitImp").Value.ToString.Trim & " / " & "Produto Inexistente na Base ou Sem Código Referencial SPED"
+                    End If
                     ValidaImportacaoK280 = False
                     Exit For
                 End If
@@ -515,6 +520,12 @@ Partial Public Class BlocoK
 
     End Function
 
-
+    ' Inserts the pending "(value)," list into the given column of #t and clears it.
+    Private Sub InsereValoresK280(ByVal Coluna As String, ByRef Lista As String)
+        If Lista.Length = 0 Then Exit Sub
+        cmd.CommandText = "insert #t   (" & Coluna & ") values " & Lista.Substring(0, Lista.Length - 1)
+        cmd.ExecuteNonQuery()
+        Lista = ""
+    End Sub
 
 End Class

@@ -298,4 +298,12 @@ Public Class TelasRegistrosTests
         Assert.Equal("Conteúdo em [DT_FIN_OP] Inválido", Grade.Rows(1).Cells("InconsitImp").Value)
     End Sub
 
+    <Fact>
+    Public Sub BlocoK_K280_CorrecaoSoPositivaPassaNasRegrasDaLinha()
+        Dim Grade As DataGridView = GradeBlocoK({"Ano", "Mes", "DT_EST", "COD_ITEM", "QTD_COR_POS", "QTD_COR_NEG", "IND_EST", "COD_PART"},
+                                                {"2024", "03", "29/02/2024", "P1", "5", "0", "0", ""})
+        Assert.Throws(Of NullReferenceException)(Sub() BlocoKSemBanco().ValidaImportacaoK280(Grade, "03", "2024", New ToolStripProgressBar, "S"))
+        Assert.Equal("", Grade.Rows(0).Cells("InconsitImp").Value)
+    End Sub
+
 End Class
