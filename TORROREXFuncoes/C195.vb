@@ -248,7 +248,7 @@ Public Class C195
             SQL &= Parametro(cmd, CaixaEntrada) & ","
             SQL &= Parametro(cmd, COD_OBS) & ","
             SQL &= Parametro(cmd, OrigemTela) & ","
-            SQL &= Parametro(cmd, FundamentacaoLegal)
+            SQL &= Parametro(cmd, If(FundamentacaoLegalParaGIA.Trim.Length > 0, FundamentacaoLegalParaGIA, FundamentacaoLegal))
             SQL &= ")"
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()

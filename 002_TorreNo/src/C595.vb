@@ -344,7 +344,7 @@ Public Class C595
             SQL &= Parametro(cmd, CaixaEntrada) & ","
             SQL &= Parametro(cmd, COD_OBS) & ","
             SQL &= Parametro(cmd, OrigemTela) & ","
-            SQL &= Parametro(cmd, FundamentacaoLegal)
+            SQL &= Parametro(cmd, If(FundamentacaoLegalParaGIA.Trim.Length > 0, FundamentacaoLegalParaGIA, FundamentacaoLegal))
             SQL &= ")"
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -428,9 +428,9 @@ Public Class C595
             SQL &= " AND NUM_DOC=" & Parametro(cmd, NUM_DOC)
             SQL &= " AND OrigemTela=" & Parametro(cmd, OrigemTela)
             ' OrigemTela is compared as a number here. For origin 0 the delete also matches
-            ' COD_OBS, which narrows it to a single observation. A non-numeric origin raises a
-            ' cast error that reaches the caller as the rethrown exception.
-            If OrigemTela = 0 Then
+            ' COD_OBS, which narrows it to a single observation. Val reads a blank or
+            ' non-numeric origin as 0.
+            If Val(OrigemTela) = 0 Then
                 SQL &= " AND COD_OBS=" & Parametro(cmd, COD_OBS)
             End If
             ' The NOT EXISTS clause keeps the C595 row while any C597 row with the same key and
@@ -479,7 +479,7 @@ Public Class C595
             SQL &= " AND SER=" & Parametro(cmd, SER)
             SQL &= " AND NUM_DOC=" & Parametro(cmd, NUM_DOC)
             SQL &= " AND OrigemTela=" & Parametro(cmd, OrigemTela)
-            If OrigemTela = 0 Then
+            If Val(OrigemTela) = 0 Then
                 SQL &= " AND COD_OBS=" & Parametro(cmd, COD_OBS)
             End If
             ' Item filters apply only when both NUM_ITEM and COD_ITEM are filled. If either is
@@ -524,6 +524,7 @@ Public Class C595
             SQL &= " AND OrigemTela=" & Parametro(cmd, OrigemTela)
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
@@ -564,6 +565,7 @@ Public Class C595
             End If
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
@@ -680,7 +682,7 @@ Public Class C595
             SQL &= " e.Observacao"
             SQL &= " From TORROREXCodAjusteE111 e"
             SQL &= " Left join TORROREXCaixaEntrada r on  e.CodigoAjuste = COD_AJ_APUR_" & Val(OrigemTela) & "   and r.Identificacao =" & Parametro(cmd2, CaixaEntrada)
-            SQL &= " Where COD_AJ_APUR_" & Val(OrigemTela) & "  <>  '' or COD_AJ_APUR_" & Val(OrigemTela) & " is not null "
+            SQL &= " Where COD_AJ_APUR_" & Val(OrigemTela) & "  <>  '' and COD_AJ_APUR_" & Val(OrigemTela) & " is not null "
             Dim dsAjuste As DataSet = New DataSet
             cmd2.CommandText = SQL
             dtAdapter.SelectCommand = cmd2
