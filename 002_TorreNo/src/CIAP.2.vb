@@ -45,6 +45,8 @@ Partial Public Class CIAP
             Exit Function
 
 
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         SalvoComSucesso = True
         Return SalvoComSucesso
@@ -90,6 +92,8 @@ Partial Public Class CIAP
             Exit Function
 
 
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         SalvoComSucesso = True
         Return SalvoComSucesso
@@ -138,6 +142,8 @@ Partial Public Class CIAP
             Exit Function
 
 
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         SalvoComSucesso = True
         Return SalvoComSucesso
@@ -205,6 +211,8 @@ Partial Public Class CIAP
             Exit Function
 
 
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         SalvoComSucesso = True
         Return SalvoComSucesso
@@ -249,6 +257,8 @@ Partial Public Class CIAP
             Exit Function
 
 
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         SalvoComSucesso = True
         Return SalvoComSucesso
