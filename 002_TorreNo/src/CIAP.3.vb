@@ -95,6 +95,9 @@ Partial Public Class CIAP
             Exit Function
         Finally
             cmd.Parameters.Clear()
+            If (DB.State = ConnectionState.Open) Then
+                DB.Close()
+            End If
         End Try
 
         Op = True
@@ -215,6 +218,9 @@ Partial Public Class CIAP
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             cmd.Parameters.Clear()
+            If (DB.State = ConnectionState.Open) Then
+                DB.Close()
+            End If
         End Try
 
     End Sub
@@ -250,8 +256,9 @@ Partial Public Class CIAP
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
-            ' Uses the class-level DataSet, whose "Tabela" is also filled by PopulaGridG130. Fill
-            ' adds to what is already there.
+            ' A new class-level DataSet for each fill, so only this result's rows and columns
+            ' show, and a grid filled before on this instance keeps its own.
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
 
             If (DB.State = ConnectionState.Open) Then
@@ -267,6 +274,9 @@ Partial Public Class CIAP
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             cmd.Parameters.Clear()
+            If (DB.State = ConnectionState.Open) Then
+                DB.Close()
+            End If
         End Try
 
     End Sub
@@ -302,6 +312,7 @@ Partial Public Class CIAP
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
 
             If (DB.State = ConnectionState.Open) Then
@@ -317,6 +328,9 @@ Partial Public Class CIAP
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             cmd.Parameters.Clear()
+            If (DB.State = ConnectionState.Open) Then
+                DB.Close()
+            End If
         End Try
 
     End Sub
