@@ -282,7 +282,7 @@ Partial Public Class CIAP
             SQL = "exec PrTORROREXGadgetGia "
             SQL += "@CaixaEntrada = " & Funcoes.aspas(CaixaEntrada) & ","
             SQL += "@Funcao = 'D',"
-            SQL += "@Tipo = " & Funcoes.aspas("S") & ","
+            SQL += "@Tipo = " & Funcoes.aspas("E") & ","
             SQL += "@CFOP = " & Funcoes.aspas("1202") & ","
 
             If CriterioPeriodoCalculoBlocoG = "P" Then
@@ -313,7 +313,7 @@ Partial Public Class CIAP
             SQL = "exec PrTORROREXGadgetGia "
             SQL += "@CaixaEntrada = " & Funcoes.aspas(CaixaEntrada) & ","
             SQL += "@Funcao = 'D',"
-            SQL += "@Tipo = " & Funcoes.aspas("S") & ","
+            SQL += "@Tipo = " & Funcoes.aspas("E") & ","
             SQL += "@CFOP = " & Funcoes.aspas("2202") & ","
 
             If CriterioPeriodoCalculoBlocoG = "P" Then
@@ -344,7 +344,7 @@ Partial Public Class CIAP
             SQL = "exec PrTORROREXGadgetGia "
             SQL += "@CaixaEntrada = " & Funcoes.aspas(CaixaEntrada) & ","
             SQL += "@Funcao = 'D',"
-            SQL += "@Tipo = " & Funcoes.aspas("S") & ","
+            SQL += "@Tipo = " & Funcoes.aspas("E") & ","
             SQL += "@CFOP = " & Funcoes.aspas("2411") & ","
 
             If CriterioPeriodoCalculoBlocoG = "P" Then
@@ -379,8 +379,8 @@ Partial Public Class CIAP
                 WRK_ICMS_FRT = Format((CDec(ICMS_TRIB) - CDec(ICMS_REDUC)), "#0.00")
                 WRK_ICMS_FRT = Format(Val(WRK_ICMS_OP.Replace(",", ".")) - Val(WRK_ICMS_FRT.Replace(",", ".")), "#0.00")
             Else
-                ' With no exempt output the numerator is 0, so IND_PER_SAI below comes out 0.
-                WRK_ICMS_FRT = Format(Val("0"), "#0.00")
+                ' With no exempt output the numerator is the full taxed total.
+                WRK_ICMS_FRT = Format(Val(WRK_ICMS_OP.Replace(",", ".")), "#0.00")
             End If
 
             ' These shared fields are cleared before SalvarG110 and the summary query fill them
