@@ -117,8 +117,12 @@ Partial Public Class CIAP
             End If
             Exit Function
         Catch ex As OleDb.OleDbException
+            VerificaCodItemG130 = True
+            Mensagem = "Erro No Banco de Dados: " + ex.Message
             MsgBox("Erro No Banco de Dados: " + ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
+            VerificaCodItemG130 = True
+            Mensagem = ex.Message
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             cmd.Parameters.Clear()
