@@ -166,6 +166,8 @@ Partial Public Class CIAP
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If (DB.State = ConnectionState.Open) Then DB.Close()
         End Try
 
         Return VerificaExistenciaNF
@@ -281,6 +283,9 @@ Partial Public Class CIAP
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If (DB.State = ConnectionState.Open) Then DB.Close()
         End Try
 
         Return PesquisaNF
@@ -302,17 +307,16 @@ Partial Public Class CIAP
             SQL += " WHERE G140.CaixaEntrada = ?"
             cmd.Parameters.AddWithValue("?", If(CaixaEntrada, ""))
             SQL = SQL & " AND G140.ANO=?"
-            cmd.Parameters.AddWithValue("?", If(ANO, ""))
+            cmd.Parameters.AddWithValue("?", If(_Ano, ""))
             SQL = SQL & " AND G140.MES=?"
-            cmd.Parameters.AddWithValue("?", If(MES, ""))
+            cmd.Parameters.AddWithValue("?", If(_Mes, ""))
             SQL += " AND G140.COD_IND_BEM = ?"
             cmd.Parameters.AddWithValue("?", If(CODINDBEM, ""))
             SQL += " ORDER BY convert(int, COD_IND_BEM)"
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
-            ' Fill adds to an existing "Tabela" in the shared DataSet instead of replacing it.
-            ' Rows from an earlier call stay unless DataSet is reset before the call.
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
 
             If (DB.State = ConnectionState.Open) Then DB.Close()
@@ -324,6 +328,8 @@ Partial Public Class CIAP
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If (DB.State = ConnectionState.Open) Then DB.Close()
         End Try
     End Sub
     Function SelectRegistroG140() As Boolean
@@ -372,6 +378,8 @@ Partial Public Class CIAP
         Catch Ex As Exception
             MsgBox(Ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If (DB.State = ConnectionState.Open) Then DB.Close()
         End Try
         ' Returns True also when no row matched, leaving the fields unchanged. It returns False
         ' only after an error.
