@@ -43,6 +43,7 @@ Partial Public Class CIAP
             'que vai ser executado no banco de dados. Isso é feito preenchendo a propriedade .SelectCommand
             dtAdapter.SelectCommand = cmd
 
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             cmd.Parameters.Clear()
             If DB.State = ConnectionState.Open Then DB.Close()
@@ -54,6 +55,8 @@ Partial Public Class CIAP
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
@@ -90,9 +93,9 @@ Partial Public Class CIAP
             SQL &= " AND    SER = ?"
             SQL &= " AND    COD_PART = ?"
             If CHV_NFE_CTE.Trim.Length > 0 Then
-                SQL &= " OR CHV_NFE = ?"
+                SQL &= " OR (CHV_NFE = ? AND CaixaEntrada = ?)"
                 cmd.CommandText = SQL
-                DefineParametros(CaixaEntrada, NUM_DOC, SERIE, COD_PART, CHV_NFE_CTE)
+                DefineParametros(CaixaEntrada, NUM_DOC, SERIE, COD_PART, CHV_NFE_CTE, CaixaEntrada)
             Else
                 cmd.CommandText = SQL
                 DefineParametros(CaixaEntrada, NUM_DOC, SERIE, COD_PART)
@@ -154,6 +157,9 @@ Partial Public Class CIAP
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Function
 
@@ -323,6 +329,8 @@ Partial Public Class CIAP
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         ExcluirRegistrosBaixa = True
     End Function
