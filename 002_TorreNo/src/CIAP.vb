@@ -150,6 +150,8 @@ Partial Public Class CIAP
             End If
 
             If Acao = "A" Then
+                objTran = DB.BeginTransaction()
+                cmd.Transaction = objTran
                 ' Assumes the current culture reads the text day first. For example, MES "02"
                 ' and ANO "2024" give DT_INI 01/02/2024 and DT_FIN 29/02/2024.
                 DT_INI = CDate("01" + "/" + MES + "/" + ANO)
@@ -300,12 +302,18 @@ Partial Public Class CIAP
                 SQL += " and TIPO_MOV not in ('MC','IM','IA','AT')"
                 cmd.CommandText = SQL
                 cmd.ExecuteNonQuery()
+
+                objTran.Commit()
+                objTran = Nothing
+                cmd.Transaction = Nothing
             End If
 
             SalvarG110 = True
         Catch ex As OleDbException
+            DesfazerTransacao()
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM DE ERRO")
         Catch ex As Exception
+            DesfazerTransacao()
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM DE ERRO")
         Finally
             ' After "I" the connection is left open, and after any other action it is closed.
@@ -315,4 +323,15 @@ Partial Public Class CIAP
             End If
         End Try
     End Function
+
+    Private Sub DesfazerTransacao()
+        If objTran IsNot Nothing Then
+            Try
+                objTran.Rollback()
+            Catch
+            End Try
+            objTran = Nothing
+            cmd.Transaction = Nothing
+        End If
+    End Sub
 End Class
