@@ -83,7 +83,7 @@ Public Class CRWFactory
         End If
 
         Dim connInfos As CrystalDecisions.Shared.ConnectionInfos = New CrystalDecisions.Shared.ConnectionInfos
-        _Rpt.Database.Tables.Item(0).ApplyLogOnInfo(connInfos.Item(0))
+        _Rpt.Database.Tables.Item(0).ApplyLogOnInfo(_Rpt.Database.Tables.Item(0).LogOnInfo)
 
         'Tem que setar o data source na tabela para depois substituir as tabelas dentro do database
         Try
@@ -214,7 +214,7 @@ Public Class CRWFactory
     Private Sub AtribuirSelecaoParaTipoDeArquivo(ByVal Rpt As ReportDocument, ByVal ArrayDeStringParaFormula() As String, ByVal aFieldPrefixo As String)
         Dim aValorDaBaseDados As String
         Dim aValorDoSistema As String
-        Dim APrefixDaBase As String
+        Dim APrefixDaBase As String = ""
         Dim AIndex As Integer
         Dim ValorAtualCampo As String
 
@@ -224,7 +224,6 @@ Public Class CRWFactory
         For AIndex = 0 To Rpt.DataDefinition.FormulaFields.Count - 1
             aValorDaBaseDados = ""
             aValorDoSistema = ""
-            APrefixDaBase = ""
             ValorAtualCampo = Rpt.DataDefinition.FormulaFields.Item(AIndex).FormulaName
             ' The name checks are exclusive and run in this order, so a name containing both
             ' reg120 and reg130 is handled as reg120 only.

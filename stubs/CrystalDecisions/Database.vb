@@ -56,8 +56,10 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
+        Public ReadOnly Property LogOnInfo As New Global.CrystalDecisions.Shared.TableLogOnInfo
+
         ' The data comes from SetDataSource, not from a database, so there is no logon to apply.
-        Public Sub ApplyLogOnInfo(ByVal logOnInfo As Global.CrystalDecisions.Shared.ConnectionInfo)
+        Public Sub ApplyLogOnInfo(ByVal logOnInfo As Global.CrystalDecisions.Shared.TableLogOnInfo)
         End Sub
 
         Public Sub SetDataSource(ByVal dataTable As DataTable)

@@ -1,5 +1,5 @@
 ' Stand-in for Crystal Reports' CrystalDecisions.Shared (not the real library): the export format,
-' ExportOptions, RequestContext and the connection info collection that the program names.
+' ExportOptions, RequestContext, the connection info collection and the table logon info that the program names.
 Namespace Global.CrystalDecisions.[Shared]
 
     Public Enum ExportFormatType
@@ -12,21 +12,13 @@ Namespace Global.CrystalDecisions.[Shared]
     Public Class RequestContext
     End Class
 
-    Public Class ConnectionInfo
+    Public Class TableLogOnInfo
     End Class
 
     Public Class ConnectionInfos
 
-        Private ReadOnly _conexoes As New List(Of ConnectionInfo)
-
         Public Sub New()
         End Sub
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As ConnectionInfo
-            Get
-                Return _conexoes(index)
-            End Get
-        End Property
 
     End Class
 

@@ -200,4 +200,18 @@ Public Class InicioTurboSpedTests
         End Sub
     End Class
 
+#Region "Relatórios: fórmulas de seleção"
+
+    <Fact>
+    Public Sub CRWFactory_FormulaReg120LimpaOCOO_FINAindaQueNaoSejaAUltimaFormula()
+        Dim Fabrica As New TorreNo.CRWFactory
+        Dim Rpt = CType(Fabrica.CriarRelatorioPadrao(False, "livro.rpt", "Livro", "Livro de Entradas", "SPD", "EMPRESA", "01/01/2024", "31/01/2024", "",
+                                                     New String() {"1", "2", "3", "4"},
+                                                     New String() {"reg120", "''", "COO_FIN", "'123'", "Obs", "'nota'"}, New Object() {}), CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Assert.Equal("@REG_SPD", Rpt.DataDefinition.FormulaFields("reg120").Text)
+        Assert.Equal("", Rpt.DataDefinition.FormulaFields("COO_FIN").Text)
+    End Sub
+
+#End Region
+
 End Class
