@@ -57,35 +57,35 @@ Partial Public Class CalculoSimplesNacional
 
                 ' A non-empty option means the tax is left out, so its share comes off the bracket
                 ' rate. Each deduction runs only while the rate is still above zero.
-                If Not (OpcaoCOFINS Is Nothing Or OpcaoCOFINS = "") And Aliquota > 0 Then
+                If Not (OpcaoCOFINS Is Nothing OrElse IsDBNull(OpcaoCOFINS) OrElse OpcaoCOFINS = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("COFINS")
                 End If
 
-                If Not (OpcaoCSLL Is Nothing Or OpcaoCSLL = "") And Aliquota > 0 Then
+                If Not (OpcaoCSLL Is Nothing OrElse IsDBNull(OpcaoCSLL) OrElse OpcaoCSLL = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("CSLL")
                 End If
 
-                If Not (OpcaoICMS Is Nothing Or OpcaoICMS = "") And Aliquota > 0 Then
+                If Not (OpcaoICMS Is Nothing OrElse IsDBNull(OpcaoICMS) OrElse OpcaoICMS = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("ICMS")
                 End If
 
-                If Not (OpcaoCPP Is Nothing Or OpcaoCPP = "") And Aliquota > 0 Then
+                If Not (OpcaoCPP Is Nothing OrElse IsDBNull(OpcaoCPP) OrElse OpcaoCPP = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("CPP")
                 End If
 
-                If Not (OpcaoIRPJ Is Nothing Or OpcaoIRPJ = "") And Aliquota > 0 Then
+                If Not (OpcaoIRPJ Is Nothing OrElse IsDBNull(OpcaoIRPJ) OrElse OpcaoIRPJ = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("IRPJ")
                 End If
 
-                If Not (OpcaoPIS Is Nothing Or OpcaoPIS = "") And Aliquota > 0 Then
+                If Not (OpcaoPIS Is Nothing OrElse IsDBNull(OpcaoPIS) OrElse OpcaoPIS = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("PIS")
                 End If
 
-                If Not (OpcaoIPI Is Nothing Or OpcaoIPI = "") And Aliquota > 0 Then
+                If Not (OpcaoIPI Is Nothing OrElse IsDBNull(OpcaoIPI) OrElse OpcaoIPI = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("IPI")
                 End If
 
-                If Not (OpcaoISS Is Nothing Or OpcaoISS = "") And Aliquota > 0 Then
+                If Not (OpcaoISS Is Nothing OrElse IsDBNull(OpcaoISS) OrElse OpcaoISS = "") And Aliquota > 0 Then
                     Aliquota = Aliquota - Tabela.Tables.Item(0).Rows(0).Item("ISS")
                 End If
 
