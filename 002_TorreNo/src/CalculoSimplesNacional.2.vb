@@ -279,6 +279,7 @@ Partial Public Class CalculoSimplesNacional
             SQL += " and Ano = ?"
             SQL += " and Anexo = ?"
             SQL += " and Aba = ?"
+            SQL += " and CaixaEntrada = ?"
             SQL += " order by BaseCalculo"
             cmd.CommandTimeout = 0
             cmd.CommandText = SQL
@@ -287,6 +288,7 @@ Partial Public Class CalculoSimplesNacional
             cmd.Parameters.AddWithValue("?", Ano)
             cmd.Parameters.AddWithValue("?", Anexo)
             cmd.Parameters.AddWithValue("?", Aba)
+            cmd.Parameters.AddWithValue("?", CaixaEntrada)
             ' Clearing first keeps a refill from appending to rows from an earlier call.
             dataset.Clear()
             Dim Da2 As New OleDbDataAdapter

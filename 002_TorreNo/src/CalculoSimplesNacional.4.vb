@@ -50,6 +50,7 @@ Partial Public Class CalculoSimplesNacional
             SQL += " where impSN.Ano = ?"
             SQL += " and impSN.Mes = ?"
             SQL += " and impSN.caixaentrada = ?"
+            SQL += " and ce.Identificacao = impSN.caixaentrada"
             SQL += " group by impSN.anexo, abasSN.descricao,impSN.AliquotaGeral"
             SQL += " order by impSN.anexo"
 
@@ -169,14 +170,17 @@ Partial Public Class CalculoSimplesNacional
             End If
 
             'prencher Valores da Folha 
-            SQL = " Select top 12  + right('0' + convert(varchar(2),Mes),2)  + '/' + convert(varchar(4),Ano)  Data, sum(Valor) Valor"
+            SQL = "Select Data, Valor From ( Select top 12  + right('0' + convert(varchar(2),Mes),2)  + '/' + convert(varchar(4),Ano)  Data, sum(Valor) Valor, Ano, Mes"
             SQL += " from TORROREXFolhaPagtoSN (Nolock)"
             SQL += " Where CaixaEntrada = ?"
+            SQL += " and (Ano * 100 + Mes) < ?"
             SQL += " Group by Ano,Mes  "
+            SQL += "Order by Ano desc,Mes desc ) t "
             SQL += "Order by Ano,Mes"
             cmd.CommandText = SQL
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntrada)
+            cmd.Parameters.AddWithValue("@Competencia", dtpCompetencia.Value.Year * 100 + dtpCompetencia.Value.Month)
             adapter.SelectCommand = cmd
             adapter.Fill(dsSimplesNacional, "ValoresdaFolha")
             If dsSimplesNacional.Tables("ValoresdaFolha").Rows.Count = 0 Then
@@ -198,10 +202,12 @@ Partial Public Class CalculoSimplesNacional
             ' Ano is inlined as a number. A non-numeric Ano throws here, so the function returns
             ' False.
             SQL += " where ano = " & Convert.ToInt64(Ano)
+            SQL += " and CaixaEntrada = ?"
             SQL += " group by ano, mes "
 
             cmd.CommandText = SQL
             cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntrada)
             adapter.SelectCommand = cmd
             ' Filled into a separate dataset so the month numbers can be copied onto the fixed
             ' month-name rows.
@@ -250,11 +256,13 @@ Partial Public Class CalculoSimplesNacional
             ' The prior year uses BaseCalculo from the tax table, not billed revenue, and is
             ' labelled by the "Ano" formula set below.
             SQL += " where ano = " & (Convert.ToInt64(Ano) - 1)
+            SQL += " and CaixaEntrada = ?"
             SQL += " group by ano, mes "
 
-            ' Parameters were cleared before the calendar-year query and nothing was added since,
-            ' so this query also runs with none.
+            ' Parameters are cleared again so this query binds only its own CaixaEntrada value.
             cmd.CommandText = SQL
+            cmd.Parameters.Clear()
+            cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntrada)
             adapter.SelectCommand = cmd
             adapter.Fill(dsSimplesNacional_Prov, "ReceitaAnoAnterior")
 
@@ -314,6 +322,10 @@ Partial Public Class CalculoSimplesNacional
         Catch ex As Exception
             ' Any failure returns False without a message, unlike ApagaTabela, which shows one.
             Ret = False
+        Finally
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
 
         Return Ret
@@ -352,17 +364,19 @@ Partial Public Class CalculoSimplesNacional
             SQL += " and Ano = ?"
             SQL += " and Anexo = ?"
             SQL += " and Aba = ?"
+            SQL += " and CaixaEntrada = ?"
 
             ' Zero removes the command timeout, so a large delete waits until it finishes.
             cmd.CommandTimeout = 0
             cmd.CommandText = SQL
             cmd.Parameters.Clear()
-            ' Positional binding: the order must stay Mes, Ano, Anexo, Aba to match the
+            ' Positional binding: the order must stay Mes, Ano, Anexo, Aba, CaixaEntrada to match the
             ' placeholders.
             cmd.Parameters.AddWithValue("@Mes", Mes)
             cmd.Parameters.AddWithValue("@Ano", Ano)
             cmd.Parameters.AddWithValue("@Anexo", Anexo)
             cmd.Parameters.AddWithValue("@Aba", Aba)
+            cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntrada)
             cmd.ExecuteNonQuery()
             Ret = True
 
