@@ -18,7 +18,10 @@ Partial Public Class CalculoSimplesNacional
         If DB.State = ConnectionState.Closed Then DB.Open()
 
         Dim CalculoSimplesNacionalLocal As New CalculoSimplesNacional()
-        If CalculoSimplesNacionalLocal.ApagaTabela(CaixaEntrada, Ano, Mes, Anexo, Aba) = False Then Exit Function
+        If CalculoSimplesNacionalLocal.ApagaTabela(CaixaEntrada, Ano, Mes, Anexo, Aba) = False Then
+            DB.Close()
+            Exit Function
+        End If
 
         Try
             For a = 0 To datagrid.Rows.Count - 1
