@@ -185,7 +185,6 @@ Partial Public Class CalculoSimplesNacional
             ' Only rows with IND_OPER 1 and a COD_SIT outside this list are counted.
             SQL += " AND COD_SIT NOT IN ('02', '03','04','06')"
             SQL += " and IND_OPER = 1"
-            SQL += " group by COD_SIT"
             ' Zero removes the time limit. Because cmd is shared, later commands also run without
             ' a limit.
             cmd.CommandTimeout = 0
@@ -235,8 +234,8 @@ Partial Public Class CalculoSimplesNacional
                 cmd.Parameters.AddWithValue("@CaixaEntrada", If(CaixaEntrada, ""))
             End If
             SQL += "Group by Ano,Mes  "
-            ' With ascending order, TOP 12 keeps the twelve earliest stored months.
-            SQL += "Order by Ano,Mes"
+            ' With descending order, TOP 12 keeps the twelve latest stored months.
+            SQL += "Order by Ano desc,Mes desc"
             cmd.CommandText = SQL
             Tabela.Clear()
             Dim DA As New OleDbDataAdapter
@@ -260,7 +259,7 @@ Partial Public Class CalculoSimplesNacional
     ''' number, so "01" maps like "1". Unknown codes give "".
     ''' </summary>
     Public Function RetornaImposto(ByVal codigo As String)
-        Select Case codigo
+        Select Case Val(codigo)
             Case 1
                 Return "Exigibilidade suspensa"
             Case 2
@@ -368,12 +367,12 @@ Partial Public Class CalculoSimplesNacional
                 cmd.ExecuteNonQuery()
 
                 SQL = "delete TORROREXCalcSN"
-                ' This comparison is textual, with the month first. For example, "05/2023" >=
-                ' "03/2024" is true. It also applies across every CaixaEntrada.
-                SQL += " where CONCAT(FORMAT(Mes,'0#'),'/',Ano) >= ? "
+                ' This comparison is numeric, year first. For example, "03/2024" gives
+                ' 202403. It also applies across every CaixaEntrada.
+                SQL += " where Ano * 100 + Mes >= ? "
                 cmd.CommandText = SQL
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@Data", Dtg.Rows(Seq).Cells("Data").Value.ToString)
+                cmd.Parameters.AddWithValue("@Data", CInt(Mid(Dtg.Rows(Seq).Cells("Data").Value.ToString, 4)) * 100 + CInt(Mid(Dtg.Rows(Seq).Cells("Data").Value.ToString, 1, 2)))
                 cmd.ExecuteNonQuery()
             Next
             SalvarFaturamento = True
