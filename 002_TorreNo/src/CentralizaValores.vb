@@ -204,13 +204,16 @@ Public Class CentralizaValores
     ''' <summary>
     ''' Replaces the period row of CaixaEntradaSalvar with a credit transfer taken from
     ''' SLD_CREDOR_TRANSPORTAR. The delete removes any debit transfer saved for the same period,
-    ''' and if the insert fails the delete has already run.
+    ''' and if the insert fails the delete is rolled back.
     ''' </summary>
     Public Function AddICMSSaldoCredor() As Boolean
 
         Try
 
             If DB.State = ConnectionState.Closed Then DB.Open()
+
+            objTran = DB.BeginTransaction()
+            Me.cmd.Transaction = objTran
 
             Me.SQL = " DELETE FROM RFDCentralizaValores "
             Me.SQL = Me.SQL & " WHERE CaixaEntrada = " & Me.Funcoes.aspas(Me.CaixaEntradaSalvar)
@@ -241,6 +244,9 @@ Public Class CentralizaValores
 
             Me.cmd.ExecuteNonQuery()
 
+            objTran.Commit()
+            AddICMSSaldoCredor = True
+
         Catch ex As OleDbException
             Throw New Exception("Erro No Banco de Dados: " & ex.Message)
 
@@ -248,6 +254,9 @@ Public Class CentralizaValores
             Throw New Exception("Erro No Banco de Dados: " & ex.Message)
 
         Finally
+            If objTran IsNot Nothing AndAlso objTran.Connection IsNot Nothing Then objTran.Rollback()
+            Me.cmd.Transaction = Nothing
+            objTran = Nothing
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
@@ -262,6 +271,9 @@ Public Class CentralizaValores
         Try
 
             If DB.State = ConnectionState.Closed Then DB.Open()
+
+            objTran = DB.BeginTransaction()
+            Me.cmd.Transaction = objTran
 
             Me.SQL = " DELETE FROM RFDCentralizaValores "
             Me.SQL = Me.SQL & " WHERE CaixaEntrada = " & Me.Funcoes.aspas(Me.CaixaEntradaSalvar)
@@ -291,6 +303,9 @@ Public Class CentralizaValores
 
             Me.cmd.ExecuteNonQuery()
 
+            objTran.Commit()
+            AddICMSRecolher = True
+
         Catch ex As OleDbException
             Throw New Exception("Erro No Banco de Dados: " & ex.Message)
 
@@ -298,6 +313,9 @@ Public Class CentralizaValores
             Throw New Exception("Erro No Banco de Dados: " & ex.Message)
 
         Finally
+            If objTran IsNot Nothing AndAlso objTran.Connection IsNot Nothing Then objTran.Rollback()
+            Me.cmd.Transaction = Nothing
+            objTran = Nothing
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
