@@ -189,13 +189,13 @@ Public Class CodigoBarraBoletos
                 '-----------------------------------------------------------------------------------
                 ' Caso esteja com erro de parametro verificar o VIEW DE BITMAT, pelo DBmax
                 '-----------------------------------------------------------------------------------
-                Dim bm As New System.Drawing.Bitmap(1731, 169, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
+                Using bm As New System.Drawing.Bitmap(1731, 169, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
                 ' 1731 x 169 pixels at 300 dpi prints at about 5.77 x 0.56 inches.
                 bm.SetResolution(300, 300)
-                Dim gr As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
+                Using gr As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
                 gr.Clear(Drawing.Color.White)
 
-                Dim fnt As New Drawing.Font("IntP36DmTt", 36)
+                Using fnt As New Drawing.Font("IntP36DmTt", 36)
 
                 gr.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
                 gr.CompositingQuality = System.Drawing.Drawing2D.CompositingQuality.HighQuality
@@ -221,6 +221,9 @@ Public Class CodigoBarraBoletos
 
                 Dim strFile As String = vbitm
                 bm.Save(strFile, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
+                End Using
+                End Using
 
                 GeraJPG_CB = True   'esta OK
 
