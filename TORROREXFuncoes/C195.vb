@@ -284,9 +284,9 @@ Public Class C195
             SQL &= " AND NUM_DOC=" & Parametro(cmd, NUM_DOC)
             SQL &= " AND OrigemTela=" & Parametro(cmd, OrigemTela)
             ' OrigemTela is compared as a number here. For origin 0 the delete also matches
-            ' COD_OBS, which narrows it to a single observation. A non-numeric origin raises a
-            ' cast error that reaches the caller as the rethrown exception.
-            If OrigemTela = 0 Then
+            ' COD_OBS, which narrows it to a single observation. Val reads a blank or
+            ' non-numeric origin as 0.
+            If Val(OrigemTela) = 0 Then
                 SQL &= " AND COD_OBS=" & Parametro(cmd, COD_OBS)
             End If
             ' The NOT EXISTS clause keeps the C195 row while any C197 row with the same key and
@@ -335,7 +335,7 @@ Public Class C195
             SQL &= " AND SER=" & Parametro(cmd, SER)
             SQL &= " AND NUM_DOC=" & Parametro(cmd, NUM_DOC)
             SQL &= " AND OrigemTela=" & Parametro(cmd, OrigemTela)
-            If OrigemTela = 0 Then
+            If Val(OrigemTela) = 0 Then
                 SQL &= " AND COD_OBS=" & Parametro(cmd, COD_OBS)
             End If
             ' Item filters apply only when both NUM_ITEM and COD_ITEM are filled. If either is

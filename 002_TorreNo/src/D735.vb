@@ -182,8 +182,8 @@ Public Class D735
             COD_OBS = Mid(Observacao.ToString.Trim & Space(6), 1, 6)
             TXT_COMPL = Mid(Observacao.ToString.Trim, 8)
         End If
-        ' Kept on the instance because IncluirRegistroD737 writes this field but never fills it
-        ' itself.
+        ' Kept on the instance because IncluirRegistroD737 writes this field when its own lookup
+        ' finds no legal basis.
         FundamentacaoLegal = FundamentacaoLegalParaGIA
         Try
             If DB.State = ConnectionState.Closed Then
@@ -322,17 +322,19 @@ Public Class D735
             SQL &= Funcoes.aspas(CaixaEntrada) & ","
             SQL &= Funcoes.aspas(COD_OBS) & ","
             SQL &= Funcoes.aspas(OrigemTela) & ","
-            ' Holds the value set by the last IncluirRegistroD735 on this instance, or by the
-            ' caller. Inserting items before the observation writes an older or empty value.
-            SQL &= Funcoes.aspas(FundamentacaoLegal)
+            SQL &= "?"
             SQL &= ")"
             cmd.CommandText = SQL
+            ' Uses the legal basis found by the lookup above. Without one, it holds the value set by
+            ' the last IncluirRegistroD735 on this instance, or by the caller.
+            cmd.Parameters.AddWithValue("?", If(FundamentacaoLegalParaGIA.Trim.Length > 0, FundamentacaoLegalParaGIA, FundamentacaoLegal))
             cmd.ExecuteNonQuery()
         Catch ex As OleDb.OleDbException
             Throw New Exception("Erro No Banco de Dados: " & ex.Message)
         Catch ex As Exception
             Throw New Exception(ex.Message)
         Finally
+            cmd.Parameters.Clear()
             If DB.State = ConnectionState.Open Then
                 DB.Close()
             End If
@@ -412,7 +414,7 @@ Public Class D735
             SQL &= " AND OrigemTela=" & Funcoes.aspas(OrigemTela)
             ' The string origin is compared numerically. Manual entries (origin 0) are deleted one
             ' COD_OBS at a time, while other origins drop all observations of the document.
-            If OrigemTela = 0 Then
+            If Val(OrigemTela) = 0 Then
                 SQL &= " AND COD_OBS=" & Funcoes.aspas(COD_OBS)
             End If
             If VerificaD737 Then
@@ -465,7 +467,7 @@ Public Class D735
             SQL &= " AND SER=" & Funcoes.aspas(SER)
             SQL &= " AND NUM_DOC=" & Funcoes.aspas(NUM_DOC)
             SQL &= " AND OrigemTela=" & Funcoes.aspas(OrigemTela)
-            If OrigemTela = 0 Then
+            If Val(OrigemTela) = 0 Then
                 SQL &= " AND COD_OBS=" & Funcoes.aspas(COD_OBS)
             End If
             If (NUM_ITEM <> "") And (COD_ITEM <> "") Then
@@ -510,6 +512,7 @@ Public Class D735
             SQL &= " AND OrigemTela=" & Funcoes.aspas(OrigemTela)
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
@@ -553,6 +556,7 @@ Public Class D735
             End If
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
@@ -669,7 +673,7 @@ Public Class D735
             SQL &= " From TORROREXCodAjusteE111 e"
             ' The inbox filter sits in the join condition, not in WHERE.
             SQL += " Left join TORROREXCaixaEntrada r on " & " e.CodigoAjuste = COD_AJ_APUR_" & OrigemTela & "   and r.Identificacao =" & Funcoes.aspas(CaixaEntrada)
-            SQL &= " Where COD_AJ_APUR_" & OrigemTela & "  <>  '' or COD_AJ_APUR_" & OrigemTela & " is not null "
+            SQL &= " Where COD_AJ_APUR_" & OrigemTela & "  <>  '' and COD_AJ_APUR_" & OrigemTela & " is not null "
             Dim DataSet As New Data.DataSet
             cmd2.CommandText = SQL
             dtAdapter.SelectCommand = cmd2
