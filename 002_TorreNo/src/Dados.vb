@@ -70,6 +70,10 @@ Public Class Dados
         Catch ex As Exception
             MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
 
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State <> ConnectionState.Closed Then DB.Close()
+
         End Try
 
     End Function
@@ -111,7 +115,7 @@ Public Class Dados
             SQL = SQL & " And b.SER      = p.SER"
             SQL = SQL & " And b.NUM_DOC  = p.NUM_DOC"
             SQL = SQL & " And b.C170_NUM_ITEM = p.C170_NUM_ITEM"
-            SQL = SQL & " And  p.C170_COD_ITEM = p.C170_COD_ITEM"
+            SQL = SQL & " And  b.C170_COD_ITEM = p.C170_COD_ITEM"
 
 
             If Contexto = "S" Then
