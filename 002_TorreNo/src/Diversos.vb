@@ -202,7 +202,7 @@ Public Class Diversos
 
             ' The first pass only counts lines and checks that 0000 and H010 exist. This lets the
             ' progress bar maximum be known before any row is built.
-            Using sReader As StreamReader = New StreamReader(PathARQUIVO, Text.Encoding.ASCII)
+            Using sReader As StreamReader = New StreamReader(PathARQUIVO, Text.Encoding.GetEncoding("ISO-8859-1"))
                 While sReader.EndOfStream <> True
                     LinhasDoArquivo = LinhasDoArquivo + 1
                     ArrayPVA = sReader.ReadLine().Split(Microsoft.VisualBasic.ChrW(124))
@@ -263,7 +263,7 @@ Public Class Diversos
             tabela.Columns.Add("FlagSalvar")
 
 
-            Using sReader As StreamReader = New StreamReader(PathARQUIVO, Text.Encoding.ASCII)
+            Using sReader As StreamReader = New StreamReader(PathARQUIVO, Text.Encoding.GetEncoding("ISO-8859-1"))
                 While sReader.EndOfStream <> True
                     Form.lblStatusProgressBar.Value = Form.lblStatusProgressBar.Value + 1
                     Form.lblStatus.Text = "Processando Linha: " & Form.lblStatusProgressBar.Value & " / " & Form.lblStatusProgressBar.Maximum
@@ -305,9 +305,9 @@ Public Class Diversos
                         RowPVA("COD_PART") = CodigoFornecedor
                         RowPVA("TXT_COMPL") = CStr(ArrayPVA(9)).ToString.Trim
                         RowPVA("COD_CTA") = CStr(ArrayPVA(10)).ToString.Trim
-                        ' VL_ITEM_IR is filled only when the line splits into exactly 12 fields.
+                        ' VL_ITEM_IR is filled only when the line splits into at least 12 fields.
                         ' Otherwise it stays DBNull.
-                        If ArrayPVA.Length = 12 Then
+                        If ArrayPVA.Length >= 12 Then
                             RowPVA("VL_ITEM_IR") = CStr(ArrayPVA(11)).ToString.Trim
                         End If
 
@@ -347,7 +347,7 @@ Public Class Diversos
         Dim ConnectionStringDB As New System.Data.OleDb.OleDbConnection
         Dim ComandoSQL As New System.Data.OleDb.OleDbCommand
         Dim SQL As String = ""
-        Dim RS As OleDb.OleDbDataReader
+        Dim RS As OleDb.OleDbDataReader = Nothing
 
         Try
 
@@ -481,6 +481,13 @@ Public Class Diversos
             MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then
+                RS.Close()
+            End If
+            If ConnectionStringDB.State = ConnectionState.Open Then
+                ConnectionStringDB.Close()
+            End If
         End Try
 
         Return ESTADO
