@@ -271,12 +271,13 @@ Public Class E311
             SQL = SQL & Funcoes.aspas(COD_AJ_APUR) & ","
             SQL = SQL & Val(OrigemTela) & ","
             SQL = SQL & Funcoes.aspas(_DESCR_COMPL_AJ) & ","
-            SQL = SQL & Funcoes.aspas(_COD_AJ_APUR) & ","
+            SQL = SQL & "?,"
             SQL = SQL & Funcoes.SQLDecimal(VL_AJ_APUR) & ","
             SQL = SQL & Funcoes.aspas(UF)
             SQL = SQL & ")"
 
             cmd.CommandText = SQL
+            cmd.Parameters.AddWithValue("?", FundamentacaoLegalParaGIA)
             cmd.ExecuteNonQuery()
 
             IncluirRegistroE311 = True
@@ -287,6 +288,7 @@ Public Class E311
             MsgBox(myerror.Message,
                 MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
+            cmd.Parameters.Clear()
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Function
@@ -547,6 +549,7 @@ Public Class E311
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             For X = 0 To DataSet.Tables(0).Rows.Count - 1
 
@@ -888,6 +891,7 @@ Public Class E311
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
@@ -915,6 +919,7 @@ Public Class E311
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
@@ -943,6 +948,7 @@ Public Class E311
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
@@ -1105,6 +1111,7 @@ Public Class E311
                 MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             If DB.State = ConnectionState.Open Then DB.Close()
+            If ConnectionStringSPED.Trim().Length > 0 Then DB.ConnectionString = ConnectionStringSPED
         End Try
     End Sub
 #End Region
