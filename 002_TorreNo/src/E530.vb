@@ -173,6 +173,8 @@ Public Class E530
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         ExcluirRegistro = True
     End Function
