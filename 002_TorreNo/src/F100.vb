@@ -165,6 +165,11 @@ Public Class F100
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = System.Data.ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         Return True
     End Function
@@ -380,7 +385,7 @@ Public Class F100
             SQL += " AND    CST_PIS = " & Funcoes.aspas(CST_PIS)
             SQL += " AND    CST_COFINS = " & Funcoes.aspas(CST_COFINS)
             SQL += " AND    NAT_BC_CRED = " & Funcoes.aspas(NAT_BC_CRED)
-            SQL += " AND    DESC_DOC_OPER	= '*** frt+seg+outda automatico ***'"
+            SQL += " AND    DESC_DOC_OPER	= '*** despesas frt+seg+outda automatico ***'"
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
             If DB.State = System.Data.ConnectionState.Open Then
@@ -390,6 +395,10 @@ Public Class F100
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If DB.State = System.Data.ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
     End Sub
 
@@ -419,6 +428,7 @@ Public Class F100
             cmd.Parameters.Clear()
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            If DataSet.Tables.Contains("Tabela") Then DataSet.Tables("Tabela").Clear()
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = System.Data.ConnectionState.Open Then DB.Close()
             dgv.DataSource = DataSet
@@ -427,6 +437,8 @@ Public Class F100
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If DB.State = System.Data.ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
@@ -504,12 +516,16 @@ Public Class F100
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
             cmd.Parameters.Clear()
+            If DataSet.Tables.Contains("Table") Then DataSet.Tables("Table").Clear()
+            If DataSet.Tables.Contains("Table1") Then DataSet.Tables("Table1").Clear()
             dtAdapter.Fill(DataSet)
             DatatableF100 = DataSet.Tables("Table")
             DatatableResumo = DataSet.Tables("Table1")
             If DB.State = System.Data.ConnectionState.Open Then DB.Close()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If DB.State = System.Data.ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
@@ -524,7 +540,7 @@ Public Class F100
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@ANO", ANO)
             cmd.Parameters.AddWithValue("@MES", MES)
-            SQL += " AND DESC_DOC_OPER	= '*** frt+seg+outda automatico ***'"
+            SQL += " AND DESC_DOC_OPER	= '*** despesas frt+seg+outda automatico ***'"
             cmd.CommandText = SQL
             RS = cmd.ExecuteReader
             If RS.Read Then
@@ -538,6 +554,11 @@ Public Class F100
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = System.Data.ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
     End Function
 
