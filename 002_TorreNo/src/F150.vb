@@ -92,6 +92,7 @@ Public Class F150
             ' When a row matches, the public fields are overwritten with its trimmed values. When
             ' none matches, they keep what the caller set.
             If RS.Read Then
+                RegistroExistente = True
                 NAT_BC_CRED = RS("NAT_BC_CRED").ToString.Trim
                 VL_TOT_EST = RS("VL_TOT_EST").ToString.Trim
                 EST_IMP = RS("EST_IMP").ToString.Trim
@@ -115,9 +116,11 @@ Public Class F150
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
-        RegistroExistente = True
         Return RegistroExistente
 
         '......................................................................................................................
@@ -325,6 +328,7 @@ Public Class F150
             AdicionaParametro(MES)
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet.Clear()
             ' The table name given to Fill must match DataMember below, or the grid binds to
             ' nothing.
             dtAdapter.Fill(DataSet, "Tabela")
@@ -338,6 +342,8 @@ Public Class F150
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         '......................................................................................................................
     End Sub
