@@ -83,6 +83,9 @@ Public Class F700
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         SelectRegistroF700 = True
     End Function
@@ -243,6 +246,7 @@ Public Class F700
             cmd.Parameters.AddWithValue("ANO", ANO)
             cmd.Parameters.AddWithValue("MES", MES)
             dtAdapter.SelectCommand = cmd
+            DataSet.Clear()
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = ConnectionState.Open Then DB.Close()
             dgv.DataSource = DataSet
@@ -253,6 +257,8 @@ Public Class F700
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 End Class
