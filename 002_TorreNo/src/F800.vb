@@ -118,6 +118,17 @@ Public Class F800
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
 
+        Finally
+
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then
+                RS.Close()
+            End If
+
+            'FECHA A CONEXÃO COM O BANCO
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
+
         End Try
 
         SelectRegistroF800 = True
@@ -366,6 +377,9 @@ Public Class F800
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            If DataSet.Tables.Contains("Tabela") Then
+                DataSet.Tables("Tabela").Clear()
+            End If
             dtAdapter.Fill(DataSet, "Tabela")
 
             'FECHA A CONEXÃO COM O BANCO
@@ -383,6 +397,13 @@ Public Class F800
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+
+        Finally
+
+            'FECHA A CONEXÃO COM O BANCO
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
 
         End Try
 
