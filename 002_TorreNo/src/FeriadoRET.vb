@@ -6,7 +6,7 @@ Imports System.Xml.Serialization
 ''' </summary>
 <XmlRoot("events")> _
 Public Class FeriadoRET
-    <XmlElement("location")> Public location As FeriadoRET
+    <XmlElement("location")> Public location As FeriadoRETLocation
     <XmlElement("event")> Public eventos() As FeriadoRETEvento
 End Class
 
