@@ -121,10 +121,15 @@ Public Class Feriados
                 DB.Open()
             End If
 
-            ' This deletes every row with this Data and Tipo, whatever UF or city they have.
+            ' This deletes every row with this Data and Tipo (and, for Tipo M, this CodigoCidade),
+            ' whatever UF they have.
             SQL = "Delete TORROREXFeriados "
             SQL = SQL & " Where Data = " & Funcoes.SQLDate(Data, "S", "")
             SQL += " And Tipo =" & Funcoes.aspas(Tipo)
+            If Tipo = "M" Then
+                SQL += " And CodigoCidade = ?"
+                cmd.Parameters.AddWithValue("@CodigoCidade", CodigoCidade)
+            End If
 
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -136,6 +141,7 @@ Public Class Feriados
         Catch ex As Exception
             MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
+            cmd.Parameters.Clear()
             If (DB.State = ConnectionState.Open) Then
                 DB.Close()
             End If
@@ -170,7 +176,8 @@ Public Class Feriados
                 SQL += Funcoes.aspas(CodigoCidade) & ","
                 SQL += Funcoes.aspas(Descricao) & ")"
             Else
-                ' Data and Tipo form the key in the where clause, so an update cannot change them.
+                ' Data and Tipo, plus CodigoCidade for Tipo M, form the key in the where clause, so
+                ' an update cannot change them.
                 ' A key with no matching row changes nothing and still returns True.
                 SQL = "Update TORROREXFeriados Set "
                 SQL += "Tipo  = " & Funcoes.aspas(Tipo) & ","
@@ -179,6 +186,10 @@ Public Class Feriados
                 SQL += "Descricao  = " & Funcoes.aspas(Descricao)
                 SQL = SQL & " Where Data = " & Funcoes.SQLDate(Data, "S", "")
                 SQL += " AND Tipo = " & Funcoes.aspas(Tipo)
+                If Tipo = "M" Then
+                    SQL += " AND CodigoCidade = ?"
+                    cmd.Parameters.AddWithValue("@CodigoCidade", CodigoCidade)
+                End If
             End If
 
             cmd.CommandText = SQL
@@ -192,6 +203,7 @@ Public Class Feriados
         Catch ex As Exception
             MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
+            cmd.Parameters.Clear()
             If (DB.State = ConnectionState.Open) Then
                 DB.Close()
             End If

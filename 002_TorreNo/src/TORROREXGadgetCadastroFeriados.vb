@@ -125,8 +125,8 @@ Public Class TORROREXGadgetCadastroFeriados
             Exit Sub
         End If
 
-        ' Deletion is keyed on date and type only. Consistencias still requires a description
-        ' before a delete.
+        ' Deletion is keyed on date and type, plus the city for a municipal holiday.
+        ' Consistencias still requires a description before a delete.
         Dim feriados As New Feriados(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
         feriados.Data = dtpData.Value
 
@@ -137,6 +137,7 @@ Public Class TORROREXGadgetCadastroFeriados
         ElseIf rdMunicipal.Checked = True Then
             feriados.Tipo = "M"
         End If
+        feriados.CodigoCidade = Mid(cmbCidades.Text, 1, 7)
 
         If feriados.Excluir() = False Then
             MsgBox("Exclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
