@@ -295,6 +295,7 @@ Public Class IntervencaoCFOPTipoItemSaida
             SQL += " order by CFOP "
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            DataSet.Clear()
             dtAdapter.Fill(DataSet, "Tabela")
             dgv.DataSource = DataSet
             dgv.DataMember = "Tabela"
