@@ -40,6 +40,7 @@ Partial Public Class LIXORessarcimento
             cmd.Parameters.AddWithValue("@SER", If(SER, String.Empty))
             cmd.Parameters.AddWithValue("@NUM_DOC", If(NUM_DOC, String.Empty))
             cmd.ExecuteNonQuery()
+            ExcluiRegistro = True
 
         Catch ex As OleDbException
             ' Errors are shown to the user and not rethrown.
@@ -100,7 +101,7 @@ Partial Public Class LIXORessarcimento
             cmd.CommandText = SQL
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@funcao", If(TipoDOc, String.Empty))
-            cmd.Parameters.AddWithValue("@CaixaEntrada", If(CaixaEntrada, String.Empty))
+            cmd.Parameters.AddWithValue("@CaixaEntrada", If(CaixaEntradas, String.Empty))
             cmd.Parameters.AddWithValue("@Ano", If(Ano, String.Empty))
             cmd.Parameters.AddWithValue("@Mes", If(Mes, String.Empty))
 
