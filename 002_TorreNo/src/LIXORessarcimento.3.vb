@@ -15,12 +15,15 @@ Partial Public Class LIXORessarcimento
     Public Function SalvarRessarcimento(ByVal CaixaEntrada As String, ByVal Ano As String, ByVal Mes As String,
                                         ByRef Tabela As DataTable, ByRef TabelaRef As DataTable, ByRef ProgressBar As ProgressBar, ByRef gbStatus As GroupBox) As Boolean
         Dim retorno As Boolean = False
+        Dim trans As OleDbTransaction = Nothing
         Try
             ' Setting ConnectionString on an open OleDbConnection throws, so DB must be closed on
             ' entry. The Finally block keeps that true for the next call.
             DB.ConnectionString = ConnectionStringCENTRALIZADOR
             cmd.Connection = DB
             If DB.State = ConnectionState.Closed Then DB.Open()
+            trans = DB.BeginTransaction()
+            cmd.Transaction = trans
             gbStatus.Visible = True
             ProgressBar.Value = 0
             ' DoEvents lets the status box repaint before the blocking database calls. It also
@@ -215,6 +218,7 @@ Partial Public Class LIXORessarcimento
             Next
             ''Insert 
 
+            trans.Commit()
             retorno = True
         Catch ex As OleDbException
             ' OleDbException must be caught before Exception, which would otherwise take it and
@@ -225,6 +229,8 @@ Partial Public Class LIXORessarcimento
         Finally
             ' Runs on success and on failure, so the connection is closed and the status box
             ' hidden either way.
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
+            cmd.Transaction = Nothing
             If DB.State = ConnectionState.Open Then DB.Close()
             gbStatus.Visible = False
         End Try
