@@ -170,7 +170,7 @@ Partial Public Class LIXORessarcimento
                     filtrodeitens = filtrodeitens & txtFiltroC170_COD_ITEM.Text.Trim
                 Else
                     For o = 0 To array1.Count - 1
-                        If Not Val((array1(o)).Trim) = 0 Then
+                        If Not (array1(o)).Trim.Length = 0 Then
                             filtrodeitens = filtrodeitens & (array1(o)).Trim & ","
                         End If
                     Next
@@ -184,9 +184,8 @@ Partial Public Class LIXORessarcimento
             End If
 
             If Not txtFiltroC170_COD_ITEM.Text.Trim.Length = 0 Then
-                ' Item codes go through ParametrosLista as numbers too, so a code is matched by
-                ' its Val value.
-                SQL = SQL & " and b.C170_COD_ITEM in " & "(" & ParametrosLista(filtrodeitens) & ")"
+                ' Item codes go through ParametrosListaTexto as text, so a code is matched as typed.
+                SQL = SQL & " and b.C170_COD_ITEM in " & "(" & ParametrosListaTexto(filtrodeitens) & ")"
             End If
 
             Dim filtrodecfop As String = ""
@@ -291,7 +290,7 @@ Partial Public Class LIXORessarcimento
                     filtrodeitensent = filtrodeitensent & txtFiltroC170_COD_ITEM_ENT.Text.Trim
                 Else
                     For p = 0 To array1.Count - 1
-                        If Not Val((array1(p)).Trim) = 0 Then
+                        If Not (array1(p)).Trim.Length = 0 Then
                             filtrodeitensent = filtrodeitensent & (array1(p)).Trim & ","
                         End If
                     Next
@@ -305,7 +304,7 @@ Partial Public Class LIXORessarcimento
             End If
 
             If Not txtFiltroC170_COD_ITEM_ENT.Text.Trim.Length = 0 Then
-                SQL = SQL & " and br.R_C170_COD_ITEM in " & "(" & ParametrosLista(filtrodeitensent) & ")"
+                SQL = SQL & " and br.R_C170_COD_ITEM in " & "(" & ParametrosListaTexto(filtrodeitensent) & ")"
             End If
 
 
@@ -367,6 +366,21 @@ Partial Public Class LIXORessarcimento
         ' An empty list returns "".
         If Not Marcadores.Length = 0 Then
             ' "?,?," becomes "?,?".
+            Marcadores = Mid(Marcadores, 1, Len(Marcadores) - 1)
+        End If
+        Return Marcadores
+    End Function
+
+    'Cria um parametro texto para cada valor da lista e devolve os marcadores separados por virgula
+    Private Function ParametrosListaTexto(ByVal Lista As String) As String
+        Dim Marcadores As String = ""
+        For Each Item As String In Lista.Split(New Char() {","c})
+            If Not Item.Trim.Length = 0 Then
+                cmd.Parameters.AddWithValue("@p" & cmd.Parameters.Count, Item.Trim)
+                Marcadores = Marcadores & "?,"
+            End If
+        Next
+        If Not Marcadores.Length = 0 Then
             Marcadores = Mid(Marcadores, 1, Len(Marcadores) - 1)
         End If
         Return Marcadores
