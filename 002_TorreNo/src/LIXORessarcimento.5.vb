@@ -28,6 +28,7 @@ Partial Public Class LIXORessarcimento
             Dim mFLG_CREDITA As Boolean = True
             'buscando os valores do SPED
             For Li = 0 To Datagrid.Rows.Count - 1
+                If Datagrid.Rows(Li).IsNewRow Then Continue For
                 Progressbar.Value = Li
                 Application.DoEvents()
                 mvalor_C176_VL_ICMS_UNIT = 0
@@ -148,7 +149,6 @@ Partial Public Class LIXORessarcimento
                 SQL += " And b.NUM_DOC = " & aspas(Datagrid.Rows(Li).Cells("NUM_DOC").Value.ToString())
                 SQL += " And b.C170_NUM_ITEM = " & aspas(Datagrid.Rows(Li).Cells("C170_NUM_ITEM").Value.ToString())
                 SQL += " And b.C170_COD_ITEM = " & aspas(Datagrid.Rows(Li).Cells("C170_COD_ITEM").Value.ToString.Trim())
-                mFLG_CREDITA = False
                 If mFLG_CREDITA = True Then
                     cmd.CommandText = SQL
                     RS = cmd.ExecuteReader
@@ -259,7 +259,7 @@ Partial Public Class LIXORessarcimento
                     mCTB.ExcluirRegistroC195(mOrigemTela, False)
                     mCTB.ExcluirRegistroC197(mOrigemTela)
                     Try
-                        If MyVal(mvalor_C197_VL_ICMS_UNIT) > 0 Then
+                        If MyVal(If(mOrigemTela = "32", mvalor_C197_VL_ICMS_ST_UNIT, mvalor_C197_VL_ICMS_UNIT)) > 0 Then
                             mCTB.IncluirRegistroC195(mOrigemTela)
                             mCTB.IncluirRegistroC197(mOrigemTela)
                         End If
