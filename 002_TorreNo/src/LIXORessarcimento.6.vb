@@ -33,6 +33,7 @@ Partial Public Class LIXORessarcimento
             If (Me.DB.State = ConnectionState.Closed) Then
                 Me.DB.Open()
             End If
+            Me.cmd.Parameters.Clear()
 
             ' ISNULL and the "alias = column" form are SQL Server syntax, so the central database
             ' must accept them through OleDb.
@@ -87,7 +88,7 @@ Partial Public Class LIXORessarcimento
                     SQL += " And b.Mes = " & Funcoes.aspas(Mes)
                     SQL &= " And ISNULL(b.AnoCred,0) = 0"
                     SQL &= " And ISNULL(b.MesCred,0) = 0"
-                    SQL &= " And exists (select 1 from Buffer_RessarcRef r where b.PKNotaSaida = r.PKNotaSaida and ISNULL(b.AnoCred,0) > 0)"
+                    SQL &= " And exists (select 1 from Buffer_RessarcRef r where b.PKNotaSaida = r.PKNotaSaida)"
                 ElseIf (Status = "Sem Ressarcimento") Then 'Nao
                     SQL += " And b.Ano = " & Funcoes.aspas(Ano)
                     SQL += " And b.Mes = " & Funcoes.aspas(Mes)
@@ -132,7 +133,7 @@ Partial Public Class LIXORessarcimento
 
                 End If
             End If
-            If (txtFiltroNF.Text.Trim.Length <> 0) Then
+            If (sFiltroNF.Trim.Length <> 0) Then
                 SQL += " and b.NUM_DOC in (" & sFiltroNF & ")"
             End If
 
@@ -145,13 +146,13 @@ Partial Public Class LIXORessarcimento
                 arrFiltroC170_COD_ITEM = txtFiltroC170_COD_ITEM.Text.Trim.Split(",")
 
                 If (arrFiltroC170_COD_ITEM.Count = 1) Then
-                    If IsNumeric(txtFiltroC170_COD_ITEM.Text.Trim) Then
+                    If (txtFiltroC170_COD_ITEM.Text.Trim.Length <> 0) Then
                         sFiltroC170_COD_ITEM += txtFiltroC170_COD_ITEM.Text.Trim
                     End If
                 Else
 
                     For k = 0 To arrFiltroC170_COD_ITEM.Count - 1
-                        If Val(arrFiltroC170_COD_ITEM(k).Trim) <> 0 AndAlso IsNumeric(arrFiltroC170_COD_ITEM(k).Trim) Then 'É um número
+                        If (arrFiltroC170_COD_ITEM(k).Trim.Length <> 0) Then
                             sFiltroC170_COD_ITEM += (arrFiltroC170_COD_ITEM(k).Trim & ",")
                         End If
                     Next
@@ -162,8 +163,8 @@ Partial Public Class LIXORessarcimento
 
                 End If
             End If
-            If (txtFiltroC170_COD_ITEM.Text.Trim.Length <> 0) Then
-                SQL += " and b.C170_COD_ITEM in (" & sFiltroC170_COD_ITEM & ")"
+            If (sFiltroC170_COD_ITEM.Trim.Length <> 0) Then
+                SQL += " and b.C170_COD_ITEM in (" & ParametrosListaTexto(sFiltroC170_COD_ITEM) & ")"
             End If
 
             Dim sCFOP As String = ""
@@ -192,7 +193,7 @@ Partial Public Class LIXORessarcimento
 
                 End If
             End If
-            If (txtCFOP.Text.Trim.Length <> 0) Then
+            If (sCFOP.Trim.Length <> 0) Then
                 SQL += " and b.C170_CFOP in (" & sCFOP & ")"
             End If
 
@@ -222,7 +223,7 @@ Partial Public Class LIXORessarcimento
 
                 End If
             End If
-            If (txtCFOPNao.Text.Trim.Length <> 0) Then
+            If (sCFOPNao.Trim.Length <> 0) Then
                 ' Both CFOP filters are joined with AND, so a code typed in both boxes returns no
                 ' rows for that code.
                 SQL += " and b.C170_CFOP not in (" & sCFOPNao & ")"
@@ -280,6 +281,7 @@ Partial Public Class LIXORessarcimento
         Catch ex As Exception
             Throw New Exception("Mensagem do Processamento: " & ex.Message)
         Finally
+            Me.cmd.Parameters.Clear()
             ' Closes the connection after success or failure alike, even if it was already open
             ' before the call, so the next call can set the connection string again.
             If (Me.DB.State = ConnectionState.Open) Then
