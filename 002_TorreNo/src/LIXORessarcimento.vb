@@ -387,6 +387,7 @@ Partial Public Class LIXORessarcimento
 
 
             For i As Integer = 0 To DtgItens.Rows.Count - 1
+                If DtgItens.Rows(i).IsNewRow Then Continue For
                 SQL = " Insert Buffer_RessarcNF ("
                 SQL += " CaixaEntrada,"
                 SQL += " IND_OPER,"
@@ -426,10 +427,10 @@ Partial Public Class LIXORessarcimento
                 SQL += "?,"
                 ' These four literals must follow the column list order: VL_ITEM, QTD, VL_ICMS,
                 ' VL_ICMS_ST. QTD comes second here, unlike in the item table built when loading.
-                SQL = SQL & Funcoes.SQLDecimal(DtgItens.Rows(i).Cells("C170_VL_ITEM").Value.ToString) & ","
-                SQL = SQL & Funcoes.SQLDecimal(DtgItens.Rows(i).Cells("C170_QTD").Value.ToString) & ","
-                SQL = SQL & Funcoes.SQLDecimal(DtgItens.Rows(i).Cells("C170_VL_ICMS").Value.ToString) & ","
-                SQL = SQL & Funcoes.SQLDecimal(DtgItens.Rows(i).Cells("C170_VL_ICMS_ST").Value.ToString) & ")"
+                SQL = SQL & Funcoes.SQLDecimal(Convert.ToString(DtgItens.Rows(i).Cells("C170_VL_ITEM").Value)) & ","
+                SQL = SQL & Funcoes.SQLDecimal(Convert.ToString(DtgItens.Rows(i).Cells("C170_QTD").Value)) & ","
+                SQL = SQL & Funcoes.SQLDecimal(Convert.ToString(DtgItens.Rows(i).Cells("C170_VL_ICMS").Value)) & ","
+                SQL = SQL & Funcoes.SQLDecimal(Convert.ToString(DtgItens.Rows(i).Cells("C170_VL_ICMS_ST").Value)) & ")"
 
                 cmd.CommandText = SQL
                 cmd.Parameters.Clear()
@@ -446,8 +447,8 @@ Partial Public Class LIXORessarcimento
                 ' Items are renumbered 1..N in grid order, whatever item numbers they had when
                 ' loaded.
                 AdicionaParametro(CStr(i + 1))
-                AdicionaParametro(DtgItens.Rows(i).Cells("C170_COD_ITEM").Value.ToString)
-                AdicionaParametro(DtgItens.Rows(i).Cells("C170_CFOP").Value.ToString)
+                AdicionaParametro(Convert.ToString(DtgItens.Rows(i).Cells("C170_COD_ITEM").Value))
+                AdicionaParametro(Convert.ToString(DtgItens.Rows(i).Cells("C170_CFOP").Value))
                 cmd.ExecuteNonQuery()
             Next
 
