@@ -82,6 +82,13 @@ Public Class M215M615
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then
+                RS.Close()
+            End If
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         Return True
     End Function
@@ -268,6 +275,9 @@ Public Class M215M615
             SQL &= " AND MES = " & Funcoes.aspas(MES)
 
             cmd.CommandText = SQL
+            If DataSet.Tables.Contains("Tabela") Then
+                DataSet.Tables("Tabela").Clear()
+            End If
             dtAdapter.SelectCommand = cmd
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = ConnectionState.Open Then
@@ -338,6 +348,13 @@ Public Class M215M615
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then
+                RS.Close()
+            End If
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         Return True
     End Function
@@ -515,6 +532,9 @@ Public Class M215M615
             SQL &= " AND MES = " & Funcoes.aspas(MES)
 
             cmd.CommandText = SQL
+            If DataSet.Tables.Contains("Tabela") Then
+                DataSet.Tables("Tabela").Clear()
+            End If
             dtAdapter.SelectCommand = cmd
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = ConnectionState.Open Then
@@ -543,6 +563,9 @@ Public Class M215M615
             If DB.State = ConnectionState.Closed Then
                 DB.Open()
             End If
+
+            objTran = DB.BeginTransaction()
+            cmd.Transaction = objTran
 
             SQL = " UPDATE M215"
             SQL &= " SET NaoUtilizado = " & Funcoes.aspas(NaoUtilizado)
@@ -573,6 +596,7 @@ Public Class M215M615
 
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
+            objTran.Commit()
 
             If DB.State = ConnectionState.Open Then
                 DB.Close()
@@ -583,6 +607,12 @@ Public Class M215M615
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
+        Finally
+            cmd.Transaction = Nothing
+            objTran = Nothing
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         Return
     End Sub
