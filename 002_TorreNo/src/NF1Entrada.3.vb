@@ -50,8 +50,10 @@ Partial Public Class NF1Entrada
                 Else
                     DataEntradaSaidaApuracao = "__/__/____"
                 End If
-                ' Only one flag is set. When both columns hold "X", TipoEntrada wins. Neither flag
-                ' is set back to False here, so a True from an earlier load remains.
+                ' Only one flag is set. When both columns hold "X", TipoEntrada wins. Both flags
+                ' are set back to False first, so a True from an earlier load does not remain.
+                TipoEntrada = False
+                TipoSaida = False
                 If RS("TipoEntrada").ToString.Trim = "X" Then
                     TipoEntrada = True
                 ElseIf RS("TipoSaida").ToString.Trim = "X" Then
