@@ -16,6 +16,17 @@ Partial Public Class NF1Entrada
             Dim vMes As String = ""
             Dim vLogSinc As String = ""
 
+            Dim DataCompetencia As String = DataEntradaSaida2
+            If DataCompetencia.Trim = "" Then
+                If Not Len(Trim(DataEntradaSaida)) = 0 And Not DataEntradaSaida.Replace("/", "").Replace("_", "").Trim.Length = 0 Then
+                    DataCompetencia = DataEntradaSaida
+                Else
+                    DataCompetencia = DataEmissao
+                End If
+            End If
+            vAno = CDate(DataCompetencia).Year
+            vMes = CDate(DataCompetencia).Month
+
             If (Acao = "I") Or (Acao = "A" And Val(Numero) <> Val(NumeroAnterior)) Or Serie <> SerieAnterior Or CNPJCPFEmitente <> CNPJCPFEmitenteAnterior Then
 
                 Dim DataEmis As String = ""
@@ -52,19 +63,14 @@ Partial Public Class NF1Entrada
 
             End If
 
-            If DataEntradaSaida2.Trim <> "" Then
-                vAno = CDate(DataEntradaSaida2).Year
-                vMes = CDate(DataEntradaSaida2).Month
-            End If
-
             If Acao = "A" Then
                 Dim DataImp As String = ""
 
                 SQL = "select DataHoraImpSPED from RFDNota1 with (nolock)"
                 SQL &= " where CaixaEntrada = " & aspas(CaixaEntrada)
-                SQL &= " and Numero  = " & Val(Numero.Trim)
-                SQL &= " and Serie     = " & aspas(Serie.Trim)
-                SQL &= " and CNPJCPFEmitente = " & aspas(CNPJCPFEmitente.Trim)
+                SQL &= " and Numero  = " & Val(NumeroAnterior.Trim)
+                SQL &= " and Serie     = " & aspas(SerieAnterior.Trim)
+                SQL &= " and CNPJCPFEmitente = " & aspas(CNPJCPFEmitenteAnterior.Trim)
 
                 cmd.CommandText = SQL
                 RS = cmd.ExecuteReader
@@ -123,6 +129,7 @@ LabelReabreStatusNota:
             End If
 
             SelectParticipante()
+            Dim CaixaEntradaUF As String = SelectCaixaEntradaUF("")
 
             If DB.State = ConnectionState.Closed Then DB.Open()
 
@@ -132,7 +139,7 @@ LabelReabreStatusNota:
             Dim Msg As String = ""
 
             Msg &= ConsistenciasHeaderGeral(Nothing)
-            Msg &= ConsistenciasItensGeral(DataGridItens, Nothing, VIEWNotas)
+            Msg &= ConsistenciasItensGeral(DataGridItens, CaixaEntradaUF, VIEWNotas)
 
             If Not Msg.Trim.Length = 0 Then
                 Msg = Msg.Substring(0, Msg.Length - 1)
@@ -145,6 +152,7 @@ LabelReabreStatusNota:
                     msgttt &= split(w) & vbNewLine
                 Next
 
+                Throw New Exception(msgttt)
             End If
 
             If Acao = "I" Then
@@ -487,9 +495,15 @@ LabelReabreStatusNota:
 
             SQL = "delete from RFDNota1Item"
             SQL &= " where CaixaEntrada = " & aspas(CaixaEntrada)
-            SQL &= " and Numero  = " & Val(Numero.Trim)
-            SQL &= " and Serie   = " & aspas(Serie.Trim)
-            SQL &= " and CNPJCPFEmitente = " & aspas(CNPJCPFEmitente)
+            If Acao = "A" Then
+                SQL &= " and Numero  = " & Val(NumeroAnterior.Trim)
+                SQL &= " and Serie   = " & aspas(SerieAnterior.Trim)
+                SQL &= " and CNPJCPFEmitente = " & aspas(CNPJCPFEmitenteAnterior.Trim)
+            Else
+                SQL &= " and Numero  = " & Val(Numero.Trim)
+                SQL &= " and Serie   = " & aspas(Serie.Trim)
+                SQL &= " and CNPJCPFEmitente = " & aspas(CNPJCPFEmitente)
+            End If
 
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()

@@ -165,6 +165,7 @@ Public Class frmNF1Entrada
         Nota.ModeloDocumento = txtModeloDocumento.Text.Trim
         Nota.DataEmissao = txtDataEmissao.Text.Trim
         Nota.DataEntradaSaida = txtDataEntradaSaida.Text.Trim
+        Nota.DataEntradaSaidaApuracao = txtDataEntradaSaida.Text.Trim
         Nota.CnpjCpf = txtCnpjCpf.Text.Trim
         Nota.RazaoSocial = txtRazaoSocial.Text.Trim
         Nota.NaturezaOperacao = txtNaturezaOperacao.Text.Trim
