@@ -177,16 +177,16 @@ Partial Public Class NF1Entrada
                                     ConsistenciasHeaderGeral = ConsistenciasHeaderGeral & "UF do Destinatário Inválido|"
                                 Else
                                     If Not UFPlaca.Trim.Length = 0 Then
-                                        ' FindString is a case-insensitive prefix match that
-                                        ' returns -1 when nothing matches. Any list item starting
-                                        ' with the typed text counts as valid.
-                                        If cmbUF.FindString(UFPlaca.Trim) < 0 Then
+                                        ' FindStringExact is a case-insensitive whole-item match
+                                        ' that returns -1 when nothing matches. Only a list item
+                                        ' equal to the typed text counts as valid.
+                                        If cmbUF.FindStringExact(UFPlaca.Trim) < 0 Then
                                             ConsistenciasHeaderGeral = ConsistenciasHeaderGeral & "UF da Placa do Transportador Inválido|"
                                             GoTo Sair
                                         End If
                                     End If
                                     If Not UFTransp.Trim.Length = 0 Then
-                                        If cmbUF.FindString(UFTransp.Trim) < 0 Then
+                                        If cmbUF.FindStringExact(UFTransp.Trim) < 0 Then
                                             ConsistenciasHeaderGeral = ConsistenciasHeaderGeral & "UF do Transportador Inválido|"
                                             GoTo Sair
                                         End If
@@ -277,29 +277,30 @@ Sair:
         Flag = False
         For ccc = 0 To DataGridItens.Rows.Count - 1
             ' Rows whose TipoItem is DBNull or Nothing are skipped entirely, such as a blank new
-            ' row. In the other rows the checked cells are read with ToString, so they must not
+            ' row. In the other rows a cell up to the CFOP that holds Nothing fails its check; the
+            ' ICMS, quantity and value cells after it are read with ToString, so they must not
             ' hold Nothing.
             If Not IsDBNull(DataGridItens.Rows.Item(ccc).Cells("TipoItem").Value) And DataGridItens.Rows.Item(ccc).Cells("TipoItem").Value IsNot Nothing Then
-                If DataGridItens.Rows.Item(ccc).Cells("OrigemMercadoria").Value.ToString.Trim.Length = 0 Then
+                If Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("OrigemMercadoria").Value).Trim.Length = 0 Then
                     ' Item numbers are 1-based and two digits: row index 0 is reported as "01".
                     ConsistenciasItensGeral = ConsistenciasItensGeral & "Origem Mercadoria do Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informada|" : GoTo Sair
-                ElseIf DataGridItens.Rows.Item(ccc).Cells("CodigoProduto").Value.ToString.Trim.Length = 0 Then
+                ElseIf Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("CodigoProduto").Value).Trim.Length = 0 Then
                     ConsistenciasItensGeral = ConsistenciasItensGeral & " Código do Produto no Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informado|" : GoTo Sair
                 End If
                 ' The usage code is required only when TipoEntrada is True.
                 If TipoEntrada = True Then
-                    If DataGridItens.Rows.Item(ccc).Cells("UsoNFEntrada").Value.ToString.Trim.Length = 0 Then
+                    If Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("UsoNFEntrada").Value).Trim.Length = 0 Then
                         ConsistenciasItensGeral = ConsistenciasItensGeral & " Código do Uso do Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informado|" : GoTo Sair
                     End If
                 End If
                 ' NCM must be exactly 2 or 8 characters after trimming. Any other length fails.
-                If (Not DataGridItens.Rows.Item(ccc).Cells("NCM").Value.ToString.Trim.Length = 2 And Not DataGridItens.Rows.Item(ccc).Cells("NCM").Value.ToString.Trim.Length = 8) Then
+                If (Not Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("NCM").Value).Trim.Length = 2 And Not Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("NCM").Value).Trim.Length = 8) Then
                     ConsistenciasItensGeral = ConsistenciasItensGeral & "NCM do Item na linha: " & Format(CType(ccc + 1, Integer), "00") & " Código NCM Deve Ter 8 Digitos ou 2 Digitos do Gênero do Produto|" : GoTo Sair
-                ElseIf DataGridItens.Rows.Item(ccc).Cells("Tributacao").Value.ToString.Trim.Length = 0 Then
+                ElseIf Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("Tributacao").Value).Trim.Length = 0 Then
                     ConsistenciasItensGeral = ConsistenciasItensGeral & "Tributação ICMS do Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informada|" : GoTo Sair
-                ElseIf DataGridItens.Rows.Item(ccc).Cells("Descricao").Value.ToString.Trim.Length = 0 Or DataGridItens.Rows.Item(ccc).Cells("Descricao").Value.ToString.Trim = "<digite>" Then
+                ElseIf Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("Descricao").Value).Trim.Length = 0 Or Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("Descricao").Value).Trim = "<digite>" Then
                     ConsistenciasItensGeral = ConsistenciasItensGeral & "Descrição do Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informada|" : GoTo Sair
-                ElseIf DataGridItens.Rows.Item(ccc).Cells("Unidade").Value.ToString.Trim.Length = 0 Or DataGridItens.Rows.Item(ccc).Cells("Unidade").Value.ToString.Trim.Length > 6 Then
+                ElseIf Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("Unidade").Value).Trim.Length = 0 Or Convert.ToString(DataGridItens.Rows.Item(ccc).Cells("Unidade").Value).Trim.Length > 6 Then
                     ConsistenciasItensGeral = ConsistenciasItensGeral & "Unidade do Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informada|" : GoTo Sair
                 ElseIf DataGridItens.Rows.Item(ccc).Cells("CFOPItem").Value Is Nothing Then
                     ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informado|" : GoTo Sair
@@ -307,13 +308,13 @@ Sair:
                     ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Não Informado|" : GoTo Sair
                 ElseIf Not ModeloDocumento.Trim = "08" Then
                     If DataGridItens.Rows.Item(ccc).Cells("CFOPItem").Value.ToString.Trim.Substring(0, 1) = "5" And Not UF = CaixaEntradaUF Then
-                        ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Incoerente Com o UF do Emitente" : GoTo Sair
+                        ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Incoerente Com o UF do Emitente|" : GoTo Sair
                     ElseIf DataGridItens.Rows.Item(ccc).Cells("CFOPItem").Value.ToString.Trim.Substring(0, 1) = "6" And UF = CaixaEntradaUF Then
-                        ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Incoerente Com o UF do Emitente" : GoTo Sair
+                        ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Incoerente Com o UF do Emitente|" : GoTo Sair
                     End If
                 Else
-                    If DataGridItens.Rows.Item(ccc).Cells("CFOPItem").Value.ToString.Trim <> CFOP Then
-                        ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Diverge da CFOP Principal Informada" : GoTo Sair
+                    If DataGridItens.Rows.Item(ccc).Cells("CFOPItem").Value.ToString.Trim <> CFOP.Trim Then
+                        ConsistenciasItensGeral = ConsistenciasItensGeral & "CFOP do Item: " & Format(CType(ccc + 1, Integer), "00") & " Diverge da CFOP Principal Informada|" : GoTo Sair
                     End If
                 End If
                 ' Records whether any item's CFOP matches the header CFOP, for the check after the

@@ -118,4 +118,63 @@ Public Class NotasServicoTests
         End Sub
     End Class
 
+    ' The consistency checks of the manual invoice (NF1Entrada), which the screen and 009's robot run
+    ' before saving.
+
+    ''' <summary>
+    ''' NF1Entrada holds an OleDb connection as a field, which Mono cannot create: the invoice is made
+    ''' without its initializers, its text fields empty as they start, and the library's Funcoes.
+    ''' </summary>
+    Private Shared Function NotaNF1SemConexao() As TorreNo.NF1Entrada
+        Dim Nota = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TorreNo.NF1Entrada)), TorreNo.NF1Entrada)
+        For Each Campo In GetType(TorreNo.NF1Entrada).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+            If Campo.FieldType Is GetType(String) Then Campo.SetValue(Nota, "")
+        Next
+        GetType(TorreNo.NF1Entrada).GetField("Funcoes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Nota, New TORROREXMonitorFuncoes)
+        Return Nota
+    End Function
+
+    ''' <summary>The item grid with the invoice's own columns and one item, its cells given as name, value.</summary>
+    Private Shared Function GradeNF1(ByVal Nota As TorreNo.NF1Entrada, ByVal ParamArray Celulas() As String) As DataGridView
+        Dim Grade As New DataGridView
+        Nota.CriaColunasDataGridItens(Grade)
+        Dim Linha As DataGridViewRow = Grade.Rows(Grade.Rows.Add())
+        For i As Integer = 0 To Celulas.Length - 1 Step 2
+            Linha.Cells(Celulas(i)).Value = Celulas(i + 1)
+        Next
+        Return Grade
+    End Function
+
+    ''' <summary>On model 08 each item carries the invoice's CFOP; spaces around the header's CFOP do not make it diverge.</summary>
+    <Fact>
+    Public Sub NF1Entrada_Modelo08_CFOPDoCabecalhoComEspacosNaoDiverge()
+        Dim Nota As TorreNo.NF1Entrada = NotaNF1SemConexao()
+        Nota.ModeloDocumento = "08" : Nota.CFOP = "1353 " : Nota.UF = "SP"
+        Dim Grade As DataGridView = GradeNF1(Nota, "TipoItem", "P", "OrigemMercadoria", "0", "CodigoProduto", "FRETE", "NCM", "00",
+                                             "Tributacao", "00", "Descricao", "FRETE", "Unidade", "UN", "CFOPItem", "1353", "ICMS", "12",
+                                             "Qtde", "1", "ValUni", "150,00", "ValTot", "150,00", "ValorICMSSubs", "0")
+
+        Assert.Equal("", Nota.ConsistenciasItensGeral(Grade, "SP", "1"))
+    End Sub
+
+    ''' <summary>The carrier's plate UF must be a whole UF: "S" is the start of SC, SE and SP, none of them.</summary>
+    <Fact>
+    Public Sub NF1Entrada_Cabecalho_UFDaPlacaSoComAPrimeiraLetraEInvalida()
+        Dim Nota As TorreNo.NF1Entrada = NotaNF1SemConexao()
+        With Nota
+            .Serie = "1" : .Numero = "120" : .CNPJCPFEmitente = "11.222.333/0001-81" : .CnpjCpf = "11222333000181" : .IE = "ISENTO"
+            .ModeloDocumento = "01" : .NaturezaOperacao = "COMPRA" : .CFOP = "1102"
+            .DataEmissao = "02/05/2024" : .DataEntradaSaida = "03/05/2024" : .DataEntradaSaidaApuracao = "03/05/2024"
+            .RazaoSocial = "FORNECEDOR LTDA" : .Endereco = "RUA DAS FLORES" : .Nro = "10" : .Bairro = "CENTRO" : .Cidade = "SAO PAULO"
+            .UF = "SP" : .CodigoCidade = "3550308" : .CodigoPais = "1058" : .Pais = "BRASIL"
+            .TotalProduto = "100,00" : .ValorTotal = "100,00" : .EmitenteTransp = "X" : .PlacaTransp = "ABC1234" : .UFPlaca = "S"
+        End With
+        Dim UFs As New ComboBox With {.BindingContext = New BindingContext}
+        TORROREXMonitorFuncoes.CriaComboUF(UFs, False)
+
+        Assert.Equal("UF da Placa do Transportador Inválido|", Nota.ConsistenciasHeaderGeral(UFs))
+        Nota.UFPlaca = "sp"
+        Assert.Equal("", Nota.ConsistenciasHeaderGeral(UFs))
+    End Sub
+
 End Class
