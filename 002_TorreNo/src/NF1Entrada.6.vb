@@ -19,6 +19,18 @@ Partial Public Class NF1Entrada
 
             cmd.Parameters.Clear()
 
+            ' The source note is counted first, as the temp tables of the batch below do not
+            ' outlive it.
+            cmd.CommandText = "select count(*) from TORROREXNota1 with (nolock) where CaixaEntrada = ? and Numero = ? and Serie = ? and CNPJCPFEmitente = ?"
+            AdicionarParametro(CaixaEntrada)
+            AdicionarParametro(Val(Numero.Trim()))
+            AdicionarParametro(Val(Serie.Trim()))
+            AdicionarParametro(CNPJCPFEmitente)
+            If CInt(cmd.ExecuteScalar()) = 0 Then
+                Throw New Exception("Nota Fiscal de Origem Não Encontrada. Nenhuma Copia Efetuada.")
+            End If
+            cmd.Parameters.Clear()
+
             ' OLE DB binds "?" markers by position, not by name. The parameters below must be
             ' added in the exact order their "?" markers appear across this whole batch. The batch
             ' runs as one command in one session, which is why the #nf and #it temp tables stay
@@ -58,11 +70,27 @@ Partial Public Class NF1Entrada
             SQL &= "NumeroNFE = null,"
             SQL &= "TipoSaida = '',"
             SQL &= "TipoEntrada = 'X',"
-            SQL &= "CnpjCpf    = ?"
+            SQL &= "CnpjCpf    = ?,"
+            SQL &= "RazaoSocial = ?,"
+            SQL &= "Endereco = ?,"
+            SQL &= "Nro = ?,"
+            SQL &= "Bairro = ?,"
+            SQL &= "CodigoCidade = ?,"
+            SQL &= "Cidade = ?,"
+            SQL &= "UF = ?,"
+            SQL &= "CEP = ?"
             AdicionarParametro(Destinatario)
             AdicionarParametro(_Serie)
             AdicionarParametro(_Numero)
             AdicionarParametro(Destinatario)
+            AdicionarParametro(_RazaoSocial)
+            AdicionarParametro(_Endereco)
+            AdicionarParametro(_Nro)
+            AdicionarParametro(_Bairro)
+            AdicionarParametro(_CodigoCidade)
+            AdicionarParametro(_Cidade)
+            AdicionarParametro(_UF)
+            AdicionarParametro(_CEP)
 
             SQL &= " update #it set "
             SQL &= "CNPJCPFEmitente = ?,"
@@ -92,13 +120,19 @@ Partial Public Class NF1Entrada
             ' The transaction is rolled back before rethrowing. Only the message text survives in
             ' the new exception.
             If objTran IsNot Nothing Then
-                objTran.Rollback()
+                Try
+                    objTran.Rollback()
+                Catch
+                End Try
             End If
             Throw New Exception("Aviso do Banco de Dados: " & mensagem)
         Catch ex As Exception
             Dim mensagem As String = ex.Message
             If objTran IsNot Nothing Then
-                objTran.Rollback()
+                Try
+                    objTran.Rollback()
+                Catch
+                End Try
             End If
             Throw New Exception("Mensagem do Processamento: " & mensagem)
         Finally
