@@ -40,31 +40,31 @@ Partial Public Class NF1Entrada
                 ' Rows whose TipoItem is null or Nothing are skipped entirely and count neither as
                 ' errors nor toward the CFOP requirement.
                 If Not IsDBNull(DataGridItens.Rows(linha).Cells("TipoItem").Value) And DataGridItens.Rows(linha).Cells("TipoItem").Value IsNot Nothing Then
-                    If DataGridItens.Rows(linha).Cells("OrigemMercadoria").Value.ToString.Trim.Length = 0 Then
+                    If Convert.ToString(DataGridItens.Rows(linha).Cells("OrigemMercadoria").Value).Trim.Length = 0 Then
                         ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "Origem Mercadoria do Item: " + Format(linha + 1, "00") + " Não Informada|"
                         Exit Function
                     End If
-                    If DataGridItens.Rows(linha).Cells("CodigoProduto").Value.ToString.Trim.Length = 0 Then
+                    If Convert.ToString(DataGridItens.Rows(linha).Cells("CodigoProduto").Value).Trim.Length = 0 Then
                         ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + " Código do Produto no Item: " + Format(linha + 1, "00") + " Não Informado|"
                         Exit Function
                     End If
                     ' NCM must be either the 8-digit code or the 2-digit product genre. Any other
                     ' length, including empty, is rejected.
-                    If DataGridItens.Rows(linha).Cells("NCM").Value.ToString.Trim.Length <> 2 And DataGridItens.Rows(linha).Cells("NCM").Value.ToString.Trim.Length <> 8 Then
+                    If Convert.ToString(DataGridItens.Rows(linha).Cells("NCM").Value).Trim.Length <> 2 And Convert.ToString(DataGridItens.Rows(linha).Cells("NCM").Value).Trim.Length <> 8 Then
                         ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "NCM do Item na linha: " + Format(linha + 1, "00") + " Código NCM Deve Ter 8 Digitos ou 2 Digitos do Gênero do Produto|"
                         Exit Function
                     End If
-                    If DataGridItens.Rows(linha).Cells("Tributacao").Value.ToString.Trim.Length = 0 Then
+                    If Convert.ToString(DataGridItens.Rows(linha).Cells("Tributacao").Value).Trim.Length = 0 Then
                         ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "Tributação ICMS do Item: " + Format(linha + 1, "00") + " Não Informada|"
                         Exit Function
                     End If
-                    If DataGridItens.Rows(linha).Cells("Descricao").Value.ToString.Trim.Length = 0 Or DataGridItens.Rows(linha).Cells("Descricao").Value.ToString.Trim = "<digite>" Then
+                    If Convert.ToString(DataGridItens.Rows(linha).Cells("Descricao").Value).Trim.Length = 0 Or Convert.ToString(DataGridItens.Rows(linha).Cells("Descricao").Value).Trim = "<digite>" Then
                         ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "Descrição do Item: " + Format(linha + 1, "00") + " Não Informada|"
                         Exit Function
                     End If
                     ' Unidade must have between 1 and 6 characters after trimming. Both the empty
                     ' case and the too-long case use the same "not informed" message.
-                    If DataGridItens.Rows(linha).Cells("Unidade").Value.ToString.Trim.Length = 0 Or DataGridItens.Rows(linha).Cells("Unidade").Value.ToString.Trim.Length > 6 Then
+                    If Convert.ToString(DataGridItens.Rows(linha).Cells("Unidade").Value).Trim.Length = 0 Or Convert.ToString(DataGridItens.Rows(linha).Cells("Unidade").Value).Trim.Length > 6 Then
                         ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "Unidade do Item: " + Format(linha + 1, "00") + " Não Informada|"
                         Exit Function
                     End If
@@ -82,16 +82,16 @@ Partial Public Class NF1Entrada
                     ' non-empty check just above.
                     If ModeloDocumento.Trim <> "08" Then
                         If DataGridItens.Rows(linha).Cells("CFOPItem").Value.ToString.Trim.Substring(0, 1) = "5" And UF <> CaixaEntradaUF Then
-                            ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "CFOP do Item: " + Format(linha + 1, "00") + " Incoerente Com o UF do Emitente"
+                            ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "CFOP do Item: " + Format(linha + 1, "00") + " Incoerente Com o UF do Emitente|"
                             Exit Function
                         End If
                         If DataGridItens.Rows(linha).Cells("CFOPItem").Value.ToString.Trim.Substring(0, 1) = "6" And UF = CaixaEntradaUF Then
-                            ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "CFOP do Item: " + Format(linha + 1, "00") + " Incoerente Com o UF do Emitente"
+                            ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "CFOP do Item: " + Format(linha + 1, "00") + " Incoerente Com o UF do Emitente|"
                             Exit Function
                         End If
                     Else
-                        If DataGridItens.Rows(linha).Cells("CFOPItem").Value.ToString.Trim <> CFOP Then
-                            ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "CFOP do Item: " + Format(linha + 1, "00") + " Diverge da CFOP Principal Informada"
+                        If DataGridItens.Rows(linha).Cells("CFOPItem").Value.ToString.Trim <> CFOP.Trim Then
+                            ConsistenciasItensGeralVIEW = ConsistenciasItensGeralVIEW + "CFOP do Item: " + Format(linha + 1, "00") + " Diverge da CFOP Principal Informada|"
                             Exit Function
                         End If
                     End If
@@ -157,8 +157,9 @@ Partial Public Class NF1Entrada
         BuscaDadosProdutosVIEW = False
         Dim ProcurouNotaAnterior As Boolean = False
 
-        ' Only these fields are cleared. EAN, Descricao, NCM and the tax fields keep whatever an
-        ' earlier call left until a row overwrites them.
+        ' Only these fields are cleared here, and ICMS, PIS and COFINS before the tax procedures.
+        ' EAN, Descricao, NCM and the CSTs keep whatever an earlier call left until a row
+        ' overwrites them.
         TipoItem = ""
         CFOPItem = ""
         OrigemMercadoria = ""
@@ -267,6 +268,8 @@ Partial Public Class NF1Entrada
                     End If
                     CodigoServicoISS = RS("CodigoServicoISS").ToString.Trim
                     SitTribISSQN = RS("SitTribISSQN").ToString.Trim
+                    CSTPis = RS("CSTPisSaida").ToString.Trim
+                    CSTCofins = RS("CSTCofinsSaida").ToString.Trim
 
                     RS.Close()
                     Exit Do
@@ -284,6 +287,9 @@ Partial Public Class NF1Entrada
 
             'CALCULA TRIBUTOS
             If PRD = "S" Then
+                ICMS = ""
+                PIS = ""
+                COFINS = ""
                 SQL = "exec PrTORROREXRecuperaImpostos2 "
                 SQL = SQL +
                        "@Tipo = 'S',"
@@ -331,6 +337,7 @@ Partial Public Class NF1Entrada
                     PIS = RS("LRealPISAliq").ToString.Trim
                     COFINS = RS("LRealCOFINSAliq").ToString.Trim
                 End If
+                RS.Close()
 
                 ' Even when a row was found, an empty item type makes the method return False.
                 If TipoItem.Trim.Length = 0 Then

@@ -177,4 +177,16 @@ Public Class NotasServicoTests
         Assert.Equal("", Nota.ConsistenciasHeaderGeral(UFs))
     End Sub
 
+    ''' <summary>An item whose origin cell was never edited gets the "not informed" message, as an empty one does.</summary>
+    <Fact>
+    Public Sub NF1Entrada_ItemComOrigemNuncaEditada_PedeAOrigem()
+        Dim Nota As TorreNo.NF1Entrada = NotaNF1SemConexao()
+        Nota.ModeloDocumento = "01" : Nota.CFOP = "1102" : Nota.UF = "SP"
+        Dim Grade As DataGridView = GradeNF1(Nota, "TipoItem", "P", "CodigoProduto", "123", "NCM", "12345678", "Tributacao", "00",
+                                             "Descricao", "PARAFUSO", "Unidade", "UN", "CFOPItem", "1102", "ICMS", "18",
+                                             "Qtde", "10", "ValUni", "1,50", "ValTot", "15,00", "ValorICMSSubs", "0")
+
+        Assert.Equal("Origem Mercadoria do Item: 01 Não Informada|", Nota.ConsistenciasItensGeralVIEW(Grade, "SP"))
+    End Sub
+
 End Class
