@@ -284,6 +284,8 @@ Partial Public Class NF1Entrada
 
                     CodigoServicoISS = RS("CodigoServicoISS").ToString.Trim
                     SitTribISSQN = RS("SitTribISSQN").ToString.Trim
+                    CSTPis = RS("CSTPisSaida").ToString.Trim
+                    CSTCofins = RS("CSTCofinsSaida").ToString.Trim
 
                     RS.Close()
                     Exit Do
@@ -308,6 +310,9 @@ Partial Public Class NF1Entrada
 
             If PRD = "S" Then
 
+                ICMS = ""
+                PIS = ""
+                COFINS = ""
                 cmd.Parameters.Clear()
                 ' The state taxes need the UF, but the federal call below does not pass it.
                 SQL = "exec PrTORROREXRecuperaImpostos2 "
@@ -367,6 +372,7 @@ Partial Public Class NF1Entrada
                     COFINS = RS("LRealCOFINSAliq").ToString.Trim
 
                 End If
+                RS.Close()
 
                 ' Leaving here skips setting Sair, so the caller gets False.
                 If TipoItem.Trim.Length = 0 Then Exit Function
