@@ -195,14 +195,14 @@ REINf:
                             ' Type "3" is exempt because its code comes from the prompt and is
                             ' written in below.
                             If Val(Form.txtCOD_PART.Text) = 0 And Not Mid(registro, 518, 1) = "3" Then
-                                NaoExiste += "Registro Ignorado. CNPJ/CPF Inválido para o Documento " & Val(Mid(registro, 2, 9))
+                                NaoExiste += "Registro Ignorado. CNPJ/CPF Inválido para o Documento " & Val(Mid(registro, 2, 8))
                                 GoTo pula_notaSP
                             End If
                             ' When the name is blank, the raw document field is used instead.
                             Form.txtRazaoSocial.Text = IIf(Mid(registro, 553, 75).Trim.Length > 0, Mid(registro, 553, 75).Trim.ToUpper, Mid(registro, 519, 14))
                             Form.txtIE.Text = "ISENTO"
                             Form.txtCidade.Text = Mid(registro, 751, 50).Trim.ToUpper
-                            Form.txtCodigoCidade.Text = "3550308"
+                            Form.txtCodigoCidade.Text = ""
                             If Form.txtCidade.Text.Replace("Ã", "A").IndexOf("SAO") >= 0 And Form.txtCidade.Text.IndexOf("PAULO") >= 0 Then
                                 Form.txtCodigoCidade.Text = "3550308"
                             End If
@@ -248,7 +248,7 @@ REINf:
                             ' A received invoice whose taker type is "3" is skipped along with
                             ' zero documents.
                             If Val(Form.txtCOD_PART.Text) = 0 Or Mid(registro, 518, 1) = "3" Then
-                                NaoExiste += "Registro Ignorado. CNPJ/CPF Inválido para o Documento " & Val(Mid(registro, 2, 9))
+                                NaoExiste += "Registro Ignorado. CNPJ/CPF Inválido para o Documento " & Val(Mid(registro, 2, 8))
                                 GoTo pula_notaSP
                             End If
                             Form.txtRazaoSocial.Text = Mid(registro, 85, 75).Trim.ToUpper
@@ -278,7 +278,7 @@ REINf:
                         Form.txtSER.Text = "A"                                                          ' Série da Nota Fiscal
                         Form.txtSUB.Text = ""
                         ' Val drops leading zeros, e.g. "000000123" becomes 123.
-                        Form.txtNUM_DOC.Text = Val(Mid(registro, 2, 9))                                            ' Numero da Nota Fiscal
+                        Form.txtNUM_DOC.Text = Val(Mid(registro, 2, 8))                                            ' Numero da Nota Fiscal
                         Form.txtCHV_NFSE.Text = ""                                              ' Chave da Nota Fiscal
 
                         ' The invoice date sits at positions 10-17 as yyyyMMdd.

@@ -108,4 +108,22 @@ Public Class InicioImportacaoNFSCidadeTests
         End Sub
     End Class
 
+#Region "Número da nota"
+
+    <Fact>
+    Public Sub Importar_NotaIgnoradaAvisaONumeroDasPosicoes2a9()
+        Dim Tela As TorreNo.frmA100 = AbreA100("3550308")
+        Try
+            Membro(Of DateTimePicker)(Tela, "txtCompetencia").Value = New Date(2024, 1, 1)
+            ' Number 00000123 at 2-9, date 20240115 at 10-17, a provider (70-84) without a document.
+            Dim Detalhe As String = "2" & "00000123" & "20240115" & New String("0"c, 67)
+            Dim Mensagens As List(Of String) = Importa(Tela, {"1001123456782024010120240131", Detalhe})
+            Assert.EndsWith("CNPJ/CPF Inválido para o Documento 123", Mensagens.Last)
+        Finally
+            Tela.Close()
+        End Try
+    End Sub
+
+#End Region
+
 End Class
