@@ -16,6 +16,8 @@ Partial Public Class NFServico
 
         Dim Item As Boolean = False
 
+        Dim TotDesc, TotBcPis, TotPis, TotBcCofins, TotCofins As Double
+
         Dim DTRNotaItens As DataRow
 
         Dim DTTABELA_NOTAITENS As New DataTable("TabItens")
@@ -306,16 +308,21 @@ Partial Public Class NFServico
 
                     IND_PGTO = RS("IND_PGTO").ToString.Trim
 
-                    ' The invoice-level discount, bases and amounts come from the item columns
-                    ' here, so they hold the last item's values, not a header total.
-                    VL_DESC = Format(RS("A170_VL_DESC"), "###########0.00")
-                    VL_BC_PIS = Format(RS("A170_VL_BC_PIS"), "###########0.00")
+                    ' The invoice-level discount, bases and amounts are summed from the item
+                    ' columns of the rows read so far, so after the loop they hold the invoice totals.
+                    TotDesc += Val(RS("A170_VL_DESC").ToString.Replace(",", "."))
+                    VL_DESC = Format(TotDesc, "###########0.00")
+                    TotBcPis += Val(RS("A170_VL_BC_PIS").ToString.Replace(",", "."))
+                    VL_BC_PIS = Format(TotBcPis, "###########0.00")
 
-                    VL_PIS = Format(RS("A170_VL_PIS"), "###########0.00")
+                    TotPis += Val(RS("A170_VL_PIS").ToString.Replace(",", "."))
+                    VL_PIS = Format(TotPis, "###########0.00")
 
-                    VL_BC_COFINS = Format(RS("A170_VL_BC_COFINS"), "###########0.00")
+                    TotBcCofins += Val(RS("A170_VL_BC_COFINS").ToString.Replace(",", "."))
+                    VL_BC_COFINS = Format(TotBcCofins, "###########0.00")
 
-                    VL_COFINS = Format(RS("A170_VL_COFINS"), "###########0.00")
+                    TotCofins += Val(RS("A170_VL_COFINS").ToString.Replace(",", "."))
+                    VL_COFINS = Format(TotCofins, "###########0.00")
 
                     VL_COFINS_RET = Format(RS("VL_COFINS_RET"), "###########0.00")
 
