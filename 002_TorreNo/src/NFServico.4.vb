@@ -96,11 +96,11 @@ Partial Public Class NFServico
             ' Callers receive a plain Exception whose message is prefixed by its source, so the
             ' OleDbException type is not passed on.
             Dim mensagem As String : mensagem = ex.Message
-            objTran.Rollback()
+            If objTran IsNot Nothing Then objTran.Rollback()
             Throw New Exception("Aviso do Banco de Dados: " & mensagem)
         Catch ex As Exception
             Dim mensagem As String : mensagem = ex.Message
-            objTran.Rollback()
+            If objTran IsNot Nothing Then objTran.Rollback()
             Throw New Exception("Mensagem do Processamento: " & mensagem)
         Finally
             ' Runs after commit or rollback, so the connection is closed whether or not the
