@@ -429,7 +429,7 @@ Partial Public Class NFServico
                             SQL += aspas(Mid(DataGridItens.Rows(L).Cells("NAT_BC_CRED").Value.ToString.Trim, 1, 2)) + ","
 
 
-                            If DataGridItens.Rows(L).Cells("IND_ORIG_CRED").Value <> Nothing Then
+                            If DataGridItens.Rows(L).Cells("IND_ORIG_CRED").Value IsNot Nothing AndAlso Not IsDBNull(DataGridItens.Rows(L).Cells("IND_ORIG_CRED").Value) Then
                                 SQL += aspas(Mid(DataGridItens.Rows(L).Cells("IND_ORIG_CRED").Value.ToString.Trim, 1, 1)) + ","
                             Else
                                 SQL += aspas("") + ","
@@ -442,11 +442,11 @@ Partial Public Class NFServico
 
                         End If
 
-                        SQL += aspas(DataGridItens.Rows(L).Cells("CST_PIS").Value.ToString.PadLeft(2, "0"c).Trim.Substring(0, 2)) + ","
+                        SQL += aspas(DataGridItens.Rows(L).Cells("CST_PIS").Value.ToString.Trim.PadLeft(2, "0"c).Substring(0, 2)) + ","
                         SQL += SQLDecimal(DataGridItens.Rows(L).Cells("VL_BC_PIS").Value.ToString) & ","
                         SQL += SQLDecimal(DataGridItens.Rows(L).Cells("ALIQ_PIS").Value.ToString) & ","
                         SQL += SQLDecimal(DataGridItens.Rows(L).Cells("VL_PIS").Value.ToString) & ","
-                        SQL += aspas(DataGridItens.Rows(L).Cells("CST_COFINS").Value.ToString.PadLeft(2, "0"c).Trim.Substring(0, 2)) + ","
+                        SQL += aspas(DataGridItens.Rows(L).Cells("CST_COFINS").Value.ToString.Trim.PadLeft(2, "0"c).Substring(0, 2)) + ","
                         SQL += SQLDecimal(DataGridItens.Rows(L).Cells("VL_BC_COFINS").Value.ToString) & ","
                         SQL += SQLDecimal(DataGridItens.Rows(L).Cells("ALIQ_COFINS").Value.ToString) & ","
                         SQL += SQLDecimal(DataGridItens.Rows(L).Cells("VL_COFINS").Value.ToString) & ","
@@ -509,7 +509,7 @@ Partial Public Class NFServico
                 Part.SalvarParticipante("TELA_NFS", "SALVAR_NOTA_GERAL", Me.COD_PART.Trim, Me.RazaoSocial.Trim, Me.Endereco.Trim, Me.Numero.Trim, "", Me.Bairro.Trim, Me.CodMunicipio.Trim, "", Me.CodPais.Trim, Pais, "", Me.UFPart.Trim, "", "", Me.IE.Trim, "", Me.Suframa.Trim, "", "", "N", "N", "N", "N", "N", "N", "N", "N", "N", "N", "N", "", "0.00", "", "", "", "", "", "TSPED - Salvando A100", "", "", "", "", "N", "", "", "N", "N", "N")
 
             Catch ex As Exception
-                MsgBox(ex.Message.Trim, MsgBoxStyle.Critical, "MENSAGEM")
+                Throw
             End Try
 
             objTran.Commit()
@@ -517,7 +517,10 @@ Partial Public Class NFServico
         Catch ex1 As OleDbException
             Dim message As String = ex1.Message
 
-            objTran.Rollback()
+            Try
+                If objTran IsNot Nothing Then objTran.Rollback()
+            Catch
+            End Try
 
             Throw New System.Exception("Aviso do Banco de Dados: " & message)
 
