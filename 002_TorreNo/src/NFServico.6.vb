@@ -143,9 +143,11 @@ Partial Public Class NFServico
             RS.Close()
 
         Catch e As OleDb.OleDbException
+            RetornaCFOP = False
             MsgBox("Mensagem do Banco de Dados: " & e.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
         Catch ex As Exception
+            RetornaCFOP = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
         Finally
