@@ -194,8 +194,8 @@ Partial Public Class NFServico
 
             Dim c(4) As String
             ' The day comes from today's date only and is applied to MES/ANO, whatever month that
-            ' is.
-            c(0) = CStr(System.DateTime.Now.Day)
+            ' is, capped at the last day of MES.
+            c(0) = CStr(Math.Min(System.DateTime.Now.Day, DateTime.DaysInMonth(CInt(ANO), CInt(MES))))
             c(1) = "-"
             c(2) = MES
             c(3) = "-"
@@ -203,8 +203,7 @@ Partial Public Class NFServico
 
             ' For MES=02 and ANO=2024 on the 10th, Chave 20240229 exceeds 20240210, so DataFim is
             ' 20240210. On the 29th or later, DataFim is 20240229. If today's day does not exist
-            ' in MES, such as the 31st with MES=04, CDate throws. The error surfaces as "Mensagem
-            ' do Processamento".
+            ' in MES, such as the 31st with MES=04, the month's last day is used.
             If Chave > Format(CDate(String.Concat(c)), "yyyyMMdd") Then
                 Dim d(4) As String
                 d(0) = CStr(System.DateTime.Now.Day)
@@ -370,7 +369,7 @@ Partial Public Class NFServico
             Dim Chave = Format(CDate(String.Concat(x)), "yyyyMMdd")
 
             Dim c(4) As String
-            c(0) = CStr(System.DateTime.Now.Day)
+            c(0) = CStr(Math.Min(System.DateTime.Now.Day, DateTime.DaysInMonth(CInt(ANO), CInt(MES))))
             c(1) = "-"
             c(2) = MES
             c(3) = "-"
