@@ -234,6 +234,11 @@ Public Class R1050
     End Sub
 
     Private Sub btnEnviarEvento_Click(sender As Object, e As EventArgs) Handles btnEnviarEvento.Click
+        If Me.DataGridEntidadesLigadas.SelectedRows.Count = 0 Then
+            MsgBox("Nenhum evento selecionado.", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
+        Dim bFalha As Boolean = False
         For i = 0 To Me.DataGridEntidadesLigadas.SelectedRows.Count - 1
             Dim rFuncoes As New TORROREXFuncoes.R1050Funcoes
             Dim sEvento As String = "R1050"
@@ -241,32 +246,38 @@ Public Class R1050
             rFuncoes.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
             rFuncoes.CaixaEntrada = Me.CaixaEntrada
             rFuncoes.ID = Me.DataGridEntidadesLigadas.SelectedRows(i).Cells("ID").Value.ToString.Trim
-            rFuncoes.BuscaRegistroIDR1050()
-            rFuncoes.Ano = CStr(Me.dtpGeracao.Value.Year)
-            rFuncoes.Mes = CStr(Me.dtpGeracao.Value.Month)
-            ' XML already stored for the record is reused. It is generated only when the stored
-            ' XML is empty.
-            If rFuncoes.XMLEvt.Length = 0 Then
-                rFuncoes.GeraR1050XML(My.Settings.PathNFeXML, Me.GCD, Diversos.ConnectionStringDB)
-            End If
             Try
+                rFuncoes.BuscaRegistroIDR1050()
+                rFuncoes.Ano = CStr(Me.dtpGeracao.Value.Year)
+                rFuncoes.Mes = CStr(Me.dtpGeracao.Value.Month)
+                ' XML already stored for the record is reused. It is generated only when the stored
+                ' XML is empty.
+                If rFuncoes.XMLEvt.Length = 0 Then
+                    rFuncoes.GeraR1050XML(My.Settings.PathNFeXML, Me.GCD, Diversos.ConnectionStringDB)
+                End If
                 Me.Cursor = Cursors.WaitCursor
                 ' This lets the wait cursor paint before the blocking transmission call.
                 Application.DoEvents()
                 Dim rRFDReinfPrincipal As New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, Me.CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
                 If rRFDReinfPrincipal.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, rFuncoes.ID, sEvento, rFuncoes.XMLEvt, rFuncoes.Ano, rFuncoes.Mes, Me.MySettingsUsuarioLogin) = False Then
-                    ' A False result moves on to the next selected row without any message.
+                    ' A False result is recorded and the loop moves on to the next selected row.
+                    bFalha = True
                     Continue For
                 End If
             Catch ex As Exception
+                bFalha = True
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Finally
                 Me.Cursor = Cursors.Default
                 Application.DoEvents()
             End Try
         Next
-        ' This message is shown after the loop whatever each transmission returned or threw.
-        MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        ' The success message is shown only when every selected transmission succeeded.
+        If bFalha Then
+            MsgBox("Falha na transmissão de um ou mais eventos.", MsgBoxStyle.Exclamation, "MENSAGEM")
+        Else
+            MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        End If
 
     End Sub
 

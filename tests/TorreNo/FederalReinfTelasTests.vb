@@ -48,4 +48,53 @@ Public Class FederalReinfTelasTests
         End Try
     End Sub
 
+    ' R-1050, R-2060, its adjustments and R-2099: what the screens do with plain input, without a
+    ' database.
+
+    Private Shared Sub Dispara(ByVal Tela As Form, ByVal Metodo As String)
+        Tela.GetType.GetMethod(Metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, {Tela, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub R1050_EnviarSemEventoSelecionado_NaoDizQueTransmitiu()
+        Using Respostas As New MensagensRespondidas
+            Dim Tela As New TorreNo.R1050 With {.CaixaEntrada = "12345678000195"}
+            Tela.Show()
+            Application.DoEvents()
+            Try
+                Dispara(Tela, "btnEnviarEvento_Click")
+                Assert.DoesNotContain(Respostas.Mensagens, Function(m) m.StartsWith("Eventos Transmitidos!"))
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
+    Private NotInheritable Class MensagensRespondidas
+        Implements IDisposable
+
+        Public ReadOnly Mensagens As New List(Of String)
+        Private ReadOnly Relogio As New Timer With {.Interval = 100}
+
+        Public Sub New()
+            AddHandler Relogio.Tick, AddressOf Responde
+            Relogio.Start()
+        End Sub
+
+        Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
+            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If Caixa.GetType.Name <> "MessageBoxForm" Then Continue For
+                Dim Campo = Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Mensagens.Add(If(Campo Is Nothing, "", CStr(Campo.GetValue(Caixa))))
+                Caixa.DialogResult = DialogResult.OK
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Relogio.Stop()
+            Relogio.Dispose()
+        End Sub
+    End Class
+
 End Class
