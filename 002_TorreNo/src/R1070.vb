@@ -202,8 +202,8 @@ Public Class R1070
     End Sub
     ''' <summary>
     ''' This handler is shared by the three radio buttons, so it runs for the button losing the
-    ''' check as well as for the one gaining it. It enables grpInformacoesCompl whatever
-    ''' cmbTipoProcesso holds.
+    ''' check as well as for the one gaining it. It enables grpInformacoesCompl only when
+    ''' cmbTipoProcesso holds a judicial process.
     ''' </summary>
     Private Sub rdbInclusao_CheckedChanged(sender As Object, e As EventArgs) Handles rdbInclusao.CheckedChanged, rdbAlteracao.CheckedChanged, rdbExclusao.CheckedChanged
 
@@ -218,7 +218,7 @@ Public Class R1070
         Else
 
             grpSuspensaoExig.Enabled = True
-            grpInformacoesCompl.Enabled = True
+            grpInformacoesCompl.Enabled = (cmbTipoProcesso.Text = "2 - Judicial")
 
             dtpDeNovaValidade.Enabled = False
             dtpAteNovaValidade.Enabled = False
@@ -431,6 +431,7 @@ Public Class R1070
 
         ' Each selected row is reloaded from storage by its ID. The year and month come from
         ' dtpGeracao, not from the row.
+        Dim falhou As Boolean = (DataGridView1.SelectedRows.Count = 0)
         For i As Integer = 0 To DataGridView1.SelectedRows.Count - 1
 
             Dim sER1070 As New TORROREXFuncoes.R1070Funcoes
@@ -441,17 +442,17 @@ Public Class R1070
             sER1070.CaixaEntrada = CaixaEntrada
             sER1070.ID = DataGridView1.SelectedRows(i).Cells("ID").Value.ToString.Trim
 
-            sER1070.BuscaRegistroIDR1070()
-            sER1070.Ano = CStr(dtpGeracao.Value.Year)
-            sER1070.Mes = CStr(dtpGeracao.Value.Month)
-
-            ' The XML is only generated when the stored record has none, so an XML that is already
-            ' saved is sent unchanged.
-            If sER1070.XMLEvt.Length = 0 Then
-                sER1070.GeraR1070XML(My.Settings.PathNFeXML, GCD, Diversos.ConnectionStringDB)
-            End If
-
             Try
+                sER1070.BuscaRegistroIDR1070()
+                sER1070.Ano = CStr(dtpGeracao.Value.Year)
+                sER1070.Mes = CStr(dtpGeracao.Value.Month)
+
+                ' The XML is only generated when the stored record has none, so an XML that is already
+                ' saved is sent unchanged.
+                If sER1070.XMLEvt.Length = 0 Then
+                    sER1070.GeraR1070XML(My.Settings.PathNFeXML, GCD, Diversos.ConnectionStringDB)
+                End If
+
                 'Etapa do Envio 
                 Me.Cursor = Cursors.WaitCursor
                 ' DoEvents lets the wait cursor paint before the blocking transmission call.
@@ -462,9 +463,13 @@ Public Class R1070
                 Dim ObjR1070 As New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(GCD, Diversos.IDCentralizador, CaixaEntrada, Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
 
                 Dim eventoTransmitido As Boolean = ObjR1070.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, sER1070.ID, eSocial, sER1070.XMLEvt, sER1070.Ano, sER1070.Mes, MySettingsUsuarioLogin)
-                If eventoTransmitido = False Then Continue For
+                If eventoTransmitido = False Then
+                    falhou = True
+                    Continue For
+                End If
 
             Catch ex As Exception
+                falhou = True
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
             Finally
@@ -475,9 +480,11 @@ Public Class R1070
 
         Next
 
-        ' This message is shown after the loop even when a transmission failed or no row was
-        ' selected.
-        MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        ' This message is shown after the loop only when rows were selected and every
+        ' transmission succeeded.
+        If falhou = False Then
+            MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        End If
 
     End Sub
     Private Sub cmbTipoProcesso_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTipoProcesso.SelectedIndexChanged
