@@ -115,6 +115,8 @@ Public Class R1100_R1500
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         PopulaGridR1100 = True
@@ -180,6 +182,8 @@ Public Class R1100_R1500
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         PopulaGridR1500 = True
@@ -242,6 +246,8 @@ Public Class R1100_R1500
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         PopulaGridSaldosImplantados = True
