@@ -7,6 +7,7 @@ Public Class R1200_Novo
     Dim DB2 As New OleDbConnection
     Dim cmd2 As New OleDbCommand
     Dim DataSet As New DataSet
+    Dim DataSetR1210 As New DataSet
     Dim dtAdapter As New OleDbDataAdapter
     Dim RS As OleDbDataReader
     Dim SQL As String
@@ -432,7 +433,7 @@ Public Class R1200_Novo
     Public Sub PopulaGridR1200(ByRef dgv As DataGridView, _Mes As String, _Ano As String)
         Try
             ' Columns are cleared so the grid rebuilds them from the newly filled table. The
-            ' DataSet is shared with PopulaGridR1210 under the same table name "Tabela".
+            ' R1210 grid uses its own DataSet, so the two grids do not share a table.
             dgv.Columns.Clear()
             If DB.State = ConnectionState.Closed Then DB.Open()
             SQL = "SELECT * FROM R1200 (nolock)"
@@ -468,11 +469,11 @@ Public Class R1200_Novo
     ''' </summary>
     Public Sub PopulaGridR1210(ByRef dgv As DataGridView, _Mes As String, _Ano As String)
         Try
-            ' The grid is unbound before its columns and the shared DataSet are cleared, so it
+            ' The grid is unbound before its columns and its DataSet are cleared, so it
             ' does not redraw from a table being emptied.
             dgv.DataSource = Nothing
             dgv.Columns.Clear()
-            DataSet.Clear()
+            DataSetR1210.Clear()
             If DB.State = ConnectionState.Closed Then DB.Open()
             SQL = "SELECT * FROM R1210 (nolock)"
             SQL &= " where CaixaEntrada = ?"
@@ -488,12 +489,13 @@ Public Class R1200_Novo
             AdicionaParametro(_Mes)
             AdicionaParametro(COD_AJ_APUR)
             dtAdapter.SelectCommand = cmd
-            dtAdapter.Fill(DataSet, "Tabela")
-            dgv.DataSource = DataSet
+            dtAdapter.Fill(DataSetR1210, "Tabela")
+            dgv.DataSource = DataSetR1210
             dgv.DataMember = "Tabela"
         Catch ex As System.Data.OleDb.OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
