@@ -73,9 +73,9 @@ Public Class R1300F
             ' Mes is not zero-padded, so month 3 gives "3/" followed by the four-digit year.
             SQL &= " Periodo = convert(varchar(2), Mes) + '/' + convert(char(4), Ano), "
             SQL &= " IND_NAT_RET, "
-            ' Shows PR_REC_RET as its first two characters, a slash, then the next four. A stored
-            ' "XXYYYY" is shown as "XX/YYYY".
-            SQL &= " PR_REC_RET = substring (PR_REC_RET,1,2) + '/' +  substring (PR_REC_RET,3,4), "
+            ' Reads PR_REC_RET as stored, so the value loaded into Pr_Rec_ret matches the key
+            ' columns used by the other methods.
+            SQL &= " PR_REC_RET, "
             SQL &= " VL_RET_APU,"
             SQL &= " Vl_Ret_Ded,"
             SQL &= " VL_RET_PER,"
@@ -132,6 +132,13 @@ Public Class R1300F
         Catch exc As Exception
             MsgBox("Mensagem: " & exc.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then
+                RS.Close()
+            End If
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         RetorValue = True
         Return RetorValue
@@ -196,6 +203,10 @@ Public Class R1300F
         Catch exc As Exception
             MsgBox("Mensagem: " & exc.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         RetorValue = True
         Return RetorValue
@@ -248,6 +259,10 @@ Public Class R1300F
         Catch exc As Exception
             MsgBox("Mensagem: " & exc.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         RetorValue = True
         Return RetorValue
@@ -287,6 +302,10 @@ Public Class R1300F
         Catch exc As Exception
             MsgBox("Mensagem: " & exc.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
         RetorValue = True
         Return RetorValue
@@ -321,6 +340,9 @@ Public Class R1300F
             cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntrada)
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            If DataSet.Tables.Contains("Tabela") Then
+                DataSet.Tables("Tabela").Clear()
+            End If
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = ConnectionState.Open Then
                 DB.Close()
@@ -331,6 +353,10 @@ Public Class R1300F
             MsgBox("Mensagem do Banco de Dados: " & exc.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch exc As Exception
             MsgBox("Mensagem: " & exc.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
     End Sub
 
