@@ -83,9 +83,10 @@ Public Class R1925
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function SelectRegistroR1925() As Boolean
-        ' Returns True whenever the query runs, whether or not a row matched. When nothing
+        ' Returns True only when a row matched. When nothing
         ' matches, the fields keep the values they had before the call.
         SelectRegistroR1925 = False
+        Dim Achou As Boolean = False
         Try
             ' Opens the connection only when it is closed, so a connection that is already open is
             ' reused.
@@ -121,6 +122,7 @@ Public Class R1925
                 VL_INF_ADIC = RS.Item("VL_INF_ADIC").ToString.Trim
                 DESCR_COMPL_AJ = RS.Item("DESCR_COMPL_AJ").ToString.Trim
                 IND_APUR_ICMS = RS.Item("IND_APUR_ICMS").ToString.Trim
+                Achou = True
             End If
             RS.Close()
             If DB.State = ConnectionState.Open Then DB.Close()
@@ -132,8 +134,11 @@ Public Class R1925
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
-        SelectRegistroR1925 = True
+        SelectRegistroR1925 = Achou
     End Function
     Public Function IncluirRegistroR1925() As Boolean
         IncluirRegistroR1925 = False
@@ -186,6 +191,8 @@ Public Class R1925
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         IncluirRegistroR1925 = True
     End Function
@@ -230,6 +237,8 @@ Public Class R1925
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         AlterarRegistroR1925 = True
     End Function
@@ -265,6 +274,8 @@ Public Class R1925
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         ExcluirRegistroR1925 = True
     End Function
@@ -299,6 +310,8 @@ Public Class R1925
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 #End Region
