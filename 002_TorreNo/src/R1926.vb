@@ -65,6 +65,9 @@ Public Class R1926
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         SelectRegistroR1926 = True
     End Function
@@ -114,6 +117,8 @@ Public Class R1926
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         IncluirRegistroR1926 = True
     End Function
@@ -148,6 +153,8 @@ Public Class R1926
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         AlterarRegistroR1926 = True
     End Function
@@ -172,6 +179,8 @@ Public Class R1926
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         ExcluirRegistroR1926 = True
     End Function
@@ -185,6 +194,7 @@ Public Class R1926
             SQL = SQL & " and Mes = " & Funcoes.aspas(_Mes)
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            If DataSet.Tables.Contains("Tabela") Then DataSet.Tables("Tabela").Clear()
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = ConnectionState.Open Then DB.Close()
             dgv.DataSource = DataSet
@@ -193,6 +203,8 @@ Public Class R1926
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 End Class
