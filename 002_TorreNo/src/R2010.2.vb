@@ -122,12 +122,13 @@ Partial Public Class R2010
             End If
 
             Dim justificativaExclusao As String = ""
-            ' InputBox returns an empty string on Cancel as well, so the loop ends only once some
-            ' non-blank text has been typed.
+            ' InputBox returns an empty string on Cancel as well, so blank text or Cancel aborts
+            ' the deletion.
             Do
                 justificativaExclusao = InputBox("Informe uma justificativa para a exclusão:", "ATENÇÃO!", "")
                 If justificativaExclusao.Trim.Length = 0 Then
                     MsgBox("Exclusão permitida somente se houver justificativa.", MsgBoxStyle.Critical, "ERRO")
+                    Exit Sub
                 End If
             Loop While justificativaExclusao.Trim.Length = 0
 
@@ -343,9 +344,8 @@ Partial Public Class R2010
             R2010F.CaixaEntrada = CaixaEntrada
             R2010F.Ano = dtpGeracao.Value.Year
             R2010F.Mes = dtpGeracao.Value.Month
-            ' The record deleted is the one in txtID. DataGridView1's selection is only checked
-            ' for being non-empty.
-            R2010F.ID = txtID.Text.Trim()
+            ' The record deleted is the one in the selected row of DataGridView1.
+            R2010F.ID = DataGridView1.SelectedRows(0).Cells("ID").Value.ToString.Trim
             Dim TORROREXReinfPrincipalF As New TORROREXReinfPrincipalFuncoes("", "", CaixaEntrada, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
             If TipoServico = "T" Then
                 ' An empty note number is passed for the whole-record delete. Items are removed
@@ -354,6 +354,9 @@ Partial Public Class R2010
                 R2010F.ExcluiNota2010Itens(R2010F.ID, "")
                 TORROREXReinfPrincipalF.GravaLogREINF(R2010F.SQL, "TELA R-2010", My.MySettings.Default.UsuarioLogin, "R2010", "NOTAS DO REGISTRO " & R2010F.ID & " EXCLUÍDAS PELA OPÇÃO DE EXCLUIR REGISTRO.", R2010F.ID, "E")
 
+                R2010F.ExcluiRegistroR2010REINF(R2010F.ID)
+                TORROREXReinfPrincipalF.GravaLogREINF(R2010F.SQL, "TELA R-2010", My.MySettings.Default.UsuarioLogin, "R2010", "REGISTRO " & R2010F.ID & " EXCLUÍDO PELA OPÇÃO DE EXCLUIR REGISTRO.", R2010F.ID, "E")
+            Else
                 R2010F.ExcluiRegistroR2010REINF(R2010F.ID)
                 TORROREXReinfPrincipalF.GravaLogREINF(R2010F.SQL, "TELA R-2010", My.MySettings.Default.UsuarioLogin, "R2010", "REGISTRO " & R2010F.ID & " EXCLUÍDO PELA OPÇÃO DE EXCLUIR REGISTRO.", R2010F.ID, "E")
             End If

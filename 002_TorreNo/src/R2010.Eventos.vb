@@ -275,6 +275,7 @@ Partial Public Class R2010
 
     ''' <summary>Sends each selected event of the list (its XML built from what is kept) to the REINF.</summary>
     Private Sub btnEnviar_Click(sender As Object, e As EventArgs) Handles btnEnviar.Click
+        Dim Falhou As Boolean = (DataGridView1.SelectedRows.Count = 0)
         For I As Integer = 0 To DataGridView1.SelectedRows.Count - 1
             Try
                 Cursor = Cursors.WaitCursor
@@ -283,15 +284,17 @@ Partial Public Class R2010
                 R2010F.ID = DataGridView1.SelectedRows(I).Cells("ID").Value.ToString.Trim
                 If R2010F.TipoServico = "T" Then R2010F.BuscaRegistroIDR2010() Else R2010F.BuscaRegistroIDR2020()
                 Dim Principal As New TORROREXFuncoes.TORROREXReinfPrincipalFuncoes(GCD, MySettingsCentralizador, CaixaEntrada, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
-                Principal.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, R2010F.ID, If(R2010F.TipoServico = "T", "R2010", "R2020"), R2010F.XMLEvt, R2010F.Ano, R2010F.Mes, MySettingsUsuarioLogin)
+                If Not Principal.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, R2010F.ID, If(R2010F.TipoServico = "T", "R2010", "R2020"), R2010F.XMLEvt, R2010F.Ano, R2010F.Mes, MySettingsUsuarioLogin) Then Falhou = True
             Catch ex As Exception
+                Falhou = True
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Finally
                 Cursor = Cursors.Default
                 Application.DoEvents()
             End Try
         Next
-        MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        ' Shown only when rows were selected and every transmission succeeded.
+        If Not Falhou Then MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
     End Sub
 
     ''' <summary>Brings the notes chosen in the participant's notes screen into the event's notes.</summary>
