@@ -214,7 +214,7 @@ Public Class R2060
         ' Assigning dtpGeracao.Value raises dtpGeracao_ValueChanged, which calls this method again
         ' when the value actually changes. The nested call assigns the same value, so the
         ' recursion stops there.
-        dtpGeracao.Value = "01/" & DateTime.Now.Month & "/" & DateTime.Now.Year
+        dtpGeracao.Value = New Date(dtpGeracao.Value.Year, dtpGeracao.Value.Month, 1)
 
         txtvlrRecBrutaTotal.Text = Format(Funcoes.MyVal("0"), "#0.00")
         txtvlrCPApurTotal.Text = Format(Funcoes.MyVal("0"), "#0.00")
@@ -304,6 +304,7 @@ Public Class R2060
 
     Private Sub btnEnviar_Click(sender As Object, e As EventArgs) Handles btnEnviar.Click
         Dim Evento As String = "R2060"
+        Dim Transmitido As Boolean = False
 
         Dim I As Integer
 
@@ -315,11 +316,10 @@ Public Class R2060
             fncR2060Funcoes.ConnectionStringMYGASGER = Me.ConnectionStringMYGASGER
             fncR2060Funcoes.CaixaEntrada = CaixaEntrada
             fncR2060Funcoes.ID = DataGridView1.SelectedRows(I).Cells("ID").Value.ToString.Trim
-            ' These two calls sit outside the Try below, so an exception from them is not caught
-            ' inside this loop.
-            fncR2060Funcoes.BuscaRegistroIDR2060()
-            fncR2060Funcoes.GeraR2060XML(My.Settings.PathNFeXML, GCD, ConnectionStringDB)
             Try
+                ' An exception from these two calls is shown by the Catch below.
+                fncR2060Funcoes.BuscaRegistroIDR2060()
+                fncR2060Funcoes.GeraR2060XML(My.Settings.PathNFeXML, GCD, ConnectionStringDB)
                 Cursor = Cursors.WaitCursor
                 ' DoEvents lets the wait cursor repaint before the transmission call blocks the UI
                 ' thread.
@@ -327,6 +327,7 @@ Public Class R2060
                 Dim fncTORROREXReinfPrincipal As New TORROREXReinfPrincipalFuncoes(GCD, IDCentralizador, CaixaEntrada, ConnectionStringDB2, ConnectionStringDB)
 
                 If fncTORROREXReinfPrincipal.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, fncR2060Funcoes.ID, Evento, fncR2060Funcoes.XMLEvt, fncR2060Funcoes.Ano, fncR2060Funcoes.Mes, MySettingsUsuarioLogin) Then
+                    Transmitido = True
                 End If
 
             Catch ex As Exception
@@ -337,9 +338,12 @@ Public Class R2060
             End Try
         Next
 
-        ' This is shown after the loop whatever each transmission returned, and also when no row
-        ' was selected.
-        MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        ' This is shown after the loop only when a transmission returned True.
+        If Transmitido Then
+            MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        Else
+            MsgBox("Nenhum evento foi transmitido!", MsgBoxStyle.Critical, "ATENÇÃO")
+        End If
 
     End Sub
 
@@ -428,6 +432,7 @@ GravaProcessos:
                 MsgBox("Itens salvos com sucesso!", MsgBoxStyle.Information, "MENSAGEM")
             End If
         Catch ex As Exception
+            If Pergunta <> "S" Then Throw
             MsgBox(ex.Message)
 
         End Try
@@ -447,9 +452,11 @@ GravaProcessos:
         Try
             SalvaProcessos("S")
             btnNovoProcesso_Click(sender, e)
-            ' Reloads the record selected in DataGridView1 so both detail grids show stored data;
-            ' e is not read. With no current row there, the handler shows the exception message.
-            DataGridView1_CellClick(sender, Nothing)
+            ' Reloads the record selected in DataGridView1 so both detail grids show stored data,
+            ' only when that row is the record being edited; e is not read.
+            If DataGridView1.CurrentRow IsNot Nothing AndAlso DataGridView1.CurrentRow.Cells("ID").Value.ToString.Trim = txtID.Text.Trim Then
+                DataGridView1_CellClick(sender, Nothing)
+            End If
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -611,6 +618,7 @@ GravaItens:
                 MsgBox("Itens salvos com sucesso!", MsgBoxStyle.Information, "MENSAGEM")
             End If
         Catch ex As Exception
+            If Pergunta <> "S" Then Throw
             MsgBox(ex.Message)
 
         End Try
@@ -672,7 +680,8 @@ GravaItens:
             ' Built with no zero padding, e.g. month 3 gives "01/3/" followed by the four-digit
             ' year.
             fncR2060.perApur = "01/" & dtpperApur.Value.Month & "/" & dtpperApur.Value.Year
-            fncR2060.indRetif = "1"
+            fncR2060.indRetif = cmbIndRetif.Text.Substring(0, 1)
+            fncR2060.nrRecibo = txtnrRecibo.Text.Trim
             fncR2060.nrInscEstab = txtnrInscEstab.Text
             fncR2060.tpInscEstab = cmbtpInscEstab.Text.Substring(0, 1)
             fncR2060.vlrRecBrutaTotal = txtvlrRecBrutaTotal.Text
@@ -714,9 +723,8 @@ GravaItens:
             fncR2060.CaixaEntrada = CaixaEntrada
             fncR2060.Ano = dtpGeracao.Value.Year
             fncR2060.Mes = dtpGeracao.Value.Month
-            ' The ID deleted is the one in txtID, which DataGridView1_CellClick sets from the
-            ' clicked row. The selection check above only confirms that some row is selected.
-            fncR2060.ID = txtID.Text.Trim
+            ' The ID deleted is the one in the selected row of DataGridView1.
+            fncR2060.ID = DataGridView1.SelectedRows(0).Cells("ID").Value.ToString.Trim
 
             Dim fncTORROREXReinfPrincipal As New TORROREXReinfPrincipalFuncoes("", "", CaixaEntrada, ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
 

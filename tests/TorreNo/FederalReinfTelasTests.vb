@@ -70,6 +70,20 @@ Public Class FederalReinfTelasTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub R2060_OutroMesEscolhido_FicaNoPrimeiroDiaDesseMes()
+        Dim Tela As New TorreNo.R2060 With {.CaixaEntrada = "12345678000195"}
+        Tela.Show()
+        Application.DoEvents()
+        Try
+            Dim Geracao As DateTimePicker = Controle(Of DateTimePicker)(Tela, "dtpGeracao")
+            Geracao.Value = New Date(2023, 7, 15)
+            Assert.Equal(New Date(2023, 7, 1), Geracao.Value.Date)
+        Finally
+            Tela.Close()
+        End Try
+    End Sub
+
     ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
     Private NotInheritable Class MensagensRespondidas
         Implements IDisposable
