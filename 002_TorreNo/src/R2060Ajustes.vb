@@ -189,14 +189,16 @@ Public Class R2060Ajustes
             ' An enabled type combo means a new entry is appended. A disabled one means the
             ' selected row is updated in place.
             If cmbtpAjuste.Enabled = True Then
+                ' The type items begin with a single digit, "0" or "1". If nothing is selected the
+                ' text is empty, Substring throws before a row is added, and the Catch shows the
+                ' message.
+                Dim tpAjusteNovo As String = cmbtpAjuste.Text.Substring(0, 1)
                 DataGridView1.Rows.Add()
                 Dim lastRow As String
                 ' AllowUserToAddRows is False, so there is no blank new-row placeholder, and the
                 ' last row is always the one just added.
                 lastRow = DataGridView1.Rows.GetLastRow(DataGridViewElementStates.None)
-                ' The type items begin with a single digit, "0" or "1". If nothing is selected the
-                ' text is empty, Substring throws, and the Catch shows the message.
-                DataGridView1.Rows(lastRow).Cells("tpAjuste").Value = cmbtpAjuste.Text.Substring(0, 1)
+                DataGridView1.Rows(lastRow).Cells("tpAjuste").Value = tpAjusteNovo
                 ' Splitting on the first space keeps multi-digit codes whole. For example, "10 - O
                 ' valor..." gives "10", where taking one character would give "1". An empty
                 ' selection gives an empty code.
@@ -218,7 +220,9 @@ Public Class R2060Ajustes
                 DataGridView1.CurrentRow.Cells("codAjuste").Value = cmbcodAjuste.Text.Split(" "c)(0)
                 DataGridView1.CurrentRow.Cells("vlrAjuste").Value = txtvlrAjuste.Text.Trim()
                 DataGridView1.CurrentRow.Cells("dtAjuste").Value = dtpdtAjuste.Text.Trim()
+                DataGridView1.CurrentRow.Cells("descAjuste").Value = txtdescAjuste.Text.Trim()
                 Operacao = "A"
+                Descricao = "AJUSTE ALTERADO MANUALMENTE"
             End If
 
             Dim SQL As New R2060Funcoes

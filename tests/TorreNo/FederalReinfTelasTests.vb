@@ -84,6 +84,23 @@ Public Class FederalReinfTelasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub R2060Ajustes_SalvarSemTipoDeAjuste_NaoDeixaLinhaEmBranco()
+        Using Respostas As New MensagensRespondidas
+            Dim Tela As New TorreNo.R2060Ajustes With {.Ano = "2024", .Mes = "3"}
+            Tela.Show()
+            Application.DoEvents()
+            Try
+                Controle(Of TextBox)(Tela, "txtdescAjuste").Text = "Ajuste"
+                Dispara(Tela, "btnGerar_Click")
+                Assert.Single(Respostas.Mensagens)
+                Assert.Equal(0, Controle(Of DataGridView)(Tela, "DataGridView1").Rows.Count)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
     Private NotInheritable Class MensagensRespondidas
         Implements IDisposable
