@@ -211,8 +211,8 @@ Public Class R2099
 
     Private Sub cmbevtServTm_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbevtServTm.SelectedIndexChanged, cmbevtServPr.SelectedIndexChanged, cmbevtAssDespRep.SelectedIndexChanged, cmbevtAssDespRec.SelectedIndexChanged, cmbevtComProd.SelectedIndexChanged, cmbevtCPRB.SelectedIndexChanged, cmbevtPgtos.SelectedIndexChanged, cmbevtAquis.SelectedIndexChanged
 
-        ' Any answer change hides the panel, which clears compSemMovto on save.
-        pnlcompSemMovto.Visible = False
+        ' The panel is shown only while every answer is no; otherwise compSemMovto is cleared on save.
+        pnlcompSemMovto.Visible = (cmbevtServTm.SelectedIndex = 1 AndAlso cmbevtServPr.SelectedIndex = 1 AndAlso cmbevtAssDespRec.SelectedIndex = 1 AndAlso cmbevtAssDespRep.SelectedIndex = 1 AndAlso cmbevtComProd.SelectedIndex = 1 AndAlso cmbevtCPRB.SelectedIndex = 1 AndAlso cmbevtAquis.SelectedIndex = 1 AndAlso cmbevtPgtos.SelectedIndex = 1)
 
     End Sub
 

@@ -57,7 +57,7 @@ Public Class FederalReinfTelasTests
 
     <Fact>
     Public Sub R1050_EnviarSemEventoSelecionado_NaoDizQueTransmitiu()
-        Using Respostas As New MensagensRespondidas
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
             Dim Tela As New TorreNo.R1050 With {.CaixaEntrada = "12345678000195"}
             Tela.Show()
             Application.DoEvents()
@@ -86,7 +86,7 @@ Public Class FederalReinfTelasTests
 
     <Fact>
     Public Sub R2060Ajustes_SalvarSemTipoDeAjuste_NaoDeixaLinhaEmBranco()
-        Using Respostas As New MensagensRespondidas
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
             Dim Tela As New TorreNo.R2060Ajustes With {.Ano = "2024", .Mes = "3"}
             Tela.Show()
             Application.DoEvents()
@@ -101,31 +101,23 @@ Public Class FederalReinfTelasTests
         End Using
     End Sub
 
-    ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
-    Private NotInheritable Class MensagensRespondidas
-        Implements IDisposable
-
-        Public ReadOnly Mensagens As New List(Of String)
-        Private ReadOnly Relogio As New Timer With {.Interval = 100}
-
-        Public Sub New()
-            AddHandler Relogio.Tick, AddressOf Responde
-            Relogio.Start()
-        End Sub
-
-        Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
-            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                If Caixa.GetType.Name <> "MessageBoxForm" Then Continue For
-                Dim Campo = Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Mensagens.Add(If(Campo Is Nothing, "", CStr(Campo.GetValue(Caixa))))
-                Caixa.DialogResult = DialogResult.OK
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Relogio.Stop()
-            Relogio.Dispose()
-        End Sub
-    End Class
+    <Fact>
+    Public Sub R2099_TodasAsRespostasNao_MostraACompetenciaSemMovimento()
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
+            Dim Tela As New TorreNo.R2099 With {.CaixaEntrada = "12345678000195", .Ano = "2024", .Mes = "3"}
+            Tela.Show()
+            Application.DoEvents()
+            Try
+                For Each Nome As String In {"cmbevtServTm", "cmbevtServPr", "cmbevtAssDespRec", "cmbevtAssDespRep", "cmbevtComProd", "cmbevtCPRB", "cmbevtAquis", "cmbevtPgtos"}
+                    Controle(Of ComboBox)(Tela, Nome).SelectedIndex = 1
+                Next
+                Assert.True(Controle(Of Panel)(Tela, "pnlcompSemMovto").Visible)
+                Controle(Of ComboBox)(Tela, "cmbevtServTm").SelectedIndex = 0
+                Assert.False(Controle(Of Panel)(Tela, "pnlcompSemMovto").Visible)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
 
 End Class
