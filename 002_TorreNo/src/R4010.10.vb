@@ -114,9 +114,12 @@ Partial Public Class R4010
     ''' </summary>
     Private Sub btnExcluirIdeAdv_InfoProcJud_Click(sender As Object, e As System.EventArgs) Handles btnExcluirIdeAdv_InfoProcJud.Click
         'Excluir item selecionado
+        Dim acaoAnterior As String = AcaoIdeAdv_InfoProcJud
         AcaoIdeAdv_InfoProcJud = "E"
         If SalvarAlteracaoIdeAdv_InfoProcJud() Then
             btnNovoIdeAdv_InfoProcJud_Click(sender, e)
+        Else
+            AcaoIdeAdv_InfoProcJud = acaoAnterior
         End If
     End Sub
 
@@ -438,7 +441,7 @@ Partial Public Class R4010
             If txtnrInscOperadora.Text.Trim.Length = 14 Then
                 Dim oParticipante As New TORROREXFuncoes.Participante(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR, Me.ConnectionStringCENTRALIZADOR)
 
-                If oParticipante.SelectItem(txtnrInscOperadora.Text).Length = 0 Then
+                If oParticipante.SelectItem(txtnrInscOperadora.Text.Trim).Length = 0 Then
                     MsgBox("Participante não localizado", MsgBoxStyle.Information, "MENSAGEM")
                     txtnrInscOperadora.Text = String.Empty
                 End If

@@ -496,9 +496,10 @@ Partial Public Class R4010
 
     Private Sub btnExcluirIdeDep_Click(sender As Object, e As EventArgs) Handles btnExcluirIdeDep.Click
         ' The action code must be set before SalvarAlteracaoIdeDep, which reads it. After a
-        ' successful save, the Novo handler resets it to "I".
+        ' successful save, the Novo handler resets it to "I"; after a refused one, it goes back.
+        Dim AcaoAnterior As String = AcaoIdeDep
         AcaoIdeDep = "E"
-        If SalvarAlteracaoIdeDep() Then btnNovoIdeDep_Click(sender, e)
+        If SalvarAlteracaoIdeDep() Then btnNovoIdeDep_Click(sender, e) Else AcaoIdeDep = AcaoAnterior
     End Sub
 
 End Class

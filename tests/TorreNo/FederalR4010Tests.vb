@@ -108,4 +108,40 @@ Public Class FederalR4010Tests
         End Sub
     End Class
 
+    ' Sections of the payment: a refused delete.
+
+    Private Shared Sub Clica(ByVal Tela As Form, ByVal Handler As String, ByVal ParamArray Argumentos() As Object)
+        Tela.GetType.GetMethod(Handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, Argumentos)
+    End Sub
+
+    <Fact>
+    Public Sub R4010_AdvogadoNaoExcluidoPorFaltarOProcesso_OSalvarSeguinteAlteraOAdvogado()
+        Using Respostas As New RespostasMensagens
+            Dim Tela As TorreNo.R4010 = AbreR4010()
+            Try
+                Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridIdeAdv_InfoProcJud")
+                Dim i As Integer = Grade.Rows.Add()
+                For Each Par In {({"Sequencial", "0"}), ({"Sequencial_idePgto", "0"}), ({"Sequencial_infoPgto", "0"}), ({"tpInscAdv", "2"}), ({"nrInscAdv", "12345678909"}), ({"vlrAdv", "150,00"})}
+                    Grade.Rows(i).Cells(Par(0)).Value = Par(1)
+                Next
+                Grade.CurrentCell = Grade.Rows(i).Cells("nrInscAdv")
+                Grade.Rows(i).Selected = True
+                Clica(Tela, "DataGridIdeAdv_InfoProcJud_CellClick", Grade, New DataGridViewCellEventArgs(0, i))
+
+                ' the process number is still empty: the delete is refused
+                Clica(Tela, "btnExcluirIdeAdv_InfoProcJud_Click", Tela, EventArgs.Empty)
+                Assert.Equal("Informe o número do processo judicial!", Assert.Single(Respostas.Mensagens))
+
+                Controle(Of TextBox)(Tela, "txtnrProc_infoProcJud").Text = "5001"
+                Controle(Of TextBox)(Tela, "txtvlrAdv_InfoProcJud").Text = "200,00"
+                Clica(Tela, "btnSalvarIdeAdv_InfoProcJud_Click", Tela, EventArgs.Empty)
+
+                ' the save alters the lawyer chosen, then keeps the grid in the event's table (no connection can be had here)
+                Assert.Equal("200,00", Assert.Single(Grade.Rows.Cast(Of DataGridViewRow)).Cells("vlrAdv").Value)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
 End Class
