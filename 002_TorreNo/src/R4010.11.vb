@@ -112,13 +112,16 @@ Partial Public Class R4010
 
     Private Sub btnExcluirIdeOpSaude_Click(sender As Object, e As EventArgs) Handles btnExcluirIdeOpSaude.Click
         ' The action letter is set before saving, because SalvarAlteracaoIdeOpSaude reads it to
-        ' choose between insert, alter and delete.
+        ' choose between insert, alter and delete. A refused delete gives it back its value.
+        Dim AcaoAnterior As String = AcaoIdeOpSaude
         AcaoIdeOpSaude = "E"
 
         Dim Salvou As Boolean = SalvarAlteracaoIdeOpSaude()
 
         If Salvou = True Then
             btnNovoIdeOpSaude_Click(sender, e)
+        Else
+            AcaoIdeOpSaude = AcaoAnterior
         End If
     End Sub
 
@@ -138,7 +141,7 @@ Partial Public Class R4010
                 MsgBox("CNPJ da operadora não é um CNPJ válido!", MsgBoxStyle.Information, "ATENÇÃO")
                 Exit Function
 
-            ElseIf Funcoes.MyVal(txtvlrSaude.Text) = 0 Then
+            ElseIf Funcoes.MyVal(txtvlrSaude.Text) < 0 Then
                 MsgBox("Valor relativo a dedução do rendimento tributável deve ser igual ou maior que zero!", MsgBoxStyle.Information, "ATENÇÃO")
                 Exit Function
 
@@ -361,12 +364,15 @@ Partial Public Class R4010
     End Sub
 
     Private Sub btnExcluirInfoReemb_Click(sender As Object, e As EventArgs) Handles btnExcluirInfoReemb.Click
+        Dim AcaoAnterior As String = AcaoInfoReemb
         AcaoInfoReemb = "E"
 
         Dim Salvou As Boolean = SalvarAlteracaoInfoReemb()
 
         If Salvou = True Then
             btnNovoInfoReemb_Click(sender, e)
+        Else
+            AcaoInfoReemb = AcaoAnterior
         End If
     End Sub
 
