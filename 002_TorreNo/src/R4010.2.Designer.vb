@@ -630,7 +630,7 @@ Partial Class R4010
         Me.txtnrInscAdv_InfoRRA.MaxLength = 14
         Me.txtnrInscAdv_InfoRRA.Name = "txtnrInscAdv_InfoRRA"
         Me.txtnrInscAdv_InfoRRA.Size = New System.Drawing.Size(121, 20)
-        Me.txtnrInscAdv_InfoRRA.TabIndex = 1
+        Me.txtnrInscAdv_InfoRRA.TabIndex = 9
         '
         'Label71
         '
