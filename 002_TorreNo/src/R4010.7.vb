@@ -83,9 +83,9 @@ Partial Public Class R4010
                 DataGridRendIsento.Rows(DataGridRendIsento.RowCount - 1).Cells("vlrIsento").Value = R4010.DataSetRendIsento.Tables(0).Rows(i)("vlrIsento").ToString.Trim
                 DataGridRendIsento.Rows(DataGridRendIsento.RowCount - 1).Cells("descRendimento").Value = R4010.DataSetRendIsento.Tables(0).Rows(i)("descRendimento").ToString.Trim
                 ' The stored value is parsed as a Date in the current culture and redisplayed as
-                ' dd/MM/yyyy. A blank or unparsable dtLaudo throws, which aborts the rest of the
-                ' load, including the later sections.
-                DataGridRendIsento.Rows(DataGridRendIsento.RowCount - 1).Cells("dtLaudo").Value = Format(CType(R4010.DataSetRendIsento.Tables(0).Rows(i)("dtLaudo").ToString.Trim, Date), "dd/MM/yyyy")
+                ' dd/MM/yyyy. A blank dtLaudo is shown empty; an unparsable one throws, which aborts
+                ' the rest of the load, including the later sections.
+                DataGridRendIsento.Rows(DataGridRendIsento.RowCount - 1).Cells("dtLaudo").Value = If(R4010.DataSetRendIsento.Tables(0).Rows(i)("dtLaudo").ToString.Trim = "", "", Format(CType(R4010.DataSetRendIsento.Tables(0).Rows(i)("dtLaudo").ToString.Trim, Date), "dd/MM/yyyy"))
             Next
 
 
@@ -297,11 +297,13 @@ Partial Public Class R4010
 
     Private Sub btnExcluirInfoPgto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcluirInfoPgto.Click
         ' The mode is set before the call so the save routine receives "E". If it returns False,
-        ' AcaoInfoPgto stays "E" until New is clicked or a payment is loaded, so a following Save
-        ' click also passes "E".
+        ' AcaoInfoPgto goes back to its previous value, so a following Save click saves.
+        Dim AcaoAnterior As String = AcaoInfoPgto
         AcaoInfoPgto = "E"
         If SalvarAlteracaoInfoPgto() = True Then
             btnNovoInfoPgto_Click(sender, e)
+        Else
+            AcaoInfoPgto = AcaoAnterior
         End If
     End Sub
 
