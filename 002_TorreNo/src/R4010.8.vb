@@ -227,10 +227,13 @@ Partial Public Class R4010
     Private Sub btnExcluirBenefPen_DetDed_Click(sender As Object, e As EventArgs) Handles btnExcluirBenefPen_DetDed.Click
         ' Delete goes through the same save routine with action E, after the same CPF and value
         ' checks.
+        Dim AcaoAnterior As String = AcaoBenefPen_DetDed
         AcaoBenefPen_DetDed = "E"
 
         If SalvarAlteracaoBenefPen_DetDed() Then
             btnNovoBenefPen_DetDed_Click(sender, e)
+        Else
+            AcaoBenefPen_DetDed = AcaoAnterior
         End If
     End Sub
     Private Function SalvarAlteracaoBenefPen_DetDed() As Boolean
@@ -353,7 +356,8 @@ Partial Public Class R4010
         listaItens.add("5 - Valores pagos a titular ou sócio de microempresa ou empresa de pequeno porte, exceto pró-labore, alugueis e serviços prestados", "5")
         listaItens.add("6 - Pensão, aposentadoria ou reforma por moléstia grave ou acidente em serviço", "6")
         listaItens.add("7 - Complementação de aposentadoria, correspondente às contribuições efetuadas no período de 01/01/1989 a 31/12/1995", "7")
-        listaItens.add("8 - Ajuda de custo; 9 - Rendimentos pagos sem retenção do IR na fonte - Lei 10.833/2003", "8")
+        listaItens.add("8 - Ajuda de custo", "8")
+        listaItens.add("9 - Rendimentos pagos sem retenção do IR na fonte - Lei 10.833/2003", "9")
         listaItens.add("10 – Juros de mora recebidos, devidos pelo atraso no pagamento de remuneração por exercício de emprego, cargo ou função", "10")
         listaItens.add("11 – Resgate de previdência complementar por portador de moléstia grave", "11")
         listaItens.add("99 - Outros (especificar)", "99")
@@ -416,13 +420,14 @@ Partial Public Class R4010
     End Sub
     Private Sub CarregarRendIsentoSelecionado()
         Try
-            ' SelectedValue must match one of the string codes. The date cell must hold a Date, or
+            ' SelectedValue must match one of the string codes. A blank date cell (the date is
+            ' optional) shows the generation date, as Novo does; any other must hold a Date, or
             ' the assignment throws. In that case the action stays as it was and the Catch shows
             ' the message.
             cmbtpIsencao.SelectedValue = DataGridRendIsento.CurrentRow.Cells("tpIsencao").Value
             txtvlrIsento.Text = DataGridRendIsento.CurrentRow.Cells("vlrIsento").Value
             txtdescRendimento.Text = DataGridRendIsento.CurrentRow.Cells("descRendimento").Value
-            dtpdtLaudo.Value = DataGridRendIsento.CurrentRow.Cells("dtLaudo").Value
+            dtpdtLaudo.Value = If(Celula(DataGridRendIsento.CurrentRow, "dtLaudo") = "", dtpGeracao.Value, DataGridRendIsento.CurrentRow.Cells("dtLaudo").Value)
             AcaoRendIsento = "A"
             ' The exemption type is locked while editing a loaded row.
             cmbtpIsencao.Enabled = False
@@ -448,13 +453,16 @@ Partial Public Class R4010
 
     ''' <summary>
     ''' Delete goes through the same save routine with action E. On success, the form resets to
-    ''' insert mode.
+    ''' insert mode; on failure, the action goes back to what it was.
     ''' </summary>
     Private Sub btnExcluirRendIsento_Click(sender As Object, e As EventArgs) Handles btnExcluirRendIsento.Click
+        Dim AcaoAnterior As String = AcaoRendIsento
         AcaoRendIsento = "E"
 
         If SalvarAlteracaoRendIsento() Then
             btnNovoRendIsento_Click(sender, e)
+        Else
+            AcaoRendIsento = AcaoAnterior
         End If
     End Sub
 

@@ -144,4 +144,33 @@ Public Class FederalR4010Tests
         End Using
     End Sub
 
+    ' The exempt income chosen in its grid.
+
+    <Fact>
+    Public Sub R4010_RendimentoIsentoCodigo9SemDataDoLaudo_VaiParaOsCamposParaEdicao()
+        Using Respostas As New RespostasMensagens
+            Dim Tela As TorreNo.R4010 = AbreR4010()
+            Try
+                Controle(Of GroupBox)(Tela, "grpRendIsento").Enabled = True   ' as choosing a payment does
+                Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridRendIsento")
+                Dim i As Integer = Grade.Rows.Add()
+                For Each Par In {({"Sequencial", "0"}), ({"Sequencial_idePgto", "0"}), ({"Sequencial_infoPgto", "0"}), ({"tpIsencao", "9"}), ({"vlrIsento", "500,00"}), ({"descRendimento", ""}), ({"dtLaudo", ""})}
+                    Grade.Rows(i).Cells(Par(0)).Value = Par(1)
+                Next
+                Grade.CurrentCell = Grade.Rows(i).Cells("vlrIsento")
+                Grade.Rows(i).Selected = True
+
+                Tela.GetType.GetMethod("DataGridRendIsento_CellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, {Grade, New DataGridViewCellEventArgs(0, i)})
+
+                Dim Tipo As ComboBox = Controle(Of ComboBox)(Tela, "cmbtpIsencao")
+                Assert.Equal("9", Tipo.SelectedValue.ToString)
+                Assert.Equal("500,00", Controle(Of TextBox)(Tela, "txtvlrIsento").Text)
+                Assert.False(Tipo.Enabled)   ' chosen for edit, its type locked
+                Assert.Empty(Respostas.Mensagens)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
 End Class
