@@ -289,9 +289,12 @@ Partial Public Class R4010
     End Sub
     Private Sub btnExcluirInfoProcRet_Click(sender As Object, e As EventArgs) Handles btnExcluirInfoProcRet.Click
         ' The action is set to "E" before the shared save routine, which branches on it.
+        Dim acaoAnterior As String = AcaoInfoProcRet
         AcaoInfoProcRet = "E"
         If SalvarAlteracaoInfoProcRet() Then
             btnNovoInfoProcRet_Click(sender, e)
+        Else
+            AcaoInfoProcRet = acaoAnterior
         End If
     End Sub
 
