@@ -49,7 +49,7 @@ Partial Public Class R4010
             If AcaoInfoPgto = "I" Then
                 If DataGridInfoPgto.Rows.Count > 0 Then
                     For i As Integer = 0 To DataGridInfoPgto.Rows.Count - 1
-                        If dtpdtFG.Value = CDate(DataGridInfoPgto.Rows.Item(i).Cells("dtFG").Value) Then
+                        If dtpdtFG.Value.Date = CDate(DataGridInfoPgto.Rows.Item(i).Cells("dtFG").Value).Date Then
                             MsgBox("Data do fato gerador já informada!", MsgBoxStyle.Information, "ATENÇÃO")
                             Exit Function
                         End If
@@ -369,10 +369,11 @@ Partial Public Class R4010
 
     Private Sub btnExcluirDetDed_Click(sender As System.Object, e As System.EventArgs) Handles btnExcluirDetDed.Click
         ' Delete goes through the same save routine with the action set to "E". On success the
-        ' form returns to insert mode.
+        ' form returns to insert mode; on failure the action goes back to what it was.
+        Dim AcaoAnterior As String = AcaoDetDed
         AcaoDetDed = "E"
 
-        If SalvarAlteracaoDetDed() Then btnNovoDetDed_Click(sender, e)
+        If SalvarAlteracaoDetDed() Then btnNovoDetDed_Click(sender, e) Else AcaoDetDed = AcaoAnterior
     End Sub
 
 End Class
