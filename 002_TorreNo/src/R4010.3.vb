@@ -154,6 +154,7 @@ Partial Public Class R4010
             Exit Sub
         End If
 
+        Dim FalhaTransmissao As Boolean = False
         For i As Integer = 0 To DataGridEventosPagamentos.SelectedRows.Count - 1
 
             Dim objReinfPrincFuncoes As New R4010Funcoes
@@ -173,9 +174,10 @@ Partial Public Class R4010
                 Dim objReinfPrinc As New TORROREXReinfPrincipalFuncoes(GCD, IDCentralizador, CaixaEntrada, ConnectionStringDB2, ConnectionStringDB)
                 Dim envioLote As Boolean = objReinfPrinc.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, objReinfPrincFuncoes.ID, "R4010", objReinfPrincFuncoes.XMLEvt, objReinfPrincFuncoes.Ano, objReinfPrincFuncoes.Mes, MySettingsUsuarioLogin)
 
-                If envioLote = False Then Continue For
+                If envioLote = False Then FalhaTransmissao = True : Continue For
 
             Catch ex As Exception
+                FalhaTransmissao = True
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Finally
                 ' Runs in Finally, so the wait cursor is restored even when a transmission throws.
@@ -184,9 +186,13 @@ Partial Public Class R4010
 
         Next
 
-        ' Shown once after the loop, whatever each transmission returned. Per-event results have
-        ' to be checked in the transmission management screen.
-        MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        ' Shown once after the loop; a transmission that failed or was refused turns it into a
+        ' warning. Per-event results have to be checked in the transmission management screen.
+        If FalhaTransmissao = True Then
+            MsgBox("Um ou mais Eventos não foram Transmitidos! Consulte a Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Exclamation, "MENSAGEM")
+        Else
+            MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        End If
 
     End Sub
 

@@ -143,6 +143,7 @@ Partial Public Class R4020
         End If
 
         Dim TotalRegistros As Integer = 0
+        Dim FalhaTransmissao As Boolean = False
         For TotalRegistros = 0 To DataGridEventosPagamentos.SelectedRows.Count - 1
             ' A new instance per row keeps fields from one event out of the next.
             Dim classe As New TORROREXFuncoes.R4020Funcoes
@@ -172,16 +173,22 @@ Partial Public Class R4020
                 Dim Transmitido As Boolean = ClasseTORROREXMonitorFuncoes.TransmitirEnvioLoteAPIReinf(My.Settings.PathNFeXML, classe.ID, "R4020", classe.XMLEvt, classe.Ano, classe.Mes, MySettingsUsuarioLogin)
 
                 If Transmitido = False Then
+                    FalhaTransmissao = True
                     Continue For
                 End If
             Catch ex As Exception
+                FalhaTransmissao = True
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Finally
                 Me.Cursor = Cursors.Default
                 Application.DoEvents()
             End Try
         Next
-        MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        If FalhaTransmissao = True Then
+            MsgBox("Um ou mais Eventos não foram Transmitidos! Consulte a Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Exclamation, "MENSAGEM")
+        Else
+            MsgBox("Eventos Transmitidos! Consulte o resultado do Processamento na Gestão da Transmissão de Eventos do REINF.", MsgBoxStyle.Information, "MENSAGEM")
+        End If
     End Sub
 
     Private Sub btnSalvarEvento_Click(sender As System.Object, e As System.EventArgs) Handles btnSalvarEvento.Click
@@ -342,9 +349,9 @@ Partial Public Class R4020
                 ' The LostFocus handler is called directly with Nothing arguments to fill the
                 ' beneficiary details, so it must not rely on sender or e.
                 txtcpfBenef_LostFocus(Nothing, Nothing)
-                ' The additional event identifier is loaded only when a beneficiary CNPJ exists.
-                Me.txtIdeEvtAdic.Text = classe.ideEvtAdic
             End If
+            ' The additional event identifier is loaded whether or not a beneficiary CNPJ exists.
+            Me.txtIdeEvtAdic.Text = classe.ideEvtAdic
             Me.cmbisenImun.SelectedValue = classe.isenImun
             'CARREGA A GRIDE COM AS INFORMAÇÕES DE PAGAMENTO 
             For Posicao As Integer = 0 To classe.DataSetIdePgto.Tables(0).Rows.Count - 1
