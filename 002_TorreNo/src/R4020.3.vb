@@ -253,9 +253,12 @@ Partial Public Class R4020
     Private Sub btnExcluirInfoProcRet_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExcluirInfoProcRet.Click
         ' Deletion passes through the same field validation. It is refused unless type and a
         ' numeric number are filled, as they are after a row is loaded.
+        Dim AcaoAnterior As String = AcaoInfoProcRet
         AcaoInfoProcRet = "E"
         If SalvarAlteracaoInfoProcRet() Then
             btnNovoInfoProcRet_Click(sender, e)
+        Else
+            AcaoInfoProcRet = AcaoAnterior
         End If
     End Sub
 

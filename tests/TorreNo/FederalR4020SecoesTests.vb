@@ -137,4 +137,37 @@ Public Class FederalR4020SecoesTests
         End Sub
     End Class
 
+    ' A refused delete of a process.
+
+    <Fact>
+    Public Sub R4020_ProcessoNaoExcluidoPorFaltarONumero_OSalvarSeguinteEUmaInclusao()
+        Using Respostas As New RespostasMensagens
+            Dim Tela As TorreNo.R4020 = AbreR4020()
+            Try
+                Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridInfoProcRet")
+                Dim i As Integer = Grade.Rows.Add()
+                For Each Par In {({"Sequencial", "0"}), ({"Sequencial_idePgto", "0"}), ({"Sequencial_infoPgto", "0"}), ({"tpProcRet", "2"}), ({"nrProcRet", "1234"})}
+                    Grade.Rows(i).Cells(Par(0)).Value = Par(1)
+                Next
+                Grade.CurrentCell = Grade.Rows(i).Cells("nrProcRet")
+                Grade.Rows(i).Selected = True
+
+                ' the process number is empty: the delete is refused
+                Clica(Tela, "btnExcluirInfoProcRet_Click", Tela, EventArgs.Empty)
+                Assert.Equal("Informar o número do processo administrativo/judicial!", Assert.Single(Respostas.Mensagens))
+
+                Controle(Of ComboBox)(Tela, "cmbtpProcRet").SelectedValue = "2"
+                Controle(Of TextBox)(Tela, "txtnrProcRet").Text = "1234"
+                Clica(Tela, "btnSalvarInfoProcRet_Click", Tela, EventArgs.Empty)
+
+                ' the save is an inclusion: the process already in the grid is refused, and nothing is deleted
+                Assert.Equal("Tipo/Número de Processo já informado!", Respostas.Mensagens.Last)
+                Assert.Equal(2, Respostas.Mensagens.Count)
+                Assert.Equal("1234", Assert.Single(Grade.Rows.Cast(Of DataGridViewRow)).Cells("nrProcRet").Value)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
 End Class
