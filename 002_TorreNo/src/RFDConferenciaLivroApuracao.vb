@@ -12,6 +12,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
 
         Try
             Cursor = Cursors.WaitCursor
+            btnAjustarNotasSelecionadas.Enabled = False
 
             If ConnectionStringSPED.Trim.Length = 0 Then
                 ConnectionStringSPED = ConnectionStringCENTRALIZADOR
@@ -39,7 +40,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
             lblStatus.Text = "Status:"
             lblStatus.Visible = True
             For I = 0 To DataGridView1.SelectedRows.Count - 1
-                lblStatus.Text = "Status: Processamento " & (I + 1) & " / " & DataGridView2.Rows.Count
+                lblStatus.Text = "Status: Processamento " & (I + 1) & " / " & DataGridView1.SelectedRows.Count
                 Application.DoEvents()
 
                 If DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim = "Existe No Sistema mas não Existe no Livro." Then
@@ -205,9 +206,14 @@ Partial Public Class TORROREXConferenciaLivroApuracao
                         cmd2.ExecuteNonQuery()
                     End While
                     RS.Close()
-                    iNumDoc = DataGridView1.SelectedRows(I).Cells("NUM_DOC").Value.ToString.Replace("'", "").Trim
+                    iNumDoc = DataGridView1.SelectedRows(I).Cells("NUM_DOC_Livro").Value.ToString.Replace("'", "").Trim
 
-                ElseIf DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim.Length > 0 Then
+                ElseIf DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim.Length > 0 _
+                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Diferença no Valor Contabil: Valor Contabil do Livro Menor que o Valor Contabil Escriturado." _
+                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Diferença no Valor Contabil: Valor Contabil do Livro Maior que o Valor Contabil Escriturado." _
+                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Diferença na Base de Calculo e/ou Valor de ICMS." _
+                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Divergência de CFOP entre o Livro e a Escrituração." _
+                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Existe no Livro com Aliquotas Diferentes." Then
                     '--------------------------------------------------------------------------------------------------------------------------------------------------
                     'DEMAIS MOTIVOS - EXCLUIR NOTA PARA SER IMPORTADA NOVAMENTE
                     '
@@ -285,7 +291,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
                         cmd2.ExecuteNonQuery()
                     End While
                     RS.Close()
-                    iNumDoc = DataGridView1.SelectedRows(I).Cells("NUM_DOC").Value.ToString.Replace("'", "").Trim
+                    iNumDoc = DataGridView1.SelectedRows(I).Cells("NUM_DOC_Livro").Value.ToString.Replace("'", "").Trim
 
                 ElseIf DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim = "Diferença no Valor Contabil: Valor Contabil do Livro Menor que o Valor Contabil Escriturado." _
                 Or DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim = "Diferença no Valor Contabil: Valor Contabil do Livro Maior que o Valor Contabil Escriturado." Then
@@ -815,6 +821,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
             If DB2.State = ConnectionState.Open Then DB2.Close()
             Cursor = Cursors.Default
             btnExecutar.Enabled = False
+            btnAjustarNotasSelecionadas.Enabled = True
         End Try
     End Sub
 
