@@ -225,6 +225,8 @@ Public Class RFDNFeDenegadasClass
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         IncluirRegistro = True
@@ -275,6 +277,8 @@ Public Class RFDNFeDenegadasClass
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         AlterarRegistro = True
@@ -337,7 +341,8 @@ Public Class RFDNFeDenegadasClass
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
-            ' Fill adds rows to the class-level DataSet, which is kept between calls.
+            ' Fill adds rows to the class-level DataSet, which is kept between calls, so earlier rows are cleared first.
+            If DataSet.Tables.Contains("Tabela") Then DataSet.Tables("Tabela").Clear()
             dtAdapter.Fill(DataSet, "Tabela")
 
             If DB.State = ConnectionState.Open Then DB.Close()
