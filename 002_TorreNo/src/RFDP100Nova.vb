@@ -111,10 +111,10 @@ Public Class RFDP100Nova
                 ' The share is non-relieved revenue net of its deductions, over gross revenue net
                 ' of its deductions, times 0.2. For (400 - 0) / (1000 - 0) * 0.2 = 0.08, the "%"
                 ' format multiplies by 100 and shows 8.00%.
-                txtPatronal.Text = Format((CDbl(mP100.VL_REC_NAO_DESONE.Replace(",", ".")) - _
-                                       CDbl(mP100.VL_DEDUCAO_REC_NAO_DESONE.Replace(",", "."))) / _
-                                       (CDbl(mP100.VL_REC_TOT_EST.Replace(",", ".")) - _
-                                       CDbl(mP100.VL_DEDUCAO_REC_BRUTA.Replace(",", "."))) * 0.2, "#0.00%")
+                txtPatronal.Text = Format((Val(mP100.VL_REC_NAO_DESONE.Replace(",", ".")) - _
+                                       Val(mP100.VL_DEDUCAO_REC_NAO_DESONE.Replace(",", "."))) / _
+                                       (Val(mP100.VL_REC_TOT_EST.Replace(",", ".")) - _
+                                       Val(mP100.VL_DEDUCAO_REC_BRUTA.Replace(",", "."))) * 0.2, "#0.00%")
             Else
                 txtPatronal.Text = "0,00"
             End If
@@ -302,8 +302,8 @@ Public Class RFDP100Nova
             CR.DataDefinition.FormulaFields("COL08").Text = "'" & txtVL_CONT_APU.Text.Trim & "'"
             CR.DataDefinition.FormulaFields("COL09").Text = "'" & txtVL_CONT_APU.Text.Trim & "'"
             ' Share of total revenue as a percentage; 600 / 1000 * 100 prints 60.00%.
-            CR.DataDefinition.FormulaFields("COL10").Text = "'" & Format((Funcoes.MyVal(txtVL_REC_ATIV_ESTAB.Text.Trim) / Funcoes.MyVal(txtVL_REC_TOT_EST.Text.Trim)) * 100, "#0.00") & "%'"
-            CR.DataDefinition.FormulaFields("COL11").Text = "'" & Format((Funcoes.MyVal(txtTotal_VL_REC_ATIV_ESTAB.Text.Trim) / Funcoes.MyVal(txtVL_REC_TOT_EST.Text.Trim)) * 100, "#0.00") & "%'"
+            CR.DataDefinition.FormulaFields("COL10").Text = "'" & Format(If(Funcoes.MyVal(txtVL_REC_TOT_EST.Text.Trim) = 0, 0, (Funcoes.MyVal(txtVL_REC_ATIV_ESTAB.Text.Trim) / Funcoes.MyVal(txtVL_REC_TOT_EST.Text.Trim)) * 100), "#0.00") & "%'"
+            CR.DataDefinition.FormulaFields("COL11").Text = "'" & Format(If(Funcoes.MyVal(txtVL_REC_TOT_EST.Text.Trim) = 0, 0, (Funcoes.MyVal(txtTotal_VL_REC_ATIV_ESTAB.Text.Trim) / Funcoes.MyVal(txtVL_REC_TOT_EST.Text.Trim)) * 100), "#0.00") & "%'"
             CR.DataDefinition.FormulaFields("COL12").Text = "'" & Format(Val(VL_REC_NAO_DESONE.Replace(",", ".")), "#,##0.00") & "'"
             CR.DataDefinition.FormulaFields("COL13").Text = "'" & Format(Val(VL_DEDUCAO_REC_NAO_DESONE.Replace(",", ".")), "#,##0.00") & "'"
             ' Non-relieved revenue net of its deductions; 400 - 50 prints 350,00.

@@ -164,10 +164,10 @@ Public Class frmP100
             ' "5.56%". When the test fails, the box keeps its previous text.
             If Val(P100Calculo.VL_REC_TOT_EST) > 0 Then
                 txtPatronal.Text =
-                    Format(((CDbl(P100Calculo.VL_REC_NAO_DESONE.Replace(",", ".")) - _
-                            CDbl(P100Calculo.VL_DEDUCAO_REC_NAO_DESONE.Replace(",", "."))) / _
-                       (CDbl(P100Calculo.VL_REC_TOT_EST.Replace(",", ".")) - _
-                        CDbl(P100Calculo.VL_DEDUCAO_REC_BRUTA.Replace(",", ".")))) * 0.2, _
+                    Format(((Val(P100Calculo.VL_REC_NAO_DESONE.Replace(",", ".")) - _
+                            Val(P100Calculo.VL_DEDUCAO_REC_NAO_DESONE.Replace(",", "."))) / _
+                       (Val(P100Calculo.VL_REC_TOT_EST.Replace(",", ".")) - _
+                        Val(P100Calculo.VL_DEDUCAO_REC_BRUTA.Replace(",", ".")))) * 0.2, _
                     "#0.00%")
             End If
 

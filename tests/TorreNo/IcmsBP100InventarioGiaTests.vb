@@ -141,4 +141,34 @@ Public Class IcmsBP100InventarioGiaTests
         Assert.Equal("", TorreNo.frmIntFisc.IndicadorOperacao("<todos>"))
     End Sub
 
+    <Fact>
+    Public Sub P100Nova_ImprimirMesSemReceitaTotalDaZeroPorCento()
+        ' A month whose total revenue is zero: the shares of columns 10 and 11 print 0,00%.
+        Dim Anterior As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Dim Relatorio As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim Relogio As New Timer With {.Interval = 100}
+        AddHandler Relogio.Tick, Sub()
+                                     For Each Visor In Application.OpenForms.OfType(Of TorreNo.rptViewer)().ToArray()
+                                         If Not Visor.Modal Then Continue For
+                                         Relatorio = CType(Visor.rptDocument, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                                         Visor.DialogResult = DialogResult.OK
+                                     Next
+                                 End Sub
+        Try
+            Using Tela As New TorreNo.RFDP100Nova, Respostas As New RespostasMensagens(DialogResult.Yes)
+                For Each Nome In {"txtVL_REC_TOT_EST", "txtVL_REC_ATIV_ESTAB", "txtTotal_VL_REC_ATIV_ESTAB"}
+                    Tela.Controls.Find(Nome, True).Single.Text = "0,00"
+                Next
+                Relogio.Start()
+                GetType(TorreNo.RFDP100Nova).GetMethod("btnImprimir_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, New Object() {Nothing, EventArgs.Empty})
+            End Using
+        Finally
+            Relogio.Dispose()
+            Threading.Thread.CurrentThread.CurrentCulture = Anterior
+        End Try
+        Assert.Equal("'0,00%'", Relatorio.DataDefinition.FormulaFields("COL10").Text)
+        Assert.Equal("'0,00%'", Relatorio.DataDefinition.FormulaFields("COL11").Text)
+    End Sub
+
 End Class
