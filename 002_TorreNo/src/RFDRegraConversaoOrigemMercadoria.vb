@@ -80,6 +80,8 @@ Public Class RFDRegraConversaoOrigemMercadoria
                 If Not IncluirRegistro(OrigemMercadoriaXML, OrigemMercadoriaEscrituracao, OrigemMercadoriaXMLOriginal) Then
                     Exit Sub
                 End If
+                DataGridRegras.Rows.Item(i).Cells("FlagSalvar").Value = "N"
+                DataGridRegras.Rows.Item(i).Cells("OrigemMercadoriaXMLOriginal").Value = OrigemMercadoriaXML
             End If
         Next
 
@@ -236,8 +238,8 @@ Public Class RFDRegraConversaoOrigemMercadoria
 
     ''' <summary>
     ''' A change is stored as a delete by the key loaded from the database followed by a fresh
-    ''' insert, so the XML origin itself can be edited. The two commands run separately, so a failed
-    ''' insert leaves the earlier delete in place.
+    ''' insert, so the XML origin itself can be edited. The two commands run in one transaction, so a
+    ''' failed insert undoes the earlier delete.
     ''' </summary>
     Private Function IncluirRegistro(ByVal OrigemMercadoriaXML As String, ByVal OrigemMercadoriaEscrituracao As String, ByVal OrigemMercadoriaXMLOriginal As String) As Boolean
 
@@ -245,8 +247,11 @@ Public Class RFDRegraConversaoOrigemMercadoria
 
             ' New rows carry an empty original key and go straight to the insert.
             If OrigemMercadoriaXMLOriginal.Length > 0 Then
-                ' ExcluirRegistro closes the shared connection in its Finally, so the check below
-                ' has to reopen it.
+                ' ExcluirRegistro keeps the shared connection open while a transaction is active.
+                If DB.State = ConnectionState.Closed Then
+                    DB.Open()
+                End If
+                cmd.Transaction = DB.BeginTransaction()
                 If Not ExcluirRegistro(OrigemMercadoriaXMLOriginal) Then
                     Return False
                 End If
@@ -276,6 +281,9 @@ Public Class RFDRegraConversaoOrigemMercadoria
 
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
+            If cmd.Transaction IsNot Nothing Then
+                cmd.Transaction.Commit()
+            End If
 
             Return True
 
@@ -283,6 +291,12 @@ Public Class RFDRegraConversaoOrigemMercadoria
             MsgBox("Erro ao Incluir a Regra da Origem da Mercadoria (XML) " & OrigemMercadoriaXML & " para a Origem da Mercadoria (Escrituração) " & OrigemMercadoriaEscrituracao & ": " & ex.Message, vbCritical + vbOKOnly, "MENSAGEM")
             Return False
         Finally
+            If cmd.Transaction IsNot Nothing Then
+                If cmd.Transaction.Connection IsNot Nothing Then
+                    cmd.Transaction.Rollback()
+                End If
+                cmd.Transaction = Nothing
+            End If
             If DB.State = ConnectionState.Open Then
                 DB.Close()
             End If
@@ -311,7 +325,7 @@ Public Class RFDRegraConversaoOrigemMercadoria
             MsgBox("Erro ao Excluir a Regra da Origem da Mercadoria (XML) " & OrigemMercadoriaXML & ": " & ex.Message, vbCritical + vbOKOnly, "MENSAGEM")
             Return False
         Finally
-            If DB.State = ConnectionState.Open Then
+            If DB.State = ConnectionState.Open AndAlso cmd.Transaction Is Nothing Then
                 DB.Close()
             End If
         End Try
