@@ -190,8 +190,9 @@ Public Class RelatorioFaturamento
 			cmd.commandtimeout = 0
 			cmd.CommandText = SQL
 			dtAdapter.SelectCommand = cmd
-			' DataSet is a field, so a second call on the same instance fills the existing
-			' "Tabela" again.
+			' DataSet is a field, so each call starts a new one before filling
+			' "Tabela".
+			DataSet = New DataSet
 			dtAdapter.Fill(DataSet, "Tabela")
             DT = DataSet.Tables("Tabela")
 
@@ -200,6 +201,9 @@ Public Class RelatorioFaturamento
 		Catch ex As Exception
 			' On any error DT is left as it was passed in.
 			MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+		Finally
+			If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+			If DB.State = ConnectionState.Open Then DB.Close()
 		End Try
 
 	End Sub
