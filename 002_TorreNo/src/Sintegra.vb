@@ -220,11 +220,11 @@ Public Class Sintegra
 
             If DB.State = ConnectionState.Closed Then DB.Open()
 
-            ' The loop makes one pass per month from PeriodoDe to PeriodoAte. The yyyy-MM-dd
-            ' strings compare in the same order as the dates. DateTemp keeps the day of PeriodoDe,
+            ' The loop makes one pass per month from PeriodoDe to PeriodoAte. The yyyy-MM
+            ' strings compare months in the same order as the dates. DateTemp keeps the day of PeriodoDe,
             ' and AddMonths clamps it to the last day of a shorter month: day 31 becomes 28 or 29
             ' in February and stays at that day afterwards.
-            Do Until Format(DateTemp, "yyyy-MM-dd") > Format(PeriodoAte, "yyyy-MM-dd")
+            Do Until Format(DateTemp, "yyyy-MM") > Format(PeriodoAte, "yyyy-MM")
                 ' Each month first discards the previous month's tables, including tab70 and
                 ' tab75, and then recreates empty ones.
                 Competencia = Format(DateTemp.Month, "00") & "/" & DateTemp.Year
@@ -1175,7 +1175,7 @@ Public Class Sintegra
             MsgBox("Mensagem: " & ex.Message, vbExclamation, "MENSAGEM")
             If TSPED = "S" Then
                 Dim TSPEDMalote As New TORROREXFuncoes.TSPEDMalote(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
-                TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Funcoes.aspas(PeriodoDe.Year), Format(Val(PeriodoDe.Month), "00"), "SINT", ex.ToString, MySettingsUsuarioLogin)
+                TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, PeriodoDe.Year, Format(Val(PeriodoDe.Month), "00"), "SINT", ex.ToString, MySettingsUsuarioLogin)
             End If
             Exit Sub
         Finally
