@@ -255,6 +255,10 @@ Public Class frmE531
             MsgBox("Modelo é obrigatório", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
             Exit Function
         End If
+        If cmbIND_OPER.SelectedIndex = -1 Then
+            MsgBox("Indicador da Operação é obrigatório", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+            Exit Function
+        End If
         If txtE531NroDoc.Text.Length = 0 Then
             MsgBox("Número do Documento é obrigatório", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
             Exit Function

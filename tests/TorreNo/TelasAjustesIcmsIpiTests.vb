@@ -183,4 +183,30 @@ Public Class TelasAjustesIcmsIpiTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub E531_Salvar_PedeOIndicadorDaOperacao()
+        ' The Load lists the documents of the adjustment and reports that the base cannot be read.
+        Using Respostas As New RespostasMensagens(DialogResult.No)
+            Dim Tela As TorreNo.frmE531 = Abre(New TorreNo.frmE531 With {.CaixaEntrada = "12345678000195", .ANO = "2023", .Mes = "07"})
+            Try
+                Dim Botoes = Controle(Of ToolStrip)(Tela, "tsE531").Items
+                CType(Botoes("btnE531Novo"), ToolStripButton).PerformClick()
+                Controle(Of TextBox)(Tela, "txtE531Participante").Text = "12345678000195"
+                Controle(Of ComboBox)(Tela, "cmbE531Modelo").SelectedIndex = 0
+                Controle(Of TextBox)(Tela, "txtE531NroDoc").Text = "123"
+                Controle(Of TextBox)(Tela, "txtE531VlrAjuste").Text = "10,00"
+                Respostas.Mensagens.Clear()
+                CType(Botoes("btnE531Salvar"), ToolStripButton).PerformClick()
+                Assert.Equal({"Indicador da Operação é obrigatório"}, Respostas.Mensagens)
+
+                Respostas.Mensagens.Clear()
+                Controle(Of ComboBox)(Tela, "cmbIND_OPER").SelectedIndex = 1
+                CType(Botoes("btnE531Salvar"), ToolStripButton).PerformClick()
+                Assert.Equal({"Deseja Salvar o Registro?"}, Respostas.Mensagens)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
 End Class
