@@ -287,7 +287,7 @@ Public Class TORROREXCentralizaValores
 
             ' The confirmation is asked for every selected row, including rows whose value is zero
             ' and are then skipped.
-            If MsgBox("Será Aplicado o Valor da Transferêcia: " & TransferevelSaldoCredor & vbCrLf & vbCrLf & " Deseja Continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
+            If MsgBox("Será Aplicado o Valor da Transferêcia: " & TransferevelSaldoCredor & vbCrLf & vbCrLf & " Deseja Continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 If TransferevelSaldoCredor > 0 Then
                     Apuracao.CaixaEntradaSalvar = DataGridView1.SelectedRows(i).Cells.Item("Identificacao").Value
                     Apuracao.SLD_CREDOR_TRANSPORTAR = DataGridView1.SelectedRows(i).Cells.Item("VL_SLD_CREDOR_TRANSPORTAR").Value
@@ -303,6 +303,8 @@ Public Class TORROREXCentralizaValores
 
     End Sub
     Private Sub btnAplicar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAplicar.Click
+
+        If OperacaoProibida = True Then Exit Sub
 
         Dim origem As Integer
         Dim OrigemTela As String = ""

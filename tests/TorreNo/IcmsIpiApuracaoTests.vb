@@ -162,4 +162,24 @@ Public Class IcmsIpiApuracaoTests
         Assert.Equal(30D, Tabela.Rows(2)("VL_ICMS"))
     End Sub
 
+    <Fact>
+    Public Sub CentralizaValores_AplicarEmCompetenciaFechadaNaoRegravaAjustes()
+        ' A closed month (or the historical server) forbids the operations: Aplicar neither deletes
+        ' nor rewrites the E111 transfer adjustments nor recalculates, so it never reaches the
+        ' connection, which Mono cannot create. Without a session base the month reads as open
+        ' when the screen is made; the test then closes it.
+        Dim Anterior As String = TorreNo.Diversos.ConnectionStringDB
+        TorreNo.Diversos.ConnectionStringDB = ""
+        Try
+            Using Tela As New TorreNo.TORROREXCentralizaValores
+                Dim Tipo As Type = GetType(TorreNo.TORROREXCentralizaValores)
+                Tipo.GetField("OperacaoProibida", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Tela, True)
+                Dim Aplicar = Tipo.GetMethod("btnAplicar_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                Assert.Null(Record.Exception(Sub() Aplicar.Invoke(Tela, {Nothing, EventArgs.Empty})))
+            End Using
+        Finally
+            TorreNo.Diversos.ConnectionStringDB = Anterior
+        End Try
+    End Sub
+
 End Class
