@@ -312,7 +312,8 @@ Partial Public Class TORROREXConferenciaLivroApuracao
             c = c & " and #final.NUM_DOC_Livro = c.NUM_DOC  "
             c = c & " and #final.C170_CFOP_Livro = c.C170_CFOP  "
             c = c & " and #final.ValorContabil_Livro = c.VAlorContabil  "
-            c = c & " and DiferencaValorICMS between  (0.05 * -1) and 0.05"
+            c = c & " and (DiferencaValorICMS <= (0.05 * -1)"
+            c = c & " or  DiferencaValorICMS >= 0.05  )"
             cmd.CommandText = c
             cmd.ExecuteNonQuery()
 
