@@ -61,6 +61,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
         Finally
             ' This also runs when the user answers No, so the connection is closed on every exit
             ' path.
+            Cursor = Cursors.Default
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
@@ -78,13 +79,16 @@ Partial Public Class TORROREXConferenciaLivroApuracao
         While i <= totalLinhas
             ' The leading apostrophe makes Excel store the partner code as text, so leading zeros
             ' survive the export.
-            DataGridView1.Rows(i).Cells("COD_PART").Value = "'" & DataGridView1.Rows(i).Cells("COD_PART").Value.ToString.Trim
+            DataGridView1.Rows(i).Cells("COD_PART").Value = "'" & DataGridView1.Rows(i).Cells("COD_PART").Value.ToString.Trim.TrimStart("'"c)
             i = i + 1
         End While
 
         Cursor = Cursors.WaitCursor : Application.DoEvents()
-        Funcoes.ExportToExcel(DataGridView1, "", False, False)
-        Cursor = Cursors.Default
+        Try
+            Funcoes.ExportToExcel(DataGridView1, "", False, False)
+        Finally
+            Cursor = Cursors.Default
+        End Try
 
     End Sub
 
