@@ -515,7 +515,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
             DataGridView1.DataSource = dv
             If DataGridView1.Columns.Count <> 0 Then
 
-                FormataDataGridView()
+                FormataDataGridView(DataGridView1)
 
             End If
 

@@ -43,7 +43,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
             DataGridView1.DataSource = DS
             DataGridView1.DataMember = "Tabela"
             If DataGridView1.Columns.Count <> 0 Then
-                FormataDataGridView()
+                FormataDataGridView(DataGridView1)
             End If
 
             If MsgBox("Dependendo do Numero de Linhas x Colunas Esta Operação Pode Levar Algum Tempo." & vbCrLf & vbCrLf & "Exportar Agora?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub

@@ -117,7 +117,7 @@ Partial Public Class TORROREXConferenciaLivroApuracao
 
             ' Formatting and enabling Execute only happen once binding has produced columns.
             If DataGridView2.Columns.Count <> 0 Then
-                FormataDataGridView()
+                FormataDataGridView(DataGridView2)
 
                 btnExecutar.Enabled = True
             End If
@@ -132,41 +132,41 @@ Partial Public Class TORROREXConferenciaLivroApuracao
     End Sub
 
 
-    Private Sub FormataDataGridView()
-        DataGridView1.DefaultCellStyle.NullValue = ""
+    Private Sub FormataDataGridView(ByVal dgv As DataGridView)
+        dgv.DefaultCellStyle.NullValue = ""
 
-        For i As Integer = 0 To DataGridView1.ColumnCount - 1
-            If i = DataGridView1.ColumnCount - 1 Then
-                DataGridView1.Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
+        For i As Integer = 0 To dgv.ColumnCount - 1
+            If i = dgv.ColumnCount - 1 Then
+                dgv.Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
             Else
-                DataGridView1.Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
+                dgv.Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
             End If
 
             ' Helper columns hidden from review.
-            If DataGridView1.Columns.Item(i).Name = "C170_VL_ITEM" Then
-                DataGridView1.Columns(i).Visible = False
-            ElseIf DataGridView1.Columns.Item(i).Name = "DiferencaBaseICMS" Then
-                DataGridView1.Columns(i).Visible = False
-            ElseIf DataGridView1.Columns.Item(i).Name = "AliquotaICMS_Livro" Then
-                DataGridView1.Columns(i).Visible = False
+            If dgv.Columns.Item(i).Name = "C170_VL_ITEM" Then
+                dgv.Columns(i).Visible = False
+            ElseIf dgv.Columns.Item(i).Name = "DiferencaBaseICMS" Then
+                dgv.Columns(i).Visible = False
+            ElseIf dgv.Columns.Item(i).Name = "AliquotaICMS_Livro" Then
+                dgv.Columns(i).Visible = False
             End If
 
         Next
 
         'Formata grid
-        DataGridView1.DefaultCellStyle.WrapMode = DataGridViewTriState.False
-        DataGridView1.AllowUserToAddRows = False
-        DataGridView1.AllowUserToDeleteRows = False
-        DataGridView1.AllowUserToResizeColumns = True
-        DataGridView1.AllowUserToResizeRows = False
+        dgv.DefaultCellStyle.WrapMode = DataGridViewTriState.False
+        dgv.AllowUserToAddRows = False
+        dgv.AllowUserToDeleteRows = False
+        dgv.AllowUserToResizeColumns = True
+        dgv.AllowUserToResizeRows = False
         Dim Style As New DataGridViewCellStyle
         Style.BackColor = Color.FromArgb(216, 228, 248)
-        DataGridView1.AlternatingRowsDefaultCellStyle = Style
+        dgv.AlternatingRowsDefaultCellStyle = Style
 
-        DataGridView1.MultiSelect = True
-        DataGridView1.ReadOnly = True
-        DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        DataGridView1.RowHeadersVisible = False
+        dgv.MultiSelect = True
+        dgv.ReadOnly = True
+        dgv.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+        dgv.RowHeadersVisible = False
     End Sub
 
     Private Sub btnSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSair.Click
