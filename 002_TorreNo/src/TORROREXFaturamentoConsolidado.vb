@@ -621,7 +621,7 @@ Public Class TORROREXFaturamentoConsolidado
                     SQL += " 						where	DEB.CaixaEntradaMatriz = " & Funcoes.aspas(Mid(Base, 1, 8))
                     SQL += " 						and		DEB.Ano = " & txtCompetencia.Value.Year
                     SQL += " 						and		DEB.Mes = " & txtCompetencia.Value.Month
-                    SQL += " 						group by DEB.CaixaEntrada, DEB.Ano, DEB.Mes), '0.00')"
+                    SQL += " 						group by DEB.CaixaEntradaMatriz, DEB.Ano, DEB.Mes), '0.00')"
                     SQL += " WHERE EXISTS (SELECT 1 FROM [" & Base & "].dbo.RFDCAIXAENTRADA C (NOLOCK) WHERE C.IDENTIFICACAO = #TempCalc.CAIXAENTRADA)"
                     SQL += " and     #TempCalc.CaixaEntrada	= " & Funcoes.aspas(Base)
 
@@ -1223,10 +1223,12 @@ Public Class TORROREXFaturamentoConsolidado
                     ConsultaBases += Funcoes.aspas(BaseTestes(i).ToString.Trim) & ","
                 End If
             Next
-            ' This strips the trailing comma. If no identifier matched, ConsultaBases is empty,
-            ' Length - 1 is -1, and Mid throws.
-            ConsultaBases = Mid(ConsultaBases, 1, ConsultaBases.Length - 1)
-            Funcoes.PopulaTabelaBasesDormenia(MySettingsConnectionStringMYGASGER, ConsultaBases, DataSet)
+            ' This strips the trailing comma. If no identifier matched, ConsultaBases is empty
+            ' and the cleared table stays empty.
+            If ConsultaBases.Length > 0 Then
+                ConsultaBases = Mid(ConsultaBases, 1, ConsultaBases.Length - 1)
+                Funcoes.PopulaTabelaBasesDormenia(MySettingsConnectionStringMYGASGER, ConsultaBases, DataSet)
+            End If
         End If
 
         For x As Integer = 0 To DataSet.Tables("TabelaBasesSPED").Rows.Count - 1
