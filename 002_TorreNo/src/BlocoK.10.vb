@@ -185,29 +185,20 @@ Partial Public Class BlocoK
                             & "(" & Funcoes.aspas(DataGridView1.Rows(j).Cells("COD_ITEM_K291").Value.ToString.Trim) & "),"
             ValoresInsert1 = ValoresInsert1 _
                             & "(" & Funcoes.aspas(DataGridView1.Rows(j).Cells("COD_ITEM").Value.ToString.Trim) & "),"
-            If (j + 1) Mod 1000 = 0 Then
-                cmd.CommandText = "insert #t   (COD_ITEM_K291) values " & ValoresInsert.Substring(0, ValoresInsert.Length - 1)
-                cmd.ExecuteNonQuery()
-                cmd.CommandText = "insert #t   (COD_ITEM) values " & ValoresInsert1.Substring(0, ValoresInsert1.Length - 1)
-                cmd.ExecuteNonQuery()
-                ValoresInsert = ""
-                ValoresInsert1 = ""
-            End If
         Next
-        ' SQL Server accepts at most 1000 rows in one VALUES list, so full blocks of 1000 are
-        ' inserted inside the loop and only the remainder, if any, is inserted here.
-        If ValoresInsert.Length > 0 Then
-            ValoresInsert = ValoresInsert.Substring(0, ValoresInsert.Length - 1)
-            ValoresInsert1 = ValoresInsert1.Substring(0, ValoresInsert1.Length - 1)
+        ' At least one grid row is needed: with none, the strings are empty and Substring is
+        ' called with length -1, which throws. The lists are read as derived tables, where the
+        ' 1000-row limit of INSERT VALUES does not apply.
+        ValoresInsert = ValoresInsert.Substring(0, ValoresInsert.Length - 1)
+        ValoresInsert1 = ValoresInsert1.Substring(0, ValoresInsert1.Length - 1)
 
-            ' Each grid row becomes two rows of #t: this one holds only COD_ITEM_K291 with COD_ITEM
-            ' NULL, and the next insert holds only COD_ITEM. The checks below rely on that split:
-            ' count(COD_ITEM) skips the NULLs, so the duplicate check sees only COD_ITEM values.
-            cmd.CommandText = "insert #t   (COD_ITEM_K291) values " & ValoresInsert
-            cmd.ExecuteNonQuery()
-            cmd.CommandText = "insert #t   (COD_ITEM) values " & ValoresInsert1
-            cmd.ExecuteNonQuery()
-        End If
+        ' Each grid row becomes two rows of #t: this one holds only COD_ITEM_K291 with COD_ITEM
+        ' NULL, and the next insert holds only COD_ITEM. The checks below rely on that split:
+        ' count(COD_ITEM) skips the NULLs, so the duplicate check sees only COD_ITEM values.
+        cmd.CommandText = "insert #t   (COD_ITEM_K291) select v.c from (values " & ValoresInsert & ") v(c)"
+        cmd.ExecuteNonQuery()
+        cmd.CommandText = "insert #t   (COD_ITEM) select v.c from (values " & ValoresInsert1 & ") v(c)"
+        cmd.ExecuteNonQuery()
 
         Dim Produtos As String
         Produtos = ""

@@ -177,27 +177,19 @@ Partial Public Class BlocoK
             For index2 = 0 To DataGridView1.Rows.Count - 1
                 sqlInsert = sqlInsert & "(" & Funcoes.aspas(DataGridView1.Rows(index2).Cells("COD_ITEM_ORI").Value.ToString.Trim) & "),"
                 Str4 = Str4 & "(" & Funcoes.aspas(DataGridView1.Rows(index2).Cells("COD_ITEM_DEST").Value.ToString.Trim) & "),"
-                ' SQL Server accepts at most 1000 rows in one VALUES list, so rows are sent in
-                ' batches of that size.
-                If (index2 + 1) Mod 1000 = 0 Then
-                    cmd.CommandText = "insert #t   (COD_ITEM_ORI) values " & sqlInsert.Substring(0, sqlInsert.Length - 1)
-                    cmd.ExecuteNonQuery()
-                    cmd.CommandText = "insert #t   (COD_ITEM_DEST) values " & Str4.Substring(0, Str4.Length - 1)
-                    cmd.ExecuteNonQuery()
-                    sqlInsert = "" : Str4 = ""
-                End If
             Next
-            ' This drops the trailing comma of the rows still pending, if any.
-            If sqlInsert.Length > 0 Then
-                sqlInsert = sqlInsert.Substring(0, sqlInsert.Length - 1)
-                Str4 = Str4.Substring(0, Str4.Length - 1)
-                cmd.CommandText = "insert #t   (COD_ITEM_ORI) values " & sqlInsert
-                cmd.ExecuteNonQuery()
-                ' Origin and destination codes go in as separate rows, so each row of #t has one
-                ' column filled and the other NULL.
-                cmd.CommandText = "insert #t   (COD_ITEM_DEST) values " & Str4
-                cmd.ExecuteNonQuery()
-            End If
+            ' This drops the trailing comma. It needs at least one grid row, otherwise Substring
+            ' gets length -1 and throws.
+            sqlInsert = sqlInsert.Substring(0, sqlInsert.Length - 1)
+            Str4 = Str4.Substring(0, Str4.Length - 1)
+            ' The lists are read as derived tables, where the 1000-row limit of INSERT VALUES does
+            ' not apply.
+            cmd.CommandText = "insert #t   (COD_ITEM_ORI) select v.c from (values " & sqlInsert & ") v(c)"
+            cmd.ExecuteNonQuery()
+            ' Origin and destination codes go in as separate rows, so each row of #t has one
+            ' column filled and the other NULL.
+            cmd.CommandText = "insert #t   (COD_ITEM_DEST) select v.c from (values " & Str4 & ") v(c)"
+            cmd.ExecuteNonQuery()
             'Verifica produtos duplicados na planilha
             '-------------------------------
             Duplicados = ""

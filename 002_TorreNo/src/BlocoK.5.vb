@@ -186,18 +186,13 @@ Partial Public Class BlocoK
             cmd.ExecuteNonQuery()
             Dim strinsert As String = ""
             For i As Integer = 0 To DataGridView1.Rows.Count - 1
-                ' Every row's COD_ITEM goes into multi-row inserts of at most 1000 rows each. An
-                ' empty grid leaves this string empty, and Substring then gets a length of -1 and
-                ' throws. SQL Server accepts at most 1000 rows in one VALUES list.
+                ' Every row's COD_ITEM goes into one multi-row insert. An empty grid leaves this
+                ' string empty, and Substring then gets a length of -1 and throws. The list is read
+                ' as a derived table, where the 1000-row limit of INSERT VALUES does not apply.
                 strinsert &= "(" & Funcoes.aspas(DataGridView1.Rows(i).Cells("COD_ITEM").Value.ToString.Trim) & "),"
-                If (i + 1) Mod 1000 = 0 AndAlso i < DataGridView1.Rows.Count - 1 Then
-                    cmd.CommandText = "insert #t   (COD_ITEM) values " & strinsert.Substring(0, strinsert.Length - 1)
-                    cmd.ExecuteNonQuery()
-                    strinsert = ""
-                End If
             Next
             strinsert = strinsert.Substring(0, strinsert.Length - 1)
-            cmd.CommandText = "insert #t   (COD_ITEM) values " & strinsert
+            cmd.CommandText = "insert #t   (COD_ITEM) select v.c from (values " & strinsert & ") v(c)"
             cmd.ExecuteNonQuery()
 
             Dim strduplicado As String = ""

@@ -163,16 +163,6 @@ Partial Public Class BlocoK
         Dim Values As String = ""
         Dim Values1 As String = ""
         For linha = 0 To DataGridView1.Rows.Count - 1
-            ' SQL Server accepts at most 1000 rows in one VALUES list, so each full block is
-            ' inserted before the next row is added.
-            If linha > 0 AndAlso linha Mod 1000 = 0 Then
-                cmd.CommandText = "insert #t   (COD_ITEM_K250) values " & Values.Substring(0, Values.Length - 1)
-                cmd.ExecuteNonQuery()
-                cmd.CommandText = "insert #t   (COD_ITEM) values " & Values1.Substring(0, Values1.Length - 1)
-                cmd.ExecuteNonQuery()
-                Values = ""
-                Values1 = ""
-            End If
             Values += "(" & Funcoes.aspas(DataGridView1.Rows(linha).Cells("COD_ITEM_K250").Value.ToString.Trim) & "),"
             Values1 += "(" & Funcoes.aspas(DataGridView1.Rows(linha).Cells("COD_ITEM").Value.ToString.Trim) & "),"
         Next
@@ -180,10 +170,11 @@ Partial Public Class BlocoK
         Values1 = Values1.Substring(0, Values1.Length - 1)
         ' The two inserts put each code in its own row of #t. K250 codes sit in rows whose
         ' COD_ITEM is NULL, and parent codes sit in rows whose COD_ITEM_K250 is NULL. So the later
-        ' COUNT and DELETE on COD_ITEM only see the parent codes.
-        cmd.CommandText = "insert #t   (COD_ITEM_K250) values " & Values
+        ' COUNT and DELETE on COD_ITEM only see the parent codes. The lists are read as derived
+        ' tables, where the 1000-row limit of INSERT VALUES does not apply.
+        cmd.CommandText = "insert #t   (COD_ITEM_K250) select v.c from (values " & Values & ") v(c)"
         cmd.ExecuteNonQuery()
-        cmd.CommandText = "insert #t   (COD_ITEM) values " & Values1
+        cmd.CommandText = "insert #t   (COD_ITEM) select v.c from (values " & Values1 & ") v(c)"
         cmd.ExecuteNonQuery()
 
         '-----------------------

@@ -230,6 +230,7 @@ Partial Public Class BlocoK
 
         ' Codes and partners go into separate rows of #t, so #t holds one item row per grid row
         ' and one partner row per non-blank partner code. The other column of each row is NULL.
+        ' This needs at least one grid row, or the Substring below fails.
         For r = 0 To DataGridView1.Rows.Count - 1
 
             ListaItem = ListaItem & "(" & Funcoes.aspas(DataGridView1.Rows(r).Cells("COD_ITEM").Value.ToString.Trim) & "),"
@@ -237,16 +238,19 @@ Partial Public Class BlocoK
             If DataGridView1.Rows(r).Cells("COD_PART").Value.ToString.Trim.Length > 0 Then
                 ListaCodPart = ListaCodPart & "(" & Funcoes.aspas(DataGridView1.Rows(r).Cells("COD_PART").Value.ToString.Trim) & "),"
             End If
-
-            ' SQL Server accepts at most 1000 rows in one VALUES list.
-            If (r + 1) Mod 1000 = 0 Then
-                InsereValoresK280("COD_ITEM", ListaItem)
-                InsereValoresK280("COD_PART", ListaCodPart)
-            End If
         Next
 
-        InsereValoresK280("COD_ITEM", ListaItem)
-        InsereValoresK280("COD_PART", ListaCodPart)
+        ListaItem = ListaItem.Substring(0, ListaItem.Length - 1)
+        ' The lists are read as derived tables, where the 1000-row limit of INSERT VALUES does not
+        ' apply.
+        cmd.CommandText = "insert #t   (COD_ITEM) select v.c from (values " & ListaItem & ") v(c)"
+        cmd.ExecuteNonQuery()
+
+        If ListaCodPart.Length > 0 Then
+            ListaCodPart = ListaCodPart.Substring(0, ListaCodPart.Length - 1)
+            cmd.CommandText = "insert #t    (COD_PART) select v.c from (values " & ListaCodPart & ") v(c)"
+            cmd.ExecuteNonQuery()
+        End If
 
         '-----COD_PART IN 
         ListaReg = ""
@@ -520,12 +524,6 @@ Partial Public Class BlocoK
 
     End Function
 
-    ' Inserts the pending "(value)," list into the given column of #t and clears it.
-    Private Sub InsereValoresK280(ByVal Coluna As String, ByRef Lista As String)
-        If Lista.Length = 0 Then Exit Sub
-        cmd.CommandText = "insert #t   (" & Coluna & ") values " & Lista.Substring(0, Lista.Length - 1)
-        cmd.ExecuteNonQuery()
-        Lista = ""
-    End Sub
+
 
 End Class

@@ -275,9 +275,7 @@ Public Class M215M615
             SQL &= " AND MES = " & Funcoes.aspas(MES)
 
             cmd.CommandText = SQL
-            If DataSet.Tables.Contains("Tabela") Then
-                DataSet.Tables("Tabela").Clear()
-            End If
+            DataSet = New DataSet
             dtAdapter.SelectCommand = cmd
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = ConnectionState.Open Then
@@ -532,9 +530,7 @@ Public Class M215M615
             SQL &= " AND MES = " & Funcoes.aspas(MES)
 
             cmd.CommandText = SQL
-            If DataSet.Tables.Contains("Tabela") Then
-                DataSet.Tables("Tabela").Clear()
-            End If
+            DataSet = New DataSet
             dtAdapter.SelectCommand = cmd
             dtAdapter.Fill(DataSet, "Tabela")
             If DB.State = ConnectionState.Open Then

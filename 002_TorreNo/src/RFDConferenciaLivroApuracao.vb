@@ -208,91 +208,6 @@ Partial Public Class TORROREXConferenciaLivroApuracao
                     RS.Close()
                     iNumDoc = DataGridView1.SelectedRows(I).Cells("NUM_DOC_Livro").Value.ToString.Replace("'", "").Trim
 
-                ElseIf DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim.Length > 0 _
-                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Diferença no Valor Contabil: Valor Contabil do Livro Menor que o Valor Contabil Escriturado." _
-                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Diferença no Valor Contabil: Valor Contabil do Livro Maior que o Valor Contabil Escriturado." _
-                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Diferença na Base de Calculo e/ou Valor de ICMS." _
-                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Divergência de CFOP entre o Livro e a Escrituração." _
-                And DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim <> "Existe no Livro com Aliquotas Diferentes." Then
-                    '--------------------------------------------------------------------------------------------------------------------------------------------------
-                    'DEMAIS MOTIVOS - EXCLUIR NOTA PARA SER IMPORTADA NOVAMENTE
-                    '
-                    sSQL = " Select distinct b.IND_OPER, b.IND_EMIT, b.COD_MOD, b.COD_PART, b.SER, b.CHV_NFE, b.NUM_DOC "
-                    sSQL = sSQL & " from Buffer_C100 b (NOLOCK)"
-                    sSQL = sSQL & " where	b.Ano = " + Funcoes.aspas(Ano)
-                    sSQL = sSQL & " and	b.Mes = " + Funcoes.aspas(Mes)
-                    sSQL = sSQL & " and	b.CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
-                    sSQL = sSQL & " and	b.IND_OPER = " + Funcoes.aspas(IND_OPER)
-                    sSQL = sSQL & " and	b.COD_PART = " + Funcoes.aspas(DataGridView1.SelectedRows(I).Cells("COD_PART_Livro").Value.ToString.Replace("'", "").Trim)
-                    sSQL = sSQL & " and	b.NUM_DOC = " + Funcoes.aspas(DataGridView1.SelectedRows(I).Cells("NUM_DOC_Livro").Value.ToString.Replace("'", "").Trim)
-                    cmd.CommandText = sSQL
-                    RS = cmd.ExecuteReader
-
-                    While RS.Read
-                        sSQL = "exec PrTurboSPEDExcluirDOC "
-                        sSQL = sSQL & " @CaixaEntrada = " + Funcoes.aspas(CaixaEntrada) + ","
-                        sSQL = sSQL & " @Ano           = " & Year(txtCompetencia.Value) & ","
-                        sSQL = sSQL & " @Mes           = " & Month(txtCompetencia.Value) & ","
-                        sSQL = sSQL & " @IND_OPER      = " + Funcoes.aspas(RS("IND_OPER").ToString) + ","
-                        sSQL = sSQL & " @IND_EMIT      = " + Funcoes.aspas(RS("IND_EMIT").ToString) + ","
-                        sSQL = sSQL & " @COD_PART      = " + Funcoes.aspas(RS("COD_PART").ToString) + ","
-                        sSQL = sSQL & " @COD_MOD       = " + Funcoes.aspas(RS("COD_MOD").ToString) + ","
-                        sSQL = sSQL & " @SER           = " + Funcoes.aspas(RS("SER").ToString.Trim) + ","
-                        sSQL = sSQL & " @NUM_DOC       = " + NumeroSQL(RS("NUM_DOC").ToString) + ","
-                        sSQL = sSQL & " @ChaveAcessoDOC = " + Funcoes.aspas(RS("CHV_NFE").ToString) + ","
-                        sSQL = sSQL & " @UsuarioImpSPED = " + Funcoes.aspas(UsuarioLogin)
-                        cmd2.CommandText = sSQL
-                        cmd2.ExecuteNonQuery()
-
-                        sSQL = "delete RFDNota1Item"
-                        sSQL = sSQL & " where  RFDNota1Item.CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
-                        sSQL = sSQL & " and    RFDNota1Item.CNPJCPFEmitente = " + Funcoes.aspas(RS("COD_PART").ToString)
-                        sSQL = sSQL & " and    RFDNota1Item.Numero = " + NumeroSQL(RS("NUM_DOC").ToString)
-                        cmd2.CommandText = sSQL
-                        cmd2.ExecuteNonQuery()
-
-                        sSQL = "delete RFDNota1"
-                        sSQL = sSQL & " where	RFDNota1.CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
-                        sSQL = sSQL & " and    RFDNota1.CNPJCPFEmitente = " + Funcoes.aspas(RS("COD_PART").ToString)
-                        sSQL = sSQL & " and    RFDNota1.Numero = " + NumeroSQL(RS("NUM_DOC").ToString)
-                        cmd2.CommandText = sSQL
-                        cmd2.ExecuteNonQuery()
-
-                        sSQL = "update RFDNota1_Buffer SET "
-                        sSQL = sSQL & " Status = " + Funcoes.aspas("P") + ","
-                        sSQL = sSQL & " Motivo = " + Funcoes.aspas("") + ","
-                        sSQL = sSQL & " AcaoAnalisada = " + Funcoes.aspas("I") + ","
-                        sSQL = sSQL & " AcaoEfetivada = " + Funcoes.aspas("S") + ","
-                        sSQL = sSQL & " ModeloDocumento = " + Funcoes.aspas("01") + ","
-                        sSQL = sSQL & " ChaveAcessoNFE = " + Funcoes.aspas("")
-                        sSQL = sSQL & " where Ano = " & Year(txtCompetencia.Value)
-                        sSQL = sSQL & " and Mes  = " & Month(txtCompetencia.Value)
-                        sSQL = sSQL & " and Numero = " + NumeroSQL(RS("NUM_DOC").ToString)
-                        sSQL = sSQL & " and ModeloDocumento = " + NumeroSQL(RS("COD_MOD").ToString)
-                        sSQL = sSQL & " and ChaveAcessoNFE = " + Funcoes.aspas(RS("CHV_NFE").ToString)
-                        If IND_OPER = "0" Then
-                            sSQL = sSQL & " and TipoEntrada = 'X'"
-                        Else
-                            sSQL = sSQL & " and TipoSaida = 'X'"
-                        End If
-                        cmd2.CommandText = sSQL
-                        cmd2.ExecuteNonQuery()
-
-                        'marca a nota como Disponível para ser Importada novamente
-                        sSQL = "update RFDNFE set "
-                        sSQL = sSQL & "Status = 'X', "
-                        sSQL = sSQL & "LogObs = " + Funcoes.aspas("Movido p/ [X] - " & UsuarioLogin & " - " & Format(Now, "dd/MM/yyyy HH:mm") & " (Rotina para bater Apuracao com o Livro)")
-                        sSQL = sSQL & " where CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
-                        sSQL = sSQL & " and CNPJCPFEmitente = " + Funcoes.aspas(RS("COD_PART").ToString)
-                        sSQL = sSQL & " and Serie = " + Funcoes.aspas(RS("SER").ToString.Trim)
-                        sSQL = sSQL & " and Numero = " & Val(RS("NUM_DOC").ToString.Trim)
-                        sSQL = sSQL & " and ChaveAcessoNFE = " + Funcoes.aspas(RS("CHV_NFE").ToString)
-                        cmd2.CommandText = sSQL
-                        cmd2.ExecuteNonQuery()
-                    End While
-                    RS.Close()
-                    iNumDoc = DataGridView1.SelectedRows(I).Cells("NUM_DOC_Livro").Value.ToString.Replace("'", "").Trim
-
                 ElseIf DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim = "Diferença no Valor Contabil: Valor Contabil do Livro Menor que o Valor Contabil Escriturado." _
                 Or DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim = "Diferença no Valor Contabil: Valor Contabil do Livro Maior que o Valor Contabil Escriturado." Then
 
@@ -797,6 +712,86 @@ Partial Public Class TORROREXConferenciaLivroApuracao
                         cmd2.ExecuteNonQuery()
                     End While
                     RS.Close()
+
+                ElseIf DataGridView1.SelectedRows(I).Cells("Motivo").Value.ToString.Trim.Length > 0 Then
+                    '--------------------------------------------------------------------------------------------------------------------------------------------------
+                    'DEMAIS MOTIVOS - EXCLUIR NOTA PARA SER IMPORTADA NOVAMENTE
+                    '
+                    sSQL = " Select distinct b.IND_OPER, b.IND_EMIT, b.COD_MOD, b.COD_PART, b.SER, b.CHV_NFE, b.NUM_DOC "
+                    sSQL = sSQL & " from Buffer_C100 b (NOLOCK)"
+                    sSQL = sSQL & " where	b.Ano = " + Funcoes.aspas(Ano)
+                    sSQL = sSQL & " and	b.Mes = " + Funcoes.aspas(Mes)
+                    sSQL = sSQL & " and	b.CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
+                    sSQL = sSQL & " and	b.IND_OPER = " + Funcoes.aspas(IND_OPER)
+                    sSQL = sSQL & " and	b.COD_PART = " + Funcoes.aspas(DataGridView1.SelectedRows(I).Cells("COD_PART_Livro").Value.ToString.Replace("'", "").Trim)
+                    sSQL = sSQL & " and	b.NUM_DOC = " + Funcoes.aspas(DataGridView1.SelectedRows(I).Cells("NUM_DOC_Livro").Value.ToString.Replace("'", "").Trim)
+                    cmd.CommandText = sSQL
+                    RS = cmd.ExecuteReader
+
+                    While RS.Read
+                        sSQL = "exec PrTurboSPEDExcluirDOC "
+                        sSQL = sSQL & " @CaixaEntrada = " + Funcoes.aspas(CaixaEntrada) + ","
+                        sSQL = sSQL & " @Ano           = " & Year(txtCompetencia.Value) & ","
+                        sSQL = sSQL & " @Mes           = " & Month(txtCompetencia.Value) & ","
+                        sSQL = sSQL & " @IND_OPER      = " + Funcoes.aspas(RS("IND_OPER").ToString) + ","
+                        sSQL = sSQL & " @IND_EMIT      = " + Funcoes.aspas(RS("IND_EMIT").ToString) + ","
+                        sSQL = sSQL & " @COD_PART      = " + Funcoes.aspas(RS("COD_PART").ToString) + ","
+                        sSQL = sSQL & " @COD_MOD       = " + Funcoes.aspas(RS("COD_MOD").ToString) + ","
+                        sSQL = sSQL & " @SER           = " + Funcoes.aspas(RS("SER").ToString.Trim) + ","
+                        sSQL = sSQL & " @NUM_DOC       = " + NumeroSQL(RS("NUM_DOC").ToString) + ","
+                        sSQL = sSQL & " @ChaveAcessoDOC = " + Funcoes.aspas(RS("CHV_NFE").ToString) + ","
+                        sSQL = sSQL & " @UsuarioImpSPED = " + Funcoes.aspas(UsuarioLogin)
+                        cmd2.CommandText = sSQL
+                        cmd2.ExecuteNonQuery()
+
+                        sSQL = "delete RFDNota1Item"
+                        sSQL = sSQL & " where  RFDNota1Item.CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
+                        sSQL = sSQL & " and    RFDNota1Item.CNPJCPFEmitente = " + Funcoes.aspas(RS("COD_PART").ToString)
+                        sSQL = sSQL & " and    RFDNota1Item.Numero = " + NumeroSQL(RS("NUM_DOC").ToString)
+                        cmd2.CommandText = sSQL
+                        cmd2.ExecuteNonQuery()
+
+                        sSQL = "delete RFDNota1"
+                        sSQL = sSQL & " where	RFDNota1.CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
+                        sSQL = sSQL & " and    RFDNota1.CNPJCPFEmitente = " + Funcoes.aspas(RS("COD_PART").ToString)
+                        sSQL = sSQL & " and    RFDNota1.Numero = " + NumeroSQL(RS("NUM_DOC").ToString)
+                        cmd2.CommandText = sSQL
+                        cmd2.ExecuteNonQuery()
+
+                        sSQL = "update RFDNota1_Buffer SET "
+                        sSQL = sSQL & " Status = " + Funcoes.aspas("P") + ","
+                        sSQL = sSQL & " Motivo = " + Funcoes.aspas("") + ","
+                        sSQL = sSQL & " AcaoAnalisada = " + Funcoes.aspas("I") + ","
+                        sSQL = sSQL & " AcaoEfetivada = " + Funcoes.aspas("S") + ","
+                        sSQL = sSQL & " ModeloDocumento = " + Funcoes.aspas("01") + ","
+                        sSQL = sSQL & " ChaveAcessoNFE = " + Funcoes.aspas("")
+                        sSQL = sSQL & " where Ano = " & Year(txtCompetencia.Value)
+                        sSQL = sSQL & " and Mes  = " & Month(txtCompetencia.Value)
+                        sSQL = sSQL & " and Numero = " + NumeroSQL(RS("NUM_DOC").ToString)
+                        sSQL = sSQL & " and ModeloDocumento = " + NumeroSQL(RS("COD_MOD").ToString)
+                        sSQL = sSQL & " and ChaveAcessoNFE = " + Funcoes.aspas(RS("CHV_NFE").ToString)
+                        If IND_OPER = "0" Then
+                            sSQL = sSQL & " and TipoEntrada = 'X'"
+                        Else
+                            sSQL = sSQL & " and TipoSaida = 'X'"
+                        End If
+                        cmd2.CommandText = sSQL
+                        cmd2.ExecuteNonQuery()
+
+                        'marca a nota como Disponível para ser Importada novamente
+                        sSQL = "update RFDNFE set "
+                        sSQL = sSQL & "Status = 'X', "
+                        sSQL = sSQL & "LogObs = " + Funcoes.aspas("Movido p/ [X] - " & UsuarioLogin & " - " & Format(Now, "dd/MM/yyyy HH:mm") & " (Rotina para bater Apuracao com o Livro)")
+                        sSQL = sSQL & " where CaixaEntrada = " + Funcoes.aspas(CaixaEntrada)
+                        sSQL = sSQL & " and CNPJCPFEmitente = " + Funcoes.aspas(RS("COD_PART").ToString)
+                        sSQL = sSQL & " and Serie = " + Funcoes.aspas(RS("SER").ToString.Trim)
+                        sSQL = sSQL & " and Numero = " & Val(RS("NUM_DOC").ToString.Trim)
+                        sSQL = sSQL & " and ChaveAcessoNFE = " + Funcoes.aspas(RS("CHV_NFE").ToString)
+                        cmd2.CommandText = sSQL
+                        cmd2.ExecuteNonQuery()
+                    End While
+                    RS.Close()
+                    iNumDoc = DataGridView1.SelectedRows(I).Cells("NUM_DOC_Livro").Value.ToString.Replace("'", "").Trim
 
                 End If
             Next

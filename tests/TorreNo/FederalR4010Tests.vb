@@ -160,7 +160,7 @@ Public Class FederalR4010Tests
                 Grade.CurrentCell = Grade.Rows(i).Cells("vlrIsento")
                 Grade.Rows(i).Selected = True
 
-                Tela.GetType.GetMethod("DataGridRendIsento_CellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, {Grade, New DataGridViewCellEventArgs(0, i)})
+                Clica(Tela, "DataGridRendIsento_CellClick", Grade, New DataGridViewCellEventArgs(0, i))
 
                 Dim Tipo As ComboBox = Controle(Of ComboBox)(Tela, "cmbtpIsencao")
                 Assert.Equal("9", Tipo.SelectedValue.ToString)
