@@ -26,6 +26,9 @@ Public Class TelasTests
     <Fact>
     Public Sub Alertas_AbreComAsTresLuzesDaImageList()
         Dim Tela As New TelriLor.frmAlertas
+        ' Load starts every panel's timer at 100 ms, and each tick opens an OleDbConnection, which Mono
+        ' lacks. Stopping them as Load ends keeps a slow show from reaching the database.
+        AddHandler Tela.Load, Sub() Membro(Of ComponentModel.IContainer)(Tela, "components").Components.OfType(Of Timer).ToList.ForEach(Sub(Relogio) Relogio.Stop())
         Try
             Using Respostas As New RespostasMensagens(DialogResult.OK)
                 Tela.Show()
