@@ -88,9 +88,10 @@ FimIncrementoDoValorContabil:
                             ' Each pass writes a continuation line in the observations column and
                             ' adds one to ContadorDeLinhas.
                             While Inicio < TextoOriginal.Length
-                                MontaLinha(Mid(TextoOriginal.Replace(vbCrLf, " "), Inicio, Qtde), 109, "")
+                                MontaLinha(Mid(TextoOriginal.Replace(vbCrLf, " "), Inicio, Qtde - Inicio + 1), 109, "")
                                 GravaLinha()
                                 ContadorDeLinhas += 1
+                                RegistroDeSaidas_ConferenciaDasLinhas(PeriodoCorrente)
                                 NovaLinha()
                                 Inicio += 17
                                 Qtde += 17
@@ -138,9 +139,10 @@ FimIncrementoDoValorContabil2:
 
                                 TextoOriginal = ArrLinhas(AdicionalLinha).Item("Observacoes").ToString.Trim
                                 While Inicio < TextoOriginal.Length
-                                    MontaLinha(Mid(ArrLinhas(AdicionalLinha).Item("Observacoes").ToString.Trim, Inicio, Qtde), 109, "")
+                                    MontaLinha(Mid(ArrLinhas(AdicionalLinha).Item("Observacoes").ToString.Trim, Inicio, Qtde - Inicio + 1), 109, "")
                                     GravaLinha()
                                     ContadorDeLinhas += 1
+                                    RegistroDeSaidas_ConferenciaDasLinhas(PeriodoCorrente)
                                     NovaLinha()
                                     Inicio += 18
                                     Qtde += 18

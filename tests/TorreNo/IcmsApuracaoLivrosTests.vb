@@ -64,4 +64,22 @@ Public Class IcmsApuracaoLivrosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RegistroDeSaidas_ObservacaoLongaSaiEmPedacosDe17SemRepetir()
+        ' A late (EXTEMPORANEA) document prints its observations 17 characters a line in column 109.
+        Dim Texto As String = "NOTA-EXTEMPORANEA-REFERENTE-AO-PERIODO-01/2024"
+        Dim Linhas() As System.Data.DataRow = NotaDeSaida()
+        Linhas(0)("NFeReferenciadas") = "EXTEMPORANEA"
+        Linhas(0)("Observacoes") = Texto
+        Using Livro As New TorreNo.LivrosFiscaisBase
+            Dim Tabela As New TorreNo.Relatorio.Livro_E_SDataTable
+            GetType(TorreNo.LivrosFiscaisBase).GetField("Tabela", Membros).SetValue(Livro, Tabela)
+            GetType(TorreNo.LivrosFiscaisBase).GetMethod("RegistroDeSaidas_AdicionaLinha", Membros).Invoke(Livro, New Object() {CDate("05/03/2024"), New System.Data.DataRow() {Linhas(0)}})
+
+            Assert.EndsWith(Mid(Texto, 1, 17), Tabela(0).Texto)
+            Assert.Equal(Mid(Texto, 18, 17), Tabela(1).Texto.Trim)
+            Assert.Equal(Mid(Texto, 35), Tabela(2).Texto.Trim)
+        End Using
+    End Sub
+
 End Class
