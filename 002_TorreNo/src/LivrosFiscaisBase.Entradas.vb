@@ -32,7 +32,7 @@ Partial Public Class LivrosFiscaisBase
 
                 If ds.Tables(0).Rows.Count > 0 Then
                     ContadorDeLinhas = 0
-                    If Pagina = 0 Or Pagina = 2 Then
+                    If Pagina = 0 Then
                         RegistroDeEntradas_CriacaoDeLivro(PeriodoCorrente)
                     Else
                         Pagina += 1

@@ -51,7 +51,7 @@ Partial Public Class TORROREXGadgetLivrosFiscais
                     ' Pagina is 0 on the first month of a run, since the Finally block resets it.
                     ' In that case a new book is opened. Otherwise the month starts on the next
                     ' page of the current book.
-                    If Pagina = 0 Or Pagina = 2 Then
+                    If Pagina = 0 Then
 
                         RegistroDeSaidas_CriacaoDeLivro(PeriodoCorrente)
 
@@ -116,6 +116,14 @@ Partial Public Class TORROREXGadgetLivrosFiscais
                     ' This closes the month's listing: the page is padded, leaving three lines for
                     ' the page summary and the final totals.
                     If ContadorDeLinhas = QtdeLinhasUteis Then
+                        RegistroDeSaidas_Sumario()
+                        ContadorDeLinhas = 0
+                        If Pagina = UltimaFolha - 1 Then
+                            Pagina = Val(txtPrimeiraFolha.Text) - 1
+                        End If
+                        Pagina = Pagina + 1
+                        PagSEQ = PagSEQ + 1
+                        RegistroDeSaidas_Header(PeriodoCorrente)
                         AvancaLinhas(QtdeLinhasUteis - ContadorDeLinhas - 3)
                         RegistroDeSaidas_Sumario()
                         RegistroDeSaidas_Sumario_Final()
@@ -260,6 +268,7 @@ Partial Public Class TORROREXGadgetLivrosFiscais
                 If Pagina = UltimaFolha - PaginaAdicional Then
                     If PaginaAdicional = 1 Then
                         Pagina = Pagina + 1
+                        PagSEQ = PagSEQ + 1
                         RegistroDe_E_S_TermosDe_A_E()
                     End If
                     ContadorDeLinhas = 0

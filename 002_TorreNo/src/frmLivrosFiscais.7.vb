@@ -95,7 +95,7 @@ Partial Public Class frmLivrosFiscais
                     ContadorDeLinhas = 0
 
                     'INICIO DA CRIACAO DAS FOLHAS DO LIVRO
-                    If Pagina = 0 Or Pagina = 2 Then
+                    If Pagina = 0 Then
                         RegistroDeSaidas_CriacaoDeLivro(PeriodoCorrente)
                     Else
                         Pagina += 1
