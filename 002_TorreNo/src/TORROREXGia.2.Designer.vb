@@ -316,6 +316,7 @@ Partial Public Class TORROREXGia
             SQL = SQL & " Local"
             SQL = SQL & " FROM  TORROREXCadDeclaranteGIAST"
             SQL = SQL & " Where CaixaEntrada = ?"
+            cmd.Connection = DB
             cmd.CommandText = SQL
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("CaixaEntrada", If(CaixaEntrada, ""))
@@ -337,11 +338,16 @@ Partial Public Class TORROREXGia
                                   ByVal DDD As String, ByVal Telefone As String, ByVal DDDFax As String,
                                   ByVal Fax As String, ByVal Email As String, ByVal Local As String)
 
+        Dim Trans As System.Data.OleDb.OleDbTransaction = Nothing
+
         Try
 
             DB.ConnectionString = ConnectionStringDB
 
             If DB.State = ConnectionState.Closed Then DB.Open()
+            cmd.Connection = DB
+            Trans = DB.BeginTransaction()
+            cmd.Transaction = Trans
             SQL = "Delete TORROREXCadDeclaranteGIAST "
             SQL = SQL & " Where Caixaentrada = ?"
             cmd.CommandText = SQL
@@ -365,6 +371,7 @@ Partial Public Class TORROREXGia
             cmd.Parameters.AddWithValue("Email", If(Email, ""))
             cmd.Parameters.AddWithValue("Local", If(Local, ""))
             cmd.ExecuteNonQuery()
+            Trans.Commit()
 
         Catch Exp As System.Data.OleDb.OleDbException
             Throw New Exception("Mensagem do Banco de Dados: " & Exp.Message)
@@ -372,6 +379,8 @@ Partial Public Class TORROREXGia
             Throw New Exception("Mensagem: " & Ex.Message)
         Finally
             cmd.Parameters.Clear()
+            cmd.Transaction = Nothing
+            If Trans IsNot Nothing Then Trans.Dispose()
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
