@@ -103,8 +103,10 @@ Partial Public Class TORROREXGia
 
         Catch ex As Data.OleDb.OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            RecalculaApuracao = True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            RecalculaApuracao = True
         Finally
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
