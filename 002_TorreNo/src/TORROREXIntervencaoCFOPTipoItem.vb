@@ -44,6 +44,7 @@ Public Class TORROREXIntervencaoCFOPTipoItem
                 Next
 
                 ' Removes the trailing comma added after the last kept entry.
+                If QuantidadeH002.Length > 0 Then
                 QuantidadeH002 = Mid(QuantidadeH002, 1, QuantidadeH002.Length - 1)
                 Funcoes.PopulaTabelaBasesDormenia(Diversos.ConnectionStringDB2, QuantidadeH002, DataSet)
                 For i1 As Integer = 0 To DataSet.Tables("TabelaBasesSPED").Rows.Count - 1
@@ -55,6 +56,7 @@ Public Class TORROREXIntervencaoCFOPTipoItem
                         lstCaixasEntrada.Items.Add(Mid(DataSet.Tables("TabelaBasesSPED").Rows(i1)("Nome").ToString & Space(40), 1, 40) & "-" & Mid(DataSet.Tables("TabelaBasesSPED").Rows(i1)("CaixaEntrada").ToString & Space(20), 1, 20))
                     End If
                 Next i1
+                End If
             Else
                 Dim DataReferenciaInicial As Date = "2010-12-31"
                 Dim DataReferenciaFinal As Date

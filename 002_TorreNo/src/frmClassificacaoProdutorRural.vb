@@ -59,8 +59,8 @@ Public Class frmClassificacaoProdutorRural
                     LstCaixasEntradaDormenia += Funcoes.aspas(ArrayLstCaixasEntradaDormenia(i).ToString.Trim) & ","
                 End If
             Next
-            ' Drops the trailing comma. At least one entry must have matched, because Mid rejects
-            ' a negative length.
+            ' Drops the trailing comma. With no entry matched, the list of stores stays empty.
+            If LstCaixasEntradaDormenia.Length > 0 Then
             LstCaixasEntradaDormenia = Mid(LstCaixasEntradaDormenia, 1, LstCaixasEntradaDormenia.Length - 1)
             Funcoes.PopulaTabelaBasesDormenia(MySettingsConnectionStringMYGASGER, LstCaixasEntradaDormenia, DataSet)
             For i = 0 To DataSet.Tables("TabelaBasesSPED").Rows.Count - 1
@@ -72,6 +72,7 @@ Public Class frmClassificacaoProdutorRural
                     lstCaixasEntrada.Items.Add(Mid(DataSet.Tables("TabelaBasesSPED").Rows(i)("Nome").ToString() & Space(40), 1, 40) & "-" & Mid(DataSet.Tables("TabelaBasesSPED").Rows(i)("CaixaEntrada").ToString() & Space(20), 1, 20))
                 End If
             Next i
+            End If
         Else
             Dim VigenciaInicioParam As DateTime = CDate("2010-12-31")
             Dim VigenciaFinalParam As DateTime
