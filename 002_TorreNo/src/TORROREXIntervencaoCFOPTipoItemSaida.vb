@@ -45,6 +45,22 @@ Public Class TORROREXIntervencaoCFOPTipoItemSaida
                 Dim LimiteSuperior As New Date
                 LimiteSuperior = CDate("2010-12-31")
                 Funcoes.PopulaTabelaBasesSPEDFilhasComNome(Diversos.ConnectionStringDB2, CaixaEntrada, CaixaEntradaBaseRelacionaProduto, DataSet, LimiteSuperior, LimiteInferior)
+                ' The bases get the columns of PopularGridCentralizador's list, which FormataGrid2
+                ' and the replication read, each with the switch of its own inbox.
+                Dim Bases As DataTable = DataSet.Tables("TabelaBasesSPED").DefaultView.ToTable(False, "Centralizador", "CaixaEntrada", "Nome")
+                Bases.Columns("CaixaEntrada").ColumnName = "Identificacao"
+                Bases.Columns("Nome").ColumnName = "Caixa de Entrada"
+                Bases.Columns.Add("IntervencaoCFOPTipoItemSaida", GetType(String))
+                Using DB2 As New OleDbConnection(MySettingsConnectionStringSPED)
+                    DB2.Open()
+                    For Each Base As DataRow In Bases.Rows
+                        Using cmdBase As New OleDbCommand("SELECT IntervencaoCFOPTipoItemSaida FROM [" & Base("Centralizador").ToString.Replace("]", "]]") & "].dbo.TORROREXCaixaEntrada WHERE Identificacao = ?", DB2)
+                            cmdBase.Parameters.AddWithValue("?", Base("Identificacao").ToString)
+                            Base("IntervencaoCFOPTipoItemSaida") = If(cmdBase.ExecuteScalar(), "").ToString
+                        End Using
+                    Next
+                End Using
+                DataGridView2.DataSource = Bases
             End If
             FormataGrid2()
 
@@ -69,8 +85,8 @@ Public Class TORROREXIntervencaoCFOPTipoItemSaida
             Dim Intervencao As New IntervencaoCFOPTipoItemSaida(MySettingsConnectionStringSPED, CaixaEntrada)
             Dim IntervencaoAtivada As Boolean = Intervencao.VerificarIntervencaoCFOPTipoItemSaida()
             ' RowCount is 0 after Novo or Refresh clears the columns, or when nothing is listed.
-            ' The duplicate check runs only then; with rows listed, the insert goes ahead without
-            ' it.
+            ' The duplicate check runs only then; with rows listed, IncluirRegistro's own count
+            ' refuses a duplicate.
             If DataGridView1.RowCount = 0 Then
                 Dim TemRegistro As Boolean
                 ' The CFOP is the text before the first hyphen, not trimmed here. For example,
