@@ -178,7 +178,7 @@ Partial Public Class TSPED_Relatorio
             MyBase.Columns.Add(Me.columnCOL19)
             Me.columnCOL18 = New Global.System.Data.DataColumn("COL18", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCOL18)
-            Me.columnCOL19.Caption = "COL18"
+            Me.columnCOL19.Caption = "COL19"
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
