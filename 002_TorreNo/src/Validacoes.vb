@@ -56,7 +56,7 @@ Public Class Validacoes
             ProgressBar1.Visible = True
 
             ' Value runs from 0 to Count - 1, the same range as the loop index.
-            ProgressBar1.Maximum = DataGridViewValidacao.Rows.Count - 1
+            ProgressBar1.Maximum = Math.Max(DataGridViewValidacao.Rows.Count - 1, 0)
 
             For wcont As Integer = 0 To DataGridViewValidacao.Rows.Count - 1
 
@@ -589,15 +589,22 @@ Public Class Validacoes
 
                     ' CalculaPIS and CalculaCOFINS change the CST to 73 on this same row (Registro
                     ' was taken from Rows(wcont)). This block writes that CST to the database,
-                    ' blanks CodCred and NatBCCred, and sets both credit flags to "N", so the
-                    ' stored row agrees with the zeroed amounts.
+                    ' blanks CodCred and NatBCCred when both CSTs are 73, and sets to "N" the
+                    ' credit flag of each tax whose CST is 73, so the stored row agrees with the
+                    ' zeroed amounts.
                     If DataGridViewValidacao.Rows(wcont).Cells("C170_CST_PIS").Value.ToString.Trim = "73" Or DataGridViewValidacao.Rows(wcont).Cells("C170_CST_COFINS").Value.ToString.Trim = "73" Then
                         SQL = SQL & "C170_CST_PIS = " & Funcoes.aspas(DataGridViewValidacao.Rows(wcont).Cells("C170_CST_PIS").Value.ToString.Trim) & ","
                         SQL = SQL & "C170_CST_COFINS = " & Funcoes.aspas(DataGridViewValidacao.Rows(wcont).Cells("C170_CST_COFINS").Value.ToString.Trim) & ","
-                        SQL = SQL & "CodCred = '',"
-                        SQL = SQL & "NatBCCred = '',"
-                        SQL = SQL & "RF_TomarCreditoPIS = " & Funcoes.aspas("N") & ","
-                        SQL = SQL & "RF_TomarCreditoCOFINS = " & Funcoes.aspas("N") & ","
+                        If DataGridViewValidacao.Rows(wcont).Cells("C170_CST_PIS").Value.ToString.Trim = "73" And DataGridViewValidacao.Rows(wcont).Cells("C170_CST_COFINS").Value.ToString.Trim = "73" Then
+                            SQL = SQL & "CodCred = '',"
+                            SQL = SQL & "NatBCCred = '',"
+                        End If
+                        If DataGridViewValidacao.Rows(wcont).Cells("C170_CST_PIS").Value.ToString.Trim = "73" Then
+                            SQL = SQL & "RF_TomarCreditoPIS = " & Funcoes.aspas("N") & ","
+                        End If
+                        If DataGridViewValidacao.Rows(wcont).Cells("C170_CST_COFINS").Value.ToString.Trim = "73" Then
+                            SQL = SQL & "RF_TomarCreditoCOFINS = " & Funcoes.aspas("N") & ","
+                        End If
                     End If
 
                 End If
@@ -663,9 +670,9 @@ Public Class Validacoes
 
                 NumDoc = DataGridViewValidacao.Rows(wcont).Cells("NUM_DOC").Value.ToString.Trim
 
-                If lstNumDoc.IndexOf(NumDoc & ",") = -1 Then
+                If ("," & lstNumDoc).IndexOf("," & NumDoc & ",") = -1 Then
                     ' The list holds Val of NUM_DOC so it can go into the SQL IN without quotes.
-                    ' The membership test uses the trimmed text with a trailing comma.
+                    ' The membership test uses the trimmed text enclosed in commas.
                     lstNumDoc = lstNumDoc & Val(DataGridViewValidacao.Rows(wcont).Cells("NUM_DOC").Value.ToString.Trim) & ","
                 End If
 
@@ -761,7 +768,7 @@ Public Class Validacoes
             ' the final status only after a refresh.
             Dim Msg As String = "Faça o Refresh Para Visualizar os Registros:" & vbNewLine
             Msg = Msg & vbNewLine & "Qtde. Total de Registros Corretos desta Validação: " & RegistrosCorretos
-            Msg = Msg & vbNewLine & "Qtde. Total de Registros Para Intervenção desta Validação: " & RegistrosInconsistentes + Cont
+            Msg = Msg & vbNewLine & "Qtde. Total de Registros Para Intervenção desta Validação: " & RegistrosInconsistentes
             MsgBox(Msg)
 
             ExecutouServico = True
@@ -913,7 +920,7 @@ Public Class Validacoes
                 Registro.Cells("C470_VL_COFINS").Value = Format(Val(Registro.Cells("C470_VL_ITEM").Value.ToString.Replace(",", ".")) * Val(Registro.Cells("C485_ALIQ_COFINS").Value.ToString.Replace(",", ".")) / 100, "###########0.00")
                 Registro.Cells("C485_QUANT_BC_COFINS").Value = "0,00"
             ElseIf Val(Registro.Cells("C485_ALIQ_COFINS_QUANT").Value.ToString.Replace(",", ".")) <> 0 Then
-                Registro.Cells("C485_QUANT_BC_COFINS").Value = Registro.Cells("C170_QTD").Value
+                Registro.Cells("C485_QUANT_BC_COFINS").Value = Registro.Cells("C470_QTD").Value
                 Registro.Cells("C470_VL_COFINS").Value = Format((Val(Registro.Cells("C485_QUANT_BC_COFINS").Value.ToString.Replace(",", ".")) * Val(Registro.Cells("C485_ALIQ_COFINS_QUANT").Value.ToString.Replace(",", "."))), "###########0.00")
             Else
                 Registro.Cells("C470_VL_COFINS").Value = "0,00"
