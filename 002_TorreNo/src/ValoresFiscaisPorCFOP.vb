@@ -275,9 +275,9 @@ Public Class ValoresFiscaisPorCFOP
             SQL = SQL & "										  ),"
             SQL = SQL & "			VL_BC_ICMS		= sum(b.C170_VL_BC_ICMS),"
             SQL = SQL & "			VL_ICMS			= sum(b.C170_VL_ICMS),"
-            SQL = SQL & "			VL_RED_BC		= sum( case when b.C170_VL_ITEM > b.C170_VL_BC_ICMS and b.C170_VL_BC_ICMS > 0 then b.C170_VL_ITEM - b.C170_VL_BC_ICMS else 0 end ),"
+            SQL = SQL & "			BaseCalculoST	= 0,"
             SQL = SQL & "			ValorICMSST		= 0,"
-            SQL = SQL & "			ValorReducao	= 0,"
+            SQL = SQL & "			ValorReducao	= sum( case when b.C170_VL_ITEM > b.C170_VL_BC_ICMS and b.C170_VL_BC_ICMS > 0 then b.C170_VL_ITEM - b.C170_VL_BC_ICMS else 0 end ),"
             SQL = SQL & "			ValorIPI		= 0"
             SQL = SQL & "	from	Buffer_C100 b (nolock)"
             ' Models 07, 08 and 57 exclude the same COD_SIT values as the 01/55/65 block.
@@ -355,10 +355,14 @@ Public Class ValoresFiscaisPorCFOP
             ' The filled DataSets are fields, so the grid stays bound to the same object
             ' across calls.
             If Tipo = "E" Then
+                dgv.DataSource = Nothing
+                DataSetEntrada.Reset()
                 dtAdapter.Fill(DataSetEntrada, "TabelaEntrada")
                 dgv.DataSource = DataSetEntrada
                 dgv.DataMember = "TabelaEntrada"
             ElseIf Tipo = "S" Then
+                dgv.DataSource = Nothing
+                DataSetSaida.Reset()
                 dtAdapter.Fill(DataSetSaida, "TabelaSaida")
                 dgv.DataSource = DataSetSaida
                 dgv.DataMember = "TabelaSaida"
@@ -591,9 +595,9 @@ Public Class ValoresFiscaisPorCFOP
             SQL = SQL & "										  ),"
             SQL = SQL & "			VL_BC_ICMS		= sum(b.C170_VL_BC_ICMS),"
             SQL = SQL & "			VL_ICMS			= sum(b.C170_VL_ICMS),"
-            SQL = SQL & "			VL_RED_BC		= sum( case when b.C170_VL_ITEM > b.C170_VL_BC_ICMS and b.C170_VL_BC_ICMS > 0 then b.C170_VL_ITEM - b.C170_VL_BC_ICMS else 0 end ),"
+            SQL = SQL & "			BaseCalculoST	= 0,"
             SQL = SQL & "			ValorICMSST		= 0,"
-            SQL = SQL & "			ValorReducao	= 0,"
+            SQL = SQL & "			ValorReducao	= sum( case when b.C170_VL_ITEM > b.C170_VL_BC_ICMS and b.C170_VL_BC_ICMS > 0 then b.C170_VL_ITEM - b.C170_VL_BC_ICMS else 0 end ),"
             SQL = SQL & "			ValorIPI		= 0"
             SQL = SQL & "	from	Buffer_C100 b (nolock)"
             SQL = SQL & "	where	b.COD_MOD IN ('07', '08', '57')"
@@ -669,10 +673,14 @@ Public Class ValoresFiscaisPorCFOP
             dtAdapter.SelectCommand = cmd
 
             If Tipo = "E" Then
+                dgv.DataSource = Nothing
+                DataSetEntrada.Reset()
                 dtAdapter.Fill(DataSetEntrada, "TabelaEntrada")
                 dgv.DataSource = DataSetEntrada
                 dgv.DataMember = "TabelaEntrada"
             ElseIf Tipo = "S" Then
+                dgv.DataSource = Nothing
+                DataSetSaida.Reset()
                 dtAdapter.Fill(DataSetSaida, "TabelaSaida")
                 dgv.DataSource = DataSetSaida
                 dgv.DataMember = "TabelaSaida"
