@@ -182,7 +182,7 @@ Partial Public Class frmA100
             cmbCodContribuicao.Enabled = True
             cmbCodContribuicao.SelectedIndex = 1
         End If
-        cmbIND_EMIT.SelectedIndex = 0
+        If Mid(cmbIND_OPER.Text, 1, 1) <> "0" Then cmbIND_EMIT.SelectedIndex = 0
     End Sub
 
     Private Sub LimpaTela()

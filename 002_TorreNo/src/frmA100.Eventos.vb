@@ -10,7 +10,6 @@ Partial Public Class frmA100
         LimpaTela()
         CriaColunasItens()
         If cmbIND_OPER.Items.Count > 0 Then cmbIND_OPER.SelectedIndex = 0
-        If cmbIND_EMIT.Items.Count > 0 Then cmbIND_EMIT.SelectedIndex = 0
         If cmbIND_PGTO.Items.Count > 0 Then cmbIND_PGTO.SelectedIndex = 0
         gp.Enabled = True
     End Sub

@@ -30,6 +30,20 @@ Public Class FederalNotaServicoA100Tests
         End Try
     End Sub
 
+    ''' <summary>A service contracted by the establishment (an entry) is issued by third parties.</summary>
+    <Fact>
+    Public Sub A100_ServicoContratado_PoeEmissaoDeTerceiros()
+        Dim Tela As TorreNo.frmA100 = AbreA100()
+        Try
+            Dim Operacao As ComboBox = Controle(Of ComboBox)(Tela, "cmbIND_OPER")
+            Operacao.SelectedIndex = 1
+            Operacao.SelectedIndex = 0
+            Assert.StartsWith("1-", Controle(Of ComboBox)(Tela, "cmbIND_EMIT").Text)
+        Finally
+            Tela.Close()
+        End Try
+    End Sub
+
     ''' <summary>A new item starts at zero; a base and rate typed give the tax (1000 x 1,65% = 16,50).</summary>
     <Fact>
     Public Sub A100_ItemNovo_BaseVezesAliquotaDaOPIS()
