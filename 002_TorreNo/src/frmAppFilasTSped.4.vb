@@ -282,6 +282,7 @@ Partial Public Class frmAppFilasTSped
 
         ' This runs for every cell as it is painted and gives the whole row the processing log as
         ' its tooltip.
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         Dim gridCell As DataGridViewCell = DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex)
         gridCell.ToolTipText = DataGridView1.Rows(e.RowIndex).Cells("LogResultadoProcessamento").Value.ToString()
 

@@ -251,6 +251,7 @@ Partial Public Class frmAppFilasTSped_Preto
     ''' </summary>
     Private Sub DataGridView1_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridView1.CellFormatting
 
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
         Dim Cell = DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex)
         Cell.ToolTipText = DataGridView1.Rows(e.RowIndex).Cells("LogResultadoProcessamento").Value.ToString()
 
