@@ -551,8 +551,10 @@ Partial Public Class frmAppFilasTSped
 
             ' Only the first row's QtdeNaFrente is read. The note appears only when both that
             ' count and the pending total are non-zero. When the column exists but either is zero,
-            ' both labels keep whatever they showed before.
+            ' or there are no rows, the note is hidden.
             If dtMain.Columns.Contains("QtdeNaFrente") Then
+                lblPendente.Text = "Pendente:"
+                lblQtdeAntes.Visible = False
                 If dtMain.Rows.Count <> 0 Then
                     If Val(dtMain.Rows(0)("QtdeNaFrente").ToString) <> 0 And barPendente.Value <> 0 Then
                         lblPendente.Text = "(*) Pendente:"
@@ -715,6 +717,8 @@ Inicio:
                 ' the indexes of unvisited rows stable.
                 For i As Integer = dtMaiorAging.Rows.Count - 1 To 0 Step -1
 
+                    Dim Encontrou As Boolean = False
+
                     For ii As Integer = 0 To Me.cmbCaixaEntrada.Items.Count - 1 Step 1
 
                         ' The last "-"-separated part of the combo item is compared with the first
@@ -722,15 +726,14 @@ Inicio:
                         If Me.cmbCaixaEntrada.Items(ii).ToString.Split("-")(Me.cmbCaixaEntrada.Items(ii).ToString.Split("-").Length - 1) = dtMaiorAging.Rows(i)("CaixaEntrada").ToString.Trim.Split(" ")(0) Then
                             Me.cmbCaixaEntrada.SelectedIndex = ii
                             Achou = True
+                            Encontrou = True
                         End If
-
-                        If Not Achou Then
-                            dtMaiorAging.Rows.RemoveAt(i)
-                        End If
-
-                        Achou = False
 
                     Next
+
+                    If Not Encontrou Then
+                        dtMaiorAging.Rows.RemoveAt(i)
+                    End If
 
                 Next
 
@@ -751,9 +754,10 @@ Inicio:
             TSPED2.PopularCaixaEntrada(Diversos.ConnectionStringDB2, Diversos.UsuarioLogin, Diversos.AdminUser, Me.cmbCaixaEntrada, Me.cmbCentralizador.Text.Split("-")(Me.cmbCentralizador.Text.Split("-").Length - 1), True)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
 
         Finally
-            ' This runs after success or after any exception. The Catch shows no message, so a
+            ' This runs after success or after any exception. The Catch shows the error, and a
             ' failed refresh keeps whatever counts were set before the failure.
             Me.btnRefreshDashboard.Enabled = True
             chkHabilitarAutoRefreshDashTicketTSPED.Enabled = True

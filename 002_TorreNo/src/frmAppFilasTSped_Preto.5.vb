@@ -602,6 +602,7 @@ Again:
             If PerfilUsuario = "6" Then '    OPERADOR
 
                 Dim SelecionouCaixaDOAplicativo As Boolean = False
+                Dim AchouCaixaDOAplicativo As Boolean = False
 
                 ' The rows are walked from last to first, so RemoveAt(h) never shifts a row that
                 ' has not been visited yet. When several rows match, the selection made for row 0
@@ -615,6 +616,7 @@ Again:
                         If CXEntr(cmbCaixaEntrada.Items(j).ToString.Split("-").Length - 1) = DTDadosTop10.Rows(h)("CaixaEntrada").ToString.Trim.Split(" ")(0) Then
                             cmbCaixaEntrada.SelectedIndex = j
                             SelecionouCaixaDOAplicativo = True
+                            AchouCaixaDOAplicativo = True
                         End If
                     Next
                     If Not SelecionouCaixaDOAplicativo Then
@@ -625,7 +627,7 @@ Again:
                     SelecionouCaixaDOAplicativo = False
                 Next
 
-                If SelecionouCaixaDOAplicativo Then cmbCaixaEntrada.SelectedIndex = 0
+                If AchouCaixaDOAplicativo Then cmbCaixaEntrada.SelectedIndex = 0
 
             End If
 
