@@ -56,6 +56,8 @@ Partial Public Class frmAppFilasTSped
 
         Catch ex As Exception
 
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+
         Finally
 
             ' Runs whether or not the refresh throws, so the cursor is always restored.
@@ -116,6 +118,8 @@ Partial Public Class frmAppFilasTSped
 
         Catch ex As Exception
 
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+
         Finally
 
             Me.Cursor = Cursors.Default
@@ -171,6 +175,8 @@ Partial Public Class frmAppFilasTSped
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
 
         Finally
 
@@ -228,6 +234,8 @@ Partial Public Class frmAppFilasTSped
 
         Catch ex As Exception
 
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+
         Finally
 
             Me.Cursor = Cursors.Default
@@ -284,6 +292,8 @@ Partial Public Class frmAppFilasTSped
 
         Catch ex As Exception
 
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+
         Finally
 
             Me.Cursor = Cursors.Default
@@ -339,6 +349,8 @@ Partial Public Class frmAppFilasTSped
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
 
         Finally
 
