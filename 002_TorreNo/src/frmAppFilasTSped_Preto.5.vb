@@ -455,6 +455,8 @@ Partial Public Class frmAppFilasTSped_Preto
             ' The queue-ahead count is read only from the first row. The "(*)" label and note are
             ' shown only when that count is nonzero and there is at least one pending ticket.
             If DTDados.Columns.Contains("QtdeNaFrente") Then
+                lblPendente.Text = "Pendente:"
+                lblQtdeAntes.Visible = False
                 If DTDados.Rows.Count <> 0 Then
                     If Val(DTDados.Rows(0)("QtdeNaFrente").ToString) <> 0 And barPendente.Value <> 0 Then
                         lblPendente.Text = "(*) Pendente:"
@@ -463,7 +465,7 @@ Partial Public Class frmAppFilasTSped_Preto
                     End If
                 End If
             Else
-                ' The plain label and the hidden note apply only when the query returned no
+                ' The plain label and the hidden note also apply when the query returned no
                 ' QtdeNaFrente column.
                 lblPendente.Text = "Pendente:"
                 lblQtdeAntes.Visible = False
@@ -642,6 +644,7 @@ Again:
             objTSpedCaixa.PopularCaixaEntrada(ConnectionStringDB2, UsuarioLogin, AdminUser, cmbCaixaEntrada, cmbCentralizador.Text.Split("-")(cmbCentralizador.Text.Split("-").Length - 1), True)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         Finally
             ' This runs even when an exception was caught, so the controls disabled at the start
             ' are always re-enabled.
