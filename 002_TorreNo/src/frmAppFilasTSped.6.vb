@@ -522,13 +522,15 @@ Partial Public Class frmAppFilasTSped
             strWhere = ""
 
             ' These six patterns define a server execution error. Hiding data errors keeps only
-            ' rows matching one of them. The list must stay identical to the negated one below.
+            ' rows matching one of them, and rows with an empty log. The list must stay identical
+            ' to the negated one below.
             strWhere = strWhere & " LogResultadoProcessamento like '%deadlocked%'"
             strWhere = strWhere & " OR LogResultadoProcessamento like '%Constraint%'"
             strWhere = strWhere & " OR LogResultadoProcessamento like '%timeout%'"
             strWhere = strWhere & " OR LogResultadoProcessamento like '%result code%'"
             strWhere = strWhere & " OR LogResultadoProcessamento like '%ConnectionRead%'"
             strWhere = strWhere & " OR LogResultadoProcessamento like '%ConnectionOpen%'"
+            strWhere = strWhere & " OR LogResultadoProcessamento = ''"
             strWhere = strWhere & " "
 
             dv.RowFilter = strWhere

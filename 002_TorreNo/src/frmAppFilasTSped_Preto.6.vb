@@ -11,7 +11,7 @@ Partial Public Class frmAppFilasTSped_Preto
             Exit Sub
         End If
 
-        ' Any failure only ends the handler without a message. The Finally block still restores
+        ' Any failure shows its message and ends the handler. The Finally block still restores
         ' the cursor.
         Try
             'campos da tela
@@ -57,6 +57,7 @@ Partial Public Class frmAppFilasTSped_Preto
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
             'campos da tela
@@ -116,6 +117,7 @@ Partial Public Class frmAppFilasTSped_Preto
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
             'campos da tela
@@ -170,6 +172,7 @@ Partial Public Class frmAppFilasTSped_Preto
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
             'campos da tela
@@ -224,6 +227,7 @@ Partial Public Class frmAppFilasTSped_Preto
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
             'campos da tela
@@ -278,6 +282,7 @@ Partial Public Class frmAppFilasTSped_Preto
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
             'campos da tela
@@ -332,6 +337,7 @@ Partial Public Class frmAppFilasTSped_Preto
             TabControl1.SelectedTab = tabGRID
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
             'campos da tela
@@ -474,7 +480,7 @@ Partial Public Class frmAppFilasTSped_Preto
 
                 XSelect = ""
                 ' Hiding data errors keeps only rows whose log matches one of these server-side
-                ' patterns. Rows with an empty log are hidden as well.
+                ' patterns. Rows with an empty log stay visible as well.
                 XSelect &= " LogResultadoProcessamento like '%deadlocked%'"
                 XSelect &= " OR LogResultadoProcessamento like '%Constraint%'"
                 XSelect &= " OR LogResultadoProcessamento like '%timeout%'"
@@ -482,6 +488,7 @@ Partial Public Class frmAppFilasTSped_Preto
 
                 XSelect &= " OR LogResultadoProcessamento like '%ConnectionRead%'"
                 XSelect &= " OR LogResultadoProcessamento like '%ConnectionOpen%'"
+                XSelect &= " OR LogResultadoProcessamento = ''"
                 XSelect &= " "
                 vs2.RowFilter = XSelect
 
