@@ -66,9 +66,9 @@ Partial Public Class frmAppFilasTSped_Preto
                 sql = sql & " and exists (select * from TORROREXUsuariosAdminCaixasEntradas u (nolock)"
                 sql = sql & " where u.CPF = ?"
                 ' OleDb binds parameters by position, not name. Each AddWithValue must come in the
-                ' same order as its "?" in the SQL text. Note that the filter value is Usuarios,
-                ' not the CPF argument.
-                Comando.Parameters.AddWithValue("CPF", If(Usuarios, ""))
+                ' same order as its "?" in the SQL text. The filter value is the CPF argument, or
+                ' the login in Usuarios when the caller has no CPF to give.
+                Comando.Parameters.AddWithValue("CPF", If(String.IsNullOrEmpty(CPF), If(Usuarios, ""), CPF))
                 sql = sql & " and u.Centralizador = e.Centralizador"
                 sql = sql & " and u.CaixaEntrada = e.Identificacao"
                 If Not (cmbCentralizador.Text = "<Todos>") Then
