@@ -22,8 +22,9 @@ Partial Public Class frmApuracaoICMS
             MSG = MSG & vbCrLf & "Se esta Importação é feita também para atender a obrigação do EFD/ICMS, importar com esta condição implica que NÃO SERÃO FEITAS verificações que Ajudam Garantir a integridade do processamento para o PVA."
             MSG = MSG & vbCrLf & "Deseja Prosseguir ?"
             ' DefaultButton2 makes No the default, so pressing Enter does not continue without the
-            ' checks. Answering No only skips the remaining Load steps.
+            ' checks. Answering No closes the form without running the remaining Load steps.
             If MsgBox(MSG, MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then
+                Close()
                 Exit Sub
             End If
         End If
