@@ -135,6 +135,7 @@ Partial Public Class frmApuracaoICMS
 
         Dim Apur As ApuracaoICMS = New ApuracaoICMS(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
         Dim oFeriados As Feriados = New Feriados(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR)
+        Dim calculoFalhou As Boolean = False
 
         Try
             Apur.PopulaGridTotais(dtgEntrada, "E", Format(dtpCompetencia.Value.Month, "00"), Format(dtpCompetencia.Value.Year, "0000"))
@@ -147,8 +148,8 @@ Partial Public Class frmApuracaoICMS
 
             ' Fills Descricao from the first cmbCFOP item whose value matches the CFOP. Only the
             ' text between the first and second hyphen is kept. Text with no hyphen raises an
-            ' index error, and so does an empty CFOP cell. The Catch below reports it, but the
-            ' code after the Try still runs.
+            ' index error, and so does an empty CFOP cell. The Catch below reports it, and the
+            ' GIA, the log and the status update after the Try are then skipped.
             For i As Integer = 0 To dtgEntrada.Rows.Count - 1
                 For j As Integer = 0 To cmbCFOP.Items.Count - 1
                     item = DirectCast(cmbCFOP.Items(j), ComboItem.ItemTextValue)
@@ -316,6 +317,7 @@ Partial Public Class frmApuracaoICMS
                 txtCOD_REC.Text = Cod_Receita
             End If
         Catch ex As Exception
+            calculoFalhou = True
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "MENSAGEM DE ERRO")
         End Try
 
@@ -340,6 +342,8 @@ Partial Public Class frmApuracaoICMS
             End If
         End If
 
+        If calculoFalhou Then Exit Sub
+
         If Not (OperacaoProibida = True) Then
             'Para gerar a GIA, é necessário que esteja calculado o Livro de ICMS
             ANO = Format(dtpCompetencia.Value.Year, "0000")
@@ -354,7 +358,7 @@ Partial Public Class frmApuracaoICMS
             End If
         End If
 
-        ' Written after both successful and failed calculations. Early exits above skip it.
+        ' Written only when the calculation did not throw. Early exits above skip it.
         DadosSpedTemp.LEVAR_GravaLogOperacoes(Now, MySettingsUsuarioLogin, "Cálculo da Apuração de ICMS", "C", "Calculo da Apuração de ICMS.")
 
         Dim TSPEDCompetencia As New TSPEDCompetencia(ConnectionStringSPED)
