@@ -111,6 +111,7 @@ Partial Public Class frmApuracaoICMS
 
                     If E220.ExcluirRegistroE250 = False Then
                         MsgBox("Exclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
+                        Exit Sub
                     End If
                     dtgE250.Rows.RemoveAt(dtgE250.CurrentCell.RowIndex)
                 End If
@@ -184,16 +185,15 @@ Partial Public Class frmApuracaoICMS
 
             RelatorioCrystal.SetDataSource(dsdados)
 
-            ' Each formula is a Crystal string literal wrapped in single quotes. A value that
-            ' contains a single quote, such as a name or address, ends the literal early and the
-            ' formula no longer parses.
+            ' Each formula is a Crystal string literal wrapped in single quotes. Single quotes in
+            ' the city, address and name are doubled so the literal stays intact.
             RelatorioCrystal.DataDefinition.FormulaFields("Competencia").Text = "'" & Mess & "/" & AnoCompetencia & "'"
             RelatorioCrystal.DataDefinition.FormulaFields("Movimento").Text = "'Entradas'"
             RelatorioCrystal.DataDefinition.FormulaFields("StatusCompetencia").Text = "'" & Status & "'"
-            RelatorioCrystal.DataDefinition.FormulaFields("CIDADE").Text = "'" & CaixaEntradaUtilitario.Cidade & "'"
-            RelatorioCrystal.DataDefinition.FormulaFields("ENDERECO").Text = "'" & CaixaEntradaUtilitario.Endereco & "'"
+            RelatorioCrystal.DataDefinition.FormulaFields("CIDADE").Text = "'" & CaixaEntradaUtilitario.Cidade.Replace("'", "''") & "'"
+            RelatorioCrystal.DataDefinition.FormulaFields("ENDERECO").Text = "'" & CaixaEntradaUtilitario.Endereco.Replace("'", "''") & "'"
             RelatorioCrystal.DataDefinition.FormulaFields("INSESTADUAL").Text = "'" & CaixaEntradaUtilitario.IE & "'"
-            RelatorioCrystal.DataDefinition.FormulaFields("RAZAOSOCIAL").Text = "'" & CaixaEntradaUtilitario.Nome & "'"
+            RelatorioCrystal.DataDefinition.FormulaFields("RAZAOSOCIAL").Text = "'" & CaixaEntradaUtilitario.Nome.Replace("'", "''") & "'"
             RelatorioCrystal.DataDefinition.FormulaFields("CNPJ").Text = "'" & CaixaEntradaUtilitario.Identificacao & "'"
 
             Dim Titulo As String = "1 - Relatório Para Conferência do ST e IPI Destacado nas Notas"
@@ -272,10 +272,10 @@ Partial Public Class frmApuracaoICMS
             RelatorioCrystal.DataDefinition.FormulaFields("Competencia").Text = "'" & Mess & "/" & AnoCompetencia & "'"
             RelatorioCrystal.DataDefinition.FormulaFields("Movimento").Text = "'Saidas'"
             RelatorioCrystal.DataDefinition.FormulaFields("StatusCompetencia").Text = "'" & Status & "'"
-            RelatorioCrystal.DataDefinition.FormulaFields("CIDADE").Text = "'" & CaixaEntradaUtilitario.Cidade & "'"
-            RelatorioCrystal.DataDefinition.FormulaFields("ENDERECO").Text = "'" & CaixaEntradaUtilitario.Endereco & "'"
+            RelatorioCrystal.DataDefinition.FormulaFields("CIDADE").Text = "'" & CaixaEntradaUtilitario.Cidade.Replace("'", "''") & "'"
+            RelatorioCrystal.DataDefinition.FormulaFields("ENDERECO").Text = "'" & CaixaEntradaUtilitario.Endereco.Replace("'", "''") & "'"
             RelatorioCrystal.DataDefinition.FormulaFields("INSESTADUAL").Text = "'" & CaixaEntradaUtilitario.IE & "'"
-            RelatorioCrystal.DataDefinition.FormulaFields("RAZAOSOCIAL").Text = "'" & CaixaEntradaUtilitario.Nome & "'"
+            RelatorioCrystal.DataDefinition.FormulaFields("RAZAOSOCIAL").Text = "'" & CaixaEntradaUtilitario.Nome.Replace("'", "''") & "'"
             RelatorioCrystal.DataDefinition.FormulaFields("CNPJ").Text = "'" & CaixaEntradaUtilitario.Identificacao & "'"
 
             Dim Titulo As String = "2 - Relatório Para Conferência do ST e IPI Destacado nas Notas"
@@ -305,11 +305,12 @@ Partial Public Class frmApuracaoICMS
             ' Cancelling the box returns "", which is treated as zero. The loop ends only on a
             ' non-zero value or a confirmed zero; declining the zero prompts again.
             SaldoCredorICMS = InputBox("Entre com o Saldo Credor para o ICMS:", "SALDO CREDOR ICMS", "")
-            ' The comma is turned into a dot because Val only reads a dot as decimal point. Val
-            ' stops at the second dot, so "1.234,56" becomes 1.234 and then "1.23". Format uses
-            ' the current culture's separator, so under pt-BR 12.5 comes out as "12,50". That is
-            ' why the check below replaces the comma again.
-            SaldoCredorICMS = Format(Val(SaldoCredorICMS.Trim.Replace(",", ".")), "#0.00")
+            ' The comma is turned into a dot because Val only reads a dot as decimal point. When
+            ' a comma is present, dots are thousands separators and are dropped first, so
+            ' "1.234,56" becomes 1234.56. Format uses the current culture's separator, so under
+            ' pt-BR 12.5 comes out as "12,50". That is why the check below replaces the comma
+            ' again.
+            SaldoCredorICMS = Format(Val(If(SaldoCredorICMS.Contains(","), SaldoCredorICMS.Trim.Replace(".", "").Replace(",", "."), SaldoCredorICMS.Trim)), "#0.00")
             If Val(SaldoCredorICMS.Trim.Replace(",", ".")) = 0 Then
                 Dim Confirmar As Boolean = MsgBox("Valor do ICMS Foi Informado ZERO. Confirma?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") <> MsgBoxResult.No
                 If Confirmar = True Then
@@ -323,7 +324,7 @@ Partial Public Class frmApuracaoICMS
         Dim SaldoCredorIPI As String
         Do
             SaldoCredorIPI = InputBox("Entre com o Saldo Credor para o IPI:", "SALDO CREDOR IPI", "")
-            SaldoCredorIPI = Format(Val(SaldoCredorIPI.Trim.Replace(",", ".")), "#0.00")
+            SaldoCredorIPI = Format(Val(If(SaldoCredorIPI.Contains(","), SaldoCredorIPI.Trim.Replace(".", "").Replace(",", "."), SaldoCredorIPI.Trim)), "#0.00")
             If Val(SaldoCredorIPI.Trim.Replace(",", ".")) = 0 Then
                 Dim Confirmar As Boolean = MsgBox("Valor do IPI Foi Informado ZERO. Confirma?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") <> MsgBoxResult.No
                 If Confirmar = True Then
@@ -404,7 +405,7 @@ Partial Public Class frmApuracaoICMS
             If String.IsNullOrEmpty(SaldoCredorICMSST) Then
                 Exit Sub
             End If
-            SaldoCredorICMSST = Format(Val(SaldoCredorICMSST.Trim.Replace(",", ".")), "#0.00")
+            SaldoCredorICMSST = Format(Val(If(SaldoCredorICMSST.Contains(","), SaldoCredorICMSST.Trim.Replace(".", "").Replace(",", "."), SaldoCredorICMSST.Trim)), "#0.00")
             If Val(SaldoCredorICMSST.Trim.Replace(",", ".")) = 0 Then
                 Dim Confirmar As Boolean = MsgBox("Valor do ICMS - ST Foi Informado ZERO. Confirma?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") <> MsgBoxResult.No
                 If Confirmar = False Then
