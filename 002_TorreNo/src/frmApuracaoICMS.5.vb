@@ -229,9 +229,12 @@ Partial Public Class frmApuracaoICMS
                         Regsitro_E111_para_DAICMS.ANO = Format(dtpCompetencia.Value.Year, "0000")
 
                         ' Dt_vencimento must hold only a day. For example, day "10" with
-                        ' competência month 05 gives "10/06/yyyy" (the following month). That
-                        ' string goes to RetornaVencimentoUtil.
-                        Regsitro_E111_para_DAICMS.DT_VCTO = oFeriados.RetornaVencimentoUtil(Dt_vencimento + "/" + Format(dtpCompetencia.Value.AddMonths(1), "MM/yyyy"))
+                        ' competência month 05 gives 10/06/yyyy (the following month). A day that
+                        ' month lacks, such as 31 in June, becomes its last day. That date goes to
+                        ' RetornaVencimentoUtil.
+                        Dim MesVencimento As Date = dtpCompetencia.Value.AddMonths(1)
+                        Dim DataVencimento As Date = New Date(MesVencimento.Year, MesVencimento.Month, Math.Min(CInt(Val(Dt_vencimento)), Date.DaysInMonth(MesVencimento.Year, MesVencimento.Month)))
+                        Regsitro_E111_para_DAICMS.DT_VCTO = oFeriados.RetornaVencimentoUtil(DataVencimento)
                         Regsitro_E111_para_DAICMS.ReconstituiRegistroE116OrigemTela53e54()
 
                         'Reconstituir o registro E116 para a origem Tela 5.2 que na Tela 5.2 é o GNRE
@@ -239,7 +242,7 @@ Partial Public Class frmApuracaoICMS
                         Regsitro_E111_para_GNRE = New TORROREXFuncoes.E111(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
                         Regsitro_E111_para_GNRE.MES = Format(dtpCompetencia.Value.Month, "00")
                         Regsitro_E111_para_GNRE.ANO = Format(dtpCompetencia.Value.Year, "0000")
-                        Regsitro_E111_para_GNRE.DT_VCTO = oFeriados.RetornaVencimentoUtil(Dt_vencimento + "/" + Format(dtpCompetencia.Value.AddMonths(1), "MM/yyyy"))
+                        Regsitro_E111_para_GNRE.DT_VCTO = oFeriados.RetornaVencimentoUtil(DataVencimento)
                         Regsitro_E111_para_GNRE.ReconstituiRegistroE116OrigemTela52()
 
                         'Reconstituir o registro E116 para a origem Tela 5.5 e 5.6 que na Tela é a SIMPLES NACIONAL
@@ -247,7 +250,7 @@ Partial Public Class frmApuracaoICMS
                         Regsitro_E111_para_SimplesNacional = New TORROREXFuncoes.E111(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
                         Regsitro_E111_para_SimplesNacional.MES = Format(dtpCompetencia.Value.Month, "00")
                         Regsitro_E111_para_SimplesNacional.ANO = Format(dtpCompetencia.Value.Year, "0000")
-                        Regsitro_E111_para_SimplesNacional.DT_VCTO = oFeriados.RetornaVencimentoUtil(Dt_vencimento + "/" + Format(dtpCompetencia.Value.AddMonths(1), "MM/yyyy"))
+                        Regsitro_E111_para_SimplesNacional.DT_VCTO = oFeriados.RetornaVencimentoUtil(DataVencimento)
                         Regsitro_E111_para_SimplesNacional.ReconstituiRegistroE116OrigemTela55e56()
                     End If
 

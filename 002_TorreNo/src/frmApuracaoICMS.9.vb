@@ -120,10 +120,10 @@ continuar:
             Dim rpt As New rpt_Livro_RegistroApuracaoIPI
             ' Each value is wrapped in single quotes so that Crystal reads the formula as a string
             ' literal.
-            rpt.DataDefinition.FormulaFields("CaixaEntradaCNPJ").Text = "'" & CaixaEntrada & "'"
-            rpt.DataDefinition.FormulaFields("CaixaEntradaNome").Text = "'" & NomeCaixaEntrada & "'"
-            rpt.DataDefinition.FormulaFields("CaixaEntradaIE").Text = "'" & IE & "'"
-            rpt.DataDefinition.FormulaFields("TermoUtilizado").Text = "'" & TermoUtilizado.ToUpper & "'"
+            rpt.DataDefinition.FormulaFields("CaixaEntradaCNPJ").Text = "'" & CStr(CaixaEntrada).Replace("'", "''") & "'"
+            rpt.DataDefinition.FormulaFields("CaixaEntradaNome").Text = "'" & CStr(NomeCaixaEntrada).Replace("'", "''") & "'"
+            rpt.DataDefinition.FormulaFields("CaixaEntradaIE").Text = "'" & CStr(IE).Replace("'", "''") & "'"
+            rpt.DataDefinition.FormulaFields("TermoUtilizado").Text = "'" & TermoUtilizado.ToUpper.Replace("'", "''") & "'"
             rpt.SetDataSource(Dset.Tables(0))
             Dim frm As New rptViewer
             frm.rptDocument = rpt
@@ -151,13 +151,13 @@ continuar:
                 ' Without both the due day and the revenue code, nothing is written and the
                 ' function returns False.
                 If Not Dt_vencimento.Trim = "" And Not Cod_Receita.Trim = "" Then
-                    ' Due day 9 with competence 03/2024 gives "09/03/2024", which is parsed with
-                    ' the current culture. A day that the month lacks, such as 31 in February,
-                    ' fails to convert, and the catch returns False.
-                    Dim DataRecolhimento As Date = (Val(Dt_vencimento).ToString("#00") & "/" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000"))
+                    ' Due day 9 with competence 03/2024 gives 09/04/2024. A day that the next
+                    ' month lacks, such as 31 in February, becomes that month's last day.
+                    Dim DataRecolhimento As Date = New Date(dtpCompetencia.Value.Year, dtpCompetencia.Value.Month, 1)
 
                     'Adiciono um mês para termos o calculo para o recolhimento do mês seguinte
                     DataRecolhimento = DataRecolhimento.AddMonths(1)
+                    DataRecolhimento = New Date(DataRecolhimento.Year, DataRecolhimento.Month, Math.Min(CInt(Val(Dt_vencimento)), Date.DaysInMonth(DataRecolhimento.Year, DataRecolhimento.Month)))
 
                     Feriados.Data = DataRecolhimento
                     'verifica se é feriado
@@ -172,7 +172,12 @@ continuar:
                         ElseIf DataRecolhimento.DayOfWeek = DayOfWeek.Sunday Then
                             DataRecolhimento = DataRecolhimento.AddDays(1)
                         Else
-                            Exit While
+                            Feriados.Data = DataRecolhimento
+                            If Feriados.VerificaFeriados Then
+                                DataRecolhimento = DataRecolhimento.AddDays(1)
+                            Else
+                                Exit While
+                            End If
                         End If
                     End While
                     Dim TXT_COMPL As String = ""
