@@ -40,9 +40,9 @@ Public Class frmCadProdMascECF
                     DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString
                 End If
             Case "ListaPi"
-                ' Val reads the leading number, so the value must fall from 1 to 13: "3" passes,
+                ' The value must be a whole number from 1 to 13: "3" passes,
                 ' "0" and "14" are rejected, and empty is allowed.
-                If (Val(e.FormattedValue.ToString.Trim) <= 0 Or Val(e.FormattedValue.ToString.Trim) > 13) And (e.FormattedValue.ToString.Length <> 0) Then
+                If (Not Integer.TryParse(e.FormattedValue.ToString.Trim, Nothing) Or Val(e.FormattedValue.ToString.Trim) <= 0 Or Val(e.FormattedValue.ToString.Trim) > 13) And (e.FormattedValue.ToString.Length <> 0) Then
                     DataGridView1.Rows(e.RowIndex).ErrorText = "Posição Inicial deve ser um número inteiro maior que 0 (zero) e menor/igual a 13"
                     e.Cancel = True
                     Exit Select
@@ -50,7 +50,7 @@ Public Class frmCadProdMascECF
                     DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString
                 End If
             Case "ListaPf"
-                If (Val(e.FormattedValue.ToString.Trim) <= 0 Or Val(e.FormattedValue.ToString.Trim) > 13) And (e.FormattedValue.ToString.Length <> 0) Then
+                If (Not Integer.TryParse(e.FormattedValue.ToString.Trim, Nothing) Or Val(e.FormattedValue.ToString.Trim) <= 0 Or Val(e.FormattedValue.ToString.Trim) > 13) And (e.FormattedValue.ToString.Length <> 0) Then
                     DataGridView1.Rows(e.RowIndex).ErrorText = "Qtde de Caracteres deve ser um número inteiro maior que 0 (zero) e menor/igual a 13"
                     e.Cancel = True
                 Else
@@ -190,15 +190,20 @@ Public Class frmCadProdMascECF
         '
         ' Adiciona conteudos ao DataGridView...
         '
+        Dim NovaLinha As Integer = -1
         If Not DataGridView1.DataSource Is Nothing Then
             Dim MyTable As DataTable = DirectCast(DataGridView1.DataSource, DataTable)
-            MyTable.Rows.Add(rowValues)
+            Dim NovoRegistro As DataRow = MyTable.Rows.Add(rowValues)
+            For Each Linha As DataGridViewRow In DataGridView1.Rows
+                If TypeOf Linha.DataBoundItem Is DataRowView AndAlso DirectCast(Linha.DataBoundItem, DataRowView).Row Is NovoRegistro Then NovaLinha = Linha.Index
+            Next
         Else
             DataGridView1.Rows.Add(rowValues)
         End If
         FormataGrid()
-        ' The new row is the last one, and focus goes to its pattern cell so typing starts there.
-        DataGridView1.CurrentCell = DataGridView1.Rows.Item(DataGridView1.Rows.Count - 1).Cells("ListaLike")
+        ' Focus goes to the new row's pattern cell so typing starts there.
+        If NovaLinha < 0 Then NovaLinha = DataGridView1.Rows.Count - 1
+        DataGridView1.CurrentCell = DataGridView1.Rows.Item(NovaLinha).Cells("ListaLike")
         DataGridView1.CurrentCell.ReadOnly = False
 
     End Sub
