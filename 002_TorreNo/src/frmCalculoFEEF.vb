@@ -65,8 +65,8 @@ Public Class frmCalculoFEEF
             DataTrimetreAnt = Format(dtpCompetencia.Value.AddMonths(-2), "MM/yyyy")
             ' Start-of-quarter date and month-end date. For 05/2017, DataTrimetreAnt is 03/2017,
             ' read back as 01/03/2017, and DataInicialAnoAtual is 31/05/2017. In January the year
-            ' is taken one back, so 01/2018 gives 31/01/2017.
-            DataInicialAnoAtual = Func_Ultimo_Dia_Mes(IIf(dtpCompetencia.Value.Month = 1, Me.dtpCompetencia.Value.AddYears(-1).Year, Me.dtpCompetencia.Value.Year), Me.dtpCompetencia.Value.Month)
+            ' is the competence year too, so 01/2018 gives 31/01/2018.
+            DataInicialAnoAtual = Func_Ultimo_Dia_Mes(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)
 
             ' terceiro mes do trimestre
             PeriodoProcessamento = ""
@@ -541,9 +541,9 @@ Public Class frmCalculoFEEF
             Dim rpt As New rpt_Diverge_FEEF
             rpt.SetDataSource(cn1)
 
-            ' Each formula is a quoted string literal, so the text inside must not contain a
-            ' single quote.
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            ' Each formula is a quoted string literal, so a single quote inside the text is
+            ' doubled.
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "''") & " (" & CaixaEntrada & ") '"
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & CompMes & "/" & CompAno & "'"
             rpt.DataDefinition.FormulaFields("Title").Text = "'1 - FEEF - Notas do Fundo Estadual de Equilíbrio Fiscal'"
 
@@ -586,7 +586,7 @@ Public Class frmCalculoFEEF
 
         ' Datatrimentras
         DataTrimetreAnt = Format(dtpCompetencia.Value.AddMonths(-2), "MM/yyyy")
-        DataInicialAnoAtual = Func_Ultimo_Dia_Mes(IIf(dtpCompetencia.Value.Month = 1, Me.dtpCompetencia.Value.AddYears(-1).Year, Me.dtpCompetencia.Value.Year), Me.dtpCompetencia.Value.Month)
+        DataInicialAnoAtual = Func_Ultimo_Dia_Mes(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)
 
         DB.ConnectionString = ConnectionStringDB
         cmd.Connection = DB
@@ -641,7 +641,7 @@ Public Class frmCalculoFEEF
 
         Catch ex As OleDbException
             MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
+            Throw
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Exit Sub
@@ -854,10 +854,10 @@ Public Class frmCalculoFEEF
 
         Catch ex As OleDbException
             MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
+            Throw
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
+            Throw
         Finally
             If DB.State = ConnectionState.Open Then
                 DB.Close()
@@ -882,9 +882,13 @@ Public Class frmCalculoFEEF
         End If
 
         ' Passes its own sender so btnRefresh_Click sees the name "BtnCaclcularFEEF" and
-        ' recalculates instead of loading the saved figures. Errors are caught inside, so this
-        ' message follows in either case.
+        ' recalculates instead of loading the saved figures. Errors are caught inside, so the
+        ' message below follows only when the grids were filled.
         btnRefresh_Click(sender, e)
+
+        If dtg.DataSource Is Nothing OrElse (cmbCalculo.Text <> "Mensal" AndAlso dtgFEEFTrimestreAtual.DataSource Is Nothing) Then
+            Exit Sub
+        End If
 
         MsgBox("Calculo feito Com Sucesso!", vbInformation, "MENSAGEM")
 
@@ -912,6 +916,7 @@ Public Class frmCalculoFEEF
         If CDate(Ano & "/" & Mes) < CDate("2017/09") Then
             cmbCalculo.Items.Add("Trimestral")
         End If
+        cmbCalculo.SelectedIndex = 0
 
         OperacaoProibida = False
 
