@@ -22,7 +22,7 @@ Partial Public Class frmCalculoSimplesNacional
             ' Nothing in this handler re-enables btnCalcularTotais.
             btnCalcularTotais.Enabled = False
 
-            If pnlMotivoSuspCOFINS.Visible = False Then
+            If pnlMotivoSuspCOFINS.Visible = True Then
                 pnlMotivoSuspCOFINS.Visible = False
             End If
 
