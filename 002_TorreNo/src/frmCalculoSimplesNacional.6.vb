@@ -347,10 +347,11 @@ Partial Public Class frmCalculoSimplesNacional
                     Exit For
                 End If
             Next
-            ' Reached only when no exception occurred; on failure the panel stays open with no
-            ' message.
+            ' Reached only when no exception occurred; on failure the panel stays open and the
+            ' error message is shown.
             pnlMotivoSuspCOFINS.Visible = False
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
