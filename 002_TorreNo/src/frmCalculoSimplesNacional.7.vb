@@ -138,6 +138,7 @@ Partial Public Class frmCalculoSimplesNacional
             dtgMotivoSusp.Rows.Clear()
             dtgMotivoSusp.Rows.Add()
             pnlMotivoSuspCOFINS.Visible = True
+            MessageBox.Show("Erro ao carregar as informações de suspensão: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
