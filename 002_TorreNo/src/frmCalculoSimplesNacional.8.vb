@@ -222,8 +222,11 @@ Partial Public Class frmCalculoSimplesNacional
         Dim msgbxresult As MsgBoxResult = MsgBox("ATENÇÃO: Alterar o valor dessa competência irá excluir TODA a movimentação posterior existente. " & "Deseja continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM")
         If msgbxresult = MsgBoxResult.No Then
             e.Cancel = True
-            ' On refusal, focus moves to the row below so the refused cell doesn't stay current.
-            dtgFaturamento.CurrentCell = dtgFaturamento.Rows(e.RowIndex + 1).Cells(e.ColumnIndex)
+            ' On refusal, focus moves to the row below, when there is one, so the refused cell doesn't
+            ' stay current.
+            If e.RowIndex + 1 < dtgFaturamento.Rows.Count Then
+                dtgFaturamento.CurrentCell = dtgFaturamento.Rows(e.RowIndex + 1).Cells(e.ColumnIndex)
+            End If
         End If
 
     End Sub

@@ -28,4 +28,39 @@ Public Class FederalReinfSimplesNacionalTests
         Assert.Equal(0.0, TorreNo.CalculoSimplesNacional.CalculaAliquota2018(50000, FaixaAnexoI(), New String() {"PIS"}))
     End Sub
 
+    ''' <summary>
+    ''' The calculation screens hold OleDb fields, which Mono cannot create: this runs Form's
+    ''' constructor and the screen's own InitializeComponent alone.
+    ''' </summary>
+    Private Shared Function TelaSemConexao(Of T As Form)() As T
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(T)), T)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        GetType(T).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Return Tela
+    End Function
+
+    Private Shared Sub Chama(ByVal Tela As Form, ByVal Metodo As String, ParamArray Argumentos As Object())
+        Tela.GetType.GetMethod(Metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Argumentos)
+    End Sub
+
+    ''' <summary>Refusing to edit the revenue of the last month of the grid keeps the edit cancelled.</summary>
+    <Fact>
+    Public Sub Faturamento_RecusaEditarAUltimaLinha_CancelaAEdicao()
+        Dim Tela = TelaSemConexao(Of TorreNo.frmCalculoSimplesNacional)()
+        Try
+            Dim Grade = CType(Tela.Controls.Find("dtgFaturamento", True)(0), DataGridView)
+            Grade.Columns.Add("Valor", "Valor")
+            Grade.Rows.Add("100,00")
+            Grade.Rows.Add("200,00")
+            Dim Edicao As New DataGridViewCellCancelEventArgs(0, 1)
+            Using Respostas As New RespostasMensagens(DialogResult.No)
+                Chama(Tela, "dtgFaturamento_CellBeginEdit", Grade, Edicao)
+                Assert.Single(Respostas.Mensagens)
+            End Using
+            Assert.True(Edicao.Cancel)
+        Finally
+            Tela.Dispose()
+        End Try
+    End Sub
+
 End Class
