@@ -696,6 +696,10 @@ Public Class frmCalculoSimplesNacional2018
         If cklbSubAnexos.Items.Count > 0 Then
             ' 1-based, so the second item gives "2". Like the caption, this requires a checked
             ' item.
+            If cklbSubAnexos.CheckedIndices.Count = 0 Then
+                MsgBox("Selecione uma das opções da atividade.", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
             IndiceSubAba = cklbSubAnexos.CheckedIndices.Item(0) + 1
         End If
 

@@ -63,4 +63,19 @@ Public Class FederalReinfSimplesNacionalTests
         End Try
     End Sub
 
+    ''' <summary>Continuar with an activity that lists options asks for one when none is checked.</summary>
+    <Fact>
+    Public Sub Calculo2018_ContinuarSemMarcarAOpcaoDaAtividade_PedeAOpcao()
+        Dim Tela = TelaSemConexao(Of TorreNo.frmCalculoSimplesNacional2018)()
+        Try
+            CType(Tela.Controls.Find("rdbAnexoI", True)(0), RadioButton).Checked = True
+            Using Respostas As New RespostasMensagens(DialogResult.OK)
+                Chama(Tela, "btnContinuar_Click", Tela, EventArgs.Empty)
+                Assert.Equal({"Selecione uma das opções da atividade."}, Respostas.Mensagens)
+            End Using
+        Finally
+            Tela.Dispose()
+        End Try
+    End Sub
+
 End Class
