@@ -154,7 +154,8 @@ Public Class frmClassificacaoProdutorRural
                 SQL = "select 1 "
                 SQL &= " FROM ParticipanteProdutorRural r(NOLOCK)"
                 SQL += " where CNPJCPF = ?"
-                SQL &= " and " & Funcoes.SQLDate(txtVigenciaInicio.Text, "S", "smalldatetime") & " between VigenciaInicio and VigenciaFinal"
+                SQL &= " and VigenciaInicio <= " & Funcoes.SQLDate(txtVigenciaFinal.Text, "S", "smalldatetime")
+                SQL &= " and VigenciaFinal >= " & Funcoes.SQLDate(txtVigenciaInicio.Text, "S", "smalldatetime")
                 cmd.CommandText = SQL
                 DefineParametroCNPJCPF(cmbCNPJCPF.Text)
                 RS = cmd.ExecuteReader()
@@ -186,6 +187,7 @@ Public Class frmClassificacaoProdutorRural
 
         If chkRefletirSalvar.Checked Then
             '-----------------------------------SINCRONIZACAO----------------------------------------------------------------
+            Call btRefresh_Click(sender, e)
             Dim CaixaEntradaAux As String
             Dim BasedeDadosAux As String
             Dim rows() As DataRow
@@ -211,9 +213,8 @@ Public Class frmClassificacaoProdutorRural
                     BasedeDadosAux = rows(0).Item("Centralizador").ToString.Trim
                     ServidorLocalRemoto = Funcoes.RetornaNomeInstanciaServidorLocalRemoto(rows(0).Item("ServidorLocalRemoto").ToString.Trim)
                     sqldin = ""
-                    ' The grid still holds the rows from the last refresh, because the refresh
-                    ' runs only after this loop. Every grid row is copied, not just the one
-                    ' entered in the fields.
+                    ' The grid was refreshed after the save, so it holds the rows as saved.
+                    ' Every grid row is copied, not just the one entered in the fields.
                     For j = 0 To DataGridView1.Rows.Count - 1
                         ' Each row is replaced in the target by deleting on CNPJCPF plus
                         ' VigenciaInicio and then inserting. Target rows whose key is not in the
@@ -340,6 +341,7 @@ Public Class frmClassificacaoProdutorRural
             Exit Sub
         End If
         Try
+            objTran = Nothing
             DB.ConnectionString = Diversos.ConnectionStringDB
             cmd.Connection = DB
             If DB.State = ConnectionState.Closed Then
@@ -357,6 +359,7 @@ Public Class frmClassificacaoProdutorRural
                 DefineParametroCNPJCPF(DataGridView1.SelectedRows(i).Cells("CNPJCPF").Value.ToString().Trim)
                 cmd.ExecuteNonQuery()
                 objTran.Commit()
+                objTran = Nothing
             Next i
             btRefresh_Click(Nothing, Nothing)
             MsgBox("Registros Excluidos com Sucesso!", MsgBoxStyle.Information, "MENSAGEM")
@@ -450,6 +453,7 @@ Public Class frmClassificacaoProdutorRural
         DB.ConnectionString = Diversos.ConnectionStringDB
         cmd.Connection = DB
         Try
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then
                 DB.Open()
             End If
