@@ -30,10 +30,12 @@ Public Class frmConfigSimplesNacional
     End Sub
     Private Sub btnSalvar_Click(sender As System.Object, e As System.EventArgs) Handles btnSalvar.Click
         Try
-            ' SalvarGeral shows its own errors and returns normally, so only errors from
-            ' SalvarParametro reach this handler.
+            ' Errors from SalvarGeral and SalvarParametro reach this handler. The parameter is
+            ' saved only when the service-code tab is selected.
             SalvarGeral()
-            SalvarParametro()
+            If tbpConfig.SelectedTab Is tbpParamCodServico Then
+                SalvarParametro()
+            End If
 
             MsgBox("Salvo com sucesso!", vbInformation, "")
 
@@ -73,7 +75,7 @@ Public Class frmConfigSimplesNacional
             objSimples.SalvaConfigSimplesNacional(Me.CaixaEntrada)
 
         Catch ex As Exception
-            MsgBox(ex.Message, vbCritical, "ERRO")
+            Throw
         End Try
     End Sub
     Private Sub SalvarParametro()
@@ -114,7 +116,11 @@ Public Class frmConfigSimplesNacional
 
             ' Turns the checked index into the 1-based option number, so the first item is saved
             ' as "1".
-            SubABA = cklbSubAnexos.CheckedIndices(0) + 1
+            If cklbSubAnexos.CheckedIndices.Count > 0 Then
+                SubABA = cklbSubAnexos.CheckedIndices(0) + 1
+            Else
+                SubABA = ""
+            End If
             CodigoServico = txtCodigoServico.Text.Trim()
             Dim objSimples As New CalculoSimplesNacional()
             objSimples.SalvaParametroSimplesNacional(ABA, SubABA, Me.CaixaEntrada, CodigoServico)
@@ -141,16 +147,16 @@ Public Class frmConfigSimplesNacional
             cmbAnexo.SelectedItem = "VI (até 2017)"
         End If
 
+        ' Runs before the checkboxes are loaded from storage, so the anexo rules set the enabled
+        ' state and the stored values set the final checked state. It is called directly because
+        ' assigning the same SelectedItem does not raise SelectedIndexChanged.
+        cmbAnexo_SelectedIndexChanged(Nothing, Nothing)
+
         ckbSeparaDAS.Checked = IIf(objSimples.SeparaDAS = "S", True, False)
         ckbFatorR.Checked = IIf(objSimples.FatorR = "S", True, False)
         txtCNPJSimplesNacional.Text = Me.CaixaEntrada
         txtCPFResponsavelSimplesNacional.Text = objSimples.CPFResponsavelSimplesNacional
         txtCodigoAcessoSimplesNacional.Text = objSimples.CodigoAcessoSimplesNacional
-
-        ' Runs after the checkboxes are loaded from storage, so the anexo rules below set their
-        ' final checked and enabled state. It is called directly because assigning the same
-        ' SelectedItem does not raise SelectedIndexChanged.
-        cmbAnexo_SelectedIndexChanged(Nothing, Nothing)
     End Sub
     Private Sub RefreshParametros()
 
@@ -322,6 +328,7 @@ Public Class frmConfigSimplesNacional
     Private Sub cmbCaixaEntrada_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbCaixaEntrada.SelectedIndexChanged
         CaixaEntrada = Mid(cmbCaixaEntrada.Text, cmbCaixaEntrada.Text.Length - 13)
         RefreshTela()
+        RefreshParametros()
     End Sub
     ''' <summary>
     ''' Makes the list behave as single choice: checking one item unchecks all others. The handler
