@@ -118,8 +118,8 @@ Public Class frmConsultaDeAnexos
             If .Columns.Contains("PIS") Then
                 .Columns("PIS").HeaderText = "PIS/PASEP"
                 .Columns("PIS").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-                .Columns("Aliquota").ValueType = GetType(String)
-                .Columns("Aliquota").DefaultCellStyle.Format = "n2"
+                .Columns("PIS").ValueType = GetType(String)
+                .Columns("PIS").DefaultCellStyle.Format = "n2"
             End If
 
             If .Columns.Contains("AliqServ1") Then
@@ -142,6 +142,8 @@ Public Class frmConsultaDeAnexos
             If .Columns.Contains("AliqServ3") Then
                 .Columns("AliqServ3").HeaderText = "0,15 =<(r) e (r)<0,20"
                 .Columns("AliqServ3").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
+                .Columns("AliqServ3").ValueType = GetType(String)
+                .Columns("AliqServ3").DefaultCellStyle.Format = "n2"
             End If
 
             If .Columns.Contains("AliqServ4") Then
@@ -217,7 +219,7 @@ Public Class frmConsultaDeAnexos
 
                 'Anexos 3 e 4
             ElseIf tabAnexos.SelectedTab.Name = "TabAnexo3" Or tabAnexos.SelectedTab.Name = "TabAnexo4" Then
-                .Columns("ISS").Visible = False
+                .Columns("ISS").Visible = True
                 .Columns("ISS").ValueType = GetType(String)
                 .Columns("ISS").DefaultCellStyle.Format = "n2"
 
@@ -344,6 +346,9 @@ Public Class frmConsultaDeAnexos
             'Exibe o label de Repartição de Tributos
             lblReparticaoTrib.Visible = True
         End If
+
+        'Recarrega os grids de acordo com o TAB ativo
+        TabAnexos_SelectedIndexChanged(tabAnexos, EventArgs.Empty)
 
 
     End Sub
