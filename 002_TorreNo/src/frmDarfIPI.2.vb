@@ -22,7 +22,7 @@ Partial Public Class frmDarfIPI
 
         lblValorIPI.Text = Format(Funcoes.MyVal(Apur1.VL_CRED_IPI) + Funcoes.MyVal(Apur1.VL_OC_IPI), "###,###,##0.00")
 
-        If lblValor.Text = "0,00" Then
+        If lblValorIPI.Text = "0,00" Then
             ' Tested against "" first because comparing an empty string with 0 would throw on
             ' conversion.
             If Not Apur1.VL_SC_IPI = "" Then
@@ -139,6 +139,8 @@ Partial Public Class frmDarfIPI
             Dim frm As New rptViewer
             frm.rptDocument = rptApuracao
             frm.ShowDialog()
+            frm.Dispose()
+            rptApuracao.Dispose()
 
             ' Delivery is recorded only when TSPED is "S", after the modal viewer closes.
             If TSPED = "S" Then

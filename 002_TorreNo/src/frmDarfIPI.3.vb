@@ -25,8 +25,8 @@ Partial Public Class frmDarfIPI
         ApuracaoICMS.CalcularE510(dtpCompetencia.Value.Month.ToString("00"), dtpCompetencia.Value.Year.ToString("0000"), OperacaoProibida)
         lblValorIPI.Text = Format(Funcoes.MyVal(ApuracaoICMS.VL_SD_IPI), "###,###,##0.00")
 
-        ' The credit-balance notice appears only while lblValor shows "0,00".
-        If lblValor.Text = "0,00" Then
+        ' The credit-balance notice appears only while the IPI value is "0,00".
+        If lblValorIPI.Text = "0,00" Then
             If ApuracaoICMS.VL_SC_IPI <> "" Then
                 If ApuracaoICMS.VL_SC_IPI > 0 Then
                     MsgBox("Há Saldo Credor no Período! " & dtpCompetencia.Value.Month.ToString("00") & "/" & dtpCompetencia.Value.Year.ToString("0000"), vbInformation, "MENSAGEM")
