@@ -42,7 +42,7 @@ Partial Public Class frmDarfIPI
         lblDataVencimentoIPI.Text = RetornaVencimentoIPI(Format(dtpCompetencia.Value.AddMonths(1).Month, "00"), IIf(dtpCompetencia.Value.Month = 12, dtpCompetencia.Value.AddYears(1).Year, Format(dtpCompetencia.Value.Year, "0000")))
 
         lblValorTotalIPI.Text = Format(Funcoes.MyVal(lblValorIPI.Text), "###,###,##0.00")
-        Competencia = Format(Funcoes.MyVal(lblValorTotal.Text), "###,###,##0.00")
+        Competencia = Format(Funcoes.MyVal(lblValorTotalIPI.Text), "###,###,##0.00")
         If RecalculaDARFIPI(Format(dtpCompetencia.Value.Year, "0000"), Format(dtpCompetencia.Value.Month, "00"), Competencia, "") = True Then
             lblValorTotalIPI.Text = Format(Funcoes.MyVal(Competencia), "###,###,##0.00")
 
