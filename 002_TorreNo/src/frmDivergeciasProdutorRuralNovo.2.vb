@@ -708,6 +708,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
                     strSQL = strSQL & " into #T3		"
                     strSQL = strSQL & " from [" & CNPJCaixaEntrada & "]..r1400 r ,Participante p, RFDCDI_ARQ2 a, [" & CNPJCaixaEntrada & "]..Buffer_C100 c"
                     strSQL = strSQL & " where  convert(varchar(60),c.cod_part) = convert(varchar(60),p.cnpjcpf) "
+                    strSQL = strSQL & " and r.cod_item = c.cod_part"
                     strSQL = strSQL & " and ISNULL(p.cpfprodutorrural,cnpjcpf) = convert(varchar(60), a.NusCICNumeroProdutor) "
                     strSQL = strSQL & " and r.ano = c.ano"
                     strSQL = strSQL & " and c.COD_SIT NOT IN ('02','03') "
@@ -973,6 +974,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
             If DTConnection1.State = ConnectionState.Open Then DTConnection1.Close()
             Cursor.Current = Cursors.Default
         End If
+        If mConexaoDB.State = ConnectionState.Open Then mConexaoDB.Close()
 
 
     End Sub
