@@ -11,6 +11,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
     Dim dtAdapter As OleDb.OleDbDataAdapter
     Dim Dataset As DataSet
     Public CaixaEntrada As String
+    Private FalhaExcel As Boolean
 
     Friend WithEvents dtpCompetencia As System.Windows.Forms.DateTimePicker
     Friend WithEvents txtCNPJ As System.Windows.Forms.TextBox
@@ -145,6 +146,10 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
         ' Lets the wait cursor paint before the blocking query starts.
         Application.DoEvents()
         PopulaGridNotasExcel(dgvNotasExcel, DataGridView1)
+        If FalhaExcel Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
         Funcoes.ExportToExcel(dgvNotasExcel, "", False, False)
         Me.Cursor = Cursors.Default
     End Sub
@@ -153,6 +158,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
         Dim Ano As String = Format(dtpCompetencia.Value.Year, "0000")
         Dim Mes As String = Format(dtpCompetencia.Value.Month, "00")
         Try
+            FalhaExcel = False
             ' Cleared for the same reason as in PopulaGridNotas: Fill appends.
             If Dataset.Tables.Contains("NotasExcel") = True Then Dataset.Tables("NotasExcel").Clear()
             If DB.State = ConnectionState.Closed Then DB.Open()
@@ -210,7 +216,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
             SQL += " SET [Alíquota] = Convert(varchar(10),pr.Aliquota),"
             SQL += " [Valor Calculado] = CONVERT(DECIMAL(12,2),([Valor Total do Item] - VAlorDevolucao) * (ISNULL(pr.Aliquota,1.5)/100))"
             SQL += " FROM  ParticipanteProdutorRural pr " &
-                        " Where Convert(varchar(14),TIPO) = Convert(varchar(14),pr.cnpjcpf) and '" & _
+                        " Where COD_PART = '''' + Convert(varchar(14),pr.cnpjcpf) and '" & _
                         Ano & "-" & Mes & "-01' between pr.VigenciaInicio and pr.VigenciaFinal "
 
             SQL += " UPDATE #R1400 SET "
@@ -219,7 +225,7 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
             ' Example: item total 10,000.00 minus returns 1,000.00 gives 9,000.00. INSS 1.2% =
             ' 108.00, RAT 0.1% = 9.00, SENAR 0.2% = 18.00, and together they equal the 1.5% total
             ' of 135.00.
-            SQL += "	   [Valor Calculado] = CONVERT(DECIMAL(12,2),([Valor Total do Item] - VAlorDevolucao) * (1.5/100)),"
+            SQL += "	   [Valor Calculado] = CASE WHEN [Alíquota] = '1,5' THEN CONVERT(DECIMAL(12,2),([Valor Total do Item] - VAlorDevolucao) * (1.5/100)) ELSE [Valor Calculado] END,"
             SQL += "	   [Valor da Contribuição INSS 1,2%] = CONVERT(DECIMAL(12,2),([Valor Total do Item] - VAlorDevolucao) * (1.2/100)),"
             SQL += "	   [Valor da Contribuição RAT 0,1%] = CONVERT(DECIMAL(12,2),([Valor Total do Item] - VAlorDevolucao) * (0.1/100)),"
             SQL += "	   [Valor da Contribuição SENAR 0,2%] = CONVERT(DECIMAL(12,2),([Valor Total do Item] - VAlorDevolucao) * (0.2/100))"
@@ -246,9 +252,11 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
             dgv.DataSource = Dataset
             dgv.DataMember = "NotasExcel"
         Catch OleEx As OleDb.OleDbException
+            FalhaExcel = True
             MsgBox("Erro No Banco de Dados: " & OleEx.Message, vbCritical, "MENSAGEM DE ERRO")
             Exit Sub
         Catch ex As Exception
+            FalhaExcel = True
             MsgBox(ex.Message, vbCritical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
