@@ -73,6 +73,7 @@ Partial Public Class frmE111
             Me.Cursor = Cursors.WaitCursor
             Application.DoEvents()
             Apuracao.ShowDialog()
+            Me.Cursor = Cursors.Default
 
         End If
 
@@ -356,7 +357,7 @@ Partial Public Class frmE111
                 End If
                 '----------------------------------------------------------------------------------------
 
-                If txtE116CodigoReceita.Text = "1" Then
+                If txtE116CodigoReceita.Text.Length = 0 Then
                     MsgBox("(116) Código da Receita é obrigatório", MsgBoxStyle.Information, "MENSAGEM")
                     Exit Function
                 End If
