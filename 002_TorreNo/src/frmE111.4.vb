@@ -157,7 +157,7 @@ Partial Public Class frmE111
             Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "").Trim & " (" & CaixaEntrada.Trim & ")'"
             ' Builds a 'MM/yyyy' literal from the competence picker.
             Rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
-            Rpt.DataDefinition.FormulaFields("COD_AJ_APUR").Text = "'" & cmbE111CodigoAjuste.Text & "'"
+            Rpt.DataDefinition.FormulaFields("COD_AJ_APUR").Text = "'" & cmbE111CodigoAjuste.Text.Replace("'", "") & "'"
 
             Dim Fr As New rptViewer
             Fr.rptDocument = Rpt
@@ -175,9 +175,9 @@ Partial Public Class frmE111
 
         If txtOrigemTela.Enabled = False Then Exit Sub
 
-        ' The range test compares text character by character, not numbers, and only the lower
-        ' bound uses the trimmed text; "14" and "014" are accepted outside the range.
-        If (txtOrigemTela.Text.Trim.Length = 0 Or (txtOrigemTela.Text.Trim < "200" Or txtOrigemTela.Text > "250")) And (txtOrigemTela.Text <> "14") And (txtOrigemTela.Text <> "014") Then
+        ' The range test compares the numeric value of the trimmed text; "14" and "014" are
+        ' accepted outside the range.
+        If (txtOrigemTela.Text.Trim.Length = 0 Or (Val(txtOrigemTela.Text.Trim) < 200 Or Val(txtOrigemTela.Text.Trim) > 250)) And (txtOrigemTela.Text <> "14") And (txtOrigemTela.Text <> "014") Then
             MsgBox("(111) Código para a Descrição deve estar entre 200 e 250, ou 14", MsgBoxStyle.Information, "MENSAGEM")
             btnE111Salvar.Enabled = False
             Exit Sub

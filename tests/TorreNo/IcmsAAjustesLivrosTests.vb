@@ -167,6 +167,20 @@ Public Class IcmsAAjustesLivrosTests
     End Sub
 
     <Fact>
+    Public Sub E111_OrigemForaDe200A250_NaoLiberaSalvar()
+        Using Tela As New TorreNo.frmE111, Respostas As New RespostasMensagens(DialogResult.OK)
+            Dim Origem = Controle(Of TextBox)(Tela, "txtOrigemTela")
+            Origem.Enabled = True
+            Origem.Text = "2000"
+            Chama(GetType(TorreNo.frmE111), Tela, "txtOrigemTela_LostFocus", Tela, EventArgs.Empty)
+            Assert.False(Controle(Of ToolStripButton)(Tela, "btnE111Salvar").Enabled)
+            Origem.Text = "210"
+            Chama(GetType(TorreNo.frmE111), Tela, "txtOrigemTela_LostFocus", Tela, EventArgs.Empty)
+            Assert.True(Controle(Of ToolStripButton)(Tela, "btnE111Salvar").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ConferenciaLivroApuracao_AbreNaCompetenciaCorrenteSemPlanilhaParaExecutar()
         ' The program runs under pt-BR: its dates are written day first.
         Dim Cultura = Threading.Thread.CurrentThread.CurrentCulture
