@@ -377,7 +377,8 @@ Partial Public Class frmE220
 
             ' @ Compara o Valor do Registro Pai com a Soma dos Valores Lançados no Registro Filho
             ' @ Caso Não Exista nenhum Registro Filho Deleta o Registro Pai
-            If Not .SelectRegistroE240() Then
+            btnE240Refresh_Click(sender, e)
+            If Not ExisteRegistroE240(.COD_AJ_APUR) Then
                 .ExcluirRegistroE220()
             Else
                 .VL_AJ_APUR = .TotalValorAjusteE240
@@ -387,6 +388,24 @@ Partial Public Class frmE220
             btnE240Refresh_Click(sender, e)
         End With
     End Sub
+
+    Private Function ExisteRegistroE240(ByVal CodAjApur As String) As Boolean
+        For Each row As DataGridViewRow In dtgE240.Rows
+            If row.IsNewRow Then Continue For
+            Dim e240 As New E220(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+            e240.MES = Format(dtpCompetencia.Value.Month, "00")
+            e240.ANO = dtpCompetencia.Value.Year
+            e240.COD_AJ_APUR = CodAjApur
+            e240.COD_PART = row.Cells("COD_PART").Value.ToString()
+            e240.COD_MOD = row.Cells("COD_MOD").Value.ToString()
+            e240.SER = row.Cells("SER").Value.ToString()
+            e240.oSUB = row.Cells("SUB").Value.ToString()
+            e240.NUM_DOC = row.Cells("NUM_DOC").Value.ToString()
+            e240.COD_ITEM = row.Cells("COD_ITEM").Value.ToString()
+            If e240.SelectRegistroE240() Then Return True
+        Next
+        Return False
+    End Function
 
     Private Sub btnE240Refresh_Click(sender As System.Object, e As System.EventArgs) Handles btnE240Refresh.Click
         LimpaTela("E240")
