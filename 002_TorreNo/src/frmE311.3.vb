@@ -307,6 +307,10 @@ Partial Public Class frmE311
         oE311.ANO = Me.dtpCompetencia.Value.Year
         ' The delete key is the competence plus COD_OR and UF from the selected row. Sequencial is
         ' not passed.
+        If Me.dtgE316.SelectedRows.Count = 0 Then
+            MsgBox("Nenhuma linha Selecionada para exclusão de E316!", MsgBoxStyle.Information, "MENSAGEM")
+            Exit Sub
+        End If
         oE311.COD_OR = Me.dtgE316.SelectedRows(0).Cells("COD_OR").Value.ToString
         oE311.UF = Me.dtgE316.SelectedRows(0).Cells("UF").Value.ToString
 
@@ -343,9 +347,9 @@ Partial Public Class frmE311
         oE311.MES = Format(Me.dtpCompetencia.Value.Month, "00")
         oE311.ANO = Me.dtpCompetencia.Value.Year
         oE311.COD_OR = Me.dtgE316.Rows(e.RowIndex).Cells("COD_OR").Value.ToString
-        ' The UF here comes from the E311 combo, and the loaded UF is written back to that same
-        ' combo below.
-        oE311.UF = Me.cmbE311UF.Text
+        ' The UF here comes from the row, and is written to the E316 combo below, which Save
+        ' sends back with the row to alter.
+        oE311.UF = Me.dtgE316.Rows(e.RowIndex).Cells("UF").Value.ToString.Trim
         ' Sequencial goes with COD_OR into the lookup. It is then kept in lblSequencial, which
         ' Save sends back as the row to alter.
         oE311.Sequencial = Me.dtgE316.Rows(e.RowIndex).Cells("Sequencial").Value.ToString
@@ -359,7 +363,7 @@ Partial Public Class frmE311
         Me.txtE316NroProcesso.Text = oE311.NUM_PROC
         Me.txtE316Processo.Text = oE311.PROCESSO
         Me.txtE316VlrObrigacao.Text = oE311.VL_OR
-        Me.cmbE311UF.SelectedValue = oE311.UF
+        Me.cmbE316UF.SelectedValue = oE311.UF
         '
         For i As Integer = 0 To Me.cmbE316iOrigem.Items.Count - 1
             If Mid(Me.cmbE316iOrigem.Items(i).ToString, 1, 1) = oE311.IND_PROC Then
