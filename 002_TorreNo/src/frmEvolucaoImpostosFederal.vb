@@ -164,7 +164,7 @@ Public Class frmEvolucaoImpostosFederal
                     query += ",[" + lstSIM.Items(i).ToString.Trim + "] = " + CamposGeral(lstSIM.Items(i).ToString.Trim)
                 Next
                 query += " from #t (NOLOCK)"
-                query += " group by Competencia"
+                query += " group by Competencia order by right(Competencia,4), left(Competencia,2)"
                 query += vbNewLine
 
             ElseIf (cmbOpcoes.Text = "Total Geral Receita" Or cmbOpcoes.Text = "Total Receita Sujeita a Contribuicao" Or cmbOpcoes.Text = "Total Receita Não Sujeita a Contribuicao") Then
@@ -218,7 +218,7 @@ Public Class frmEvolucaoImpostosFederal
                     query += ",[" + lstSIM.Items(i).ToString.Trim + "] = " + CamposGeral(lstSIM.Items(i).ToString.Trim)
                 Next
                 query += " from #t (NOLOCK)"
-                query += " group by Competencia"
+                query += " group by Competencia order by right(Competencia,4), left(Competencia,2)"
                 query += vbNewLine
 
             ElseIf (cmbOpcoes.Text = "Total Creditos Gerados - Geral" Or cmbOpcoes.Text = "Total Creditos Gerados - PIS" Or cmbOpcoes.Text = "Total Creditos Gerados - COFINS") Then
@@ -254,7 +254,7 @@ Public Class frmEvolucaoImpostosFederal
                     query += ",[" + lstSIM.Items(i).ToString.Trim + "] = " + CamposGeral(lstSIM.Items(i).ToString.Trim)
                 Next
                 query += " from #t (NOLOCK)"
-                query += " group by Competencia"
+                query += " group by Competencia order by right(Competencia,4), left(Competencia,2)"
                 query += vbNewLine
 
             ElseIf (cmbOpcoes.Text = "Composição das Contribuições ...") Then
@@ -272,6 +272,7 @@ Public Class frmEvolucaoImpostosFederal
                 query += " and convert(varchar(4),M200.Ano) + right('0' + convert(varchar(2),M200.Mes),2) >= " & Funcoes.aspas(Format(txtDe.Value, "yyyyMM"))
                 query += " and convert(varchar(4),M200.Ano) + right('0' + convert(varchar(2),M200.Mes),2) <= " & Funcoes.aspas(Format(txtAte.Value, "yyyyMM"))
                 query += " group by right('0' + convert(varchar(2),M200.Mes),2) + '/' + convert(varchar(4),M200.Ano)"
+                query += " order by min(M200.Ano), min(M200.Mes)"
             End If
 
             cmd.CommandText = query
