@@ -1011,7 +1011,7 @@ Public Class frmF100
 
             ' NomeCaixaEntrada is filled only when a row is entered in the grid, and stays empty
             ' until then.
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " - " & CaixaEntrada & "'"
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & (NomeCaixaEntrada & " - " & CaixaEntrada).Replace("'", "''") & "'"
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & MES & "/" & ANO & "'"
             rpt.DataDefinition.FormulaFields("Title").Text = "'" & "1 - F100 - Automaticos (Frete + Seguro + Outras Despesas Acessórias)" & "'"
             rpt.DataDefinition.FormulaFields("SubMensagem").Text = sqlSUBDIVERGENCIA
@@ -1162,7 +1162,7 @@ Public Class frmF100
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
     End Sub

@@ -242,7 +242,7 @@ Partial Public Class frmGerarC597
             ' Crystal formula fields take formula text, so the value is wrapped in single
             ' quotes as a string literal.
             report.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & txtCompetencia.Text.Trim & "'"
-            report.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " - ( " & CaixaEntrada & " )'"
+            report.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & (NomeCaixaEntrada & " - ( " & CaixaEntrada & " )").Replace("'", "''") & "'"
 
             Dim rptVcRegistros As New rptViewer
             rptVcRegistros.rptDocument = report
