@@ -530,6 +530,14 @@ Public Class frmF120
 
         Dim PMensagem2 As String = ""
 
+        ' A record loaded for the previous month is dropped and the grid is reloaded for the new
+        ' month.
+        If Acao = "A" Then
+            Call btnRefresh_Click(sender, e)
+            Me.gp.Enabled = False
+            Acao = ""
+        End If
+
         Call Competencia.RetornarStatusCompetencia(CaixaEntrada, AnoCompetencia, MesCompetencia, PStatusCorrente, PStatusCorrenteFederal, PMensagem1, PMensagem2)
         ' Any status other than "A" blocks saving and deleting for this month.
         If Not PStatusCorrente = "A" Then
@@ -540,7 +548,7 @@ Public Class frmF120
 
     End Sub
     Private Sub cmbNAT_BC_CRED_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNAT_BC_CRED.SelectedIndexChanged
-        ' Any exception here is swallowed, leaving the lists as far as they were filled.
+        ' Any exception here is shown to the user, leaving the lists as far as they were filled.
         Try
             Me.cmbCOD_CTA.Text = ""
             Me.cmbCOD_CTA.Items.Clear()
@@ -565,6 +573,7 @@ Public Class frmF120
             Call cmbCOD_CTA_Leave(Me.cmbCOD_CTA, e)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
         End Try
     End Sub
     Private Sub cmbCOD_CTA_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCOD_CTA.Leave
@@ -582,6 +591,7 @@ Public Class frmF120
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
         End Try
     End Sub
 End Class

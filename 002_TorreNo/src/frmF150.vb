@@ -399,6 +399,13 @@ Public Class frmF150
         Dim StatusCorrenteFederal As String = ""
         Dim WRetorno1 As String = ""
         Dim WRetorno2 As String = ""
+        ' A record loaded for the previous month is dropped and the grid is reloaded for the new
+        ' month.
+        If Acao = "A" Then
+            btnRefresh_Click(sender, e)
+            gp.Enabled = False
+            Acao = ""
+        End If
         BancoT.RetornarStatusCompetencia(CaixaEntrada, WAno, WMes, StatusCorrente, StatusCorrenteFederal, WRetorno1, WRetorno2)
         ' Any status other than "A" blocks save and delete, but records can still be viewed.
         If StatusCorrente <> "A" Then
