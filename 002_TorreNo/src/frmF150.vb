@@ -24,6 +24,7 @@ Public Class frmF150
         'Verifica se deve ser alterado inicialmente o Período de Visualização de Todas as Competências do Histórico para outro e se sim em qual exercício:
         If MySettingsEstaServidorHistorico = "S" And Val(MySettingsExercicioEscolhido) <> 0 Then
             dtpCompetencia.Value = CDate("01/01/" & MySettingsExercicioEscolhido)
+            CompetenciaInicial = CDate("01/01/" & MySettingsExercicioEscolhido)
             dtpCompetencia.MinDate = CDate("01/01/" & MySettingsExercicioEscolhido)
             dtpCompetencia.MaxDate = CDate("31/12/" & MySettingsExercicioEscolhido)
         Else

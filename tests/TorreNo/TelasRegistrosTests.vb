@@ -51,6 +51,17 @@ Public Class TelasRegistrosTests
         End Try
     End Sub
 
+    ''' <summary>On the history server with a chosen year, F150 opens on January of that year.</summary>
+    <Fact>
+    Public Sub F150_ServidorHistorico_AbreEmJaneiroDoExercicio()
+        Dim Tela As TorreNo.frmF150 = Abre(New TorreNo.frmF150 With {.CaixaEntrada = "12345678000195", .MySettingsEstaServidorHistorico = "S", .MySettingsExercicioEscolhido = "2020"})
+        Try
+            Assert.Equal(New Date(2020, 1, 1), Controle(Of DateTimePicker)(Tela, "dtpCompetencia").Value.Date)
+        Finally
+            Tela.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub F700_Salvar_PedeDeducaoECNPJCompleto()
         Dim Tela As TorreNo.frmF700 = Abre(New TorreNo.frmF700 With {.CaixaEntrada = "12345678000195"})
