@@ -92,6 +92,9 @@ Partial Public Class frmGia2
             End If
 
             For Each itemUF In UFs
+                Qtd_A1 = "0"
+                Qtd_A2 = "0"
+                Qtd_A3 = "0"
 
                 SQL = "EXEC PrRFDGIAST"
                 ' OleDb binds "?" placeholders by position, not by name, so the AddWithValue calls
