@@ -128,6 +128,7 @@ Partial Public Class frmGadgetMenu
         Form.TSPED = Me.TSPED
         Form.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
         Form.ShowDialog()
+        Form.Dispose()
     End Sub
 
 
