@@ -243,10 +243,20 @@ Partial Public Class frmGadgetMenu
     End Sub
 
     ''' <summary>
-    ''' This screen is gated only by TSPED and the inbox's CentralizaValores flag, not by the
-    ''' permission and selection checks the other menu items run.
+    ''' This screen is gated by the screen permission, TSPED and the inbox's CentralizaValores
+    ''' flag, not by the selection checks the other menu items run.
     ''' </summary>
     Private Sub mnuApuracaoCentralizada_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuApuracaoCentralizada.Click
+        Try
+            Dim AutorizacaoUsuario As New TORROREXFuncoes.Seguranca(My.MySettings.Default.UsuarioLogin)
+            If Not AutorizacaoUsuario.TelaAutorizada(Diversos.ConnectionStringDB2, sender, Diversos.PerfilUsuario) Then
+                MsgBox("Usuário Sem Permissão de Acesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
 
         ' Only the exact value "N" refuses here. The billing screen instead requires "S", so an
         ' empty or other TSPED opens this screen but not that one.
