@@ -40,6 +40,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         objfrmTORROREXIntervencaoCFOPTipoItemSaida.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -105,6 +106,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         objfrmTORROREXIntervencaoCFOPTipoItemSaida.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -196,6 +198,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         objfrmDivergeciasProdutorRuralNovo.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -324,6 +327,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         frm.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -390,10 +394,10 @@ Partial Public Class frmGadgetMenu
         frm.MySettingsPermSincronizacaoCad = My.Settings.PermSincronizacaoCad
         frm.MySettingsUsuarioLogin = My.Settings.UsuarioLogin
         ' lblCentralizador must read as "id - name", for example "12 - Matriz" gives "12" and
-        ' "Matriz". Without a hyphen, index 1 throws. A name that contains a hyphen keeps only the
-        ' part before it.
+        ' "Matriz". Without a hyphen, index 1 throws. A name that contains a hyphen is kept whole,
+        ' since only the first hyphen separates id and name.
         frm.MySettingsIDCentralizador = lblCentralizador.Text.Split("-")(0).ToString.Trim
-        frm.MySettingsNomeCentralizador = lblCentralizador.Text.Split("-")(1).ToString.Trim
+        frm.MySettingsNomeCentralizador = lblCentralizador.Text.Split(New Char() {"-"c}, 2)(1).ToString.Trim
         frm.MySettingsPermCadastroProdutos = My.Settings.PermCadastroProdutos
         frm.MySettingsValidaNCM = My.Settings.ValidaNCM
         frm.MySettingsPerfilUsuario = Diversos.PerfilUsuario
@@ -415,10 +419,12 @@ Partial Public Class frmGadgetMenu
 
         frm.IndAtiv = objCaixaEntrada.IndAtiv
 
-        frm.ShowDialog()
-
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
+
+        frm.ShowDialog()
+
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
