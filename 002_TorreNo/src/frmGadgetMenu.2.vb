@@ -145,9 +145,9 @@ Partial Public Class frmGadgetMenu
             btnCalculoFEEF.Visible = True
         End If
 
-        ' This comparison is case-sensitive and untrimmed, unlike the UCase and Trim check on the
+        ' This comparison ignores case and surrounding spaces, like the UCase and Trim check on the
         ' same login above.
-        If My.Settings.UsuarioLogin <> "admsup" Then
+        If UCase(My.Settings.UsuarioLogin.Trim()) <> "ADMSUP" Then
             mnuApuracaoImpCSLL.Visible = False
         End If
 
