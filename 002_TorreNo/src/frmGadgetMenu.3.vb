@@ -42,7 +42,13 @@ Partial Public Class frmGadgetMenu
                 Exit Sub
             End If
 
-            Dim TextColor As Regex = New Regex(Str, RegexOptions.IgnoreCase)
+            Dim TextColor As Regex = Nothing
+            Try
+                TextColor = New Regex(Str, RegexOptions.IgnoreCase)
+            Catch ex As ArgumentException
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+                Exit Sub
+            End Try
             Dim Matched As Match
             Dim Map As List(Of String) = New List(Of String)
 
@@ -337,6 +343,7 @@ Proximo:
             frmTurboSped.NomeDatabaseSPED = NomeDatabaseSPED
             frmTurboSped.AssumirCNPJPLU = cxe.AssumirCNPJPLU
             frmTurboSped.ShowDialog()
+            frmTurboSped.Dispose()
         End If
     End Sub
 
@@ -393,6 +400,7 @@ Proximo:
 
         Application.DoEvents()
         frmPISCOFINs.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnuPISCOFINS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPISCOFINS.Click
@@ -483,11 +491,12 @@ Proximo:
         frmPISCOFINs.DeduzirICMSdePisConfins = CXE.DeduzirICMSdePisConfins
         frmPISCOFINs.GerarEstornoDevulucaoVendas = CXE.GerarEstornoDevulucaoVendas
 
-        ' The wait cursor is not reset here. It stays until another step sets the cursor again.
+        ' The wait cursor is reset once the dialog closes.
         Me.Cursor = Cursors.WaitCursor
 
         Application.DoEvents()
         frmPISCOFINs.ShowDialog()
+        Me.Cursor = Cursors.Default
 
     End Sub
 End Class
