@@ -194,7 +194,7 @@ Partial Public Class frmGadgetMenu
         prgNFServico.CodigoCidadeCaixaEntrada = CodigoCidadeCaixaEntrada
         prgNFServico.InscricaoMunicipal = InscricaoMunicipal
 
-        If clasCaixaEntrada.CodigoGenericoNFServico.Trim.Length = 0 Then
+        If clasCaixaEntrada.CodigoGenericoNFServico.Trim.Length <> 0 Then
             prgNFServico.CodigoGenericoNFServicoPrestado = clasCaixaEntrada.CodigoGenericoNFServico
         End If
         prgNFServico.CodigoGenericoNFServicoContratado = clasCaixaEntrada.CodigoGenericoNFServicoContratado
@@ -220,6 +220,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
         ' The dialog is modal, so this handler does not return until the screen is closed.
         prgNFServico.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
 
