@@ -47,6 +47,7 @@ Partial Public Class frmGadgetMenu
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
         Form.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -93,6 +94,7 @@ Partial Public Class frmGadgetMenu
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
         Form.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>

@@ -246,6 +246,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         frmNFEEventos.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
 
@@ -335,6 +336,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         frmNF1Entrada.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
 
@@ -400,6 +402,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         frmDivergencia.ShowDialog()
+        Me.Cursor = Cursors.Default
 
 
     End Sub
@@ -453,6 +456,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         frmFrmR1300F.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -503,6 +507,7 @@ Partial Public Class frmGadgetMenu
         Application.DoEvents()
 
         frmFrmR1700F.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
 End Class
