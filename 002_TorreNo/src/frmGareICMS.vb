@@ -191,7 +191,7 @@ Public Class frmGareICMS
                 lblTelefone.Text = CaixaEntradaFone
                 lblEndereco.Text = CaixaEntradaEndereco
                 lblUf.Text = CaixaEntradaUF
-                lblCNAE.Text = CaixaEntrada
+                lblCNAE.Text = DB.CNAE
                 lblIE.Text = CaixaEntradaIE
                 lblCNPJCPF.Text = CaixaEntrada
 
@@ -293,7 +293,9 @@ Public Class frmGareICMS
                     cmbCodReceita.Items.Add(dtgE116.Rows(i).Cells("CodigoReceita").Value)
                     ' For period 12, the due date is month 01 of the next year. AddMonths(1) gives
                     ' the month and AddYears(1) gives the year.
-                    If Format(dtpCompetencia.Value.Month, "00") = "12" Then
+                    If DataVencimento.Trim = "" Then
+                        txtDataVenc.Text = Format(dtgE116.Rows(i).Cells("Vencimento").Value, "dd/MM/yyyy")
+                    ElseIf Format(dtpCompetencia.Value.Month, "00") = "12" Then
                         txtDataVenc.Text = RetornaVencimento(Format(Me.dtpCompetencia.Value.AddMonths(1).Month, "00"), Format(dtpCompetencia.Value.AddYears(1).Year, "0000"))
                     Else
                         txtDataVenc.Text = RetornaVencimento(Format(Me.dtpCompetencia.Value.AddMonths(1).Month, "00"), Format(dtpCompetencia.Value.Year, "0000"))
