@@ -261,13 +261,13 @@ Partial Public Class frmGerarC597
     ''' </summary>
     Private Sub txtC170_VL_BC_ICMS_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtC170_ALIQ_ICMS.LostFocus, txtC170_VL_BC_ICMS.LostFocus
         If cmbStatus.Text = "Não Processados" Then
-            If Not txtC170_VL_BC_ICMS.Text.Trim = "" Then
+            If IsNumeric(txtC170_VL_BC_ICMS.Text.Trim) Then
                 txtC170_VL_BC_ICMS.Text = Format(CDec(txtC170_VL_BC_ICMS.Text.Trim), "#,##0.00")
             Else
                 txtC170_VL_BC_ICMS.Text = Format(0, "#,##0.00")
             End If
 
-            If Not txtC170_ALIQ_ICMS.Text.Trim = "" Then
+            If IsNumeric(txtC170_ALIQ_ICMS.Text.Trim) Then
                 txtC170_ALIQ_ICMS.Text = Format(CDec(txtC170_ALIQ_ICMS.Text.Trim), "#,##0.00")
             Else
                 txtC170_ALIQ_ICMS.Text = Format(0, "#,##0.00")

@@ -118,6 +118,21 @@ Public Class IcmsIpiEventosTests
         End Using
     End Sub
 
+    ''' <summary>A base typed with letters counts as zero when the field is left, as an empty one does.</summary>
+    <Fact>
+    Public Sub GerarC197_BaseQueNaoEhNumeroContaComoZero()
+        Using Tela As New TorreNo.frmGerarC197
+            Dim Status = CType(Membro(Tela, "cmbStatus"), System.Windows.Forms.ToolStripComboBox)
+            Status.Items.Add("Não Processados")
+            Status.SelectedIndex = 0
+            Controle(Of System.Windows.Forms.TextBox)(Tela, "txtC170_VL_BC_ICMS").Text = "mil"
+            Controle(Of System.Windows.Forms.TextBox)(Tela, "txtC170_ALIQ_ICMS").Text = Format(18D, "0.00")
+            Chama(Tela, "txtC170_VL_BC_ICMS_TextChanged", Nothing, EventArgs.Empty)
+            Assert.Equal(Format(0D, "#,##0.00"), Controle(Of System.Windows.Forms.TextBox)(Tela, "txtC170_VL_BC_ICMS").Text)
+            Assert.Equal(Format(0D, "#,##0.00"), Controle(Of System.Windows.Forms.TextBox)(Tela, "txtC170_VL_ICMS").Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub GerarC197_AjusteDaLinhaLevaChaveDaLinhaCodigoEObservacaoDaTela()
         Using Tela As New TorreNo.frmGerarC197
