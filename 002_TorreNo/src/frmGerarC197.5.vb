@@ -139,13 +139,12 @@ Partial Public Class frmGerarC197
             strSql += " else 0 " & Space(1) & vbNewLine
             strSql += " end end , " & Space(1) & vbNewLine
 
-            ' ST applies only to CST 41, 60 and 90, and on entries not to CFOP 2411. ISNULL wraps
-            ' the sum, so a NULL in either ICMS ST or its FCP part makes the line's ST 0, not the
-            ' other part alone. VL_IPI has no guard and is NULL when either IPI column is NULL;
-            ' the final SUM treats that as 0.
+            ' ST applies only to CST 41, 60 and 90, and on entries not to CFOP 2411. ISNULL guards
+            ' each part, so a NULL in ICMS ST or its FCP part counts as 0 and the other part is
+            ' kept. VL_IPI guards each IPI column the same way.
             strSql += " ST = case " & Space(1) & vbNewLine
-            strSql += " when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90') and C170_CFOP <> '2411' then isNull((b.C170_VL_ICMS_ST) + (b.VL_ICMS_ST_FCP),0) " & Space(1) & vbNewLine
-            strSql += " else 0 end, VL_IPI = C170_VL_IPI + C170_VL_IPI_DEVOL " & Space(1) & vbNewLine
+            strSql += " when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90') and C170_CFOP <> '2411' then isNull(b.C170_VL_ICMS_ST,0) + isNull(b.VL_ICMS_ST_FCP,0) " & Space(1) & vbNewLine
+            strSql += " else 0 end, VL_IPI = isnull(C170_VL_IPI,0) + isnull(C170_VL_IPI_DEVOL,0) " & Space(1) & vbNewLine
             strSql += " into #temp " & Space(1) & vbNewLine
             strSql += " from Buffer_C100 b, TORROREXCaixaEntrada c " & Space(1) & vbNewLine
             strSql += " where Ano = " & Funcoes.aspas(Ano) & Space(1) & vbCrLf
@@ -278,9 +277,10 @@ Partial Public Class frmGerarC197
             strSql += " OUTROS = case when (COD_SIT NOT IN ('02', '03', '04') or (COD_SIT in ('06','07') and C170_CFOP in ('5411','6411'))) then case " & Space(1) & vbNewLine
             ' On exits, CFOP 5411 and 6411 branches come before the general CST 90 rule, and the
             ' first match wins. A CST 90 line of 5411 or 6411 with other charges and COD_SIT 06 or
-            ' 07 gets only VL_OUT_DA. A 6411 line with base 0 gets its full value. A 6411 line
-            ' with a nonzero base gets its value less the base, which the later update reduces.
-            strSql += "  When right(b.C170_CST_ICMS,2) = '90' and C170_CFOP in ('5411','6411') AND b.C170_VL_OUT_DA > 0 and COD_SIT in ('06','07')  then isnull(C170_VL_OUT_DA, 0)" & Space(1) & vbNewLine
+            ' 07 ends with only VL_OUT_DA, here or after the later update. A 6411 line with base 0
+            ' gets its full value. A 6411 line with a nonzero base gets its value less the base,
+            ' when that is positive, and the later update reduces it.
+            strSql += "  When right(b.C170_CST_ICMS,2) = '90' and C170_CFOP in ('5411','6411') AND b.C170_VL_OUT_DA > 0 and COD_SIT in ('06','07') and not (C170_CFOP = '6411' and isnull(b.C170_VL_BC_ICMS,0) <> 0 and (isnull(C170_VL_ITEM,0) + isnull(C170_VL_FRT,0) + isnull(C170_VL_SEG,0) + isnull(C170_VALORII,0) - isnull(C170_VL_DESC,0)) > isnull(b.C170_VL_BC_ICMS,0))  then isnull(C170_VL_OUT_DA, 0)" & Space(1) & vbNewLine
             strSql += " When right(b.C170_CST_ICMS,2) = '90' and C170_CFOP ='6411' AND  C170_VL_BC_ICMS = 0 THEN	isnull(C170_VL_ITEM,0) + " & Space(1) & vbNewLine
             strSql += " isnull(C170_VL_FRT,0) +" & Space(1) & vbNewLine
             strSql += " isnull(C170_VL_SEG,0) +" & Space(1) & vbNewLine
@@ -289,6 +289,7 @@ Partial Public Class frmGerarC197
             strSql += " isnull(C170_VL_DESC,0) " & Space(1) & vbNewLine
 
             strSql += " WHEN right(b.C170_CST_ICMS,2) = '90' and C170_CFOP = '6411' AND C170_VL_BC_ICMS <> 0 " & Space(1) & vbNewLine
+            strSql += " AND (isnull(b.C170_VL_ITEM, 0) - isnull(b.C170_VL_DESC, 0) + isnull(b.C170_VL_FRT, 0) + isnull(b.C170_VL_SEG, 0) + isnull(b.C170_VL_OUT_DA, 0) + isnull(b.C170_ValorII, 0)) > ISNULL(C170_VL_BC_ICMS, 0) " & Space(1) & vbNewLine
             strSql += " THEN (	isnull(b.C170_VL_ITEM, 0) -  " & Space(1) & vbNewLine
             strSql += " isnull(b.C170_VL_DESC, 0)	+  " & Space(1) & vbNewLine
             strSql += " isnull(b.C170_VL_FRT, 0)	+ " & Space(1) & vbNewLine
@@ -318,8 +319,8 @@ Partial Public Class frmGerarC197
             strSql += " end end, " & Space(1) & vbNewLine
 
             strSql += " ST = case " & Space(1) & vbNewLine
-            strSql += " when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90')  then isNull((b.C170_VL_ICMS_ST) + (b.VL_ICMS_ST_FCP),0)" & Space(1) & vbNewLine
-            strSql += " else 0 end, VL_IPI = C170_VL_IPI + C170_VL_IPI_DEVOL " & Space(1) & vbNewLine
+            strSql += " when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90')  then isNull(b.C170_VL_ICMS_ST,0) + isNull(b.VL_ICMS_ST_FCP,0)" & Space(1) & vbNewLine
+            strSql += " else 0 end, VL_IPI = isnull(C170_VL_IPI,0) + isnull(C170_VL_IPI_DEVOL,0) " & Space(1) & vbNewLine
             strSql += " into #temp2 " & Space(1) & vbNewLine
             strSql += " from Buffer_C100 b, TORROREXCaixaEntrada c " & Space(1) & vbNewLine
             strSql += " where Ano = " & Funcoes.aspas(Ano) & Space(1) & vbCrLf

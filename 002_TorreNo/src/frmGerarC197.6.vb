@@ -84,7 +84,7 @@ Partial Public Class frmGerarC197
             x += " 		b.C170_ValorII,"
             x += " 		b.C170_COD_ITEM,"
             ' IPI on returns is added in, so the IPI step treats both as one amount.
-            x += " 		C170_VL_IPI = C170_VL_IPI + C170_VL_IPI_DEVOL,"
+            x += " 		C170_VL_IPI = isnull(C170_VL_IPI,0) + isnull(C170_VL_IPI_DEVOL,0),"
             x += " 		b.C170_VL_ICMS_ST,"
             x += " 		b.VL_ICMS_ST_FCP,"
             x += " 		CaixaEntrada,"
