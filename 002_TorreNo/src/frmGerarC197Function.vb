@@ -19,6 +19,7 @@ Partial Public Class frmGerarC197
         Dim t8_comando As New OleDb.OleDbCommand
         Dim t8_dataset As DataSet = New DataSet
         Dim t8_adaptador As New OleDb.OleDbDataAdapter
+        Dim t8_transacao As OleDb.OleDbTransaction = Nothing
 
         t8_comando.Connection = t8_conexao
 
@@ -36,6 +37,8 @@ Partial Public Class frmGerarC197
             ' read. Closing or replacing the connection in between would make those later commands
             ' fail on a missing #cx.
             If t8_conexao.State = ConnectionState.Closed Then t8_conexao.Open()
+            t8_transacao = t8_conexao.BeginTransaction()
+            t8_comando.Transaction = t8_transacao
 
             t8_SQL &= " select	CaixaEntrada	= Identificacao,"
             t8_SQL &= " 		IndAtiv"
@@ -43,8 +46,8 @@ Partial Public Class frmGerarC197
             t8_SQL &= " from	TORROREXCaixaEntrada with (NOLOCK)"
 
             ' Clears earlier results for the chosen month and these inboxes so a rerun does not
-            ' duplicate rows. It runs as its own command outside any transaction. If the next
-            ' batch fails, the earlier rows stay deleted and nothing replaces them.
+            ' duplicate rows. It runs in one transaction with the next batch, so if that batch
+            ' fails, the deleted rows are restored.
             t8_SQL &= " Delete DBA.dbo.AnalisePortaria66   "
             t8_SQL &= " Where exists (select 1 from #cx where #cx.CaixaEntrada = DBA.dbo.AnalisePortaria66.CaixaEntrada"
             t8_SQL += " and Ano = " & Funcoes.aspas(txtCompetencia.Value.Year)
@@ -126,9 +129,8 @@ Partial Public Class frmGerarC197
             t8_SQL &= " 																							+  isnull(b.C170_ValorII,0)) "
             t8_SQL &= " 																							-   (isnull(b.C170_VL_DESC,0)) -  (isnull(b.C170_VL_BC_ICMS,0))  "
             t8_SQL &= " 																							else 0  end,  "
-            ' The two columns are added before ISNULL. A NULL in either one makes ST 0 even when
-            ' the other holds a value.
-            t8_SQL &= " 		ST = case  when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90')  then isNull((b.C170_VL_ICMS_ST) + (b.VL_ICMS_ST_FCP),0)  else 0 end  "
+            ' Each column is read as 0 when NULL before the two are added.
+            t8_SQL &= " 		ST = case  when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90')  then isNull(b.C170_VL_ICMS_ST,0) + isNull(b.VL_ICMS_ST_FCP,0)  else 0 end  "
             t8_SQL &= " into	#entradas  "
             t8_SQL &= " from	Buffer_C100 b with (NOLOCK)"
             t8_SQL &= " where	Ano = @Ano"
@@ -175,7 +177,7 @@ Partial Public Class frmGerarC197
             t8_SQL &= " 																							-   (isnull(b.C170_VL_DESC,0)) "
             t8_SQL &= " 																							-  (isnull(b.C170_VL_BC_ICMS,0))  "
             t8_SQL &= " 																							else 0  end,  "
-            t8_SQL &= " 		ST = case  when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90')  then isNull((b.C170_VL_ICMS_ST) + (b.VL_ICMS_ST_FCP),0) else 0 end  "
+            t8_SQL &= " 		ST = case  when SUBSTRING(b.C170_CST_ICMS,2,2) in ('41','60','90')  then isNull(b.C170_VL_ICMS_ST,0) + isNull(b.VL_ICMS_ST_FCP,0) else 0 end  "
             t8_SQL &= " into	#saidas  "
             t8_SQL &= " from	Buffer_C100 b with (NOLOCK)  "
             t8_SQL &= " where	Ano = @Ano"
@@ -502,16 +504,20 @@ Partial Public Class frmGerarC197
             t8_comando.CommandTimeout = 0
             t8_comando.CommandText = t8_SQL
             t8_comando.ExecuteNonQuery()
+            t8_transacao.Commit()
+            t8_comando.Transaction = Nothing
 
-            ' This filters by inbox only, with no Ano or Mes condition, so rows stored for other
-            ' months of the same inboxes also reach the grid. #cx is dropped after the SELECT in
-            ' the same command, and Fill reads the first result set.
+            ' This filters by inbox and by the chosen Ano and Mes. #cx is dropped after the SELECT
+            ' in the same command, and Fill reads the first result set.
             t8_SQL = " SELECT * FROM DBA.dbo.AnalisePortaria66 a Where exists (select 1 from #cx where #cx.CaixaEntrada = a.CaixaEntrada)"
+            t8_SQL &= " and a.Ano = ? and a.Mes = ?"
             t8_SQL &= " drop table #cx"
 
 
             t8_comando.CommandTimeout = 0
             t8_comando.CommandText = t8_SQL
+            t8_comando.Parameters.AddWithValue("@Ano", txtCompetencia.Value.Year)
+            t8_comando.Parameters.AddWithValue("@Mes", txtCompetencia.Value.Month)
             t8_adaptador.SelectCommand = t8_comando
             t8_adaptador.Fill(t8_dataset, "Tabela")
 
@@ -530,6 +536,12 @@ Partial Public Class frmGerarC197
             ScriptVerificacaoPortaria66 = "S"
 
         Catch ex As Exception
+            If t8_transacao IsNot Nothing AndAlso t8_transacao.Connection IsNot Nothing Then
+                Try
+                    t8_transacao.Rollback()
+                Catch
+                End Try
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Finally
             ' Closing the connection ends the session and its temp tables, including #cx when an
