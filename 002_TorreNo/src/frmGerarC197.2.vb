@@ -60,8 +60,6 @@ Partial Public Class frmGerarC197
             Funcoes.RecuperaFlagsTributarias(MySettingsConnectionStringCENTRALIZADOR, CaixaEntrada, OMITE_ICMS, OMITE_IPI, UF, OMITE_PIS_COFINS, OMITE_ICMS_ST, OMITE_IR_CSLL, OMITE_DIFAL_PARTILHA, OMITE_DIFAL_EC, OMITE_ISS, OMITE_INFO_COMPLEM_ARQ_SPED, False, ArquivoMDB)
 
             Teste.CriaTabela10Digitos(Me.cmbCOD_AJ, UF)
-            ' A lone entry is dropped so the list ends empty rather than holding one item.
-            If Me.cmbCOD_AJ.Items.Count = 1 Then Me.cmbCOD_AJ.Items.Clear()
             Me.cmbCOD_AJ.SelectedIndex = -1
             Funcoes.RemoveCodigosNaoAplicaveis(Me.cmbCOD_AJ, FiltroC3, FiltroC4)
 

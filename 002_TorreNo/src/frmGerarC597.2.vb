@@ -81,11 +81,6 @@ Partial Public Class frmGerarC597
         Funcoes.RecuperaFlagsTributarias(MySettingsConnectionStringCENTRALIZADOR, CaixaEntrada, pAliquotaInterestadual, pExigirEscrituracaoRegA100, Me.UF, pCrt, pIndIEST, pEstoqueC170, pSomaIpiBaseIcms, pIndPerfilC100, pIndCod, pIndCodC170, False, pIndCodC175)
 
         DadosSped.CriaTabela10Digitos(Me.cmbCOD_AJ, Me.UF)
-        ' A list with exactly one entry is emptied, so the combo ends with zero or at least two
-        ' codes.
-        If Me.cmbCOD_AJ.Items.Count = 1 Then
-            Me.cmbCOD_AJ.Items.Clear()
-        End If
         ' No code is left preselected before the filtering below.
         Me.cmbCOD_AJ.SelectedIndex = -1
         ' Codes that do not match FiltroC3 and FiltroC4 are dropped from the list.
