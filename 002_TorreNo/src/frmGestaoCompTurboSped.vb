@@ -145,6 +145,8 @@ Public Class frmGestaoCompTurboSped
             DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             DataGridView1.RowHeadersVisible = False
 
+            Call DestacarProblemas()
+
         End If
 
     End Sub
