@@ -161,9 +161,10 @@ Partial Public Class frmGia2
                                 TSPEDMalte.ProcessarMaloteEntrega(CaixaEntrada, ANO, MES, "GIA", ex.ToString, MySettingsUsuarioLogin)
                             End If
                             objTran.Rollback()
+                            Throw
                         End Try
-                        ' This runs even after a numbering failure, with UltimoIDGiaRJ still
-                        ' empty.
+                        ' A numbering failure is passed on to the handlers below, so this is
+                        ' not reached in that case.
                         GIA_RJ(sender.Name, UltimoIDGiaRJ)
                     Case "MG"
                         GIA_MG(sender.Name)
