@@ -243,12 +243,11 @@ Partial Public Class frmGia2
                             Registro = Registro & txtCPFDeclarante.Text.PadRight(11, " ")
                             Registro = Registro & txtCargoDeclante.Text.PadRight(30, " ")
                             Registro = Registro & txtDDDeclarante.Text.PadLeft(4, "0")
-                            ' Telephone and fax numbers are padded with zeros on the right, so
-                            ' "1234567" becomes "123456700", while the area codes are padded with
-                            ' zeros on the left.
-                            Registro = Registro & txtTelefoneDeclarente.Text.PadRight(9, "0")
+                            ' Telephone and fax numbers are padded with zeros on the left, like
+                            ' the area codes, so "1234567" becomes "001234567".
+                            Registro = Registro & txtTelefoneDeclarente.Text.PadLeft(9, "0")
                             Registro = Registro & txtDDDFaxDeclarante.Text.PadLeft(4, "0")
-                            Registro = Registro & txtFaxDeclarante.Text.PadRight(9, "0")
+                            Registro = Registro & txtFaxDeclarante.Text.PadLeft(9, "0")
                             Registro = Registro & txtEmailDeclarante.Text.PadRight(80, " ")
                             Registro = Registro & txtLocalDeclarante.Text.PadRight(30, " ")
                             ' The generation date is taken from the local clock at write time, not

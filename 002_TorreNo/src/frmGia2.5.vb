@@ -89,9 +89,9 @@ Partial Public Class frmGia2
                 Registro &= txtCargoDeclante.Text.PadRight(30, " ")
                 ' Area codes are zero-filled on the left, so "11" becomes "0011".
                 Registro &= txtDDDeclarante.Text.PadLeft(4, "0")
-                Registro &= txtTelefoneDeclarente.Text.PadRight(9, "0")
+                Registro &= txtTelefoneDeclarente.Text.PadLeft(9, "0")
                 Registro &= txtDDDFaxDeclarante.Text.PadLeft(4, "0")
-                Registro &= txtFaxDeclarante.Text.PadRight(9, "0")
+                Registro &= txtFaxDeclarante.Text.PadLeft(9, "0")
                 Registro &= txtEmailDeclarante.Text.PadRight(80, " ")
                 Registro &= txtLocalDeclarante.Text.PadRight(30, " ")
                 ' Stamped with today's date, not the MES/ANO reference period.
