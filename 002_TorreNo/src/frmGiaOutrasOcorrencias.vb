@@ -126,14 +126,14 @@ Public Class frmGiaOutrasOcorrencias
                 Exit Sub
             End If
 
-            If CDec(txtValorCR25.Text) <= 0 Then
+            If Not IsNumeric(txtValorCR25.Text) OrElse CDec(txtValorCR25.Text) <= 0 Then
                 MsgBox("Valor Informado deve ser Maior que 0!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
             End If
 
             ' A new transfer must not push the running total past ValorE110. For example, a
             ' balance of 100, a total of 60 and a new value of 50 give 110, so it is rejected.
-            If CDec(ValorE110.ToString.Replace(",", ".")) < CDec(txtTotalCR25.Text.ToString.Replace(",", ".")) + CDec(txtValorCR25.Text.ToString.Replace(",", ".")) Then
+            If CDec(ValorE110.ToString) < CDec(txtTotalCR25.Text.ToString) + CDec(txtValorCR25.Text.ToString) Then
                 MsgBox("Valor Informado é maior que o Saldo á atingir!", MsgBoxStyle.Critical, "MENSAGEM")
                 Exit Sub
             End If
@@ -145,14 +145,14 @@ Public Class frmGiaOutrasOcorrencias
 
             If GiaSubItens.SalvaCR25(CodSubItem, txtValorCR25.Text, Sequencial, txtIeCR25.Text) Then
                 MsgBox("Registro Salvo com Sucesso!")
+
+                ' The running total is kept in this textbox rather than re-read from the data, and
+                ' it becomes ValorRetorno when the dialog closes.
+                txtTotalCR25.Text = CDec(txtTotalCR25.Text.ToString.Replace(" ", "").Replace(".", ",")) + CDec(txtValorCR25.Text.ToString.Replace(" ", "").Replace(".", ","))
             End If
 
             GiaSubItens.PopulaGridCR25(DataGridView1, CodSubItem, Ano, Mes)
             FormataDataGrid(DataGridView1)
-
-            ' The running total is kept in this textbox rather than re-read from the data, and it
-            ' becomes ValorRetorno when the dialog closes.
-            txtTotalCR25.Text = CDec(txtTotalCR25.Text.ToString.Replace(" ", "").Replace(".", ",")) + CDec(txtValorCR25.Text.ToString.Replace(" ", "").Replace(".", ","))
 
             ' After a save, input is locked again and Novo must be clicked before entering another
             ' transfer.
@@ -164,7 +164,7 @@ Public Class frmGiaOutrasOcorrencias
             txtIeCR25.Text = ""
             txtValorCR25.Text = "0,00"
         Else
-            If CDec(txtValor.Text) <= 0 Then
+            If Not IsNumeric(txtValor.Text) OrElse CDec(txtValor.Text) <= 0 Then
                 MsgBox("Valor Informado deve ser Maior que 0!", MsgBoxStyle.Exclamation, "MENSAGEM")
                 Exit Sub
             End If
@@ -181,7 +181,7 @@ Public Class frmGiaOutrasOcorrencias
 
             ' The balance check applies only to inserts. Edits ("A") skip it.
             If Acao = "I" Then
-                If CDec(ValorE110.ToString.Replace(",", ".")) < CDec(txtValor.Text.ToString.Replace(",", ".")) Then
+                If CDec(ValorE110.ToString) < CDec(txtValor.Text.ToString) Then
                     MsgBox("Valor Informado é maior que o Saldo á atingir!", MsgBoxStyle.Critical, "MENSAGEM")
                     Exit Sub
                 End If
