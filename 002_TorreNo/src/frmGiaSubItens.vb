@@ -23,8 +23,8 @@ Public Class frmGiaSubItens
     Private CodSubItem As String = ""
     Private Sequencial As String = "1"
     ''' <summary>
-    ''' Sequencial handed to new other-occurrence rows. It starts at "0" and rises with each dialog
-    ''' opening.
+    ''' Sequencial handed to new other-occurrence rows. It starts at "0", is raised to the highest
+    ''' loaded sequencial, and rises with each dialog opening.
     ''' </summary>
     Private SequencialOutrosAjustes As String = "0"
     Private Valor As String = ""
@@ -74,6 +74,7 @@ Public Class frmGiaSubItens
                 ' The column is hidden.
                 add(4) = "01/12/2055 00:00:00"
                 add(5) = DataSet.Tables("SubItens99").Rows.Item(y)("Sequencial").ToString.Trim()
+                If Val(add(5)) > Val(SequencialOutrosAjustes) Then SequencialOutrosAjustes = add(5)
                 ' The grid's DataSource is a DataSet, and new rows go into its first table.
                 Dim dtCodSubItem As DataSet = CType(DataGridView1.DataSource, DataSet)
                 dtCodSubItem.Tables(0).Rows.Add(add)
@@ -128,15 +129,21 @@ Public Class frmGiaSubItens
             If Not Mes & "/" & Ano <= DataGridView1.Rows(e.RowIndex).Cells("DataVigencia").Value Then
                 ' Characters 4 to 10 of the vigência text: "01/12/2055 00:00:00" shows "12/2055".
                 MsgBox("Esse codigo de Ajuste não é mais ultilizado! Data Vigência : " & Mid(DataGridView1.Rows(e.RowIndex).Cells("DataVigencia").Value.ToString, 4, 7), MsgBoxStyle.Information, "MENSAGEM")
-                ' The value is reset to zero without touching the balance.
+                ' The value is reset to zero and its old value goes back to the balance.
+                If IsNumeric(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
+                    txtValorE110.Text = Format(CDec(txtValorE110.Text) + CDec(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "########0.00")
+                End If
                 DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(0), "########0.00")
                 DataGridView1.RefreshEdit()
                 Exit Sub
             End If
             ' Input has spaces stripped and "." turned into "," before every CDec, so a dot is
-            ' read as the decimal comma. A blank entry becomes "0,00" without changing the
-            ' balance.
+            ' read as the decimal comma. A blank entry becomes "0,00" and its old value goes
+            ' back to the balance.
             If String.IsNullOrEmpty(e.FormattedValue.ToString.Replace(" ", "").Replace(".", ",")) Then
+                If IsNumeric(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
+                    txtValorE110.Text = Format(CDec(txtValorE110.Text) + CDec(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "########0.00")
+                End If
                 DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0,00"
                 DataGridView1.RefreshEdit()
                 Exit Sub
@@ -258,8 +265,8 @@ Public Class frmGiaSubItens
     End Sub
 
     ''' <summary>
-    ''' Handles both buttons. The selection and the last code entered choose between include and
-    ''' edit.
+    ''' Handles both buttons. The button pressed, the selection and the last code entered choose
+    ''' between include and edit.
     ''' </summary>
     Private Sub BtnNovaOcorrencia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNovaOcorrencia.Click, BtnEditarExcluir.Click
         Dim OutrasOcorrencia As New frmGiaOutrasOcorrencias
@@ -279,10 +286,10 @@ Public Class frmGiaSubItens
         SequencialOutrosAjustes = SequencialOutrosAjustes + 1
 
         ' cenario Editar / excluir outras ocorrencias
-        If DataGridView1.SelectedRows.Count > 0 And Mid(CodSubItem, 4) = "99" Then
-            ' Edit mode needs a selected row and a last-entered code whose text from position 4 on
-            ' is "99", e.g. "00199". CodSubItem holds the row last entered or validated, not
-            ' necessarily the selected one.
+        If sender Is BtnEditarExcluir AndAlso DataGridView1.SelectedRows.Count > 0 And Mid(CodSubItem, 4) = "99" Then
+            ' Edit mode needs the edit button, a selected row and a last-entered code whose text
+            ' from position 4 on is "99", e.g. "00199". CodSubItem holds the row last entered or
+            ' validated, not necessarily the selected one.
             OutrasOcorrencia.CodSubItem = DataGridView1.SelectedRows(0).Cells("CodSubItem").Value.ToString.Trim()
             OutrasOcorrencia.Acao = "A"
             OutrasOcorrencia.Sequencial = SequencialOutrosAjustes
