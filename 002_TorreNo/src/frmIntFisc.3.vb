@@ -43,6 +43,7 @@ Partial Public Class frmIntFisc
         Dim DadosLinha() As String
         Dim TOT_QTDE As Integer
         Dim bIncluir_C400 As Boolean
+        Dim TOT_C400 As Integer
         Dim Antes As Date
         Dim Depois As Date
 
@@ -86,11 +87,10 @@ Partial Public Class frmIntFisc
 
                     If Not IsDate(InicioCompetencia) Or Not IsDate(FimCompetencia) Then
                         Registros += vbCrLf & "- Arquivo não possui Data de Movimento válida"
-                    End If
 
-                    ' Both the start and the end of the file period must fall in the month
-                    ' chosen in txtPeriodoDe.
-                    If Format(CDate(InicioCompetencia), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Or Format(CDate(FimCompetencia), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Then
+                        ' Both the start and the end of the file period must fall in the month
+                        ' chosen in txtPeriodoDe.
+                    ElseIf Format(CDate(InicioCompetencia), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Or Format(CDate(FimCompetencia), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Then
                         Registros = Registros & vbCrLf & vbCrLf & "- Arquivo pertence ao período entre " & Format(CDate(InicioCompetencia), "dd/MM/yyyy") & " a " & Format(CDate(FimCompetencia), "dd/MM/yyyy") & " e não pertence à competência selecionada na tela"
                     End If
 
@@ -99,10 +99,10 @@ Partial Public Class frmIntFisc
                         Registros += vbCrLf & vbCrLf & "- Arquivo não pertence à Caixa de Entrada selecionada"
                     End If
                 ElseIf NumeroRegistro = "C400" Then
-                    ' Keys are collected in file order: ECF_FAB (field 3) of each C400 and
+                    ' Keys are collected in file order: ECF_FAB (field 4) of each C400 and
                     ' NUM_CFE (field 4) of each C800. A key's position in this list later
                     ' decides which output file gets its lines.
-                    C200_ASSOCIADOS += DadosCabecalho(3).Trim & ","
+                    C200_ASSOCIADOS += DadosCabecalho(4).Trim & ","
                 ElseIf NumeroRegistro = "C800" Then
                     C200_ASSOCIADOS += DadosCabecalho(4).Trim & ","
                 ElseIf NumeroRegistro = "9999" Then
@@ -187,6 +187,9 @@ Partial Public Class frmIntFisc
                     Registros &= ArquivoDestino & Format(I + 1, "00") & "_" & ofd.SafeFileName & vbCrLf
                 Next
 
+            ElseIf txtQtdeDeArquivosCriados.Text.Trim.Length = 0 Then
+                ' An empty count box is treated as one file.
+                txtQtdeDeArquivosCriados.Text = 1
             End If
 
             Registros &= vbCrLf & vbCrLf & "Continua?"
@@ -459,7 +462,8 @@ Partial Public Class frmIntFisc
             ' bIncluir_C400 is set once any C400 group is generated, and is read only when the
             ' C800 line of 9900 is rebuilt.
             bIncluir_C400 = False
-            TOT_QTDE = 1
+            TOT_C400 = 0
+            TOT_QTDE = 0
             lblStatus.Text = "Status: Pesquisando e Retornando a C170 com COD_MOD '55'"
             Application.DoEvents()
             ' Later lookups fetch these tables by the names C170, C500, D101 and D500. The
@@ -558,7 +562,7 @@ Partial Public Class frmIntFisc
                             Filtro &= " AND CaixaEntrada      =" & Funcoes.aspas(CaixaEntrada)
                             Filtro &= " AND IND_OPER          =" & Funcoes.aspas(IND_OPER_TMP)
                             Filtro &= " AND IND_EMIT          =" & Funcoes.aspas(IND_EMIT_TMP)
-                            If COD_SIT_TMP <> "02" Then
+                            If COD_SIT_TMP <> "2" Then
                                 Filtro &= " AND COD_PART          =" & Funcoes.aspas(COD_PART_TMP)
                             End If
                             Filtro &= " AND COD_MOD           =" & Funcoes.aspas(COD_MOD_TMP)
@@ -824,7 +828,7 @@ Partial Public Class frmIntFisc
                             Linha &= ALIQ_ICMS_ST_FCP_C170 & "|" '|ALIQ_ICMS_ST_FCP|
                             Linha &= VL_ICMS_ST_FCP_C170 & "|" '|VL_ICMS_ST_FCP|
                         Case "C400"
-                            ECF_FAB_C400 = DadosLinha(3).Trim
+                            ECF_FAB_C400 = DadosLinha(4).Trim
                         Case "C405"
                             C405_DT_DOC_C400 = DadosLinha(2).Trim
                             ' The date arrives as ddMMyyyy and is rebuilt as yyyy-MM-dd, e.g.
@@ -948,6 +952,7 @@ Partial Public Class frmIntFisc
                                     NR_SAT_ANT = NR_SAT_TMP
 
                                     bIncluir_C400 = True
+                                    TOT_C400 += 1
                                 End If
 
                                 DadosLinhaC400 = "|C405|"       '|REG
@@ -1029,7 +1034,7 @@ Partial Public Class frmIntFisc
                                         Linha = Linha & DadosLinhaC400 & IIf(I <> DR3.Count - 1, vbCrLf, "")
 
                                         ' TOT_QTDE counts the generated C470 lines for the
-                                        ' 9900 totals. It is set to 1 before the second pass
+                                        ' 9900 totals. It is set to 0 before the second pass
                                         ' and back to 0 once its 9900 line is built.
                                         TOT_QTDE += 1
                                     Next
@@ -1046,7 +1051,7 @@ Partial Public Class frmIntFisc
                     Dim NumRegistro As String = DadosLinha(1).Trim
 
                     ' The 9900 count for C800 is replaced by counts for the generated
-                    ' registers. C400 is written as 1 when at least one group was started.
+                    ' registers. C400 takes the number of groups started, when there is one.
                     ' C405 and C460 take the C800 count, and C470 takes TOT_QTDE.
                     If DadosLinha(1).Trim() = "9900" Then
 
@@ -1055,7 +1060,7 @@ Partial Public Class frmIntFisc
                                 If IncluiSAT Then
                                     Linha = ""
                                     If bIncluir_C400 Then
-                                        Linha = "|9900|C400|1|" & vbCrLf
+                                        Linha = "|9900|C400|" & CStr(TOT_C400) & "|" & vbCrLf
                                     End If
 
                                     Dim QTD_REG_9900 As String = ""
