@@ -34,6 +34,8 @@ Partial Public Class frmIntFisc
             arquivoEntrada = ofd.FileName
             ' The copy sits beside the input file, with "QUESTOR_" before its name.
             arquivoSaida = ofd.FileName.Replace(ofd.SafeFileName, "QUESTOR_" & ofd.SafeFileName)
+        Else
+            Exit Sub
         End If
 
         ' vbDefaultButton2 makes No the default answer.
@@ -49,7 +51,7 @@ Partial Public Class frmIntFisc
             Dim dtData_Fim As String
             dtInicio = Now
             dtFim = Now
-            Dim lido As String = File.ReadAllText(arquivoEntrada)
+            Dim lido As String = File.ReadAllText(arquivoEntrada, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             ' Passing vbCrLf to String.Split turns it into its first character, vbCr. Every
             ' element after the first therefore still begins with vbLf, which is why the searches
             ' below include vbLf and rows are trimmed before their fields are read.
@@ -72,9 +74,8 @@ Partial Public Class frmIntFisc
 
                 If Not IsDate(dtData_Ini) Or Not IsDate(dtData_Fim) Then
                     vMsgAviso += vbCrLf & "- Arquivo não possui Data de Movimento válida"
-                End If
-                ' Both dates must fall in the month and year chosen in txtPeriodoDe.
-                If Format(CDate(dtData_Ini), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Or Format(CDate(dtData_Fim), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Then
+                    ' Both dates must fall in the month and year chosen in txtPeriodoDe.
+                ElseIf Format(CDate(dtData_Ini), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Or Format(CDate(dtData_Fim), "yyyyMM") <> Format(txtPeriodoDe.Value, "yyyyMM") Then
                     vMsgAviso += vbCrLf & vbCrLf & "- Arquivo pertence ao período entre " & Format(CDate(dtData_Ini), "dd/MM/yyyy") &
                         " a " & Format(CDate(dtData_Fim), "dd/MM/yyyy") & " e não pertence à competência selecionada na tela"
                 End If
@@ -252,7 +253,7 @@ Partial Public Class frmIntFisc
                             NovaLinha &= "|" & Linha.Split("|")(28).Trim
                             NovaLinha &= "|" & Linha.Split("|")(29).Trim
 
-                            ln(i) = vbCrLf & NovaLinha
+                            ln(i) = vbLf & NovaLinha
                         End If
                     Case "C170"
                         If IND_OPER = "0" Then
@@ -348,7 +349,7 @@ Partial Public Class frmIntFisc
                             NovaLinha &= "|" & Linha.Split("|")(36).Trim
                             NovaLinha &= "|" & Linha.Split("|")(37).Trim
 
-                            ln(i) = vbCrLf & NovaLinha
+                            ln(i) = vbLf & NovaLinha
                         End If
                     ' D100 is handled for every IND_OPER. Its key fields are taken from this line
                     ' untrimmed: the SER column from field 7 and NUM_DOC from field 9.
@@ -412,7 +413,7 @@ Partial Public Class frmIntFisc
                             DElemento &= DR_D101(ii).Item("NatRecPIS").ToString.Trim & "|"
                             DElemento &= DR_D101(ii).Item("NatRecCOFINS").ToString.Trim & "|"
 
-                            ln(i) = vbCrLf & DElemento
+                            ln(i) &= vbCrLf & DElemento
                         Next
                 End Select
 
@@ -421,11 +422,11 @@ Partial Public Class frmIntFisc
 
             ProgressBar1.Value = ProgressBar1.Maximum
 
-            ' Split removed only the vbCr, so joining with a space puts a space where each vbCr
-            ' stood. Untouched elements keep their own vbLf, and rewritten ones carry a full
-            ' vbCrLf. WriteAllText writes UTF-8 whatever encoding the input had.
-            Dim EmRev As String = Join(ln, " ")
-            File.WriteAllText(arquivoSaida, EmRev)
+            ' Split removed only the vbCr, so joining with vbCr puts it back where each vbCr
+            ' stood. Untouched elements keep their own vbLf, and rewritten ones start with vbLf.
+            ' WriteAllText writes in the same single-byte encoding used to read the input.
+            Dim EmRev As String = Join(ln, vbCr)
+            File.WriteAllText(arquivoSaida, EmRev, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             dtFim = Now
 
             lblStatus.Text = "Status: Processamento Concluído!"
