@@ -398,7 +398,7 @@ Partial Public Class frmIntFisc
             If CaixaEntradaUF = "RJ" Then
                 SQL += " and c.OrigemTela not in ('71', '72', '112')"
             End If
-            SQL += " 		and (isnull(ContaContabilCredito,'')='' or isnull(ContaContabilCredito,'')='')"
+            SQL += " 		and (isnull(ContaContabilCredito,'')='' or isnull(ContaContabilDebito,'')='')"
             SQL += " Group by c.COD_AJ,c.OrigemTela"
             cmd.CommandText = SQL
             RS = cmd.ExecuteReader
@@ -424,7 +424,7 @@ Partial Public Class frmIntFisc
             If CaixaEntradaUF = "RJ" Then
                 SQL += " and c.OrigemTela not in ('71', '72')"
             End If
-            SQL += " and (isnull(ContaContabilCredito,'')='' or isnull(ContaContabilCredito,'')='')"
+            SQL += " and (isnull(ContaContabilCredito,'')='' or isnull(ContaContabilDebito,'')='')"
             SQL += " Group by c.COD_AJ,c.OrigemTela"
             cmd.CommandText = SQL
             RS = cmd.ExecuteReader
@@ -529,7 +529,7 @@ Partial Public Class frmIntFisc
             SQL += "    where	c.Caixaentrada = " + Funcoes.aspas(CaixaEntrada)
             SQL += " and c.Ano = " + Funcoes.aspas(Ano)
             SQL += " and c.Mes = " + Funcoes.aspas(Mes)
-            SQL += " 		and (isnull(ContaContabilCredito,'')='' or isnull(ContaContabilCredito,'')='')"
+            SQL += " 		and (isnull(ContaContabilCredito,'')='' or isnull(ContaContabilDebito,'')='')"
             SQL += " Group by c.COD_AJ_APUR,c.OrigemTela"
             cmd.CommandText = SQL
             RS = cmd.ExecuteReader
@@ -1067,7 +1067,7 @@ Partial Public Class frmIntFisc
                         ' The report goes into vNomeArqTxt, the same path the text layout later
                         ' appends entries to. On the history server the entries therefore follow
                         ' the report in one file.
-                        File.AppendAllText(vNomeArqTxt, vTexto, System.Text.Encoding.UTF8)
+                        File.AppendAllText(vNomeArqTxt, vTitulo, System.Text.Encoding.UTF8)
                         If vInconsistente Then
 
                             ' On the history server (MySettingsEstaServidorHistorico = "S") the
@@ -1835,6 +1835,7 @@ Partial Public Class frmIntFisc
             SQL += "			                    and c.tipocodigo = 'N' "
             SQL += "			                    and c.tipoimposto = 'P' "
             SQL += "            where			        Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				                    and Mes = " + Funcoes.aspas(Mes)
 
             lblStatus.Text = "Buscando Dados de PIS..."
@@ -1873,6 +1874,7 @@ Partial Public Class frmIntFisc
             SQL += "left join f100 f on m.CaixaEntrada = f.CaixaEntrada and m.Ano = f.Ano and m.Mes = f.mes and m.ALIQ_PIS = f.ALIQ_PIS and f.DESC_DOC_OPER = '*** despesas frt+seg+outda automatico ***'"
             SQL += "where m.Ano = " + Funcoes.aspas(Ano)
             SQL += " and m.Mes = " + Funcoes.aspas(Mes)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
 
@@ -1897,6 +1899,7 @@ Partial Public Class frmIntFisc
             ' has no row for it, the accounts are NULL and #final drops the line.
             SQL += "left join #cxEntPISCOFINS c on Identificacao = " + Funcoes.aspas(CaixaEntrada)
             SQL += " where	Ano = " + Funcoes.aspas(Ano)
+            SQL += " and CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "		and Mes = " + Funcoes.aspas(Mes)
             SQL += "		and VL_TOT_CRED_DESC_ANT > 0"
             cmd.CommandText = SQL
@@ -1921,6 +1924,7 @@ Partial Public Class frmIntFisc
             SQL += "        From M200 "
             SQL += "left join #cxEntPISCOFINS c on Identificacao = " + Funcoes.aspas(CaixaEntrada)
             SQL += " Where	Ano = " + Funcoes.aspas(Ano)
+            SQL += " and CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "		and Mes = " + Funcoes.aspas(Mes)
             SQL += "		and VL_TOT_CRED_DESC >0"
             cmd.CommandText = SQL
@@ -1950,8 +1954,9 @@ Partial Public Class frmIntFisc
             SQL += "Historico				as CodigoHistoricoPadrao, "
             SQL += "ComplementoHistoricoPadrao "
             SQL += " 		from	M100 m "
-            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'P' )"
+            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'P' and c.Aliquota = m.ALIQ_PIS )"
             SQL += " where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             SQL += " 		and VL_AJUS_ACRES > 0 "
             SQL += " group by ALIQ_PIS,ContaContabilDebito,ContaContabilCredito,Historico,ComplementoHistoricoPadrao"
@@ -1975,8 +1980,9 @@ Partial Public Class frmIntFisc
             SQL += "Historico				as CodigoHistoricoPadrao, "
             SQL += "ComplementoHistoricoPadrao "
             SQL += "From m210 m "
-            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'P' )"
+            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'P' and c.Aliquota = m.ALIQ_PIS )"
             SQL += "where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -2000,6 +2006,7 @@ Partial Public Class frmIntFisc
             SQL += " 		from	M100 m "
             SQL += "left join #ContaPISCOFINS c on ( c.TipoCodigo = 'R' and c.TipoImposto = 'P' and c.Codigo ='01' ) "
             SQL += " where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             SQL += " 		and VL_AJUS_REDUC > 0 "
             SQL += " group by ALIQ_PIS,ContaContabilDebito,ContaContabilCredito,Historico,ComplementoHistoricoPadrao"
@@ -2025,6 +2032,7 @@ Partial Public Class frmIntFisc
             SQL += "From m210 m "
             SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'R' and c.TipoImposto = 'P' and c.Codigo ='02' )"
             SQL += "where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -2050,6 +2058,7 @@ Partial Public Class frmIntFisc
             SQL += "From F100 f "
             SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'F' and c.TipoImposto = 'P' )"
             SQL += " where Ano = " + Funcoes.aspas(Ano)
+            SQL += " and f.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "  and Mes = " + Funcoes.aspas(Mes)
             SQL += "  and DESC_DOC_OPER = '*** despesas frt+seg+outda automatico ***'"
             cmd.CommandText = SQL
@@ -2093,6 +2102,7 @@ Partial Public Class frmIntFisc
             SQL += "			                    and c.tipocodigo = 'N' "
             SQL += "			                    and c.tipoimposto = 'C' "
             SQL += "where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -2119,6 +2129,7 @@ Partial Public Class frmIntFisc
             SQL += "left join #ContaPISCOFINS c on c.Codigo = m.COD_CONT and c.Aliquota = m.ALIQ_COFINS and c.TipoCodigo = 'C' and c.tipoimposto = 'C' "
             SQL += "left join f100 f on m.CaixaEntrada = f.CaixaEntrada and m.Ano = f.Ano and m.Mes = f.mes and m.ALIQ_COFINS = f.ALIQ_COFINS and f.DESC_DOC_OPER = '*** despesas frt+seg+outda automatico ***'"
             SQL += " where			            m.Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and m.Mes = " + Funcoes.aspas(Mes)
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -2142,6 +2153,7 @@ Partial Public Class frmIntFisc
             SQL += "        From M600 "
             SQL += "left join #cxEntPISCOFINS c on Identificacao = " + Funcoes.aspas(CaixaEntrada)
             SQL += " where	Ano = " + Funcoes.aspas(Ano)
+            SQL += " and CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "		and Mes = " + Funcoes.aspas(Mes)
             SQL += "		and VL_TOT_CRED_DESC_ANT > 0"
             cmd.CommandText = SQL
@@ -2166,6 +2178,7 @@ Partial Public Class frmIntFisc
             SQL += "        From M600 "
             SQL += "left join #cxEntPISCOFINS c on Identificacao = " + Funcoes.aspas(CaixaEntrada)
             SQL += " Where	Ano = " + Funcoes.aspas(Ano)
+            SQL += " and CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "		and Mes = " + Funcoes.aspas(Mes)
             SQL += "		and VL_TOT_CRED_DESC >0"
             cmd.CommandText = SQL
@@ -2191,8 +2204,9 @@ Partial Public Class frmIntFisc
             SQL += "Historico				as CodigoHistoricoPadrao, "
             SQL += "ComplementoHistoricoPadrao "
             SQL += " 		from	M500 m "
-            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'C') "
+            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'C' and c.Aliquota = m.ALIQ_COFINS) "
             SQL += " where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             SQL += " 		and VL_AJUS_ACRES > 0 "
             SQL += " group by Aliq_cofins,ContaContabilDebito,ContaContabilCredito,Historico,ComplementoHistoricoPadrao"
@@ -2216,8 +2230,9 @@ Partial Public Class frmIntFisc
             SQL += "Historico				as CodigoHistoricoPadrao, "
             SQL += "ComplementoHistoricoPadrao "
             SQL += "From M610 m "
-            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'C' )"
+            SQL += "left join #ContaPISCOFINS c on	( c.TipoCodigo = 'A' and c.TipoImposto = 'C' and c.Aliquota = m.ALIQ_COFINS )"
             SQL += "where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -2241,6 +2256,7 @@ Partial Public Class frmIntFisc
             SQL += " 		from	M500 m "
             SQL += "left join #ContaPISCOFINS c on	(c.TipoCodigo = 'R'  and c.TipoImposto = 'C'  and c.Codigo ='01' ) "
             SQL += " where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             SQL += " 		and VL_AJUS_REDUC > 0 "
             SQL += " group by Aliq_cofins,ContaContabilDebito,ContaContabilCredito,Historico,ComplementoHistoricoPadrao"
@@ -2266,6 +2282,7 @@ Partial Public Class frmIntFisc
             SQL += "From m610 m "
             SQL += "left join #ContaPISCOFINS c on	(c.TipoCodigo = 'R' and c.TipoImposto = 'C' and c.Codigo ='02' )"
             SQL += "where			            Ano = " + Funcoes.aspas(Ano)
+            SQL += " and m.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "				            and Mes = " + Funcoes.aspas(Mes)
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -2289,6 +2306,7 @@ Partial Public Class frmIntFisc
             SQL += "From F100 f "
             SQL += "left join #ContaPISCOFINS c on ( c.TipoCodigo = 'F'and c.TipoImposto = 'C'  )"
             SQL += " where Ano = " + Funcoes.aspas(Ano)
+            SQL += " and f.CaixaEntrada in (" + Mid(vListaCaixaEntrada, 1, Len(vListaCaixaEntrada) - 1) + ") "
             SQL += "  and Mes = " + Funcoes.aspas(Mes)
             SQL += "  and DESC_DOC_OPER = '*** despesas frt+seg+outda automatico ***'"
             cmd.CommandText = SQL
@@ -2533,7 +2551,7 @@ Partial Public Class frmIntFisc
                 SQL += " where p.cnpjcpf = #a100.COD_PART"
                 SQL += " and #a100.ComplementoHistoricoPadrao like '%<RAZ_SOC>%' "
                 SQL += " Update #a100 Set "
-                SQL += " ComplementoHistoricoPadrao	= replace(replace(replace(ComplementoHistoricoPadrao,'<RAZ_SOC>', ''),'<RAZ_SOC>',''),'<RAZ_SOC>','') "
+                SQL += " ComplementoHistoricoPadrao	= replace(replace(replace(ComplementoHistoricoPadrao,'<RAZ_SOC>', ''),'<COD_PARTICIPANTE>',''),'<CTA_PARTICIPANTE>','') "
                 SQL += " where COD_PART = '' "
                 ' Zero-valued kinds are removed before the checks run. A missing classification
                 ' for a value that is zero is therefore neither booked nor reported.
@@ -2542,15 +2560,15 @@ Partial Public Class frmIntFisc
                 cmd.ExecuteNonQuery()
 
                 Dim vListaPISCOFINSInex As String = ""
-                SQL = "Select distinct  m.codigo codigo "
+                SQL = "Select distinct  coalesce(m.codigo, m.DescricaoValor) codigo "
                 SQL += "From #a100 M "
                 SQL += "left join TORROREXClassificacaoPISCOFINS c  on	c.caixaentrada=m.caixaentrada "
                 SQL += "and c.codigo=m.Codigo "
                 SQL += "and c.TipoCodigo = m.TipoCodigo "
+                SQL += "and c.tipoimposto = 'S' "
                 SQL += "where m.caixaentrada = " + Funcoes.aspas(CaixaEntrada)
                 SQL += "and (isnull(c.ContaContabilCredito,'') ='' or isnull(c.contacontabilDebito,'')='')"
-                SQL += "and c.tipocodigo in ('P')"
-                SQL += "and c.tipoimposto = 'S'"
+                SQL += "and m.tipocodigo in ('P')"
                 cmd.CommandText = SQL
                 RS = cmd.ExecuteReader
 
@@ -2563,15 +2581,15 @@ Partial Public Class frmIntFisc
                 RS.Close()
 
                 Dim vListaPISCOFINSInex2 As String = ""
-                SQL = "Select distinct m.codigo codigo  "
+                SQL = "Select distinct coalesce(m.codigo, m.DescricaoValor) codigo  "
                 SQL += "From #a100 M "
                 SQL += "left join TORROREXClassificacaoPISCOFINS c  on	c.caixaentrada=m.caixaentrada "
                 SQL += "and c.codigo=m.Codigo "
                 SQL += "and c.TipoCodigo = m.TipoCodigo "
+                SQL += "and c.tipoimposto = 'S' "
                 SQL += "where m.caixaentrada = " + Funcoes.aspas(CaixaEntrada)
                 SQL += "and (isnull(c.ContaContabilCredito,'') ='' or isnull(c.contacontabilDebito,'')='')"
-                SQL += "and c.tipocodigo in ('T') "
-                SQL += "and c.tipoimposto = 'S'"
+                SQL += "and m.tipocodigo in ('T') "
                 cmd.CommandText = SQL
                 RS = cmd.ExecuteReader
                 Do While RS.Read
