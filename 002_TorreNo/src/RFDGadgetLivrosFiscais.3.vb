@@ -132,9 +132,9 @@ Partial Public Class TORROREXGadgetLivrosFiscais
                     If TSPED = "S" Then
 
                         Dim TSPEDMalote As New TORROREXFuncoes.TSPEDMalote(Me.ConnectionStringMYGASGER, Me.ConnectionStringCENTRALIZADOR)
-                        ' On failure, the delivery uses the end month and passes the full
-                        ' exception text.
-                        TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaAte.Value.Year, "0000"), Format(txtCompetenciaAte.Value.Month, "00"), Relatorio, e2.ToString, MySettingsUsuarioLogin)
+                        ' On failure, the delivery uses the start month, like the success
+                        ' entry, and passes the full exception text.
+                        TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaDe.Value.Year, "0000"), Format(txtCompetenciaDe.Value.Month, "00"), Relatorio, e2.ToString, MySettingsUsuarioLogin)
                     End If
                 Finally
                     lblStatus.Text = ""

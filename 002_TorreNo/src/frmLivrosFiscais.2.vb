@@ -44,12 +44,10 @@ Partial Public Class frmLivrosFiscais
             txtCompetenciaAte.Value = CDate("01/" & Now.Month & "/" & Now.Year)
         Catch ex As OleDbException
             MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-            Exit Sub
         Finally
-            ' Runs even after the Exit Sub in either Catch, so the shared connection is never left
+            ' Runs even after either Catch, so the shared connection is never left
             ' open.
             If DB.State = ConnectionState.Open Then
                 DB.Close()
@@ -354,8 +352,8 @@ Partial Public Class frmLivrosFiscais
             If TSPED = "S" Then
                 Dim TSPEDMalote As New TORROREXFuncoes.TSPEDMalote(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR)
                 ' On failure, the batch still records the report, with the exception text, under
-                ' the dtpCompetencia period.
-                TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Format(dtpCompetencia.Value.Year, "0000"), Format(dtpCompetencia.Value.Month, "00"), Relatorio, ex.ToString, MySettingsUsuarioLogin)
+                ' the txtCompetenciaDe period.
+                TSPEDMalote.ProcessarMaloteEntrega(CaixaEntrada, Format(txtCompetenciaDe.Value.Year, "0000"), Format(txtCompetenciaDe.Value.Month, "00"), Relatorio, ex.ToString, MySettingsUsuarioLogin)
             End If
             Exit Sub
         Finally
