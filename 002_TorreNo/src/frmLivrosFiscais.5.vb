@@ -103,9 +103,9 @@ ProximaLinha:
                         ContadorDeLinhas += 1
                         NovaLinha()
                         MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 29), 104, "")
+                    Else
+                        MontaLinha(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 104, "")
                     End If
-
-                    MontaLinha(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 106, "")
                 Else
 
                     ' Notes wrap at 28 characters in column 104. Text over 65 characters takes
@@ -119,15 +119,16 @@ ProximaLinha:
                             GravaLinha()
                             ContadorDeLinhas += 1
                             NovaLinha()
-                            MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 29, 57), 104, "")
+                            Dim Obs As String = RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim
+                            MontaLinha(Mid(Obs, 29, 28), 104, "")
                             GravaLinha()
                             ContadorDeLinhas += 1
                             NovaLinha()
-                            MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 58, 86), 104, "")
+                            MontaLinha(Mid(Obs, 57, 28), 104, "")
                             GravaLinha()
                             ContadorDeLinhas += 1
                             NovaLinha()
-                            MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 87), 104, "")
+                            MontaLinha(Mid(Obs, 85), 104, "")
                         End If
                         TERCEIRALINHA = True
                     ElseIf Len(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim) > 27 Then
@@ -160,19 +161,7 @@ ProximaLinha:
                             TERCEIRALINHA = True
                         End If
                     Else
-                        MontaLinha(Mid(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim, 1, 28), 104, "")
-                        GravaLinha()
-                        ContadorDeLinhas += 1
-                        NovaLinha()
-                        MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 29, 57), 104, "")
-                        GravaLinha()
-                        ContadorDeLinhas += 1
-                        NovaLinha()
-                        MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 58, 86), 104, "")
-                        GravaLinha()
-                        ContadorDeLinhas += 1
-                        NovaLinha()
-                        MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 87), 104, "")
+                        MontaLinha(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 104, "")
                     End If
                 End If
 
@@ -227,9 +216,9 @@ ProximaLinha:
                             ContadorDeLinhas += 1
                             NovaLinha()
                             MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 29), 104, "")
+                        Else
+                            MontaLinha(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 104, "")
                         End If
-
-                        MontaLinha(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 104, "")
                     Else
                         If Len(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim) > 65 Then
                             If TERCEIRALINHA = False Then
@@ -237,15 +226,16 @@ ProximaLinha:
                                 GravaLinha()
                                 ContadorDeLinhas += 1
                                 NovaLinha()
-                                MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 29, 57), 104, "")
+                                Dim Obs As String = RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim
+                                MontaLinha(Mid(Obs, 29, 28), 104, "")
                                 GravaLinha()
                                 ContadorDeLinhas += 1
                                 NovaLinha()
-                                MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 58, 86), 104, "")
+                                MontaLinha(Mid(Obs, 57, 28), 104, "")
                                 GravaLinha()
                                 ContadorDeLinhas += 1
                                 NovaLinha()
-                                MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 87), 104, "")
+                                MontaLinha(Mid(Obs, 85), 104, "")
                             End If
                             TERCEIRALINHA = True
                         ElseIf Len(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim) > 27 Then
@@ -309,8 +299,8 @@ ProximaLinha:
 
                     Dim DifICMS As String = ""
 
-                    If ArrLinhas2.Length > 0 Then
-                        For ii = 0 To ArrLinhas2.Length - 1
+                    If ArrLinhas2.Length > 0 And ArrLinhas2.Length - 1 >= i Then
+                        For ii = i To i
                             DifICMS = Space(1) & "DF:" & Format(Funcoes.MyVal(ArrLinhas2(ii).Item("DIFERENCA").ToString.Trim), "###,###,##0.00").PadLeft(6, Space(1))
                             If Len(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim & DifICMS.Trim) > 27 Then
                                 MontaLinha(Mid(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 1, 28), 104, "")
@@ -318,9 +308,9 @@ ProximaLinha:
                                 ContadorDeLinhas += 1
                                 NovaLinha()
                                 MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 29), 104, "")
+                            Else
+                                MontaLinha(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 104, "")
                             End If
-
-                            MontaLinha(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim & DifICMS.Trim, 104, "")
                         Next
                     Else
                         If Len(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim) > 65 Then
@@ -329,15 +319,16 @@ ProximaLinha:
                                 GravaLinha()
                                 ContadorDeLinhas += 1
                                 NovaLinha()
-                                MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 29, 57), 104, "")
+                                Dim Obs As String = RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim
+                                MontaLinha(Mid(Obs, 29, 28), 104, "")
                                 GravaLinha()
                                 ContadorDeLinhas += 1
                                 NovaLinha()
-                                MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 58, 86), 104, "")
+                                MontaLinha(Mid(Obs, 57, 28), 104, "")
                                 GravaLinha()
                                 ContadorDeLinhas += 1
                                 NovaLinha()
-                                MontaLinha(Mid(RegistroDeEntradas_Observacoes(ArrLinhas(i)).Trim, 87), 104, "")
+                                MontaLinha(Mid(Obs, 85), 104, "")
                             End If
                             TERCEIRALINHA = True
                         ElseIf Len(RegistroDeEntradas_VerificaObservacoes(ArrLinhas(i)).Trim) > 27 Then

@@ -39,4 +39,23 @@ Public Class LivrosFiscaisTests
         Assert.Equal("  AxyDEF 0123456789", TorreNo.LivroFiscalTexto.MontaLinha(LinhaDetalhe, "0123456789", 10))
     End Sub
 
+    <Fact>
+    Public Sub RegistroDeEntradas_ObservacaoLongaSomaOIPIUmaVez()
+        ' A note over 65 characters takes four lines; the IPI of the item goes into the IPI total once.
+        Dim Tab As New System.Data.DataTable
+        For Each Coluna In {"DT_DOC", "DT_E_S", "NUM_DOC", "COD_MOD", "SER", "COD_PART", "UF", "CFOP", "ValorContabil", "CodigoDeValoresFiscais", "ValorBase", "Aliquota", "ValorImposto", "ValorIPI", "ValorST", "ValorDesconto", "VL_ICMS_ST_FCP", "CHV_NFE_REF", "COD_PART_Nome", "COD_PART_IE"}
+            Tab.Columns.Add(Coluna)
+        Next
+        Tab.Rows.Add("05/03/2024", "06/03/2024", "4711", "55", "1", "F1", "SP", "1202", "1234567890123", "1", "1234567890123", "18", "0", "1234567890123", "1234567890123", "1234567890123", "0", "", "FORNECEDOR", "123")
+        Dim Membros As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
+            Using Livro As New TorreNo.LivrosFiscaisBase
+                GetType(TorreNo.LivrosFiscaisBase).GetField("Tabela", Membros).SetValue(Livro, New TorreNo.Relatorio.Livro_E_SDataTable)
+                GetType(TorreNo.LivrosFiscaisBase).GetMethod("RegistroDeEntradas_AdicionaLinha", Membros).Invoke(Livro, New Object() {CDate("05/03/2024"), Tab.Select(), New System.Data.DataRow() {}})
+
+                Assert.Equal(1234567890123.0, TORROREXFuncoes.TORROREXMonitorFuncoes.MyVal(GetType(TorreNo.LivrosFiscaisBase).GetField("COL06", Membros).GetValue(Livro)))
+            End Using
+        End Using
+    End Sub
+
 End Class
