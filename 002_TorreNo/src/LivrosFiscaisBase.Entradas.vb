@@ -19,7 +19,7 @@ Partial Public Class LivrosFiscaisBase
         If cbTermoAutomatico.Checked Then PaginaAdicional = 1
 
         Try
-            While Format(PeriodoCorrente, "yyyy-MM-dd") <= Format(PeriodoAte, "yyyy-MM-dd")
+            While Format(PeriodoCorrente, "yyyy-MM") <= Format(PeriodoAte, "yyyy-MM")
                 Competencia = Format(PeriodoCorrente.Month, "00") & "/" & Format(PeriodoCorrente.Year, "0000")
                 ANO = Format(PeriodoCorrente.Year, "0000")
                 MES = Format(PeriodoCorrente.Month, "00")
@@ -151,8 +151,10 @@ Partial Public Class LivrosFiscaisBase
                 If Pagina = UltimaFolha - PaginaAdicional Then
                     If PaginaAdicional = 1 Then
                         Pagina += 1
+                        PagSEQ += 1
                         RegistroDe_E_S_TermosDe_A_E()
                     End If
+                    PagSEQ += 1
                     ContadorDeLinhas = 0
                     RegistroDeEntradas_CriacaoDeLivro(PeriodoCorrente)
                     RegistroDeEntradas_Header(PeriodoCorrente)

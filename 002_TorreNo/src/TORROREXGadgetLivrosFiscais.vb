@@ -24,9 +24,9 @@ Partial Public Class TORROREXGadgetLivrosFiscais
 
             If DB.State = ConnectionState.Closed Then DB.Open()
 
-            ' The dates are compared as "yyyy-MM-dd" strings, which sort the same way as the
+            ' The months are compared as "yyyy-MM" strings, which sort the same way as the
             ' dates, so every month from PeriodoDe through PeriodoAte is processed once.
-            Do While Format(PeriodoCorrente, "yyyy-MM-dd") <= Format(PeriodoAte, "yyyy-MM-dd")
+            Do While Format(PeriodoCorrente, "yyyy-MM") <= Format(PeriodoAte, "yyyy-MM")
                 Competencia = Format(PeriodoCorrente.Month, "00") & "/" & Format(PeriodoCorrente.Year, "0000")
                 Ano = Format(PeriodoCorrente.Year, "0000")
                 Mes = Format(PeriodoCorrente.Month, "00")
@@ -271,6 +271,7 @@ Partial Public Class TORROREXGadgetLivrosFiscais
                         PagSEQ = PagSEQ + 1
                         RegistroDe_E_S_TermosDe_A_E()
                     End If
+                    PagSEQ = PagSEQ + 1
                     ContadorDeLinhas = 0
                     RegistroDeSaidas_CriacaoDeLivro(PeriodoCorrente)
                     RegistroDeSaidas_Header(PeriodoCorrente)

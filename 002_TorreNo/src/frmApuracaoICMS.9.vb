@@ -27,10 +27,9 @@ Partial Public Class frmApuracaoICMS
             Dim Dtable As New Relatorio.Livro_RegistroApuracaoIPIDataTable
             Dtable.Namespace = "Livro_RegistroApuracaoIPI"
             Dim DRow As Relatorio.Livro_RegistroApuracaoIPIRow
-            ' The yyyy-MM-dd strings sort the same way as the dates. A month is included only
-            ' while its step date is not past PeriodoAte. For example, 15/01 to 10/03 gives
-            ' January and February only, because 15/03 is later than 10/03.
-            While Format(Data, "yyyy-MM-dd") <= Format(PeriodoAte, "yyyy-MM-dd")
+            ' The yyyy-MM strings sort the same way as the dates. Only year and month are
+            ' compared, so the month of PeriodoAte is included whatever the days.
+            While Format(Data, "yyyy-MM") <= Format(PeriodoAte, "yyyy-MM")
                 Competencia = Format(Data.Month, "00") & "/" & Format(Data.Year, "0000")
                 ' Keeps the form responsive between stored procedure calls, which may run long.
                 System.Windows.Forms.Application.DoEvents()

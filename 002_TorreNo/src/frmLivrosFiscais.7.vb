@@ -25,10 +25,10 @@ Partial Public Class frmLivrosFiscais
                 DB.Open()
             End If
 
-            ' Both dates are compared as zero-padded yyyy-MM-dd text, so text order matches date
-            ' order. PeriodoCorrente keeps the day of PeriodoDe, so a start on day 15 and an end
-            ' on day 10 of a month leaves that last month out.
-            While Format(PeriodoCorrente, "yyyy-MM-dd") <= Format(PeriodoAte, "yyyy-MM-dd")
+            ' Both dates are compared as zero-padded yyyy-MM text, so text order matches date
+            ' order. Only year and month are compared, so the month of PeriodoAte is included
+            ' whatever the days of PeriodoDe and PeriodoAte.
+            While Format(PeriodoCorrente, "yyyy-MM") <= Format(PeriodoAte, "yyyy-MM")
 
                 ' Month 3 gives "03/" followed by the four-digit year.
                 Competencia = Format(PeriodoCorrente.Month, "00") & "/" & Format(PeriodoCorrente.Year, "0000")
@@ -303,9 +303,11 @@ Partial Public Class frmLivrosFiscais
                 If Pagina = UltimaFolha - PaginaAdicional Then     'Se é o termo de encerramento posiciona.
                     If PaginaAdicional = 1 Then
                         Pagina += 1
+                        PagSEQ += 1
                         RegistroDe_E_S_TermosDe_A_E()
                     End If
 
+                    PagSEQ += 1
                     ContadorDeLinhas = 0
                     RegistroDeSaidas_CriacaoDeLivro(PeriodoCorrente)
                     RegistroDeSaidas_Header(PeriodoCorrente)
