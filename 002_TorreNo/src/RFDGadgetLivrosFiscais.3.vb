@@ -201,9 +201,10 @@ Partial Public Class TORROREXGadgetLivrosFiscais
             Tabela = New Relatorio.Livro_RegistroApuracaoIPIDataTable
             Tabela.Namespace = "Livro_RegistroApuracaoIPI"
 
-            ' A string comparison works here because yyyy-MM-dd is fixed width, so "2024-02-15"
-            ' sorts before "2024-10-15".
-            While (Format(DtInicio, "yyyy-MM-dd") <= Format(PeriodoAte, "yyyy-MM-dd"))
+            ' A string comparison works here because yyyy-MM is fixed width, so "2024-02" sorts
+            ' before "2024-10". Only year and month are compared, so the last month is included
+            ' whatever the days.
+            While (Format(DtInicio, "yyyy-MM") <= Format(PeriodoAte, "yyyy-MM"))
                 Me.lblStatus.Text = Format(DtInicio, "MM/yyyy")
                 Competencia = Format(DtInicio.Month, "00") & "/" & Format(DtInicio.Year, "0000")
                 Application.DoEvents()
@@ -220,10 +221,10 @@ Partial Public Class TORROREXGadgetLivrosFiscais
                 adp = New OleDbDataAdapter
                 adp.SelectCommand = Me.cmd
                 adp.Fill(ds)
-                ' For a single-day range, an empty result ends the loop before any rows are added.
-                If Format(PeriodoDe, "dd-MM-yyyy") = Format(PeriodoAte, "dd-MM-yyyy") Then
+                ' A month with no result sets is skipped before the progress bar setup.
+                If Format(PeriodoDe, "dd-MM-yyyy") = Format(PeriodoAte, "dd-MM-yyyy") OrElse ds.Tables.Count = 0 Then
                     If ds.Tables.Count = 0 Then
-                        Exit While
+                        DtInicio = DtInicio.AddMonths(1) : Continue While
                     End If
                 End If
                 Me.ProgressBar1.Visible = True
@@ -299,7 +300,7 @@ Partial Public Class TORROREXGadgetLivrosFiscais
             ' Formula field values are wrapped in single quotes so that Crystal reads them as
             ' string literals.
             rpt.DataDefinition.FormulaFields("CaixaEntradaCNPJ").Text = "'" & Me.CaixaEntrada & "'"
-            rpt.DataDefinition.FormulaFields("CaixaEntradaNome").Text = "'" & Me.CaixaEntradaNome & "'"
+            rpt.DataDefinition.FormulaFields("CaixaEntradaNome").Text = "'" & Replace(Me.CaixaEntradaNome, "'", "''") & "'"
             rpt.DataDefinition.FormulaFields("CaixaEntradaIE").Text = "'" & Me.CaixaEntradaIE & "'"
             rpt.DataDefinition.FormulaFields("TermoUtilizado").Text = "'" & Me.TermoUtilizado.ToUpper & "'"
             rpt.SetDataSource(dsAux.Tables(0))

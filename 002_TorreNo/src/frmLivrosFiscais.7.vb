@@ -75,10 +75,9 @@ Partial Public Class frmLivrosFiscais
                 da.SelectCommand = cmd
                 da.Fill(ds)
 
-                ' Only a single-day period may skip a month with no result sets. In every other
-                ' case the code below reads Tables(0), (1) and (2), and all three must be
-                ' returned.
-                If Format(PeriodoDe, "dd-MM-yyyy") = Format(PeriodoAte, "dd-MM-yyyy") Then
+                ' A month with no result sets is skipped. Otherwise the code below reads
+                ' Tables(0), (1) and (2), and all three must be returned.
+                If Format(PeriodoDe, "dd-MM-yyyy") = Format(PeriodoAte, "dd-MM-yyyy") OrElse ds.Tables.Count = 0 Then
                     If ds.Tables.Count = 0 Then
                         GoTo PULAPERIODO
                     End If

@@ -31,11 +31,10 @@ Partial Public Class frmLivrosFiscais
             Dim TabelaRegistroApuracaoIPI As New Relatorio.Livro_RegistroApuracaoIPIDataTable
             TabelaRegistroApuracaoIPI.Namespace = "Livro_RegistroApuracaoIPI"
 
-            ' The dates are compared as "yyyy-MM-dd" text, which sorts in date order because every
-            ' part is zero-padded. Each step keeps PeriodoDe's day, so if PeriodoAte's day is
-            ' earlier than that, the last month is left out. For example, from day 15 to day 10 of
-            ' the final month stops one month short.
-            While Format(Periodo, "yyyy-MM-dd") <= Format(PeriodoAte, "yyyy-MM-dd")
+            ' The months are compared as "yyyy-MM" text, which sorts in date order because every
+            ' part is zero-padded. Only year and month are compared, so the last month is included
+            ' even when PeriodoAte's day is earlier than PeriodoDe's day.
+            While Format(Periodo, "yyyy-MM") <= Format(PeriodoAte, "yyyy-MM")
 
                 lblStatus.Text = Format(Periodo, "MM/yyyy")
 
@@ -61,9 +60,9 @@ Partial Public Class frmLivrosFiscais
                 dat.SelectCommand = cmd
                 dat.Fill(DS)
 
-                ' This is only checked when both period bounds are the same day. With a longer
-                ' range, a month with no result sets still reaches the progress bar setup.
-                If Format(PeriodoDe, "dd-MM-yyyy") = Format(PeriodoAte, "dd-MM-yyyy") Then
+                ' This is checked when both period bounds are the same day and for any month with
+                ' no result sets, so such a month never reaches the progress bar setup.
+                If Format(PeriodoDe, "dd-MM-yyyy") = Format(PeriodoAte, "dd-MM-yyyy") OrElse DS.Tables.Count = 0 Then
 
                     'Se não existir valores passa para o proximo mês
                     If DS.Tables.Count = 0 Then Periodo = Periodo.AddMonths(1) : Continue While
@@ -168,7 +167,7 @@ Partial Public Class frmLivrosFiscais
             ' The values are wrapped in single quotes so Crystal Reports reads them as string
             ' literals.
             RPT_Livro_RegistroApuracaoIPI.DataDefinition.FormulaFields("CaixaEntradaCNPJ").Text = "'" & CaixaEntrada & "'"
-            RPT_Livro_RegistroApuracaoIPI.DataDefinition.FormulaFields("CaixaEntradaNome").Text = "'" & CaixaEntradaNome & "'"
+            RPT_Livro_RegistroApuracaoIPI.DataDefinition.FormulaFields("CaixaEntradaNome").Text = "'" & Replace(CaixaEntradaNome, "'", "''") & "'"
             RPT_Livro_RegistroApuracaoIPI.DataDefinition.FormulaFields("CaixaEntradaIE").Text = "'" & CaixaEntradaIE & "'"
             RPT_Livro_RegistroApuracaoIPI.DataDefinition.FormulaFields("TermoUtilizado").Text = "'" & TermoUtilizado.ToUpper & "'"
 
