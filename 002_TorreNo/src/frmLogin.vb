@@ -242,7 +242,7 @@ SairConectDataBase:
 				If Len(Trim(MsgError)) = 0 Then
 					My.Settings.Save()
 					frmGadgetMenu.Show()
-					Me.Finalize()
+					Me.Hide()
 				Else
 					Cancel_Click(sender, e)
 				End If

@@ -360,7 +360,7 @@ SemAcesso:
 
                 frmMenu.LogadoAmbienteHomologacao = LogadoAmbienteHomologacao
                 frmMenu.Show()
-                Me.Finalize()
+                Me.Hide()
             Else
                 Cancel_Click(sender, e)
             End If

@@ -8,7 +8,7 @@ Partial Public Class frmMenu
             My.Settings.UltimoGrupoEconomicoSelecionado = cmbGrupoEconomico.Text
         End If
         My.Settings.Save()
-        ' the sign-in form stays open behind the menu: closing the menu ends the program
+        ' the sign-in form stays open, hidden, behind the menu: closing the menu ends the program
         End
     End Sub
 

@@ -189,7 +189,7 @@ Public Class frmLogin
             My.Settings.UsuarioLogin = txtUsuarioLogin.Text.Trim
             My.Settings.Save()
             frmTelriLor.Show()
-            Finalize()
+            Hide()
         Else
             Cancel_Click(sender, e)
         End If
