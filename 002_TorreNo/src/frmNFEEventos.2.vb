@@ -20,9 +20,9 @@ Partial Public Class frmNFEEventos
             DB.ConnectionString = ConnectionStringSPED
             cmd.Connection = DB
             'CARREGAR DATAS
-            DataDe = "01/" & Format(Now(), "MM/yyyy")
-            ' The text built above is converted using the current culture, so it only gives the
-            ' first of the month where dates read day before month.
+            DataDe = New Date(Now.Year, Now.Month, 1)
+            ' The date above is built from its parts, so it gives the first of the month
+            ' whatever the current culture's date order.
             txtDe.Value = DataDe
             txtAte.Value = Now.Date
 
