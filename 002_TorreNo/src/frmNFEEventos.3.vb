@@ -175,7 +175,7 @@ Partial Public Class frmNFEEventos
                         " R150_PART_UF      = e.UFEmitente," &
                         " COD_PART          = e.CNPJCPFEmitente," &
                         " Participante      = e.RazaoSocialEmitente," &
-                        " DiasDoEventoPosEmissao        = RIGHT('0' + CONVERT(VARCHAR(3), DATEDIFF(Day,  e.DataEmissao, getdate())),2)," &
+                        " DiasDoEventoPosEmissao        = CASE WHEN DATEDIFF(Day,  e.DataEmissao, getdate()) BETWEEN 0 AND 9 THEN '0' ELSE '' END + CONVERT(VARCHAR(3), DATEDIFF(Day,  e.DataEmissao, getdate()))," &
                         " [Validado]        = case isnull(e.StatusConsultaNFe, 'N') when 'V' then 'Sim' else 'Não' end " &
                         " from RFDNFE e with (nolock), " &
                         " RFDNota1 n with (nolock)" &
@@ -264,7 +264,7 @@ Partial Public Class frmNFEEventos
             'No relatório deverá ser acrescido a coluna de "Dias do Evento Pós emissão, da mesma forma que 
             'é feito na Apuração das notas em que temos a quantidade de dias da ocorrência do evento com relação 
             'a data da Emissão, exemplo: Emissão 23/09 e Evento 27/09, Coluna deverá ser 4. 
-            selectSQL += " DiasDoEventoPosEmissao	=  CONVERT(VARCHAR(3), DATEDIFF(Day,  dateadd(day,-1,e.DataEmissao), n.DataEvento))"
+            selectSQL += " DiasDoEventoPosEmissao	=  CONVERT(VARCHAR(3), DATEDIFF(Day,  e.DataEmissao, n.DataEvento))"
             ' The first statement fills the temporary table #t and the second reads it. Both must
             ' stay in this one batch, because #t exists only for the session that creates it.
             selectSQL += " into #t  "
@@ -296,7 +296,7 @@ Partial Public Class frmNFEEventos
             ' The range applies to the receipt date. A null receipt date becomes '', which SQL
             ' Server reads as 1900-01-01, so such notes fall outside any normal range.
             selectSQL += " and isnull(e.DataHoraRecibo, '') >= " & Funcoes.aspas(Format(txtDe.Value, "yyyy-MM-dd"))
-            selectSQL += " and isnull(e.DataHoraRecibo, '') <= " & Funcoes.aspas(Format(txtAte.Value, "yyyy-MM-dd"))
+            selectSQL += " and isnull(e.DataHoraRecibo, '') < " & Funcoes.aspas(Format(txtAte.Value.AddDays(1), "yyyy-MM-dd"))
             selectSQL += " And n.caixaentrada =" & Funcoes.aspas(CaixaEntrada)
 
             If txtNroNF.Text.Trim <> "" Then selectSQL += " and t.Numero=" & Funcoes.aspas(txtNroNF.Text.Trim)
@@ -344,7 +344,7 @@ Partial Public Class frmNFEEventos
             selectSQL += " CodigoDoEvento                    = n.tpEvento,"
             selectSQL += " Codigo_DescricaoEvento            = rtrim(n.tpEvento) + ' - ' + rtrim(n.descEvento),"
             selectSQL += " DataEvento			            = n.DataEvento,"
-            selectSQL += " DiasDoEventoPosEmissao	        =  CONVERT(VARCHAR(3), DATEDIFF(Day,  dateadd(day,-1,e.DataEmissao), n.DataEvento)),"
+            selectSQL += " DiasDoEventoPosEmissao	        =  CONVERT(VARCHAR(3), DATEDIFF(Day,  e.DataEmissao, n.DataEvento)),"
             selectSQL += " [Validado]                        = case isnull(e.StatusConsultaNFe, 'N') when 'V' then 'Sim' else 'Não' end,"
             selectSQL += " u.Justificativa "
             selectSQL += " From	RFDNFE e with (NOLOCK),	RFDNota1 n1	with (NOLOCK), RFDNFEEVE n with (NOLOCK)"
@@ -419,7 +419,7 @@ Partial Public Class frmNFEEventos
             'No relatório deverá ser acrescido a coluna de "Dias do Evento Pós emissão, da mesma forma que 
             'é feito na Apuração das notas em que temos a quantidade de dias da ocorrência do evento com relação 
             'a data da Emissão, exemplo: Emissão 23/09 e Evento 27/09, Coluna deverá ser 4. 
-            selectSQL += " DiasDoEventoPosEmissao	=  CONVERT(VARCHAR(3), DATEDIFF(Day,  dateadd(day,-1,e.DataEmissao), n.DataEvento)),"
+            selectSQL += " DiasDoEventoPosEmissao	=  CONVERT(VARCHAR(3), DATEDIFF(Day,  e.DataEmissao, n.DataEvento)),"
 
             selectSQL += " [Validado]                        = case isnull(e.StatusConsultaNFe, 'N') when 'V' then 'Sim' else 'Não' end,"
             selectSQL += " u.Justificativa "
@@ -468,11 +468,11 @@ Partial Public Class frmNFEEventos
             selectSQL += " @Ano = " & Val(Ano) & ","
             selectSQL += " @Mes = " & Val(Mes) & ","
 
-            ' Both dates use the year and month taken from txtDe. Only the day comes from each
+            ' Each date uses the year and month of its own control. Only the day comes from each
             ' control's text, and Val reads it up to the first non-digit.
             If txtAte.Text.Trim.Length > 0 Then
                 selectSQL += " @DataIni = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtDe.Text.Trim)) & ","
-                selectSQL += " @DataFin = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtAte.Text.Trim)) & ","
+                selectSQL += " @DataFin = " & Funcoes.aspas(txtAte.Value.Year & "-" & txtAte.Value.Month & "-" & Val(txtAte.Text.Trim)) & ","
             End If
 
             selectSQL += " @COD_MOD = " + Funcoes.aspas(COD_MOD) + ","
