@@ -133,10 +133,10 @@ Partial Public Class frmNFEEventos
 
             ' Crystal formula text is a formula expression, so each value is wrapped in single
             ' quotes to make it a string literal.
-            rptNFEEventos.DataDefinition.FormulaFields("Title").Text = "'" & Title & " (" &
+            rptNFEEventos.DataDefinition.FormulaFields("Title").Text = "'" & Microsoft.VisualBasic.Replace(Title, "'", "''") & " (" &
             IIf(cmbTipoDocumento.Text.Contains("Entrada"), "Entrada", "Saída") &
             ") " & "'"
-            rptNFEEventos.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome &
+            rptNFEEventos.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Microsoft.VisualBasic.Replace(CaixaEntradaNome, "'", "''") &
                 " (" & CaixaEntrada & ") '"
             rptNFEEventos.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
 
@@ -149,10 +149,10 @@ Partial Public Class frmNFEEventos
 
             msg &= "Retificação, "
 
-            rptNFEEventosComManifestacaoDefinitiva.DataDefinition.FormulaFields("Title").Text = "'" & Title & " (" &
+            rptNFEEventosComManifestacaoDefinitiva.DataDefinition.FormulaFields("Title").Text = "'" & Microsoft.VisualBasic.Replace(Title, "'", "''") & " (" &
             IIf(cmbTipoDocumento.Text.Contains("Entrada"), "Entrada", "Saída") &
             ") " & "'"
-            rptNFEEventosComManifestacaoDefinitiva.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome &
+            rptNFEEventosComManifestacaoDefinitiva.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Microsoft.VisualBasic.Replace(CaixaEntradaNome, "'", "''") &
                 " (" & CaixaEntrada & ") '"
             rptNFEEventosComManifestacaoDefinitiva.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
 
@@ -209,7 +209,6 @@ Partial Public Class frmNFEEventos
             End If
 
             If btnXMLManifestacaoDefinitivaOperacaoNaoRealizada.Checked Then
-                msg &= "Não Realizada, "
 
                 rptNFEEventosComManifestacaoDefinitiva.DataDefinition.FormulaFields("d").Text = "'X'"
 
@@ -250,6 +249,11 @@ Partial Public Class frmNFEEventos
 
             End If
             rptGerencial.ShowDialog()
+            rptGerencial.Dispose()
+            rptNFEEventos.Close()
+            rptNFEEventos.Dispose()
+            rptNFEEventosComManifestacaoDefinitiva.Close()
+            rptNFEEventosComManifestacaoDefinitiva.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
@@ -337,10 +341,10 @@ Partial Public Class frmNFEEventos
 
             rptNFEEventos.SetDataSource(ds)
 
-            rptNFEEventos.DataDefinition.FormulaFields("Title").Text = "'" & Title & " (" &
+            rptNFEEventos.DataDefinition.FormulaFields("Title").Text = "'" & Microsoft.VisualBasic.Replace(Title, "'", "''") & " (" &
             IIf(cmbTipoDocumento.Text.Contains("Entrada"), "Entrada", "Saída") &
             ") " & "'"
-            rptNFEEventos.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome &
+            rptNFEEventos.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Microsoft.VisualBasic.Replace(CaixaEntradaNome, "'", "''") &
                 " (" & CaixaEntrada & ") '"
             rptNFEEventos.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
 
@@ -385,7 +389,6 @@ Partial Public Class frmNFEEventos
             End If
 
             If btnXMLManifestacaoDefinitivaOperacaoNaoRealizada.Checked Then
-                msg &= "Não Realizada, "
 
                 rptNFEEventos.DataDefinition.FormulaFields("d").Text = "'X'"
 
@@ -402,6 +405,9 @@ Partial Public Class frmNFEEventos
             rptGerencial.rptDocument = rptNFEEventos
 
             rptGerencial.ShowDialog()
+            rptGerencial.Dispose()
+            rptNFEEventos.Close()
+            rptNFEEventos.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
@@ -497,7 +503,7 @@ Partial Public Class frmNFEEventos
             rptNFEEventos.DataDefinition.FormulaFields("Title").Text = "'7 - Listagem do Evento de Cancelamentos (" &
             IIf(cmbTipoDocumento.Text.Contains("Entrada"), "Entrada", "Saída") &
             ") " & "'"
-            rptNFEEventos.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & CaixaEntrada & ") '"
+            rptNFEEventos.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Microsoft.VisualBasic.Replace(CaixaEntradaNome, "'", "''") & " (" & CaixaEntrada & ") '"
             rptNFEEventos.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
 
             Dim rptGerencial As New rptViewer
@@ -505,6 +511,9 @@ Partial Public Class frmNFEEventos
             rptGerencial.rptDocument = rptNFEEventos
 
             rptGerencial.ShowDialog()
+            rptGerencial.Dispose()
+            rptNFEEventos.Close()
+            rptNFEEventos.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")

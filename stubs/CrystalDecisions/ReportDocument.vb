@@ -30,6 +30,13 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             _arquivo = filename
         End Sub
 
+        ''' <summary>Releases the report: its file, data and parameters are forgotten.</summary>
+        Public Sub Close()
+            _arquivo = Nothing
+            _tabelas.Clear()
+            _parametros.Clear()
+        End Sub
+
         ''' <summary>A DataSet gives all its tables, in order.</summary>
         Public Sub SetDataSource(ByVal dataSet As DataSet)
             _tabelas.Clear()
