@@ -73,10 +73,10 @@ Partial Public Class frmNFEEventos
             If cmbTipoDocumento.Text.Contains("Entrada") Then
 
                 ' Formula text is wrapped in single quotes so the report reads it as a string
-                ' literal. A single quote inside CaixaEntradaNome would end that literal early.
+                ' literal. Single quotes inside the names are doubled so they stay in that literal.
                 rptENTRADA.DataDefinition.FormulaFields.Item("Title").Text = "'6 - Cartas de Correção ( Entrada ) '"
 
-                rptENTRADA.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & CaixaEntrada & ") '"
+                rptENTRADA.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome.Replace("'", "''") & " (" & CaixaEntrada.Replace("'", "''") & ") '"
 
                 rptENTRADA.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Competencia & "/" & Ano & "'"
 
@@ -88,7 +88,7 @@ Partial Public Class frmNFEEventos
 
                 rptSaida.DataDefinition.FormulaFields.Item("Title").Text = "'6 - Cartas de Correção ( Saída )'"
 
-                rptSaida.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & CaixaEntrada & ") '"
+                rptSaida.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome.Replace("'", "''") & " (" & CaixaEntrada.Replace("'", "''") & ") '"
 
                 rptSaida.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Competencia & "/" & Ano & "'"
 
@@ -96,6 +96,11 @@ Partial Public Class frmNFEEventos
 
                 obj.ShowDialog()
             End If
+
+            rptENTRADA.Close()
+            rptENTRADA.Dispose()
+            rptSaida.Close()
+            rptSaida.Dispose()
 
 
         Catch ex As Exception
@@ -159,7 +164,7 @@ Partial Public Class frmNFEEventos
             ' Unlike the correction-letter listing, any text without "Entrada" is labelled "Saída"
             ' here, so a report always opens.
             rpt.DataDefinition.FormulaFields.Item("Title").Text = "'13 - Manifestação x Cancelamento (" + If(Me.cmbTipoDocumento.Text.Contains("Entrada"), "Entrada", "Saída") + ") '"
-            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome.Replace("'", "''") & " (" & CaixaEntrada.Replace("'", "''") & ") '"
             rpt.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Competencia & "/" & Ano & "'"
 
             ' An empty grid still opens the report, carrying this notice instead of rows.
@@ -170,6 +175,9 @@ Partial Public Class frmNFEEventos
             Dim obj As New rptViewer
             obj.rptDocument = rpt
             obj.ShowDialog()
+            obj.Dispose()
+            rpt.Close()
+            rpt.Dispose()
 
         Catch ex As Exception
 
@@ -230,12 +238,15 @@ Partial Public Class frmNFEEventos
             rpt.SetDataSource(ds)
 
             rpt.DataDefinition.FormulaFields.Item("Title").Text = "'14 - Listagem de Eventos de Insucesso da Entrega na NF-e (" + If(Me.cmbTipoDocumento.Text.Contains("Entrada"), "Entrada", "Saída") + ") '"
-            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome.Replace("'", "''") & " (" & CaixaEntrada.Replace("'", "''") & ") '"
             rpt.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Competencia & "/" & Ano & "'"
 
             Dim obj As New rptViewer
             obj.rptDocument = rpt
             obj.ShowDialog()
+            obj.Dispose()
+            rpt.Close()
+            rpt.Dispose()
 
         Catch ex As Exception
 
