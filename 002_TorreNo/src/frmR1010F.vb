@@ -125,15 +125,8 @@ Public Class frmR1010F
             Exit Sub
         End If
         R1010 = New TORROREXFuncoes.R1010(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, CaixaEntrada)
-        ' Deletion is built from the fields last filled by CellEnter, not read from the selected
-        ' row.
-        R1010.NUM_PROC = txtNUM_PROC.Text
-        R1010.ID_SEC_JUD = txtID_SEC_JUD.Text
-        R1010.ID_VARA = txtID_VARA.Text
-        R1010.IND_NAT_ACAO = Mid(cmbR1010NatAcaoJudicial.SelectedItem.ToString, 1, 2)
-        R1010.DESC_DEC_JUD = txtDESC_DEC_JUD.Text
-        R1010.VigenciaInicio = txtR1010VigenciaInicial.Text
-        R1010.VigenciaFinal = txtR1010VigenciaFinal.Text
+        ' Deletion is built from the process number of the selected row, not from the screen fields.
+        R1010.NUM_PROC = DataGridView1.SelectedRows(0).Cells("NUM_PROC").Value.ToString
         If Not R1010.ExcluirR1010() Then
             MsgBox("Exclusão Não Efetuada!", vbInformation, "MENSAGEM")
         Else
@@ -150,10 +143,10 @@ Public Class frmR1010F
         End If
         LimpaTela()
         R1010 = New TORROREXFuncoes.R1010(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, CaixaEntrada)
-        If DataGridView1.SelectedRows.Count > 0 Then
+        If e.RowIndex < DataGridView1.Rows.Count Then
             ' The record is looked up by process number alone.
-            R1010.SelectR1010(DataGridView1.SelectedRows(0).Cells("NUM_PROC").Value.ToString)
-            txtNUM_PROC.Text = DataGridView1.SelectedRows(0).Cells("NUM_PROC").Value.ToString
+            R1010.SelectR1010(DataGridView1.Rows(e.RowIndex).Cells("NUM_PROC").Value.ToString)
+            txtNUM_PROC.Text = DataGridView1.Rows(e.RowIndex).Cells("NUM_PROC").Value.ToString
             txtID_SEC_JUD.Text = R1010.ID_SEC_JUD
             txtID_VARA.Text = R1010.ID_VARA
             ' FindString matches the start of the item text, so the stored code must equal the
