@@ -266,14 +266,14 @@ Partial Public Class frmR1100_R1500
 
                 ' A positive value is accepted only on a row of the selected credit code; zero may
                 ' be typed on any row.
-                If _ref > 0 And cmbCodCredPIS.Text <> dtgR1100.Rows(e.RowIndex).Cells("COD_CRED").Value Then
+                If Funcoes.MyVal(_ref) > 0 And cmbCodCredPIS.Text <> dtgR1100.Rows(e.RowIndex).Cells("COD_CRED").Value Then
                     MsgBox("Código do Tipo de Crédito selecionado no M100 diferente do Código do Tipo de Crédito!", vbCritical, "MENSAGEM")
                     e.Cancel = True
                 Else
 
                     ' Two limits apply in turn: first the remaining credit shown for the code,
                     ' then the row's own available balance.
-                    If Funcoes.MyVal(_ref) > Funcoes.MyVal(txtM100_Disponivel_Utilizacao.Text) Then
+                    If Funcoes.MyVal(_ref) > Funcoes.MyVal(txtM100_Disponivel_Utilizacao.Text) + Funcoes.MyVal(dtgR1100.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                         MsgBox("Valor digitado de utilização do Crédito Não pode ser maior do que o Disponível para Utilização do respectivo Código de Crédito!", vbCritical, "MENSAGEM")
                         e.Cancel = True
                     Else
@@ -479,6 +479,7 @@ Partial Public Class frmR1100_R1500
         txt200VL_TOT_CRED_DESC.Text = Format(Funcoes.MyVal(txtPIS_VL_TOT_CRED_DESC.Text) + Funcoes.MyVal(txt_M100_Credito_Utilizado_Periodo.Text), "###,###,##0.00")
         ' Rewrites the typed value with two decimals and group separators.
         txt_M100_Credito_Utilizado_Periodo.Text = Format(Funcoes.MyVal(txt_M100_Credito_Utilizado_Periodo.Text), "###,###,##0.00")
+        CalculaTotaisPIS()
 
     End Sub
 

@@ -135,12 +135,12 @@ Partial Public Class frmR1100_R1500
             If HeaderText.ToUpper = "ValorEfetivoUtilizado".ToUpper Then
                 Dim _ref As String = e.FormattedValue.ToString.Trim
 
-                If _ref > 0 And cmbCodCredCOFINS.Text <> dtgR1500.Rows(e.RowIndex).Cells("COD_CRED").Value Then
+                If Funcoes.MyVal(_ref) > 0 And cmbCodCredCOFINS.Text <> dtgR1500.Rows(e.RowIndex).Cells("COD_CRED").Value Then
                     MsgBox("Código do Tipo de Crédito selecionado no M500 diferente do Código do Tipo de Crédito!", vbCritical, "MENSAGEM")
                     e.Cancel = True
                 Else
 
-                    If Funcoes.MyVal(_ref) > Funcoes.MyVal(txtM500_Disponivel_Utilizacao.Text) Then
+                    If Funcoes.MyVal(_ref) > Funcoes.MyVal(txtM500_Disponivel_Utilizacao.Text) + Funcoes.MyVal(dtgR1500.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                         MsgBox("Valor digitado de utilização do Crédito Não pode ser maior do que o Disponível para Utilização do respectivo Código de Crédito!", vbCritical, "MENSAGEM")
                         e.Cancel = True
                     Else
@@ -308,6 +308,7 @@ Partial Public Class frmR1100_R1500
         txt600VL_TOT_CRED_DESC_ANT.Text = Format(Funcoes.MyVal(txtCOFINS_VL_TOT_CRED_DESC_ANT.Text) + CreditosUtilizados, "###,###,##0.00")
         txt600VL_TOT_CRED_DESC.Text = Format(Funcoes.MyVal(txtCOFINS_VL_TOT_CRED_DESC.Text) + Funcoes.MyVal(txt_M500_Credito_Utilizado_Periodo.Text), "###,###,##0.00")
         txt_M500_Credito_Utilizado_Periodo.Text = Format(Funcoes.MyVal(txt_M500_Credito_Utilizado_Periodo.Text), "###,###,##0.00")
+        CalculaTotaisCOFINS()
 
     End Sub
 

@@ -88,6 +88,32 @@ Public Class FederalApuracaoPisCofinsTests
     End Sub
 
     <Fact>
+    Public Sub ControleCredito_CreditoDoPeriodoDoPis_RecalculaOValorARecolher()
+        Using Respostas As New RespostasMensagens, Tela As New TorreNo.frmR1100_R1500
+            Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "dtgR1100")
+            For Each Coluna As String In {"COD_CRED", "SD_CRED_DISP_EFD", "ValorEfetivoUtilizado"}
+                Grade.Columns.Add(Coluna, Coluna)
+            Next
+            Grade.AllowUserToAddRows = False
+            Grade.Rows.Add("101", "500,00", "200,00")
+            Dim Codigos As ComboBox = Controle(Of ComboBox)(Tela, "cmbCodCredPIS")
+            Codigos.Items.Add("101")
+            Codigos.SelectedIndex = 0
+            Controle(Of TextBox)(Tela, "txt200VL_TOT_CONT_NC_PER").Text = "1.000,00"
+            For Each Campo As String In {"txt200VL_TOT_CRED_DESC_ANT", "txt200VL_TOT_CRED_DESC", "txt200VL_RET_NC", "txt200VL_OUT_DED_NC", "txtM100_VL_CRED_DISP"}
+                Controle(Of TextBox)(Tela, Campo).Text = "0,00"
+            Next
+            Controle(Of TextBox)(Tela, "txt_M100_Credito_Utilizado_Periodo").Text = "150,00"
+
+            Dispara(Tela, "txt_M100_Credito_Utilizado_Periodo_TextChanged", Tela, EventArgs.Empty)
+
+            Assert.Equal("200,00", Controle(Of TextBox)(Tela, "txt200VL_TOT_CRED_DESC_ANT").Text)
+            Assert.Equal("150,00", Controle(Of TextBox)(Tela, "txt200VL_TOT_CRED_DESC").Text)
+            Assert.Equal("650,00", Controle(Of TextBox)(Tela, "txt200VL_TOT_CONT_REC").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ControleCredito_SalvarSemBanco_DevolveFalsoEMostraOErro()
         Using Respostas As New RespostasMensagens, Grade As New DataGridView
             Dim P3 As New TorreNo.PisCofins3("S")
