@@ -136,20 +136,20 @@ Public Class frmR1600
             ' Val reads only "." as the decimal mark, so a typed comma is swapped first. Empty,
             ' non-numeric or zero input is rejected, so each total must be non-zero. Negative
             ' values pass.
-            If String.IsNullOrEmpty(e.FormattedValue.ToString()) = True Or Val(e.FormattedValue.ToString.Replace(",", ".")) = 0 Then
+            If String.IsNullOrEmpty(e.FormattedValue.ToString()) = True Or ValorDigitado(e.FormattedValue.ToString) = 0 Then
                 dtg.Rows(e.RowIndex).ErrorText = "Total de Operações Cartão de Crédito"
                 e.Cancel = True
             Else
                 ' Example: typed "12,5" becomes "12.5", Val gives 12.5, and the cell stores the
                 ' two-decimal text in the current culture.
-                dtg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "###########0.00")
+                dtg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(ValorDigitado(e.FormattedValue.ToString), "###########0.00")
             End If
         ElseIf dtg.Columns(e.ColumnIndex).Name = "TOT_DEBITO" Then
-            If String.IsNullOrEmpty(e.FormattedValue.ToString()) = True Or Val(e.FormattedValue.ToString.Replace(",", ".")) = 0 Then
+            If String.IsNullOrEmpty(e.FormattedValue.ToString()) = True Or ValorDigitado(e.FormattedValue.ToString) = 0 Then
                 dtg.Rows(e.RowIndex).ErrorText = "Total de Operações Cartão de Débito"
                 e.Cancel = True
             Else
-                dtg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "###########0.00")
+                dtg.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(ValorDigitado(e.FormattedValue.ToString), "###########0.00")
             End If
         End If
 
@@ -164,6 +164,15 @@ Public Class frmR1600
             dtg.RefreshEdit()
         End If
     End Sub
+
+    ''' <summary>
+    ''' When the text has a comma, dots are thousands separators and are dropped before the comma
+    ''' becomes the decimal mark for Val.
+    ''' </summary>
+    Private Function ValorDigitado(ByVal Texto As String) As Double
+        If Texto.Contains(",") Then Texto = Texto.Replace(".", "")
+        Return Val(Texto.Replace(",", "."))
+    End Function
 
     Private Sub dtg_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtg.CellEndEdit
         dtg.Rows(e.RowIndex).ErrorText = String.Empty
@@ -538,6 +547,9 @@ exc:
             Rpt.SetDataSource(ds.Tables(0))
             FORM.rptDocument = Rpt
             FORM.ShowDialog()
+            FORM.Dispose()
+            Rpt.Close()
+            Rpt.Dispose()
 
 
         Catch ex As OleDbException
