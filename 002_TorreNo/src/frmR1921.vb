@@ -103,10 +103,10 @@ Public Class frmR1921
     End Sub
 
     ''' <summary>
-    ''' Sets the sub-calculation period to the whole competence month. It has no Handles clause and
-    ''' runs when Load calls it.
+    ''' Sets the sub-calculation period to the whole competence month. It runs when the competence
+    ''' changes and when Load calls it.
     ''' </summary>
-    Private Sub dtpCompetencia_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dtpCompetencia_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpCompetencia.ValueChanged
 
         'Recupera o Mês Ano Selecionado
         dtpDtIni.Value = CDate("01" & "/" & dtpCompetencia.Value.Month & "/" & dtpCompetencia.Value.Year)

@@ -57,6 +57,22 @@ Public Class IcmsAAjustesLivrosTests
     End Sub
 
     <Fact>
+    Public Sub R1921_OutraCompetenciaLevaOPeriodoAoMesEscolhido()
+        ' After Novo frees the competence picker, a month picked there becomes the period saved.
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Dim Tela As New TorreNo.frmR1921
+        Try
+            Controle(Of DateTimePicker)(Tela, "dtpCompetencia").Value = New Date(2024, 2, 1)
+            Assert.Equal(New Date(2024, 2, 1), Controle(Of DateTimePicker)(Tela, "dtpDtIni").Value.Date)
+            Assert.Equal(New Date(2024, 2, 29), Controle(Of DateTimePicker)(Tela, "dtpDtFin").Value.Date)
+        Finally
+            Tela.Dispose()
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LivroICMS_ConjuntosDoProcedimentoViramFolhasELayouts()
         Dim Livro As New TorreNo.Relatorio.Livro_RegistroApuracaoICMSDataTable
         Dim Cfop As New DataTable
