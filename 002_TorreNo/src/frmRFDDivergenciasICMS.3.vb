@@ -71,9 +71,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             rpt.SetDataSource(DtsDivergencias)
             ' Formula text must be a Crystal expression, so the value is wrapped in single quotes
-            ' as a string literal. A single quote inside NomeCaixaEntrada would end that literal
-            ' early.
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            ' as a string literal. A single quote inside NomeCaixaEntrada is doubled so it stays
+            ' inside that literal.
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "''") & " (" & CaixaEntrada & ") '"
             rpt.DataDefinition.FormulaFields("Periodo").Text = "'" & competencia & "/" & ano & "'"
 
             Dim rptView As New rptViewer
@@ -126,7 +126,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rpt = New rpt_Diverg_FatorConvxFatorXML
 
             rpt.SetDataSource(DtsDivergencias)
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "''") & " (" & CaixaEntrada & ") '"
             rpt.DataDefinition.FormulaFields("Periodo").Text = "'" & mes & "/" & ano & "'"
 
             Dim rptView As New rptViewer
@@ -380,7 +380,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rpt = New rpt_NotasVendaRJ
 
             rpt.SetDataSource(DtsDivergencias)
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "''") & " (" & CaixaEntrada & ") '"
             ' Each report defines its own formula field names. This one uses Competencia and
             ' Title, and a name missing from the report throws.
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & competencia & "/" & ano & "'"
