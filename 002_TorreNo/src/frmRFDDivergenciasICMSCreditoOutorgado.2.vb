@@ -239,12 +239,45 @@ Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
             SQL += " and CaixaEntrada =" & Funcoes.aspas(CaixaEntrada) & Space(1) & vbCr
             SQL += " and OrigemTela ='18'" & Space(1) & vbCr
             ' Here the adjustments are limited to ind_oper '0'. The matching insert in the
-            ' outgoing branch applies no ind_oper filter.
+            ' outgoing branch limits them to ind_oper '1'.
             SQL += " and ind_oper ='0'" & Space(1) & vbCr
+            SQL += " and not exists (select 1 from Buffer_C100 b WITH (NOLOCK)" & Space(1) & vbCr
+            SQL += " where b.CaixaEntrada = e113.CaixaEntrada and b.Ano = e113.Ano and b.Mes = e113.Mes and b.IND_OPER = '0'" & Space(1) & vbCr
+            SQL += " and b.CHV_NFE = e113.CHV_DOC and b.C170_COD_ITEM = e113.COD_ITEM and b.C170_NUM_ITEM = e113.NUM_ITEM" & Space(1) & vbCr
+            SQL += " and b.DT_E_S not between " & Funcoes.SQLDate(txtDe.Text & "/" & Mes & "/" & Ano, "S", "") & " AND " & Funcoes.SQLDate(txtAte.Text & "/" & Mes & "/" & Ano, "S", "") & ")" & Space(1) & vbCr
             SQL = SQL & " and not exists (select 1 from #t" & Space(1) & vbCr
             SQL = SQL & " Where ChaveAcessoNFE = CHV_DOC" & Space(1) & vbCr
             SQL = SQL & " and #t.COD_ITEM = e113.COD_ITEM" & Space(1) & vbCr
             SQL = SQL & " and #t.NUM_ITEM = e113.NUM_ITEM)" & Space(1) & vbCr
+
+            ' The third case: items present on both sides whose values differ.
+            SQL = SQL & " Insert #final (DT_DOC," & Space(1) & vbCr
+            SQL = SQL & "  NUM_DOC," & Space(1) & vbCr
+            SQL = SQL & "  COD_MOD," & Space(1) & vbCr
+            SQL = SQL & "  COD_ITEM," & Space(1) & vbCr
+            SQL = SQL & "  Descricao," & Space(1) & vbCr
+            SQL = SQL & "  ValorCadastro," & Space(1) & vbCr
+            SQL = SQL & "  ValorE113," & Space(1) & vbCr
+            SQL = SQL & "  ChaveAcessoNFE," & Space(1) & vbCr
+            SQL = SQL & "  NUM_ITEM)" & Space(1) & vbCr
+            SQL = SQL & " SELECT  #t.DT_DOC	" & Space(1) & vbCr
+            SQL = SQL & " ,#t.NUM_DOC	" & Space(1) & vbCr
+            SQL = SQL & " ,#t.COD_MOD	" & Space(1) & vbCr
+            SQL = SQL & " ,#t.COD_ITEM" & Space(1) & vbCr
+            SQL = SQL & " ,Descricao = convert(varchar(120),'')	" & Space(1) & vbCr
+            SQL = SQL & " ,ValorCadastro = #t.ValorEstorno" & Space(1) & vbCr
+            SQL = SQL & " ,ValorE113 = VL_AJ_ITEM" & Space(1) & vbCr
+            SQL = SQL & " ,#t.ChaveAcessoNFE" & Space(1) & vbCr
+            SQL = SQL & " ,#t.NUM_ITEM" & Space(1) & vbCr
+            SQL = SQL & " from #t , E113 (NOLOCK)" & Space(1) & vbCr
+            SQL += " where Ano = " & Funcoes.aspas(Ano) & Space(1) & vbCr
+            SQL += " and Mes = " & Funcoes.aspas(Mes) & Space(1) & vbCr
+            SQL += " and CaixaEntrada = " & Funcoes.aspas(CaixaEntrada) & Space(1) & vbCr
+            SQL = SQL & " and #t.ChaveAcessoNFE = CHV_DOC" & Space(1) & vbCr
+            SQL = SQL & " and #t.COD_ITEM = e113.COD_ITEM" & Space(1) & vbCr
+            SQL = SQL & " and #t.NUM_ITEM = e113.NUM_ITEM" & Space(1) & vbCr
+            SQL = SQL & " and OrigemTela ='18'" & Space(1) & vbCr
+            SQL = SQL & " and #t.ValorEstorno <> e113.VL_AJ_ITEM" & Space(1) & vbCr
 
             ' A positive value means the registry expects more than was declared; for example,
             ' 30.00 expected and 25.00 declared gives 5.00.
@@ -334,9 +367,8 @@ Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
             SQL = SQL & "C170_VL_ICMS," & Space(1) & vbCr
             SQL = SQL & "VL_DOC = (isnull(b.C170_VL_ITEM,0) - isnull(b.vICMSDeson,0) -isnull(b.C170_VL_DESC,0) + isnull(b.C170_VL_FRT,0) + isnull(b.C170_VL_SEG,0) + isnull(b.C170_VL_OUT_DA,0) + isnull(b.C170_ValorII,0) +  isnull(b.C170_VL_ICMS_ST,0) + isnull(b.VL_ICMS_ST_FCP,0) + isnull(b.C170_VL_IPI_DEVOL,0) + isnull(b.C170_VL_IPI,0))," & Space(1) & vbCr
             ' Example: item 100.00, discount 10.00, freight 5.00, other 2.00 gives a base of
-            ' 97.00. None of these operands is wrapped in isnull, so a NULL in any of them makes
-            ' the base NULL, and ValorEstorno becomes NULL too.
-            SQL = SQL & "VL_BC_ICMS_CADPROD = (C170_VL_ITEM - C170_VL_DESC + C170_VL_FRT + C170_VL_OUT_DA), " & Space(1) & vbCr
+            ' 97.00. Each operand is wrapped in isnull, so a missing amount counts as 0.
+            SQL = SQL & "VL_BC_ICMS_CADPROD = (isnull(C170_VL_ITEM,0) - isnull(C170_VL_DESC,0) + isnull(C170_VL_FRT,0) + isnull(C170_VL_OUT_DA,0)), " & Space(1) & vbCr
             ' INSERT ... SELECT maps columns by position, not by alias. This Aliquota lands in
             ' Aliq, and the VL_ICMS alias on the next line lands in ValorEstorno, so both start at
             ' 0 until the UPDATE below.
@@ -397,6 +429,7 @@ Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
             SQL = SQL & " and Status = 'C'" & Space(1) & vbCr
             SQL = SQL & " and CFOP in ('5101','5102','5105','5106','5109','5114','5152','5401','5405','5910','5922')" & Space(1) & vbCr
             SQL = SQL & " and COD_SIT NOT IN ('02', '03', '04', '05')" & Space(1) & vbCr
+            SQL = SQL & " and DT_DOC BETWEEN " & Funcoes.SQLDate(txtDe.Text & "/" & Mes & "/" & Ano, "S", "") & " AND " & Funcoes.SQLDate(txtAte.Text & "/" & Mes & "/" & Ano, "S", "") & Space(1) & vbCr
 
             SQL = SQL & " INSERT #t ( " & Space(1) & vbCr
             SQL = SQL & " DT_DOC, " & Space(1) & vbCr
@@ -521,6 +554,7 @@ Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
             SQL += " and Mes = " & Funcoes.aspas(Mes) & Space(1) & vbCr
             SQL += " and CaixaEntrada =" & Funcoes.aspas(CaixaEntrada) & Space(1) & vbCr
             SQL = SQL & " and OrigemTela ='18'" & Space(1) & vbCr
+            SQL = SQL & " and ind_oper ='1'" & Space(1) & vbCr
             ' This insert matches only on access key and item, not item number. An adjustment is
             ' left out if any #t row shares its key and item.
             SQL = SQL & " and not exists (select 1 from #t" & Space(1) & vbCr
@@ -573,10 +607,10 @@ Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
             SQL = SQL & " where cnpjcpfMandatorio = '99999999999999'" & Space(1) & vbCr
             SQL = SQL & " and COD_ITEM = Produto" & Space(1) & vbCr
 
-            ' This branch has no Diferenca <> 0 filter. An unmatched row whose only value is 0 is
-            ' still listed.
+            ' Only differing items are listed, and a NULL Diferenca is excluded as well.
             SQL = SQL & " select * " & Space(1) & vbCr
             SQL = SQL & "from #final" & Space(1) & vbCr
+            SQL = SQL & " where Diferenca <> 0" & Space(1) & vbCr
             SQL = SQL & " ORDER BY COD_ITEM" & Space(1) & vbCr
 
             ' SELECT ... INTO returns no result set to the caller, so the batch's rows come from
