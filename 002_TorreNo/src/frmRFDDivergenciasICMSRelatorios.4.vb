@@ -174,9 +174,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' ValorEstorno. Their Diferenca in #final is then NULL, so the final WHERE drops them.
             cSQL = cSQL & " and DT_DOC between " & Funcoes.SQLDate(VigenciaInicialCreditoOutorgado, "S", "") & " and " & Funcoes.SQLDate(VigenciaFinalCreditoOutorgado, "S", "") & Space(1) & vbCr
 
-            ' #final collects two kinds of row: expected credits with no matching E113 adjustment,
-            ' and E113 adjustments with no matching item. In this branch an item present on both
-            ' sides is not inserted at all.
+            ' #final collects three kinds of row: expected credits with no matching E113 adjustment,
+            ' E113 adjustments with no matching item, and items present on both sides whose
+            ' amounts differ.
             cSQL = cSQL & " CREATE TABLE #final ( " & Space(1) & vbCr
             cSQL = cSQL & "  DT_DOC smalldatetime, " & Space(1) & vbCr
             cSQL = cSQL & "  NUM_DOC int, " & Space(1) & vbCr
@@ -218,8 +218,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             cSQL = cSQL & " and #t.COD_ITEM = e113.COD_ITEM" & Space(1) & vbCr
             cSQL = cSQL & " and #t.NUM_ITEM = e113.NUM_ITEM" & Space(1) & vbCr
             cSQL = cSQL & " and OrigemTela ='18')" & Space(1) & vbCr
-            ' This side has no date filter. An adjustment for an item outside the txtDe to txtAte
-            ' day range, or for a product not in #ProdutosSefaz, has no #t counterpart and is
+            ' Adjustments whose item was entered outside the txtDe to txtAte day range are skipped.
+            ' An adjustment for a product not in #ProdutosSefaz has no #t counterpart and is
             ' listed with ValorCadastro 0.
             cSQL = cSQL & " Insert #final (DT_DOC," & Space(1) & vbCr
             cSQL = cSQL & "  NUM_DOC," & Space(1) & vbCr
@@ -245,10 +245,20 @@ Partial Public Class frmTORROREXDivergenciasICMS
             cSQL += " and CaixaEntrada =" & Funcoes.aspas(CaixaEntrada) & Space(1) & vbCr
             cSQL += " and OrigemTela ='18'" & Space(1) & vbCr
             cSQL += " and ind_oper ='0'" & Space(1) & vbCr
+            cSQL += " and not exists (select 1 from Buffer_C100 b WITH (NOLOCK)" & Space(1) & vbCr
+            cSQL += " where b.CaixaEntrada = e113.CaixaEntrada and b.Ano = e113.Ano and b.Mes = e113.Mes and b.IND_OPER = '0'" & Space(1) & vbCr
+            cSQL += " and b.CHV_NFE = e113.CHV_DOC and b.C170_COD_ITEM = e113.COD_ITEM and b.C170_NUM_ITEM = e113.NUM_ITEM" & Space(1) & vbCr
+            cSQL += " and b.DT_E_S not between " & Funcoes.SQLDate(txtDe.Text & "/" & Mes & "/" & Ano, "S", "") & " AND " & Funcoes.SQLDate(txtAte.Text & "/" & Mes & "/" & Ano, "S", "") & ")" & Space(1) & vbCr
             cSQL += " and not exists (select 1 from #t" & Space(1) & vbCr
             cSQL += " Where ChaveAcessoNFE = CHV_DOC" & Space(1) & vbCr
             cSQL += " and #t.COD_ITEM = e113.COD_ITEM" & Space(1) & vbCr
             cSQL += " and #t.NUM_ITEM = e113.NUM_ITEM)" & Space(1) & vbCr
+            cSQL += " Insert #final (DT_DOC, NUM_DOC, COD_MOD, COD_ITEM, Descricao, ValorCadastro, ValorE113, ChaveAcessoNFE, NUM_ITEM)" & Space(1) & vbCr
+            cSQL += " SELECT #t.DT_DOC, #t.NUM_DOC, #t.COD_MOD, #t.COD_ITEM, Descricao = convert(varchar(120),''), ValorCadastro = ValorEstorno, ValorE113 = VL_AJ_ITEM, ChaveAcessoNFE, #t.NUM_ITEM" & Space(1) & vbCr
+            cSQL += " from #t , E113 (NOLOCK)" & Space(1) & vbCr
+            cSQL += " where Ano = " & Funcoes.aspas(Ano) & " and Mes = " & Funcoes.aspas(Mes) & " and CaixaEntrada = " & Funcoes.aspas(CaixaEntrada) & Space(1) & vbCr
+            cSQL += " and ChaveAcessoNFE = CHV_DOC and #t.COD_ITEM = e113.COD_ITEM and #t.NUM_ITEM = e113.NUM_ITEM and OrigemTela ='18'" & Space(1) & vbCr
+            cSQL += " and #t.ValorEstorno <> e113.VL_AJ_ITEM" & Space(1) & vbCr
             ' Positive means the registry expects more credit than was declared. For example,
             ' 30.00 expected with nothing declared gives 30.00, and 25.00 declared with nothing
             ' expected gives -25.00.
@@ -340,10 +350,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             cSQL = cSQL & "C170_ALIQ_ICMS," & Space(1) & vbCr
             cSQL = cSQL & "C170_VL_ICMS," & Space(1) & vbCr
             cSQL = cSQL & "VL_DOC = (isnull(b.C170_VL_ITEM,0) - isnull(b.vICMSDeson,0) -isnull(b.C170_VL_DESC,0) + isnull(b.C170_VL_FRT,0) + isnull(b.C170_VL_SEG,0) + isnull(b.C170_VL_OUT_DA,0) + isnull(b.C170_ValorII,0) +  isnull(b.C170_VL_ICMS_ST,0) + isnull(b.VL_ICMS_ST_FCP,0) + isnull(b.C170_VL_IPI_DEVOL,0) + isnull(b.C170_VL_IPI,0))," & Space(1) & vbCr
-            ' Unlike VL_DOC, this base has no ISNULL, so a NULL discount, freight or other-expense
-            ' value makes the base NULL and later ValorEstorno NULL. For example, 200 - 20 + 10 +
-            ' 0 = 190, and at 3% that gives 5.70.
-            cSQL = cSQL & "VL_BC_ICMS_CADPROD = (C170_VL_ITEM - C170_VL_DESC + C170_VL_FRT + C170_VL_OUT_DA), " & Space(1) & vbCr
+            ' As in VL_DOC, a NULL discount, freight or other-expense value counts as zero. For
+            ' example, 200 - 20 + 10 + 0 = 190, and at 3% that gives 5.70.
+            cSQL = cSQL & "VL_BC_ICMS_CADPROD = (isnull(C170_VL_ITEM,0) - isnull(C170_VL_DESC,0) + isnull(C170_VL_FRT,0) + isnull(C170_VL_OUT_DA,0)), " & Space(1) & vbCr
             ' INSERT ... SELECT maps by position, not by alias. This zero lands in Aliq and the
             ' next one in ValorEstorno, so rows outside the validity window keep 0 instead of
             ' NULL.
@@ -363,8 +372,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' This CFOP list is repeated for the SAT items below, and both lists must stay
             ' identical for the two sources to cover the same operations.
             cSQL = cSQL & "AND b.C170_CFOP in ('5101','5102','5105','5106','5109','5114','5152','5401','5405','5910','5922')" & Space(1) & vbCr
-            ' Here the day range is applied to DT_DOC. The SAT query below has no day filter and
-            ' takes the whole month.
+            ' Here the day range is applied to DT_DOC. The SAT query below applies the same day
+            ' range.
             cSQL += "AND DT_DOC BETWEEN " & Funcoes.SQLDate(txtDe.Text & "/" & Mes & "/" & Ano, "S", "") & " AND " & Funcoes.SQLDate(txtAte.Text & "/" & Mes & "/" & Ano, "S", "") & Space(1) & vbCr
             ' Outgoing documents also exclude COD_SIT '04' and '05', which the incoming branch
             ' keeps.
@@ -408,6 +417,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             cSQL += " and Status = 'C'" & Space(1) & vbCr
             cSQL += " and CFOP in ('5101','5102','5105','5106','5109','5114','5152','5401','5405','5910','5922')" & Space(1) & vbCr
             cSQL += " and COD_SIT NOT IN ('02', '03', '04', '05')" & Space(1) & vbCr
+            cSQL += " and DT_DOC BETWEEN " & Funcoes.SQLDate(txtDe.Text & "/" & Mes & "/" & Ano, "S", "") & " AND " & Funcoes.SQLDate(txtAte.Text & "/" & Mes & "/" & Ano, "S", "") & Space(1) & vbCr
 
             ' Here the columns line up by name and position one to one, so any column added to #t
             ' needs a matching one in #tAjustesSAT.
@@ -528,13 +538,14 @@ Partial Public Class frmTORROREXDivergenciasICMS
             cSQL = cSQL & " ,ValorE113 = VL_AJ_ITEM" & Space(1) & vbCr
             cSQL = cSQL & " ,ChaveAcessoNFE = CHV_DOC" & Space(1) & vbCr
             cSQL = cSQL & " ,NUM_ITEM" & Space(1) & vbCr
-            ' Unlike the incoming branch, this has no ind_oper filter and no item number test. An
-            ' adjustment is skipped as soon as any #t row has the same key and item code.
+            ' Only outgoing adjustments (ind_oper '1') count here, and there is no item number test.
+            ' An adjustment is skipped as soon as any #t row has the same key and item code.
             cSQL += " from E113 with (NOLOCK)"
             cSQL += " where " & "Ano = " & Funcoes.aspas(Ano) & Space(1) & vbCr
             cSQL += " and Mes = " & Funcoes.aspas(Mes) & Space(1) & vbCr
             cSQL += " and CaixaEntrada =" & Funcoes.aspas(CaixaEntrada) & Space(1) & vbCr
             cSQL += " and OrigemTela ='18'" & Space(1) & vbCr
+            cSQL += " and ind_oper ='1'" & Space(1) & vbCr
             cSQL += " and not exists (select 1 from #t" & Space(1) & vbCr
             cSQL += " Where ChaveAcessoNFE = CHV_DOC" & Space(1) & vbCr
             cSQL += " and #t.COD_ITEM = e113.COD_ITEM)" & Space(1) & vbCr
@@ -580,10 +591,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
             cSQL = cSQL & " from produtos p (NOLOCK)" & Space(1) & vbCr
             cSQL = cSQL & " where cnpjcpfMandatorio = '99999999999999'" & Space(1) & vbCr
             cSQL = cSQL & " and COD_ITEM = Produto" & Space(1) & vbCr
-            ' There is no Diferenca filter here, so zero-difference rows from the first two
-            ' inserts are shown as well.
+            ' Only differing items are listed, and a NULL Diferenca is excluded as well.
             cSQL = cSQL & " select * " & Space(1) & vbCr
             cSQL = cSQL & "from #final" & Space(1) & vbCr
+            cSQL = cSQL & " where Diferenca <> 0" & Space(1) & vbCr
             cSQL = cSQL & " ORDER BY COD_ITEM" & Space(1) & vbCr
             ' SELECT ... INTO returns no rows to the client, so the ordered #final query above
             ' stays the last result set of the script.

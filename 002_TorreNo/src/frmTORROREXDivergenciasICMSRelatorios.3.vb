@@ -1465,7 +1465,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     SQLString += "C170_ALIQ_ICMS," & Space(1) & Chr(13)
                     SQLString += "C170_VL_ICMS," & Space(1) & Chr(13)
                     SQLString += "VL_DOC = (isnull(b.C170_VL_ITEM,0) - isnull(b.vICMSDeson,0) -isnull(b.C170_VL_DESC,0) + isnull(b.C170_VL_FRT,0) + isnull(b.C170_VL_SEG,0) + isnull(b.C170_VL_OUT_DA,0) + isnull(b.C170_ValorII,0) +  isnull(b.C170_VL_ICMS_ST,0) + isnull(b.VL_ICMS_ST_FCP,0) + isnull(b.C170_VL_IPI_DEVOL,0) + isnull(b.C170_VL_IPI,0))," & Space(1) & Chr(13)
-                    SQLString += "VL_BC_ICMS_CADPROD = (C170_VL_ITEM - C170_VL_DESC + C170_VL_FRT + C170_VL_OUT_DA), " & Space(1) & Chr(13)
+                    SQLString += "VL_BC_ICMS_CADPROD = (isnull(C170_VL_ITEM,0) - isnull(C170_VL_DESC,0) + isnull(C170_VL_FRT,0) + isnull(C170_VL_OUT_DA,0)), " & Space(1) & Chr(13)
                     SQLString += "Aliquota = convert(decimal(12,2),0)," & Space(1) & Chr(13)
 
                     SQLString += "VL_ICMS = convert(decimal(12,2),0)," & Space(1) & Chr(13)
