@@ -570,14 +570,14 @@ Partial Public Class frmTORROREXDivergenciasIPI
             ' rounded to two places, it is not zero. Otherwise the report field stays unset.
             ' Example: "0,004" rounds to 0.00 and is left blank, while "12,50" is copied as the
             ' text "12,50".
-            If dtg.Columns.Contains("C170_VL_BC_IPI") And CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_VL_BC_IPI").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_VL_BC_IPI = dtg.Rows(RowIndex).Cells("C170_VL_BC_IPI").Value.ToString
-            If dtg.Columns.Contains("C170_ALIQ_IPI") And CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_ALIQ_IPI = dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI").Value.ToString
-            If dtg.Columns.Contains("C170_VL_IPI") And CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_VL_IPI").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_VL_IPI = dtg.Rows(RowIndex).Cells("C170_VL_IPI").Value.ToString
+            If dtg.Columns.Contains("C170_VL_BC_IPI") AndAlso CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_VL_BC_IPI").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_VL_BC_IPI = dtg.Rows(RowIndex).Cells("C170_VL_BC_IPI").Value.ToString
+            If dtg.Columns.Contains("C170_ALIQ_IPI") AndAlso CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_ALIQ_IPI = dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI").Value.ToString
+            If dtg.Columns.Contains("C170_VL_IPI") AndAlso CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_VL_IPI").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_VL_IPI = dtg.Rows(RowIndex).Cells("C170_VL_IPI").Value.ToString
 
-            If dtg.Columns.Contains("BC_IPI_CAD") And CDbl(Format(Val(dtg.Rows(RowIndex).Cells("BC_IPI_CAD").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.BCIPI = dtg.Rows(RowIndex).Cells("BC_IPI_CAD").Value.ToString
-            If dtg.Columns.Contains("C170_ALIQ_IPI_CAD") And CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI_CAD").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_ALIQ_IPI_CADPROD = dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI_CAD").Value.ToString
-            If dtg.Columns.Contains("VL_IPI_CAD") And CDbl(Format(Val(dtg.Rows(RowIndex).Cells("VL_IPI_CAD").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.VLIPI = dtg.Rows(RowIndex).Cells("VL_IPI_CAD").Value.ToString
-            If dtg.Columns.Contains("DIFERENCA") And CDbl(Format(Val(dtg.Rows(RowIndex).Cells("DIFERENCA").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.DIFERENCA = _
+            If dtg.Columns.Contains("BC_IPI_CAD") AndAlso CDbl(Format(Val(dtg.Rows(RowIndex).Cells("BC_IPI_CAD").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.BCIPI = dtg.Rows(RowIndex).Cells("BC_IPI_CAD").Value.ToString
+            If dtg.Columns.Contains("C170_ALIQ_IPI_CAD") AndAlso CDbl(Format(Val(dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI_CAD").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.C170_ALIQ_IPI_CADPROD = dtg.Rows(RowIndex).Cells("C170_ALIQ_IPI_CAD").Value.ToString
+            If dtg.Columns.Contains("VL_IPI_CAD") AndAlso CDbl(Format(Val(dtg.Rows(RowIndex).Cells("VL_IPI_CAD").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.VLIPI = dtg.Rows(RowIndex).Cells("VL_IPI_CAD").Value.ToString
+            If dtg.Columns.Contains("DIFERENCA") AndAlso CDbl(Format(Val(dtg.Rows(RowIndex).Cells("DIFERENCA").Value.ToString.Replace(",", ".")), "#0.00")) <> 0 Then RowTabela.DIFERENCA = _
                                                                      dtg.Rows(RowIndex).Cells("DIFERENCA").Value.ToString
             If dtg.Columns.Contains("CST_IPI_CAD") Then RowTabela.CST_IPI_CAD = dtg.Rows(RowIndex).Cells("CST_IPI_CAD").Value.ToString
             If dtg.Columns.Contains("C170_CST_IPI") Then RowTabela.CST_IPI_XML = dtg.Rows(RowIndex).Cells("C170_CST_IPI").Value.ToString
@@ -604,7 +604,7 @@ Partial Public Class frmTORROREXDivergenciasIPI
             ObjRptViewer.rptDocument = Rpt
             ObjRptViewer.ShowDialog()
         Catch ex As Exception
-
+            MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
     End Sub
@@ -659,6 +659,7 @@ Partial Public Class frmTORROREXDivergenciasIPI
             MsgBox("Planilha salva com sucesso em: " & Arquivo & ".xls")
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MsgBox("Erro na criação da Planilha Excel", MsgBoxStyle.Critical, "MENSAGEM")
         End Try
     End Sub
