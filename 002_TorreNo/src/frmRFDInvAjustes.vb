@@ -167,6 +167,11 @@ Public Class frmRFDInvAjustes
 
         LimpaTela()
 
+        Sequencial = ""
+        Me.btnSalvar.Enabled = False
+        Me.btnEditar.Enabled = False
+        Me.btnExcluir.Enabled = False
+
         Ano = Format(Me.txtCompetencia.Value.Year, "0000")
         Mes = Format(Me.txtCompetencia.Value.Month, "00")
 

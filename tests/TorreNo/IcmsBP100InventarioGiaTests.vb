@@ -35,6 +35,26 @@ Public Class IcmsBP100InventarioGiaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Inventario_TrocarOMesDesligaEditarExcluirESalvarEEsqueceOAjuste()
+        Using Tela As New TorreNo.frmRFDInvAjustes
+            Dim Membros = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+            Dim Botao = Function(Nome As String) CType(GetType(TorreNo.frmRFDInvAjustes).GetProperty(Nome, Membros).GetValue(Tela), ToolStripButton)
+            Dim Sequencial = GetType(TorreNo.frmRFDInvAjustes).GetField("Sequencial", Membros)
+            Dim Competencia = CType(GetType(TorreNo.frmRFDInvAjustes).GetProperty("txtCompetencia", Membros).GetValue(Tela), DateTimePicker)
+            Competencia.Value = New Date(2024, 3, 1)
+            Sequencial.SetValue(Tela, "7")
+            Botao("btnEditar").Enabled = True
+            Botao("btnExcluir").Enabled = True
+            Botao("btnSalvar").Enabled = True
+            Competencia.Value = New Date(2024, 4, 1)
+            Assert.False(Botao("btnEditar").Enabled)
+            Assert.False(Botao("btnExcluir").Enabled)
+            Assert.False(Botao("btnSalvar").Enabled)
+            Assert.Equal("", CStr(Sequencial.GetValue(Tela)))
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("<todos>", "<todos>", "")>
     <InlineData("Existentes no Cadastro", "Entradas", " AND EXISTS (SELECT 1 FROM Produtos p WITH (NOLOCK) WHERE p.Produto = a.COD_ITEM) AND a.TipoLanc = 'E'")>
