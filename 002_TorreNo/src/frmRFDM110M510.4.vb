@@ -346,12 +346,13 @@ Partial Public Class frmRFDM110M510
                 End If
             End If
 
-            Dim dr As OleDbDataReader
+            Dim dr As OleDbDataReader = Nothing
             ' The available-credit check runs only when the first origin-indicator item is
             ' selected. Other origins skip the database query entirely.
             If cmbIndCredOriM110.SelectedIndex = "0" Then
+                Dim objConn As OleDbConnection = Nothing
                 Try
-                    Dim objConn As New OleDbConnection
+                    objConn = New OleDbConnection
                     Dim objCmd As New OleDbCommand
                     Dim CommandText As String = ""
                     objConn.ConnectionString = Diversos.ConnectionStringDB
@@ -401,6 +402,9 @@ Partial Public Class frmRFDM110M510
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
                     Exit Function
+                Finally
+                    If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+                    If objConn IsNot Nothing AndAlso objConn.State = ConnectionState.Open Then objConn.Close()
                 End Try
             End If
             ConsistenciasM110 = True
