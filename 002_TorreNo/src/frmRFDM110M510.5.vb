@@ -84,8 +84,9 @@ Partial Public Class frmRFDM110M510
         ' after the duplicate check has passed.
         If cmbIndCredOriM510.SelectedIndex = "0" Then
 
+            Dim cn As OleDbConnection = Nothing
             Try
-                Dim cn As New OleDbConnection
+                cn = New OleDbConnection
                 Dim cmd As New OleDbCommand
                 Dim _Sql As String = ""
                 Dim dr As OleDbDataReader
@@ -139,6 +140,10 @@ Partial Public Class frmRFDM110M510
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
                 Exit Function
+            Finally
+                If cn IsNot Nothing AndAlso cn.State = ConnectionState.Open Then
+                    cn.Close()
+                End If
             End Try
         End If
 
