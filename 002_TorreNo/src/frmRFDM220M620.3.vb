@@ -169,6 +169,10 @@ Partial Public Class frmRFDM220M620
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
 
                 Exit Function
+            Finally
+                If dtcConn IsNot Nothing AndAlso dtcConn.State = ConnectionState.Open Then
+                    dtcConn.Close()
+                End If
             End Try
 
         End If
@@ -265,6 +269,10 @@ Partial Public Class frmRFDM220M620
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
 
                 Exit Function
+            Finally
+                If dtcConn IsNot Nothing AndAlso dtcConn.State = ConnectionState.Open Then
+                    dtcConn.Close()
+                End If
             End Try
 
         End If
