@@ -153,7 +153,7 @@ Public Class frmRFDNFeDenegadas
 
         gp.Enabled = True
         Acao = "A"
-        TrataCamposChave(True)
+        TrataCamposChave(False)
         ' The previous record's values are cleared first, so a failed load leaves empty fields.
         LimpaTela()
 
@@ -343,6 +343,7 @@ Public Class frmRFDNFeDenegadas
             txtCOD_PART.Text = frmTORROREXParticipante.PromptCodigoRetorno.Trim
             txtCOD_PART_LostFocus(sender, e)
         End If
+        frmTORROREXParticipante.Dispose()
     End Sub
 
     ''' <summary>
