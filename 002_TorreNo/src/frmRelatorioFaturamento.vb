@@ -127,6 +127,8 @@ Public Class frmRelatorioFaturamento
 
 
         'into table
+        Dim orptDemonstrativoFaturamento As rpt_DemonstrativoFaturamento = Nothing
+        Dim ofrmRelatorio As rptViewer = Nothing
         Try
             Dim mrRelatorioFaturamento As Relatorio.RelatorioFaturamentoDataTable = New Relatorio.RelatorioFaturamentoDataTable
             mrRelatorioFaturamento.Namespace = "RelF100DespesasFrtSegOutDa"
@@ -149,7 +151,7 @@ Public Class frmRelatorioFaturamento
             Dim dsRelatorio As New DataSet()
             dsRelatorio.Tables.Add(mrRelatorioFaturamento)
 
-            Dim orptDemonstrativoFaturamento As rpt_DemonstrativoFaturamento = New rpt_DemonstrativoFaturamento()
+            orptDemonstrativoFaturamento = New rpt_DemonstrativoFaturamento()
 
             orptDemonstrativoFaturamento.SetDataSource(dsRelatorio)
             orptDemonstrativoFaturamento.DataDefinition.FormulaFields("Title").Text = "'Demonstrativo de Faturamento'"
@@ -160,13 +162,13 @@ Public Class frmRelatorioFaturamento
             ' Every formula value is wrapped in single quotes so Crystal reads it as a text
             ' literal.
             orptDemonstrativoFaturamento.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & "'"
-            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("NomeCaixaEntrada").Text = "'" & CaixaEntradaNome & "'"
-            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("Endereco").Text = "'" & CaixaEntradaEndereco & "'"
-            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("Cidade").Text = "'" & CaixaEntradaCidade & "'"
+            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("NomeCaixaEntrada").Text = "'" & CaixaEntradaNome.Replace("'", "''") & "'"
+            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("Endereco").Text = "'" & CaixaEntradaEndereco.Replace("'", "''") & "'"
+            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("Cidade").Text = "'" & CaixaEntradaCidade.Replace("'", "''") & "'"
             orptDemonstrativoFaturamento.DataDefinition.FormulaFields("UF").Text = "'" & CaixaEntradaUF & "'"
             orptDemonstrativoFaturamento.DataDefinition.FormulaFields("IE").Text = "'" & CaixaEntradaIE & "'"
 
-            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("NomeContador").Text = "'" & NomeContador & "'"
+            orptDemonstrativoFaturamento.DataDefinition.FormulaFields("NomeContador").Text = "'" & NomeContador.Replace("'", "''") & "'"
             orptDemonstrativoFaturamento.DataDefinition.FormulaFields("CRCContador").Text = "'" & CRCContador & "'"
             orptDemonstrativoFaturamento.DataDefinition.FormulaFields("CPFContador").Text = "'" & CPFContador & "'"
 
@@ -208,13 +210,19 @@ Public Class frmRelatorioFaturamento
 
             orptDemonstrativoFaturamento.DataDefinition.FormulaFields("DataImpressao").Text = "'" & DtImpressao & "'"
 
-            Dim ofrmRelatorio As New rptViewer()
+            ofrmRelatorio = New rptViewer()
             ofrmRelatorio.rptDocument = orptDemonstrativoFaturamento
             ' This is modal, so the routine ends only when the viewer is closed.
             ofrmRelatorio.ShowDialog()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            If ofrmRelatorio IsNot Nothing Then ofrmRelatorio.Dispose()
+            If orptDemonstrativoFaturamento IsNot Nothing Then
+                orptDemonstrativoFaturamento.Close()
+                orptDemonstrativoFaturamento.Dispose()
+            End If
         End Try
     End Sub
 
