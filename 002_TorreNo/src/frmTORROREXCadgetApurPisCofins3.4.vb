@@ -102,7 +102,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 query += " VL_AJUS_REDUC_BC_PIS           = SUM(m.VL_AJUS_REDUC_BC_PIS),"
                 query += " ALIQ_PIS                       = m.ALIQ_PIS,"
                 query += " QUANT_BC_PIS                   = SUM(m.QUANT_BC_PIS),"
-                query += " ALIQ_PIS_QUANT                 = m.VL_CONT_DIFER_ANT,"
+                query += " ALIQ_PIS_QUANT                 = m.ALIQ_PIS_QUANT,"
                 query += " VL_CONT_APUR                   = SUM(m.VL_CONT_APUR),"
                 query += " VL_AJUS_ACRES                  = SUM(m.VL_AJUS_ACRES),"
                 query += " VL_AJUS_REDUC                  = SUM(m.VL_AJUS_REDUC),"
@@ -131,9 +131,9 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 If Not Consolidado Then
                     query += " AND    CaixaEntrada        =" & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento)
                 End If
-                ' Grouping by rate and VL_CONT_DIFER_ANT lets one COD_CONT produce several rows.
+                ' Grouping by rate and quantity rate lets one COD_CONT produce several rows.
                 ' All of them carry the same COL1.
-                query += " GROUP BY m.ALIQ_PIS,m.VL_CONT_DIFER_ANT"
+                query += " GROUP BY m.ALIQ_PIS,m.ALIQ_PIS_QUANT"
                 obDOleDBCommand.CommandText = query
                 ' obDOleDBCommand is reused for every ExecuteReader, so each reader is closed
                 ' before the command runs its next query.
@@ -151,7 +151,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                     dr.COL8 = Format(Funcoes.MyVal(DataReader("VL_CONT_PER").ToString.Trim), "###,###,##0.00")
                     dr.COL9 = Format(Funcoes.MyVal(DataReader("VL_AJUS_ACRES_BC_PIS").ToString.Trim), "###,###,##0.00")
                     dr.COL10 = Format(Funcoes.MyVal(DataReader("VL_AJUS_REDUC_BC_PIS").ToString.Trim), "###,###,##0.00")
-                    dr.COL11 = Format(Funcoes.MyVal(DataReader("VL_BC_CONT_AJUS").ToString.Trim), "###,###,##0.00")
+                    dr.COL11 = Format(Funcoes.MyVal(DataReader("VL_BC_CONT").ToString.Trim), "###,###,##0.00")
                     dr.COL12 = Format(Funcoes.MyVal(DataReader("ValorICMSExclusao").ToString.Trim), "###,###,##0.00")
 
                     dtSub01.Rows.Add(dr)
@@ -277,12 +277,13 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
             Next
 
             Dim dtSub02_02 As New TSPED_Relatorio.APUR_SUB02DataTable
-            dtSub02.Namespace = "APUR_SUB02"
-            ' Buffer_C100 is not filtered by CaixaEntradaMatriz. In consolidated mode every row of
-            ' the month counts.
+            dtSub02_02.Namespace = "APUR_SUB02"
+            ' Buffer_C100 is filtered by CaixaEntradaMatriz. In consolidated mode every row of
+            ' the month for the matrix counts.
             query = "SELECT COL2 = SUM(C170_VL_ITEM)"
             query += " FROM Buffer_C100 WITH (NOLOCK)"
             query += " WHERE  Ano=" & Funcoes.aspas(CompetenciaFim)
+            query += " AND    CaixaEntradaMatriz=?"
             query += " AND    Mes=" & Funcoes.aspas(CompetenciaInicio)
             ' Only CST 49 items count, and documents with COD_SIT 02 or 03 are left out.
             query += " AND    C170_CST_PIS='49'"
@@ -292,6 +293,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
             End If
 
             obDOleDBCommand.CommandText = query
+            obDOleDBCommand.Parameters.AddWithValue("?", CaixaEntradaMatriz)
             DataReader = obDOleDBCommand.ExecuteReader()
 
             Funcoes.CriaComboTributacaoPIS(Nothing, cmbCSTPis, Nothing, "D")
@@ -309,6 +311,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 Next
             End If
             DataReader.Close()
+            obDOleDBCommand.Parameters.Clear()
 
             '------------------------------------------------------------------------------------------------
             ' Consulta para gerar os DataSet das Combos Créditos
@@ -444,9 +447,9 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
 
                         query += "			VL_CRED_DIF                    = SUM(0),"
                         ' Available credit is VL_PIS minus the IND_AJ '0' adjustments for the same
-                        ' rate. For example, 1.000,00 with 150,00 of such adjustments gives
+                        ' code and rate. For example, 1.000,00 with 150,00 of such adjustments gives
                         ' 850,00.
-                        query += "			VL_CRED_DISP                   = (sum(VL_PIS) - (select isnull(sum(VL_AJ),0) from M110 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " AND c.ALIQ_PIS = " & Funcoes.SQLDecimal(dtvl_mes_ant.Rows(k).Item("ALIQ_PIS").ToString.Trim) & " and c.IND_AJ = '0' and c.Ano = " & Funcoes.aspas(CompetenciaFim) & " AND c.Mes =" & Funcoes.aspas(CompetenciaInicio) & ")),"
+                        query += "			VL_CRED_DISP                   = (sum(VL_PIS) - (select isnull(sum(VL_AJ),0) from M110 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dt03.Rows(z).Item("COD_CRED").ToString.Trim) & " AND c.ALIQ_PIS = " & Funcoes.SQLDecimal(dtvl_mes_ant.Rows(k).Item("ALIQ_PIS").ToString.Trim) & " and c.IND_AJ = '0' and c.Ano = " & Funcoes.aspas(CompetenciaFim) & " AND c.Mes =" & Funcoes.aspas(CompetenciaInicio) & ")),"
                         query += "			IND_DESC_CRED                  = MAX(0),"
                         query += "			VL_CRED_DESC                   = SUM(0),"
                         query += "			SLD_CRED                       = SUM(0)"
@@ -855,10 +858,11 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 query += " 								and		m.Mes					= " & Funcoes.aspas(CompetenciaInicio) & ")"
 
                 query += "	update	#m200 with (rowlock)"
-                ' The same @VL_RET_NC total goes into each column whose base is positive. A base
-                ' of zero or less gets 0.
+                ' The @VL_RET_NC total goes to the non-cumulative column when its base is positive,
+                ' otherwise to the cumulative column when that base is positive. Any other case
+                ' gets 0.
                 query += "	set		VL_RET_NC	= case when VL_TOT_CONT_NC_DEV	> 0 then @VL_RET_NC else 0 end,"
-                query += "			VL_RET_CUM	= case when VL_TOT_CONT_CUM_PER	> 0 then @VL_RET_NC else 0 end"
+                query += "			VL_RET_CUM	= case when VL_TOT_CONT_NC_DEV	<= 0 and VL_TOT_CONT_CUM_PER	> 0 then @VL_RET_NC else 0 end"
 
                 query += "	update	#m200 with (rowlock)"
                 ' Amount to collect is due minus retention minus other deductions. For example,
@@ -1017,6 +1021,11 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
             End If
             ' ShowDialog blocks until the viewer closes, and only then is the cursor restored.
             md.ShowDialog()
+            md.Dispose()
+            rptpisundemix.Close()
+            rptpisundemix.Dispose()
+            rptpisundemix_ExclusaoICMS.Close()
+            rptpisundemix_ExclusaoICMS.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As OleDbException
@@ -1026,6 +1035,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
+            Me.Cursor = Cursors.Default
             If OBDOLEDB.State = ConnectionState.Open Then
                 OBDOLEDB.Close()
             End If

@@ -139,7 +139,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                     Registro.COL8 = Format(Funcoes.MyVal(dr("VL_CONT_PER").ToString.Trim), "###,###,##0.00")
                     Registro.COL9 = Format(Funcoes.MyVal(dr("VL_AJUS_ACRES_BC_COFINS").ToString.Trim), "###,###,##0.00")
                     Registro.COL10 = Format(Funcoes.MyVal(dr("VL_AJUS_REDUC_BC_COFINS").ToString.Trim), "###,###,##0.00")
-                    Registro.COL11 = Format(Funcoes.MyVal(dr("VL_BC_CONT_AJUS").ToString.Trim), "###,###,##0.00")
+                    Registro.COL11 = Format(Funcoes.MyVal(dr("VL_BC_CONT").ToString.Trim), "###,###,##0.00")
                     Registro.COL12 = Format(Funcoes.MyVal(dr("ValorICMSExclusao").ToString.Trim), "###,###,##0.00")
                     APURSub01.Rows.Add(Registro)
                 Loop
@@ -262,13 +262,14 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
             '====================================================
 
             Dim APURSub02b As New TSPED_Relatorio.APUR_SUB02DataTable
-            APURSub02.Namespace = "APUR_SUB02"
+            APURSub02b.Namespace = "APUR_SUB02"
 
-            ' This filters by year and month only, with no CaixaEntradaMatriz. In consolidated
-            ' mode it sums every row of the month in Buffer_C100.
+            ' This filters by CaixaEntradaMatriz, year and month. In consolidated mode it sums
+            ' every row of the month for the matrix in Buffer_C100.
             SQL = "SELECT COL2 = SUM(C170_VL_ITEM)"
             SQL += " FROM Buffer_C100 WITH (NOLOCK)"
             SQL += " WHERE  Ano=" & Funcoes.aspas(Ano)
+            SQL += " AND    CaixaEntradaMatriz=?"
             SQL += " AND    Mes=" & Funcoes.aspas(Mes)
             SQL += " AND    C170_CST_COFINS='49'"
             SQL += " AND COD_SIT not in('02','03')"
@@ -276,6 +277,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 SQL += " AND    CaixaEntrada        =" & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento)
             End If
             cm.CommandText = SQL
+            cm.Parameters.AddWithValue("?", CaixaEntradaMatriz)
             dr = cm.ExecuteReader
             Call Funcoes.CriaComboTributacaoCOFINS(Nothing, cmbCSTCofins, Nothing, "T")
             ' An aggregate always returns one row, so this read always succeeds. With no CST 49
@@ -292,6 +294,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 Next
             End If
             dr.Close()
+            cm.Parameters.Clear()
 
             '====================================================
 
