@@ -110,14 +110,15 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 query += " VL_CONT_DIFER_ANT              = SUM(m.VL_CONT_DIFER_ANT),"
                 query += " VL_CONT_PER                    = SUM(m.VL_CONT_PER)"
 
-                ' The correlated subquery has no rate filter. Every rate row of the same COD_CONT
-                ' therefore shows the same total ICMS exclusion. It yields NULL when no Buffer_Deb
-                ' row matches.
+                ' The correlated subquery is matched to the row's rate, so each rate row of the same
+                ' COD_CONT shows only the ICMS exclusion at that rate. It yields NULL when no
+                ' Buffer_Deb row matches.
                 query += " ,ValorICMSExclusao =  (Select sum(ISNULL(ValorICMSExclusao,0)) From Buffer_Deb d"
                 query += " WHERE  d.CaixaEntradaMatriz    =" & Funcoes.aspas(CaixaEntradaMatriz)
                 query += " AND    d.Ano                   =" & Funcoes.aspas(CompetenciaFim)
                 query += " AND    d.Mes		            =" & Funcoes.aspas(CompetenciaInicio)
                 query += " AND    d.COD_CONT	            =" & Funcoes.aspas(dt01.Rows(j).Item("COD_CONT").ToString.Trim)
+                query += " AND    d.ALIQ_PIS              = m.ALIQ_PIS"
                 If Not Consolidado Then
                     query += " AND    d.CaixaEntrada        =" & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento)
                 End If
@@ -446,10 +447,10 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
 
 
                         query += "			VL_CRED_DIF                    = SUM(0),"
-                        ' Available credit is VL_PIS minus the IND_AJ '0' adjustments for the same
-                        ' code and rate. For example, 1.000,00 with 150,00 of such adjustments gives
-                        ' 850,00.
-                        query += "			VL_CRED_DISP                   = (sum(VL_PIS) - (select isnull(sum(VL_AJ),0) from M110 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dt03.Rows(z).Item("COD_CRED").ToString.Trim) & " AND c.ALIQ_PIS = " & Funcoes.SQLDecimal(dtvl_mes_ant.Rows(k).Item("ALIQ_PIS").ToString.Trim) & " and c.IND_AJ = '0' and c.Ano = " & Funcoes.aspas(CompetenciaFim) & " AND c.Mes =" & Funcoes.aspas(CompetenciaInicio) & ")),"
+                        ' Available credit is VL_PIS plus the IND_AJ '1' and minus the IND_AJ '0'
+                        ' adjustments for the same code and rate. For example, 1.000,00 with no
+                        ' increases and 150,00 of reductions gives 850,00.
+                        query += "			VL_CRED_DISP                   = (sum(VL_PIS) + (select isnull(sum(VL_AJ),0) from M110 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dt03.Rows(z).Item("COD_CRED").ToString.Trim) & " AND c.ALIQ_PIS = " & Funcoes.SQLDecimal(dtvl_mes_ant.Rows(k).Item("ALIQ_PIS").ToString.Trim) & " and c.IND_AJ = '1' and c.Ano = " & Funcoes.aspas(CompetenciaFim) & " AND c.Mes =" & Funcoes.aspas(CompetenciaInicio) & ") - (select isnull(sum(VL_AJ),0) from M110 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dt03.Rows(z).Item("COD_CRED").ToString.Trim) & " AND c.ALIQ_PIS = " & Funcoes.SQLDecimal(dtvl_mes_ant.Rows(k).Item("ALIQ_PIS").ToString.Trim) & " and c.IND_AJ = '0' and c.Ano = " & Funcoes.aspas(CompetenciaFim) & " AND c.Mes =" & Funcoes.aspas(CompetenciaInicio) & ")),"
                         query += "			IND_DESC_CRED                  = MAX(0),"
                         query += "			VL_CRED_DESC                   = SUM(0),"
                         query += "			SLD_CRED                       = SUM(0)"

@@ -101,13 +101,14 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 SQL += " VL_CONT_DIFER_ANT              = SUM(m.VL_CONT_DIFER_ANT),"
                 SQL += " VL_CONT_PER                    = SUM(m.VL_CONT_PER)"
 
-                ' This subquery is not grouped by rate, so every rate row of one COD_CONT shows
-                ' the same whole-code ICMS exclusion total.
+                ' This subquery is matched to the row's rate, so each rate row of one COD_CONT
+                ' shows only the ICMS exclusion at that rate.
                 SQL += " ,ValorICMSExclusao =  (Select sum(ISNULL(ValorICMSExclusao,0)) From Buffer_Deb d"
                 SQL += " WHERE  d.CaixaEntradaMatriz    =" & Funcoes.aspas(CaixaEntradaMatriz)
                 SQL += " AND    d.Ano                   =" & Funcoes.aspas(Ano)
                 SQL += " AND    d.Mes		            =" & Funcoes.aspas(Mes)
                 SQL += " AND    d.COD_CONT	            =" & Funcoes.aspas(dtSub1.Rows(i)("COD_CONT").ToString.Trim)
+                SQL += " AND    d.ALIQ_COFINS           = m.ALIQ_COFINS"
                 If Consolidado = False Then
                     SQL += " AND    d.CaixaEntrada        =" & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento)
                 End If
@@ -431,11 +432,11 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                         SQL += "			VL_AJUS_ACRES		           = (select isnull(sum(VL_AJ),0) from M510 c (NOLOCK) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dtSub3.Rows(i)("COD_CRED").ToString.Trim) & " AND c.ALIQ_COFINS = " & Funcoes.SQLDecimal(dtSub03a.Rows(y)("ALIQ_COFINS").ToString.Trim) & "  AND c.Ano = " & Funcoes.aspas(Ano) & " AND c.Mes =" & Funcoes.aspas(Mes) & " AND c.IND_AJ = '1'),"
                         SQL += "			VL_AJUS_REDUC		           = (select isnull(sum(VL_AJ),0) from M510 c (NOLOCK) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dtSub3.Rows(i)("COD_CRED").ToString.Trim) & " AND c.ALIQ_COFINS = " & Funcoes.SQLDecimal(dtSub03a.Rows(y)("ALIQ_COFINS").ToString.Trim) & "  AND c.Ano = " & Funcoes.aspas(Ano) & " AND c.Mes =" & Funcoes.aspas(Mes) & " AND c.IND_AJ = '0'),"
                         SQL += "			VL_CRED_DIFER                  = SUM(0),"
-                        ' Available credit is the branch's VL_COFINS minus the M510 reductions
-                        ' (IND_AJ '0') at this rate, e.g. 1.000,00 - 150,00 = 850,00. This
-                        ' subquery filters by rate but not by COD_CRED. READPAST skips rows locked
+                        ' Available credit is the branch's VL_COFINS plus the M510 increases
+                        ' (IND_AJ '1') minus the M510 reductions (IND_AJ '0') for this code and
+                        ' rate, e.g. 1.000,00 + 0,00 - 150,00 = 850,00. READPAST skips rows locked
                         ' by other transactions, so those are left out of the sum.
-                        SQL += "			VL_CRED_DISP                   = (sum(VL_COFINS)  - (select isnull(sum(VL_AJ),0) from M510 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " AND c.ALIQ_COFINS = " & Funcoes.SQLDecimal(dtSub03a.Rows(y)("ALIQ_COFINS").ToString.Trim) & " and	c.IND_AJ = '0' AND c.Ano = " & Funcoes.aspas(Ano) & " AND c.Mes =" & Funcoes.aspas(Mes) & ")),"
+                        SQL += "			VL_CRED_DISP                   = (sum(VL_COFINS)  + (select isnull(sum(VL_AJ),0) from M510 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dtSub3.Rows(i)("COD_CRED").ToString.Trim) & " AND c.ALIQ_COFINS = " & Funcoes.SQLDecimal(dtSub03a.Rows(y)("ALIQ_COFINS").ToString.Trim) & " and	c.IND_AJ = '1' AND c.Ano = " & Funcoes.aspas(Ano) & " AND c.Mes =" & Funcoes.aspas(Mes) & ") - (select isnull(sum(VL_AJ),0) from M510 c (readpast) where c.CaixaEntrada = " & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento) & " and c.COD_CRED = " & Funcoes.aspas(dtSub3.Rows(i)("COD_CRED").ToString.Trim) & " AND c.ALIQ_COFINS = " & Funcoes.SQLDecimal(dtSub03a.Rows(y)("ALIQ_COFINS").ToString.Trim) & " and	c.IND_AJ = '0' AND c.Ano = " & Funcoes.aspas(Ano) & " AND c.Mes =" & Funcoes.aspas(Mes) & ")),"
                         SQL += "			IND_DESC_CRED                  = MAX(0),"
                         SQL += "			VL_CRED_DESC                   = SUM(0),"
                         SQL += "			SLD_CRED                       = SUM(0)"
@@ -521,7 +522,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                                 Next
                                 Registro.COL10 = dtTemp.Rows(z)("CST_COFINS").ToString.Trim
                                 SQL = "SELECT"
-                                SQL += " ALIQ_COFINS                    = SUM(m.ALIQ_COFINS),"
+                                SQL += " ALIQ_COFINS                    = MAX(m.ALIQ_COFINS),"
                                 SQL += " ValorImposto                   = SUM(m.ValorImposto),"
                                 SQL += " VL_BC_COFINS                   = SUM(m.VL_BC_COFINS),"
                                 SQL += " VL_BC_COFINS_CUM				   = SUM(m.VL_BC_COFINS_CUM),"
@@ -582,8 +583,8 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                                 ' Registro is therefore added once per nature/CST pair.
                                 For x As Integer = 0 To dtSub4DescCred.Rows.Count - 1
                                     Registro.COL11 = Format(Funcoes.MyVal(dtSub4DescCred.Rows(x)("VL_BC_COFINS").ToString.Trim), "###,###,##0.00")
-                                    ' In consolidated mode this value is SUM(m.ALIQ_COFINS) over
-                                    ' the matching M505 rows, so two rows at 7,60 show 15,20. It
+                                    ' In consolidated mode this value is MAX(m.ALIQ_COFINS) over
+                                    ' the matching M505 rows, which all share one rate. It
                                     ' is also formatted with two decimals, not four like COL03.
                                     Registro.COL12 = Format(Funcoes.MyVal(dtSub4DescCred.Rows(x)("ALIQ_COFINS").ToString.Trim), "###,###,##0.00")
                                     Registro.COL13 = Format(Funcoes.MyVal(dtSub4DescCred.Rows(x)("ValorImposto").ToString.Trim), "###,###,##0.00")
@@ -802,9 +803,9 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 SQL += "	update	#M600 with (rowlock)"
                 SQL += "	set		VL_TOT_CONT_NC_DEV = ( VL_TOT_CONT_NC_PER - VL_TOT_CRED_DESC - VL_TOT_CRED_DESC_ANT )"
 
-                ' The same retention total (F600 plus R1300F) goes to both the non-cumulative and
-                ' the cumulative side, whenever that side is positive. For example, NC 5.000, CUM
-                ' 2.000 and retentions 300 give 300 on each side.
+                ' The retention total (F600 plus R1300F) goes to the non-cumulative side when it
+                ' is positive, otherwise to the cumulative side when that is positive. For example,
+                ' NC 5.000, CUM 2.000 and retentions 300 give 300 on NC and 0 on CUM.
                 SQL += "	select	@VL_RET_NC	= (	select isnull(sum(VL_RET_COFINS),0) from F600 m (readpast)	"
                 SQL += " 								where	m.CaixaEntrada          =" & Funcoes.aspas(CaixaEntradaSelecionadaParaDetalhamento)
                 SQL += " 								and		m.Ano					=" & Funcoes.aspas(Ano)
@@ -816,7 +817,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 SQL += " 								and		m.Mes					= " & Funcoes.aspas(Mes) & ")"
                 SQL += "	update	#M600 with (rowlock)"
                 SQL += "	set		VL_RET_NC	= case when VL_TOT_CONT_NC_DEV	> 0 then @VL_RET_NC else 0 end,"
-                SQL += "			VL_RET_CUM	= case when VL_TOT_CONT_CUM_PER	> 0 then @VL_RET_NC else 0 end"
+                SQL += "			VL_RET_CUM	= case when VL_TOT_CONT_NC_DEV	> 0 then 0 when VL_TOT_CONT_CUM_PER	> 0 then @VL_RET_NC else 0 end"
 
                 SQL += "	update	#M600 with (rowlock)"
                 ' Amount due = due - retention - other deductions, e.g. 5.000 - 300 - 200 = 4.500.
@@ -989,6 +990,11 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
                 rpt.rptDocument = repApur2
             End If
             rpt.ShowDialog()
+            rpt.Dispose()
+            repApur.Close()
+            repApur.Dispose()
+            repApur2.Close()
+            repApur2.Dispose()
 
         Catch ex As OleDb.OleDbException
             ' Database errors get a prefix. Every error ends the routine before the viewer opens.
@@ -1001,6 +1007,7 @@ Partial Public Class frmTORROREXCadgetApurPisCofins3
             ' State 1 is ConnectionState.Open. Closing the connection also ends a reader left open
             ' by an exception.
             If cn.State = 1 Then cn.Close()
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
