@@ -397,7 +397,7 @@ Partial Public Class frmTORROREXDivergencias
                     SQL = SQL & "   and (    C170_ALIQ_PIS <> LRealPISAliq "
                     SQL = SQL & "       or 	 C170_ALIQ_COFINS <> LRealCOFINSAliq "
                     SQL = SQL & "       or  (C170_VL_PIS - format(C170_VL_BC_PIS * (LRealPISAliq/100),'0.00')) >0.05 "
-                    SQL = SQL & "       or  (C170_VL_COFINS - format(C170_VL_BC_PIS * (LRealCOFINSAliq/100),'0.00'))>0.05"
+                    SQL = SQL & "       or  (C170_VL_COFINS - format(C170_VL_BC_COFINS * (LRealCOFINSAliq/100),'0.00'))>0.05"
                     SQL = SQL & "       )"
                     SQL = SQL & " ) "
                     SQL = SQL & " or ("
@@ -405,7 +405,7 @@ Partial Public Class frmTORROREXDivergencias
                     SQL = SQL & "   and (    C170_ALIQ_PIS <> LRealPISAliq "
                     SQL = SQL & "       or   C170_ALIQ_COFINS <> LRealCOFINSAliq "
                     SQL = SQL & "       or  (C170_VL_PIS - format(C170_VL_BC_PIS * (LRealPISAliq/100),'0.00')) >0.05 "
-                    SQL = SQL & "       or  (C170_VL_COFINS - format(C170_VL_BC_PIS * (LRealCOFINSAliq/100),'0.00'))>0.05"
+                    SQL = SQL & "       or  (C170_VL_COFINS - format(C170_VL_BC_COFINS * (LRealCOFINSAliq/100),'0.00'))>0.05"
                     SQL = SQL & "       )"
                     SQL = SQL & " )"
                     SQL = SQL & " or ("
@@ -449,12 +449,12 @@ Partial Public Class frmTORROREXDivergencias
                 ' differ only in the tax amount never appear in this view.
                 SQL = SQL & " WHERE (C170_CST_PIS <> CSTPISSaida Or C170_CST_COFINS <> CSTCOFINSSAida or C170_ALIQ_PIS <> LRealPISAliq or C170_ALIQ_COFINS <> LRealCOFINSAliq )"
                 If vSomenteDivergencias = True Then
-                    SQL = SQL & " and ("
+                    SQL = SQL & " and (("
                     SQL = SQL & "            C170_CFOP in ('5411', '6411', '5202', '6202','5412','6412','5413','6413','5555','6555','5556','6556','6404') "
                     SQL = SQL & "       and (    C170_ALIQ_PIS <> LRealPISAliq "
                     SQL = SQL & "           or 	 C170_ALIQ_COFINS <> LRealCOFINSAliq "
                     SQL = SQL & "           or  (C170_VL_PIS - format(C170_VL_BC_PIS * (LRealPISAliq/100),'0.00')) >0.05 "
-                    SQL = SQL & "           or  (C170_VL_COFINS - format(C170_VL_BC_PIS * (LRealCOFINSAliq/100),'0.00'))>0.05"
+                    SQL = SQL & "           or  (C170_VL_COFINS - format(C170_VL_BC_COFINS * (LRealCOFINSAliq/100),'0.00'))>0.05"
                     SQL = SQL & "           )"
                     SQL = SQL & " ) "
                     SQL = SQL & " or ("
@@ -462,7 +462,7 @@ Partial Public Class frmTORROREXDivergencias
                     SQL = SQL & "       and (    C170_ALIQ_PIS <> LRealPISAliq "
                     SQL = SQL & "           or   C170_ALIQ_COFINS <> LRealCOFINSAliq "
                     SQL = SQL & "           or  (C170_VL_PIS - format(C170_VL_BC_PIS * (LRealPISAliq/100),'0.00')) >0.05 "
-                    SQL = SQL & "           or  (C170_VL_COFINS - format(C170_VL_BC_PIS * (LRealCOFINSAliq/100),'0.00'))>0.05"
+                    SQL = SQL & "           or  (C170_VL_COFINS - format(C170_VL_BC_COFINS * (LRealCOFINSAliq/100),'0.00'))>0.05"
                     SQL = SQL & "           )"
                     SQL = SQL & " )"
                     SQL = SQL & " or ("
@@ -470,7 +470,7 @@ Partial Public Class frmTORROREXDivergencias
                     ' mismatch here.
                     SQL = SQL & "       C170_CST_PIS not in ('01','49') "
                     SQL = SQL & "       and isnull(NatRecCad,'') <> isnull(NatRecNota,'')"
-                    SQL = SQL & " ) "
+                    SQL = SQL & " )) "
                 End If
                 ' Grouping uses the table columns of #t, not the SELECT aliases. For example,
                 ' XMLCST_PIS here is the XML column, not MAX(C170_CST_PIS).
