@@ -69,7 +69,7 @@ Partial Public Class frmTORROREXDivergencias
                 objNotaFiscal.CSTPisSaida = dtg.Rows(i).Cells("C170_CST_PIS").Value.ToString.Trim
 
                 If cmbTipoRelatorio.Text = "Sintético" Then
-                    objNotaFiscal.XML_CSTCofins = dtg.Rows(i).Cells("CSTPIS").Value.ToString.Trim
+                    objNotaFiscal.XML_CSTCofins = dtg.Rows(i).Cells("CSTCOFINS").Value.ToString.Trim
 
                 Else
                     objNotaFiscal.XML_CSTCofins = dtg.Rows(i).Cells("XMLCST_COFINS").Value.ToString.Trim

@@ -175,4 +175,30 @@ Public Class DivergenciasPisCofinsTests
         End Sub
     End Class
 
+    <Fact>
+    Public Sub ImprimirXMLVersusEscrituradoSinteticoEntradas_LevaOCSTDaCofinsDoXML()
+        ComCulturaBR(
+            Sub()
+                Dim Tela = TelaSemConexao()
+                Escolhe(Tela, "Entrada", "optXML_VERSUS_Escrituracao")
+                Membro(Of ToolStripComboBox)(Tela, "cmbTipoRelatorio").SelectedIndex = 1
+                ' The columns of the summary query: the XML CSTs come as CSTPIS and CSTCOFINS.
+                Preenche(Tela, Tabela({"COD_PART", "SER", "NUM_DOC", "COD_MOD", "DT_E_S", "C170_COD_ITEM", "R150_PART_NOME", "C170_DESCR_COMPL",
+                                       "C170_CST_PIS", "CSTPIS", "C170_CST_COFINS", "CSTCOFINS", "C170_ALIQ_PIS", "LRealPISAliq", "C170_ALIQ_COFINS", "LRealCOFINSAliq", "Observacao"},
+                                      New Object() {"", "", "", "NFE", "", "P1", "FORNECEDOR", "PRODUTO", "50", "50", "50", "70", "1,65", "1,65", "7,60", "7,60", ""}))
+                Dim Linhas As DataTable = Nothing
+
+                Using Visor As New FechaVisualizador(Sub(v) Linhas = CType(v.Controls.OfType(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)().Single().Controls.OfType(Of DataGridView)().Single().DataSource, DataTable))
+                    Try
+                        Chama(Tela, "Relatorio_XML_VERSUS_Escrituracao_Entradas")
+                    Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is NullReferenceException
+                        ' The Finally closes the screen's OleDb connection, which Mono cannot create.
+                    End Try
+                End Using
+
+                Assert.Equal("50", Linhas.Rows(0)("XML_CSTPis"))
+                Assert.Equal("70", Linhas.Rows(0)("XML_CSTCofins"))
+            End Sub)
+    End Sub
+
 End Class
