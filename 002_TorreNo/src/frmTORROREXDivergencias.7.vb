@@ -207,9 +207,6 @@ Partial Public Class frmTORROREXDivergencias
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
 
-            cmd.CommandText = SQL
-            cmd.ExecuteNonQuery()
-
 
             ' The bookkeeping CSTs of these CFOPs are set to 49 before any comparison. This list
             ' must stay equal to the two lists in the detailed query.
@@ -242,6 +239,7 @@ Partial Public Class frmTORROREXDivergencias
                 ' distinct divergence. The document fields are blank.
                 SQL = "SELECT DISTINCT"
                 SQL += " COD_PART = '',"
+                SQL += " R150_PART_NOME = '',"
                 SQL += " SER = '',"
                 SQL += " NUM_DOC = '',"
                 SQL += " COD_MOD = MAX(COD_MOD),"
