@@ -204,8 +204,12 @@ Partial Public Class frmTORROREXDivergencias
             Dim frmRTP6 As New rptViewer()
             frmRTP6.rptDocument = c_report1
             frmRTP6.ShowDialog()
+            frmRTP6.Dispose()
+            c_report1.Close()
+            c_report1.Dispose()
 
         Catch ex As Exception
+            MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
     End Sub
@@ -260,8 +264,12 @@ Partial Public Class frmTORROREXDivergencias
             Dim frmRTP6 As New rptViewer()
             frmRTP6.rptDocument = c_report1
             frmRTP6.ShowDialog()
+            frmRTP6.Dispose()
+            c_report1.Close()
+            c_report1.Dispose()
 
         Catch ex As Exception
+            MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
     End Sub
@@ -309,8 +317,12 @@ Partial Public Class frmTORROREXDivergencias
             Dim frmRTP6 As New rptViewer()
             frmRTP6.rptDocument = c_report1
             frmRTP6.ShowDialog()
+            frmRTP6.Dispose()
+            c_report1.Close()
+            c_report1.Dispose()
 
         Catch ex As Exception
+            MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
     End Sub
@@ -360,8 +372,12 @@ Partial Public Class frmTORROREXDivergencias
             Dim frmRTP6 As New rptViewer()
             frmRTP6.rptDocument = c_report1
             frmRTP6.ShowDialog()
+            frmRTP6.Dispose()
+            c_report1.Close()
+            c_report1.Dispose()
 
         Catch ex As Exception
+            MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
     End Sub

@@ -105,8 +105,7 @@ Partial Public Class frmTORROREXDivergencias
         dr113.COD_PART = texto
         t113.Rows.Add(dr113)
         ' Any exception from binding, setting formulas or showing the viewer is caught below and
-        ' dropped. No message is shown and no report appears, so the click looks like it did
-        ' nothing.
+        ' its message is shown to the user.
         Try
             Dim dsMSG As New DataSet
             ' A DataTable can belong to only one DataSet. This works because t113 is created fresh
@@ -128,8 +127,11 @@ Partial Public Class frmTORROREXDivergencias
 
             ' ShowDialog keeps the help modal, so the method returns only after the viewer closes.
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -180,8 +182,11 @@ Partial Public Class frmTORROREXDivergencias
             frm.rptDocument = rptMSG
 
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -234,8 +239,11 @@ Partial Public Class frmTORROREXDivergencias
             frm.rptDocument = rptMSG
 
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -289,8 +297,11 @@ Partial Public Class frmTORROREXDivergencias
             frm.rptDocument = rptMSG
 
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -339,8 +350,11 @@ Partial Public Class frmTORROREXDivergencias
             frm.rptDocument = rptMSG
 
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -389,8 +403,11 @@ Partial Public Class frmTORROREXDivergencias
             frm.rptDocument = rptMSG
 
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -442,8 +459,11 @@ Partial Public Class frmTORROREXDivergencias
             frm.rptDocument = rptMSG
 
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -493,8 +513,11 @@ Partial Public Class frmTORROREXDivergencias
             frm.rptDocument = rptMSG
 
             frm.ShowDialog()
+            frm.Dispose()
+            rptMSG.Close()
+            rptMSG.Dispose()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
