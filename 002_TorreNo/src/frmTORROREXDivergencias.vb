@@ -151,8 +151,8 @@ Partial Public Class frmTORROREXDivergencias
             FormataDataGridView(dtg)
         End If
 
-        btnImprimir.Enabled = True
-        btnGerarPlanilhaExcel.Enabled = True
+        btnImprimir.Enabled = dtg.Columns.Count > 0
+        btnGerarPlanilhaExcel.Enabled = dtg.Columns.Count > 0
     End Sub
     'MARCA A OPÇÃO SELECIONADA PELO USUARIO
     Private Sub MarcaDesmarcaOpcoesDivergencias(sender As Object, e As EventArgs) Handles optXMLEscrituracao.Click, optXML_VERSUS_Escrituracao.Click, optPisCofins_ECF.Click, optPisCofins_SAT.Click, optRelExclusaoICMS_DivergenciaBC_Calc_vs_ValorEscr.Click, optRelExclusaoICMS_DivergenciaVl_Calc_vs_BC_Escr.Click, optRelNCM_EscrituracaoVsCadastro.Click, optNFEntradasComCreditoProdutoEssencial.Click
@@ -397,6 +397,7 @@ Partial Public Class frmTORROREXDivergencias
             ' @NUM_CFE. The connection is closed whether or not this method opened it.
             cmd.Parameters.Clear()
             If DB.State = ConnectionState.Open Then DB.Close()
+            Cursor = Cursors.Default
         End Try
 
     End Sub

@@ -201,4 +201,18 @@ Public Class DivergenciasPisCofinsTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AtualizarSemRelatorio_DeixaImprimirEExportarDesligados()
+        Dim Tela = TelaSemConexao()
+        Escolhe(Tela, "ECF", "optPisCofins_ECF")
+
+        ' No to "Deseja imprimir o Relatório ...?" ends the ECF report before any query.
+        Using Respostas As New RespostasMensagens(DialogResult.No)
+            Chama(Tela, "btnRefresh_Click", Nothing, EventArgs.Empty)
+        End Using
+
+        Assert.False(Membro(Of ToolStripButton)(Tela, "btnImprimir").Enabled)
+        Assert.False(Membro(Of ToolStripMenuItem)(Tela, "btnGerarPlanilhaExcel").Enabled)
+    End Sub
+
 End Class
