@@ -107,6 +107,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 If dtg.Rows(i).Cells("E113").Value.ToString <> "S" Then _
                  Dtr_DTE113.E113_N = CDec(dtg.Rows(i).Cells("ValorCredICMSSimplesNac").Value.ToString)
 
+                Dtr_DTE113.DescricaoEvento = dtg.Rows(i).Cells("Observacao").Value.ToString
+
 
                 Dtb_DTE113.Rows.Add(Dtr_DTE113)
 
@@ -135,10 +137,6 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
                 rptRelDTE113.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
 
-            Else
-                ' After the loop Dtr_DTE113 still refers to the last row added, so only that row
-                ' gets the observation, and the text always comes from the first grid row.
-                Dtr_DTE113.DescricaoEvento = dtg.Rows(0).Cells("Observacao").Value.ToString
             End If
 
 
@@ -267,11 +265,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 rptRelDTE113.DataDefinition.FormulaFields("q").Text = "'X'"
             End If
 
-            ' Mid drops the trailing comma and space, so with Validadas and Canceladas checked the
-            ' message reads "Não houveram ocorrências de Validadas, Canceladas". It is set only
-            ' when no rows were built.
+            ' TrimEnd drops the trailing comma and space, so with Validadas and Canceladas checked
+            ' the message reads "Não houveram ocorrências de Validadas, Canceladas". It is set
+            ' only when no rows were built.
             If ds_Rel_DTE113.Tables(0).Rows.Count = 0 Then _
-             rptRelDTE113.DataDefinition.FormulaFields("SubMensagem").Text = "'" & Mid(TextoSubMensagem, 1, TextoSubMensagem.Length - 2) & "'"
+             rptRelDTE113.DataDefinition.FormulaFields("SubMensagem").Text = "'" & TextoSubMensagem.TrimEnd(","c, " "c) & "'"
 
             rptRelDTE113.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
             rptRelDTE113.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
@@ -476,6 +474,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim rv As New rptViewer
             rv.rptDocument = rptRelRetGFE_Val
             rv.ShowDialog()
+            rv.Dispose()
+            rptNFe_Entr_Val_Compl.Dispose()
+            rptNFe_Entr_Val_Simpl.Dispose()
+            rptNFe_Saida_Compl.Dispose()
+            rptNFe_Saida_Simpl.Dispose()
 
         Catch ex As OleDbException
             ' OleDbException is caught before the general handler. The other order would send

@@ -132,4 +132,40 @@ Public Class DivergenciasIcmsTests
         End Sub
     End Class
 
+    ''' <summary>Binds the table to the screen's grid without showing the screen.</summary>
+    Private Shared Sub Preenche(ByVal Tela As Form, ByVal Tabela As DataTable)
+        Dim Dtg As DataGridView = Membro(Of DataGridView)(Tela, "dtg")
+        Dtg.BindingContext = New BindingContext()
+        Dtg.AllowUserToAddRows = False
+        Dtg.DataSource = Tabela
+    End Sub
+
+    Private Shared Function Grade(ByVal Colunas() As String, ParamArray Linhas()() As Object) As DataTable
+        Dim Tabela As New DataTable
+        For Each Coluna In Colunas
+            Tabela.Columns.Add(Coluna)
+        Next
+        For Each Linha In Linhas
+            Tabela.Rows.Add(Linha)
+        Next
+        Return Tabela
+    End Function
+
+    <Fact>
+    Public Sub DevolucaoSimplesNacional_CadaLinhaLevaASuaObservacao()
+        Dim Tela = TelaSemConexao("55-NFe (Saída) ")
+        Dim Colunas = {"NUM_DOC", "COD_PART", "DT_DOC", "R150_PART_NOME", "C170_COD_ITEM", "C170_DESCR_COMPL", "C170_CFOP", "C170_VL_BC_ICMS", "AliqCredICMSSimplesNac", "RegimeTributario",
+                       "E113", "OrigemTela", "ValorICMSSimplesNac_XML", "BaseCalculo_XML", "ValorCredICMSSimplesNac", "Diferenca", "Observacao"}
+        Preenche(Tela, Grade(Colunas,
+                             New Object() {"1", "PART1", "2023-05-15", "CLIENTE 1", "P1", "PRODUTO 1", "5202", "100", "2", "1", "N", "", "0", "100", "2", "2", "Devolução parcial"},
+                             New Object() {"2", "PART2", "2023-05-16", "CLIENTE 2", "P2", "PRODUTO 2", "5202", "200", "2", "1", "N", "", "0", "200", "4", "4", "Devolução total"}))
+
+        Dim Linhas As DataTable = Nothing
+        Using Visor As New FechaVisualizador(Sub(v) Linhas = CType(v.Controls.OfType(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)().Single().Controls.OfType(Of DataGridView)().Single().DataSource, DataTable))
+            Tela.RelDevolucaoSimplesNacional()
+        End Using
+
+        Assert.Equal({"Devolução parcial", "Devolução total"}, Linhas.Rows.Cast(Of DataRow).Select(Function(r) r("DescricaoEvento").ToString))
+    End Sub
+
 End Class
