@@ -597,7 +597,7 @@ Partial Public Class frmTORROREXDivergenciasIPI
             ' SubMensagem is set only for an empty table, so the report shows its notice instead
             ' of an empty body.
             If Tabela.Rows.Count = 0 Then Rpt.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
-            Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & MySettingsNomeCxEntrada & ") '"
+            Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & MySettingsNomeCxEntrada.Replace("'", "") & ") '"
             Rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
 
             Dim ObjRptViewer As New rptViewer

@@ -126,9 +126,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             rptRelDTE113.SetDataSource(ds_Rel_DTE113)
 
-            ' Formula text is a Crystal string literal between single quotes, so the box code and
-            ' name must not contain an apostrophe.
-            rptRelDTE113.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            ' Formula text is a Crystal string literal between single quotes, so apostrophes are
+            ' removed from the name.
+            rptRelDTE113.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             rptRelDTE113.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
             rptRelDTE113.DataDefinition.FormulaFields("Title").Text = "'" & Metodo & "'"
 
@@ -271,7 +271,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             If ds_Rel_DTE113.Tables(0).Rows.Count = 0 Then _
              rptRelDTE113.DataDefinition.FormulaFields("SubMensagem").Text = "'" & TextoSubMensagem.TrimEnd(","c, " "c) & "'"
 
-            rptRelDTE113.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            rptRelDTE113.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "") & " (" & CaixaEntrada & ") '"
             rptRelDTE113.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
 
             'AQUI ECISTE A NECESSIDADE DE CRIAR UM CONTROLE. PARA PERMITIR QUE SE POSSA ABRIR O RELATÓRIO EM 
@@ -346,7 +346,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             rptRelDivergenciasDeclaUnificada.SetDataSource(ds_Rel_DivergenciasDeclaUnificada)
 
-            rptRelDivergenciasDeclaUnificada.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            rptRelDivergenciasDeclaUnificada.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "") & " (" & CaixaEntrada & ") '"
             rptRelDivergenciasDeclaUnificada.DataDefinition.FormulaFields("Periodo").Text = "'" & Mes & "/" & Ano & "'"
 
             'AQUI ECISTE A NECESSIDADE DE CRIAR UM CONTROLE. PARA PERMITIR QUE SE POSSA ABRIR O RELATÓRIO EM 
@@ -468,7 +468,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             If ds_NFe.Tables(0).Rows.Count = 0 Then rptRelRetGFE_Val.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
 
-            rptRelRetGFE_Val.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & CaixaEntrada & " ) - " & NomeCaixaEntrada & "'"
+            rptRelRetGFE_Val.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & CaixaEntrada & " ) - " & NomeCaixaEntrada.Replace("'", "") & "'"
 
             'CHAMANDO O RELATÓRIO PARA IMPRESSÃO.
             Dim rv As New rptViewer

@@ -130,7 +130,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Rpt.Subreports("rptSAT_MapaResumoSUB.rpt").SetDataSource(NewDT.Tables("MapaResumoSUB"))
             Rpt.DataDefinition.FormulaFields("Title").Text = "'1 - Relatório Auxiliar de Faturamento SAT'"
             Rpt.DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
-            Rpt.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco & "'"
+            Rpt.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco.Replace("'", "") & "'"
             ' Formula text is a Crystal string literal in single quotes, so apostrophes are
             ' removed from the name; one left in would end the literal early and break the
             ' formula.
@@ -165,7 +165,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             End If
 
             Rpt.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields("Title").Text = "'Relatório Auxiliar de Faturamento SAT por Equipamento '"
-            Rpt.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco & "'"
+            Rpt.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco.Replace("'", "") & "'"
             Rpt.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
             Rpt.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields("Nome").Text = "'" & NomeCaixaEntrada.Replace("'", "") & "'"
             Rpt.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields("Identificacao").Text = "'" & CaixaEntrada & "'"
@@ -282,7 +282,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 If CType(DT_Main1.Rows.Count, Boolean) = False Then
                     Rpt.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
                 End If
-                Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" + NomeCaixaEntrada + ") '"
+                Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" + NomeCaixaEntrada.Replace("'", "") + ") '"
                 ' Same month/year text as mes and ano above.
                 Rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(CDate(dtpCompetencia.Value).Month, "00") & "/" & Format(CDate(dtpCompetencia.Value).Year, "0000") & "'"
 
@@ -348,7 +348,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 Rpt.DataDefinition.FormulaFields("Title").Text = "'1 - Relatório de Crédito Outorgado - " & cmbTipoDocumento.Text.Trim & "'"
                 ' The exit layout shows the store as "( code ) - name", unlike the entry layout's
                 ' "code (name)".
-                Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & CaixaEntrada & " ) - " & NomeCaixaEntrada & "'"
+                Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & CaixaEntrada & " ) - " & NomeCaixaEntrada.Replace("'", "") & "'"
 
                 Dim RptDialog As New rptViewer
                 RptDialog.rptDocument = Rpt

@@ -94,7 +94,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' literal. A quote inside these values would end that literal early.
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Competencia & "/" & Ano & "'"
             rpt.DataDefinition.FormulaFields("Title").Text = "'1 - Relatório de Crédito Outorgado - " & IIf(Entrada, "Entrada", "Saída") & " Sintético'"
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & CaixaEntrada & " ) - " & NomeCaixaEntrada & "'"
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & CaixaEntrada & " ) - " & NomeCaixaEntrada.Replace("'", "") & "'"
 
             Dim frm As New rptViewer
             frm.rptDocument = rpt

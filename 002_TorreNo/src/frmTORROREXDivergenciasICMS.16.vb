@@ -77,7 +77,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             ' Formula field text is a Crystal formula, so literal text has to be wrapped in single
             ' quotes.
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Me.NomeCaixaEntrada & " (" & Me.CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Me.NomeCaixaEntrada.Replace("'", "") & " (" & Me.CaixaEntrada & ") '"
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & MesDescricao & "/" & AnoDescricao & "'"
             rpt.DataDefinition.FormulaFields("Title").Text = "'23 - GIA - Relatório de Inconsistências (Lançamentos de CFOPs)'"
 

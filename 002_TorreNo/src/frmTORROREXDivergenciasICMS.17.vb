@@ -130,7 +130,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             End If
 
             ' The header shows the code followed by the name in parentheses.
-            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             rpt.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
 
             Dim Frm As New rptViewer

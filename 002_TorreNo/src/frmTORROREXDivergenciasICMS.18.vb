@@ -66,7 +66,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rpt2 = rpt
             rpt2.SetDataSource(ds)
 
-            rpt2.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            rpt2.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "") & " (" & CaixaEntrada & ") '"
             rpt2.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
             ' An empty grid still opens the report, with this message in place of data rows.
             If dtRel.Rows.Count = 0 Then
@@ -424,7 +424,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             ' Formula text is wrapped in single quotes so Crystal Reports reads it as a string
             ' literal.
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "") & " (" & CaixaEntrada & ") '"
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
             rpt.DataDefinition.FormulaFields("Title").Text = "'4 - Listagem das NFC-e Inutilizadas'"
             frmRpt = New rptViewer()

@@ -219,7 +219,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             RelNota.DataDefinition.FormulaFields.Item("Title").Text = "'5 - Relatório Auxiliar de Faturamento NFC'"
             RelNota.DataDefinition.FormulaFields.Item("IE").Text = "'" + IE + "'"
-            RelNota.DataDefinition.FormulaFields.Item("Endereco").Text = "'" + Endereco + "'"
+            RelNota.DataDefinition.FormulaFields.Item("Endereco").Text = "'" + Endereco.Replace("'", "") + "'"
             ' Apostrophes are removed from the name so they cannot end the quoted formula literal
             ' early.
             RelNota.DataDefinition.FormulaFields.Item("Nome").Text = "'" + NomeCaixaEntrada.Replace("'", "") + "'"
@@ -234,7 +234,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 RelNota.DataDefinition.FormulaFields.Item("aliq2").Text = "'3.20%'"
             End If
             RelNota.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields.Item("Title").Text = "'Relatório Auxiliar de Faturamento NFC por Série '"
-            RelNota.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields.Item("Endereco").Text = "'" + Endereco + "'"
+            RelNota.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields.Item("Endereco").Text = "'" + Endereco.Replace("'", "") + "'"
             RelNota.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields.Item("IE").Text = "'" + IE + "'"
             RelNota.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields.Item("Nome").Text = "'" + NomeCaixaEntrada.Replace("'", "") + "'"
             RelNota.Subreports("rptSAT_MapaResumoSUB.rpt").DataDefinition.FormulaFields.Item("Identificacao").Text = "'" + CaixaEntrada + "'"

@@ -96,7 +96,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Cr = rptDoc
             Cr.SetDataSource(Ds)
             ' The single quotes make each formula a Crystal string literal.
-            Cr.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & Me.CaixaEntrada & " (" & Me.NomeCaixaEntrada & ") '"
+            Cr.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & Me.CaixaEntrada & " (" & Me.NomeCaixaEntrada.Replace("'", "") & ") '"
             Cr.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
             Cr.DataDefinition.FormulaFields.Item("Title").Text = "'" & Title & "'"
             Cr.DataDefinition.FormulaFields.Item("ColumnTitle").Text = "'Total E113 (Origem tela 13)'"
@@ -162,7 +162,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim rptDoc As New rpt_Diverge_ItensNF_Diferimento_Saida
             Cr = rptDoc
             Cr.SetDataSource(Ds)
-            Cr.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & Me.CaixaEntrada & " (" & Me.NomeCaixaEntrada & ") '"
+            Cr.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & Me.CaixaEntrada & " (" & Me.NomeCaixaEntrada.Replace("'", "") & ") '"
             Cr.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
             Cr.DataDefinition.FormulaFields.Item("HEADER").Text = "'Vigência de acordo com a Data de Apuração.'"
             If Dt.Rows.Count = 0 Then

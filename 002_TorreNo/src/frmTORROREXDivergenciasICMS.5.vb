@@ -97,9 +97,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
       If ds.Tables(0).Rows.Count = 0 Then
         Versao.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
       End If
-      ' Values are wrapped in single quotes to form Crystal string literals. A single quote inside
-      ' either value ends the literal early.
-      Versao.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+      ' Values are wrapped in single quotes to form Crystal string literals, so apostrophes are
+      ' removed from the name.
+      Versao.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
       Versao.DataDefinition.FormulaFields("Competencia").Text = "'" & Competencia & "/" & Ano & "'"
 
       Dim frm As New rptViewer

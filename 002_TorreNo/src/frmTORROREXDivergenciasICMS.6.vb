@@ -95,7 +95,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             If Dt.Rows.Count = 0 Then
                 Rpt.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
             End If
-            Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") " & "'"
+            Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") " & "'"
             ' The period prints as MM/yyyy, with the month zero-padded: month 3 gives "03".
             Rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
             Dim rptFrm As New rptViewer()
@@ -290,7 +290,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     Rpt.DataDefinition.FormulaFields("HEADER").Text = "'Vigência de acordo com a data de" & IIf(OptICMSSTEstadualInterEmissao.Checked = True, " Emissão.'", " Apuração.'")
                 End If
             End If
-            Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") " & "'"
+            Rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") " & "'"
             Rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
 
             Dim rptFrm As New rptViewer()

@@ -123,7 +123,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 objrpt.DataDefinition.FormulaFields("SubMensagem").Text = "'" & "Não Houve Informação para Impressão" & "'"
                 objrpt.DataDefinition.FormulaFields("HEADER").Text = "'" & "Vigência de acordo com a data de" & IIf(OptICMSSTDataEmissaoPropriaRegE210_E220.Checked = True, " Emissão." & "'", " Apuração." & "'")
             End If
-            objrpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            objrpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             ' Month and year are zero-padded, for example month 3 gives "03".
             objrpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
             Dim Relatorio As New rptViewer

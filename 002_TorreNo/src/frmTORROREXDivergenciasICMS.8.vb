@@ -334,7 +334,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             ' Formula text must be a Crystal string literal, hence the single quotes. CaixaEntrada
             ' "12" with NomeCaixaEntrada "Matriz" gives '12 (Matriz) '.
-            relatorios.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            relatorios.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
 
             ' The period is the month padded to two digits plus the four-digit year, so month 3
             ' gives "03/" followed by the year.

@@ -120,7 +120,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             rptOBJ.SetDataSource(ds)
 
-            rptOBJ.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            rptOBJ.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             rptOBJ.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
             ' The title is wrapped in single quotes directly here, not passed through
             ' Funcoes.aspas.

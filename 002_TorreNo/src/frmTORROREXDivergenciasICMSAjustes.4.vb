@@ -158,7 +158,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             If DTDeErrosFCP.Rows.Count = 0 Then
                 Relatorio.DataDefinition.FormulaFields("SubMensagem").Text = "'Não Houve Informação para Impressão'"
             End If
-            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Me.CaixaEntrada & " (" & Me.NomeCaixaEntrada & ") '"
+            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Me.CaixaEntrada & " (" & Me.NomeCaixaEntrada.Replace("'", "") & ") '"
             Relatorio.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(Me.dtpCompetencia.Value.Month, "00") & "/" & Format(Me.dtpCompetencia.Value.Year, "0000") & "'"
             ' "E" prints as credit. Any other value prints as debit.
             If TipoEs = "E" Then

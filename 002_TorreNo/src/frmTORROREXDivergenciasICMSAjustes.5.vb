@@ -74,7 +74,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             crReportDocument.DataDefinition.FormulaFields.Item("Title").Text = Funcoes.aspas(sTitulo)
             ' Formula text is wrapped in single quotes so Crystal evaluates it as a string
             ' constant.
-            crReportDocument.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            crReportDocument.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             crReportDocument.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month(), "00") & "/" & Format(dtpCompetencia.Value.Year(), "0000") & "'"
 
             ' An empty table still opens the report, with this message in place of rows.
@@ -249,7 +249,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             crReportDocument.DataDefinition.FormulaFields.Item("Title").Text = "'" & sTitulo & "'"
             crReportDocument.DataDefinition.FormulaFields.Item("SubTitle").Text = "'Período de Emissão: " & SubTitulo1 & " até " & SubTitulo2 & "'"
 
-            crReportDocument.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            crReportDocument.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             crReportDocument.DataDefinition.FormulaFields.Item("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month(), "00") & "/" & Format(dtpCompetencia.Value.Year(), "0000") & "'"
 
 

@@ -206,14 +206,14 @@ ProximoItem20:
             rptDocument.SetDataSource(myDataSetMapaResumo)
 
             rptDocument.Subreports("rptECF_MapaResumoSUB").SetDataSource(myDataSetMapaResumoSub)
-            ' Each value is wrapped in single quotes to become a Crystal string literal, so the
-            ' value itself must not contain a single quote.
-            rptDocument.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco & "'"
+            ' Each value is wrapped in single quotes to become a Crystal string literal, so single
+            ' quotes are removed from the address and the name.
+            rptDocument.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco.Replace("'", "") & "'"
             rptDocument.DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
 
-            rptDocument.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco & "'"
+            rptDocument.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco.Replace("'", "") & "'"
             rptDocument.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
-            rptDocument.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Nome").Text = "'" & NomeCaixaEntrada & "'"
+            rptDocument.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Nome").Text = "'" & NomeCaixaEntrada.Replace("'", "") & "'"
 
             rptDocument.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Identificacao").Text = "'" & CaixaEntrada & "'"
             rptDocument.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Cidade").Text = "'" & Cidade & "'"

@@ -63,7 +63,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim rp As New rpt_Diverge_Difal_872015
             rp.SetDataSource(ds)
             rp.DataDefinition.FormulaFields.Item("Title").Text = Funcoes.aspas(h1)
-            rp.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            rp.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             rp.DataDefinition.FormulaFields.Item("Competencia").Text = "'Período de Emissão: " & dtDe & " até " & dtAte & "'"
 
             ' An empty grid still produces a report, which shows this notice instead of rows.

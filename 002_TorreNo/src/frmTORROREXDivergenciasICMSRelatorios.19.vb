@@ -120,12 +120,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' quotes.
             rpt.DataDefinition.FormulaFields("Title").Text = "'1 - Relatório Auxiliar de Faturamento SAT (TSPED)'"
             rpt.DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
-            rpt.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco & "'"
+            rpt.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco.Replace("'", "") & "'"
             ' Apostrophes are removed from the name so it cannot close the quoted literal early.
             rpt.DataDefinition.FormulaFields("Nome").Text = "'" & NomeCaixaEntrada.Replace("'", "") & "'"
             rpt.DataDefinition.FormulaFields("Identificacao").Text = "'" & CaixaEntrada & "'"
             rpt.Subreports("rptSAT_MapaResumoSub_Novo2.rpt").DataDefinition.FormulaFields("Title").Text = "'Relatório Auxiliar de Faturamento SAT (TSPED)'"
-            rpt.Subreports("rptSAT_MapaResumoSub_Novo2.rpt").DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco & "'"
+            rpt.Subreports("rptSAT_MapaResumoSub_Novo2.rpt").DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco.Replace("'", "") & "'"
             rpt.Subreports("rptSAT_MapaResumoSub_Novo2.rpt").DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
             rpt.Subreports("rptSAT_MapaResumoSub_Novo2.rpt").DataDefinition.FormulaFields("Nome").Text = "'" & NomeCaixaEntrada.Replace("'", "") & "'"
             rpt.Subreports("rptSAT_MapaResumoSub_Novo2.rpt").DataDefinition.FormulaFields("Identificacao").Text = "'" & CaixaEntrada & "'"
@@ -139,7 +139,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 rpt.SetDataSource(DS1.Tables("MapaResumoSUB"))
                 rpt.DataDefinition.FormulaFields("Title").Text = "'1 - Relatório Auxiliar de Faturamento SAT (TSPED)'"
                 rpt.DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
-                rpt.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco & "'"
+                rpt.DataDefinition.FormulaFields("Endereco").Text = "'" & Endereco.Replace("'", "") & "'"
                 rpt.DataDefinition.FormulaFields("Nome").Text = "'" & NomeCaixaEntrada.Replace("'", "") & "'"
                 rpt.DataDefinition.FormulaFields("Identificacao").Text = "'" & CaixaEntrada & "'"
             End If
@@ -248,7 +248,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             ' Uses the form's public CaixaEntrada and NomeCaixaEntrada, which the caller must set
             ' beforehand.
-            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada.Replace("'", "") & " (" & CaixaEntrada & ") '"
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & MES & "/" & ANO & "'"
 
             ' Exibe o relatório formatado

@@ -79,9 +79,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Relatorio = rpt
             DirectCast(Relatorio, CrystalDecisions.CrystalReports.Engine.ReportDocument).SetDataSource(TabelaCompleta)
             Relatorio.DataDefinition.FormulaFields("Titulo").Text = Funcoes.aspas(Titulo)
-            ' The formula text is compiled by Crystal, so the value is wrapped in single quotes. A
-            ' single quote inside CaixaEntrada or NomeCaixaEntrada would end the literal early.
-            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            ' The formula text is compiled by Crystal, so the value is wrapped in single quotes and
+            ' apostrophes are removed from NomeCaixaEntrada.
+            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             ' The month is padded to two digits and the year to four, so month 3 prints as "03"
             ' before the year.
             Relatorio.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
@@ -166,7 +166,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' This layout names its title formula "Title", not "Titulo". The name must match the
             ' field defined in the report.
             Relatorio.DataDefinition.FormulaFields("Title").Text = Funcoes.aspas(Titulo)
-            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             Relatorio.DataDefinition.FormulaFields("Competencia").Text = "'" & Format(dtpCompetencia.Value.Month, "00") & "/" & Format(dtpCompetencia.Value.Year, "0000") & "'"
 
             If DIVERGENCIASTable.Rows.Count = 0 Then

@@ -158,7 +158,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' For outputs, the validity header is cleared, whatever the options above chose.
             If IND_OPER = "1" Then mreportClass.DataDefinition.FormulaFields.Item("HEADER").Text = "''"
             reportname = "'Vigência de acordo com a data de" & IIf(OptDataDeEmissaoComplemento.Checked = True, " Emissão.'", " Apuração.'")
-            mreportClass.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada & ") '"
+            mreportClass.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntrada & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             ' The month is padded to two digits. For example, month 3 gives "'03/" followed by the
             ' four-digit year.
             mreportClass.DataDefinition.FormulaFields.Item("Competencia").Text = "'" + Format(dtpCompetencia.Value.Month, "00") + "/" + Format(dtpCompetencia.Value.Year, "0000") + "'"
