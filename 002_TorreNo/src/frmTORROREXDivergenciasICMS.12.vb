@@ -82,6 +82,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim rpt As New ReportClass
             Dim rptCredOutorgadoSaida As New rpt_CreditoOutorgado_SaidaSintetico
             Dim rptCredOutorgadoEntrada As New rpt_CreditoOutorgado_EntradaSintetico
+            rpt.Dispose()
 
             If Entrada Then
                 rpt = rptCredOutorgadoEntrada
@@ -91,7 +92,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             rpt.SetDataSource(ds)
             ' Each formula value is wrapped in single quotes so Crystal reads it as a string
-            ' literal. A quote inside these values would end that literal early.
+            ' literal. A quote inside these values would end that literal early, so apostrophes
+            ' are removed from the name.
             rpt.DataDefinition.FormulaFields("Competencia").Text = "'" & Competencia & "/" & Ano & "'"
             rpt.DataDefinition.FormulaFields("Title").Text = "'1 - Relatório de Crédito Outorgado - " & IIf(Entrada, "Entrada", "Saída") & " Sintético'"
             rpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & CaixaEntrada & " ) - " & NomeCaixaEntrada.Replace("'", "") & "'"
@@ -101,6 +103,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' ShowDialog blocks until the viewer closes, so the Finally block only runs
             ' afterwards.
             frm.ShowDialog()
+            frm.Dispose()
+            rptCredOutorgadoSaida.Close()
+            rptCredOutorgadoSaida.Dispose()
+            rptCredOutorgadoEntrada.Close()
+            rptCredOutorgadoEntrada.Dispose()
 
         Catch ex As Exception
 
