@@ -155,9 +155,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 ' which can go negative and so trigger the check.
                 select1 += "                                        WHEN (i.cod_sit <> '6' and i.C170_CFOP in ('5202','6202','5556') AND RIGHT(rtrim(i.C170_CST_ICMS),2) in ('00') AND i.C170_VL_BC_ICMS <> 0) then (	ISNULL(i.C170_VL_ITEM,0) +"
                 ' Of the CFOPs the outer branch allows, only 5556 is in this list. For it, the
-                ' returned IPI is put into ValorOutras without ISNULL, so a NULL makes this branch
-                ' NULL.
-                select1 += "                                         (  Case when C170_CFOP in ('5553','5556','6556','6553','5412','5413','6412','6413') then C170_VL_IPI_DEVOL else 0 end ) +"
+                ' returned IPI is put into ValorOutras, with NULL taken as 0.
+                select1 += "                                         (  Case when C170_CFOP in ('5553','5556','6556','6553','5412','5413','6412','6413') then ISNULL(C170_VL_IPI_DEVOL,0) else 0 end ) +"
                 select1 += "                                            ISNULL(i.C170_VL_FRT,0) +"
                 select1 += "                                            ISNULL(i.C170_VL_SEG,0) +"
                 select1 += "                                            ISNULL(i.C170_VL_OUT_DA,0) +"
@@ -181,9 +180,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 select1 += "			ValorST	= SUM(ISNULL(i.C170_VL_ICMS_ST,0) + ISNULL(i.VL_ICMS_ST_FCP,0)),"
                 select1 += "			ValorDesconto	= SUM(ISNULL(i.C170_VL_DESC,0)),"
                 select1 += " 			ValorIPI		= SUM(ISNULL(i.C170_VL_IPI,0)),"
-                ' For these CFOPs the column is 0. For 5556 under the branch above, the amount is
-                ' already in ValorOutras, so it is not counted twice.
-                select1 += "            ValorIPIDevolucao = SUM(Case when C170_CFOP in ('5553','5556','6556','6553','5412','5413','6412','6413') then 0 else isnull(C170_VL_IPI_DEVOL,0) end),"
+                ' For 5556 under the branch above, the column is 0, as the amount is already in
+                ' ValorOutras, so it is not counted twice.
+                select1 += "            ValorIPIDevolucao = SUM(Case when i.cod_sit <> '6' and C170_CFOP = '5556' AND RIGHT(rtrim(i.C170_CST_ICMS),2) in ('00') AND i.C170_VL_BC_ICMS <> 0 then 0 else isnull(C170_VL_IPI_DEVOL,0) end),"
                 select1 += "			ValorCanceladas	= 0.00"
                 select1 += "	INTO	#nDetalhe"
                 select1 += "	FROM	#Notas i WITH (NOLOCK)"
@@ -338,7 +337,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 select2 += "                                    WHEN left(i.C170_CFOP,1) = '3' THEN isnull(C170_VL_OUT_DA,0) "
                 select2 += "                                    WHEN (i.cod_sit <> '6' and i.C170_CFOP in ('5202','6202','5556') AND RIGHT(rtrim(i.C170_CST_ICMS),2) in ('00') AND i.C170_VL_BC_ICMS <> 0) then "
                 select2 += "                                     (	    ISNULL(i.C170_VL_ITEM,0) +"
-                select2 += "                                           (Case when C170_CFOP in ('5553','5556','6556','6553','5412','5413','6412','6413') then C170_VL_IPI_DEVOL else 0 end ) +"
+                select2 += "                                           (Case when C170_CFOP in ('5553','5556','6556','6553','5412','5413','6412','6413') then ISNULL(C170_VL_IPI_DEVOL,0) else 0 end ) +"
                 select2 += "                                           ISNULL(i.C170_VL_FRT,0) +"
                 select2 += "                                           ISNULL(i.C170_VL_SEG,0) +"
                 select2 += "                                           ISNULL(i.C170_VL_OUT_DA,0) +"
@@ -357,11 +356,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 select2 += "                                    ELSE 0 "
                 select2 += "                                    END "
                 select2 += "                                    + (case when  'N' = 'S' then  ISNULL(i.VL_ICMS_ST_FCP,0) + ISNULL(i.C170_VL_ICMS_ST,0) + ISNULL(i.C170_VL_IPI,0) else 0 end) ),"
-                ' Unlike the item query, C170_VL_ICMS_ST and C170_VL_IPI are not wrapped in ISNULL
-                ' here. A row with NULL ST therefore adds nothing, its FCP included.
-                select2 += "		ValorST			= SUM(i.C170_VL_ICMS_ST + ISNULL(i.VL_ICMS_ST_FCP,0)), "
-                select2 += "	 	ValorIPI		= SUM(i.C170_VL_IPI), "
-                select2 += "	 	ValorIPIDevolucao		= SUM(Case when C170_CFOP in ('5553','5556','6556','6553','5412','5413','6412','6413') then 0 else isnull(C170_VL_IPI_DEVOL,0) end), "
+                ' As in the item query, C170_VL_ICMS_ST and C170_VL_IPI are wrapped in ISNULL
+                ' here, so a NULL value counts as 0.
+                select2 += "		ValorST			= SUM(ISNULL(i.C170_VL_ICMS_ST,0) + ISNULL(i.VL_ICMS_ST_FCP,0)), "
+                select2 += "	 	ValorIPI		= SUM(ISNULL(i.C170_VL_IPI,0)), "
+                select2 += "	 	ValorIPIDevolucao		= SUM(Case when i.cod_sit <> '6' and C170_CFOP = '5556' AND RIGHT(rtrim(i.C170_CST_ICMS),2) in ('00') AND i.C170_VL_BC_ICMS <> 0 then 0 else isnull(C170_VL_IPI_DEVOL,0) end), "
                 select2 += "		Divergencia     = 'N' "
                 select2 += " INTO	#n "
                 select2 += " FROM	#Notas2 i WITH (NOLOCK) "
