@@ -169,6 +169,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Else
 
                 FormataDataGridMapaResumoRj()
+                GerarMapaContabilRJ = True
 
             End If
 
@@ -176,10 +177,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         Catch ex As OleDb.OleDbException
 
+            Me.Cursor = Cursors.Default
             MsgBox("Aviso do Banco de Dados: " + ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
         Catch ex As Exception
 
+            Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
         Finally
