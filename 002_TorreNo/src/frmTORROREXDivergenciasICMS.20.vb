@@ -69,9 +69,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim Rel2 As New rpt_Diverge_CreditoOutorgado_Entradas
 
             If Entrada = True Then
-                RelFinal = Rel
-            Else
                 RelFinal = Rel2
+            Else
+                RelFinal = Rel
             End If
 
             RelFinal.SetDataSource(ds)
@@ -85,7 +85,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 RelFinal.DataDefinition.FormulaFields("Title").Text = "'2 - Crédito Outorgado - Divergência Itens E113- Saída Sintético'"
             End If
 
-            RelFinal.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " + CaixaEntrada + " ) - " + NomeCaixaEntrada + "'"
+            RelFinal.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " + CaixaEntrada + " ) - " + NomeCaixaEntrada.Replace("'", "") + "'"
 
             ' ShowDialog blocks until the viewer is closed, and only then does the Finally block
             ' run.
@@ -169,7 +169,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
 
             Dim TabelaRelSub As New Relatorio.MapaResumoSubDataTable
-            TabelaRel.Namespace = "MapaResumoSubNFC"
+            TabelaRelSub.Namespace = "MapaResumoSubNFC"
 
             Dim LinhaSub As Relatorio.MapaResumoSubRow
             For i = 0 To DT.Tables("table1").Rows.Count - 1

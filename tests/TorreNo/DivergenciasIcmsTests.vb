@@ -168,4 +168,24 @@ Public Class DivergenciasIcmsTests
         Assert.Equal({"Devolução parcial", "Devolução total"}, Linhas.Rows.Cast(Of DataRow).Select(Function(r) r("DescricaoEvento").ToString))
     End Sub
 
+    <Theory>
+    <InlineData(True, GetType(TorreNo.rpt_Diverge_CreditoOutorgado_Entradas))>
+    <InlineData(False, GetType(TorreNo.rpt_Diverge_CreditoOutorgado))>
+    Public Sub DivergenciaCreditoOutorgado_UsaOLayoutDoSentido(ByVal Entrada As Boolean, ByVal Layout As Type)
+        Dim Tela = TelaSemConexao("55-NFe (Entrada) ")
+        Preenche(Tela, Grade({"DT_DOC", "COD_MOD", "NUM_DOC", "ChaveAcessoNFE", "COD_ITEM", "Descricao", "ValorCadastro", "ValorE113", "Diferenca"},
+                             New Object() {"2023-05-15", "55", "123", "35230500000000000000550010000001231000001230", "P1", "PRODUTO", "10", "8", "2"}))
+
+        Dim Relatorio As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Using Visor As New FechaVisualizador(Sub(v) Relatorio = CType(v.rptDocument, CrystalDecisions.CrystalReports.Engine.ReportDocument))
+            Try
+                Tela.RelDivergenciaCredOutorgado(Entrada)
+            Catch ex As NullReferenceException
+                ' The Finally closes the screen's OleDb connection, which Mono cannot create.
+            End Try
+        End Using
+
+        Assert.IsType(Layout, Relatorio)
+    End Sub
+
 End Class
