@@ -74,10 +74,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
 
         ' The table, the row and this Add run outside the Try. A failure up to this point reaches
-        ' the caller, while a failure after it is swallowed.
+        ' the caller, while a failure after it is shown to the user in a message box.
         Relatorio.Rows.Add(dtr)
-        ' Any exception from binding through closing the viewer is caught and discarded. The
-        ' method then returns normally and the caller cannot tell whether the page was shown.
+        ' Any exception from binding through closing the viewer is caught and its message is shown
+        ' to the user. The method then returns normally.
         Try
 
             Dim Ds As New DataSet
@@ -109,7 +109,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.ShowDialog()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, TITULO)
         End Try
 
     End Sub
@@ -181,7 +181,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.ShowDialog()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, TITULO)
         End Try
 
     End Sub
@@ -249,7 +249,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.ShowDialog()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, TITULO)
         End Try
 
     End Sub
@@ -302,7 +302,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.ShowDialog()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, TITULO)
         End Try
 
     End Sub
@@ -367,7 +367,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.ShowDialog()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, TITULO)
         End Try
 
     End Sub
@@ -427,7 +427,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.ShowDialog()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, TITULO)
         End Try
 
     End Sub
@@ -493,7 +493,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.ShowDialog()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, TITULO)
         End Try
 
 
