@@ -81,7 +81,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -161,7 +161,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -228,7 +228,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -311,7 +311,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -370,7 +370,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -432,7 +432,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -495,7 +495,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -554,7 +554,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -619,7 +619,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frm.ShowDialog()
 
         Catch ex As Exception
-            Exit Try
+            MessageBox.Show(ex.Message, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 

@@ -62,7 +62,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' ShowDialog is modal, so this method returns only after the viewer window is closed.
             FormRelatorio_Litho.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -106,7 +106,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             FormRelatorio_Litho.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
