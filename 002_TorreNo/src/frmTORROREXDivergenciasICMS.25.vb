@@ -121,7 +121,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             objE111_52.MES = Format(dtpCompetencia.Value.Month, "00")
             objE111_52.ANO = Format(dtpCompetencia.Value.Year, "0000")
             objE111_52.DT_VCTO = objFeriado.RetornaVencimentoUtil(CDate(CX_Data_Vencimento & "/" & Format(dtpCompetencia.Value.AddMonths(1), "MM/yyyy")))
-            objE111.ReconstituiRegistroE116OrigemTela52()
+            objE111_52.ReconstituiRegistroE116OrigemTela52()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
