@@ -20,23 +20,23 @@ Partial Public Class frmTORROREXDivergenciasICMS
             End With
         Next
 
-        ' Nothing is excluded or included when the total is zero or negative, so an E111 entry
-        ' written by an earlier run for this origin is left as it was.
+        ' The E111 entry for this origin is always excluded, and a new one is included only when
+        ' the total is positive.
+        e111.REG = "E111"
+        e111.OrigemTela = "59"
+        With dtg
+            ' MES is two digits and ANO is four, for example month 3 becomes "03".
+            e111.MES = Format(dtpCompetencia.Value.Month, "00")
+            e111.ANO = Format(dtpCompetencia.Value.Year, "0000")
+        End With
+        e111.DESCR_COMPL_AJ = "Outros Créditos - Art.272 RICMS"
+        e111.COD_AJ_APUR = "SP020799"
+        e111.VL_AJ_APUR = ValorE111
+        ' The exclusion runs before the inclusion, and both use origin "59". Keep this order
+        ' so the entry for this origin is replaced on each run rather than written beside the
+        ' old one.
+        e111.ExcluirRegistroE111(e111.OrigemTela)
         If ValorE111 > 0 Then
-            e111.REG = "E111"
-            e111.OrigemTela = "59"
-            With dtg
-                ' MES is two digits and ANO is four, for example month 3 becomes "03".
-                e111.MES = Format(dtpCompetencia.Value.Month, "00")
-                e111.ANO = Format(dtpCompetencia.Value.Year, "0000")
-            End With
-            e111.DESCR_COMPL_AJ = "Outros Créditos - Art.272 RICMS"
-            e111.COD_AJ_APUR = "SP020799"
-            e111.VL_AJ_APUR = ValorE111
-            ' The exclusion runs before the inclusion, and both use origin "59". Keep this order
-            ' so the entry for this origin is replaced on each run rather than written beside the
-            ' old one.
-            e111.ExcluirRegistroE111(e111.OrigemTela)
             e111.IncluirRegistroE111(e111.OrigemTela, Me.UF)
         End If
     End Sub
@@ -109,6 +109,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptV.rptDocument = Cr
             ' ShowDialog blocks until the viewer is closed.
             rptV.ShowDialog()
+            rptV.Dispose()
+            Cr.Close()
+            Cr.Dispose()
         Catch Ex As Exception
             ' Errors are shown here, while RelNFeDiferimentoSaida passes them on to its caller.
             MsgBox(Ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
@@ -187,14 +190,13 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         ' Only the selected rows are processed here, while GerarAjustesRelAjustesCombustivel sums
         ' every grid row. For selected values 10, -3 and 5, C195/C197 entries are written for the
-        ' two positive rows, but ValorE115 becomes 12 because it adds every selected row,
-        ' including the non-positive one.
+        ' two positive rows, and ValorE115 becomes 15 because it adds only those two rows.
         For contador = 0 To dtg.SelectedRows.Count - 1
             With dtg.SelectedRows(contador)
                 ValorItem = CDec(dtg.SelectedRows(contador).Cells.Item("VL_AJUSTE_CALCULADO").Value)
-                ValorE115 += ValorItem
 
                 If ValorItem > 0 Then
+                    ValorE115 += ValorItem
                     ' Mes receives the plain month number, while e115.MES below gets the two-digit
                     ' text, for example "03".
                     C195.Mes = dtpCompetencia.Value.Month
@@ -231,8 +233,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             End With
         Next
 
-        ' As with E111, E115 is neither excluded nor included unless the selection total is
-        ' positive.
+        ' E115 is neither excluded nor included unless the selection total is positive.
         If ValorE115 > 0 Then
             ' The E115 entry is built with the E111 class. REG "115" and the E115 methods set it
             ' apart.
