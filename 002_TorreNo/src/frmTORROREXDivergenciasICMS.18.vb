@@ -300,8 +300,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
         ' Val drops leading zeros, so the day is not padded: month "03" with txtDe "05" gives the
         ' year, then "-3-5".
-        DataInicial = Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtDe.Text.Trim))
-        DataFinal = Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtAte.Text.Trim))
+        DataInicial = Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtDe.Text.Trim, 1))
+        DataFinal = Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)))
 
         Try
 

@@ -84,13 +84,21 @@ Partial Public Class frmTORROREXDivergenciasICMS
         ' The date literals are built from Val of each part, so the zero padding is dropped. For
         ' example, March 2024 with days 5 to 20 gives '2024-3-5' and '2024-3-20'. BETWEEN includes
         ' both ends.
-        sSQL += " AND IsNull(n.DataEntradaSaidaApuracao,n.DataEmissao) between " & Funcoes.aspas(CType(Val(sAno), String) & "-" & CType(Val(sMes), String) & "-" & CType(Val(txtDe.Text.Trim), String))
-        sSQL += " AND " & Funcoes.aspas(CType(Val(sAno), String) & "-" & CType(Val(sMes), String) & "-" & CType(Val(txtAte.Text.Trim), String))
+        sSQL += " AND IsNull(n.DataEntradaSaidaApuracao,n.DataEmissao) between " & Funcoes.aspas(CType(Val(sAno), String) & "-" & CType(Val(sMes), String) & "-" & CType(DiaCompetencia(txtDe.Text.Trim, 1), String))
+        sSQL += " AND " & Funcoes.aspas(CType(Val(sAno), String) & "-" & CType(Val(sMes), String) & "-" & CType(DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)), String))
 
         sSQL += " and e.Status = '4' "
         sSQL += " order by e.numeroNFE"
 
         Return sSQL
+    End Function
+
+    Private Function DiaCompetencia(ByVal sDia As String, ByVal iPadrao As Integer) As Integer
+        Dim iUltimo As Integer = Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)
+        Dim dDia As Double = Val(sDia)
+        If dDia < 1 Then Return iPadrao
+        If dDia > iUltimo Then Return iUltimo
+        Return CInt(Int(dDia))
     End Function
 
 #End Region

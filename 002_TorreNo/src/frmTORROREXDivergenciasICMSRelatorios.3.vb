@@ -386,8 +386,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     SQLString += "  AND		n.Serie				= i.Serie"
                     SQLString += "  AND		n.CNPJCPFEmitente	= p.cnpjcpf"
                     SQLString += "  AND		n.CaixaEntrada		= " & Funcoes.aspas(CaixaEntrada)
-                    SQLString += "  AND		n.DataEmissao		>= " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtDe.Text.Trim))
-                    SQLString += "  AND		n.DataEmissao		<= " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtAte.Text.Trim))
+                    SQLString += "  AND		n.DataEmissao		>= " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtDe.Text.Trim, 1))
+                    SQLString += "  AND		n.DataEmissao		<= " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)))
                     SQLString += "  AND		n.TipoEntrada		= 'X'"
                     SQLString += "  AND		i.Tributacao	= '60'"
                     SQLString += "  AND		( ISNULL(i.vBCSTRet,0) = 0 OR ISNULL(vICMSSTRet,0) = 0)"
@@ -988,8 +988,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                             SQLString = "exec" & Space(1) & " PrRFDSATMapa "
                             SQLString += (" @Funcao = 'C'" & ",")
                             SQLString += (" @CaixaEntrada = " + Funcoes.aspas(CaixaEntrada) + ",")
-                            SQLString += " @DataInicial = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtDe.Text.Trim)) & ","
-                            SQLString += " @DataFinal = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtAte.Text.Trim)) & ","
+                            SQLString += " @DataInicial = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtDe.Text.Trim, 1)) & ","
+                            SQLString += " @DataFinal = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month))) & ","
                             SQLString += " @UsuarioLogin = " & Funcoes.aspas(MySettingsUsuarioLogin)
                             cmd.CommandTimeout = 0
                             cmd.CommandText = SQLString
@@ -1038,8 +1038,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     SQLString += " Outros = (isnull(TORROREXSatMapa.Outros, '0.00') + isnull(Cheque, '0.00') + isnull(Eletronicos, '0.00') + isnull(Vales, '0.00'))"
                     SQLString += " From TORROREXSatMapa"
                     SQLString += " Where PrimeiroCFe > 0  "
-                    SQLString += " And dataemissao >=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtDe.Text.Trim))
-                    SQLString += " And dataemissao <=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtAte.Text.Trim))
+                    SQLString += " And dataemissao >=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtDe.Text.Trim, 1))
+                    SQLString += " And dataemissao <=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)))
                     SQLString += " And CaixaEntrada =" & Funcoes.aspas(CaixaEntrada)
                     SQLString += " order by nSerieSat"
                     cmd.CommandText = SQLString
@@ -1093,8 +1093,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     SQLString += " Outros = Sum(isnull(TORROREXSatMapa.Outros,0) + isnull(Cheque,0) + isnull(Eletronicos,0) + isnull(Vales,0)) "
                     SQLString += " From TorrorexSatMapa"
                     SQLString += " Where PrimeiroCFe > 0"
-                    SQLString += " And dataemissao >=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtDe.Text.Trim))
-                    SQLString += " And dataemissao <=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtAte.Text.Trim))
+                    SQLString += " And dataemissao >=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtDe.Text.Trim, 1))
+                    SQLString += " And dataemissao <=" & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)))
                     SQLString += " And CaixaEntrada =" & Funcoes.aspas(CaixaEntrada)
                     SQLString += "Group By   NserieSat "
 
@@ -1111,7 +1111,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                         mostratotais = True
                     End If
 
-                    PopulaGridMapaSAT_Novo(dtg, Dataset, CaixaEntrada, Val(Ano) & "/" & Val(Mes) & "/" & Val(txtDe.Text.Trim), Val(Ano) & "/" & Val(Mes) & "/" & Val(txtAte.Text.Trim), CaixaEntradaEndereco, CaixaEntradaIE, CaixaEntradaNome, mostratotais, lstFiltrosSATs)
+                    PopulaGridMapaSAT_Novo(dtg, Dataset, CaixaEntrada, Val(Ano) & "/" & Val(Mes) & "/" & DiaCompetencia(txtDe.Text.Trim, 1), Val(Ano) & "/" & Val(Mes) & "/" & DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month)), CaixaEntradaEndereco, CaixaEntradaIE, CaixaEntradaNome, mostratotais, lstFiltrosSATs)
 
                 ElseIf btnGIAInconsistenciasCFOP.Checked = True Then
 
@@ -1220,8 +1220,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     SQLString = "exec" & Space(1) & " PrRFDNFCMapa "
                     SQLString += (" @Funcao = 'C'" & ",")
                     SQLString += (" @CaixaEntrada = " + Funcoes.aspas(CaixaEntrada) + ",")
-                    SQLString += " @DataInicial = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtDe.Text.Trim)) & ","
-                    SQLString += " @DataFinal = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & Val(txtAte.Text.Trim)) & ","
+                    SQLString += " @DataInicial = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtDe.Text.Trim, 1)) & ","
+                    SQLString += " @DataFinal = " & Funcoes.aspas(Val(Ano) & "-" & Val(Mes) & "-" & DiaCompetencia(txtAte.Text.Trim, Date.DaysInMonth(Me.dtpCompetencia.Value.Year, Me.dtpCompetencia.Value.Month))) & ","
                     SQLString += " @UsuarioLogin = " & Funcoes.aspas(MySettingsUsuarioLogin)
                     cmd.CommandTimeout = 0
                     cmd.CommandText = SQLString
