@@ -158,52 +158,52 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' Val reads only a dot as the decimal mark, so commas become dots first ("12,50" gives
             ' 12.5). Cells that are empty or zero to two places leave the field DBNull, which
             ' keeps zero amounts off the report.
-            If dtg.Columns.Contains("C170_VL_BC_ICMS_ST") = True And Format(Val(dtg.Rows(i).Cells("C170_VL_BC_ICMS_ST").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("C170_VL_BC_ICMS_ST") = True AndAlso Format(Val(dtg.Rows(i).Cells("C170_VL_BC_ICMS_ST").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.C170_VL_BC_ICMS_ST = dtg.Rows(i).Cells("C170_VL_BC_ICMS_ST").Value.ToString
             End If
-            If dtg.Columns.Contains("C170_VL_ICMS_ST") = True And Format(Val(dtg.Rows(i).Cells("C170_VL_ICMS_ST").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("C170_VL_ICMS_ST") = True AndAlso Format(Val(dtg.Rows(i).Cells("C170_VL_ICMS_ST").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.C170_VL_ICMS_ST = dtg.Rows(i).Cells("C170_VL_ICMS_ST").Value.ToString
             End If
-            If dtg.Columns.Contains("C170_ALIQ_ICMS") = True And Format(Val(dtg.Rows(i).Cells("C170_ALIQ_ICMS").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("C170_ALIQ_ICMS") = True AndAlso Format(Val(dtg.Rows(i).Cells("C170_ALIQ_ICMS").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.C170_ALIQ_ICMS = dtg.Rows(i).Cells("C170_ALIQ_ICMS").Value.ToString
             End If
 
-            If dtg.Columns.Contains("IVA_XML") = True And Format(Val(dtg.Rows(i).Cells("IVA_XML").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("IVA_XML") = True AndAlso Format(Val(dtg.Rows(i).Cells("IVA_XML").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.IVA_XML = dtg.Rows(i).Cells("IVA_XML").Value.ToString
             End If
 
-            If dtg.Columns.Contains("XML_REDUCAOBASEICMS") = True And Format(Val(dtg.Rows(i).Cells("XML_REDUCAOBASEICMS").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("XML_REDUCAOBASEICMS") = True AndAlso Format(Val(dtg.Rows(i).Cells("XML_REDUCAOBASEICMS").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.XML_REDUCAOBASEICMS = dtg.Rows(i).Cells("XML_REDUCAOBASEICMS").Value.ToString
             End If
 
-            If dtg.Columns.Contains("VL_BC_ICMS_ST_CADPROD") = True And Format(Val(dtg.Rows(i).Cells("VL_BC_ICMS_ST_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("VL_BC_ICMS_ST_CADPROD") = True AndAlso Format(Val(dtg.Rows(i).Cells("VL_BC_ICMS_ST_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.VL_BC_ICMS_ST_CADPROD = dtg.Rows(i).Cells("VL_BC_ICMS_ST_CADPROD").Value.ToString
             End If
-            If dtg.Columns.Contains("VL_ICMS_ST_CADPROD") = True And Format(Val(dtg.Rows(i).Cells("VL_ICMS_ST_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("VL_ICMS_ST_CADPROD") = True AndAlso Format(Val(dtg.Rows(i).Cells("VL_ICMS_ST_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.VL_ICMS_ST_CADPROD = dtg.Rows(i).Cells("VL_ICMS_ST_CADPROD").Value.ToString
             End If
-            If dtg.Columns.Contains("ICMSAliqOpeInt_CADPROD") = True And Format(Val(dtg.Rows(i).Cells("ICMSAliqOpeInt_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("ICMSAliqOpeInt_CADPROD") = True AndAlso Format(Val(dtg.Rows(i).Cells("ICMSAliqOpeInt_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.ICMSAliqOpeInt_CADPROD = dtg.Rows(i).Cells("ICMSAliqOpeInt_CADPROD").Value.ToString
             End If
             ' The adjusted import IVA is carried only for the interstate and combined reports.
             If btn.Name = "btnICMSSTInterEstadual" Or btn.Name = "btnICMSSTEstadual_InterEstadual" Then
-                If dtg.Columns.Contains("IVAAjustadoImp_CADPROD") = True And Format(Val(dtg.Rows(i).Cells("IVAAjustadoImp_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+                If dtg.Columns.Contains("IVAAjustadoImp_CADPROD") = True AndAlso Format(Val(dtg.Rows(i).Cells("IVAAjustadoImp_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                     Dr.IVAAjustadoImp_CADPROD = dtg.Rows(i).Cells("IVAAjustadoImp_CADPROD").Value.ToString
                 End If
             End If
-            If dtg.Columns.Contains("IVAOpeInt_CADPROD") = True And Format(Val(dtg.Rows(i).Cells("IVAOpeInt_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("IVAOpeInt_CADPROD") = True AndAlso Format(Val(dtg.Rows(i).Cells("IVAOpeInt_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.IVAOpeInt_CADPROD = dtg.Rows(i).Cells("IVAOpeInt_CADPROD").Value.ToString
             End If
-            If dtg.Columns.Contains("IVAAjustado_CADPROD") = True And Format(Val(dtg.Rows(i).Cells("IVAAjustado_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("IVAAjustado_CADPROD") = True AndAlso Format(Val(dtg.Rows(i).Cells("IVAAjustado_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.IVAAjustado_CADPROD = dtg.Rows(i).Cells("IVAAjustado_CADPROD").Value.ToString
             End If
-            If dtg.Columns.Contains("ICMSReducOpeInt_CADPROD") = True And Format(Val(dtg.Rows(i).Cells("ICMSReducOpeInt_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("ICMSReducOpeInt_CADPROD") = True AndAlso Format(Val(dtg.Rows(i).Cells("ICMSReducOpeInt_CADPROD").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.CADPROD_ICMSREDUCOPEINT = dtg.Rows(i).Cells("ICMSReducOpeInt_CADPROD").Value.ToString
             End If
-            If dtg.Columns.Contains("DIFERENCA") = True And Format(Val(dtg.Rows(i).Cells("DIFERENCA").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("DIFERENCA") = True AndAlso Format(Val(dtg.Rows(i).Cells("DIFERENCA").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.DIF_VL_ICMS_ST = dtg.Rows(i).Cells("DIFERENCA").Value.ToString
             End If
-            If dtg.Columns.Contains("ICMSValorPauta") = True And Format(Val(dtg.Rows(i).Cells("ICMSValorPauta").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
+            If dtg.Columns.Contains("ICMSValorPauta") = True AndAlso Format(Val(dtg.Rows(i).Cells("ICMSValorPauta").Value.ToString.Replace(",", ".")), "#0.00") <> 0 Then
                 Dr.ICMSValorPauta = dtg.Rows(i).Cells("ICMSValorPauta").Value.ToString
             End If
             If dtg.Columns.Contains("ConvenioProtocolo") = True Then
@@ -298,6 +298,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             rptFrm.ShowDialog()
 
         Catch ex As Exception
+            MsgBox(ex.ToString, MsgBoxStyle.Information, "MENSAGEM")
         End Try
 
     End Sub

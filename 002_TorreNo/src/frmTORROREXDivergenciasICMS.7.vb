@@ -130,7 +130,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Relatorio.rptDocument = objrpt
             Relatorio.ShowDialog()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -104,7 +104,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             T.ShowDialog()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, "MENSAGEM")
         End Try
     End Sub
 #End Region

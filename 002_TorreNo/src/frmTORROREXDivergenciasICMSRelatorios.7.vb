@@ -97,7 +97,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             frmRel.ShowDialog()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, "MENSAGEM")
         End Try
     End Sub
     ''' <summary>
@@ -179,7 +179,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, "MENSAGEM")
         End Try
     End Sub
 End Class

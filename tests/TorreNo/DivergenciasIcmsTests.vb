@@ -188,4 +188,19 @@ Public Class DivergenciasIcmsTests
         Assert.IsType(Layout, Relatorio)
     End Sub
 
+    <Fact>
+    Public Sub ImprimirICMSSTEstadual_GradeSemAsColunasOpcionais_AbreORelatorio()
+        Dim Tela = TelaSemConexao("55-NFe (Entrada) ")
+        Clica(Tela, "btnICMSSTEstadual")
+        Preenche(Tela, Grade({"NUM_DOC", "COD_PART", "SER", "Atividade", "COD_MOD", "R150_PART_NOME", "DT_DOC", "C170_COD_ITEM", "C170_DESCR_COMPL", "C170_CFOP", "R200_COD_NCM", "C170_VL_OUT_DA"},
+                             New Object() {"123", "PART1", "1", "Comércio", "55", "FORNECEDOR", "2023-05-15", "P1", "PRODUTO", "1403", "22021000", "0"}))
+
+        Dim Relatorio As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Using Visor As New FechaVisualizador(Sub(v) Relatorio = CType(v.rptDocument, CrystalDecisions.CrystalReports.Engine.ReportDocument))
+            Chama(Tela, "btnImprimir_Click", Nothing, EventArgs.Empty)
+        End Using
+
+        Assert.IsType(Of TorreNo.rpt_Diverge_XML_ICMS_ST)(Relatorio)
+    End Sub
+
 End Class
