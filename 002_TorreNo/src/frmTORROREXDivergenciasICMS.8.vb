@@ -351,6 +351,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' ShowDialog blocks until the viewer is closed.
             f.ShowDialog()
 
+            f.Dispose()
+            For Each r As CrystalDecisions.CrystalReports.Engine.ReportDocument In New CrystalDecisions.CrystalReports.Engine.ReportDocument() {rel, rel2, rel3, rel4, rel5, rel6, rel7, rel8}
+                r.Close()
+                r.Dispose()
+            Next
+
         Catch ex As Exception
             ' Errors are only shown to the user and are not rethrown.
             MsgBox(ex.Message, vbInformation, "MENSAGEM")
