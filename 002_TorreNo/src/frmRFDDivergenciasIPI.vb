@@ -531,6 +531,7 @@ Partial Public Class frmTORROREXDivergenciasIPI
         System.Windows.Forms.Application.DoEvents()
 
         frm.ShowDialog()
+        frm.Dispose()
         Me.Cursor = Cursors.Default
 
     End Sub

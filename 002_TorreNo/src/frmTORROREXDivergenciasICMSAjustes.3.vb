@@ -298,6 +298,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Application.DoEvents()
 
         g.ShowDialog()
+        g.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
