@@ -49,6 +49,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 MsgBox("Planilha salva com sucesso em: " & NomeArquivo & ".xls")
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
         End Try
     End Sub
@@ -171,6 +172,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim TelaRelatorio = New rptViewer
             TelaRelatorio.rptDocument = Relatorio
             TelaRelatorio.ShowDialog()
+            TelaRelatorio.Dispose()
+            Relatorio.Close()
+            Relatorio.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Exclamation, "MENSGAGEM")
         End Try
