@@ -85,10 +85,13 @@ Prox:
         Cursor = Cursors.WaitCursor
         ' DoEvents lets the wait cursor appear before the export blocks the form.
         Application.DoEvents()
-        If DB.State = ConnectionState.Closed Then DB.Open()
-        Funcoes.ExportToExcel(dtg, "", False, False)
-        If DB.State = ConnectionState.Open Then DB.Close()
-        Cursor = Cursors.Default
+        Try
+            If DB.State = ConnectionState.Closed Then DB.Open()
+            Funcoes.ExportToExcel(dtg, "", False, False)
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
+            Cursor = Cursors.Default
+        End Try
     End Sub
 
 End Class
