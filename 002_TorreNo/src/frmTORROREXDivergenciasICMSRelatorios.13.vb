@@ -118,10 +118,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
                 If MapaResumoSubTbl.Rows(SubI)("NroFabricacao").ToString.Trim = MapaResumoTbl.Rows(c)("NroFabricacao").ToString.Trim Then
 
                     MapaResumoSubTbl.Rows(SubI)("GT") = Me.Funcoes.MyVal(MapaResumoSubTbl.Rows(SubI)("GT")) + Me.Funcoes.MyVal(MapaResumoTbl.Rows(c)("GT"))
-                    ' Keeps the first four characters of the stored CRZ and appends the current
-                    ' row's CRZ, so a device with four-digit counters reads first/latest. For
+                    ' Keeps the first counter of the stored CRZ (the text before any slash) and
+                    ' appends the current row's CRZ, so a device reads first/latest. For
                     ' example, 1234 followed by 1240 gives "1234/1240".
-                    MapaResumoSubTbl.Rows(SubI)("CRZ") = Mid(MapaResumoSubTbl.Rows(SubI)("CRZ"), 1, 4) & "/" & Val(MapaResumoTbl.Rows(c)("CRZ").ToString.Trim)
+                    MapaResumoSubTbl.Rows(SubI)("CRZ") = Split(MapaResumoSubTbl.Rows(SubI)("CRZ").ToString, "/")(0) & "/" & Val(MapaResumoTbl.Rows(c)("CRZ").ToString.Trim)
                     MapaResumoSubTbl.Rows(SubI)("tDia") = Me.Funcoes.MyVal(MapaResumoSubTbl.Rows(SubI)("tDia")) + Me.Funcoes.MyVal(MapaResumoTbl.Rows(c)("tDia"))
                     MapaResumoSubTbl.Rows(SubI)("t08") = Me.Funcoes.MyVal(MapaResumoSubTbl.Rows(SubI)("t08")) + Me.Funcoes.MyVal(MapaResumoTbl.Rows(c)("t08"))
                     MapaResumoSubTbl.Rows(SubI)("t09") = Me.Funcoes.MyVal(MapaResumoSubTbl.Rows(SubI)("t09")) + Me.Funcoes.MyVal(MapaResumoTbl.Rows(c)("t09"))

@@ -203,4 +203,33 @@ Public Class DivergenciasIcmsTests
         Assert.IsType(Of TorreNo.rpt_Diverge_XML_ICMS_ST)(Relatorio)
     End Sub
 
+    <Fact>
+    Public Sub ImprimirMapaResumo_TresLeiturasDoEquipamentoDaoPrimeiraEUltimaCRZ()
+        Dim Tela = TelaSemConexao("ECF")
+        Clica(Tela, "btnMapaResumo")
+        Dim Grade As New DataTable
+        For Each Coluna In {"DT_DOC", "ECF_FAB", "PDV", "CRZ", "COOCuponsPrimeiro", "COOCuponsUltimo", "Seq", "Endereco", "IE", "CodigoCidade", "nro", "InscricaoMunicipal", "Cidade"}
+            Grade.Columns.Add(Coluna)
+        Next
+        For Each Coluna In {"GTFinalDia", "tDia", "t08", "t9", "t20", "t13", "t12", "t14", "t19", "t26", "t27", "tSUBST", "tISENTO", "tNTrib", "tCAN", "tDesconto", "tISS", "tContabil", "tDebitado_RJ"}
+            Grade.Columns.Add(Coluna).DefaultValue = "0"
+        Next
+        For Dia As Integer = 2 To 4
+            Dim Linha As DataRow = Grade.NewRow()
+            Linha("DT_DOC") = Format(New Date(2023, 5, Dia), "dd/MM/yyyy")
+            Linha("ECF_FAB") = "BE0001"
+            Linha("PDV") = "1"
+            Linha("CRZ") = "0001" & (18 + Dia).ToString()
+            Grade.Rows.Add(Linha)
+        Next
+        Preenche(Tela, Grade)
+
+        Dim Equipamentos As DataTable = Nothing
+        Using Visor As New FechaVisualizador(Sub(v) Equipamentos = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tabelas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(CType(v.rptDocument, CrystalDecisions.CrystalReports.Engine.ReportDocument).Subreports("rptECF_MapaResumoSUB")), List(Of DataTable))(0))
+            Chama(Tela, "btnImprimir_Click", Nothing, EventArgs.Empty)
+        End Using
+
+        Assert.Equal("120/122", Equipamentos.Rows.Cast(Of DataRow).Single()("CRZ"))
+    End Sub
+
 End Class
