@@ -61,6 +61,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             ' ShowDialog is modal, so this method returns only after the viewer window is closed.
             FormRelatorio_Litho.ShowDialog()
+            FormRelatorio_Litho.Dispose()
+            rptDocument.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, Titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -105,6 +107,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
 
             FormRelatorio_Litho.ShowDialog()
+            FormRelatorio_Litho.Dispose()
+            rptDocument.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, Titulo, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -65,6 +65,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' ShowDialog blocks until the viewer is closed, so the procedure returns only after
             ' the user dismisses the help sheet.
             Relatorio.ShowDialog()
+            Relatorio.Dispose()
+            reportDocument.Dispose()
         Catch Ex As Exception
         End Try
     End Sub
@@ -115,6 +117,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim Relatorio As New rptViewer
             Relatorio.rptDocument = reportDocument
             Relatorio.ShowDialog()
+            Relatorio.Dispose()
+            reportDocument.Dispose()
         Catch Ex As Exception
         End Try
     End Sub
@@ -216,6 +220,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim Relatorio As New rptViewer
             Relatorio.rptDocument = reportDocument
             Relatorio.ShowDialog()
+            Relatorio.Dispose()
+            reportDocument.Dispose()
         Catch Ex As Exception
         End Try
     End Sub
@@ -267,6 +273,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim Relatorio As New rptViewer
             Relatorio.rptDocument = reportDocument
             Relatorio.ShowDialog()
+            Relatorio.Dispose()
+            reportDocument.Dispose()
         Catch Ex As Exception
         End Try
     End Sub

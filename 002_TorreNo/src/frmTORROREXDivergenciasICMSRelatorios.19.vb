@@ -322,6 +322,8 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim frm As New rptViewer
             frm.rptDocument = rpt
             frm.ShowDialog()
+            frm.Dispose()
+            rpt.Dispose()
 
         Catch ex As Exception
         End Try
