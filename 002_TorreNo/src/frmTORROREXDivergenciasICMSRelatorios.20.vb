@@ -66,7 +66,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
             ' Formula field text is parsed as a Crystal formula, so each value is wrapped in
             ' single quotes to make it a string literal.
-            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & Me.CaixaEntradaNome & " (" & Me.CaixaEntrada & ") '"
+            rpt.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & Replace(Me.CaixaEntradaNome, "'", "''") & " (" & Me.CaixaEntrada & ") '"
             ' Val drops the zero padding added above, so a month formatted as "03" is shown as 3
             ' in the filter text.
             rpt.DataDefinition.FormulaFields.Item("Filtro").Text = "'Competência: " & Val(sMes) & "/" & Val(sAno) & "'"
@@ -75,9 +75,12 @@ Partial Public Class frmTORROREXDivergenciasICMS
             Dim rptV As New rptViewer
             rptV.rptDocument = rpt
             rptV.ShowDialog()
+            rptV.Dispose()
+            rpt.Close()
+            rpt.Dispose()
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, sTitulo)
         End Try
 
     End Sub
