@@ -933,6 +933,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     If optSATCancelado.Checked = True Then SATStatus += "7,"
                     If optSATRegular.Checked = True Then SATStatus += "4,"
                     If optSATXMLDeCancelamento.Checked = True Then SATStatus += "C,"
+                    If SATStatus.Length = 0 Then
+                        MsgBox("Selecione Pelo Menos Um Status para o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                        Exit Sub
+                    End If
 
                     ConnectionString = ConnectionStringCENTRALIZADOR
 
@@ -1139,6 +1143,10 @@ Partial Public Class frmTORROREXDivergenciasICMS
                     SQLString += " @Mes = " & Val(Mes) & Space(1)
 
                     If optNFCQuebraSeq.Checked = False Then
+                        If NFCStatus.Length = 0 Then
+                            MsgBox("Selecione Pelo Menos Um Status para o Processamento!", MsgBoxStyle.Exclamation, "MENSAGEM")
+                            Exit Sub
+                        End If
                         SQLString += ", @Status = " & Funcoes.aspas(Mid(NFCStatus, 1, NFCStatus.Length - 1))
                     End If
 
