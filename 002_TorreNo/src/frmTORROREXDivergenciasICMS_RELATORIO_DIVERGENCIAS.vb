@@ -66,7 +66,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
             ' This column is read without a Contains check, so every grid feeding this report must
             ' have it with a numeric value.
             DtRow.C170_ALIQ_ICMS_CADPROD = CDec(dtg.Rows(i).Cells("AliquotaEfetivaUsadaNoCalculo").Value.ToString)
-            If dtg.Columns.Contains("VL_ICMS_CADPROD") Then DtRow.VL_ICMS_CADPROD = CDec(dtg.Rows(i).Cells("VL_ICMS_CADPROD").Value.ToString)
+            If dtg.Columns.Contains("VL_ICMS_CADPROD") Then If dtg.Rows(i).Cells("VL_ICMS_CADPROD").Value.ToString <> "" Then DtRow.VL_ICMS_CADPROD = CDec(dtg.Rows(i).Cells("VL_ICMS_CADPROD").Value.ToString)
             If dtg.Columns.Contains("VL_ESTORNO") Then DtRow.VL_ESTORNO = CDec(dtg.Rows(i).Cells("VL_ESTORNO").Value.ToString)
             If dtg.Columns.Contains("COBRAR_NF_COMPL") Then DtRow.COBRAR_NF_COMPL = dtg.Rows(i).Cells("COBRAR_NF_COMPL").Value.ToString
             If dtg.Columns.Contains("COBRAR_NF_COMPL") Then DtRow.COBRAR_NF_COMPL = dtg.Rows(i).Cells("COBRAR_NF_COMPL").Value.ToString
@@ -165,6 +165,11 @@ Partial Public Class frmTORROREXDivergenciasICMS
             prev = New rptViewer
             prev.rptDocument = mreportClass
             prev.ShowDialog()
+            prev.Dispose()
+            For Each rptDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument In New CrystalDecisions.CrystalReports.Engine.ReportDocument() {rpt_Estorno, rpt_Estorno_Agrupado_COM_OBS, rpt_EstornoXML_Agrupado_COM_OBS, rpt_Complemento_Agrupado_COM_OBS, rpt_Complemento}
+                rptDoc.Close()
+                rptDoc.Dispose()
+            Next
         Catch ex As Exception
             ' Failures while building or showing the report are shown to the user rather than
             ' rethrown.

@@ -232,4 +232,25 @@ Public Class DivergenciasIcmsTests
         Assert.Equal("120/122", Equipamentos.Rows.Cast(Of DataRow).Single()("CRZ"))
     End Sub
 
+    <Fact>
+    Public Sub ImprimirEstorno_ValorDoCadastroEmBrancoNaoImpedeORelatorio()
+        ' A product without a register value leaves VL_ICMS_CADPROD blank, as its sibling
+        ' columns may be.
+        Dim Tela = TelaSemConexao("55-NFe (Entrada) ")
+        Clica(Tela, "btnSomenteDivergenciaEstorno")
+        Dim Grade As New DataTable
+        For Each Coluna In {"NUM_DOC", "COD_PART", "SER", "COD_MOD", "R150_PART_NOME", "DT_DOC", "C170_COD_ITEM", "C170_DESCR_COMPL", "C170_CST_ICMS", "AliquotaEfetivaUsadaNoCalculo", "VL_ICMS_CADPROD"}
+            Grade.Columns.Add(Coluna)
+        Next
+        Grade.Rows.Add("123", "PART1", "1", "55", "FORNECEDOR", "10/05/2023", "P1", "PRODUTO", "000", "18", "")
+        Preenche(Tela, Grade)
+
+        Dim Linhas As DataTable = Nothing
+        Using Visor As New FechaVisualizador(Sub(v) Linhas = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tabelas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(v.rptDocument), List(Of DataTable))(0))
+            Chama(Tela, "btnImprimir_Click", Nothing, EventArgs.Empty)
+        End Using
+
+        Assert.Equal("123", Linhas.Rows.Cast(Of DataRow).Single()("NUM_DOC"))
+    End Sub
+
 End Class
