@@ -156,7 +156,7 @@ Public Class frmTORROREXEstornoNFDevolucao
         ' For example, a base of 1000.00 gives 6.50.
         SQL &= " C170_VL_PIS = SUM( case when C170_CST_PIS >= '70' then convert(decimal(12,2),(C170_VL_ITEM + C170_VL_IPI + C170_VL_FRT + C170_VL_SEG + C170_VL_OUT_DA - C170_VL_DESC) * 0.65 / 100) "
         SQL &= " else C170_VL_PIS end ),"
-        SQL &= " C170_ALIQ_PIS = case when max(C170_CST_PIS) >= '70' then 0.065 else C170_ALIQ_PIS end,"
+        SQL &= " C170_ALIQ_PIS = case when max(C170_CST_PIS) >= '70' then 0.65 else C170_ALIQ_PIS end,"
         ' The same rule applies to COFINS at 3%, so a base of 1000.00 gives 30.00. CST values are
         ' compared as text, so '70' ordering is character by character.
         SQL &= " C170_VL_COFINS = SUM( case when C170_CST_COFINS >= '70' then convert(decimal(12,2),(C170_VL_ITEM + C170_VL_IPI + C170_VL_FRT + C170_VL_SEG + C170_VL_OUT_DA - C170_VL_DESC) * 3.0 / 100) "
