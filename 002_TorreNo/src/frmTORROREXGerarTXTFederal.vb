@@ -341,6 +341,8 @@ Public Class frmTORROREXGerarTXTFederal
         Dim lsMunicipioErrado As String = ""
         Dim lsPaisErrado As String = ""
 
+        Try
+
         DB.ConnectionString = Diversos.ConnectionStringDB
 
         If DB.State = ConnectionState.Closed Then DB.Open()
@@ -388,7 +390,13 @@ Public Class frmTORROREXGerarTXTFederal
 
         RS.Close()
 
-        If DB.State = ConnectionState.Open Then DB.Close()
+        Catch ex As OleDbException
+            MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            Exit Sub
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
 
         DB.ConnectionString = Diversos.ConnectionStringDB2
 
@@ -1161,6 +1169,8 @@ Public Class frmTORROREXGerarTXTFederal
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         If dgv.Columns.Count > 0 Then
