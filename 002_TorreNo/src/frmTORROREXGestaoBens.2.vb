@@ -99,7 +99,7 @@ Partial Public Class frmTORROREXGestaoBens
                 ' SI, use since the open month, and last calculated month exactly one month later.
                 ' "01/" plus the MM/yyyy text gives the first day of that month, so this depends
                 ' on a day-first date culture.
-                If Val(txtUltimaParcelaAproriada.Text) = 1 And cmbTipoMovimento.Text.Contains("SI") And CDate("01/" & txtUsoCIAP.Text) = CompetenciaCIAPAberta And DateDiff(DateInterval.Month, CompetenciaCIAPAberta, CDate("01/" & txtUltimoMesCalculado.Text)) = 1 Then
+                If Val(txtUltimaParcelaAproriada.Text) = 1 AndAlso cmbTipoMovimento.Text.Contains("SI") AndAlso CDate("01/" & txtUsoCIAP.Text) = CompetenciaCIAPAberta AndAlso DateDiff(DateInterval.Month, CompetenciaCIAPAberta, CDate("01/" & txtUltimoMesCalculado.Text)) = 1 Then
                     If MsgBox("Atenção! O Bem selecionado foi apropriado neste período (Tipo de Movimento IM), porém a competência futura já foi calculada gerando a 1° parcela(SI)." & vbCrLf & _
                               "A Exclusão deste Bem irá excluí-lo completamento do CIAP." & vbCrLf & _
                               "Deseja realmente continuar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Mensagem") = MsgBoxResult.No Then Exit Sub
@@ -126,7 +126,7 @@ Partial Public Class frmTORROREXGestaoBens
             If Justificativa.Trim.Length > 250 Then Justificativa = Justificativa.Substring(0, 250)
 
             Dim gG110 As New CIAP(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
-            gG110.CodigoBem = DataGridView1.CurrentRow.Cells("CodigoBem").Value.ToString
+            gG110.CodigoBem = txtCodigoBem.Text.ToString
             gG110.CaixaEntrada = CaixaEntrada
 
             Dim gG125 As New CIAP(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
@@ -278,6 +278,23 @@ Partial Public Class frmTORROREXGestaoBens
             txtG140VL_IMOB_ICMS_FRT.Text = Format(Val(DataGridView1.Rows(e.RowIndex).Cells("VL_IMOB_ICMS_FRT").Value.ToString.ToString.Trim.Replace(",", ".")), "#,0.00")
             txtG140VL_IMOB_ICMS_DIF.Text = Format(Val(DataGridView1.Rows(e.RowIndex).Cells("VL_IMOB_ICMS_DIF").Value.ToString.ToString.Trim.Replace(",", ".")), "#,0.00")
 
+            ' With no document date, the picker shows today and is disabled.
+            If DataGridView1.Rows(e.RowIndex).Cells("DT_DOC").Value.ToString.Length > 0 Then
+                dtpG130DT_DOC.Enabled = True
+                dtpG130DT_DOC.Text = DataGridView1.Rows(e.RowIndex).Cells("DT_DOC").Value.ToString
+            Else
+                dtpG130DT_DOC.Text = Date.Now
+                dtpG130DT_DOC.Enabled = False
+            End If
+            If DataGridView1.Rows(e.RowIndex).Cells("DT_E_S").Value.ToString.Length > 0 Then
+                dtpG130DT_E_S.Enabled = True
+                dtpG130DT_E_S.Text = DataGridView1.Rows(e.RowIndex).Cells("DT_E_S").Value.ToString
+            Else
+                ' With no entry date, the picker falls back to the document date.
+                dtpG130DT_E_S.Text = dtpG130DT_DOC.Text
+                dtpG130DT_E_S.Enabled = False
+            End If
+
             ' The month difference between the immobilization date and the entry date. For
             ' example, immobilized in March and entered in January of the same year gives (0 * 12)
             ' + 3 - 1 = 2, which is nonzero, so the immobilization is treated as future.
@@ -324,22 +341,6 @@ Partial Public Class frmTORROREXGestaoBens
             txtG130NUM_ITEM.Text = IIf(Val(DataGridView1.Rows(e.RowIndex).Cells("NUM_ITEM").Value.ToString) = 0, "", DataGridView1.Rows(e.RowIndex).Cells("NUM_ITEM").Value.ToString)
             txtG130COD_ITEM.Text = DataGridView1.Rows(e.RowIndex).Cells("COD_ITEM").Value.ToString
             txtG130COD_ITEM_LostFocus(Nothing, Nothing)
-            ' With no document date, the picker shows today and is disabled.
-            If DataGridView1.Rows(e.RowIndex).Cells("DT_DOC").Value.ToString.Length > 0 Then
-                dtpG130DT_DOC.Enabled = True
-                dtpG130DT_DOC.Text = DataGridView1.Rows(e.RowIndex).Cells("DT_DOC").Value.ToString
-            Else
-                dtpG130DT_DOC.Text = Date.Now
-                dtpG130DT_DOC.Enabled = False
-            End If
-            If DataGridView1.Rows(e.RowIndex).Cells("DT_E_S").Value.ToString.Length > 0 Then
-                dtpG130DT_E_S.Enabled = True
-                dtpG130DT_E_S.Text = DataGridView1.Rows(e.RowIndex).Cells("DT_E_S").Value.ToString
-            Else
-                ' With no entry date, the picker falls back to the document date.
-                dtpG130DT_E_S.Text = dtpG130DT_DOC.Text
-                dtpG130DT_E_S.Enabled = False
-            End If
 
             txtNroLRE.Text = DataGridView1.Rows(e.RowIndex).Cells("NroLRE").Value.ToString
             txtFolhaLRE.Text = DataGridView1.Rows(e.RowIndex).Cells("FolhaLRE").Value.ToString

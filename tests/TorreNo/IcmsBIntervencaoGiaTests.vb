@@ -404,4 +404,42 @@ Public Class IcmsBIntervencaoGiaTests
         End Sub
     End Class
 
+    <Fact>
+    Public Sub GestaoBens_OutroBemMostraSuasParcelasPeloSeuMesDeEntrada()
+        ' Criterion P: the second asset clicked entered in its immobilization month, so its past
+        ' installments show under G125, whatever the asset clicked before held.
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
+            Dim Tela As TorreNo.frmTORROREXGestaoBens = Bens(Respostas)
+            Try
+                Tela.CriterioPeriodoCalculoBlocoG = "P"
+                Dim Lista As New DataTable
+                For Each Coluna In {"CodigoBem", "Tipo", "Descricao", "DataImobilizacaoBem", "CodigoBemPrincipal", "NrParcelasApropriar", "Ultima_ParcelaApropriada", "ParcelaInicial", "TIPO_MOVInicial", "Ultimo_Ano_Calculado", "Ultimo_Mes_Calculado", "UsoCIAPDesde", "DescricaoUsoBem", "VidaUtilMeses", "ContaContabilBem", "CentroCustoBem", "DescricaoCentroCustoBem", "DataInclusaoCentroCustoBem", "Ultimo_TIPO_MOV", "VL_IMOB_ICMS_OP", "VL_IMOB_ICMS_ST", "VL_IMOB_ICMS_FRT", "VL_IMOB_ICMS_DIF", "DT_DOC", "DT_E_S", "VL_PARC_PASS", "VL_TRIB_OC", "VL_TOTAL", "IND_PER_SAI", "VL_PARC_APROP", "SERIE", "NUM_DOC", "COD_PART", "CHV_NFE_CTE", "NUM_ITEM", "COD_ITEM", "NroLRE", "FolhaLRE", "NUM_DA", "QTDE", "UNID", "COD_MOD", "IND_EMIT"}
+                    Lista.Columns.Add(Coluna).DefaultValue = ""
+                Next
+                For Each Bem In {({"000001", "10/01/2024", "100.00"}), ({"000002", "12/03/2024", "250.00"})}
+                    Dim Linha As DataRow = Lista.NewRow()
+                    Linha("CodigoBem") = Bem(0)
+                    Linha("Tipo") = "1"
+                    Linha("DataImobilizacaoBem") = "10/03/2024"
+                    Linha("DataInclusaoCentroCustoBem") = "10/03/2024"
+                    Linha("Ultimo_Ano_Calculado") = "0"
+                    Linha("Ultimo_TIPO_MOV") = "SI"
+                    Linha("DT_DOC") = Bem(1)
+                    Linha("DT_E_S") = Bem(1)
+                    Linha("VL_PARC_PASS") = Bem(2)
+                    Lista.Rows.Add(Linha)
+                Next
+                CType(Campo(Tela, "DataGridView1"), DataGridView).DataSource = Lista
+                Dim Clique = GetType(TorreNo.frmTORROREXGestaoBens).GetMethod("DataGridView1_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Clique.Invoke(Tela, {Tela, New DataGridViewCellEventArgs(0, 0)})
+                Clique.Invoke(Tela, {Tela, New DataGridViewCellEventArgs(0, 1)})
+
+                Assert.Equal(Format(250, "#,0.00"), Campo(Tela, "txtG125VL_PARC_PASS").Text)
+                Assert.Equal(Format(0, "#,0.00"), Campo(Tela, "txtG126VL_PARC_PASS").Text)
+            Finally
+                Tela.Hide()
+            End Try
+        End Using
+    End Sub
+
 End Class
