@@ -202,8 +202,10 @@ Partial Public Class frmTORROREXGestaoBens
         ElseIf frm.DataGridView1.Rows.Count = 0 Then
             MsgBox("Nota não encontrada!", MsgBoxStyle.Exclamation, "")
             Me.Cursor = Cursors.Default
+            frm.Dispose()
             Exit Sub
         End If
+        frm.Dispose()
 
         ' If no item code came back from the selection, the form is left unchanged.
         If ctrlCIAP.COD_ITEM.Length = 0 Then
