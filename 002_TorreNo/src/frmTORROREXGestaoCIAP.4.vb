@@ -17,7 +17,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
             ' The G125 past-installment value keeps five decimals and skips the G110 field 06/07
             ' check below.
-            sender.Text = Format(Val(sender.Text), "#####,0.00000")
+            sender.Text = Format(Val(sender.Text.ToString.Replace(",", ".")), "#####,0.00000")
             Exit Sub
 
         End If
@@ -256,7 +256,7 @@ Partial Public Class frmTORROREXGestaoCIAP
 
         txtDiversos_Formatar(sender, e)
 
-        txtG125VL_PARC_PERC.Text = Format(Funcoes.MyVal(txtG125VL_PARC_PASS.Text) * Funcoes.MyVal(txtIND_PER_SAI.Text), "#####,0.00")
+        txtG125VL_PARC_PERC.Text = Format(Funcoes.MyVal(txtG125VL_PARC_PASS.Text) * Funcoes.MyVal(txtIND_PER_SAI.Text) / 100, "#####,0.00")
 
         ' Under criterion "A", once installments exist the installment number to appropriate is
         ' cleared.
