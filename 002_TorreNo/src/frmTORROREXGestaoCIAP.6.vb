@@ -13,11 +13,11 @@ Partial Public Class frmTORROREXGestaoCIAP
     ''' </summary>
     Private Function Consistencias(ByVal Tabela As String, ByVal Funcao As String) As Boolean
         Consistencias = False
-        ' When the competence sits on day 1, this moves it to the last day of that month (day 1 of
-        ' a 30-day month becomes day 30). The later "on or before the competence" test then admits
-        ' any day of the month. Assigning a different Value also raises
+        ' This moves the competence to the last day of its month (day 1 of a 30-day month becomes
+        ' day 30) and leaves it there on later calls. The later "on or before the competence" test
+        ' then admits any day of the month. Assigning a different Value also raises
         ' dtpCompetencia_ValueChanged.
-        dtpCompetencia.Value = dtpCompetencia.Value.AddMonths(1).AddDays(-1)
+        dtpCompetencia.Value = dtpCompetencia.Value.AddDays(1 - dtpCompetencia.Value.Day).AddMonths(1).AddDays(-1)
         Select Case Tabela
             Case "G125"
                 If txtG125COD_IND_BEM.Text.Length = 0 Then
@@ -143,7 +143,7 @@ Partial Public Class frmTORROREXGestaoCIAP
                     ' models may leave it blank.
                     If txtG130CHV_NFE_CTE.Text.Trim.Length <> 44 And Val(cmbG130COD_MOD.Text) >= "55" Then
                         MsgBox("(G130) Chave NFE não pode ter tamanho diferente de 44 caracteres", MsgBoxStyle.Information, "MENSAGEM")
-                        txtG130COD_ITEM.Focus()
+                        txtG130CHV_NFE_CTE.Focus()
                         Exit Function
                     End If
                 End If

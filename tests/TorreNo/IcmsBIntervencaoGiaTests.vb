@@ -442,4 +442,16 @@ Public Class IcmsBIntervencaoGiaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GestaoCIAP_SalvarDuasVezesFicaNaCompetencia()
+        ' Each save validates first, which puts the competence on its month's last day.
+        Dim Tela As New TorreNo.frmTORROREXGestaoCIAP
+        Dim Competencia = CType(GetType(TorreNo.frmTORROREXGestaoCIAP).GetProperty("dtpCompetencia", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Tela), DateTimePicker)
+        Competencia.Value = New Date(2024, 4, 1)
+        Dim Consistencias = GetType(TorreNo.frmTORROREXGestaoCIAP).GetMethod("Consistencias", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.True(CBool(Consistencias.Invoke(Tela, {"G110", "S"})))
+        Assert.True(CBool(Consistencias.Invoke(Tela, {"G110", "S"})))
+        Assert.Equal(New Date(2024, 4, 30), Competencia.Value.Date)
+    End Sub
+
 End Class
