@@ -24,6 +24,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             Me.Refresh()
             Application.DoEvents()
 
+            Dim SQL As String = ""
             SQL = "select Status,"
             SQL = SQL & "Qtde = count(*)"
 
@@ -104,6 +105,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         Me.Cursor = Cursors.WaitCursor
         Application.DoEvents()
 
+        Try
         ' FlagSalvar is shown only for the export so that it appears in the spreadsheet. It is
         ' hidden again once the export returns.
         If cmbTipoDocumento.Text = "<produtos & regras>" Then
@@ -133,6 +135,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             Funcoes.ExportToExcel(DataGridView1, "", False, False)
         End If
 
+        Finally
         If DB.State = ConnectionState.Open Then
             DB.Close()
         End If
@@ -142,6 +145,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         End If
 
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub FormataGrid2(ByVal sender As Object)
