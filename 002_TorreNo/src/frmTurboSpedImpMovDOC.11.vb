@@ -65,11 +65,23 @@ Partial Public Class frmTurboSpedImpMovDOC
                 lastNumDoc = ""
                 lastChave = ""
                 Dim lstNotasPresentesCIAP As String = ""
+                Dim lastDocKey As String = ""
 
                 For i As Integer = 0 To DataGridView1.SelectedRows.Count - 1
 
-                    If lastNumDoc <> DataGridView1.SelectedRows.Item(i).Cells("NUM_DOC").Value.ToString.Trim Then
+                    Dim docKey As String = DataGridView1.SelectedRows.Item(i).Cells("NUM_DOC").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("COD_PART").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("SER").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("COD_MOD").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("IND_OPER").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("IND_EMIT").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("Ano").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("Mes").Value.ToString.Trim & "|" & _
+                                           DataGridView1.SelectedRows.Item(i).Cells("CHV_NFE").Value.ToString.Trim
 
+                    If lastDocKey <> docKey Then
+
+                        lastDocKey = docKey
                         lastNumDoc = DataGridView1.SelectedRows.Item(i).Cells("NUM_DOC").Value.ToString.Trim
                         lastChave = DataGridView1.SelectedRows.Item(i).Cells("CHV_NFE").Value.ToString.Trim
 
