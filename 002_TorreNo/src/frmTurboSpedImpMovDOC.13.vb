@@ -66,7 +66,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         End If
 
         If NomeColuna = "Aplicacao" Then
-            If e.FormattedValue.ToString < "0" Or e.FormattedValue.ToString > "6" Then
+            If e.FormattedValue.ToString.Length <> 1 Or e.FormattedValue.ToString < "0" Or e.FormattedValue.ToString > "6" Then
                 ' The cell is emptied as well as cancelled, so the old value is not kept.
                 DataGridView1.Rows(e.RowIndex).Cells("Aplicacao").Value = ""
                 DataGridView1.Rows(e.RowIndex).ErrorText = "Codigo do Uso Inválido"
@@ -98,7 +98,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             ' may carry a decimal comma; that is why every re-read replaces comma with dot
             ' again. Example: "1234,5" is parsed as 1234.5 and stored as 1234.50 in the
             ' culture's notation.
-            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "#0.00")
+            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(If(e.FormattedValue.ToString.Contains(","), e.FormattedValue.ToString.Replace(".", ""), e.FormattedValue.ToString).Replace(",", ".")), "#0.00")
             ' The PIS and COFINS bases are kept equal: editing either one copies the formatted
             ' value into the other and marks the row as having edited federal data. The next
             ' two pairs follow the same rule.
@@ -214,7 +214,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
         ' A typed tax value is accepted as given and is not checked against base and rate.
         If NomeColuna = "C170_VL_PIS" Or NomeColuna = "C170_VL_COFINS" Then
-            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "#0.00")
+            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(If(e.FormattedValue.ToString.Contains(","), e.FormattedValue.ToString.Replace(".", ""), e.FormattedValue.ToString).Replace(",", ".")), "#0.00")
             DataGridView1.Rows(e.RowIndex).Cells("EditadoDadosCadastroFederais").Value = "S"
         End If
 
@@ -222,7 +222,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         ' decimals. VL_ICMS is rewritten here as two-decimal text over the unformatted result
         ' computed above. Example: base 1000 and rate 18 give 180.00.
         If NomeColuna = "ALIQ_ICMS" Or NomeColuna = "VL_BC_ICMS" Then
-            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "#0.0000")
+            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(If(e.FormattedValue.ToString.Contains(","), e.FormattedValue.ToString.Replace(".", ""), e.FormattedValue.ToString).Replace(",", ".")), "#0.0000")
             DataGridView1.Rows(e.RowIndex).Cells("OKNaoConverteDePara").Value = "S"
             DataGridView1.Rows(e.RowIndex).Cells("VL_ICMS").Value = Format((Val(DataGridView1.Rows(e.RowIndex).Cells("VL_BC_ICMS").Value.ToString.Replace(",", ".")) * Val(DataGridView1.Rows(e.RowIndex).Cells("ALIQ_ICMS").Value.ToString.Replace(",", "."))) / 100, "#0.00")
         End If
@@ -251,14 +251,14 @@ Partial Public Class frmTurboSpedImpMovDOC
                 e.Cancel = True
                 GoTo L0
             End If
-            DataGridView1.Rows(e.RowIndex).Cells("C470_VL_ICMS").Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "#0.00")
+            DataGridView1.Rows(e.RowIndex).Cells("C470_VL_ICMS").Value = Format(Val(If(e.FormattedValue.ToString.Contains(","), e.FormattedValue.ToString.Replace(".", ""), e.FormattedValue.ToString).Replace(",", ".")), "#0.00")
         End If
 
 
         ' Code columns. The raw typed text is stored first; the branches below either clear it
         ' on rejection or replace it with the trimmed text. A rejection that does not jump to
         ' L0 still ends the work, since each check sits in its own Else branch.
-        If NomeColuna.IndexOf("CFOP") >= 0 Or NomeColuna.IndexOf("CST_ICMS") >= 0 Or NomeColuna = "C170_CST_IPI" Or NomeColuna.IndexOf("CST_PIS") >= 0 Or NomeColuna.IndexOf("CST_COFINS") >= 0 Or NomeColuna = "NatRec" Or NomeColuna = "C170_COD_CTA" Or NomeColuna = "CodContribuicao" Or NomeColuna = "NatBCCred" Or NomeColuna = "CodCred" Or NomeColuna.IndexOf("COD_ITEM") >= 0 Or NomeColuna = "R200_COD_NCM" Or NomeColuna = "R150_PART_NOME" Or NomeColuna = "ProvavelPLU" Or NomeColuna = "NCM" Or NomeColuna = "CNPJ_CPF" Or NomeColuna = "CÓDIGO REFERENCIAL IMPOSTO" Then
+        If NomeColuna.IndexOf("CFOP") >= 0 Or NomeColuna.IndexOf("CST_ICMS") >= 0 Or NomeColuna = "C170_CST_IPI" Or NomeColuna.IndexOf("CST_PIS") >= 0 Or NomeColuna.IndexOf("CST_COFINS") >= 0 Or NomeColuna = "NatRec" Or NomeColuna = "C170_COD_CTA" Or NomeColuna = "CodContribuicao" Or NomeColuna = "NatBCCred" Or NomeColuna = "CodCred" Or NomeColuna.IndexOf("COD_ITEM") >= 0 Or NomeColuna = "R200_COD_NCM" Or NomeColuna = "R150_PART_NOME" Or NomeColuna = "ProvavelPLU" Or NomeColuna = "NCM" Or NomeColuna = "CNPJ_CPF" Or NomeColuna = "CÓDIGO REFERENCIAL IMPOSTO" Or NomeColuna = "C199_COD_DOC_IMP" Or NomeColuna = "C199_DT_DOC_IMP" Then
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString
             If NomeColuna.IndexOf("CFOP") >= 0 Then
                 ' IND_OPER "0" marks an entry document, whose CFOP must start with 1, 2 or 3.
@@ -558,11 +558,9 @@ Partial Public Class frmTurboSpedImpMovDOC
                     End If
                     If e.FormattedValue.ToString.Trim.Length = "12" Then
                         CodigoReferencial = e.FormattedValue.ToString.Trim
-                        ' After the dot is removed the string has 11 characters and Mid starts
-                        ' at 9, so only the three characters after the dot are checked to be
-                        ' numeric. Example: "12345678.123" becomes "12345678123" and "123" is
-                        ' tested; the first eight characters are not checked here.
-                        If Not IsNumeric(Mid(CodigoReferencial.Trim.ToString.Replace(".", ""), CodigoReferencial.Trim.Length - 3, CodigoReferencial.Trim.Length)) Then
+                        ' The eight characters before the dot and the three after it must all
+                        ' be digits. Example: "12345678.123" passes.
+                        If Not System.Text.RegularExpressions.Regex.IsMatch(CodigoReferencial.Trim, "^[0-9]{8}\.[0-9]{3}$") Then
                             DataGridView1.Rows(e.RowIndex).ErrorText = "Conteúdo do CÓDIGO REFERENCIAL IMPOSTO Inválido"
                             e.Cancel = True
                             GoTo L0
@@ -581,7 +579,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                     DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString.Trim
                 Else
                     If NomeColuna.IndexOf("BC do FCP Retido") >= 0 Or NomeColuna.IndexOf("Alíquota do FCP Retido") >= 0 Or NomeColuna.IndexOf("Valor do FCP Retido") >= 0 Then
-                        DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "#0.00")
+                        DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(If(e.FormattedValue.ToString.Contains(","), e.FormattedValue.ToString.Replace(".", ""), e.FormattedValue.ToString).Replace(",", ".")), "#0.00")
                     Else
                         ' ICMSST is tested before ICMS because RF_TomarCreditoICMS is a
                         ' substring of RF_TomarCreditoICMSST; in the other order, an edit of
@@ -625,7 +623,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                                     Else
                                         ' FCP rate and value are both kept with four decimals.
                                         If NomeColuna = "Alíquota do FCP" Or NomeColuna = "Valor do FCP" Then
-                                            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(e.FormattedValue.ToString.Replace(",", ".")), "#0.0000")
+                                            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(If(e.FormattedValue.ToString.Contains(","), e.FormattedValue.ToString.Replace(".", ""), e.FormattedValue.ToString).Replace(",", ".")), "#0.0000")
                                             DataGridView1.Rows(e.RowIndex).Cells("OKNaoConverteDePara").Value = "S"
                                         End If
                                     End If

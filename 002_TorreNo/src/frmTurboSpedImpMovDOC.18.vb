@@ -187,7 +187,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                     ' a comma, so the product reads both cells back through the same replacement.
                     ' Example: base 1000 and rate 18 give VL_ICMS 180.00.
                     If NomeCampo = "ALIQ_ICMS" Or NomeCampo = "VL_BC_ICMS" Then
-                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(Celula.FormattedValue.ToString.Replace(",", "."))), "##0.0000")
+                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(If(Celula.FormattedValue.ToString.Contains(","), Celula.FormattedValue.ToString.Replace(".", ""), Celula.FormattedValue.ToString).Replace(",", "."))), "##0.0000")
                         DataGridView1.Rows(Celula.RowIndex).Cells("OKNaoConverteDePara").Value = "S"
 
                         DataGridView1.Rows(Celula.RowIndex).Cells("VL_ICMS").Value = Format((Val(DataGridView1.Rows(Celula.RowIndex).Cells("VL_BC_ICMS").Value.ToString.Replace(",", ".")) * Val(DataGridView1.Rows(Celula.RowIndex).Cells("ALIQ_ICMS").Value.ToString.Replace(",", "."))) / 100, "##0.00")
@@ -197,7 +197,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                     ' give C170_VL_ICMS 30.00.
                     If NomeCampo = "C170_ALIQ_ICMS" Or NomeCampo = "C170_VL_BC_ICMS" Then
 
-                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(Celula.FormattedValue.ToString.Replace(",", "."))), "##0.00")
+                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(If(Celula.FormattedValue.ToString.Contains(","), Celula.FormattedValue.ToString.Replace(".", ""), Celula.FormattedValue.ToString).Replace(",", "."))), "##0.00")
                         DataGridView1.Rows(Celula.RowIndex).Cells("OKNaoConverteDePara").Value = "S"
 
                         DataGridView1.Rows(Celula.RowIndex).Cells("C170_VL_ICMS").Value = Format((Val(DataGridView1.Rows(Celula.RowIndex).Cells("C170_VL_BC_ICMS").Value.ToString.Replace(",", ".")) * Val(DataGridView1.Rows(Celula.RowIndex).Cells("C170_ALIQ_ICMS").Value.ToString.Replace(",", "."))) / 100, "##0.00")
@@ -206,7 +206,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
                     If NomeCampo = "Alíquota do FCP ST" Or NomeCampo = "BC do FCP ST" Then
 
-                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(Celula.FormattedValue.ToString.Replace(",", "."))), "##0.0000")
+                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(If(Celula.FormattedValue.ToString.Contains(","), Celula.FormattedValue.ToString.Replace(".", ""), Celula.FormattedValue.ToString).Replace(",", "."))), "##0.0000")
                         DataGridView1.Rows(Celula.RowIndex).Cells("Valor do FCP ST").Value = Format((Val(DataGridView1.Rows(Celula.RowIndex).Cells("BC do FCP ST").Value.ToString.Replace(",", ".")) * Val(DataGridView1.Rows(Celula.RowIndex).Cells("Alíquota do FCP ST").Value.ToString.Replace(",", "."))) / 100, "##0.00")
 
                     End If
@@ -215,7 +215,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                     ' rate.
                     If NomeCampo = "Valor do FCP ST" Then
 
-                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(Celula.FormattedValue.ToString.Replace(",", "."))), "##0.0000")
+                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(If(Celula.FormattedValue.ToString.Contains(","), Celula.FormattedValue.ToString.Replace(".", ""), Celula.FormattedValue.ToString).Replace(",", "."))), "##0.0000")
 
                     End If
 
@@ -236,7 +236,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
                     If NomeCampo = "Alíquota do FCP ST" Or NomeCampo = "BC do FCP ST" Then
 
-                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(Celula.FormattedValue.ToString.Replace(",", "."))), "##0.0000")
+                        DataGridView1.Rows(Celula.RowIndex).Cells(NomeCampo).Value = Format((Val(If(Celula.FormattedValue.ToString.Contains(","), Celula.FormattedValue.ToString.Replace(".", ""), Celula.FormattedValue.ToString).Replace(",", "."))), "##0.0000")
                         DataGridView1.Rows(Celula.RowIndex).Cells("Valor do FCP ST").Value = Format((Val(DataGridView1.Rows(Celula.RowIndex).Cells("BC do FCP ST").Value.ToString.Replace(",", ".")) * Val(DataGridView1.Rows(Celula.RowIndex).Cells("Alíquota do FCP ST").Value.ToString.Replace(",", "."))) / 100, "##0.00")
 
                     End If
