@@ -62,6 +62,35 @@ Partial Public Class frmTurboSpedImpMovDOC
             If DB.State = ConnectionState.Closed Then
                 DB.Open()
             End If
+            If Me.DataGridView1.Columns.Contains("C170_VL_ICMS") Then
+                Dim LinhaICMS As Integer
+                For LinhaICMS = 0 To Me.DataGridView1.Rows.Count - 1
+                    SQL = "SELECT C170_VL_ICMS FROM Buffer_C100"
+                    SQL = SQL & " where CaixaEntrada = " & aspas(CaixaEntrada)
+                    SQL = SQL & " and Ano           = " & aspas(Me.DataGridView1.Rows(LinhaICMS).Cells("Ano").Value.ToString.Trim)
+                    SQL = SQL & " and Mes           = " & aspas(Me.DataGridView1.Rows(LinhaICMS).Cells("Mes").Value.ToString.Trim)
+                    SQL = SQL & " and IND_OPER      = " & aspas(Me.DataGridView1.Rows(LinhaICMS).Cells("IND_OPER").Value.ToString.Trim)
+                    SQL = SQL & " and IND_EMIT      = " & aspas(Me.DataGridView1.Rows(LinhaICMS).Cells("IND_EMIT").Value.ToString.Trim)
+                    SQL = SQL & " and COD_PART      = " & aspas(Me.DataGridView1.Rows(LinhaICMS).Cells("COD_PART").Value.ToString.Trim)
+                    SQL = SQL & " and COD_MOD       = " & aspas(Me.DataGridView1.Rows(LinhaICMS).Cells("COD_MOD").Value.ToString.Trim)
+                    SQL = SQL & " and COD_SIT       = " & Val(Me.DataGridView1.Rows(LinhaICMS).Cells("COD_SIT").Value.ToString.Trim)
+                    SQL = SQL & " and SER           = " & aspas(Me.DataGridView1.Rows(LinhaICMS).Cells("SER").Value.ToString.Trim)
+                    SQL = SQL & " and NUM_DOC       = " & Val(Me.DataGridView1.Rows(LinhaICMS).Cells("NUM_DOC").Value.ToString.Trim)
+                    SQL = SQL & " and C170_NUM_ITEM = " & Val(Me.DataGridView1.Rows(LinhaICMS).Cells("C170_NUM_ITEM").Value.ToString.Trim)
+                    cmd.CommandText = SQL
+                    RS = cmd.ExecuteReader
+                    Do While RS.Read
+                        If RS("C170_VL_ICMS") <> Me.DataGridView1.Rows(LinhaICMS).Cells("C170_VL_ICMS").Value.ToString.Trim Then
+                            If CDbl(Me.DataGridView1.Rows(LinhaICMS).Cells("C170_VL_ICMS").Value.ToString.Trim) > 0 And Me.DataGridView1.Rows(LinhaICMS).Cells("RF_TomarCreditoICMS").Value.ToString.Trim = "N" Then
+                                MsgBox("Valor de ICMS Maior que 0 (Zero), e Tomar Crédito ICMS = Não. Impossivel Salvar.", MsgBoxStyle.Critical, "MENSAGEM DE ERRO.")
+                                RS.Close()
+                                Exit Sub
+                            End If
+                        End If
+                    Loop
+                    RS.Close()
+                Next
+            End If
             LinhasAlteradas = False
             Dim CHV_AuxiliarCFE As String
             CHV_AuxiliarCFE = ""
@@ -466,33 +495,8 @@ Partial Public Class frmTurboSpedImpMovDOC
                 End If
                 ProgressBar1.Value = Linha
                 System.Windows.Forms.Application.DoEvents()
-                If Me.DataGridView1.Columns.Contains("C170_VL_ICMS") Then
-                    SQL = "SELECT C170_VL_ICMS FROM Buffer_C100"
-                    SQL = SQL & " where CaixaEntrada = " & aspas(CaixaEntrada)
-                    SQL = SQL & " and Ano           = " & aspas(Me.DataGridView1.Rows(Linha).Cells("Ano").Value.ToString.Trim)
-                    SQL = SQL & " and Mes           = " & aspas(Me.DataGridView1.Rows(Linha).Cells("Mes").Value.ToString.Trim)
-                    SQL = SQL & " and IND_OPER      = " & aspas(Me.DataGridView1.Rows(Linha).Cells("IND_OPER").Value.ToString.Trim)
-                    SQL = SQL & " and IND_EMIT      = " & aspas(Me.DataGridView1.Rows(Linha).Cells("IND_EMIT").Value.ToString.Trim)
-                    SQL = SQL & " and COD_PART      = " & aspas(Me.DataGridView1.Rows(Linha).Cells("COD_PART").Value.ToString.Trim)
-                    SQL = SQL & " and COD_MOD       = " & aspas(Me.DataGridView1.Rows(Linha).Cells("COD_MOD").Value.ToString.Trim)
-                    SQL = SQL & " and COD_SIT       = " & Val(Me.DataGridView1.Rows(Linha).Cells("COD_SIT").Value.ToString.Trim)
-                    SQL = SQL & " and SER           = " & aspas(Me.DataGridView1.Rows(Linha).Cells("SER").Value.ToString.Trim)
-                    SQL = SQL & " and NUM_DOC       = " & Val(Me.DataGridView1.Rows(Linha).Cells("NUM_DOC").Value.ToString.Trim)
-                    SQL = SQL & " and C170_NUM_ITEM = " & Val(Me.DataGridView1.Rows(Linha).Cells("C170_NUM_ITEM").Value.ToString.Trim)
-                    cmd.CommandText = SQL
-                    RS = cmd.ExecuteReader
-                    Do While RS.Read
-                        If RS("C170_VL_ICMS") <> Me.DataGridView1.Rows(Linha).Cells("C170_VL_ICMS").Value.ToString.Trim Then
-                            If CDbl(Me.DataGridView1.Rows(Linha).Cells("C170_VL_ICMS").Value.ToString.Trim) > 0 And Me.DataGridView1.Rows(Linha).Cells("RF_TomarCreditoICMS").Value.ToString.Trim = "N" Then
-                                MsgBox("Valor de ICMS Maior que 0 (Zero), e Tomar Crédito ICMS = Não. Impossivel Salvar.", MsgBoxStyle.Critical, "MENSAGEM DE ERRO.")
-                                Exit Sub
-                            End If
-                        End If
-                    Loop
-                    RS.Close()
-                End If
 
-                If TipoDocumento = "2D" Then
+                If TipoDocumento = "2D" And Me.DataGridView1.Rows(Linha).Cells("FlagSalvar").Value.ToString.Trim = "S" Then
                     Dim ColecaoErros_NFE As String
                     ColecaoErros_NFE = MontaCamposLogAlteracao("Buffer_C400", Me.DataGridView1.Rows(Linha))
                     If ColecaoErros_NFE.Length > 0 Then
@@ -715,8 +719,8 @@ Partial Public Class frmTurboSpedImpMovDOC
                 Else
                     sMens = "Nenhum Item Foi Alterado/Salvo"
                 End If
+                MsgBox(sMens, vbInformation, "MENSAGEM")
             End If
-            MsgBox(sMens, vbInformation, "MENSAGEM")
             ProgressBar1.Visible = False
             lblStatus.Visible = False
         Catch ex As OleDbException
