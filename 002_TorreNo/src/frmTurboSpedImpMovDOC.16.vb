@@ -274,6 +274,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
         Finally
             If DB.State = ConnectionState.Open Then DB.Close()
+            Me.ProgressBar1.Visible = False
 
         End Try
 
