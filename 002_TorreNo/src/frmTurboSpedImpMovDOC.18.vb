@@ -67,6 +67,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
             If Valor.Trim.Length = 0 Then
                 If MsgBox("Deseja Deixar em Branco as Células da GRID ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
 
@@ -87,13 +88,14 @@ Partial Public Class frmTurboSpedImpMovDOC
                        NomeCampo.IndexOf("QTD") < 0 Then
 
                         MsgBox("Usuário Sem Permissão para Editar Essa Informação", MsgBoxStyle.Information, "MENSAGEM")
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                 End If
 
 
-                ' The value is stored before the checks below. Only NatRec clears it again on a
-                ' failed check; the others leave the typed text in the cell and stop.
+                ' The value is stored before the checks below. A failed check clears it again
+                ' and stops.
                 Celula.Value = Valor.Trim
                 ' This is a substring match, so prefixed columns like C170_VL_BC_PIS and
                 ' C170_ALIQ_COFINS enter this block too.
@@ -119,22 +121,29 @@ Partial Public Class frmTurboSpedImpMovDOC
                         If Valor.Trim.Length <> 0 And Valor.Trim.Length <> 3 Then
                             Celula.Value = ""
                             MsgBox("NatRec se Informado deve ter 3 dígitos", MsgBoxStyle.Exclamation, "MENSAGEM")
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     ElseIf NomeCampo = "CodContribuicao" Then
                         If Valor.Trim.Length <> 0 And Valor.Trim.Length <> 2 Then
+                            Celula.Value = ""
                             MsgBox("CodContribuicao se Informado deve ter 2 dígitos", MsgBoxStyle.Exclamation, "MENSAGEM")
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
 
                     ElseIf NomeCampo = "NatBCCred" Then
                         If Valor.Trim.Length <> 0 And Valor.Trim.Length <> 2 Then
+                            Celula.Value = ""
                             MsgBox("NatBCCred se Informado deve ter 2 dígitos", MsgBoxStyle.Exclamation, "MENSAGEM")
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     ElseIf NomeCampo = "CodCred" Then
                         If Valor.Trim.Length <> 0 And Valor.Trim.Length <> 3 Then
+                            Celula.Value = ""
                             MsgBox("CodCred se Informado deve ter 3 dígitos", MsgBoxStyle.Exclamation, "MENSAGEM")
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If
@@ -151,7 +160,9 @@ Partial Public Class frmTurboSpedImpMovDOC
 
                     If NomeCampo = "C170_COD_CTA" Then
                         If Funcoes.ValidaContaContabil(DataGridView1.Rows(Celula.RowIndex).Cells("C170_COD_CTA").Value, Diversos.ConnectionStringDB) = False Then
+                            Celula.Value = ""
                             MsgBox("Conta Contabil Inexistente no Plano de Contas", MsgBoxStyle.Exclamation, "MENSAGEM")
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If
@@ -229,6 +240,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                             DataGridView1.Rows(Celula.RowIndex).Cells(Celula.ColumnIndex).Value = ""
                             DataGridView1.Rows(Celula.RowIndex).ErrorText = "CST do ICMS Não Existe ou é Inválido"
                             MsgBox("CST do ICMS Não Existe ou é Inválido", MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
 
@@ -379,6 +391,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                 SQL += " and	Buffer_C100.ano = " & Funcoes.aspas(Ano)
                 SQL += " and	Buffer_C100.Mes = " & Funcoes.aspas(Mes)
                 SQL += " and	Buffer_C100.C170_Cod_item = #b100.C170_Cod_item"
+                SQL += " and	exists (select 1 from #ncm (NOLOCK) where #ncm.COD_ITEM = #b100.C170_Cod_item)"
 
                 cmd.CommandText = SQL
                 cmd.ExecuteNonQuery()
@@ -422,6 +435,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                 SQL += " and	Buffer_C400.ano = " & Funcoes.aspas(Ano)
                 SQL += " and	Buffer_C400.Mes = " & Funcoes.aspas(Mes)
                 SQL += " and	Buffer_C400.C470_Cod_item = #b400.C470_Cod_item"
+                SQL += " and	exists (select 1 from #ncm (NOLOCK) where #ncm.COD_ITEM = #b400.C470_Cod_item)"
 
                 cmd.CommandText = SQL
                 cmd.ExecuteNonQuery()
@@ -463,6 +477,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                 SQL += " and	Buffer_C800.ano = " & Funcoes.aspas(Ano)
                 SQL += " and	Buffer_C800.Mes = " & Funcoes.aspas(Mes)
                 SQL += " and	Buffer_C800.Cod_item = #b800.Cod_item"
+                SQL += " and	exists (select 1 from #ncm (NOLOCK) where #ncm.COD_ITEM = #b800.Cod_item)"
 
                 cmd.CommandText = SQL
                 cmd.ExecuteNonQuery()
