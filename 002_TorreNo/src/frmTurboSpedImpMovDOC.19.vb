@@ -49,9 +49,9 @@ Partial Public Class frmTurboSpedImpMovDOC
             End If
             If MsgBox("Nome: " & Achou.Trim & vbNewLine & vbNewLine & "Deseja Aplicar o Nome Para Todos os COD_PARTs Coincidentes na GRID?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.Yes Then
                 For i As Int32 = 0 To DataGridView1.Rows.Count - 1
-                    ' The cell is trimmed but the typed code is not. A code typed with spaces
-                    ' around it therefore matches no row. The comparison is also case-sensitive.
-                    If DataGridView1.Rows(i).Cells("COD_PART").Value.ToString.Trim = CODPART Then
+                    ' Both the cell and the typed code are trimmed before comparing. The
+                    ' comparison is case-sensitive.
+                    If DataGridView1.Rows(i).Cells("COD_PART").Value.ToString.Trim = CODPART.Trim Then
                         DataGridView1.Rows(i).Cells("R150_PART_NOME").Value = Achou.Trim
                     End If
                 Next
@@ -112,8 +112,8 @@ Partial Public Class frmTurboSpedImpMovDOC
             MsgBox("Operação Não Permitida! Competência Selecionada JÁ se Encontra Fechada/Encerrada", MsgBoxStyle.Exclamation, "MENSAGEM")
             Exit Sub
         End If
-        ' The filter number is only checked here and shown in the prompt. The row that gets
-        ' updated always comes from the first selected grid row.
+        ' The filter number is only checked here. The prompt shows the document of the first
+        ' selected grid row, which is the row that gets updated.
         If Val(txtNroNF.Text) = 0 Then
             MsgBox("Especifique no Filtro um Número de DOC/NF para a Troca", MsgBoxStyle.Exclamation, "MENSAGEM")
             Exit Sub
@@ -124,7 +124,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         End If
         ' DefaultButton2 makes No the default button, so pressing Enter does not confirm the
         ' change.
-        If MsgBox("Deseja Trocar o COD_SIT do Documento: " & txtNroNF.Text & " para '06-Complementar' ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "MENSAGEM") = MsgBoxResult.No Then
+        If MsgBox("Deseja Trocar o COD_SIT do Documento: " & DataGridView1.SelectedRows(0).Cells("NUM_DOC").Value.ToString.Trim & " para '06-Complementar' ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "MENSAGEM") = MsgBoxResult.No Then
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
