@@ -111,9 +111,9 @@ Partial Public Class frmTurboSpedImpMovDOC
                 ' the status text.
                 Data = Ano & "-" & Mes & "-" & Format(DiaF, "00")
 
-                ' Maximum is count - 1 because Value is set to the zero-based Indice. The last ECF
-                ' fills the bar, and the bar restarts for each day.
-                ProgressBar1.Maximum = TabelaECF.Rows.Count - 1
+                ' Maximum is count - 1 (never below 0) because Value is set to the zero-based
+                ' Indice. The last ECF fills the bar, and the bar restarts for each day.
+                ProgressBar1.Maximum = Math.Max(0, TabelaECF.Rows.Count - 1)
 
                 For Indice = 0 To TabelaECF.Rows.Count - 1
 
