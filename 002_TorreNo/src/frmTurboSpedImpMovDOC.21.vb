@@ -70,7 +70,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                 Nota = DataGridView1.SelectedRows(I).Cells("NUM_DOC").Value.ToString.Trim
                 ChaveCIAP = DataGridView1.SelectedRows(I).Cells("CHV_NFE").Value.ToString.Trim
                 ' Invoices are de-duplicated by document number, not by access key.
-                If DOC.IndexOf(Nota) = -1 Then
+                If Nota.Length <> 0 AndAlso ("," & DOC).IndexOf("," & Nota & ",") = -1 Then
                     '============================================================================================================================================
                     CIAP = New CIAP(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB, ConnectionStringSPED, CaixaEntrada)
                     IdentificadorCIAP = CIAP.VerificaBemUsoCIAP(Nota, ChaveCIAP)
@@ -164,7 +164,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             ' The key pairs the serial with the day, so one printer selected on two different days
             ' gives two entries.
             ECF_FAB = ECF_FAB & "|" & Format(CDate(DataGridView1.SelectedRows(I).Cells("C405_DT_DOC").Value.ToString.Trim), "yyyy/MM/dd")
-            If ECF_DOC.IndexOf(ECF_FAB) = -1 Then
+            If ("," & ECF_DOC).IndexOf("," & ECF_FAB & ",") = -1 Then
                 ECF_DOC += ECF_FAB & ","
             End If
         Next
@@ -255,7 +255,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             Else
                 ' The tax amounts are added to the current value, not put in its place, so running
                 ' this twice adds them twice. For example, 10.00 + 2.50 ST + 1.00 IPI gives 13.50.
-                DataGridView1.Rows(cell1.RowIndex).Cells(CellName).Value = Format(CDbl(Val(DataGridView1.Rows(cell1.RowIndex).Cells(CellName).Value.ToString.Replace(",", ".")) + Val(DataGridView1.Rows(cell1.RowIndex).Cells("C170_VL_ICMS_ST").Value.ToString.Replace(",", ".")) + Val(DataGridView1.Rows(cell1.RowIndex).Cells("C170_VL_IPI").Value.ToString.Replace(",", "."))), "#,##0.00")
+                DataGridView1.Rows(cell1.RowIndex).Cells(CellName).Value = Format(CDbl(Val(DataGridView1.Rows(cell1.RowIndex).Cells(CellName).Value.ToString.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, "").Replace(",", ".")) + Val(DataGridView1.Rows(cell1.RowIndex).Cells("C170_VL_ICMS_ST").Value.ToString.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, "").Replace(",", ".")) + Val(DataGridView1.Rows(cell1.RowIndex).Cells("C170_VL_IPI").Value.ToString.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, "").Replace(",", "."))), "#,##0.00")
                 ' Marks the row as changed so that it is saved.
                 DataGridView1.Rows(cell1.RowIndex).Cells("FlagSalvar").Value = "S"
             End If
