@@ -44,6 +44,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                     SQL = SQL & " and NUM_DOC = " & Val(DataGridView1.SelectedRows(ProgressBar).Cells("NUM_DOC").Value.ToString())
                     SQL = SQL & " and COD_PART = " & Funcoes.aspas(DataGridView1.SelectedRows(ProgressBar).Cells("COD_PART").Value.ToString())
                     SQL = SQL & " and SER = " & Funcoes.aspas(DataGridView1.SelectedRows(ProgressBar).Cells("SER").Value.ToString())
+                    SQL = SQL & " and IND_EMIT = " & Funcoes.aspas(DataGridView1.SelectedRows(ProgressBar).Cells("IND_EMIT").Value.ToString())
                     SQL = SQL & " and exists (select 1 from Buffer_C100_Erros with (NOLOCK)"
                     SQL = SQL & " where	Buffer_C100.CaixaEntrada = Buffer_C100_Erros.CaixaEntrada"
                     SQL = SQL & " and    Buffer_C100.Ano			= Buffer_C100_Erros.Ano"
@@ -79,6 +80,7 @@ Partial Public Class frmTurboSpedImpMovDOC
                     SQL = SQL & " and    Buffer_C100_Erros.Mes = " & Val(Mes)
                     SQL = SQL & " and    Buffer_C100_Erros.IND_OPER = " & Funcoes.aspas(IND_OPER)
                     SQL = SQL & " and    Buffer_C100_Erros.COD_PART = " & Funcoes.aspas(DataGridView1.SelectedRows(ProgressBar).Cells("COD_PART").Value.ToString())
+                    SQL = SQL & " and    Buffer_C100_Erros.IND_EMIT = " & Funcoes.aspas(DataGridView1.SelectedRows(ProgressBar).Cells("IND_EMIT").Value.ToString())
                     SQL = SQL & " and    Buffer_C100_Erros.COD_MOD = " & Funcoes.aspas(TipoDocumento)
                     SQL = SQL & " and    Buffer_C100_Erros.SER = " & Funcoes.aspas(DataGridView1.SelectedRows(ProgressBar).Cells("SER").Value.ToString())
                     SQL = SQL & " and    Buffer_C100_Erros.NUM_DOC = " & Val(DataGridView1.SelectedRows(ProgressBar).Cells("NUM_DOC").Value.ToString())
