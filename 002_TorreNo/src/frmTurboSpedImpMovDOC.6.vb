@@ -17,7 +17,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         DefineRangeDatas(INI, FIM)
         Dim NFS As String = ""
         Cont = 0
-        ' Comma-separated numbers. A single entry is read later through Val on the whole text.
+        ' Comma-separated numbers. A single entry is read through Val on the whole text.
         ' With several entries, only those whose Val is nonzero are kept. Example: "12, abc, 0,
         ' 15" gives NFS "12,15" and Cont 2. If every entry is zero, Cont stays 0 and no number
         ' condition is added.
@@ -25,6 +25,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             ArNroNFE = txtNroNF.Text.Trim.Split(","c)
             If ArNroNFE.Count = 1 Then
                 Cont = 1
+                NFS = CStr(Val(txtNroNF.Text.Trim))
             Else
                 For x = 0 To ArNroNFE.Count - 1
                     If Val(ArNroNFE(x).Trim) <> 0 Then
@@ -72,7 +73,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             SQL += " and e.NumeroNFE = n.NumeroNFE"
             SQL += " and e.CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
             If Cont = 1 Then
-                SQL = SQL & "and e.NumeroNFE  = " & CStr(Val(txtNroNF.Text.Trim))
+                SQL = SQL & "and e.NumeroNFE  = " & NFS
             ElseIf Cont > 1 Then
                 SQL = SQL & " and e.NumeroNFE IN (" & NFS & ")"
             End If
@@ -154,7 +155,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             SQL += "left join Usuario u with (NOLOCK) on (u.cpf=e.UsuarioImpSPED) and len(rtrim(u.cpf))>0 "
             SQL += " where e.CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
             If Cont = 1 Then
-                SQL = SQL & "and e.NumeroCTE  = " & CStr(Val(txtNroNF.Text.Trim))
+                SQL = SQL & "and e.NumeroCTE  = " & NFS
             ElseIf Cont > 1 Then
                 SQL = SQL & " and e.NumeroCTE IN (" & NFS & ")"
             End If
@@ -204,7 +205,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             SQL += " from  RFDNFC n (nolock)"
             SQL += " where n.CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
             If Cont = 1 Then
-                SQL = SQL & "and n.NumeroNFE  = " & CStr(Val(txtNroNF.Text.Trim))
+                SQL = SQL & "and n.NumeroNFE  = " & NFS
             ElseIf Cont > 1 Then
                 SQL = SQL & " and n.NumeroNFE IN (" & NFS & ")"
             End If
@@ -239,7 +240,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             SQL += " from  RFDNF3e n (nolock)"
             SQL += " where n.CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
             If Cont = 1 Then
-                SQL = SQL & "and n.NumeroNF3e  = " & CStr(Val(txtNroNF.Text.Trim))
+                SQL = SQL & "and n.NumeroNF3e  = " & NFS
             ElseIf Cont > 1 Then
                 SQL = SQL & " and n.NumeroNF3e IN (" & NFS & ")"
             End If
@@ -271,7 +272,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             SQL += " from  RFDNFCom n (nolock)"
             SQL += " where n.CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
             If Cont = 1 Then
-                SQL = SQL & "and n.NumeroNFCom  = " & CStr(Val(txtNroNF.Text.Trim))
+                SQL = SQL & "and n.NumeroNFCom  = " & NFS
             ElseIf Cont > 1 Then
                 SQL = SQL & " and n.NumeroNFCom IN (" & NFS & ")"
             End If
@@ -305,7 +306,7 @@ Partial Public Class frmTurboSpedImpMovDOC
             SQL += " and isnull(n.ChaveAcessoNFE,'') = ''"
             SQL += " and isnull(n.ModeloDocumento,'01') = " & Funcoes.aspas(TipoDocumento)
             If Cont = 1 Then
-                SQL = SQL & "and n.Numero  = " & CStr(Val(txtNroNF.Text.Trim))
+                SQL = SQL & "and n.Numero  = " & NFS
             ElseIf Cont > 1 Then
                 SQL = SQL & " and n.Numero IN (" & NFS & ")"
             End If
