@@ -1188,6 +1188,9 @@ Partial Public Class frmTurboSpedImpMovDOC
             If txtAliqFCP.Text.Trim.Length <> 0 Then
                 _SqlC100 += " and a.ALIQ_ICMS_FCP = " & SQLDecimal(txtAliqFCP.Text)
             End If
+            If txtAliqFCPST.Text.Trim.Length <> 0 Then
+                _SqlC100 += " and a.ALIQ_ICMS_ST_FCP = " & SQLDecimal(txtAliqFCPST.Text)
+            End If
             If txtCSTIcms.Text.Trim.Length <> 0 Then
                 txtCSTIcms.Text = txtCSTIcms.Text.Replace(Chr(34), "").Trim
                 _SqlC100 += " and a.C170_CST_ICMS = " & aspas(txtCSTIcms.Text)
