@@ -194,6 +194,7 @@ Public Class ArquivoCTE
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
+            Me.DataSet = New DataSet
             dtAdapter.Fill(DataSet, "Tabela")
             DataGridView1.DataSource = DataSet
             DataGridView1.DataMember = "Tabela"
@@ -204,6 +205,8 @@ Public Class ArquivoCTE
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
     ''' <summary>
@@ -246,7 +249,11 @@ Public Class ArquivoCTE
             SQL += "e.CnpjCpf,"
             SQL += "e.RazaoSocial,"
             SQL += "e.ValorTotal,"
-            SQL += "n.CFOP,"
+            If Status <> "8" And Status <> "9" Then
+                SQL += "n.CFOP,"
+            Else
+                SQL += "CFOP = '',"
+            End If
             SQL += "e.NumeroNFE"
             SQL += ",e.ChaveAcessoNFE"
             SQL += ",e.SeqRecepcao"
@@ -265,11 +272,19 @@ Public Class ArquivoCTE
             SQL += ",e.MensagemResposta"
             SQL += ",e.DataHoraRecibo"
             SQL += ",e.ProtocoloSefaz"
-            SQL += ",n.CNPJCPFEmitente, e.RazaoSocialEmitente"
-            SQL += ",n.DataEntradaSaidaApuracao"
-            SQL += ",n.DataHoraImpSPED"
-            SQL += ",n.TudoCertoParaSPED"
-            SQL += ",n.UsuarioImpSPED"
+            If Status <> "8" And Status <> "9" Then
+                SQL += ",n.CNPJCPFEmitente, e.RazaoSocialEmitente"
+                SQL += ",n.DataEntradaSaidaApuracao"
+                SQL += ",n.DataHoraImpSPED"
+                SQL += ",n.TudoCertoParaSPED"
+                SQL += ",n.UsuarioImpSPED"
+            Else
+                SQL += ",e.CNPJCPFEmitente, e.RazaoSocialEmitente"
+                SQL += ",DataEntradaSaidaApuracao = convert(datetime, null)"
+                SQL += ",DataHoraImpSPED = convert(datetime, null)"
+                SQL += ",TudoCertoParaSPED = convert(varchar, null)"
+                SQL += ",UsuarioImpSPED = convert(varchar, null)"
+            End If
             If MySettingsNotaFiscalSQL = "S" Then
                 SQL += " from RFDNFE e with (nolock)"
             Else
@@ -344,11 +359,11 @@ Public Class ArquivoCTE
 
             End If
 
-            ' "S" filters on the name in TORROREXNota1 and "E" on the issuer name. Any other
-            ' direction ignores this filter.
+            ' "S" filters on the recipient name and "E" on the issuer name. Any other direction
+            ' ignores this filter.
             If FiltroRazaoSocial.Trim.Length <> 0 Then
                 If TipoMovimento = "S" Then
-                    SQL += " and n.RazaoSocial like '" + FiltroRazaoSocial.Replace("'", "''").Replace("*", "%") + "'"
+                    SQL += " and e.RazaoSocial like '" + FiltroRazaoSocial.Replace("'", "''").Replace("*", "%") + "'"
                 ElseIf TipoMovimento = "E" Then
                     SQL += " and e.RazaoSocialEmitente like '" + FiltroRazaoSocial.Replace("'", "''").Replace("*", "%") + "'"
                 End If
@@ -356,13 +371,13 @@ Public Class ArquivoCTE
 
             If DataInicio.Trim.Length <> 0 Or DataFinal.Trim.Length <> 0 Then
                 ' Outside screen 08, or for status G, dates go through Funcoes.SQLDate. Otherwise
-                ' TipoData "E" uses the emission date, and any other value uses the apuração date,
-                ' falling back to emission.
+                ' TipoData "E" (and statuses 8 and 9, which have no n) uses the emission date, and any
+                ' other value uses the apuração date, falling back to emission.
                 If ChamadoTela08IntegracaoFiscal = False Or Status = "G" Then
                     SQL += " and e.DataEmissao >= " + Funcoes.SQLDate(DataInicio, MySettingsNotaFiscalSQL, "date")
                     SQL += " and e.DataEmissao <= " + Funcoes.SQLDate(DataFinal, MySettingsNotaFiscalSQL, "date")
                 Else
-                    If TipoData = "E" Then
+                    If TipoData = "E" Or Status = "8" Or Status = "9" Then
                         SQL += " and e.DataEmissao >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
                         SQL += " and e.DataEmissao <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd"))
                     Else
@@ -493,8 +508,12 @@ Public Class ArquivoCTE
 
             SQL += " where e.CaixaEntrada = " & Funcoes.aspas(MySettingsCaixaEntradaCorrente)
 
-            SQL += " AND isnull(convert(DATE, e.DataEntradaSaidaApuracao),convert(DATE, e.DataEmissao)) >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
-            SQL += " AND isnull(convert(DATE, e.DataEntradaSaidaApuracao),convert(DATE, e.DataEmissao)) <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd"))
+            If DataInicio.Trim.Length <> 0 Then
+                SQL += " AND isnull(convert(DATE, e.DataEntradaSaidaApuracao),convert(DATE, e.DataEmissao)) >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
+            End If
+            If DataFinal.Trim.Length <> 0 Then
+                SQL += " AND isnull(convert(DATE, e.DataEntradaSaidaApuracao),convert(DATE, e.DataEmissao)) <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd"))
+            End If
             If TipoMovimento.Trim.Length <> 0 Then
                 If TipoMovimento = "S" Then 'Emitidas
                     SQL += " and e.CaixaEntrada = e.CNPJCPFEmitente"
@@ -561,8 +580,12 @@ Public Class ArquivoCTE
 
 
             SQL += " where e.CaixaEntrada = " & Funcoes.aspas(MySettingsCaixaEntradaCorrente)
-            SQL += " AND e.DataHoraEmissao >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
-            SQL += " AND e.DataHoraEmissao <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd"))
+            If DataInicio.Trim.Length <> 0 Then
+                SQL += " AND e.DataHoraEmissao >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
+            End If
+            If DataFinal.Trim.Length <> 0 Then
+                SQL += " AND convert(DATE, e.DataHoraEmissao) <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd"))
+            End If
 
             If TipoMovimento.Trim.Length <> 0 Then
                 If TipoMovimento = "S" Then 'Emitidas
