@@ -1100,14 +1100,14 @@ Public Class ArquivoNF1
                     dr("IndTot") = RS("IndTot").ToString.Trim
                     dr("ModBCST") = RS("ModBCST").ToString.Trim
                     dr("pDirf") = RS("pDirf").ToString.Trim
-                    dr("vBCFCPSTRet") = RS("vBCFCPSTRet").ToString.Trim
-                    dr("pFCPSTRet") = RS("pFCPSTRet").ToString.Trim
-                    dr("vFCPSTRet") = RS("vFCPSTRet").ToString.Trim
+                    If Not NFP Then dr("vBCFCPSTRet") = RS("vBCFCPSTRet").ToString.Trim
+                    If Not NFP Then dr("pFCPSTRet") = RS("pFCPSTRet").ToString.Trim
+                    If Not NFP Then dr("vFCPSTRet") = RS("vFCPSTRet").ToString.Trim
                     dr("ICMSPart") = RS("ICMSPart").ToString.Trim
                     dr("vBCSTDest") = RS("vBCSTDest").ToString.Trim
 
                     dr("vICMSSTDest") = RS("vICMSSTDest").ToString.Trim
-                    dr("vICMSDeson") = RS("vICMSDeson").ToString.Trim
+                    If Not NFP Then dr("vICMSDeson") = RS("vICMSDeson").ToString.Trim
                     If ComRegrasConversao And TipoEntrada Then
                         dr("UsoNFEntrada") = Funcoes.ParseCharXML(RS("UsoNFEntrada").ToString.Trim, Trocar)
                         If dr("UsoNFEntrada").ToString.Trim.Length = 0 Then dr("UsoNFEntrada") = DefaulUsoNFEntrada
@@ -1143,7 +1143,7 @@ Public Class ArquivoNF1
                             AliqCofins = Format(Val(RS("AliqCOFINSProduto").ToString.Trim.Replace(",", ".")), "000.0000").Replace(",", ".")
                         End If
 
-                        If Not OrigemMercadoria = "0" And UsoNF = "4" Then
+                        If Not dr("OrigemMercadoria").ToString.Trim = "0" And UsoNF = "4" Then
                             BaseCalculoPisCofins = Format(Val(dr("ValorCOFINS").ToString.Trim.Replace(",", ".")) / Val(AliqCofins.Trim.Replace(",", ".")) * 100, "00000000000.00").Replace(",", ".")
                             dr("PIS") = Format(Val(aliqPis.Replace(",", ".")), "###########0.0000")
                             dr("ValorPIS") = Format(Val(BaseCalculoPisCofins.Trim.Replace(",", ".")) * Val(aliqPis.Trim.Replace(",", ".")) / 100, "00000000000.00").Replace(",", ".")
@@ -1236,7 +1236,7 @@ Public Class ArquivoNF1
             ValorICMSSubsFCP = Format(Val(ValorICMSSubsFCP.ToString.Replace(",", ".")), "###########0.00")
 
             If ComRegrasConversao And TipoEntrada Then
-                CFOP = DataSetItens.Tables(0).Rows(0).Item("CFOPItem").ToString().Trim()
+                If DataSetItens.Tables.Count > 0 AndAlso DataSetItens.Tables(0).Rows.Count > 0 Then CFOP = DataSetItens.Tables(0).Rows(0).Item("CFOPItem").ToString().Trim()
 
                 If ModeloDocumentoNFe And GridMedicamento Then
                     Dim Tab As New DataTable("TabTanques")
@@ -1636,7 +1636,7 @@ Public Class ArquivoNF1
                 PosicaoStr = DataTableItens.Rows.Item(Indice).Item("infAdProd").ToString.IndexOf("Val.Aprox.Tributos R$")
                 PedacoStr = Mid(DataTableItens.Rows.Item(Indice).Item("infAdProd").ToString, PosicaoStr + 1, 100)
                 PedacoStr = PedacoStr.Replace("Val.Aprox.Tributos R$", "")
-                PedacoStr2 = Mid(PedacoStr, 1, PedacoStr.IndexOf("(Ind.Apl"))
+                PedacoStr2 = Mid(PedacoStr, 1, Math.Max(PedacoStr.IndexOf("(Ind.Apl"), 0))
                 Valor = Format(Val(Valor.Replace(",", ".")) + Val(PedacoStr2.TrimEnd.TrimStart.Replace(",", ".")), "#0.00")
             End If
         Next
