@@ -438,13 +438,13 @@ Public Class ArquivoNF3e
 
                 ' These fields are assigned only when the column is not NULL; otherwise the
                 ' earlier value, empty by default, stays.
-                If Not IsDBNull(RS.Item("DataHoraGravacao")) Then DataHoraGravacao = Format(RS.Item("DataHoraGravacao"), "dd/MM/yyyy hh:mm:ss")
-                If Not IsDBNull(RS.Item("DataHoraImpSPED")) Then DataHoraImpSPED = Format(RS.Item("DataHoraImpSPED"), "dd/MM/yyyy hh:mm:ss")
+                If Not IsDBNull(RS.Item("DataHoraGravacao")) Then DataHoraGravacao = Format(RS.Item("DataHoraGravacao"), "dd/MM/yyyy HH:mm:ss")
+                If Not IsDBNull(RS.Item("DataHoraImpSPED")) Then DataHoraImpSPED = Format(RS.Item("DataHoraImpSPED"), "dd/MM/yyyy HH:mm:ss")
 
 
                 UsuarioImpSPED = RS.Item("UsuarioImpSPED").ToString.Trim
 
-                If Not IsDBNull(RS.Item("DataHoraUltimaExclusaoSPED")) Then DataHoraUltimaExclusaoSPED = Format(RS.Item("DataHoraUltimaExclusaoSPED"), "dd/MM/yyyy hh:mm:ss")
+                If Not IsDBNull(RS.Item("DataHoraUltimaExclusaoSPED")) Then DataHoraUltimaExclusaoSPED = Format(RS.Item("DataHoraUltimaExclusaoSPED"), "dd/MM/yyyy HH:mm:ss")
                 ' The header reader must be closed before the items query runs on the same command
                 ' and connection, because a connection takes one open reader at a time.
                 RS.Close()
@@ -1405,7 +1405,7 @@ Public Class ArquivoNF3e
 
             SQL += " where e.CaixaEntrada = " & Funcoes.aspas(MySettingsCaixaEntradaCorrente)
             SQL += " AND e.DataHoraEmissao >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
-            SQL += " AND e.DataHoraEmissao <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd"))
+            SQL += " AND e.DataHoraEmissao <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd 23:59:59"))
 
             ' "S" keeps invoices issued by the inbox itself and "E" keeps invoices from other
             ' emitters. Any other value adds no direction condition.
@@ -1428,6 +1428,7 @@ Public Class ArquivoNF3e
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
 
+            DataSet.Clear()
             dtAdapter.Fill(DataSet, "Tabela")
             DataGridView1.DataSource = DataSet
             DataGridView1.DataMember = "Tabela"
