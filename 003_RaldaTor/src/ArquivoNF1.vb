@@ -444,6 +444,8 @@ Public Class ArquivoNF1
                     DataEntradaSaida = "__/__/____"
                 End If
 
+                TipoEntrada = False
+                TipoSaida = False
                 If RS("TipoEntrada").ToString.Trim = "X" Then
                     TipoEntrada = True
                 ElseIf RS("TipoSaida").ToString.Trim = "X" Then

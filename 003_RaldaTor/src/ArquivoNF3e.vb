@@ -333,9 +333,10 @@ Public Class ArquivoNF3e
                 DataHoraEmissao = Format(RS.Item("DataHoraEmissao"), "dd/MM/yyyy")
                 FinalidadeNF3e = RS.Item("FinalidadeNF3e").ToString.Trim
 
-                ' These flags are only ever set to True here. TipoSaida is read only when
-                ' TipoEntrada is not "X". A value left True by an earlier load on the same
-                ' instance stays True.
+                ' TipoSaida is read only when TipoEntrada is not "X". Both flags are cleared first,
+                ' so values from an earlier load on the same instance do not carry over.
+                TipoEntrada = False
+                TipoSaida = False
                 If RS.Item("TipoEntrada").ToString.Trim = "X" Then
                     TipoEntrada = True
                 Else

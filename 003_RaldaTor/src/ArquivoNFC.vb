@@ -609,8 +609,10 @@ Public Class ArquivoNFC
 
                 DataEmissao = Format(RS("DataEmissao"), "dd/MM/yyyy")
 
-                ' Entry takes precedence when both columns are marked. This code only ever sets
-                ' these flags to True.
+                ' Entry takes precedence when both columns are marked. Both flags are cleared
+                ' first, so values from an earlier load do not carry over.
+                TipoEntrada = False
+                TipoSaida = False
                 If RS("TipoEntrada").ToString.Trim = "X" Then
                     TipoEntrada = True
                 ElseIf RS("TipoSaida").ToString.Trim = "X" Then

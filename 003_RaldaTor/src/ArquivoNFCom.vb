@@ -348,7 +348,9 @@ Public Class ArquivoNFCom
                 Me.Serie = RS("Serie").ToString.Trim()
                 Me.Status = RS("Status").ToString.Trim()
                 ' Entry takes precedence: TipoSaida is only examined when TipoEntrada is not "X".
-                ' Neither flag is set back to False here, so both should be False before the call.
+                ' Both flags are cleared first, so values from an earlier load do not carry over.
+                Me.TipoEntrada = False
+                Me.TipoSaida = False
                 If RS("TipoEntrada").ToString.Trim() = "X" Then
                     Me.TipoEntrada = True
                 ElseIf RS("TipoSaida").ToString.Trim() = "X" Then
