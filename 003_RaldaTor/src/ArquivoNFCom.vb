@@ -357,14 +357,14 @@ Public Class ArquivoNFCom
                     Me.TipoSaida = True
                 End If
 
-                Me.DataHoraEmissao = Format(RS("DataHoraEmissao"), "dd/MM/yyyy hh:mm:ss")
+                Me.DataHoraEmissao = Format(RS("DataHoraEmissao"), "dd/MM/yyyy HH:mm:ss")
                 Me.FinalidadeNFCom = RS("FinalidadeNFCom").ToString.Trim()
                 Me.TipoFaturamentoNFCom = RS("TipoFaturamentoNFCom").ToString.Trim()
                 Me.IndicadorServicoPrePago = RS("IndicadorServicoPrePago").ToString.Trim()
                 ' Like the other IsDBNull-guarded dates below, these fields are left untouched
                 ' when the column is null, so a reused instance keeps the earlier invoice's value.
                 If Not IsDBNull(RS("DataHoraContingencia")) Then
-                    Me.DataHoraContingencia = Format(RS("DataHoraContingencia"), "dd/MM/yyyy hh:mm:ss")
+                    Me.DataHoraContingencia = Format(RS("DataHoraContingencia"), "dd/MM/yyyy HH:mm:ss")
                     Me.JustificativaContingencia = RS("JustificativaContingencia").ToString.Trim()
                 End If
 
@@ -463,10 +463,10 @@ Public Class ArquivoNFCom
                 Me.ObsContribuinte4 = RS("ObsContribuinte4").ToString.Trim()
                 Me.ObsContribuinte5 = RS("ObsContribuinte5").ToString.Trim()
 
-                If Not IsDBNull(RS("DataHoraGravacao")) Then Me.DataHoraGravacao = Format(RS("DataHoraGravacao"), "dd/MM/yyyy hh:mm:ss")
-                If Not IsDBNull(RS("DataHoraImpSPED")) Then Me.DataHoraImpSPED = Format(RS("DataHoraImpSPED"), "dd/MM/yyyy hh:mm:ss")
+                If Not IsDBNull(RS("DataHoraGravacao")) Then Me.DataHoraGravacao = Format(RS("DataHoraGravacao"), "dd/MM/yyyy HH:mm:ss")
+                If Not IsDBNull(RS("DataHoraImpSPED")) Then Me.DataHoraImpSPED = Format(RS("DataHoraImpSPED"), "dd/MM/yyyy HH:mm:ss")
                 Me.UsuarioImpSPED = RS("UsuarioImpSPED").ToString.Trim()
-                If Not IsDBNull(RS("DataHoraUltimaExclusaoSPED")) Then Me.DataHoraUltimaExclusaoSPED = Format(RS("DataHoraUltimaExclusaoSPED"), "dd/MM/yyyy hh:mm:ss")
+                If Not IsDBNull(RS("DataHoraUltimaExclusaoSPED")) Then Me.DataHoraUltimaExclusaoSPED = Format(RS("DataHoraUltimaExclusaoSPED"), "dd/MM/yyyy HH:mm:ss")
 
                 ' The header reader must be closed before the item query runs, because ADO.NET
                 ' allows only one open reader on the command at a time.
@@ -639,7 +639,7 @@ Public Class ArquivoNFCom
         DataGridItens.Columns.Add("CodigoProduto", "Codigo")
         DataGridItens.Columns("CodigoProduto").DataPropertyName = "CodigoProduto"
         DataGridItens.Columns.Add("Descricao", "Descrição")
-        DataGridItens.Columns("Descricao").DataPropertyName = "Descrição"
+        DataGridItens.Columns("Descricao").DataPropertyName = "Descricao"
         DataGridItens.Columns.Add("CodigoClassificacao", "Classificação")
         DataGridItens.Columns("CodigoClassificacao").DataPropertyName = "CodigoClassificacao"
         DataGridItens.Columns.Add("CFOPItem", "CFOP")
@@ -702,13 +702,13 @@ Public Class ArquivoNFCom
 
         Dim CmbIndSN As New DataGridViewComboBoxColumn
         Me.CriaComboIndicacaoSimplesNacional(CmbIndSN, Nothing)
-        CmbIndSN.Name = "cmbIndSN"
+        CmbIndSN.Name = "indSN"
         CmbIndSN.HeaderText = "Contribuinte é Simples Nacional"
         CmbIndSN.DisplayMember = "getText"
         CmbIndSN.ValueMember = "getValue"
-        CmbIndSN.DataPropertyName = "cmbIndSN"
+        CmbIndSN.DataPropertyName = "indSN"
         DataGridItens.Columns.Add(CmbIndSN)
-        DataGridItens.Columns("cmbIndSN").DataPropertyName = "cmbIndSN"
+        DataGridItens.Columns("indSN").DataPropertyName = "indSN"
 
         DataGridItens.Columns.Add("UFDestino", "UF Dest.")
         DataGridItens.Columns("UFDestino").DataPropertyName = "UFDestino"
@@ -1077,6 +1077,7 @@ Public Class ArquivoNFCom
 
             Me.cmd.CommandText = SQL
             dtAdapter.SelectCommand = Me.cmd
+            DataSet.Clear()
             dtAdapter.Fill(DataSet, "Tabela")
             DataGridView1.DataSource = DataSet
             DataGridView1.DataMember = "Tabela"

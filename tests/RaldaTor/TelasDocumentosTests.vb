@@ -103,4 +103,24 @@ Public Class TelasDocumentosTests
         Tela.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub NFCom_GradeDeItensMostraDescricaoEIndicadorSimples()
+        ' As the screen's click on a note: the item grid's columns, the items bound, then its layout.
+        Dim Nota = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(RaldaTor.ArquivoNFCom)), RaldaTor.ArquivoNFCom)
+        Using Tela As New RaldaTor.frmNFCom
+            Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridItens")
+            Grade.AutoGenerateColumns = False
+            Grade.BindingContext = New BindingContext
+            Nota.CriaColunasDataGridItens(Grade)
+            Dim Itens As New DataTable("TabItens")
+            Itens.Columns.Add("Descricao")
+            Itens.Columns.Add("indSN")
+            Itens.Rows.Add("PLANO INTERNET 100MB", "1")
+            Grade.DataSource = Itens
+            Tela.GetType().GetMethod("FormataDataGridItens", Privado).Invoke(Tela, Nothing)
+            Assert.Equal("PLANO INTERNET 100MB", Grade.Rows(0).Cells("Descricao").Value)
+            Assert.Equal("1", Grade.Rows(0).Cells("indSN").Value)
+        End Using
+    End Sub
+
 End Class
