@@ -734,7 +734,7 @@ Public Class ArquivoNFE
             SQL += "e.CnpjCpf,"
             SQL += "e.RazaoSocial,"
             SQL += "e.ValorTotal,"
-            SQL += "n.CFOP,"
+            SQL += If(Status = "8" Or Status = "9", "'' AS CFOP,", "n.CFOP,")
             SQL += "e.NumeroNFE"
             If Status = "2" Or
                Status = "3" Or
@@ -893,7 +893,7 @@ Public Class ArquivoNFE
             End If
 
             ' "0" means no usage filter.
-            If FiltroTipoUso <> "0" Then
+            If FiltroTipoUso <> "0" And Status <> "8" And Status <> "9" Then
                 SQL += " and exists (select 1 from TORROREXNota1Item i with (nolock)"
                 SQL += " where i.CaixaEntrada = n.CaixaEntrada"
                 SQL += " and i.CNPJCPFEmitente = n.CNPJCPFEmitente"
@@ -943,7 +943,7 @@ Public Class ArquivoNFE
             End If
             If Not FiltroRazaoSocial.Trim.Length = 0 Then
                 If TipoMovimento = "S" Then
-                    SQL += " and n.RazaoSocial like '" & FiltroRazaoSocial.Replace("*", "%").Replace("'", "''") & "'"
+                    SQL += " and e.RazaoSocial like '" & FiltroRazaoSocial.Replace("*", "%").Replace("'", "''") & "'"
                 ElseIf TipoMovimento = "E" Then
                     SQL += " and e.RazaoSocialEmitente like '" & FiltroRazaoSocial.Replace("*", "%").Replace("'", "''") & "'"
                 End If
@@ -956,9 +956,9 @@ Public Class ArquivoNFE
                     SQL += " and e.DataEmissao >= " & Funcoes.SQLDate(DataInicio, MySettingsNotaFiscalSQL, "date")
                     SQL += " and e.DataEmissao <= " & Funcoes.SQLDate(DataFinal, MySettingsNotaFiscalSQL, "date")
                 Else
-                    ' "E" filters by emission date. Otherwise the filter uses the assessment date,
-                    ' falling back to emission.
-                    If TipoData = "E" Then
+                    ' "E", and statuses 8 and 9, which have no n, filter by emission date. Otherwise
+                    ' the filter uses the assessment date, falling back to emission.
+                    If TipoData = "E" Or Status = "8" Or Status = "9" Then
                         SQL += " and e.DataEmissao >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
                         SQL += " and e.DataEmissao <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd"))
                     Else
@@ -1215,7 +1215,7 @@ Public Class ArquivoNFE
             MsgFinal += vbCrLf & vbCrLf & "Verifique se Outros XMLs foram Gerados"
             Dim frm As New frmMsg
             frm.TituloTela = "Erros na Exportação de XML"
-            frm.Texto = MsgErro
+            frm.Texto = MsgFinal
             frm.ShowDialog()
         End If
 
