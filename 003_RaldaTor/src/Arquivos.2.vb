@@ -131,6 +131,9 @@ Partial Public Class Arquivos
             ' Outros Erros Genericos do Programa
             MsgBox(ex.Message, vbCritical, "MENSAGEM")
             Exit Function
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         LerConteudoArquivo = True
@@ -221,6 +224,8 @@ Partial Public Class Arquivos
             If Not (objTran Is Nothing) Then objTran.Rollback()
             MsgBox(Msg, vbCritical, "MENSAGEM")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         AtualizaCPF = True
@@ -294,6 +299,8 @@ Partial Public Class Arquivos
             If Not (objTran Is Nothing) Then objTran.Rollback()
             MsgBox(Msg, vbCritical, "MENSAGEM")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         ManutencaoECF = True
@@ -384,6 +391,8 @@ Partial Public Class Arquivos
             ' Outros Erros Genericos do Programa
             MsgBox(ex.Message, vbCritical, "MENSAGEM")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         PesquisaCPFCupom = True
