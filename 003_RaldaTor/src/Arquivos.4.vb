@@ -82,6 +82,7 @@ Partial Public Class Arquivos
         '
         Try
             '
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then DB.Open()
             ' The log insert, both deletes and the audit delete share one transaction, so they are
             ' kept or undone together.
@@ -219,16 +220,18 @@ Partial Public Class Arquivos
             Dim Mensagem As String = ex.Message
             If Not objTran Is Nothing Then
                 objTran.Rollback()
-                MsgBox("Aviso do Banco de Dados: " & Mensagem, MsgBoxStyle.Critical, "MENSAGEM")
             End If
+            MsgBox("Aviso do Banco de Dados: " & Mensagem, MsgBoxStyle.Critical, "MENSAGEM")
         Catch ex As Exception
             Dim Mensagem As String = ex.Message
             If Not objTran Is Nothing Then
                 objTran.Rollback()
-                MsgBox(Mensagem, MsgBoxStyle.Critical, "MENSAGEM")
             End If
+            MsgBox(Mensagem, MsgBoxStyle.Critical, "MENSAGEM")
         Finally
             cmd.Parameters.Clear()
+            cmd.Transaction = Nothing
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         '
         Return Retorno
