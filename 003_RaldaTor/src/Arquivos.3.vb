@@ -135,6 +135,8 @@ Partial Public Class Arquivos
         Catch excp As Exception
             MsgBox(excp.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
 

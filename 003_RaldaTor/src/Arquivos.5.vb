@@ -220,6 +220,10 @@ Partial Public Class Arquivos
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
+        Finally
+
+            If DB.State = ConnectionState.Open Then DB.Close()
+
         End Try
 
         Return bRetorno
@@ -264,6 +268,10 @@ Partial Public Class Arquivos
             If Not objTran Is Nothing Then objTran.Rollback()
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+
+        Finally
+
+            If DB.State = ConnectionState.Open Then DB.Close()
 
         End Try
 

@@ -83,6 +83,8 @@ Partial Public Class Arquivos
             End If
             MsgBox(MensagemErro, MsgBoxStyle.Critical, "MENSAGEM")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         ' This is reached only when neither catch ran, so True means the commit succeeded.
         ManutencaoSAT = True
