@@ -136,7 +136,7 @@ Partial Public Class Arquivos
 
                 ' The new rate is parsed the same way as cf. A value with no "T" gives a 0 rate
                 ' and a 0.00 tax.
-                If Me.RS.Item("ConteudoAtual").ToString.Split("T").Count > 1 And Me.RS.Item("ConteudoAnterior").ToString.Trim <> "Can-T" Then
+                If Me.RS.Item("ConteudoAtual").ToString.Split("T").Count > 1 And Me.RS.Item("ConteudoAtual").ToString.Trim <> "Can-T" Then
                     al = CDec(Me.RS.Item("ConteudoAtual").ToString.Split("T")(1) / 100)
                 Else
                     al = 0
@@ -155,8 +155,8 @@ Partial Public Class Arquivos
                 inforow.DescricaoProduto = DescricaoProduto
                 ' The rate is divided by 100 again to make a fraction: ValorItem 50.00 at a rate
                 ' of 18 gives 50.00 * 0.18 = 9.00.
-                inforow.ImpostoAnterior = Format(Val(Me.RS.Item("ValorItem").ToString) * Val((cf / 100)), "#0.00")
-                inforow.ImpostoAtual = Format(Val(Me.RS.Item("ValorItem").ToString) * Val((al / 100)), "#0.00")
+                inforow.ImpostoAnterior = Format(CDec(Me.RS.Item("ValorItem").ToString) * (cf / 100), "#0.00")
+                inforow.ImpostoAtual = Format(CDec(Me.RS.Item("ValorItem").ToString) * (al / 100), "#0.00")
 
                 inforow.ConteudoAnterior = Me.RS.Item("ConteudoAnterior").ToString
                 inforow.ConteudoAtual = Me.RS.Item("ConteudoAtual").ToString
