@@ -149,6 +149,7 @@ Partial Public Class Arquivos
         Dim Msg As String
 
         Try
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then DB.Open()
             ' Abre a Transação 
             objTran = DB.BeginTransaction()
@@ -240,6 +241,7 @@ Partial Public Class Arquivos
         Dim Msg As String
 
         Try
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then DB.Open()
             ' Abre a Transação 
             objTran = DB.BeginTransaction()

@@ -219,6 +219,7 @@ Partial Public Class Arquivos
     Public Function salvarPISCOFINS(ByVal Excluir As String) As Boolean
 
         salvarPISCOFINS = False
+        objTran = Nothing
 
         Try
 
@@ -300,6 +301,7 @@ Partial Public Class Arquivos
     Public Function SalvarContaServicos(ByVal Excluir As String) As Boolean
 
         SalvarContaServicos = False
+        objTran = Nothing
 
         Try
 
