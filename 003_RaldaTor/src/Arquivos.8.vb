@@ -7,6 +7,7 @@ Partial Public Class Arquivos
     Public Function ManutencaoSAT(ByVal Status As String) As Boolean
         ManutencaoSAT = False
         Try
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then
                 DB.Open()
             End If
@@ -174,7 +175,7 @@ Partial Public Class Arquivos
                 Quebras = "ATENÇÃO! Foram encontradas as seguintes quebras de sequencial: "
                 Quebras = Quebras & "DATA - SAT - FAIXA AUSENTE: "
                 For i As Integer = 0 To DataSet.Tables(0).Rows.Count - 1
-                    Quebras = Quebras & DataSet.Tables(0).Rows(i).Item("DataEmissao") & "-" & DataSet.Tables(0).Rows(i).Item("nserieSAT") & "-" & DataSet.Tables(0).Rows(i).Item("FaixasAusentes")
+                    Quebras = Quebras & vbCrLf & DataSet.Tables(0).Rows(i).Item("DataEmissao") & "-" & DataSet.Tables(0).Rows(i).Item("nserieSAT") & "-" & DataSet.Tables(0).Rows(i).Item("FaixasAusentes")
                 Next
             End If
 
@@ -276,6 +277,8 @@ Partial Public Class Arquivos
             MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
