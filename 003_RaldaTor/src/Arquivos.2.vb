@@ -381,6 +381,7 @@ Partial Public Class Arquivos
             ' Libera Database
             If DB.State = ConnectionState.Open Then DB.Close()
             ' Liga a tabela no DataSet e no DataGrid
+            DataSet = New DataSet
             DataSet.Tables.Add(DataTable)
             DataGridView1.DataSource = DataSet
             DataGridView1.DataMember = "Tabela"

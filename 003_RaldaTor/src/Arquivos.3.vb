@@ -125,8 +125,8 @@ Partial Public Class Arquivos
             End If
 
 
-            ' Adding a second table named "Tabela" throws, so DataSet must exist and must not
-            ' already hold one.
+            ' A new DataSet each call: adding a second table named "Tabela" to the kept one throws.
+            DataSet = New DataSet
             DataSet.Tables.Add(dataTable)
             DataGridView1.DataSource = DataSet
             DataGridView1.DataMember = "Tabela"

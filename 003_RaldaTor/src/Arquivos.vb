@@ -334,6 +334,7 @@ Partial Public Class Arquivos
             ' Closing DB ends the session, which drops #t and #t2.
             If DB.State = ConnectionState.Open Then DB.Close()
 
+            DataSet = New DataSet
             DataSet.Tables.Add(DataTable)
             DataGridView1.DataSource = DataSet
             DataGridView1.DataMember = "Tabela"
@@ -346,6 +347,9 @@ Partial Public Class Arquivos
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
 
             Exit Sub
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
@@ -425,6 +429,8 @@ Partial Public Class Arquivos
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Exit Function
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
         AtualizaProtocolo = True
 
