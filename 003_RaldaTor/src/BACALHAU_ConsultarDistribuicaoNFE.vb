@@ -150,6 +150,7 @@ Public Class BACALHAU_ConsultarDistribuicaoNFE
                 oledbConn.Open()
             End If
 
+            Try
             Funcoes.GravaLogOperacao("", "", "Iniciando Processamento Consulta das Chaves para o Destinatarios do Centralizador: " & DB, ArquivoLogOperacao)
             GravarDBALogOperacaoManutencao(connectionstringdba, ArquivoLogOperacao, "JOB_WSDistribuicaoNFE", DB, "Iniciando Processamento Consulta das Chaves para o Destinatarios do Centralizador: " & DB & " - Origem: RFDJob")
 
@@ -235,8 +236,9 @@ Public Class BACALHAU_ConsultarDistribuicaoNFE
                     TdrPesquisaNFES.Close()
 
                     ' The computed NSU is only a default. Whatever the operator enters replaces
-                    ' it, and Cancel returns an empty string, which is then used as the NSU.
+                    ' it, and Cancel (an empty string) skips this inbox.
                     Dim valor As String = InputBox("Insira o NSU que sera usado na busca:", "NSU", UltNSURec)
+                    If valor = "" Then Continue For
                     UltNSURec = valor
 
                     ' The dialog is modal, so the query starts only after the operator closes it.
@@ -302,10 +304,12 @@ Public Class BACALHAU_ConsultarDistribuicaoNFE
 
             Next c
 
+            Finally
             ' Closing here is what allows the connection string to be reassigned for the next hub.
             If oledbConn.State = ConnectionState.Open Then
                 oledbConn.Close()
             End If
+            End Try
 
         Next i
 
