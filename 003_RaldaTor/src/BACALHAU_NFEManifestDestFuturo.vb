@@ -315,15 +315,15 @@ Public Class BACALHAU_NFEManifestDestFuturo
             If RS.Read Then
 
                 ' When the destination row exists but RFDNFE has no row for the key, the LEFT JOIN
-                ' yields nulls and these fields become empty strings. The fill-only-if-empty
-                ' update below then keeps whatever is already stored.
-                CNPJCPFEmitente = RS("CNPJCPFEmitente").ToString.Trim
+                ' yields nulls and the received values of these fields are kept. The
+                ' fill-only-if-empty update below then keeps whatever is already stored.
+                If Not RS("CNPJCPFEmitente").ToString.Trim.Length = 0 Then CNPJCPFEmitente = RS("CNPJCPFEmitente").ToString.Trim
                 StatusXMLGDFE = RS("Status").ToString.Trim
                 Serie = RS("Serie").ToString.Trim
                 Numero = RS("Numero").ToString.Trim
-                ValorTotal = RS("ValorTotal").ToString.Trim
-                RazaoSocialEmitente = RS("RazaoSocialEmitente").ToString.Trim
-                IEEmitente = RS("IEEmitente").ToString.Trim
+                If Not RS("ValorTotal").ToString.Trim.Length = 0 Then ValorTotal = RS("ValorTotal").ToString.Trim
+                If Not RS("RazaoSocialEmitente").ToString.Trim.Length = 0 Then RazaoSocialEmitente = RS("RazaoSocialEmitente").ToString.Trim
+                If Not RS("IEEmitente").ToString.Trim.Length = 0 Then IEEmitente = RS("IEEmitente").ToString.Trim
 
                 If Not RS("DataHoraGravacao").ToString.Trim.Length = 0 Then DataHoraGravacaoXMLGDFE = Format(CDate(RS("DataHoraGravacao").ToString.Trim), "yyyy/MM/dd HH:mm:ss")
 
@@ -745,7 +745,7 @@ Public Class BACALHAU_NFEManifestDestFuturo
 
         End If
 
-        ' This fixed file is both written to and read by the success check further down.
+        ' This fixed file receives a line for each key whose download passed the success check.
         Dim ArquivoLogOperacao As String = System.AppDomain.CurrentDomain.BaseDirectory + "LogOperacao\LOG_AdHoc_BACALAHAU.TXT"
         Dim DataHoraConsulta As String = Format(Now, "dd/MM/yyyy HH:mm:ss")
 
@@ -1023,6 +1023,11 @@ Public Class BACALHAU_NFEManifestDestFuturo
                         Dim RetornoProc39 As Boolean = False
                         Dim RetornoProc41 As Integer = 0
 
+                        ' The processing writes to the day's ad hoc log, which the success check
+                        ' below reads. It is emptied first, so only this key's lines count.
+                        Dim ArquivoLogOperacaoAdHoc As String = System.AppDomain.CurrentDomain.BaseDirectory + "LogOperacao\" & Format(Now, "ddMMyyyy") & "LOG_AdHoc.TXT"
+                        If System.IO.File.Exists(ArquivoLogOperacaoAdHoc) Then System.IO.File.Delete(ArquivoLogOperacaoAdHoc)
+
                         'Insere o XML no ZALSALIX
                         Dim ProcessarXML As New BACALHAU_ProcessarXML
                         ProcessarXML.ProcessaXMLNFe(pathCaixaEntradaXMLChaveAcessoNFE, "", False, "", "", RetornoProc06, RodandoLocalmenteTelveza, _
@@ -1039,12 +1044,10 @@ Public Class BACALHAU_NFEManifestDestFuturo
                             Exit Sub
                         End If
 
-                        Funcoes.GravaLogOperacao(ArquivoLogOperacao, CaixaEntrada, "Download da Chave de Acesso: " & ChaveAcessoNFE & "Feita com Sucesso!", "LOG_AdHoc_BACALAHAU.TXT")
-
                         'Verifica no Log se a Transmissão Foi Feita com Sucesso
-                        If System.IO.File.Exists(ArquivoLogOperacao) Then
+                        If System.IO.File.Exists(ArquivoLogOperacaoAdHoc) Then
                             Dim ComErro As Boolean = True
-                            Dim LeitorLog As New System.IO.StreamReader(ArquivoLogOperacao, True)
+                            Dim LeitorLog As New System.IO.StreamReader(ArquivoLogOperacaoAdHoc, True)
                             Do While Not LeitorLog.EndOfStream
                                 Dim LinhaLog As String = LeitorLog.ReadLine
                                 ' The match is case-insensitive, and any line anywhere in the file
@@ -1058,16 +1061,18 @@ Public Class BACALHAU_NFEManifestDestFuturo
 
                             If ComErro Then
                                 If Not lblStatusDownload Is Nothing Then
-                                    If MsgBox("Houve Erro(s) Na Transmissão do XML para o Centralizador e Log Abaixo Produzido pelo Robo pode ser visualizado" & vbNewLine & vbNewLine & ArquivoLogOperacao & vbNewLine & vbNewLine & "Deseja Visualizar Agora o Conteúdo?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.Yes Then
+                                    If MsgBox("Houve Erro(s) Na Transmissão do XML para o Centralizador e Log Abaixo Produzido pelo Robo pode ser visualizado" & vbNewLine & vbNewLine & ArquivoLogOperacaoAdHoc & vbNewLine & vbNewLine & "Deseja Visualizar Agora o Conteúdo?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.Yes Then
                                         Try
                                             ' With Wait True, Shell blocks until Notepad is
                                             ' closed, so the download waits for the user.
-                                            Shell("notepad " & ArquivoLogOperacao, AppWinStyle.MaximizedFocus, True)
+                                            Shell("notepad " & ArquivoLogOperacaoAdHoc, AppWinStyle.MaximizedFocus, True)
                                         Catch ex As Exception
                                             MsgBox("Erro Na Visualização do LOG: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
                                         End Try
                                     End If
                                 End If
+                            Else
+                                Funcoes.GravaLogOperacao(ArquivoLogOperacao, CaixaEntrada, "Download da Chave de Acesso: " & ChaveAcessoNFE & "Feita com Sucesso!", "LOG_AdHoc_BACALAHAU.TXT")
                             End If
                         End If
 
@@ -1398,11 +1403,12 @@ datalimite:
 
             End If
 
-            ' The log row and the inbox pointer RFDCaixaEntrada.UltNSURec are both updated here,
-            ' before any docZip of this page is processed. If processing a document below throws,
-            ' the pointer has already moved past this page, and the next run starting from the
-            ' stored pointer will not ask for those NSUs again.
-            Call GravarNFEConsultaDestLOG("A", ultNSUEnv, DataHoraConsulta, tpAmb, VersaoXMLResposta, versaoResposta, CodigoResposta, MensagemResposta, DataHoraResposta, UltNSURecRetorno, maxNSU, QtdeRet, UsuarioProcessamento)
+            ' The answer of this page is kept here. The log row and the inbox pointer
+            ' RFDCaixaEntrada.UltNSURec are updated only after every docZip of this page has been
+            ' processed, so a page that fails is requested again from the stored pointer.
+            Dim CodigoRespostaPagina As String = CodigoResposta
+            Dim MensagemRespostaPagina As String = MensagemResposta
+            Dim DataHoraRespostaPagina As String = DataHoraResposta
 
             '3 - Gravando na NFECONSULTADESTNSU as NFeS Localizadas para Processamento por Outros Programas
             'Baixa os XMLs Originais, Indicando Situação da Nota Recebida
@@ -1474,10 +1480,11 @@ datalimite:
                 'Load do Resultado Zipado (Que Já Vem Descomprimido) em XML
                 Dim xmlZipped = New XmlDocument
                 Try
-                    ' A document that does not parse is skipped silently. It gets no history row,
-                    ' and the pointer already covers it.
+                    ' A document that does not parse is skipped and written to the run log. It
+                    ' gets no history row.
                     xmlZipped.LoadXml(ZIPConvertido)
                 Catch ex As Exception
+                    Funcoes.GravaLogOperacao("", CaixaEntrada, "Documento do NSU " & NSU & " nao pode ser lido como XML - " & ex.Message, ArquivoLogOperacao)
                     GoTo PulaNSU
                 End Try
 
@@ -1832,7 +1839,7 @@ datalimite:
                         Next
 
 
-                        Dim NodeRetornoAutorizacao As XmlNode = Nodesprocevento.Item(0).ChildNodes.Item(1)
+                        Dim NodeRetornoAutorizacao As XmlNode = Nodesprocevento.Item(iEvento).ChildNodes.Item(1)
 
                         For iNodes As Integer = 0 To NodeRetornoAutorizacao.ChildNodes.Count - 1
 
@@ -1878,9 +1885,10 @@ datalimite:
                 End If
 
                 ' The XmlNodeList indexer returns Nothing for index 0 of an empty list, so
-                ' non-event documents leave stdProcXMLWeb empty.
+                ' non-event documents leave stdProcXMLWeb empty. The event XML is the last
+                ' procEventoNFe, the one that supplied the event fields above.
                 If Not Nodesprocevento(0) Is Nothing Then
-                    stdProcXMLWeb = Nodesprocevento(0).InnerXml.Trim
+                    stdProcXMLWeb = Nodesprocevento(Nodesprocevento.Count - 1).InnerXml.Trim
                 End If
 
                 'Grava Informações na tabela NFeConsultaDestNSU
@@ -1924,6 +1932,8 @@ PulaNSU:
             '-----------------------------------------------------------------------------------------------------------------------------------------------
 
             '================================================================================================================================
+            Call GravarNFEConsultaDestLOG("A", ultNSUEnv, DataHoraConsulta, tpAmb, VersaoXMLResposta, versaoResposta, CodigoRespostaPagina, MensagemRespostaPagina, DataHoraRespostaPagina, UltNSURecRetorno, maxNSU, QtdeRet, UsuarioProcessamento)
+
             UltNSURecRetornoProcessado = UltNSURecRetorno
 
             'Enquanto Houver NSU Maior que o Ultimo Retornado Consulta Novamente a Partir do Ultimo NSU Retornado
@@ -2053,7 +2063,7 @@ PulaNSU:
                 SQL += " when d.status = '8' then '-Ciência Duplicada'"
                 SQL += " end,"
 
-                SQL += "StatusAnt = d.StatusAnt + '-' + case"
+                SQL += "StatusAnt = d.StatusAnt + case"
                 SQL += " when d.StatusAnt = '1' then '-Não Manifestado'"
                 SQL += " when d.StatusAnt = '2' then '-Ciência da Operação'"
                 SQL += " when d.StatusAnt = '3' then '-Desconhecimento da Operação'"
@@ -2473,7 +2483,7 @@ PulaNSU:
                 If Not IgnorarDatas Then
 
                     SQL += " and d.DataEmissao >= " & Funcoes.aspas(Format(CDate(DataInicio), "yyyy/MM/dd"))
-                    SQL += " and d.DataEmissao <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd") & " 23:59")
+                    SQL += " and d.DataEmissao <= " & Funcoes.aspas(Format(CDate(DataFinal), "yyyy/MM/dd") & " 23:59:59")
 
                 End If
 
@@ -3023,10 +3033,12 @@ datalimite:
 
             End If
 
-            ' The log row and the inbox pointer RFDCaixaEntrada.UltNSURec are updated here, before
-            ' the docZip items are processed. A failure further down does not roll the pointer
-            ' back, so the documents of this page are not requested again from the stored pointer.
-            Call GravarNFEConsultaDestLOG("A", ultNSUEnv, DataHoraConsulta, tpAmb, VersaoXMLResposta, versaoResposta, CodigoResposta, MensagemResposta, DataHoraResposta, UltNSURecRetorno, maxNSU, QtdeRet, UsuarioProcessamento)
+            ' The answer of this page is kept here. The log row and the inbox pointer
+            ' RFDCaixaEntrada.UltNSURec are updated only after the docZip items are processed, so
+            ' the documents of a page that fails are requested again from the stored pointer.
+            Dim CodigoRespostaPagina As String = CodigoResposta
+            Dim MensagemRespostaPagina As String = MensagemResposta
+            Dim DataHoraRespostaPagina As String = DataHoraResposta
 
             '3 - Gravando na NFECONSULTADESTNSU as NFeS Localizadas para Processamento por Outros Programas
             'Baixa os XMLs Originais, Indicando Situação da Nota Recebida
@@ -3108,10 +3120,10 @@ datalimite:
                 'Load do Resultado Zipado (Que Já Vem Descomprimido) em XML
                 Dim xmlZipped = New XmlDocument
                 Try
-                    ' Unparseable content skips the NSU silently, and the pointer has already
-                    ' moved past it.
+                    ' Unparseable content skips the NSU, which is written to the run log.
                     xmlZipped.LoadXml(ZIPConvertido)
                 Catch ex As Exception
+                    Funcoes.GravaLogOperacao("", CaixaEntrada, "Documento do NSU " & NSU & " nao pode ser lido como XML - " & ex.Message, ArquivoLogOperacao)
                     GoTo PulaNSU
                 End Try
 
@@ -3329,10 +3341,9 @@ datalimite:
                             Dim RetornoProc26 As String = ""
                             Dim RetornoProc27 As String = ""
                             Dim RetornoProc28 As String = ""
-                            ' DataInicioEnvioXML is this method's own parameter. Clearing it here
-                            ' also switches off the first-consultation date skip further down for
-                            ' every later NSU of this run.
-                            DataInicioEnvioXML = ""
+                            ' A copy of DataInicioEnvioXML is handed to the processing, so the
+                            ' parameter keeps the date for the first-consultation skip further down.
+                            Dim RetornoProc30 As String = DataInicioEnvioXML
                             Dim RetornoProc31 As String = ""
                             Dim RetornoProc32 As String = ""
                             Dim RetornoProc33 As String = ""
@@ -3355,13 +3366,13 @@ datalimite:
                                                         RetornoProc08, RetornoProc09, RetornoProc10, RetornoProc11, RetornoProc12, RetornoProc13, _
                                                         RetornoProc14, RetornoProc15, RetornoProc16, RetornoProc17, "", _
                                                         RetornoProc19, RetornoProc20, RetornoProc21, RetornoProc22, RetornoProc23, RetornoProc24, _
-                                                        RetornoProc25, RetornoProc26, RetornoProc27, RetornoProc28, vUF, DataInicioEnvioXML, RetornoProc31, _
+                                                        RetornoProc25, RetornoProc26, RetornoProc27, RetornoProc28, vUF, RetornoProc30, RetornoProc31, _
                                                         RetornoProc32, RetornoProc33, RetornoProc34, RetornoProc35, RetornoProc36, RetornoProc37, _
                                                         RetornoProc38, RetornoProc39, False, RetornoProc41, "N")
 
                             ' Exit Sub stops the page without an exception. The remaining NSUs are
                             ' not processed, UltNSURecRetornoProcessado is not set, and no further
-                            ' page is requested. The inbox pointer was already advanced above.
+                            ' page is requested. The inbox pointer is not advanced for this page.
                             If ProcessarXML.BaseCentralizadorEmManutencao Then
                                 Exit Sub
                             End If
@@ -3534,7 +3545,7 @@ datalimite:
                         Next
 
 
-                        Dim NodeRetornoAutorizacao As XmlNode = Nodesprocevento.Item(0).ChildNodes.Item(1)
+                        Dim NodeRetornoAutorizacao As XmlNode = Nodesprocevento.Item(iEvento).ChildNodes.Item(1)
 
                         For iNodes As Integer = 0 To NodeRetornoAutorizacao.ChildNodes.Count - 1
 
@@ -3579,18 +3590,17 @@ datalimite:
 
                 End If
 
-                ' Only the first procEventoNFe is passed on as the event XML.
+                ' The last procEventoNFe, the one that supplied the event fields above, is
+                ' passed on as the event XML.
                 If Not Nodesprocevento(0) Is Nothing Then
-                    stdProcXMLWeb = Nodesprocevento(0).InnerXml.Trim
+                    stdProcXMLWeb = Nodesprocevento(Nodesprocevento.Count - 1).InnerXml.Trim
                 End If
 
                 'Grava Informações na tabela NFeConsultaDestNSU
                 '==============================================================================================================================================
                 'Na Primeira Consulta Ignora as Notas com Data de Emissão Anterior a Data de Contratação
                 If primeiraConsulta Then
-                    ' This is the same first-run skip as in ConsultarBaixaChavesNFEs. Once a
-                    ' procNFe has been inserted above, DataInicioEnvioXML is empty and this test
-                    ' no longer skips anything.
+                    ' This is the same first-run skip as in ConsultarBaixaChavesNFEs.
                     If IsDate(dhEmi) Then
                         If Not DataInicioEnvioXML.Trim.Length = 0 Then
                             If Format(CDate(dhEmi), "yyyyMMdd") < Format(CDate(DataInicioEnvioXML), "yyyyMMdd") Then
@@ -3631,6 +3641,8 @@ PulaNSU:
             '-----------------------------------------------------------------------------------------------------------------------------------------------
 
             '================================================================================================================================
+            Call GravarNFEConsultaDestLOG("A", ultNSUEnv, DataHoraConsulta, tpAmb, VersaoXMLResposta, versaoResposta, CodigoRespostaPagina, MensagemRespostaPagina, DataHoraRespostaPagina, UltNSURecRetorno, maxNSU, QtdeRet, UsuarioProcessamento)
+
             UltNSURecRetornoProcessado = UltNSURecRetorno
 
             'Enquanto Houver NSU Maior que o Ultimo Retornado Consulta Novamente a Partir do Ultimo NSU Retornado
