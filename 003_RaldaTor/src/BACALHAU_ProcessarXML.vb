@@ -238,10 +238,10 @@ Inicio:
                                         ' restart at Inicio picks them up as ordinary files.
                                         PathArquivoTemp = PathCaixaEntradaUpload & "\" & InnerXML & ".xml"
                                     Catch ex As Exception
-                                        ' "+" binds tighter than "&", so the position is added
-                                        ' before the string is built: the third file in the list
-                                        ' (index 2) gives CF_3.xml.
-                                        PathArquivoTemp = PathCaixaEntradaUpload & "\CF_" & NumeroArquivoZIP + 1 & ".xml"
+                                        ' "+" binds tighter than "&", so the positions are added
+                                        ' before the string is built: the first piece of the third
+                                        ' file in the list (index 2) gives CF_3_1.xml.
+                                        PathArquivoTemp = PathCaixaEntradaUpload & "\CF_" & NumeroArquivoZIP + 1 & "_" & NumeroCFe + 1 & ".xml"
                                     End Try
                                     Funcoes.GravaLogOperacao(CaixaEntrada, CNPJCPFEmitente, "Desmembrado Lote para Arquivo: " & PathArquivoTemp, ArquivoLogOperacao)
                                     Try
@@ -561,7 +561,7 @@ PULANDO_EMITENTE:
                                         Transmitir = "E"
                                         FlagOperacao = "P"
                                         GoTo EncerrandoArquivo
-                                    ElseIf objLeituraXML.nfeHeader.CodigoResposta.Trim <> "100" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "150" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "101" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "151" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "110" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "301" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "302" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "303" Then
+                                    ElseIf objLeituraXML.nfeHeader.CodigoResposta.Trim <> "100" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "150" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "101" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "151" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "110" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "301" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "302" And objLeituraXML.nfeHeader.CodigoResposta.Trim <> "303" And NumeroECF = "N" Then
                                         J = "Erro - XML não Não Possui Status da SEFAZ Válido no Protocolo Válido (valor lido na tag cStat=" & objLeituraXML.nfeHeader.CodigoResposta.Trim & ") - Emitente: " & CNPJEmitente & " - Destinatario: " & CNPJDestinatario
 
                                         If Not GravarLOGFaltandoProtocolo(ConnectionStringDBCentralizador, CNPJCPFEmitente, objLeituraXML.nfeHeader.CNPJCPFEmitente.Trim, objLeituraXML.nfeHeader.RazaoSocialEmitente, objLeituraXML.nfeHeader.NumeroNFE, objLeituraXML.nfeHeader.DataEmissao, objLeituraXML.nfeHeader.ChaveAcessoNFE, TipoXML, J, CaixaEntrada, ArquivoLogOperacao) Then
@@ -835,14 +835,14 @@ ProximoArquivo:
         parametroEntrada = parametroEntrada & "        <Metodo>EnviarArquivoXML</Metodo>" & vbCrLf
         parametroEntrada = parametroEntrada & "    </Servico>" & vbCrLf
         parametroEntrada = parametroEntrada & "    <Credencial>" & vbCrLf
-        parametroEntrada = parametroEntrada & "        <Centralizador>" & Centralizador & "</Centralizador>" & vbCrLf
-        parametroEntrada = parametroEntrada & "        <CaixaEntrada>" & CaixaEntrada & "</CaixaEntrada>" & vbCrLf
-        parametroEntrada = parametroEntrada & "        <CodigoAcesso>" & CodigoAcesso & "</CodigoAcesso>" & vbCrLf
+        parametroEntrada = parametroEntrada & "        <Centralizador>" & SecurityElement.Escape(Centralizador) & "</Centralizador>" & vbCrLf
+        parametroEntrada = parametroEntrada & "        <CaixaEntrada>" & SecurityElement.Escape(CaixaEntrada) & "</CaixaEntrada>" & vbCrLf
+        parametroEntrada = parametroEntrada & "        <CodigoAcesso>" & SecurityElement.Escape(CodigoAcesso) & "</CodigoAcesso>" & vbCrLf
         parametroEntrada = parametroEntrada & "    </Credencial>" & vbCrLf
         parametroEntrada = parametroEntrada & "    <ParametroEntrada>" & vbCrLf
-        parametroEntrada = parametroEntrada & "        <NomeArquivoXML>" & NomeArquivo & "</NomeArquivoXML>" & vbCrLf
-        parametroEntrada = parametroEntrada & "        <Modelo>" & Mid(ChaveAcessoNFE, 21, 2) & "</Modelo>" & vbCrLf
-        parametroEntrada = parametroEntrada & "        <ChaveAcessoXML>" & ChaveAcessoNFE & "</ChaveAcessoXML>" & vbCrLf
+        parametroEntrada = parametroEntrada & "        <NomeArquivoXML>" & SecurityElement.Escape(NomeArquivo) & "</NomeArquivoXML>" & vbCrLf
+        parametroEntrada = parametroEntrada & "        <Modelo>" & SecurityElement.Escape(Mid(ChaveAcessoNFE, 21, 2)) & "</Modelo>" & vbCrLf
+        parametroEntrada = parametroEntrada & "        <ChaveAcessoXML>" & SecurityElement.Escape(ChaveAcessoNFE) & "</ChaveAcessoXML>" & vbCrLf
         parametroEntrada = parametroEntrada & "    </ParametroEntrada>" & vbCrLf
         parametroEntrada = parametroEntrada & "</RFDWS>" & vbCrLf
         Return parametroEntrada
@@ -880,7 +880,7 @@ ProximoArquivo:
         Dim ObjCommandArcXML As New OleDbCommand
 
         Dim SQL As String = ""
-        Dim dr As OleDbDataReader
+        Dim dr As OleDbDataReader = Nothing
         Dim TratandoPrimaryKeyDuplicada As Boolean = True
 
 ' Retries come back here. Open connections are closed and new transactions are begun, so nothing
@@ -1001,15 +1001,19 @@ Reiniciar:
             Dim erro As String = "Mensagem do Processamento: " & errorMessage & " -> SQL: " & SQL
             If ArquivoLogOperacao.Trim.Length <> 0 Then Funcoes.GravaLogOperacao(NomeArquivo, CaixaEntrada, erro, ArquivoLogOperacao)
 
-            If ObjConnectionCentralizador.State = ConnectionState.Open Then tr.Rollback()
-            If ObjConnectionArcXML.State = ConnectionState.Open Then trArcXML.Rollback()
-            If ObjConnectionLANROBEX.State = ConnectionState.Open Then trLANROBEX.Rollback()
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
+            If ObjConnectionCentralizador.State = ConnectionState.Open AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
+            If ObjConnectionArcXML.State = ConnectionState.Open AndAlso trArcXML.Connection IsNot Nothing Then trArcXML.Rollback()
+            If ObjConnectionLANROBEX.State = ConnectionState.Open AndAlso trLANROBEX.Connection IsNot Nothing Then trLANROBEX.Rollback()
 
             If ObjConnectionCentralizador.State = ConnectionState.Open Then ObjConnectionCentralizador.Close()
+            If ObjConnectionLANROBEX.State = ConnectionState.Open Then ObjConnectionLANROBEX.Close()
+            If ObjConnectionArcXML.State = ConnectionState.Open Then ObjConnectionArcXML.Close()
             ' A primary key violation on an outgoing note sets Numero to NumeroNFE and starts
-            ' over.
+            ' over once.
             If errorMessage.ToUpper.IndexOf("PRIMARY KEY") >= 0 Then
-                If NFE.TipoSaida Then 'NFE de Saída, não geradas pelo RFDMonitor
+                If NFE.TipoSaida AndAlso TratandoPrimaryKeyDuplicada Then 'NFE de Saída, não geradas pelo RFDMonitor
+                    TratandoPrimaryKeyDuplicada = False
                     If ArquivoLogOperacao.Trim.Length <> 0 Then Funcoes.GravaLogOperacao(NomeArquivo, CaixaEntrada, "Nota de Saída Não Gerada Pelo RFDMonitor. Assumindo o Numero = NumeroNFE.", ArquivoLogOperacao)
                     NFE.Numero = NFE.NumeroNFE
                     GoTo Reiniciar
