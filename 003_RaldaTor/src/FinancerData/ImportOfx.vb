@@ -36,8 +36,9 @@ Public NotInheritable Class ImportOfx
                 Dim tagName As String = ImportOfx.getTagName(lines(lineIndex))
                 Dim el As New XElement(tagName)
                 el.Value = ImportOfx.getTagValue(lines(lineIndex))
-                ' Value tags attach to the most recently opened group.
-                current.Add(el)
+                ' Value tags attach to the most recently opened group, or to root before any
+                ' group opens.
+                If current Is Nothing Then root.Add(el) Else current.Add(el)
             End If
         Next
 
@@ -56,9 +57,9 @@ Public NotInheritable Class ImportOfx
     Private Shared Function getTagValue(ByVal line As String) As String
         Dim index As Integer = line.IndexOf(">") + 1
         Dim str As String = line.Substring(index).Trim
-        ' A value with a bracketed zone suffix keeps only its first 8 characters, which is the
+        ' A date value with a bracketed zone suffix keeps only its first 8 characters, which is the
         ' date part of the timestamp.
-        If str.IndexOf("[") <> -1 Then str = str.Substring(0, 8)
+        If line.IndexOf("<DT") <> -1 AndAlso str.IndexOf("[") <> -1 Then str = str.Substring(0, 8)
         Return str
     End Function
 End Class
