@@ -86,6 +86,10 @@ Module FormStyle
     Public Sub MontarBibliotecaCores()
 
 
+        For Each obj As Object In BibliotecaObjetoCores
+            If TypeOf obj Is IDisposable Then DirectCast(obj, IDisposable).Dispose()
+        Next
+
         BibliotecaObjetoCores.Clear()
 
         BibliotecaObjetoCores.Add(New Form)
@@ -148,7 +152,7 @@ Module FormStyle
 
             Debug.Print(parent.Name & "  ->  " & parent.GetType.ToString & vbNewLine)
 
-            If parent.GetType.ToString = "System.Windows.Forms.ToolStrip" Then
+            If TypeOf parent Is ToolStrip Then
 
                 Dim mParent As New ToolStrip
                 mParent = parent
@@ -173,6 +177,10 @@ Module FormStyle
             ElseIf parent.GetType.ToString = "System.Windows.Forms.ToolStripDropDownItem" Then
 
             ElseIf parent.GetType.ToString = "System.Windows.Forms.ToolStripLabel" Then
+
+            ElseIf parent.GetType.ToString = "System.Windows.Forms.ToolStripStatusLabel" Then
+
+            ElseIf parent.GetType.ToString = "System.Windows.Forms.ToolStripProgressBar" Then
 
             ElseIf parent.GetType.ToString = "System.Windows.Forms.ToolStripMenuItem" Then
 
