@@ -219,9 +219,8 @@ Public Class GeraNovaContabilizacaoNF
                 pos = TotaisCFOP.Rows.Count - 1
             End If
 
-            ' Items whose CFOP starts with "3" add the invoice total RS.ValorTotal to ValTot, not
-            ' their own ValTot. Every such item adds it again, so two such items in one group add
-            ' it twice.
+            ' Items whose CFOP starts with "3" set ValTot to the invoice total RS.ValorTotal, not
+            ' their own ValTot. Every such item sets the same value, so a group holds it once.
             If Not Mid(DataItens.Rows(i)("CFOPItem").ToString.Trim, 1, 1) = "3" Then
                 ' Each total is kept as text with a comma decimal. To add to it, both sides turn
                 ' the comma into a dot so Val can read them. The sum is formatted with nine
@@ -231,7 +230,7 @@ Public Class GeraNovaContabilizacaoNF
                 ' reads as 1.234.
                 TotaisCFOP.Rows(pos)("ValTot") = Format(Val(TotaisCFOP.Rows(pos)("ValTot").ToString.Replace(",", ".")) + Val(DataItens.Rows(i)("ValTot").ToString.Replace(",", ".")), "000000000.00").Replace(".", ",")
             Else
-                TotaisCFOP.Rows(pos)("ValTot") = Format(Val(TotaisCFOP.Rows(pos)("ValTot").ToString.Replace(",", ".")) + Val(RS.ValorTotal.ToString.Replace(",", ".")), "000000000.00").Replace(".", ",")
+                TotaisCFOP.Rows(pos)("ValTot") = Format(Val(RS.ValorTotal.ToString.Replace(",", ".")), "000000000.00").Replace(".", ",")
             End If
 
             TotaisCFOP.Rows(pos)("ValorISS") = Format(Val(TotaisCFOP.Rows(pos)("ValorISS").ToString.Replace(",", ".")) + Val(DataItens.Rows(i)("ValorISS").ToString.Replace(",", ".")), "000000000.00").Replace(".", ",")

@@ -214,12 +214,12 @@ Partial Public Class frm08
                 ValorDescontoItemTotais = Format(Val(ValorDescontoItemTotais.Trim().Replace(",", ".")) + Val(ValorDescontoItem.Trim().Replace(",", ".")), "00000000000.00").Replace(",", ".")
 
                 If Not (Mid$(GNC.DataItens.Rows(i).Item("CFOPItem").ToString.Trim(), 1, 1) = "3") Then
-                    ' Adds the raw Valtot; discount and charges are applied further down. Each
-                    ' item whose CFOP starts with 3 adds the full invoice total, so two such items
-                    ' add it twice.
+                    ' Adds the raw Valtot; discount and charges are applied further down. An
+                    ' item whose CFOP starts with 3 sets the full invoice total, so the group holds
+                    ' it once however many such items it has.
                     ValorContabilTotais = Format(Val(ValorContabilTotais.Trim().Replace(",", ".")) + Val(GNC.DataItens.Rows(i).Item("Valtot").ToString.Trim().Replace(",", ".")), "00000000000.00").Replace(",", ".")
                 Else
-                    ValorContabilTotais = Format(Val(ValorContabilTotais.Trim().Replace(",", ".")) + Val(GNC.RS.ValorTotal.ToString().Trim().Replace(",", ".")), "00000000000.00").Replace(",", ".")
+                    ValorContabilTotais = Format(Val(GNC.RS.ValorTotal.ToString().Trim().Replace(",", ".")), "00000000000.00").Replace(",", ".")
                 End If
 
                 ValorBaseICMS = "00000000000.00"
