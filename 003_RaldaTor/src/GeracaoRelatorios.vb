@@ -329,7 +329,7 @@ Public Class GeracaoRelatorios
             oTab11.SetDataSource(X11)
             ' Formula field text is a Crystal expression, so each value is wrapped in single
             ' quotes to make a string literal.
-            oTab11.DataDefinition.FormulaFields("NomeContribuinte").Text = "'" & NomeCaixaEntrada & "'"
+            oTab11.DataDefinition.FormulaFields("NomeContribuinte").Text = "'" & NomeCaixaEntrada.Replace("'", "") & "'"
             oTab11.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Identificacao & "'"
             oTab11.DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
             oTab11.DataDefinition.FormulaFields("NroFabricacao").Text = "'" & NroFabricacao & "'"
@@ -348,6 +348,8 @@ Public Class GeracaoRelatorios
             Exit Function
         Finally
             lblStatusProgressBar.Visible = False
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         ImprimeFitaDetalhe = True
@@ -543,6 +545,8 @@ Public Class GeracaoRelatorios
             Exit Function
         Finally
             lblStatusProgressBar.Visible = False
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
 
         ImprimeRelItensVendidos = True
@@ -633,7 +637,7 @@ Public Class GeracaoRelatorios
                     rw.Vl_RecargaCelular = CDec(RS("Valor").ToString.Trim)
                     rw.Vl_RecargaCelularCanc = CDec(RS("Cancelado").ToString.Trim)
                 ElseIf Not RS("Tipo").ToString.Trim.Contains("Recarga") Then
-                    rw.Vl_CupomFiscal = CDec(Funcoes.MyVal(RS("Valor").ToString.Trim) + Funcoes.MyVal(RS("Cancelado").ToString.Trim))
+                    rw.Vl_CupomFiscal = CDec(Funcoes.MyVal(RS("Valor").ToString.Trim))
                     rw.Vl_CupomFiscalCanc = CDec(RS("Cancelado").ToString.Trim)
                 End If
                 rw.Vl_Total = CDec(Funcoes.MyVal(RS("Valor").ToString.Trim))
@@ -683,10 +687,10 @@ ProximaOperacao:
             ' The subreport is addressed by name, so this string must match the subreport name
             ' inside the report file.
             oRelatorio.Subreports("rptECF_OperacoesNaoFiscaisSUB").SetDataSource(dsSub)
-            oRelatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Identificacao & " (" & NomeCaixaEntrada & ") '"
+            oRelatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Identificacao & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             oRelatorio.DataDefinition.FormulaFields("Periodo").Text = "'" & DataDe & " e " & DataAte & "'"
             oRelatorio.DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
-            oRelatorio.Subreports("rptECF_OperacoesNaoFiscaisSUB").DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Identificacao & " (" & NomeCaixaEntrada & ") '"
+            oRelatorio.Subreports("rptECF_OperacoesNaoFiscaisSUB").DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Identificacao & " (" & NomeCaixaEntrada.Replace("'", "") & ") '"
             oRelatorio.Subreports("rptECF_OperacoesNaoFiscaisSUB").DataDefinition.FormulaFields("Competencia").Text = "'" & Mes & "/" & Ano & "'"
 
             oViewer = New TorreNo.rptViewer
@@ -772,6 +776,7 @@ ProximaOperacao:
 
         Try
             cmd.Parameters.Clear()
+            SQL = ""
             For iLinha = 0 To DataGridView1.Rows.Count - 1
                 lblStatusProgressBar.Value = iLinha + 1
                 Application.DoEvents()
@@ -901,10 +906,10 @@ ProximaOperacao:
                 For iSub = 0 To oTabelaSub.Rows.Count - 1
                     If oTabelaSub.Rows(iSub)("NroFabricacao").ToString.Trim = oTabelaMapa.Rows(iMapa)("NroFabricacao").ToString.Trim Then
                         oTabelaSub.Rows(iSub)("GT") = Funcoes.MyVal(CStr(oTabelaSub.Rows(iSub)("GT"))) + Funcoes.MyVal(CStr(oTabelaMapa.Rows(iMapa)("GT")))
-                        ' Keeps the first three characters of the stored value and appends the
+                        ' Keeps the stored value up to its first slash and appends the
                         ' current number without leading zeros. For example, "12" followed by
                         ' "013" gives "12/13".
-                        oTabelaSub.Rows(iSub)("CRZ") = Mid(CStr(oTabelaSub.Rows(iSub)("CRZ")), 1, 3) & "/" & CStr(Val(oTabelaMapa.Rows(iMapa)("CRZ").ToString.Trim))
+                        oTabelaSub.Rows(iSub)("CRZ") = Split(CStr(oTabelaSub.Rows(iSub)("CRZ")), "/")(0) & "/" & CStr(Val(oTabelaMapa.Rows(iMapa)("CRZ").ToString.Trim))
                         oTabelaSub.Rows(iSub)("tDia") = Funcoes.MyVal(CStr(oTabelaSub.Rows(iSub)("tDia"))) + Funcoes.MyVal(CStr(oTabelaMapa.Rows(iMapa)("tDia")))
                         If btnOrigem = "btnImprimirRelatorioAuxiliar" Then
                             oTabelaSub.Rows(iSub)("tDinheiro") = Funcoes.MyVal(oTabelaSub.Rows(iSub)("tDinheiro").ToString.Trim) + Funcoes.MyVal(oTabelaMapa.Rows(iMapa)("tDinheiro").ToString.Trim)
@@ -1014,7 +1019,7 @@ ProximaECF:
             oRelatorio.SetDataSource(dsMapa)
             ' Every layout chosen here must contain a subreport with this exact name.
             oRelatorio.Subreports("rptECF_MapaResumoSUB").SetDataSource(dsSub)
-            oRelatorio.DataDefinition.FormulaFields("Endereco").Text = "'" & xEndereco & "'"
+            oRelatorio.DataDefinition.FormulaFields("Endereco").Text = "'" & xEndereco.Replace("'", "") & "'"
             oRelatorio.DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
 
             If btnOrigem = "btnImprimirMapaContabil" Then
@@ -1028,14 +1033,14 @@ ProximaECF:
                 oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Title").Text = "'Mapa Resumo de Caixa (GFE)'"
             End If
 
-            oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Endereco").Text = "'" & xEndereco & "'"
+            oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Endereco").Text = "'" & xEndereco.Replace("'", "") & "'"
             oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("IE").Text = "'" & IE & "'"
             ' Apostrophes are removed so the name cannot close the single-quoted Crystal literal
             ' early.
             oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Nome").Text = "'" & NomeCaixaEntrada.Replace("'", "") & "'"
             oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Identificacao").Text = "'" & Identificacao & "'"
 
-            If UF = "SP" Or UF = "RJ" Then oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Competencia").Text = "'" & Mid(DataMovimento, 4, 1) & "'"
+            If UF = "SP" Or UF = "RJ" Then oRelatorio.Subreports("rptECF_MapaResumoSUB").DataDefinition.FormulaFields("Competencia").Text = "'" & Mid(DataMovimento, 4, 7) & "'"
 
             ' The column labels follow the same priority as the column mapping above and use the
             ' Cab value left by the last row.
@@ -1063,13 +1068,13 @@ ProximaECF:
                 End If
 
                 If Funcao.ToString.Trim.Length <> 0 Then
-                    oRelatorio.DataDefinition.FormulaFields("Funcao").Text = "'" & Funcao & "'"
+                    oRelatorio.DataDefinition.FormulaFields("Funcao").Text = "'" & Funcao.Replace("'", "") & "'"
                 Else
                     oRelatorio.DataDefinition.FormulaFields("Funcao").Text = "'   '"
                 End If
 
                 If NomeResponsavel.ToString.Trim.Length <> 0 Then
-                    oRelatorio.DataDefinition.FormulaFields("nomeFuncionario").Text = "'" & NomeResponsavel & "'"
+                    oRelatorio.DataDefinition.FormulaFields("nomeFuncionario").Text = "'" & NomeResponsavel.Replace("'", "") & "'"
                 Else
                     oRelatorio.DataDefinition.FormulaFields("nomeFuncionario").Text = "' '"
                 End If

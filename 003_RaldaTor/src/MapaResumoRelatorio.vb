@@ -62,7 +62,7 @@ Public NotInheritable Class MapaResumoRelatorio
         Dim Sub1 As CrystalDecisions.CrystalReports.Engine.ReportDocument = Relatorio.Subreports(NomeSub)
         For Each Documento As CrystalDecisions.CrystalReports.Engine.ReportDocument In New CrystalDecisions.CrystalReports.Engine.ReportDocument() {Relatorio, Sub1}
             Documento.DataDefinition.FormulaFields("IE").Text = "'" & If(IE, "") & "'"
-            Documento.DataDefinition.FormulaFields("Endereco").Text = "'" & If(Endereco, "") & "'"
+            Documento.DataDefinition.FormulaFields("Endereco").Text = "'" & If(Endereco, "").Replace("'", "") & "'"
             Documento.DataDefinition.FormulaFields("Nome").Text = "'" & If(Nome, "").Replace("'", "") & "'"
             Documento.DataDefinition.FormulaFields("Identificacao").Text = "'" & Identificacao & "'"
             If Aliq2 <> "" Then Documento.DataDefinition.FormulaFields("aliq2").Text = "'" & Aliq2 & "'"
