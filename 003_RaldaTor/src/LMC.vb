@@ -519,6 +519,7 @@ Public Class LMC
         Dim ret As Boolean = False
 
         Try
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then DB.Open()
             Dim arr As String = ""
             Dim Validar As String = ""
@@ -526,7 +527,7 @@ Public Class LMC
             For row As Integer = 0 To DataGridView1.Rows.Count - 1
                 If DataGridView1.Rows(row).Cells("COD_ITEM").Value.ToString.Trim.Length <> 0 Then
                     Dim Tanque As String = DataGridView1.Rows(row).Cells("NUM_TANQUE").Value.ToString.Trim
-                    If arr.Trim.IndexOf(Tanque) = -1 Then
+                    If ("|" & arr).IndexOf("|" & Tanque & "|") = -1 Then
                         Dim DataAbertura As String = ""
                         SQL = "SELECT DataAbertura = MIN(DataAbertura) FROM TORROREXTanquesLMC WITH (NOLOCK)"
                         SQL &= " WHERE CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
@@ -667,6 +668,7 @@ Public Class LMC
 
         Dim ret As Boolean = False
         Try
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then DB.Open()
 
             Dim arr As String = ""
@@ -674,7 +676,7 @@ Public Class LMC
 
             For row As Integer = 0 To DataGridView1.Rows.Count - 1
                 Dim Tanque As String = DataGridView1.Rows(row).Cells("NUM_TANQUE").Value.ToString.Trim
-                If arr.Trim.IndexOf(Tanque) = -1 Then
+                If ("|" & arr).IndexOf("|" & Tanque & "|") = -1 Then
                     Dim DataAbertura As String = ""
                     SQL = "SELECT DataAbertura = MIN(DataAbertura) FROM TORROREXTanquesLMC WITH (NOLOCK)"
                     SQL &= " WHERE CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
@@ -835,6 +837,10 @@ Public Class LMC
         Try
             If DB.State = ConnectionState.Closed Then DB.Open()
 
+            Dim ValorCapacidade As String = ValorDecimalSQL(Capacidade)
+            Dim ValorDataAbertura As String = Funcoes.aspas(Format(CDate(DataAbertura), "yyyy/MM/dd"))
+            Dim ValorSaldoAbertura As String = ValorDecimalSQL(SaldoAbertura)
+
             SQL = "delete TORROREXTanquesLMC"
             SQL &= " WHERE CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
             SQL &= " AND Tanque = " & Funcoes.aspas(Tanque)
@@ -850,9 +856,9 @@ Public Class LMC
             SQL &= ") VALUES ("
             SQL &= "" & Funcoes.aspas(CaixaEntrada) & ","
             SQL &= "" & Funcoes.aspas(Tanque) & ","
-            SQL &= ValorDecimalSQL(Capacidade) & ","
-            SQL &= "" & Funcoes.aspas(Format(CDate(DataAbertura), "yyyy/MM/dd")) & ","
-            SQL &= ValorDecimalSQL(SaldoAbertura) & ")"
+            SQL &= ValorCapacidade & ","
+            SQL &= "" & ValorDataAbertura & ","
+            SQL &= ValorSaldoAbertura & ")"
 
             cmd.CommandText = SQL
             cmd.ExecuteNonQuery()
@@ -898,6 +904,8 @@ Public Class LMC
             MsgBox("Erro No Banco de Dados: " & ex1.Message, MsgBoxStyle.Critical, Title:="MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Title:="MENSAGEM DE ERRO")
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
@@ -942,6 +950,8 @@ Public Class LMC
             MsgBox("Erro No Banco de Dados: " & ex1.Message, MsgBoxStyle.Critical, Title:="MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Title:="MENSAGEM DE ERRO")
+        Finally
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
@@ -1266,6 +1276,7 @@ Public Class LMC
                                            ) As Boolean
         Dim ret As Boolean = False
         Try
+            objTran = Nothing
             If DB.State = ConnectionState.Closed Then DB.Open()
 
             If Acao = "E" Then
@@ -1456,6 +1467,8 @@ Public Class LMC
             If DB.State = ConnectionState.Closed Then DB.Open()
 
             For row As Integer = 0 To DataGridView1.Rows.Count - 1
+                Dim TotCredito As String = ValorDecimalSQL(DataGridView1.Rows(row).Cells("TOT_CREDITO").Value.ToString.Trim)
+                Dim TotDebito As String = ValorDecimalSQL(DataGridView1.Rows(row).Cells("TOT_DEBITO").Value.ToString.Trim)
                 SQL = "DELETE R1600"
                 SQL &= " WHERE CaixaEntrada=" & Funcoes.aspas(CaixaEntrada)
                 SQL &= " AND ANO=" & Val(ANO)
@@ -1476,8 +1489,8 @@ Public Class LMC
                 SQL &= "" & Val(ANO) & ","
                 SQL &= "" & Val(MES) & ","
                 SQL &= "" & Funcoes.aspas(DataGridView1.Rows(row).Cells("COD_PART").Value.ToString.Trim) & ","
-                SQL &= ValorDecimalSQL(DataGridView1.Rows(row).Cells("TOT_CREDITO").Value.ToString.Trim) & ","
-                SQL &= ValorDecimalSQL(DataGridView1.Rows(row).Cells("TOT_DEBITO").Value.ToString.Trim)
+                SQL &= TotCredito & ","
+                SQL &= TotDebito
                 SQL &= ")"
                 cmd.CommandText = SQL
                 cmd.ExecuteNonQuery()

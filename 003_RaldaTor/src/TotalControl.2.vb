@@ -33,6 +33,7 @@ Partial Public Class TotalControl
 
         Dim SQL As String = ""
         Dim NFFoiGerada As Boolean = False
+        objTran = Nothing
 
         Try
 

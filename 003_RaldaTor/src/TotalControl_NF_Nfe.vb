@@ -31,6 +31,7 @@ Partial Public Class TotalControl
         ' Order of work: read the note, register supplier and carrier, stop if already imported or
         ' if the CFOP is missing, then do everything else in one transaction. That transaction
         ' covers the header, XML, items, products, payable titles and cost recalculation.
+        objTran = Nothing
         Try
 
             GravaLogOperacao("", IDENTIFICACAO, "Abrindo Conexão com o TOTALCONTROL na Sub NF_TOTALCONTROL_NFE", NomeArquivoLogOperacao)
