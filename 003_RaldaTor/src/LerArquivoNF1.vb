@@ -155,6 +155,7 @@ Public Class LerArquivoNF1
                     Case "50" : drR10 = dtR50.NewRow
                     Case "60" : drR10 = dtR60.NewRow
                     Case "90" : drR10 = dtR90.NewRow
+                    Case Else : Continue Do
                 End Select
 
                 For i = 0 To UBound(Arq)
