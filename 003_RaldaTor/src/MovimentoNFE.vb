@@ -139,8 +139,10 @@ Public Class MovimentoNFE
             If DB.State = ConnectionState.Open Then DB.Close()
 
 
-            ' DataSet is a class field, so a second call on the same instance adds a second
-            ' "Tabela". That throws, and the error is shown as a message.
+            ' DataSet is a class field, so the "Tabela" of an earlier call on the same instance
+            ' is removed before the new one is added.
+            DataGridView1.DataSource = Nothing
+            If DataSet.Tables.Contains("Tabela") Then DataSet.Tables.Remove("Tabela")
             DataSet.Tables.Add(tableTemp)
             DataGridView1.DataSource = DataSet
             DataGridView1.DataMember = "Tabela"
@@ -149,6 +151,9 @@ Public Class MovimentoNFE
             MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
 
@@ -184,12 +189,14 @@ Public Class MovimentoNFE
 
                 SQL += " where Identificacao = " & Funcoes.aspas(Identificacao)
 
-                ' Matches the reception period as a range, from the row's DataMovimento to its
+                ' Matches the row's equipment and its exact reception period, DataMovimento and
                 ' DataMovimentoAte. The dd/MM/yyyy text from the grid is read back by CDate in the
                 ' current culture.
-                SQL += " and DataMovimento >= " & Funcoes.aspas(Format(CDate(DataMovimento), "yyyy/MM/dd"))
+                SQL += " and NroFabricacao = ?"
 
-                SQL += " and DataMovimento <= " & Funcoes.aspas(Format(CDate(DataMovimentoAte), "yyyy/MM/dd"))
+                SQL += " and DataMovimento = " & Funcoes.aspas(Format(CDate(DataMovimento), "yyyy/MM/dd"))
+
+                SQL += " and DataMovimentoAte = " & Funcoes.aspas(Format(CDate(DataMovimentoAte), "yyyy/MM/dd"))
 
                 SQL += " and Modelo = " & Funcoes.aspas(Modelo)
 
@@ -198,6 +205,8 @@ Public Class MovimentoNFE
                 SQL += " and SeqRecepcao = " & CLng(SeqRecepcao).ToString
 
                 cmd.CommandText = SQL
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("@NroFabricacao", NroFabricacao)
                 cmd.ExecuteNonQuery()
             Next
             objTran.Commit()
@@ -205,13 +214,14 @@ Public Class MovimentoNFE
 
         Catch ex As OleDbException
             ErroMsg = ex.Message
-            objTran.Rollback()
+            If objTran IsNot Nothing AndAlso objTran.Connection IsNot Nothing Then objTran.Rollback()
             Throw New Exception("Aviso do Banco de Dados: " + ErroMsg)
         Catch ex As Exception
             ErroMsg = ex.Message
-            objTran.Rollback()
+            If objTran IsNot Nothing AndAlso objTran.Connection IsNot Nothing Then objTran.Rollback()
             Throw New Exception(ErroMsg)
         Finally
+            cmd.Parameters.Clear()
             If DB.State = ConnectionState.Open Then DB.Close()
         End Try
     End Sub
