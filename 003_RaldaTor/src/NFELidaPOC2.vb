@@ -219,7 +219,7 @@ Public Class NFELidaPOC2
         SetTrataNothing(Header_ide._indPag, "indPag", DocumentoXML.GetElementsByTagName("ide")(0))
         SetTrataNothing(Header_ide._mod, "mod", DocumentoXML.GetElementsByTagName("ide")(0))
         SetTrataNothing(Header_ide._serie, "serie", DocumentoXML.GetElementsByTagName("ide")(0))
-        SetTrataNothing(Header_ide._cUF, "cUF", DocumentoXML.GetElementsByTagName("ide")(0))
+        SetTrataNothing(Header_ide._hSaiEnt, "hSaiEnt", DocumentoXML.GetElementsByTagName("ide")(0))
         SetTrataNothing(Header_ide._nNF, "nNF", DocumentoXML.GetElementsByTagName("ide")(0))
         SetTrataNothing(Header_ide._dEmi, "dEmi", DocumentoXML.GetElementsByTagName("ide")(0))
         SetTrataNothing(Header_ide._dSaiEnt, "dSaiEnt", DocumentoXML.GetElementsByTagName("ide")(0))
@@ -251,7 +251,16 @@ Public Class NFELidaPOC2
         If DocumentoXML.GetElementsByTagName("ide")(0)("NFRef") IsNot Nothing Then
             Registro = CriarLinhaEmBranco(Header_ide_NFref.NewRow, Header_ide_NFref.Columns.Count)
             For x = 0 To DocumentoXML.GetElementsByTagName("ide")(0)("NFRef").ChildNodes.Count - 1
-                SetTrataNothingTabela(Registro, "xJust", DocumentoXML.GetElementsByTagName("ide")(0)("NFRef")(x))
+                Dim noFilho As XmlNode = DocumentoXML.GetElementsByTagName("ide")(0)("NFRef").ChildNodes(x)
+                If noFilho.Name = "refNF" Then
+                    SetTrataNothingTabela(Registro, "AAMM", noFilho)
+                    SetTrataNothingTabela(Registro, "CNPJ", noFilho)
+                    SetTrataNothingTabela(Registro, "mod", noFilho)
+                    SetTrataNothingTabela(Registro, "serie", noFilho)
+                    SetTrataNothingTabela(Registro, "nNF", noFilho)
+                ElseIf Header_ide_NFref.Columns.Contains(noFilho.Name) Then
+                    Registro(noFilho.Name) = noFilho.InnerText.Trim
+                End If
             Next
             Header_ide_NFref.Rows.Add(Registro)
         End If
@@ -289,9 +298,12 @@ Public Class NFELidaPOC2
         SetTrataNothing(Header_emit._nro, "nro", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
         SetTrataNothing(Header_emit._xCpl, "xCpl", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
         SetTrataNothing(Header_emit._xBairro, "xBairro", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
+        SetTrataNothing(Header_emit._cMun, "cMun", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
         SetTrataNothing(Header_emit._xMun, "xMun", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
         SetTrataNothing(Header_emit._UF, "UF", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
         SetTrataNothing(Header_emit._CEP, "CEP", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
+        SetTrataNothing(Header_emit._cPais, "cPais", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
+        SetTrataNothing(Header_emit._xPais, "xPais", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
         SetTrataNothing(Header_emit._fone, "fone", DocumentoXML.GetElementsByTagName("emit")(0)("enderEmit"))
         SetTrataNothing(Header_emit._IE, "IE", DocumentoXML.GetElementsByTagName("emit")(0))
         SetTrataNothing(Header_emit._IEST, "IEST", DocumentoXML.GetElementsByTagName("emit")(0))
@@ -329,9 +341,12 @@ Public Class NFELidaPOC2
         SetTrataNothing(Header_dest._nro, "nro", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
         SetTrataNothing(Header_dest._xCpl, "xCpl", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
         SetTrataNothing(Header_dest._xBairro, "xBairro", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
+        SetTrataNothing(Header_dest._cMun, "cMun", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
         SetTrataNothing(Header_dest._xMun, "xMun", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
         SetTrataNothing(Header_dest._UF, "UF", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
         SetTrataNothing(Header_dest._CEP, "CEP", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
+        SetTrataNothing(Header_dest._cPais, "cPais", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
+        SetTrataNothing(Header_dest._xPais, "xPais", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
         SetTrataNothing(Header_dest._fone, "fone", DocumentoXML.GetElementsByTagName("dest")(0)("enderDest"))
         SetTrataNothing(Header_dest._IE, "IE", DocumentoXML.GetElementsByTagName("dest")(0))
         SetTrataNothing(Header_dest._ISUF, "ISUF", DocumentoXML.GetElementsByTagName("dest")(0))
@@ -360,6 +375,7 @@ Public Class NFELidaPOC2
             SetTrataNothing(Header_retirada._nro, "nro", DocumentoXML.GetElementsByTagName("retirada")(0))
             SetTrataNothing(Header_retirada._xCpl, "xCpl", DocumentoXML.GetElementsByTagName("retirada")(0))
             SetTrataNothing(Header_retirada._xBairro, "xBairro", DocumentoXML.GetElementsByTagName("retirada")(0))
+            SetTrataNothing(Header_retirada._cMun, "cMun", DocumentoXML.GetElementsByTagName("retirada")(0))
             SetTrataNothing(Header_retirada._xMun, "xMun", DocumentoXML.GetElementsByTagName("retirada")(0))
             SetTrataNothing(Header_retirada._UF, "UF", DocumentoXML.GetElementsByTagName("retirada")(0))
         End If
@@ -384,6 +400,7 @@ Public Class NFELidaPOC2
             SetTrataNothing(Header_entrega._nro, "nro", DocumentoXML.GetElementsByTagName("entrega")(0))
             SetTrataNothing(Header_entrega._xCpl, "xCpl", DocumentoXML.GetElementsByTagName("entrega")(0))
             SetTrataNothing(Header_entrega._xBairro, "xBairro", DocumentoXML.GetElementsByTagName("entrega")(0))
+            SetTrataNothing(Header_entrega._cMun, "cMun", DocumentoXML.GetElementsByTagName("entrega")(0))
             SetTrataNothing(Header_entrega._xMun, "xMun", DocumentoXML.GetElementsByTagName("entrega")(0))
             SetTrataNothing(Header_entrega._UF, "UF", DocumentoXML.GetElementsByTagName("entrega")(0))
         End If
@@ -605,17 +622,17 @@ Public Class NFELidaPOC2
 
                 Item_tabItens_DI.Rows.Add(Registro)
 
-                ' Each DI must have an adi child here, or this lookup throws
-                ' NullReferenceException. Adição rows carry only nItem, so they link to the item,
-                ' not to a particular DI.
-                For y2 = 0 To lista2(y)("adi").ChildNodes.Count - 1
+                ' Every adi of this DI becomes one row; a DI without adi adds none. Adição rows
+                ' carry only nItem, so they link to the item, not to a particular DI.
+                Dim listaAdi As XmlNodeList = CType(lista2(y), XmlElement).GetElementsByTagName("adi")
+                For y2 = 0 To listaAdi.Count - 1
                     Registro = CriarLinhaEmBranco(Item_tabItens_DIAdi.NewRow, Item_tabItens_DIAdi.Columns.Count)
                     Registro("nItem") = itemID
-                    SetTrataNothingTabela(Registro, "nAdicao", lista2(y)("adi")(y2))
-                    SetTrataNothingTabela(Registro, "nSeqAdic", lista2(y)("adi")(y2))
-                    SetTrataNothingTabela(Registro, "cFabricante", lista2(y)("adi")(y2))
-                    SetTrataNothingTabela(Registro, "nDraw", lista2(y)("adi")(y2))
-                    SetTrataNothingTabela(Registro, "vDescDI", lista2(y)("adi")(y2))
+                    SetTrataNothingTabela(Registro, "nAdicao", listaAdi(y2))
+                    SetTrataNothingTabela(Registro, "nSeqAdic", listaAdi(y2))
+                    SetTrataNothingTabela(Registro, "cFabricante", listaAdi(y2))
+                    SetTrataNothingTabela(Registro, "nDraw", listaAdi(y2))
+                    SetTrataNothingTabela(Registro, "vDescDI", listaAdi(y2))
                     Item_tabItens_DIAdi.Rows.Add(Registro)
                 Next
             Next

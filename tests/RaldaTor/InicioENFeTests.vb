@@ -58,4 +58,16 @@ Public Class InicioENFeTests
         Assert.ThrowsAny(Of Xml.XmlException)(Function() New RaldaTor.NFELidaPOC2("<nfeProc><NFe>"))
     End Sub
 
+    <Fact>
+    Public Sub NFELidaPOC2_CadaAdicaoDaDIViraUmaLinha()
+        Dim Item As String = ItemTributado.Replace("<vProd>20.00</vProd></prod>",
+            "<vProd>20.00</vProd><DI><nDI>2401234567</nDI><dDI>2024-01-05</dDI>" &
+            "<adi><nAdicao>1</nAdicao><nSeqAdic>1</nSeqAdic><cFabricante>FAB1</cFabricante></adi>" &
+            "<adi><nAdicao>2</nAdicao><nSeqAdic>2</nSeqAdic><cFabricante>FAB2</cFabricante></adi></DI></prod>")
+        Dim Nota As New RaldaTor.NFELidaPOC2(NFe(Item))
+        Assert.Equal(2, Nota.Item_tabItens_DIAdi.Rows.Count)
+        Assert.Equal("FAB1", Nota.Item_tabItens_DIAdi.Rows(0)("cFabricante"))
+        Assert.Equal("2", Nota.Item_tabItens_DIAdi.Rows(1)("nAdicao"))
+    End Sub
+
 End Class
