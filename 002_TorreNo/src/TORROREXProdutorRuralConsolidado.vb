@@ -146,13 +146,13 @@ Public Class TORROREXProdutorRuralConsolidado
                 ANo = Format(Val(txtCompetencia.Value.Year), "0000")
                 Mes = Format(Val(txtCompetencia.Value.Month), "00")
 
-                ' Each list item is built in Load as three padded fields joined by "-": name,
-                ' database, Identificacao. Index 1 is taken as the database name and index 2 as
-                ' the box, so this holds only while none of the three values contains a hyphen.
-                Dim DateBaseSped As String = lstCaixasEntrada.SelectedItems(i).ToString.Split("-"c)(1).Trim
+                ' Each list item is built in Load as three padded fields joined by "-": name (40),
+                ' database (20), Identificacao (20). The database and the box are read by position,
+                ' so a hyphen in the name does not shift them.
+                Dim DateBaseSped As String = Mid(lstCaixasEntrada.SelectedItems(i).ToString, 42, 20).Trim
                 ' This local CaixaEntrada hides the form field of the same name for the rest of
                 ' the loop body.
-                Dim CaixaEntrada As String = lstCaixasEntrada.SelectedItems(i).ToString.Split("-"c)(2).Trim
+                Dim CaixaEntrada As String = Mid(lstCaixasEntrada.SelectedItems(i).ToString, 63, 20).Trim
 
                 Funcoes.CalculaSaldoProdutorRural(DateBaseSped, CaixaEntrada, MySettingsConnectionStringCENTRALIZADOR, ANo, Mes, ReprocessaSaldos)
 
@@ -431,8 +431,8 @@ Public Class TORROREXProdutorRuralConsolidado
                 ANo = Format(Val(txtCompetencia.Value.Year), "0000")
                 Mes = Format(Val(txtCompetencia.Value.Month), "00")
 
-                Dim DateBaseSped As String = lstCaixasEntrada.SelectedItems(i).ToString.Split("-"c)(1).Trim
-                Dim CaixaEntrada As String = lstCaixasEntrada.SelectedItems(i).ToString.Split("-"c)(2).Trim
+                Dim DateBaseSped As String = Mid(lstCaixasEntrada.SelectedItems(i).ToString, 42, 20).Trim
+                Dim CaixaEntrada As String = Mid(lstCaixasEntrada.SelectedItems(i).ToString, 63, 20).Trim
 
                 Funcoes.CalculaSaldoProdutorRural(DateBaseSped, CaixaEntrada, MySettingsConnectionStringCENTRALIZADOR, ANo, Mes, ReprocessaSaldos)
 

@@ -591,12 +591,12 @@ Partial Public Class frmDivergeciasProdutorRuralNovo
                     ' maximum of 205 and three inboxes the numbers are 206, 207 and 208, and the
                     ' export reads SEQUENCIAL > 205 and <= 208.
                     CODSEQUENCIAL = CType(CODSEQUENCIAL, Double) + 1
-                    ' The list item text is split on "-". Part 1 is the database name used in
-                    ' brackets below, and part 2 is the inbox identifier. For example, "A - B - C"
-                    ' gives "B" and "C". Fewer than two hyphens throws an index exception, and an
-                    ' extra hyphen inside a part shifts both values.
-                    CNPJCaixaEntrada = Me.lstCaixasEntrada.SelectedItems(Contador_Passagem_Central).ToString.Split("-")(1).Trim
-                    CaixaEntradaSelecionada = Me.lstCaixasEntrada.SelectedItems(Contador_Passagem_Central).ToString.Split("-")(2).Trim
+                    ' The list item holds three padded fields joined by "-": name (40), database
+                    ' (20) and inbox identifier (20). The database name used in brackets below and
+                    ' the inbox identifier are read by position, so a hyphen in the name does not
+                    ' shift them.
+                    CNPJCaixaEntrada = Mid(Me.lstCaixasEntrada.SelectedItems(Contador_Passagem_Central).ToString, 42, 20).Trim
+                    CaixaEntradaSelecionada = Mid(Me.lstCaixasEntrada.SelectedItems(Contador_Passagem_Central).ToString, 63, 20).Trim
 
                     CalculaSaldoProdutorRural(CNPJCaixaEntrada, CaixaEntradaSelecionada, ConnectionStringDB, AnoCompetencia, MesCompetencia, Apenas_Entradas_Notas_devolução)
 

@@ -8,9 +8,9 @@ Public Class RaldaTorCopiaRegraDePara
     Public PISCOFINS As String = ""
 
     Private Sub btnNovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNovo.Click
-        ' Throws if either combo has no items.
-        cmbCaixaEntradaDestino.SelectedIndex = 0
-        cmbCentralizadorDestino.SelectedIndex = 0
+        ' A combo with no items keeps its current selection.
+        If cmbCaixaEntradaDestino.Items.Count > 0 Then cmbCaixaEntradaDestino.SelectedIndex = 0
+        If cmbCentralizadorDestino.Items.Count > 0 Then cmbCentralizadorDestino.SelectedIndex = 0
         txtICMS.Text = ""
         txtIPI.Text = ""
         txtPISCOFINS.Text = ""
@@ -94,9 +94,9 @@ Public Class RaldaTorCopiaRegraDePara
             Try
                 If Conn.State = ConnectionState.Closed Then Conn.Open()
                 SQL = " Select Nome, Identificacao from RFDCaixaEntrada" & " Where Centralizador = ?"
-                ' Items are built as Nome-Identificacao. Index 1 is the text between the first and
-                ' second hyphen, so it is the identification only when the name has no hyphen.
-                QCaixa.Parameters.AddWithValue("Centralizador", cmbCentralizadorDestino.Text.Trim.Split("-")(1))
+                ' Items are built as Nome-Identificacao. The text after the last hyphen is the
+                ' identification.
+                QCaixa.Parameters.AddWithValue("Centralizador", cmbCentralizadorDestino.Text.Trim.Substring(cmbCentralizadorDestino.Text.Trim.LastIndexOf("-") + 1))
                 SQL += " Order By Nome"
 
                 QCaixa.Connection = Conn
@@ -133,8 +133,8 @@ Public Class RaldaTorCopiaRegraDePara
 
             ' Consistencia has already ensured both combos have a selection, so both texts contain
             ' the Nome-Identificacao separator.
-            CaixaEntrada = cmbCaixaEntradaDestino.Text.ToString.Split("-")(1)
-            CentralizadorDestino = cmbCentralizadorDestino.Text.ToString.Split("-")(1)
+            CaixaEntrada = cmbCaixaEntradaDestino.Text.ToString.Substring(cmbCaixaEntradaDestino.Text.ToString.LastIndexOf("-") + 1)
+            CentralizadorDestino = cmbCentralizadorDestino.Text.ToString.Substring(cmbCentralizadorDestino.Text.ToString.LastIndexOf("-") + 1)
 
             If MsgBox("Deseja copiar as Regras De Para desse Centralizador ?", MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.Yes Then
                 Dim regra As New RegraDePara

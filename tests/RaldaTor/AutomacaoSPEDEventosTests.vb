@@ -197,4 +197,13 @@ Public Class AutomacaoSPEDEventosTests
         Assert.False(RaldaTor.frm02.VigenciaValida("01/10/20"))
     End Sub
 
+    <Fact>
+    Public Sub Frm02_CopiaDeRegrasNovoSemCaixasDeEntradaLimpaOsCodigos()
+        Using Tela As New RaldaTor.RaldaTorCopiaRegraDePara
+            Controle(Of TextBox)(Tela, "txtICMS").Text = "10"
+            Controle(Of ToolStripButton)(Tela, "btnNovo").PerformClick()
+            Assert.Equal("", Controle(Of TextBox)(Tela, "txtICMS").Text)
+        End Using
+    End Sub
+
 End Class
