@@ -98,6 +98,7 @@ Partial Public Class RaldaTorSimuladorTributario
             MsgBox("Favor Digitar o Valor dos Produtos.", 16, "MENSAGEM DE ERRO")
             txtValorProdutos.Focus()
         Else
+            Try
             ' The "R$" prefix is stripped so that a value already formatted by an earlier click
             ' can be parsed again. The box is then rewritten as currency.
             ValProdCalc = txtValorProdutos.Text.Replace("R$", "")
@@ -282,10 +283,10 @@ Partial Public Class RaldaTorSimuladorTributario
             ' Worked case: 1540 × 2% = 30.80.
             txtSTFCP.Text = Format(Val(ValBasICMSSTCalc) * (ValAliqFCPSTCalc / 100), "c")
 
-            ' The string is converted to Decimal for the comparison. With a zero ST rate the ST
-            ' value is forced to zero. Without this check, 0 minus the own ICMS total would give a
-            ' negative ST value.
-            If ValAliqICMSSTCalc = "0,00" Then
+            ' The string is converted to Decimal for the comparison. With a zero ST rate, or a
+            ' gross ST below the own ICMS total, the ST value is forced to zero. Without this
+            ' check, 0 minus the own ICMS total would give a negative ST value.
+            If ValAliqICMSSTCalc = "0,00" OrElse ValSubtoICMSSTCalc < ValTotICMSCalc Then
                 ValICMSSTCalc = "0,00"
             Else
                 ' ST value = gross ST - (own ICMS + FCP). Worked case: 277.20 - 200 = 77.20.
@@ -313,6 +314,9 @@ Partial Public Class RaldaTorSimuladorTributario
             txtTotalIPINF.Text = txtValorIPI.Text
             txtOutrasDespNF.Text = txtDespesasAcessorias.Text
             txtTotalNF.Text = txtValorTotalOperacao.Text
+            Catch ex As InvalidCastException
+                MsgBox("Favor Digitar Apenas Valores Numéricos.", 16, "MENSAGEM DE ERRO")
+            End Try
         End If
 
     End Sub

@@ -137,4 +137,27 @@ Public Class SpedMaloteLmcTests
         Assert.Equal("3", TC.PegaModalidadeBaseICMS("60"))
     End Sub
 
+    <Fact>
+    Public Sub SimuladorTributario_STBrutaAbaixoDoICMSProprioNaoFicaNegativa()
+        ComCulturaBR(Sub()
+                         Dim Tela As RaldaTor.RaldaTorSimuladorTributario = Simular("7")
+                         Assert.Equal(0D, Moeda(Campo(Tela, "txtValorICMSST").Text))
+                         Assert.Equal(1100D, Moeda(Campo(Tela, "txtValorTotalOperacao").Text))
+                         Tela.Dispose()
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SimuladorTributario_ValorNaoNumericoDaAvisoEmVezDeFalhar()
+        ComCulturaBR(Sub()
+                         Dim Tela As RaldaTor.RaldaTorSimuladorTributario = TelaSemConexao(Of RaldaTor.RaldaTorSimuladorTributario)()
+                         Campo(Tela, "txtValorProdutos").Text = "mil"
+                         Using Respostas As New RespostasMensagens(DialogResult.OK)
+                             GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Campo(Tela, "btnCalcular"), New Object() {EventArgs.Empty})
+                             Assert.Equal("Favor Digitar Apenas Valores Numéricos.", Assert.Single(Respostas.Mensagens))
+                         End Using
+                         Tela.Dispose()
+                     End Sub)
+    End Sub
+
 End Class
