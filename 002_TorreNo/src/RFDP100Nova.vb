@@ -287,7 +287,7 @@ Public Class RFDP100Nova
             Dim CR As New rpt_CPRB
             ' Crystal formula text must be a quoted string literal, hence the surrounding single
             ' quotes.
-            CR.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            CR.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Replace(NomeCaixaEntrada, "'", "''") & " (" & CaixaEntrada & ") '"
             CR.DataDefinition.FormulaFields("Competencia").Text = "'" & MES & "/" & ANO & "'"
 
 

@@ -408,7 +408,7 @@ Public Class frmP100
 
             Dim CryRpt As New rpt_CPRB
 
-            CryRpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & NomeCaixaEntrada & " (" & CaixaEntrada & ") '"
+            CryRpt.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Replace(NomeCaixaEntrada, "'", "''") & " (" & CaixaEntrada & ") '"
 
             CryRpt.DataDefinition.FormulaFields("Competencia").Text = "'" & vMes & "/" & vAno & "'"
 

@@ -179,9 +179,9 @@ Partial Public Class Arquivos
             oDS.Tables.Add(ds)
             oReport.SetDataSource(oDS.Tables(0))
 
-            ' Formula text is a Crystal string literal in single quotes, so a value holding a
-            ' single quote would end the literal early.
-            oReport.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & Me.NomeCaixaentrada.ToString.Trim & "'"
+            ' Formula text is a Crystal string literal in single quotes, so a single quote in the
+            ' name is doubled.
+            oReport.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & Me.NomeCaixaentrada.ToString.Trim.Replace("'", "''") & "'"
             oReport.DataDefinition.FormulaFields("CNPJ").Text = "'" & Me.Identificacao.ToString.Trim & "'"
             ' For a DataDe in dd/MM/yyyy form, Mid from position 4 keeps MM/yyyy, so the header
             ' shows month and year only.
@@ -250,7 +250,7 @@ Partial Public Class Arquivos
             Dim oDS As New DataSet
             oDS.Tables.Add(ds)
             oReport.SetDataSource(oDS.Tables(0))
-            oReport.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & Me.NomeCaixaentrada.ToString.Trim & "'"
+            oReport.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & Me.NomeCaixaentrada.ToString.Trim.Replace("'", "''") & "'"
             oReport.DataDefinition.FormulaFields("CNPJ").Text = "'" & Me.Identificacao.ToString.Trim & "'"
             oReport.DataDefinition.FormulaFields("Data").Text = "'" & Me.DataDe & "'"
             oReport.DataDefinition.FormulaFields("DataFinal").Text = "'" & Me.DataAte & "'"
@@ -329,7 +329,7 @@ Partial Public Class Arquivos
             oDS.Tables.Add(ds)
             oReport.SetDataSource(oDS.Tables(0))
 
-            oReport.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & Me.NomeCaixaentrada.ToString.Trim & "'"
+            oReport.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & Me.NomeCaixaentrada.ToString.Trim.Replace("'", "''") & "'"
             oReport.DataDefinition.FormulaFields("CNPJ").Text = "'" & Me.Identificacao.ToString.Trim & "'"
             oReport.DataDefinition.FormulaFields("Data").Text = "'" & Microsoft.VisualBasic.Mid(Me.DataDe, 4, 8) & "'"
             oViewer.rptDocument = oReport

@@ -82,8 +82,9 @@ Partial Public Class TORROREXMonitorClienteSAT
 
             rel.DataDefinition.FormulaFields("Periodo").Text = "'Período de " & txtDe.Text & " Até " & txtAte.Text & "'"
             ' Crystal formula text must be a quoted string literal, so each value is wrapped in
-            ' single quotes; an apostrophe inside the value would end the literal early.
-            rel.DataDefinition.FormulaFields("Empresa").Text = "'" & NomeIdentificacao & "'"
+            ' single quotes; an apostrophe inside the company name is doubled so it does not end
+            ' the literal early.
+            rel.DataDefinition.FormulaFields("Empresa").Text = "'" & Replace(NomeIdentificacao, "'", "''") & "'"
             rel.DataDefinition.FormulaFields("Texto").Text = "'" & textoTop & "'"
 
             Dim FormViewer As New TorreNo.rptViewer
@@ -112,7 +113,7 @@ Partial Public Class TORROREXMonitorClienteSAT
         NumeroEspecifico = InputBox("Entre Com o Número da NFE para Pesquisar:", "Filtrar Número NFE")
 
         'validacao de numeros
-        If Val(NumeroEspecifico) = 0 And InStr(NumeroEspecifico, ",") > -1 Then
+        If Val(NumeroEspecifico) = 0 Or InStr(NumeroEspecifico, ",") > 0 Then
             NumeroEspecifico = ""
             MsgBox("Número Inválido Ou Não Informado", MsgBoxStyle.Information, "MENSAGEM")
             Exit Sub

@@ -275,7 +275,7 @@ Partial Public Class frm08
             End If
 
             ' This prints as "Name (Identificacao) ".
-            Mreport.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & Identificacao & ") '"
+            Mreport.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome.Replace("'", "''") & " (" & Identificacao & ") '"
 
             ' The competence comes from the start date only, as MM/yyyy, even when the range spans
             ' months.
@@ -378,7 +378,7 @@ Partial Public Class frm08
             '20120102 - ajuste necessário para impressão com modelo 55 e 65
             Mreport.DataDefinition.FormulaFields.Item("Titulo").Text = "'15 - Listagem das Notas Manuais - " & cmbTipoMovimento.Text & "'"
 
-            Mreport.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & Identificacao & ") '"
+            Mreport.DataDefinition.FormulaFields.Item("CaixaEntrada").Text = "'" & CaixaEntradaNome.Replace("'", "''") & " (" & Identificacao & ") '"
 
             ' Same as in report 22: month and year are read from positions 4 and 7 of the start
             ' date.

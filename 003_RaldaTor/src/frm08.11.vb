@@ -162,7 +162,7 @@ Partial Public Class frm08
             ' Formula field text is a Crystal formula, so each value is wrapped in single quotes
             ' to make it a string literal.
             rptNFe.DataDefinition.FormulaFields("Title").Text = "'" & TituloRel & "'"
-            rptNFe.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & Me.Identificacao & " ) - " & CaixaEntradaNome & "'"
+            rptNFe.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & Me.Identificacao & " ) - " & Microsoft.VisualBasic.Replace(CaixaEntradaNome, "'", "''") & "'"
             rptNFe.DataDefinition.FormulaFields("Filtro").Text = "'Entrada Assumida Apuração: " & txtDe.Text & " até " & txtAte.Text & " - (" & Status & ")" & "'"
             ' Both branches print the validation dates; the unchecked branch labels them as not
             ' applied.
@@ -266,7 +266,7 @@ Partial Public Class frm08
             rptNFCInut.SetDataSource(Dte113DS)
 
 
-            rptNFCInut.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & Identificacao & ") '"
+            rptNFCInut.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Microsoft.VisualBasic.Replace(CaixaEntradaNome, "'", "''") & " (" & Identificacao & ") '"
             ' The competence is taken from the start date alone, which the same-month check above
             ' makes valid for the whole range.
             rptNFCInut.DataDefinition.FormulaFields("Competencia").Text = "'" & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & "'"

@@ -109,7 +109,7 @@ Partial Public Class frm08
             CR_Relatorio.SetDataSource(Ds_rpt)
             ' Crystal formula text must be a quoted literal, hence the single quotes around the
             ' value.
-            CR_Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & Identificacao & ") '"
+            CR_Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Replace(CaixaEntradaNome, "'", "''") & " (" & Identificacao & ") '"
             ' This reads the picker text as dd/MM/yyyy: characters 4-5 are the month and 7-10 the
             ' year. Each IIf branch closes the opening quote.
             CR_Relatorio.DataDefinition.FormulaFields("Filtro").Text = "'Competência: " & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & " até " & Mid(txtAte.Text, 4, 2) & "/" & Mid(txtAte.Text, 7, 4) & " - " & IIf(Divergencias = "S", "Somente Divergências'", "Completo'")
@@ -233,7 +233,7 @@ Partial Public Class frm08
 
             Dim CR_Relatorio As New rpt_RetencoesNaoPreenchidas
             CR_Relatorio.SetDataSource(Ds_rpt)
-            CR_Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & Identificacao & ") '"
+            CR_Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Replace(CaixaEntradaNome, "'", "''") & " (" & Identificacao & ") '"
             CR_Relatorio.DataDefinition.FormulaFields("Filtro").Text = "'Competência: " & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & " até " & Mid(txtAte.Text, 4, 2) & "/" & Mid(txtAte.Text, 7, 4) & "'"
 
             CR_Relatorio.DataDefinition.FormulaFields("Title").Text = "'23 - Analise XMLs Emitidos com as Tags de Retenções de ICMS-ST Não Preenchidas (Saídas)'"
@@ -337,7 +337,7 @@ Partial Public Class frm08
                 CR_Relatorio.DataDefinition.FormulaFields("SubMensagem").Text = "'As Notas Fiscais de Saídas que não possuírem Eventos vinculados no XML, serão confrontadas com as Notas Fiscais de Entradas ( Loja Destinatária).'"
 
             End If
-            CR_Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & Identificacao & ") '"
+            CR_Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Replace(CaixaEntradaNome, "'", "''") & " (" & Identificacao & ") '"
             CR_Relatorio.DataDefinition.FormulaFields("Competencia").Text = "'Competência: " & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & " até " & Mid(txtAte.Text, 4, 2) & "/" & Mid(txtAte.Text, 7, 4) & "'"
             CR_Relatorio.DataDefinition.FormulaFields("Title").Text = "'18 - Relatório de Notas Emitidas Saídas - Recusada Pelo Destinatário '"
 

@@ -92,9 +92,9 @@ Partial Public Class frm08
 
             Dim rptRetencoesNaoPreenchidas As New TORROREXFuncoes.rpt_RetencoesNaoPreenchidas
             rptRetencoesNaoPreenchidas.SetDataSource(ds1)
-            ' Formula text is a single-quoted Crystal string, so the name and id must not contain
-            ' a single quote.
-            rptRetencoesNaoPreenchidas.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntradaNome & " (" & Identificacao & ") '"
+            ' Formula text is a single-quoted Crystal string; an apostrophe in the name is doubled
+            ' so it does not end the literal early.
+            rptRetencoesNaoPreenchidas.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & Replace(CaixaEntradaNome, "'", "''") & " (" & Identificacao & ") '"
             ' Positions 4-5 and 7-10 hold month and year only while the pickers show dd/MM/yyyy
             ' text.
             rptRetencoesNaoPreenchidas.DataDefinition.FormulaFields("Filtro").Text = "'Competência: " & Mid(txtDe.Text, 4, 2) & "/" & Mid(txtDe.Text, 7, 4) & " até " & Mid(txtAte.Text, 4, 2) & "/" & Mid(txtAte.Text, 7, 4) & "'"

@@ -131,7 +131,7 @@ Partial Public Class frm08
 
             ' Crystal formula text must be a string literal, hence the surrounding single quotes.
             report.DataDefinition.FormulaFields("Title").Text = "'" & TituloDoRelatorio & "'"
-            report.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & Me.Identificacao & " ) - " & CaixaEntradaNome & "'"
+            report.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & Me.Identificacao & " ) - " & Replace(CaixaEntradaNome, "'", "''") & "'"
             report.DataDefinition.FormulaFields("Filtro").Text = "'Entrada Assumida Apuração: " & txtDe.Text & " até " & txtAte.Text & " - (" & textoStatus & ")'"
             If Me.chkAplicarFiltroDataValidados.Checked = True Then
                 report.DataDefinition.FormulaFields("Filtro2").Text = "'Validadas Entre " & txtFiltroDeDataValidacao.Text & " até " & txtFiltroAteDataValidacao.Text & "'"

@@ -504,7 +504,7 @@ Partial Public Class frm08
                                                        If(mnuStatus7.Checked OrElse mnuStatusE.Checked, "Canceladas", ""), If(mnuDenegadas.Checked, "Denegadas", "")}.Where(Function(x) x.Length > 0))
             Dim Titulo As String = If(Entrada, "7 - Relação das NFEs de Entrada Validadas", "9 - Relação das NFEs de Saída") & If(Simples, " (Simples)", " (Completa)")
             Relatorio.DataDefinition.FormulaFields("Title").Text = "'" & Titulo & "'"
-            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & Identificacao & " ) - " & CaixaEntradaNome & "'"
+            Relatorio.DataDefinition.FormulaFields("CaixaEntrada").Text = "'( " & Identificacao & " ) - " & Replace(CaixaEntradaNome, "'", "''") & "'"
             Relatorio.DataDefinition.FormulaFields("Filtro").Text = "'" & If(Entrada, "Entrada Assumida Apuração: ", "Saída: ") & txtDe.Text & " até " & txtAte.Text & " - (" & Status & ")'"
             If chkAplicarFiltroDataValidados.Checked Then
                 Relatorio.DataDefinition.FormulaFields("Filtro2").Text = "'Validadas Entre " & txtFiltroDeDataValidacao.Text & " até " & txtFiltroAteDataValidacao.Text & "'"

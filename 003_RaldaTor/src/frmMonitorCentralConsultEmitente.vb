@@ -245,7 +245,7 @@ Public Class frmMonitorCentralConsultEmitente
         rptCadastroEmitente.DataDefinition.FormulaFields("Data").Text = "'" & Mid(txtDataDe.Text.Trim, 4, 7) & "'"
         ' The report's CNPJ formula takes CaixaEntrada, not the CNPJ field.
         rptCadastroEmitente.DataDefinition.FormulaFields("CNPJ").Text = "'" & CaixaEntrada & "'"
-        rptCadastroEmitente.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & NomeCaixaEntrada & "'"
+        rptCadastroEmitente.DataDefinition.FormulaFields("NomeEmpresa").Text = "'" & Replace(NomeCaixaEntrada, "'", "''") & "'"
 
         Dim rv As New TorreNo.rptViewer
         rv.rptDocument = rptCadastroEmitente

@@ -413,7 +413,7 @@ Public Class frmMonitorCentralNFCVisaoSit
 
             rptdemo.SetDataSource(Ds)
             rptdemo.DataDefinition.FormulaFields.Item("Data").Text = "'" + txtCompetencia.Text.Trim + "'"
-            rptdemo.DataDefinition.FormulaFields.Item("NomeEmpresa").Text = "'" + "( " + Identificacao + " ) - " + NomeCaixaEntrada + "              " + "Filtro/Critério: " + cmbFiltros.Text + "'"
+            rptdemo.DataDefinition.FormulaFields.Item("NomeEmpresa").Text = "'" + "( " + Identificacao + " ) - " + NomeCaixaEntrada.Replace("'", "''") + "              " + "Filtro/Critério: " + cmbFiltros.Text + "'"
 
             Dim rptView As New TorreNo.rptViewer
             rptView.rptDocument = rptdemo

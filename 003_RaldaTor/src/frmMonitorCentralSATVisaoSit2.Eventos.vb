@@ -108,7 +108,7 @@ Partial Public Class frmMonitorCentralSATVisaoSit2
             Dim rptdemo As CrystalDecisions.CrystalReports.Engine.ReportClass = New rptQuebraSeqSAT
             rptdemo.SetDataSource(Ds)
             rptdemo.DataDefinition.FormulaFields.Item("Data").Text = "'" + txtCompetencia.Text.Trim + "'"
-            rptdemo.DataDefinition.FormulaFields.Item("NomeEmpresa").Text = "'" + "( " + Identificacao + " ) - " + NomeCaixaEntrada + "'"
+            rptdemo.DataDefinition.FormulaFields.Item("NomeEmpresa").Text = "'" + "( " + Identificacao + " ) - " + NomeCaixaEntrada.Replace("'", "''") + "'"
             Dim rptView As New TorreNo.rptViewer
             rptView.rptDocument = rptdemo
             rptView.ShowDialog()

@@ -69,8 +69,8 @@ Partial Public Class frmNF
             ' renamed, it silently falls through to the "por Status" title.
             If cmbFiltroValidacoes.Text = "Filtrar Ainda Não Validados" Then
                 ' Crystal formula text must be a string literal, so each value is wrapped in
-                ' single quotes. A quote inside NomeIdentificacao or the period text would end the
-                ' literal early.
+                ' single quotes. A quote inside the period text would end the literal early; one
+                ' inside NomeIdentificacao is doubled.
                 rpt.DataDefinition.FormulaFields.Item("Titulo").Text = "'Relação dos XMLs de Entradas Não Validados'"
                 textoTitulo = "Favor Providenciar as Validações dos XMLs Abaixo Relacionados"
             ElseIf cmbFiltroValidacoes.Text = "Filtrar os Invalidados" Then
@@ -82,7 +82,7 @@ Partial Public Class frmNF
             End If
 
             rpt.DataDefinition.FormulaFields.Item("Periodo").Text = ("'Período de " & txtDe.Text & " Até " & txtAte.Text & "'")
-            rpt.DataDefinition.FormulaFields.Item("Empresa").Text = "'" & NomeIdentificacao & "'"
+            rpt.DataDefinition.FormulaFields.Item("Empresa").Text = "'" & Replace(NomeIdentificacao, "'", "''") & "'"
             rpt.DataDefinition.FormulaFields.Item("Texto").Text = "'" & textoTitulo & "'"
 
 

@@ -409,8 +409,9 @@ Partial Public Class frmNF
 
         NumeroEspecifico = InputBox("Entre Com o Número da NFE para Pesquisar:", "Filtrar Número NFE")
 
-        ' Empty, cancelled, zero or non-numeric input has Val = 0 and is rejected here.
-        If Val(NumeroEspecifico) = 0 And InStr(NumeroEspecifico, ",") > -1 Then
+        ' Empty, cancelled, zero or non-numeric input has Val = 0 and is rejected here, and so is
+        ' a number with a comma.
+        If Val(NumeroEspecifico) = 0 Or InStr(NumeroEspecifico, ",") > 0 Then
             NumeroEspecifico = ""
             MsgBox("Número Inválido Ou Não Informado", MsgBoxStyle.Information, "MENSAGEM")
             Exit Sub

@@ -86,13 +86,13 @@ Partial Public Class frmNFC
             Dim desc As String = ""
 
             ' Formula text is a Crystal string literal, hence the single quotes. The title, picker
-            ' texts, movement type and NomeIdentificacao must not contain a single quote, or the
-            ' formula no longer parses.
+            ' texts and movement type must not contain a single quote, or the formula no longer
+            ' parses; one in NomeIdentificacao is doubled.
             rptA.DataDefinition.FormulaFields.Item("Titulo").Text = "'Relação dos XMLs por Status'"
 
             desc = "Segue abaixo as NFCs " & IIf(Me.cmbTipoMovimento.Text = "<todos>", "", " de " & cmbTipoMovimento.Text)
             rptA.DataDefinition.FormulaFields.Item("Periodo").Text = "'" & "Período de " & Me.txtDe.Text & " Até " & Me.txtAte.Text & "'"
-            rptA.DataDefinition.FormulaFields.Item("Empresa").Text = "'" & NomeIdentificacao & "'"
+            rptA.DataDefinition.FormulaFields.Item("Empresa").Text = "'" & NomeIdentificacao.Replace("'", "''") & "'"
             rptA.DataDefinition.FormulaFields.Item("Texto").Text = "'" & desc & "'"
 
             Dim rptV As New TorreNo.rptViewer
@@ -281,9 +281,9 @@ Partial Public Class frmNFC
 
         NumeroEspecifico = ""
         NumeroEspecifico = InputBox("Entre Com o Número da NFC-e para Pesquisar:", "Filtrar Número NFC-e", "", -1, -1)
-        ' Only Val decides rejection here: input whose leading part is not a nonzero number, such
-        ' as "abc", "0" or an empty entry, is refused, while Val("12a") gives 12 and is accepted.
-        If Val(NumeroEspecifico) = 0 And InStr(NumeroEspecifico, ",") > -1 Then
+        ' Input whose leading part is not a nonzero number, such as "abc", "0" or an empty entry,
+        ' is refused, and so is one with a comma, while Val("12a") gives 12 and is accepted.
+        If Val(NumeroEspecifico) = 0 Or InStr(NumeroEspecifico, ",") > 0 Then
             NumeroEspecifico = ""
             MsgBox("Número Inválido Ou Não Informado", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "MENSAGEM")
             Exit Sub

@@ -6,8 +6,9 @@ Partial Public Class frmNFSE
         NumeroEspecifico = InputBox("Entre Com o Número da Nota para Pesquisar:", "Filtrar Número da Nota")
 
         ' Val reads only the leading digits, so an empty reply from a cancelled InputBox, or text
-        ' that starts with a non-digit, gives 0 and is rejected here before any refresh.
-        If Val(NumeroEspecifico) = 0 And InStr(NumeroEspecifico, ",") > -1 Then
+        ' that starts with a non-digit, gives 0 and is rejected here before any refresh, and so
+        ' is a number with a comma.
+        If Val(NumeroEspecifico) = 0 Or InStr(NumeroEspecifico, ",") > 0 Then
             NumeroEspecifico = ""
             MsgBox("Número Inválido Ou Não Informado", MsgBoxStyle.Information, "MENSAGEM")
             Exit Sub
