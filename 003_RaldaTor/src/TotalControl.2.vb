@@ -37,6 +37,10 @@ Partial Public Class TotalControl
 
         Try
 
+            myConn.ConnectionString = ConnectionStringTOTALCONTROL
+            myConn.Open()
+            myCmd.Connection = myConn
+
             'Notas Fiscais Baixadas    
             SQL = "SELECT * FROM TORROREXNota1"
             SQL = SQL & " WHERE CaixaEntrada=" & aspas(Identificacao)
@@ -69,6 +73,7 @@ Partial Public Class TotalControl
                 NF_IETransp = mySet("IETransp").ToString.Trim
 
                 If mySet("DuplicataValidada").ToString.Trim = "N" Then
+                    mySet.Close()
                     Exit Try
                 End If
 
@@ -359,6 +364,8 @@ Partial Public Class TotalControl
                 SQL += aspas("P") & ","
             ElseIf NF_IndicadorPagto = "2" Then
                 SQL += aspas("O") & ","
+            Else
+                SQL += aspas("") & ","
             End If
 
             SQL += aspas(Transpor_RazaoSocial) & ","
@@ -394,7 +401,7 @@ Partial Public Class TotalControl
             SQL += aspas("1") & ","
             SQL += aspas(Format(CDate(NF_DataEmissao), "yyyy/MM/dd")) & ","
             SQL += aspas(CodigoResposta) & ","
-            SQL += Val(Numero) & ","
+            SQL += Val(NumeroNFE) & ","
             SQL += aspas(My.Settings.UsuarioLogin) & ")"
 
             myCmd.CommandText = SQL
@@ -465,8 +472,8 @@ Partial Public Class TotalControl
                     SQL += "Estoque"
                     SQL += ") VALUES ("
                     SQL += aspas(Trim(Produto)) & ","
-                    SQL += aspas(Mid(NF_Descricao, 1, 50)) & ","
-                    SQL += aspas(Left(Trim(NF_Unidade), 3)) & ","
+                    SQL += aspas(Mid(dsProdutos.Tables("Tabela").Rows(RnG).Item("Descricao").ToString.Trim, 1, 50)) & ","
+                    SQL += aspas(Left(Trim(dsProdutos.Tables("Tabela").Rows(RnG).Item("Unidade").ToString), 3)) & ","
                     SQL += aspas("ANÁLISE") & ","
                     SQL += aspas("00") & ","   'Dasf
                     SQL += aspas("060") & ","  'Sit Trib
@@ -476,9 +483,9 @@ Partial Public Class TotalControl
                     SQL += aspas("08") & ","    'tributação pis
                     SQL += aspas("08") & ","    'tributacao cofins
                     SQL += aspas("0") & ","     'ind. apuração ipi
-                    SQL += SQLDecimal(NF_ICMS) & ","   'Aliquota ICMS
-                    SQL += SQLDecimal(NF_IPI) & ","   'Aliquota IPI
-                    SQL += SQLDecimal(NF_ISS) & ","   'Aliquota ISS
+                    SQL += SQLDecimal(dsProdutos.Tables("Tabela").Rows(RnG).Item("ICMS").ToString.Trim) & ","   'Aliquota ICMS
+                    SQL += SQLDecimal(dsProdutos.Tables("Tabela").Rows(RnG).Item("IPI").ToString.Trim) & ","   'Aliquota IPI
+                    SQL += SQLDecimal(dsProdutos.Tables("Tabela").Rows(RnG).Item("ISS").ToString.Trim) & ","   'Aliquota ISS
                     SQL += "0,"                       'Saldo Anterior
                     SQL += "0,"                       'Saldo Anterior Frente
                     SQL += Val(Emitente_ContaDefaultReceita) & ","      'Despesa
@@ -689,6 +696,8 @@ Partial Public Class TotalControl
                 objTran.Rollback()
             End If
             Throw New Exception(ex.Message)
+        Finally
+            myConn.Close()
         End Try
     End Sub
 
