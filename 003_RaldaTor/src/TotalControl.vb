@@ -225,6 +225,7 @@ Partial Public Class TotalControl
                     ContaDefaultReceita = oledrTotalControl("Receita").ToString.Trim
                     AutoNumeroProduto = oledrTotalControl("AutoNumeroProduto").ToString.Trim
                     AutoNumeroFantasia = oledrTotalControl("AutoNumeroFantasia").ToString.Trim
+                    Rede = oledrTotalControl("Rede").ToString.Trim
                     LocalidadeDefault = ""
 
                 End If
@@ -538,11 +539,12 @@ Partial Public Class TotalControl
                 ' reflect the inserted record.
                 Sql += " * FROM TaldaToFavorecido (TabLockX)"
 
-                Sql += " WHERE CnpjCPF=?"
+                Sql += " WHERE CnpjCPF=? AND Fantasia=?"
 
                 dbcmdTotalControl.CommandText = Sql
                 dbcmdTotalControl.Parameters.Clear()
                 dbcmdTotalControl.Parameters.AddWithValue("@CnpjCPF", If(CnpjCPF, ""))
+                dbcmdTotalControl.Parameters.AddWithValue("@Fantasia", Fantasia.ToString)
 
                 oledrTotalControl = dbcmdTotalControl.ExecuteReader()
 
