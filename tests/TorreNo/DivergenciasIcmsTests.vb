@@ -48,14 +48,7 @@ Public Class DivergenciasIcmsTests
     Public Sub ImprimirFEEF_LevaAGradeAoRelatorioComOTituloDaOpcao()
         Dim Tela = TelaSemConexao("55-NFe (Saída) ")
         Clica(Tela, "btnFEEF")
-        Dim Grade As New DataTable
-        Grade.Columns.Add("NUM_DOC")
-        Grade.Columns.Add("COD_PART")
-        Grade.Rows.Add("123", "PART1")
-        Dim Dtg As DataGridView = Membro(Of DataGridView)(Tela, "dtg")
-        Dtg.BindingContext = New BindingContext()
-        Dtg.AllowUserToAddRows = False
-        Dtg.DataSource = Grade
+        Preenche(Tela, Grade({"NUM_DOC", "COD_PART"}, New Object() {"123", "PART1"}))
 
         Dim Relatorio As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Using Visor As New FechaVisualizador(Sub(v) Relatorio = CType(v.rptDocument, CrystalDecisions.CrystalReports.Engine.ReportDocument))
@@ -238,12 +231,8 @@ Public Class DivergenciasIcmsTests
         ' columns may be.
         Dim Tela = TelaSemConexao("55-NFe (Entrada) ")
         Clica(Tela, "btnSomenteDivergenciaEstorno")
-        Dim Grade As New DataTable
-        For Each Coluna In {"NUM_DOC", "COD_PART", "SER", "COD_MOD", "R150_PART_NOME", "DT_DOC", "C170_COD_ITEM", "C170_DESCR_COMPL", "C170_CST_ICMS", "AliquotaEfetivaUsadaNoCalculo", "VL_ICMS_CADPROD"}
-            Grade.Columns.Add(Coluna)
-        Next
-        Grade.Rows.Add("123", "PART1", "1", "55", "FORNECEDOR", "10/05/2023", "P1", "PRODUTO", "000", "18", "")
-        Preenche(Tela, Grade)
+        Preenche(Tela, Grade({"NUM_DOC", "COD_PART", "SER", "COD_MOD", "R150_PART_NOME", "DT_DOC", "C170_COD_ITEM", "C170_DESCR_COMPL", "C170_CST_ICMS", "AliquotaEfetivaUsadaNoCalculo", "VL_ICMS_CADPROD"},
+                             New Object() {"123", "PART1", "1", "55", "FORNECEDOR", "10/05/2023", "P1", "PRODUTO", "000", "18", ""}))
 
         Dim Linhas As DataTable = Nothing
         Using Visor As New FechaVisualizador(Sub(v) Linhas = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tabelas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(v.rptDocument), List(Of DataTable))(0))
