@@ -175,7 +175,7 @@ Partial Public Class TotalControl
 
             'Apaga a Nota Fiscal e itens
             SQL = "DELETE TaldaToNotaFiscal"
-            SQL += " WHERE PostoOrigem=" & aspas(PostoOrigem)
+            SQL += " WHERE PostoOrigem=" & aspas(IIf(PostoOrigem.Trim.Length > 0, Fantasia, ""))
             SQL += " AND Emitente=" & aspas(Fornecedor)
             SQL += " AND Serie=" & aspas(Serie)
             SQL += " AND Numero=" & Val(Numero)

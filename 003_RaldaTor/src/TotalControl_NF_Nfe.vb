@@ -89,9 +89,10 @@ Partial Public Class TotalControl
 
             'Verifica se a Nota já foi inserida na tabela
             SQL += " SELECT 1 FROM TaldaToNotaFiscal WITH (NOLOCK)"
-            ' The key PostoOrigem + Emitente + Serie + Numero identifies a note. The deletes of
-            ' header and items below use the same four fields.
-            SQL += " WHERE PostoOrigem=" + aspas(PostoOrigem)
+            ' The key PostoOrigem + Emitente + Serie + Numero identifies a note. The header's
+            ' PostoOrigem column holds Fantasia (see its insert below), so this check and the header
+            ' delete look for that value; the item delete uses PostoOrigem, as the items store it.
+            SQL += " WHERE PostoOrigem=" + aspas(IIf(PostoOrigem.Trim.Length > 0, Fantasia, ""))
             SQL += " AND Emitente=" + aspas(Emitente)
             SQL += " AND Serie=" + aspas(NF.RS.Serie)
             SQL += " AND Numero=" + NumeroNota
@@ -123,28 +124,31 @@ Partial Public Class TotalControl
                         cnDB.Open()
                     End If
 
-                    SQLDB = "SELECT UsoNFEntrada, Tributacao, CFOPItem FROM RFDNota1Item"
+                    Try
+                        SQLDB = "SELECT UsoNFEntrada, Tributacao, CFOPItem FROM RFDNota1Item"
 
-                    SQLDB += " WHERE Serie  = " + aspas(Serie)
-                    SQLDB += " AND Numero   = " + aspas(Numero)
-                    SQLDB += " AND CaixaEntrada = " + aspas(My.Settings.IDCentralizador)
-                    SQLDB += " AND CNPJCPFEmitente = " + aspas(NF.RS.CNPJCPFEmitente)
+                        SQLDB += " WHERE Serie  = " + aspas(Serie)
+                        SQLDB += " AND Numero   = " + aspas(Numero)
+                        SQLDB += " AND CaixaEntrada = " + aspas(My.Settings.IDCentralizador)
+                        SQLDB += " AND CNPJCPFEmitente = " + aspas(NF.RS.CNPJCPFEmitente)
 
-                    cmDB.CommandText = SQLDB
+                        cmDB.CommandText = SQLDB
 
-                    Dim dwDB As OleDbDataReader = cmDB.ExecuteReader
-                    ' The heading is appended even when no item row is found. Two blank lines are
-                    ' placed in front of everything already in ListaDeErros.
-                    ListaDeErros = vbCrLf + vbCrLf + ListaDeErros + "Foi verificado que há regras de conversão de CFOP ausentes para as notas abaixo, favor verificar: " & vbCrLf
-                    ' Only the first matching item is reported, even when several items lack a
-                    ' rule.
-                    If dwDB.Read Then
-                        ListaDeErros = ListaDeErros + "CaixaEntrada: " & PostoOrigem & " - Emitente: " & Emitente & " - Serie: " & NF.RS.Serie & " - Numero NFE: " & IIf(Val(NumeroNFE) > 0, NumeroNFE, Numero) & " - CFOP NF : " + dwDB("CFOPItem").ToString() + " - CST :" & dwDB("Tributacao").ToString() & " - TipoUsoNF :" & dwDB("UsoNFEntrada").ToString()
-                    End If
+                        Dim dwDB As OleDbDataReader = cmDB.ExecuteReader
+                        ' The heading is appended even when no item row is found. Two blank lines are
+                        ' placed in front of everything already in ListaDeErros.
+                        ListaDeErros = vbCrLf + vbCrLf + ListaDeErros + "Foi verificado que há regras de conversão de CFOP ausentes para as notas abaixo, favor verificar: " & vbCrLf
+                        ' Only the first matching item is reported, even when several items lack a
+                        ' rule.
+                        If dwDB.Read Then
+                            ListaDeErros = ListaDeErros + "CaixaEntrada: " & PostoOrigem & " - Emitente: " & Emitente & " - Serie: " & NF.RS.Serie & " - Numero NFE: " & IIf(Val(NumeroNFE) > 0, NumeroNFE, Numero) & " - CFOP NF : " + dwDB("CFOPItem").ToString() + " - CST :" & dwDB("Tributacao").ToString() & " - TipoUsoNF :" & dwDB("UsoNFEntrada").ToString()
+                        End If
 
-                    If cnDB.State = ConnectionState.Open Then
-                        cnDB.Close()
-                    End If
+                    Finally
+                        If cnDB.State = ConnectionState.Open Then
+                            cnDB.Close()
+                        End If
+                    End Try
 
                     Exit Sub
                 End If
@@ -161,7 +165,7 @@ Partial Public Class TotalControl
                 ' inside this transaction therefore replaces the note instead of failing on a
                 ' duplicate.
                 SQL = "DELETE TaldaToNotaFiscal"
-                SQL += " WHERE PostoOrigem=" + aspas(PostoOrigem)
+                SQL += " WHERE PostoOrigem=" + aspas(IIf(PostoOrigem.Trim.Length > 0, Fantasia, ""))
                 SQL += " AND Emitente=" + aspas(Emitente)
                 SQL += " AND Serie=" + aspas(NF.RS.Serie)
                 SQL += " AND Numero=" + NumeroNota
@@ -405,7 +409,7 @@ Partial Public Class TotalControl
 
                 ' Each invoice installment fills one Vencimento/Parcela pair in order. The header
                 ' has room for 12 pairs.
-                For I As Integer = 0 To NF.TabFaturas.Rows.Count - 1
+                For I As Integer = 0 To Math.Min(NF.TabFaturas.Rows.Count, 12) - 1
                     SQL += aspas(Format(CDate(NF.TabFaturas.Rows(I).Item("Vencimento").ToString), "yyyy/MM/dd")) + ","
                     SQL += SQLDecimal(NF.TabFaturas.Rows(I).Item("Valor").ToString) + ","
                 Next 'I
@@ -554,6 +558,7 @@ Partial Public Class TotalControl
                                 Dim NewRow As DataRow
 
                                 NewRow = TabTanquesItens.NewRow
+                                NewRow.ItemArray = NF.DataItens.Rows(I).ItemArray
                                 ' The new sequence joins the item Sequencial and NUM_TANQUE as
                                 ' text. Because the two are equal, item 2 in tank 2 becomes "22".
                                 NewRow("Sequencial") = NF.DataItens.Rows(I).Item("Sequencial").ToString.Trim() + NF.TabTanques.Rows(k).Item("NUM_TANQUE").ToString.Trim()
@@ -565,11 +570,11 @@ Partial Public Class TotalControl
                                 NewRow("SituacaoTributaria") = NF.DataItens.Rows(I).Item("SituacaoTributaria").ToString.Trim()
                                 NewRow("BaseCalculoICMS") = NF.DataItens.Rows(I).Item("BaseCalculoICMS").ToString.Trim()
                                 NewRow("CFOPItem") = NF.DataItens.Rows(I).Item("CFOPItem").ToString.Trim()
-                                ' Qtde and ValTot are copied whole from the item. ValUni comes
-                                ' from the tank row.
-                                NewRow("Qtde") = NF.DataItens.Rows(I).Item("Qtde").ToString.Trim()
-                                NewRow("ValUni") = NF.TabTanques.Rows(k).Item("ValUni").ToString.Trim()
-                                NewRow("ValTot") = NF.DataItens.Rows(I).Item("ValTot").ToString.Trim()
+                                ' Qtde and ValTot are the tank share of the item. ValUni stays
+                                ' the item's, as the tank rows carry no price.
+                                NewRow("Qtde") = MyVal(NF.DataItens.Rows(I).Item("Qtde").ToString.Trim()) * MyVal(aPorcentagem) / 100
+                                NewRow("ValUni") = NF.DataItens.Rows(I).Item("ValUni").ToString.Trim()
+                                NewRow("ValTot") = MyVal(NF.DataItens.Rows(I).Item("ValTot")) * MyVal(aPorcentagem) / 100
                                 NewRow("IPI") = NF.DataItens.Rows(I).Item("IPI").ToString.Trim()
                                 NewRow("ICMS") = NF.DataItens.Rows(I).Item("ICMS").ToString.Trim()
                                 NewRow("ReducaoBaseICMS") = NF.DataItens.Rows(I).Item("ReducaoBaseICMS").ToString.Trim()
@@ -602,6 +607,7 @@ Partial Public Class TotalControl
                                 NewRow("ValorOutrasItem") = MyVal(NF.DataItens.Rows(I).Item("ValorOutrasItem")) * MyVal(aPorcentagem) / 100
                                 NewRow("infAdProd") = NF.DataItens.Rows(I).Item("infAdProd").ToString.Trim()
                                 TabTanquesItens.Rows.Add(NewRow)
+                                ExecutarEfetivacao = True
                             End If
                         End If
                     Next 'K
@@ -609,7 +615,7 @@ Partial Public Class TotalControl
 
                 ' This removes every item that was split above, so it is not written again whole.
                 ' The matching test must stay identical to the one in the split loop.
-                For I As Integer = 0 To NF.DataItens.Rows.Count - 1
+                For I As Integer = NF.DataItens.Rows.Count - 1 To 0 Step -1
                     If NF.TabTanques.Rows.Count = 0 Then
                         Exit For
                     End If
@@ -1015,7 +1021,7 @@ Partial Public Class TotalControl
 
                     Next 'I
 
-                    If ExecutarEfetivacao Then
+                    If ExecutarEfetivacao AndAlso NF.DataItens IsNot TabTanquesItens Then
                         NF.DataItens.Clear()
                         NF.DataItens.AcceptChanges()
                         NF.DataItens = TabTanquesItens
