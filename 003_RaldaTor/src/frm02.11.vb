@@ -249,10 +249,9 @@ Partial Public Class frm02
         DescricaoLog = DescricaoLog & "AssumirCNPJPLU = " & Me.chkAssumirCNPJPLU.Checked & " | "
         DescricaoLog = DescricaoLog & "NaoAplicarMateriaPrima0002 = " & Me.chkNaoAplicarMateriaPrima0002.Checked & " | "
         DescricaoLog = DescricaoLog & "RelacionarProdutoPeloEAN = " & Me.chkRelacionarProdutoPeloEAN.Checked & " | "
-        ' Unlike the other combo entries, this calls ToString on SelectedValue directly, so it
-        ' throws NullReferenceException when the combo has no selection. Everywhere else a Nothing
-        ' value concatenates as an empty string.
-        DescricaoLog = DescricaoLog & "NatRendPadraoR4080 = " & Me.cmbNatRendPadraoR4080.SelectedValue.ToString & " | "
+        ' Like the other combo entries, a Nothing SelectedValue concatenates as an empty string
+        ' when the combo has no selection.
+        DescricaoLog = DescricaoLog & "NatRendPadraoR4080 = " & Me.cmbNatRendPadraoR4080.SelectedValue & " | "
         ' Records the user stored in the application settings at the moment the line is built, not
         ' the user who last loaded the record.
         DescricaoLog = DescricaoLog & "UsuarioAlteracao = " & My.Settings.UsuarioLogin & " | "
