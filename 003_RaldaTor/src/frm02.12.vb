@@ -139,6 +139,10 @@ Partial Public Class frm02
             If dtsCaixaEntrada.Tables("CaixaEntrada").Rows(c).Item("LimiteDiasManifestValidEstadual").ToString.Trim <> txtLimiteDiasManifestValidEstadual.Text.Trim Then
                 CamposAlterados &= "LimiteDiasManifestValidEstadual=" & dtsCaixaEntrada.Tables("CaixaEntrada").Rows(c).Item("LimiteDiasManifestValidEstadual").ToString.Trim & "|"
             End If
+            CamposSalvos &= "LimiteDiasManifestValidInterEstadual=" & dtsCaixaEntrada.Tables("CaixaEntrada").Rows(c).Item("LimiteDiasManifestValidInterEstadual").ToString.Trim & "|"
+            If dtsCaixaEntrada.Tables("CaixaEntrada").Rows(c).Item("LimiteDiasManifestValidInterEstadual").ToString.Trim <> txtLimiteDiasManifestValidInterEstadual.Text.Trim Then
+                CamposAlterados &= "LimiteDiasManifestValidInterEstadual=" & dtsCaixaEntrada.Tables("CaixaEntrada").Rows(c).Item("LimiteDiasManifestValidInterEstadual").ToString.Trim & "|"
+            End If
 
             CamposSalvos &= "DiasManifestNRealizadaEstadual=" & dtsCaixaEntrada.Tables("CaixaEntrada").Rows(c).Item("DiasManifestNRealizadaEstadual").ToString.Trim & "|"
             If dtsCaixaEntrada.Tables("CaixaEntrada").Rows(c).Item("DiasManifestNRealizadaEstadual").ToString.Trim <> txtDiasManifestNRealizadaEstadual.Text.Trim Then
