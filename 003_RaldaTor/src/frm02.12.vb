@@ -272,11 +272,13 @@ Partial Public Class frm02
             cmdComandoCaixaEntrada.Parameters.AddWithValue("@Aba", "tabDadosIntegracao")
             cmdComandoCaixaEntrada.Parameters.AddWithValue("@TodosCamposSalvos", CamposSalvos)
             cmdComandoCaixaEntrada.Parameters.AddWithValue("@CamposAlterados", CamposAlterados)
-            cmdComandoCaixaEntrada.ExecuteNonQuery()
-
-            If dtSConnect.State = ConnectionState.Open Then
-                dtSConnect.Close()
-            End If
+            Try
+                cmdComandoCaixaEntrada.ExecuteNonQuery()
+            Finally
+                If dtSConnect.State = ConnectionState.Open Then
+                    dtSConnect.Close()
+                End If
+            End Try
         End If
 
         ' Returns the changed fields in the same "Campo=valor|" form, holding the old values.

@@ -117,11 +117,13 @@ Partial Public Class frm02
             oCmd.Parameters.AddWithValue("?", txtIdentificacao.Text.Trim)
             oCmd.Parameters.AddWithValue("?", TodosCamposSalvos)
             oCmd.Parameters.AddWithValue("?", CamposAlterados)
-            oCmd.ExecuteNonQuery()
-
-            If oCon.State = ConnectionState.Open Then
-                oCon.Close()
-            End If
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCon.State = ConnectionState.Open Then
+                    oCon.Close()
+                End If
+            End Try
 
         End If
 
@@ -149,7 +151,7 @@ Partial Public Class frm02
                 ' The trailing "|" leaves an empty last segment, e.g. "A=1|B=2|" splits into
                 ' "A=1", "B=2" and "". The empty one is skipped here.
                 If dtg.Rows(0).Cells("TodosCamposSalvos").Value.Split("|")(j).Trim.Length <> 0 Then
-                    If dtg.Rows(0).Cells("TodosCamposSalvos").Value.Split("|")(j).Trim.ToUpper = "Identificacao".ToUpper Then
+                    If dtg.Rows(0).Cells("TodosCamposSalvos").Value.Split("|")(j).ToString.Split("=")(0).Trim.ToUpper = "Identificacao".ToUpper Then
 
                     Else
                         dtDados.Columns.Add(dtg.Rows(0).Cells("TodosCamposSalvos").Value.Split("|")(j).ToString.Split("=")(0).Trim)

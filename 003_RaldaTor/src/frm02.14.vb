@@ -458,8 +458,11 @@ Partial Public Class frm02
             cm.Parameters.AddWithValue("@Aba", "tabDadosSPEDFederal")
             cm.Parameters.AddWithValue("@TodosCamposSalvos", Campos)
             cm.Parameters.AddWithValue("@CamposAlterados", CamposAlterados)
-            cm.ExecuteNonQuery()
-            If cn.State = ConnectionState.Open Then cn.Close()
+            Try
+                cm.ExecuteNonQuery()
+            Finally
+                If cn.State = ConnectionState.Open Then cn.Close()
+            End Try
 
         End If
 

@@ -126,8 +126,11 @@ Partial Public Class frm02
             cm.Parameters.AddWithValue("@CaixaEntrada", txtIdentificacao.Text.Trim)
             cm.Parameters.AddWithValue("@TodosCamposSalvos", strTodosCampos)
             cm.Parameters.AddWithValue("@CamposAlterados", strCamposAlterados)
-            cm.ExecuteNonQuery()
-            If cn.State = ConnectionState.Open Then cn.Close()
+            Try
+                cm.ExecuteNonQuery()
+            Finally
+                If cn.State = ConnectionState.Open Then cn.Close()
+            End Try
         End If
 
         Return strCamposAlterados
@@ -274,8 +277,11 @@ Partial Public Class frm02
             cm.Parameters.AddWithValue("@CaixaEntrada", txtIdentificacao.Text.Trim)
             cm.Parameters.AddWithValue("@TodosCamposSalvos", strTodosCampos)
             cm.Parameters.AddWithValue("@CamposAlterados", strCamposAlterados)
-            cm.ExecuteNonQuery()
-            If cn.State = ConnectionState.Open Then cn.Close()
+            Try
+                cm.ExecuteNonQuery()
+            Finally
+                If cn.State = ConnectionState.Open Then cn.Close()
+            End Try
         End If
 
         Return strCamposAlterados

@@ -159,10 +159,13 @@ Partial Public Class frm02
             cmdAuxiliar.Parameters.AddWithValue("@Aba", "tabCodAjuste2")
             cmdAuxiliar.Parameters.AddWithValue("@TodosCamposSalvos", strTodosCamposSalvos)
             cmdAuxiliar.Parameters.AddWithValue("@CamposAlterados", strCamposAlterados)
-            cmdAuxiliar.ExecuteNonQuery()
-            If con.State = ConnectionState.Open Then
-                con.Close()
-            End If
+            Try
+                cmdAuxiliar.ExecuteNonQuery()
+            Finally
+                If con.State = ConnectionState.Open Then
+                    con.Close()
+                End If
+            End Try
         End If
 
         ' Returns the changed-values string, ending in "|", or "" when nothing changed or no row
@@ -304,10 +307,13 @@ Partial Public Class frm02
             cmdAuxiliar.Parameters.AddWithValue("@Aba", "tabCodAjuste3")
             cmdAuxiliar.Parameters.AddWithValue("@TodosCamposSalvos", strTodosCamposSalvos)
             cmdAuxiliar.Parameters.AddWithValue("@CamposAlterados", strCamposAlterados)
-            cmdAuxiliar.ExecuteNonQuery()
-            If con.State = ConnectionState.Open Then
-                con.Close()
-            End If
+            Try
+                cmdAuxiliar.ExecuteNonQuery()
+            Finally
+                If con.State = ConnectionState.Open Then
+                    con.Close()
+                End If
+            End Try
         End If
 
         ' Returns "" when nothing changed; otherwise a "|"-terminated list of the replaced stored

@@ -157,10 +157,13 @@ Partial Public Class frm02
             cmdgravaLog.Parameters.AddWithValue("@CaixaEntrada", txtIdentificacao.Text.Trim)
             cmdgravaLog.Parameters.AddWithValue("@TodosCamposSalvos", insertGravacaoAtual)
             cmdgravaLog.Parameters.AddWithValue("@CamposAlterados", nmcampodepois)
-            cmdgravaLog.ExecuteNonQuery()
-            If conLog.State = ConnectionState.Open Then
-                conLog.Close()
-            End If
+            Try
+                cmdgravaLog.ExecuteNonQuery()
+            Finally
+                If conLog.State = ConnectionState.Open Then
+                    conLog.Close()
+                End If
+            End Try
         End If
         Return nmcampodepois
     End Function
@@ -242,10 +245,13 @@ Partial Public Class frm02
             cmdgravaLog.Parameters.AddWithValue("@CaixaEntrada", txtIdentificacao.Text.Trim)
             cmdgravaLog.Parameters.AddWithValue("@TodosCamposSalvos", insertGravacaoAtual)
             cmdgravaLog.Parameters.AddWithValue("@CamposAlterados", nmcampodepois)
-            cmdgravaLog.ExecuteNonQuery()
-            If conLog.State = ConnectionState.Open Then
-                conLog.Close()
-            End If
+            Try
+                cmdgravaLog.ExecuteNonQuery()
+            Finally
+                If conLog.State = ConnectionState.Open Then
+                    conLog.Close()
+                End If
+            End Try
         End If
         Return nmcampodepois
     End Function
