@@ -160,6 +160,7 @@ Partial Public Class frm02
             If ds.Tables("CaixaEntrada").Rows(X)("CodContribuicao").ToString.Trim <> Mid$(cmbCodContribuicao.Text, 1, 2) Then
                 CamposAlterados = CamposAlterados & "CodContribuicao=" & ds.Tables("CaixaEntrada").Rows(X)("CodContribuicao").ToString.Trim & "|"
             End If
+            Campos = Campos & "IndAtivAnexo=" & ds.Tables("CaixaEntrada").Rows(X)("IndAtivAnexo").ToString.Trim & "|"
             ' Maps the stored digit to the roman numeral shown in cmbAnexo: 3 to III, 4 to IV, 5
             ' to V, 6 to VI. A stored "0" with an empty combo is the unchanged case. Only stored
             ' values 3 to 6 can be logged; any other stored value never is.
@@ -217,21 +218,21 @@ Partial Public Class frm02
             End If
             Campos = Campos & "PresuncaoIRPJComercio=" & ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJComercio").ToString.Trim & "|"
             ' Compared as whole numbers, so "8" and "08" are equal. Skipped when the combo is
-            ' empty. An empty or non-numeric stored value makes CInt throw.
+            ' empty. An empty stored value counts as changed; a non-numeric one makes CInt throw.
             If cmbPresuncaoIRPJComercio.Text <> "" Then
-                If CInt(ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJComercio").ToString.Trim) <> CInt(cmbPresuncaoIRPJComercio.Text) Then
+                If ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJComercio").ToString.Trim = "" OrElse CInt(ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJComercio").ToString.Trim) <> CInt(cmbPresuncaoIRPJComercio.Text) Then
                     CamposAlterados = CamposAlterados & "PresuncaoIRPJComercio=" & ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJComercio").ToString.Trim & "|"
                 End If
             End If
             Campos = Campos & "PresuncaoIRPJServico=" & ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJServico").ToString.Trim & "|"
             If cmbPresuncaoIRPJServico.Text <> "" Then
-                If CInt(ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJServico").ToString.Trim) <> CInt(cmbPresuncaoIRPJServico.Text) Then
+                If ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJServico").ToString.Trim = "" OrElse CInt(ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJServico").ToString.Trim) <> CInt(cmbPresuncaoIRPJServico.Text) Then
                     CamposAlterados = CamposAlterados & "PresuncaoIRPJServico=" & ds.Tables("CaixaEntrada").Rows(X)("PresuncaoIRPJServico").ToString.Trim & "|"
                 End If
             End If
             Campos = Campos & "PresuncaoCSLL=" & ds.Tables("CaixaEntrada").Rows(X)("PresuncaoCSLL").ToString.Trim & "|"
             If cmbPresuncaoCSLL.Text <> "" Then
-                If CInt(ds.Tables("CaixaEntrada").Rows(X)("PresuncaoCSLL").ToString.Trim) <> CInt(cmbPresuncaoCSLL.Text) Then
+                If ds.Tables("CaixaEntrada").Rows(X)("PresuncaoCSLL").ToString.Trim = "" OrElse CInt(ds.Tables("CaixaEntrada").Rows(X)("PresuncaoCSLL").ToString.Trim) <> CInt(cmbPresuncaoCSLL.Text) Then
                     CamposAlterados = CamposAlterados & "PresuncaoCSLL=" & ds.Tables("CaixaEntrada").Rows(X)("PresuncaoCSLL").ToString.Trim & "|"
                 End If
             End If
@@ -355,8 +356,8 @@ Partial Public Class frm02
             End If
 
             Campos = Campos & "NatRendPadraoR4080=" & ds.Tables("CaixaEntrada").Rows(X)("NatRendPadraoR4080").ToString.Trim & "|"
-            ' SelectedValue.ToString throws if no item is selected.
-            If ds.Tables("CaixaEntrada").Rows(X)("NatRendPadraoR4080").ToString.Trim <> cmbNatRendPadraoR4080.SelectedValue.ToString Then
+            ' With no item selected, SelectedValue compares as an empty value.
+            If ds.Tables("CaixaEntrada").Rows(X)("NatRendPadraoR4080").ToString.Trim <> Convert.ToString(cmbNatRendPadraoR4080.SelectedValue) Then
                 CamposAlterados = CamposAlterados & "NatRendPadraoR4080=" & ds.Tables("CaixaEntrada").Rows(X)("NatRendPadraoR4080").ToString.Trim & "|"
             End If
 
