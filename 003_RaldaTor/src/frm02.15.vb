@@ -485,13 +485,16 @@ Partial Public Class frm02
             ' read back.
             cmdGravaCampo.Parameters.AddWithValue("@TodosCamposSalvos", sCamposPreenchidos)
             cmdGravaCampo.Parameters.AddWithValue("@CamposAlterados", sCamposAlterados)
-            cmdGravaCampo.ExecuteNonQuery()
-
-            ' The connection is closed again after the insert. The command object stays usable,
-            ' though its text and parameters now belong to the insert, not the select.
-            If cnGravaCampo.State = ConnectionState.Open Then
-                cnGravaCampo.Close()
-            End If
+            Try
+                cmdGravaCampo.ExecuteNonQuery()
+            Finally
+                ' The connection is closed again after the insert, also when it fails. The command
+                ' object stays usable, though its text and parameters now belong to the insert, not
+                ' the select.
+                If cnGravaCampo.State = ConnectionState.Open Then
+                    cnGravaCampo.Close()
+                End If
+            End Try
         End If
 
         ' The caller gets the stored values of the changed fields in "Label=value|" form, in the
