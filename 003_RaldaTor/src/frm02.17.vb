@@ -251,6 +251,12 @@ Partial Public Class frm02
                     strCamposAlterados += "CodAjuste_34=" & dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_34").ToString.Trim & "|"
                 End If
             End If
+            strTodosCamposSalvos += "CodAjuste_35=" & dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_35").ToString.Trim & "|"
+            If dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_35").ToString.Trim <> "" And cmbCodAjuste_35.Text.Trim.Length <> 0 Then
+                If dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_35").ToString.Trim <> cmbCodAjuste_35.SelectedValue.ToString.Trim Then
+                    strCamposAlterados += "CodAjuste_35=" & dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_35").ToString.Trim & "|"
+                End If
+            End If
             strTodosCamposSalvos += "CodAjuste_36=" & dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_36").ToString.Trim & "|"
             If dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_36").ToString.Trim <> "" And cmbCodAjuste_36.Text.Trim.Length <> 0 Then
                 If dataSet.Tables("CaixaEntrada").Rows(chave).Item("COD_AJ_APUR_36").ToString.Trim <> cmbCodAjuste_36.SelectedValue.ToString.Trim Then
