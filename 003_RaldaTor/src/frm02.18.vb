@@ -289,86 +289,92 @@ Partial Public Class frm02
         insert = insert + " where Identificacao = ?"
         cmdgravaLog.CommandText = insert
         cmdgravaLog.Parameters.AddWithValue("@Identificacao", txtIdentificacao.Text.Trim)
-        Dim reader As OleDbDataReader = cmdgravaLog.ExecuteReader()
-        ' The flag is reused three times: grid-row match, text differs, and change present.
-        Dim sair As Boolean
-        While reader.Read
-            ' These are reset per saved row so a match from the previous row cannot leak into this
-            ' one.
-            itemantes = ""
-            itemdepois = ""
-            itemAtual = ""
-            ' Both dates are parsed with CDate under the current culture and reformatted as
-            ' dd/MM/yyyy. Saved and grid values are then compared as day-level text, and any time
-            ' part is dropped.
-            itemAtual = "UF=" + reader("UF").ToString.Trim + "|InscricaoRG=" + reader("inscricaorg").ToString.Trim + "|VigenciaInicial=" + Format(CDate(reader("VigenciaInicial").ToString.Trim), "dd/MM/yyyy") + "|VigenciaFinal=" + Format(CDate(reader("VigenciaFinal").ToString.Trim), "dd/MM/yyyy")
-            ' Rows whose UF cell is empty or Nothing are skipped, which covers the grid's blank
-            ' new-entry row.
-            For i = 0 To DataGridView2.RowCount - 1
-                If Not DataGridView2.Rows(i).Cells("UF").Value Is Nothing Then
-                    If Not DataGridView2.Rows(i).Cells("UF").Value.ToString.Trim = "" Then
-                        ' A row matches on UF plus registration number only. The two validity
-                        ' dates take part only in the later text comparison. Because And does not
-                        ' short-circuit, the registration cell is read even when the UF already
-                        ' differs.
-                        sair = DataGridView2.Rows(i).Cells("UF").Value.ToString.Trim = reader("UF").ToString.Trim And DataGridView2.Rows(i).Cells("inscricaorg").Value.ToString.Trim = reader("inscricaorg").ToString.Trim
-                        If sair Then
-                            itemdepois = "UF=" + DataGridView2.Rows(i).Cells("UF").Value.ToString.Trim + "|InscricaoRG=" + DataGridView2.Rows(i).Cells("inscricaorg").Value.ToString.Trim + "|VigenciaInicial=" + Format(CDate(DataGridView2.Rows(i).Cells("VigenciaInicial").Value.ToString.Trim), "dd/MM/yyyy") + "|VigenciaFinal=" + Format(CDate(DataGridView2.Rows(i).Cells("VigenciaFinal").Value.ToString.Trim), "dd/MM/yyyy")
-                            ' Only the first matching grid row is used. Duplicate rows further
-                            ' down are never compared.
-                            Exit For
+        Dim reader As OleDbDataReader = Nothing
+        Try
+            reader = cmdgravaLog.ExecuteReader()
+            ' The flag is reused three times: grid-row match, text differs, and change present.
+            Dim sair As Boolean
+            While reader.Read
+                ' These are reset per saved row so a match from the previous row cannot leak into this
+                ' one.
+                itemantes = ""
+                itemdepois = ""
+                itemAtual = ""
+                ' Both dates are parsed with CDate under the current culture and reformatted as
+                ' dd/MM/yyyy. Saved and grid values are then compared as day-level text, and any time
+                ' part is dropped.
+                itemAtual = "UF=" + reader("UF").ToString.Trim + "|InscricaoRG=" + reader("inscricaorg").ToString.Trim + "|VigenciaInicial=" + Format(CDate(reader("VigenciaInicial").ToString.Trim), "dd/MM/yyyy") + "|VigenciaFinal=" + Format(CDate(reader("VigenciaFinal").ToString.Trim), "dd/MM/yyyy")
+                ' Rows whose UF cell is empty or Nothing are skipped, which covers the grid's blank
+                ' new-entry row.
+                For i = 0 To DataGridView2.RowCount - 1
+                    If Not DataGridView2.Rows(i).Cells("UF").Value Is Nothing Then
+                        If Not DataGridView2.Rows(i).Cells("UF").Value.ToString.Trim = "" Then
+                            ' A row matches on UF plus registration number only. The two validity
+                            ' dates take part only in the later text comparison. Because And does not
+                            ' short-circuit, the registration cell is read even when the UF already
+                            ' differs.
+                            sair = DataGridView2.Rows(i).Cells("UF").Value.ToString.Trim = reader("UF").ToString.Trim And DataGridView2.Rows(i).Cells("inscricaorg").Value.ToString.Trim = reader("inscricaorg").ToString.Trim
+                            If sair Then
+                                itemdepois = "UF=" + DataGridView2.Rows(i).Cells("UF").Value.ToString.Trim + "|InscricaoRG=" + DataGridView2.Rows(i).Cells("inscricaorg").Value.ToString.Trim + "|VigenciaInicial=" + Format(CDate(DataGridView2.Rows(i).Cells("VigenciaInicial").Value.ToString.Trim), "dd/MM/yyyy") + "|VigenciaFinal=" + Format(CDate(DataGridView2.Rows(i).Cells("VigenciaFinal").Value.ToString.Trim), "dd/MM/yyyy")
+                                ' Only the first matching grid row is used. Duplicate rows further
+                                ' down are never compared.
+                                Exit For
+                            End If
                         End If
                     End If
+                Next
+                itemSalvo = itemAtual
+                ' When no grid row matched, itemdepois stays empty. It then differs from itemAtual but
+                ' is copied as an empty string, so a saved registration missing from the grid produces
+                ' no audit row.
+                sair = itemAtual <> itemdepois
+                If sair Then
+                    ' From here on itemantes holds the edited grid version of the row, and itemSalvo
+                    ' holds the saved version.
+                    itemantes = itemdepois
                 End If
-            Next
-            itemSalvo = itemAtual
-            ' When no grid row matched, itemdepois stays empty. It then differs from itemAtual but
-            ' is copied as an empty string, so a saved registration missing from the grid produces
-            ' no audit row.
-            sair = itemAtual <> itemdepois
-            If sair Then
-                ' From here on itemantes holds the edited grid version of the row, and itemSalvo
-                ' holds the saved version.
-                itemantes = itemdepois
-            End If
-            sair = itemantes.Trim.Length > 0
-            If sair Then
-                ' The connection opened before the read is still open here, so the open check
-                ' below normally does nothing.
-                cmdgravaLogaux.Connection = conLog
-                If conLog.State = ConnectionState.Closed Then
-                    conLog.Open()
+                sair = itemantes.Trim.Length > 0
+                If sair Then
+                    ' The connection opened before the read is still open here, so the open check
+                    ' below normally does nothing.
+                    cmdgravaLogaux.Connection = conLog
+                    If conLog.State = ConnectionState.Closed Then
+                        conLog.Open()
+                    End If
+                    insert = "insert into TORROREXCaixaEntrada_LogAlteracao ("
+                    insert += "Usuario,"
+                    insert += "DataHora,"
+                    insert += "CaixaEntrada,"
+                    insert += "Aba,"
+                    insert += "TodosCamposSalvos,"
+                    insert += "CamposAlterados"
+                    insert += ") values ("
+                    insert = insert + "?,"
+                    insert += "GETDATE(),"
+                    insert = insert + "?,"
+                    insert = insert & Funcoes.aspas("tabInscSubstTributario") & ","
+                    insert = insert + "?,"
+                    insert = insert + "?"
+                    insert += ")"
+                    cmdgravaLogaux.CommandText = insert
+                    cmdgravaLogaux.Parameters.Clear()
+                    cmdgravaLogaux.Parameters.AddWithValue("@Usuario", My.MySettings.Default.UsuarioLogin)
+                    cmdgravaLogaux.Parameters.AddWithValue("@CaixaEntrada", txtIdentificacao.Text.Trim)
+                    cmdgravaLogaux.Parameters.AddWithValue("@TodosCamposSalvos", itemSalvo)
+                    cmdgravaLogaux.Parameters.AddWithValue("@CamposAlterados", itemantes)
+                    cmdgravaLogaux.ExecuteNonQuery()
                 End If
-                insert = "insert into TORROREXCaixaEntrada_LogAlteracao ("
-                insert += "Usuario,"
-                insert += "DataHora,"
-                insert += "CaixaEntrada,"
-                insert += "Aba,"
-                insert += "TodosCamposSalvos,"
-                insert += "CamposAlterados"
-                insert += ") values ("
-                insert = insert + "?,"
-                insert += "GETDATE(),"
-                insert = insert + "?,"
-                insert = insert & Funcoes.aspas("tabInscSubstTributario") & ","
-                insert = insert + "?,"
-                insert = insert + "?"
-                insert += ")"
-                cmdgravaLogaux.CommandText = insert
-                cmdgravaLogaux.Parameters.Clear()
-                cmdgravaLogaux.Parameters.AddWithValue("@Usuario", My.MySettings.Default.UsuarioLogin)
-                cmdgravaLogaux.Parameters.AddWithValue("@CaixaEntrada", txtIdentificacao.Text.Trim)
-                cmdgravaLogaux.Parameters.AddWithValue("@TodosCamposSalvos", itemSalvo)
-                cmdgravaLogaux.Parameters.AddWithValue("@CamposAlterados", itemantes)
-                cmdgravaLogaux.ExecuteNonQuery()
+            End While
+        Finally
+            ' The reader is closed before the connection is, after all saved rows have been compared
+            ' and logged or when an error stops the work.
+            If reader IsNot Nothing Then
+                reader.Close()
             End If
-        End While
-        ' The reader is closed before the connection is, and only after all saved rows have been
-        ' compared and logged.
-        reader.Close()
-        If conLog.State = ConnectionState.Open Then
-            conLog.Close()
-        End If
+            If conLog.State = ConnectionState.Open Then
+                conLog.Close()
+            End If
+        End Try
         Return itemantes
     End Function
 
