@@ -507,7 +507,7 @@ Partial Public Class frm02
             ' When enabled, both dates must be filled and the end may not be earlier than the
             ' start.
             If chkCreditoOutorgado.Checked Then
-                If txtVigenciaInicialCreditoOutorgado.Text.Replace("/", "").Trim.Length = 0 Or txtVigenciaFinalCreditoOutorgado.Text.Replace("/", "").Trim.Length = 0 Then
+                If txtVigenciaInicialCreditoOutorgado.Text.Replace("/", "").Trim.Length = 0 Or txtVigenciaFinalCreditoOutorgado.Text.Replace("/", "").Trim.Length = 0 Or Not IsDate(txtVigenciaInicialCreditoOutorgado.Text) Or Not IsDate(txtVigenciaFinalCreditoOutorgado.Text) Then
                     MsgBox("Vigência do Credito Outorgado Inválida!", MsgBoxStyle.Exclamation, "MENSAGEM")
                     Exit Function
                 Else
@@ -520,7 +520,7 @@ Partial Public Class frm02
 
             ' Same rule as the granted credit above, applied to the credit limit period.
             If chkLimiteCredito.Checked Then
-                If txtVigenciaInicialLimiteCredito.Text.Replace("/", "").Trim.Length = 0 Or txtVigenciaFinalLimiteCredito.Text.Replace("/", "").Trim.Length = 0 Then
+                If txtVigenciaInicialLimiteCredito.Text.Replace("/", "").Trim.Length = 0 Or txtVigenciaFinalLimiteCredito.Text.Replace("/", "").Trim.Length = 0 Or Not IsDate(txtVigenciaInicialLimiteCredito.Text) Or Not IsDate(txtVigenciaFinalLimiteCredito.Text) Then
                     MsgBox("Vigência Preenchida na Regra de Importação Inválda !", MsgBoxStyle.Exclamation, "MENSAGEM")
                     Exit Function
                 Else

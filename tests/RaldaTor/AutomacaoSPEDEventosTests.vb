@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The handlers of frm02, frm05 and frm08 that run without a database: frm08's status menu and
 ''' NF-e print table, frm05's E13 generation and comparison from the E15, its register lines and
-''' E15 filter, and frm02's ICMS-exclusion options and validity dates.
+''' E15 filter, and frm02's ICMS-exclusion options, validity dates and save checks.
 ''' </summary>
 Public Class AutomacaoSPEDEventosTests
 
@@ -195,6 +195,31 @@ Public Class AutomacaoSPEDEventosTests
         Assert.True(RaldaTor.frm02.VigenciaValida("31/12/2050"))
         Assert.False(RaldaTor.frm02.VigenciaValida("31/13/2050"))
         Assert.False(RaldaTor.frm02.VigenciaValida("01/10/20"))
+    End Sub
+
+    <Fact>
+    Public Sub Frm02_VigenciaImpossivelDoCreditoOutorgadoEhRecusadaAoSalvar()
+        Using Respostas As New RespostasMensagens(DialogResult.OK), Tela As New RaldaTor.frm02
+            ' The designer fills the boxes with sample text; the ones a save would question are emptied.
+            For Each Nome As String In {"txtIE", "txtEmail", "txtInscricaoMunicipal", "txtCaixaEntradaBaseRelacionaProduto", "txtCOD_ATIV_ECON"}
+                Controle(Of Control)(Tela, Nome).Text = ""
+            Next
+            For Each Par As String() In {New String() {"txtIdentificacao", "11222333000181"}, New String() {"txtDataAberturaCNPJ", "01012020"},
+                                         New String() {"txtCodigoAcesso", "1234"}, New String() {"txtVigenciaInicialCreditoOutorgado", "31022024"},
+                                         New String() {"txtVigenciaFinalCreditoOutorgado", "31032024"}}
+                Controle(Of Control)(Tela, Par(0)).Text = Par(1)
+            Next
+            For Each Combo As ComboBox In {Controle(Of ComboBox)(Tela, "cmbUF"), Controle(Of ComboBox)(Tela, "cmbOptanteSimplesNacional")}
+                Combo.Items.Add("SP")
+                Combo.SelectedIndex = 0
+            Next
+            Controle(Of CheckBox)(Tela, "chkRegimeEspecialICMS2").Checked = False
+            Controle(Of CheckBox)(Tela, "chkManifestacao").Checked = True
+            Controle(Of CheckBox)(Tela, "chkCreditoOutorgado").Checked = True
+            Dim Consistencias As Reflection.MethodInfo = GetType(RaldaTor.frm02).GetMethod("Consistencias", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.False(CBool(Consistencias.Invoke(Tela, New Object() {"A"})))
+            Assert.Contains("Vigência do Credito Outorgado Inválida!", Respostas.Mensagens)
+        End Using
     End Sub
 
     <Fact>
