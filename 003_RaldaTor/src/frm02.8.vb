@@ -3,8 +3,8 @@ Partial Public Class frm02
 
     ''' <summary>
     ''' Entering a cell of a data row reloads the whole record for that row into the edit form. An
-    ''' exception ends the load at the point it occurs, and the fields filled up to there keep their
-    ''' values.
+    ''' exception ends the load at the point it occurs and shows the error message; the fields
+    ''' filled up to there keep their values.
     ''' </summary>
     Private Sub DataGridView1_CellEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEnter
         Try
@@ -653,7 +653,7 @@ Partial Public Class frm02
                 cmbDeduzirICMSdePisConfinsNFEEntradas.Enabled = True
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Finally
             CarregandoDadosCaixaEntrada = False
         End Try
