@@ -540,9 +540,9 @@ Partial Public Class frm02
 
     End Sub
 
-    Private Sub txtLimiteDiasManifestValidInterEstadual_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLimiteDiasManifestValidInterEstadual.TextChanged
+    Private Sub txtLimiteDiasManifestValidInterEstadual_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLimiteDiasManifestValidInterEstadual.LostFocus
 
-        ' Runs on every keystroke, so empty or non-numeric text turns into "0" at once. "15 dias"
+        ' Runs on leaving the field, so empty or non-numeric text turns into "0". "15 dias"
         ' becomes "15".
         Me.txtLimiteDiasManifestValidInterEstadual.Text = Val(Me.txtLimiteDiasManifestValidInterEstadual.Text)
 

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The handlers of frm02, frm05 and frm08 that run without a database: frm08's status menu and
 ''' NF-e print table, frm05's E13 generation and comparison from the E15, its register lines and
-''' E15 filter, and frm02's ICMS-exclusion options, validity dates and save checks.
+''' E15 filter, and frm02's ICMS-exclusion options, validity dates, save checks and typed day limits.
 ''' </summary>
 Public Class AutomacaoSPEDEventosTests
 
@@ -219,6 +219,16 @@ Public Class AutomacaoSPEDEventosTests
             Dim Consistencias As Reflection.MethodInfo = GetType(RaldaTor.frm02).GetMethod("Consistencias", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Assert.False(CBool(Consistencias.Invoke(Tela, New Object() {"A"})))
             Assert.Contains("Vigência do Credito Outorgado Inválida!", Respostas.Mensagens)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Frm02_LimiteInterestadualDigitadoFicaComoDigitado()
+        Using Tela As New RaldaTor.frm02
+            Dim Limite As TextBox = Controle(Of TextBox)(Tela, "txtLimiteDiasManifestValidInterEstadual")
+            Limite.Text = ""
+            Limite.SelectedText = "3"
+            Assert.Equal("3", Limite.Text)
         End Using
     End Sub
 
