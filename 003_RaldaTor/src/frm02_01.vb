@@ -275,8 +275,8 @@ Partial Public Class frm02
         CX.PermiteCalculoInventario = Mid(cmbPermiteCalculoInventario.Text, 1, 1)
         CX.CContabilInventario = txtCContabilInventario.Text.Trim
         CX.CreditoOutorgado = chkCreditoOutorgado.Checked
-        CX.VigenciaInicialCreditoOutorgado = txtVigenciaInicialCreditoOutorgado.Text
-        CX.VigenciaFinalCreditoOutorgado = txtVigenciaFinalCreditoOutorgado.Text
+        CX.VigenciaInicialCreditoOutorgado = IIf(txtVigenciaInicialCreditoOutorgado.Text = "  /  /", "", txtVigenciaInicialCreditoOutorgado.Text)
+        CX.VigenciaFinalCreditoOutorgado = IIf(txtVigenciaInicialCreditoOutorgado.Text = "  /  /", "", txtVigenciaFinalCreditoOutorgado.Text)
         CX.LimiteCredito = chkLimiteCredito.Checked
         CX.VigenciaInicialLimiteCredito = txtVigenciaInicialLimiteCredito.Text
         CX.VigenciaFinalLimiteCredito = txtVigenciaFinalLimiteCredito.Text
@@ -350,7 +350,7 @@ Partial Public Class frm02
 
             ' Both values are trimmed and upper-cased before comparing, so a change only in case
             ' or surrounding spaces does not queue a new confirmation.
-            If EmailAnterior.Trim.ToUpper <> txtEmail.Text.Trim.ToUpper Then
+            If vRetorno AndAlso EmailAnterior.Trim.ToUpper <> txtEmail.Text.Trim.ToUpper Then
                 ListaConfirmacao = ListaConfirmacao & Trim(txtNome.Text) & "(" & txtIdentificacao.Text & ")|"
                 ListaIDConfirmacao = ListaIDConfirmacao & txtIdentificacao.Text & "|"
                 ListaEmailConfirmacao = ListaEmailConfirmacao & Trim(txtEmail.Text) & "|"
