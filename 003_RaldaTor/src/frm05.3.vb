@@ -355,7 +355,7 @@ ProximoEAD:
                 ' Code page 1252 is single-byte, so the character positions used by Mid match byte
                 ' positions in the file.
                 Dim Codificacao As Encoding = Encoding.GetEncoding(1252)
-                Dim objReader As New StreamReader(ArquivoFonte, Codificacao)
+                Using objReader As New StreamReader(ArquivoFonte, Codificacao)
                 Dim Linha As String
                 Dim Sequencia2 As Long = 0
 
@@ -478,6 +478,7 @@ ProximoEAD1:
                 Loop
 
                 objReader.Close()
+                End Using
 
             End If
 
