@@ -382,6 +382,7 @@ Linha_EAD:
                 ' does not shift the fixed-width positions.
                 ENCODING_DBF = System.Text.Encoding.GetEncoding(1252)
                 LEITOR = New System.IO.StreamReader(ArquivoFonte, ENCODING_DBF)
+                Try
                 ' Seq counts every line read, including EAD lines and unknown types, so
                 ' SeqRegistro here equals the line number in the file, starting at 1.
                 Dim Seq As Long = 0
@@ -511,7 +512,9 @@ LINHA_EAD_TXT:
 
                 End While
 
-                LEITOR.Close()
+                Finally
+                    LEITOR.Close()
+                End Try
 
             End If
 
