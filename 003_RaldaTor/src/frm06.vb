@@ -546,6 +546,10 @@ notab:
             MsgBox("Aviso do Banco de Dados: " + ex.Message, vbCritical, "MENSAGEM")
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "MENSAGEM")
+        Finally
+            comm.Dispose()
+            conn.Close()
+            conn.Dispose()
         End Try
     End Sub
 
