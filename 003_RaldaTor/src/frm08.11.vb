@@ -107,11 +107,11 @@ Partial Public Class frm08
                 myRow.DataHoraRecibo = ds.Tables(0).Rows(i)("DataHoraRecibo").ToString
                 myRow.ProtocoloSefaz = ds.Tables(0).Rows(i)("ProtocoloSefaz").ToString
                 myRow.CNPJCPFEmitente = ds.Tables(0).Rows(i)("CNPJCPFEmitente").ToString
-                myRow.RazaoSocialEmitente = Mid(ds.Tables(0).Rows(i)("RazaoSocial").ToString, 1, 25).ToUpper
+                myRow.RazaoSocialEmitente = Mid(ds.Tables(0).Rows(i)("RazaoSocialEmitente").ToString, 1, 25).ToUpper
 
                 myRow.StatusConsultaNFe = ds.Tables(0).Rows(i)("StatusConsultaNFe").ToString
                 If ds.Tables(0).Rows(i)("DataEntradaSaidaApuracao").ToString.Trim.Length <> 0 Then
-                    myRow.DataHoraConsultaNFe = Format(CDate(ds.Tables(0).Rows(i)("DataEmissao").ToString), "dd/MM/yyyy")
+                    myRow.DataHoraConsultaNFe = Format(CDate(ds.Tables(0).Rows(i)("DataEntradaSaidaApuracao").ToString), "dd/MM/yyyy")
                 End If
                 myRow.ModeloDocumento = ds.Tables(0).Rows(i)("ModeloDocumento").ToString
 
