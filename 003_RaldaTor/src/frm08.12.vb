@@ -53,7 +53,7 @@ Partial Public Class frm08
             Sql = Sql + "  and LEN(CAST(n.Faturas as varchar(max))) > 0"
             Sql = Sql + "  and n.CNPJCPFEmitente = p.cnpjcpf "
 
-            ' The XML values are strings. They become decimal(12,2) when inserted here.
+            ' The XML sums are read as float. They become decimal(12,2) when inserted here.
             Sql = Sql + "  create table #notasTEMP2 (nNF int, dhEmi varchar(10), RazaoSocial char(100), vNF decimal(12,2), vDup decimal(12,2), vPag decimal(12,2), vDif decimal(12,2)) "
 
             ' The leading semicolon is required because WITH follows an unterminated statement.
@@ -61,9 +61,9 @@ Partial Public Class frm08
             Sql = Sql + "  ;WITH XMLNAMESPACES(DEFAULT 'http://www.portalfiscal.inf.br/nfe') "
             Sql = Sql + "  insert" & vbTab & "#notasTEMP2 (nNF, dhEmi, RazaoSocial, vNF, vDup, vPag, vDif) "
             Sql = Sql + "  SELECT" & vbTab & "nNF, dhEmi, RazaoSocial, vNF, "
-            ' Only the first dup and the first detPag are read ([1]). A missing element becomes 0.
-            Sql = Sql + "  vDup = isnull(CamposXML.value('(nfeProc/NFe/infNFe/cobr/dup/vDup/node())[1]', 'nvarchar(max)'),0), "
-            Sql = Sql + "  vPag = isnull(CamposXML.value('(nfeProc/NFe/infNFe/pag/detPag/vPag/node())[1]', 'nvarchar(max)'),0),"
+            ' Every dup and every detPag is summed. A missing element or unparsed XML becomes 0.
+            Sql = Sql + "  vDup = isnull(CamposXML.value('sum(nfeProc/NFe/infNFe/cobr/dup/vDup)', 'float'),0), "
+            Sql = Sql + "  vPag = isnull(CamposXML.value('sum(nfeProc/NFe/infNFe/pag/detPag/vPag)', 'float'),0),"
             ' vDif is filled by the update below, after both values are numeric.
             Sql = Sql + "  0"
             Sql = Sql + "  FROM" & vbTab & "#notasTEMP "
