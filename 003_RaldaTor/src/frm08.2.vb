@@ -33,6 +33,7 @@ Partial Public Class frm08
             Me.mnuFiltrarPorDataDeSaida.Checked = False
             Me.mnuFiltrarPorDataDeSaida.Checked = False
             btnNotasEmitidasSaidas.Enabled = True
+            mnuExtracaoGeral.Enabled = False
             ' On "S", general extraction is enabled only for the listed logins. The login is
             ' trimmed and upper-cased before comparing.
             If My.Settings.UsuarioLogin.Trim.ToUpper = "USRA".ToUpper _

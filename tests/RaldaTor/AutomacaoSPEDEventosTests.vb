@@ -30,6 +30,21 @@ Public Class AutomacaoSPEDEventosTests
     End Sub
 
     <Fact>
+    Public Sub Frm08_SaidasDepoisDeEntradasNaoLiberaExtracaoGeralAOutroLogin()
+        Using Tela As New RaldaTor.frm08
+            Tela.Show()
+            Application.DoEvents()
+            Dim Movimento As ToolStripComboBox = Controle(Of ToolStripComboBox)(Tela, "cmbTipoMovimento")
+            Dim Geral As ToolStripMenuItem = Controle(Of ToolStripMenuItem)(Tela, "mnuExtracaoGeral")
+            Movimento.SelectedIndex = 0
+            Assert.True(Geral.Enabled)
+            Movimento.SelectedIndex = 1
+            Assert.False(Geral.Enabled)
+            Tela.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Frm08_StatusEValidacaoDaConsulta()
         Assert.Equal({"G"}, RaldaTor.frm08.StatusMarcados(True, True, False, False, True, False).ToArray)
         Assert.Equal({"4", "E", "5"}, RaldaTor.frm08.StatusMarcados(True, False, True, False, False, True).ToArray)
