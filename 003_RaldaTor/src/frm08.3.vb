@@ -236,11 +236,10 @@ Partial Public Class frm08
 
                         Try
 
-                            ' A False result leaves the whole Sub. Later rows are not processed
-                            ' and the error summary is not shown. Finally still closes the
-                            ' connection and resets the status bar.
+                            ' A False result is added to MsgErros and the loop goes on with the
+                            ' next row.
                             If NotaFiscalEletronica.MontarXMLCompleto(arquivoXML, xmlDocNFE, dataEnvioReceb, VersaoLayoutXML, VersaoLayoutXML, "", "") = False Then
-                                Exit Sub
+                                MsgErros &= vbCrLf & " -> Numero NFE: " & varNumeroNFE & " - Mensagem: XML não gerado"
                             End If
 
                         Catch ex As Exception
@@ -289,11 +288,11 @@ Partial Public Class frm08
 
                                 ' gravar arquivo
                                 Try
-                                    ' A failed write is not added to MsgErros.
+                                    ' A failed write is added to MsgErros.
                                     IO.File.WriteAllText(varArquivoXMLEve, strTextoEventoXML)
 
                                 Catch ex As Exception
-
+                                    MsgErros &= vbCrLf & " -> Numero NFE: " & DataGridView1.SelectedRows(Indice).Cells("NumeroNFE").Value.ToString.Trim & " - Mensagem: " & ex.Message
                                 End Try
 
                             End While
@@ -331,7 +330,7 @@ Partial Public Class frm08
                             Try
                                 IO.File.WriteAllText(varArquivoXMLConsEmit, varArquivoXMLConsultaEmitente)
                             Catch ex As Exception
-
+                                MsgErros &= vbCrLf & " -> Numero NFE: " & DataGridView1.SelectedRows(Indice).Cells("NumeroNFE").Value.ToString.Trim & " - Mensagem: " & ex.Message
                             End Try
                         End While
 
@@ -534,7 +533,7 @@ Partial Public Class frm08
                             varComando = System.AppDomain.CurrentDomain.BaseDirectory & "TORROREXHelpers45.exe"
                             Dim varParametros As String
                             varParametros = "2|" & tmpDirPDF & "\rascunho_pdf.xml" & "|" & tmpDirPDF
-                            Dim varFinal As String = varComando & " " & varParametros
+                            Dim varFinal As String = """" & varComando & """ """ & varParametros & """"
                             ' Wait is True, so the call blocks until the helper exits. That is why
                             ' the scratch file can be deleted right after.
                             Shell(varFinal, AppWinStyle.Hide, True)
