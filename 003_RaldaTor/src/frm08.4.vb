@@ -210,7 +210,7 @@ Partial Public Class frm08
                                         If Tab50.Rows(k).Item("UF").ToString = UFEmitente Then
                                             If Tab50.Rows(k).Item("Modelo").ToString = Tp Then
                                                 If Tab50.Rows(k).Item("Serie").ToString = Serie Then
-                                                    If Tab50.Rows(k).Item("Numero").ToString = Doc Then
+                                                    If Tab50.Rows(k).Item("Numero").ToString = NumNFLocal Then
                                                         If Tab50.Rows(k).Item("CFOPItem").ToString = CFOPItemCFOP Then
                                                             If Tab50.Rows(k).Item("ICMS").ToString = ICMSItemCFOP Then
                                                                 Index = k
@@ -318,7 +318,7 @@ Partial Public Class frm08
                                             If Tab53.Rows(l).Item("UF").ToString = UFEmitente Then
                                                 If Tab53.Rows(l).Item("Modelo").ToString = Tp Then
                                                     If Tab53.Rows(l).Item("Serie").ToString = Serie Then
-                                                        If Tab53.Rows(l).Item("Numero").ToString = Doc Then
+                                                        If Tab53.Rows(l).Item("Numero").ToString = NumNFLocal Then
                                                             If Tab53.Rows(l).Item("CFOPItem").ToString = CFOPItemCFOP Then
                                                                 Index = l
                                                                 Exit For
@@ -606,6 +606,9 @@ Partial Public Class frm08
             ' Every failure reaches the caller as a new Exception carrying only the original
             ' message text, with the prefix added.
             Throw New Exception("Mensagem: " & ex.Message)
+        Finally
+            Conn.Close()
+            Conn.Dispose()
         End Try
     End Sub
 
