@@ -52,7 +52,7 @@ Partial Public Class frm08
 
         Else
             ' When no rule matches, SitTrib keeps the caller's value.
-            If vTotalizador.IndexOf("5S") >= 0 Then
+            If vTotalizador.IndexOf("S") >= 0 Then
                 vTotalizador = "ISS"
                 SitTrib = (vTotalizador + Space(4)).Substring(0, 4)
             End If
