@@ -135,7 +135,7 @@ Partial Public Class frm08
             ValorICMSTotais = "00000000000.00"
             ValorIcmsSubsTotais = "00000000000.00"
             ValorIsentasTotais = "00000000000.00"
-            ValorOutrasTotais = "00000000000.00"""
+            ValorOutrasTotais = "00000000000.00"
             ValorIPITotais = "00000000000.00"
             ValTotIPITotais = "00000000000.00"
             ValorIsentasIPITotais = "00000000000.00"
