@@ -241,6 +241,8 @@ Limpar:
             Me.lblStatusProgressBar.Visible = False
             Me.lblStatus.Text = ""
             Me.Cursor = Cursors.Default
+            cmdTemp2.Dispose()
+            ConnDB.Dispose()
         End Try
     End Sub
 
