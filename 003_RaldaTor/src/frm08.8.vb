@@ -184,6 +184,7 @@ Partial Public Class frm08
         Application.DoEvents()
 
         TORROREXMonitorRelGnre.ShowDialog()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub btnInterestaduaisUso3_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInterestaduaisUso3_4.Click
@@ -218,8 +219,10 @@ Partial Public Class frm08
             Me.DataGridView1.DataMember = "Tabela"
         Catch ex As OleDbException
             MsgBox("Mensagem do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            Exit Sub
         Catch ex As Exception
             MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            Exit Sub
         Finally
             If ConexaoBD.State = ConnectionState.Open Then ConexaoBD.Close()
         End Try
@@ -271,8 +274,10 @@ Partial Public Class frm08
             Me.DataGridView1.DataMember = "Tabela"
         Catch ex As OleDbException
             MsgBox("Mensagem do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            Exit Sub
         Catch ex As Exception
             MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            Exit Sub
         Finally
             If ConexaoBD.State = ConnectionState.Open Then ConexaoBD.Close()
         End Try
@@ -338,8 +343,10 @@ Partial Public Class frm08
 
         Catch ex As OleDbException
             MsgBox("Mensagem do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            Exit Sub
         Catch ex As Exception
             MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            Exit Sub
         Finally
             If ConexaoBD.State = ConnectionState.Open Then ConexaoBD.Close()
         End Try
@@ -403,6 +410,7 @@ Partial Public Class frm08
             Me.DataGridView1.Columns.Clear()
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Information, "MENSAGEM")
         End Try
 
