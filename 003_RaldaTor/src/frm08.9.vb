@@ -147,6 +147,7 @@ Partial Public Class frm08
             rptViewer.ShowDialog()
 
         Catch x As Exception
+            MsgBox(x.Message, MsgBoxStyle.Critical, "MENSAGEM")
         End Try
 
     End Sub
@@ -267,6 +268,7 @@ Partial Public Class frm08
             Exit Sub
         End If
 
+        Dim conn As New OleDbConnection
         Try
             ' SelectRegistro loads the entry box named by Identificacao. When it returns False,
             ' the report is dropped without a message.
@@ -278,7 +280,6 @@ Partial Public Class frm08
             End If
 
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim conn As New OleDbConnection
             Dim cmd As New OleDbCommand
             Dim da As New OleDbDataAdapter
             Dim sql As String = ""
@@ -330,6 +331,8 @@ Partial Public Class frm08
 
         Catch ex As Exception
 
+            If conn.State = ConnectionState.Open Then conn.Close()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Information, "MENSAGEM")
         End Try
 
