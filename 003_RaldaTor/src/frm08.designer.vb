@@ -803,7 +803,7 @@ Partial Class frm08
         'txtFiltroRazaoSocialEmitente
         '
         Me.txtFiltroRazaoSocialEmitente.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtFiltroRazaoSocialEmitente.MaxLength = 14
+        Me.txtFiltroRazaoSocialEmitente.MaxLength = 32767
         Me.txtFiltroRazaoSocialEmitente.Name = "txtFiltroRazaoSocialEmitente"
         Me.txtFiltroRazaoSocialEmitente.Size = New System.Drawing.Size(160, 23)
         '
@@ -848,7 +848,7 @@ Partial Class frm08
         'txtFiltroFinalPrestacaoCidade
         '
         Me.txtFiltroFinalPrestacaoCidade.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txtFiltroFinalPrestacaoCidade.MaxLength = 14
+        Me.txtFiltroFinalPrestacaoCidade.MaxLength = 32767
         Me.txtFiltroFinalPrestacaoCidade.Name = "txtFiltroFinalPrestacaoCidade"
         Me.txtFiltroFinalPrestacaoCidade.Size = New System.Drawing.Size(160, 23)
         '
