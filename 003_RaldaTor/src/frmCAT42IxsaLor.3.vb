@@ -525,6 +525,7 @@ Partial Public Class frmCAT42IxsaLor
         Finally
             If AuxConn.State = ConnectionState.Open Then AuxConn.Close()
             If cn.State = ConnectionState.Open Then cn.Close()
+            Me.Cursor = Cursors.Default
         End Try
 
         ' Reached only on success, because both Catch blocks exit first. After an error the label
