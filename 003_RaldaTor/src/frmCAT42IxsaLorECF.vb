@@ -472,7 +472,7 @@ Pula:
         ' shared connection string.
         conexao_string = conexao_string.Replace("Provider=SQLOLEDB.1;", "").Replace("Use Procedure for Prepare=1;", "").Replace("Encrypt=yes", "Encrypt=no")
 
-        Dim conexao As New SqlClient.SqlConnection(conexao_string)
+        Using conexao As New SqlClient.SqlConnection(conexao_string)
 
         Dim strSQL As String = ""
 
@@ -482,7 +482,7 @@ Pula:
         strSQL += ") VALUES ("
         strSQL += "@CaixaEntrada, @Conteudo )"
 
-        Dim cmd As New SqlClient.SqlCommand(strSQL, conexao)
+        Using cmd As New SqlClient.SqlCommand(strSQL, conexao)
 
         cmd.Parameters.Clear()
 
@@ -493,6 +493,8 @@ Pula:
         cmd.Parameters("@Conteudo").Value = Conteudo
 
         Dim RecordCount As Integer = cmd.ExecuteNonQuery()
+        End Using
+        End Using
 
 
         MsgBox("CONCLUIDO AS " + Format(Now, "dd/MM/yyyy HH:mm:ss"))
