@@ -43,7 +43,7 @@ Partial Class frmCTE
         '
         Me.txtDataEmissao.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtDataEmissao.Location = New System.Drawing.Point(275, 20)
-        Me.txtDataEmissao.MaxLength = 9
+        Me.txtDataEmissao.MaxLength = 10
         Me.txtDataEmissao.Name = "txtDataEmissao"
         Me.txtDataEmissao.Size = New System.Drawing.Size(70, 20)
         Me.txtDataEmissao.TabIndex = 67
