@@ -58,6 +58,7 @@ Partial Public Class frmCTE
         ' permission check and the inbox lookup both pass.
         If BAK = "N" Then
             MsgBox("Esta Caixa de Entrada Não Possui Permissão/Contrato para Executar Operações ou Funcionalidades com XML de Entrada!", vbCritical, "MENSAGEM")
+            FormRFDMonitorValidacaoNova.Dispose()
             Exit Sub
         End If
 
@@ -69,6 +70,7 @@ Partial Public Class frmCTE
 
         ' A failed lookup exits with no message here.
         If ObtevoCaixaEntrada = False Then
+            FormRFDMonitorValidacaoNova.Dispose()
             Exit Sub
         End If
 
@@ -110,6 +112,8 @@ Partial Public Class frmCTE
         Application.DoEvents()
 
         FormRFDMonitorValidacaoNova.ShowDialog()
+        Me.Cursor = Cursors.Default
+        FormRFDMonitorValidacaoNova.Dispose()
 
     End Sub
 
