@@ -479,7 +479,7 @@ Partial Public Class frmCTE
                         ' path and the output folder, e.g.
                         ' "2|C:\Out\\X\rascunho_pdf.xml|C:\Out\\X".
                         Dim Params As String = "2|" & PastaSalvar & "\rascunho_pdf.xml|" & PastaSalvar
-                        Dim Programa As String = ConversorApp & " " & Params
+                        Dim Programa As String = """" & ConversorApp & """ """ & Params & """"
                         ' Wait=True blocks until the helper exits, with no timeout, so the draft
                         ' file is not deleted while the helper still reads it.
                         Shell(Programa, AppWinStyle.Hide, True)
