@@ -6,10 +6,12 @@ Public Class frmCertDigitalManut
 
     Dim Funcoes As New TORROREXMonitorFuncoes
     ''' <summary>
-    ''' These are the raw file bytes, set only in btnLerA1_Click. btnSalvar_Click stores these
-    ''' bytes, and btnVerificarNSUZero_Click rebuilds the certificate from them.
+    ''' These are the raw file bytes set in btnLerA1_Click, or the raw certificate data set in
+    ''' btnLerA3_Click. btnSalvar_Click stores these bytes, and btnVerificarNSUZero_Click
+    ''' rebuilds an A1 certificate from them.
     ''' </summary>
     Dim MyByte(-1) As Byte
+    Dim CertificadoA3 As X509Certificates.X509Certificate2 = Nothing
     Public CaixaEntrada As String = ""
     Public CaixaEntradaMatriz As String = ""
     Public WorkStation As String = ""
@@ -66,10 +68,10 @@ Public Class frmCertDigitalManut
             Exit Sub
         End If
 
-        MyByte = System.IO.File.ReadAllBytes(txtPathCertificado.Text)
         Dim myX509 As System.Security.Cryptography.X509Certificates.X509Certificate2
 
         Try
+            MyByte = System.IO.File.ReadAllBytes(txtPathCertificado.Text)
             ' PersistKeySet keeps the imported private key in the key store after this object is
             ' released.
             myX509 = New System.Security.Cryptography.X509Certificates.X509Certificate2(MyByte, txtSenhaCertificado.Text, System.Security.Cryptography.X509Certificates.X509KeyStorageFlags.PersistKeySet)
@@ -239,6 +241,8 @@ Public Class frmCertDigitalManut
         Try
 
             myX509 = Certificado.BuscaCertificadoPorSubject("", True)
+            MyByte = myX509.RawData
+            CertificadoA3 = myX509
 
             PrivateKey = myX509.PrivateKey() 'Essa propriedade serve para carregar o certificado na estação
             ' An A3 certificate that fails chain validation stops here with an error. An A1
@@ -354,9 +358,18 @@ Public Class frmCertDigitalManut
         Dim cUFAutor_ As String
         Dim NSU As String
 
-        ' The certificate is rebuilt from the bytes read by btnLerA1_Click and from the password
-        ' currently in the text box.
-        myX509 = New X509Certificates.X509Certificate2(MyByte, txtSenhaCertificado.Text, System.Security.Cryptography.X509Certificates.X509KeyStorageFlags.PersistKeySet)
+        ' An A1 certificate is rebuilt from the bytes read by btnLerA1_Click and from the password
+        ' currently in the text box. An A3 certificate is the one found by btnLerA3_Click.
+        If txtTipoCertificado.Text = "A3" Then
+            myX509 = CertificadoA3
+        Else
+            Try
+                myX509 = New X509Certificates.X509Certificate2(MyByte, txtSenhaCertificado.Text, System.Security.Cryptography.X509Certificates.X509KeyStorageFlags.PersistKeySet)
+            Catch ex As Exception
+                MsgBox("Erro: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+                Exit Sub
+            End Try
+        End If
 
         PathSaida = My.Settings.PathNFeWSDL & "\NfeConsultaDest-ped.XML"
         NomeXML = My.Settings.PathNFeXML & "\NfeConsultaDest-rec.XML"
@@ -417,7 +430,12 @@ Public Class frmCertDigitalManut
         XML = New System.Xml.XmlDocument
         ' With no resolver, DTDs and external entities referenced in the response are not fetched.
         XML.XmlResolver = Nothing
-        XML.Load(NomeXML)
+        Try
+            XML.Load(NomeXML)
+        Catch ex As Exception
+            MsgBox("Problemas ao Ler a Resposta da SEFAZ: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            GoTo Final
+        End Try
 
         Dim List As System.Xml.XmlNodeList
 
@@ -440,6 +458,10 @@ Public Class frmCertDigitalManut
         End If
 
         List = XML.GetElementsByTagName("retDistDFeInt") 'Resposta da Consulta
+        If List.Count = 0 Then
+            MsgBox("Resposta da SEFAZ sem o Retorno da Consulta", MsgBoxStyle.Critical, "MENSAGEM")
+            GoTo Final
+        End If
         RetornoKeyRecebe = List(0).ChildNodes.Count
 
         For I = 0 To List(0).ChildNodes.Count - 1
