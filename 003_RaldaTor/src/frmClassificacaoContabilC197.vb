@@ -220,6 +220,7 @@ Public Class frmClassificacaoContabilC197
                     ' Verifica se já existe o Ajuste nessa caixa
                     Dim mServidor As String = Funcoes.RetornaNomeInstanciaServidorLocalRemoto(rows(0).Item("ServidorLocalRemoto").ToString().Trim)
                     Dim mConsulta As String = ""
+                    Dim mAcaoCaixa As String = ""
 
                     If optRefletirSalvarSomenteParametroSelecionado.Checked Then
 
@@ -245,21 +246,21 @@ Public Class frmClassificacaoContabilC197
                         reader = cmd.ExecuteReader
                         If reader.Read Then
                             'Existe o Parâmetro realiza a Atualização do registro
-                            Acao = "A"
+                            mAcaoCaixa = "A"
                         Else
                             'Não Existe o Parâmetro realiza a Inclusão do registro
-                            Acao = "I"
+                            mAcaoCaixa = "I"
                         End If
                         reader.Close()
-                        If Acao = "A" Then
-                            ' The update matches on branch and code only. Every row with that code
-                            ' in the branch is changed, whatever its OrigemTela.
+                        If mAcaoCaixa = "A" Then
+                            ' The update matches on branch, OrigemTela and code.
                             mConsulta = "Update [" + mServidor + "].[" + strCaixaEntradaCentralizadora + "].dbo.TORROREXClassificacaoContabilE111 Set "
                             mConsulta += "ContaContabilDebito  = ?,"
                             mConsulta += "ContaContabilCredito  = ?,"
                             mConsulta += "COD_AJ_APUR  = ?,"
                             mConsulta += "Historico            = ?"
                             mConsulta += " Where CaixaEntrada = ?"
+                            mConsulta += " AND OrigemTela = ?"
                             mConsulta += " AND len(rtrim(COD_AJ_APUR)) = 10"
                             mConsulta += " AND COD_AJ_APUR  = ?"
                             cmd.Parameters.Clear()
@@ -268,6 +269,7 @@ Public Class frmClassificacaoContabilC197
                             cmd.Parameters.AddWithValue("?", Mid(cmbCodigoAjuste.Text.Trim, 1, 10))
                             cmd.Parameters.AddWithValue("?", txtHistorico.Text)
                             cmd.Parameters.AddWithValue("?", strCaixaEntrada)
+                            cmd.Parameters.AddWithValue("?", txtOrigemTela.Text)
                             cmd.Parameters.AddWithValue("?", Mid(cmbCodigoAjuste.Text.Trim, 1, 10))
                         Else
                             mConsulta = "Insert Into [" + mServidor + "].[" + strCaixaEntradaCentralizadora + "].dbo.TORROREXClassificacaoContabilE111 ("

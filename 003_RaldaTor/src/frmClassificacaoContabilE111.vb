@@ -234,6 +234,7 @@ Public Class frmClassificacaoContabilE111
                 Dim Centralizador As String = ""
                 Dim ServidorLocalRemoto As String = ""
                 Dim SQL As String = ""
+                Dim AcaoCaixa As String = ""
                 Dim Reader As OleDb.OleDbDataReader
                 Dim DataRows() As DataRow
                 For I As Integer = 0 To lstCaixasEntrada.SelectedItems.Count - 1
@@ -267,17 +268,14 @@ Public Class frmClassificacaoContabilE111
                         cmd.Parameters.AddWithValue("@COD_AJ_APUR", Mid(cmbCodigoAjuste.Text.Trim, 1, 8))
                         Reader = cmd.ExecuteReader
                         If Reader.Read Then
-                            ' Acao is overwritten for each destination box. After the loop it
-                            ' holds the last box's result, not the local save mode. CellEnter or
-                            ' New sets it again before the next save.
-                            Acao = "A"
+                            AcaoCaixa = "A"
                         Else
-                            Acao = "I"
+                            AcaoCaixa = "I"
                         End If
                         Reader.Close()
 
                         cmd.Parameters.Clear()
-                        If Acao = "A" Then
+                        If AcaoCaixa = "A" Then
 
                             ' OleDb binds "?" markers by position and ignores parameter names, so
                             ' the AddWithValue order below must match the marker order exactly.
