@@ -48,9 +48,8 @@ Public Class frmClassificacaoProdutorRural
         Funcoes.RecuperaFlagsTributarias(MySettingsConnectionStringCENTRALIZADOR, CaixaEntrada, RegimeTributario, RegimeTributarioPais, UF, CaixaEntradaBaseRelacionaProduto, MatrizFilial, RegimeEspecialICMS, RegimeEspecialICMSDePara, RegimeEspecialICMS2, RegimeBenefEspICMS, CodContribuicao, False, EmpresaPais)
 
         CaixaEntradaPaiDormeniaRenrirex = Funcoes.LstCaixaEntradaDORMENIAFilhosRenrirex(MySettingsConnectionStringMYGASGER)
-        ' IndexOf is a substring test on the comma list, so any entry containing this code counts
-        ' as a match.
-        If (CaixaEntradaPaiDormeniaRenrirex.IndexOf(CaixaEntrada) >= 0) Then
+        ' This matches the box code against whole entries of the comma-separated list.
+        If ("," & CaixaEntradaPaiDormeniaRenrirex.Replace(" ", "") & ",").IndexOf("," & CaixaEntrada.Trim & ",") >= 0 Then
             Dim LstCaixasEntradaDormenia As String = ""
             Dim ArrayLstCaixasEntradaDormenia() As String = CaixaEntradaPaiDormeniaRenrirex.Trim.Split(",")
             For i = 0 To ArrayLstCaixasEntradaDormenia.Length - 1

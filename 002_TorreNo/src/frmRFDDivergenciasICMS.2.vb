@@ -197,7 +197,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
         Me.btnNFsRecebidasdoGrupoDormenia.Visible = False
         ' IndexOf returns -1 when the inbox is not in the list. Only inboxes in the list get the
         ' group button, and they also lose the used-vehicles option.
-        If Funcoes.LstCaixaEntradaDORMENIAFilhosMixter(ConnectionStringMYGASGER).IndexOf(CaixaEntrada) >= 0 Then
+        If ("," & Funcoes.LstCaixaEntradaDORMENIAFilhosMixter(ConnectionStringMYGASGER).Replace(" ", "") & ",").IndexOf("," & CaixaEntrada.Trim & ",") >= 0 Then
             Me.btnNFsRecebidasdoGrupoDormenia.Visible = True
             Me.mnuVeiculosUsados.Visible = False
         End If

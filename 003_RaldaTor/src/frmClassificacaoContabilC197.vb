@@ -70,7 +70,7 @@ Public Class frmClassificacaoContabilC197
         strCaixasEntrada = Funcoes.LstCaixaEntradaDORMENIAFilhosRenrirex(MySettingsConnectionStringMYGASGER)
 
         ' Verifica se a Caixa de entrada origem é Centralizador
-        If strCaixasEntrada.IndexOf(CaixaEntrada) >= 0 Then
+        If ("," & strCaixasEntrada.Replace(" ", "") & ",").IndexOf("," & CaixaEntrada.Trim & ",") >= 0 Then
             Dim Caixas As String = ""
 
             ' A caixa em referência é um centralizador
@@ -200,6 +200,9 @@ Public Class frmClassificacaoContabilC197
             ' their changes, and the Catch shows the message and skips the refresh, so the form
             ' keeps the typed values.
             Try
+                If optRefletirSalvarTodosParametrosCarregados.Checked Then
+                    mRegistro.PopulaGrid(DataGridView1, UF, CaixaEntrada)
+                End If
 
                 ' Branch writes use this setting, not the connection strings passed to the form.
                 DB.ConnectionString = My.Settings.ConnectionStringDB2
@@ -293,9 +296,7 @@ Public Class frmClassificacaoContabilC197
                         cmd.ExecuteNonQuery()
                     Else
                         ' Replace-all mode deletes every 10-character code of the branch and then
-                        ' inserts one row per grid row. The grid still holds the last refresh,
-                        ' because it is reloaded only after this loop. So the entry just saved
-                        ' locally reaches the branch only if it was already listed.
+                        ' inserts one row per grid row, reloaded above with the entry just saved.
                         mConsulta = "delete  [" + mServidor + "].[" + strCaixaEntradaCentralizadora + "].dbo.TORROREXClassificacaoContabilE111 "
                         mConsulta += " Where CaixaEntrada = ?"
                         mConsulta += " AND len(rtrim(COD_AJ_APUR)) = 10"

@@ -81,8 +81,8 @@ Public Class frmClassificacaoContabilE111
         Dim ListaCaixaEntradaDORMENIAFilhosRenrirex As String
         ListaCaixaEntradaDORMENIAFilhosRenrirex = Funcoes.LstCaixaEntradaDORMENIAFilhosRenrirex(MySettingsConnectionStringMYGASGER)
 
-        ' This is a substring test on the comma-separated list, not a match of whole entries.
-        If ListaCaixaEntradaDORMENIAFilhosRenrirex.IndexOf(CaixaEntrada) >= 0 Then
+        ' This matches the box code against whole entries of the comma-separated list.
+        If ("," & ListaCaixaEntradaDORMENIAFilhosRenrirex.Replace(" ", "") & ",").IndexOf("," & CaixaEntrada.Trim & ",") >= 0 Then
             Dim Caixas As String = ""
             ' Each trimmed entry goes through Funcoes.aspas and is joined with commas. The Mid
             ' drops the trailing comma.
@@ -221,6 +221,9 @@ Public Class frmClassificacaoContabilE111
         If chkRefletirSalvar.Checked Then
             'chkRefletirSalvar
             Try
+                If optRefletirSalvarTodosParametrosCarregados.Checked Then
+                    oClassificacaoContabil.PopulaGrid(DataGridView1, UF, CaixaEntrada)
+                End If
                 DB.ConnectionString = My.Settings.ConnectionStringDB2
                 cmd.Connection = DB
 
@@ -285,6 +288,7 @@ Public Class frmClassificacaoContabilE111
                             SQL += "COD_AJ_APUR  = ?,"
                             SQL += "Historico            = ?"
                             SQL += " Where CaixaEntrada = ?"
+                            SQL += " AND OrigemTela = ?"
                             SQL += " AND len(rtrim(COD_AJ_APUR)) = 8"
                             SQL += " AND COD_AJ_APUR  = ?"
                             cmd.Parameters.AddWithValue("@ContaContabilDebito", txtContaDebito.Text)
@@ -292,6 +296,7 @@ Public Class frmClassificacaoContabilE111
                             cmd.Parameters.AddWithValue("@COD_AJ_APUR", Mid(cmbCodigoAjuste.Text.Trim, 1, 8))
                             cmd.Parameters.AddWithValue("@Historico", txtHistorico.Text)
                             cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntradaDestino)
+                            cmd.Parameters.AddWithValue("@OrigemTela", txtOrigemTela.Text)
                             cmd.Parameters.AddWithValue("@COD_AJ_APUR_Where", Mid(cmbCodigoAjuste.Text.Trim, 1, 8))
 
                         Else
