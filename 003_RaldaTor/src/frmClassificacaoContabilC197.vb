@@ -267,10 +267,10 @@ Public Class frmClassificacaoContabilC197
                             mConsulta += " AND len(rtrim(COD_AJ_APUR)) = 10"
                             mConsulta += " AND COD_AJ_APUR  = ?"
                             cmd.Parameters.Clear()
-                            cmd.Parameters.AddWithValue("?", txtContaDebito.Text)
-                            cmd.Parameters.AddWithValue("?", txtContaCredito.Text)
+                            cmd.Parameters.AddWithValue("?", txtContaDebito.Text.Trim)
+                            cmd.Parameters.AddWithValue("?", txtContaCredito.Text.Trim)
                             cmd.Parameters.AddWithValue("?", Mid(cmbCodigoAjuste.Text.Trim, 1, 10))
-                            cmd.Parameters.AddWithValue("?", txtHistorico.Text)
+                            cmd.Parameters.AddWithValue("?", txtHistorico.Text.Trim)
                             cmd.Parameters.AddWithValue("?", strCaixaEntrada)
                             cmd.Parameters.AddWithValue("?", txtOrigemTela.Text)
                             cmd.Parameters.AddWithValue("?", Mid(cmbCodigoAjuste.Text.Trim, 1, 10))
@@ -288,9 +288,9 @@ Public Class frmClassificacaoContabilC197
                             cmd.Parameters.AddWithValue("?", Mid(cmbCodigoAjuste.Text.Trim, 1, 10))
                             cmd.Parameters.AddWithValue("?", strCaixaEntrada)
                             cmd.Parameters.AddWithValue("?", txtOrigemTela.Text)
-                            cmd.Parameters.AddWithValue("?", txtContaDebito.Text)
-                            cmd.Parameters.AddWithValue("?", txtContaCredito.Text)
-                            cmd.Parameters.AddWithValue("?", txtHistorico.Text)
+                            cmd.Parameters.AddWithValue("?", txtContaDebito.Text.Trim)
+                            cmd.Parameters.AddWithValue("?", txtContaCredito.Text.Trim)
+                            cmd.Parameters.AddWithValue("?", txtHistorico.Text.Trim)
                         End If
                         cmd.CommandText = mConsulta
                         cmd.ExecuteNonQuery()

@@ -291,10 +291,10 @@ Public Class frmClassificacaoContabilE111
                             SQL += " AND OrigemTela = ?"
                             SQL += " AND len(rtrim(COD_AJ_APUR)) = 8"
                             SQL += " AND COD_AJ_APUR  = ?"
-                            cmd.Parameters.AddWithValue("@ContaContabilDebito", txtContaDebito.Text)
-                            cmd.Parameters.AddWithValue("@ContaContabilCredito", txtContaCredito.Text)
+                            cmd.Parameters.AddWithValue("@ContaContabilDebito", txtContaDebito.Text.Trim)
+                            cmd.Parameters.AddWithValue("@ContaContabilCredito", txtContaCredito.Text.Trim)
                             cmd.Parameters.AddWithValue("@COD_AJ_APUR", Mid(cmbCodigoAjuste.Text.Trim, 1, 8))
-                            cmd.Parameters.AddWithValue("@Historico", txtHistorico.Text)
+                            cmd.Parameters.AddWithValue("@Historico", txtHistorico.Text.Trim)
                             cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntradaDestino)
                             cmd.Parameters.AddWithValue("@OrigemTela", txtOrigemTela.Text)
                             cmd.Parameters.AddWithValue("@COD_AJ_APUR_Where", Mid(cmbCodigoAjuste.Text.Trim, 1, 8))
@@ -313,9 +313,9 @@ Public Class frmClassificacaoContabilE111
                             cmd.Parameters.AddWithValue("@COD_AJ_APUR", Mid(cmbCodigoAjuste.Text.Trim, 1, 8))
                             cmd.Parameters.AddWithValue("@CaixaEntrada", CaixaEntradaDestino)
                             cmd.Parameters.AddWithValue("@OrigemTela", txtOrigemTela.Text)
-                            cmd.Parameters.AddWithValue("@ContaContabilDebito", txtContaDebito.Text)
-                            cmd.Parameters.AddWithValue("@ContaContabilCredito", txtContaCredito.Text)
-                            cmd.Parameters.AddWithValue("@Historico", txtHistorico.Text)
+                            cmd.Parameters.AddWithValue("@ContaContabilDebito", txtContaDebito.Text.Trim)
+                            cmd.Parameters.AddWithValue("@ContaContabilCredito", txtContaCredito.Text.Trim)
+                            cmd.Parameters.AddWithValue("@Historico", txtHistorico.Text.Trim)
                         End If
                         cmd.CommandText = SQL
                         cmd.ExecuteNonQuery()

@@ -67,9 +67,8 @@ Public Class frmClassificacaoContabilICMSST
         LimpaTela()
 
         cListaCaixaEntradaSeparadaVirgula = Funcoes.LstCaixaEntradaDORMENIAFilhosRenrirex(MySettingsConnectionStringMYGASGER)
-        ' This is a plain substring search over the comma-separated list, not a match on whole
-        ' codes.
-        If cListaCaixaEntradaSeparadaVirgula.IndexOf(CaixaEntrada) >= 0 Then
+        ' This matches whole codes in the comma-separated list, each compared after trimming.
+        If Array.Exists(cListaCaixaEntradaSeparadaVirgula.Split(","c), Function(c As String) c.Trim = CaixaEntrada.Trim) Then
             'é uma caixa DORMENIA / RENRIREX Mãe
             Dim CaixaEntradaSTR As String = ""
 
@@ -304,6 +303,7 @@ Public Class frmClassificacaoContabilICMSST
     ''' later by the LogAlteracao assignment.
     ''' </summary>
     Private Sub AdicionaCampoAtualizacao(ByVal coluna As String, ByVal valor As String, ByRef sql As String, ByRef sqlLog As String)
+        valor = valor.Trim
         sql += coluna & " = ?,"
         sqlLog += coluna & " = " & Funcoes.aspas(valor) & ","
         cmd.Parameters.AddWithValue("@" & coluna, valor)
