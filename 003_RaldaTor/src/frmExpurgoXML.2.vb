@@ -277,7 +277,7 @@ Partial Public Class frmExpurgoXML
         LocalGeracao = LocalGeracao & " - " & Info
 
         ' Each value is wrapped in single quotes as a Crystal string literal. The value itself
-        ' must not contain a single quote.
+        ' must not contain a single quote, except LocalGeracao, whose quotes are doubled.
         Relat.DataDefinition.FormulaFields("Centralizador").Text = "'" & Centralizador & "'"
         Relat.DataDefinition.FormulaFields("CaixaEntrada").Text = "'" & CaixaEntrada & "'"
 
@@ -290,7 +290,7 @@ Partial Public Class frmExpurgoXML
         Relat.DataDefinition.FormulaFields("Assinatura").Text = "'" & Assinatura & "'"
 
 
-        Relat.DataDefinition.FormulaFields("LocalGeracao").Text = "'" & LocalGeracao & "'"
+        Relat.DataDefinition.FormulaFields("LocalGeracao").Text = "'" & LocalGeracao.Replace("'", "''") & "'"
 
         ' The PDF is written to disk before the viewer opens, so it exists even if the viewer is
         ' closed at once.
@@ -301,6 +301,8 @@ Partial Public Class frmExpurgoXML
         Rel.rptDocument = Relat
         ' ShowDialog blocks, so the success line is logged only after the user closes the viewer.
         Rel.ShowDialog()
+        Rel.Dispose()
+        Relat.Dispose()
 
         GravaLOG("PDF Gerado com Sucesso.", Me.ArquivoLOG)
 
