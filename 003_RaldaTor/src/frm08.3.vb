@@ -273,7 +273,7 @@ Partial Public Class frm08
 
                             'gerar arquivo XML de Eventos
                             While result.Read
-                                Dim strTextoEventoXML As String = result.Item("EventoXML").ToString.Replace("vbcr", "").Replace("vblf", "")
+                                Dim strTextoEventoXML As String = result.Item("EventoXML").ToString.Replace(vbCr, "").Replace(vbLf, "")
                                 Dim strTipoEvento As String = result.Item("tpEvento").ToString.Trim
                                 Dim strNumeroSeqEvento As String = result.Item("nSeqEvento").ToString.Trim
                                 Dim varArquivoXMLEve As String = ""

@@ -58,7 +58,7 @@ Partial Public Class frmExpurgoXML
                     RS = cmd.ExecuteReader
 
                     Do While (RS.Read())
-                        Conteudo = RS("ConteudoXML").ToString.Replace("vbcr", "").Replace("vblf", "")
+                        Conteudo = RS("ConteudoXML").ToString.Replace(vbCr, "").Replace(vbLf, "")
                         ' Blank content writes no file and adds no report row.
                         If Conteudo.Trim.Length <> 0 Then
                             'Gerando o seu arquivo
@@ -90,6 +90,7 @@ Partial Public Class frmExpurgoXML
                     ' and the run continues with the next grid row.
                     GravaLOG("Erro no XML: " + DataGridView1.Rows(i).Cells("ChaveAcessoNFE").Value.ToString().Trim + "  - Dia: " + Format(CDate(DataGridView1.Rows(i).Cells("DataEmissao").Value.ToString().Trim()), "dd/MM/yyyy") + " -> " + ex.Message.Trim, ArquivoLOG)
                     msgErro = True
+                    If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
                 End Try
             End If
         Next i
@@ -204,7 +205,7 @@ Partial Public Class frmExpurgoXML
                     cmd.CommandText = SQL
                     RS = cmd.ExecuteReader
                     Do While (RS.Read())
-                        Conteudo = RS("ConteudoXML").ToString.Replace("vbcr", "").Replace("vblf", "")
+                        Conteudo = RS("ConteudoXML").ToString.Replace(vbCr, "").Replace(vbLf, "")
                         If Conteudo.Trim.Length <> 0 Then
                             'Gerando o seu arquivo
                             Arquivo = DataGridView1.Rows(i).Cells("ChaveAcessoNFE").Value.ToString().Trim + "-CTE.XML"
@@ -236,7 +237,7 @@ Partial Public Class frmExpurgoXML
                             ' still reading.
                             RSItens = cmdRelItens.ExecuteReader
                             Do While (RSItens.Read())
-                                Conteudo = RSItens("EventoXML").ToString.Replace("vbcr", "").Replace("vblf", "")
+                                Conteudo = RSItens("EventoXML").ToString.Replace(vbCr, "").Replace(vbLf, "")
                                 tpEvento = RSItens("tpEvento").ToString.Trim
                                 nSeqEvento = RSItens("nSeqEvento").ToString.Trim
                                 ' The tpEvento and nSeqEvento values make each event's file name
@@ -266,6 +267,8 @@ Partial Public Class frmExpurgoXML
                 Catch ex As Exception
                     GravaLOG("Erro no XML: " + DataGridView1.Rows(i).Cells("ChaveAcessoNFE").Value.ToString().Trim + "  - Dia: " + Format(CDate(DataGridView1.Rows(i).Cells("DataEmissao").Value.ToString().Trim()), "dd/MM/yyyy") + " -> " + ex.Message.Trim, ArquivoLOG)
                     msgErro = True
+                    If RSItens IsNot Nothing AndAlso Not RSItens.IsClosed Then RSItens.Close()
+                    If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
                 End Try
             End If
         Next i

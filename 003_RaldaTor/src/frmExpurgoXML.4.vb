@@ -116,6 +116,7 @@ Partial Public Class frmExpurgoXML
             Dim Chave As String = DataGridView1.Rows(i).Cells("ChaveAcessoNFE").Value.ToString().Trim
             Dim Dia As String = Format(CDate(DataGridView1.Rows(i).Cells("DataEmissao").Value.ToString().Trim()), "dd/MM/yyyy")
             GravaLOG("Chave de Acesso: " & Chave & "  - Dia: " & Dia & " ...", ArquivoLOG)
+            Dim RSEventos As OleDb.OleDbDataReader = Nothing
             Try
                 ProgressBar1.Value = i + 1
                 Application.DoEvents()
@@ -138,7 +139,7 @@ Partial Public Class frmExpurgoXML
                     cmdEventos.Parameters.Clear()
                     cmdEventos.Parameters.AddWithValue("?", CaixaEntrada)
                     cmdEventos.Parameters.AddWithValue("?", Chave)
-                    Dim RSEventos As OleDb.OleDbDataReader = cmdEventos.ExecuteReader
+                    RSEventos = cmdEventos.ExecuteReader
                     Do While RSEventos.Read()
                         GravaArquivoExtraido(Tabela, msgErro, RSEventos("EventoXML").ToString, Chave & "-" & Tipo & "-Eve-" & RSEventos("tpEvento").ToString.Trim & "_" & RSEventos("nSeqEvento").ToString.Trim & ".XML", Chave, Dia, Tipo)
                     Loop
@@ -147,6 +148,8 @@ Partial Public Class frmExpurgoXML
             Catch ex As Exception
                 GravaLOG("Erro no XML: " & Chave & "  - Dia: " & Dia & " -> " & ex.Message.Trim, ArquivoLOG)
                 msgErro = True
+                If RSEventos IsNot Nothing AndAlso Not RSEventos.IsClosed Then RSEventos.Close()
+                If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
             End Try
         Next i
         Semaforo = ""
@@ -205,7 +208,7 @@ Partial Public Class frmExpurgoXML
 
     ''' <summary>Grava um arquivo extraído (conteúdo em branco não gera arquivo) e a sua linha no relatório.</summary>
     Private Sub GravaArquivoExtraido(ByRef Tabela As ZALSALIX_Relatorios.ZALSALIX_RelExpurgoXMLECFDataTable, ByRef msgErro As Boolean, ByVal Conteudo As String, ByVal Arquivo As String, ByVal Chave As String, ByVal Dia As String, ByVal Tipo As String)
-        Conteudo = Conteudo.Replace("vbcr", "").Replace("vblf", "")
+        Conteudo = Conteudo.Replace(vbCr, "").Replace(vbLf, "")
         If Conteudo.Trim.Length = 0 Then Exit Sub
         Try
             System.IO.File.WriteAllText(txtDiretorio.Text & "\" & Arquivo, Conteudo)
