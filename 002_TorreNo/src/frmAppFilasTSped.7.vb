@@ -438,7 +438,13 @@ Partial Public Class frmAppFilasTSped
         Dim TEXTO As String = InputBox("Digite Texto:", "FILTRAR CAIXAS DE ENTRADA", "")
         If TEXTO.Trim.Length = 0 Then Exit Sub
 
-        Dim pattern As New System.Text.RegularExpressions.Regex(TEXTO, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim pattern As System.Text.RegularExpressions.Regex = Nothing
+        Try
+            pattern = New System.Text.RegularExpressions.Regex(TEXTO, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Catch ex As ArgumentException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
         Dim Restos As New List(Of String)
 
         ' The items are filtered from the list kept in the Tag rather than the current items, so

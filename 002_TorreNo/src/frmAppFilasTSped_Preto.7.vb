@@ -462,7 +462,13 @@ Partial Public Class frmAppFilasTSped_Preto
         End If
 
         '..aplicar o filtro
-        Dim EROne As New System.Text.RegularExpressions.Regex(str, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim EROne As System.Text.RegularExpressions.Regex = Nothing
+        Try
+            EROne = New System.Text.RegularExpressions.Regex(str, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Catch ex As ArgumentException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End Try
 
         '..Declarações...
         Dim cxs As New List(Of String)

@@ -67,7 +67,10 @@ Partial Public Class frmMenu
             Dim objCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
             objCaixaEntrada.Identificacao = frmProduto.CaixaEntrada
             ' If the inbox record is not found, nothing is shown and no message is given.
-            If Not objCaixaEntrada.SelectRegistro Then Exit Sub
+            If Not objCaixaEntrada.SelectRegistro Then
+                frmProduto.Dispose()
+                Exit Sub
+            End If
 
             frmProduto.IndAtiv = objCaixaEntrada.IndAtiv
             frmProduto.NomeCaixaEntrada = objCaixaEntrada.Nome
@@ -81,6 +84,7 @@ Partial Public Class frmMenu
             Me.Cursor = Cursors.WaitCursor
             Application.DoEvents()
             frmProduto.ShowDialog()
+            frmProduto.Dispose()
             Me.Cursor = Cursors.Default
         End If
     End Sub
@@ -109,8 +113,14 @@ Partial Public Class frmMenu
             If TextoDigitado.Trim.Length = 0 Then Exit Sub
 
             ' The typed text is a regex pattern. Characters like "." or "(" act as syntax, and
-            ' an invalid pattern throws ArgumentException.
-            Dim PadraoProcurar As New Regex(TextoDigitado, RegexOptions.IgnoreCase)
+            ' an invalid pattern is reported and leaves the list unfiltered.
+            Dim PadraoProcurar As Regex
+            Try
+                PadraoProcurar = New Regex(TextoDigitado, RegexOptions.IgnoreCase)
+            Catch ex As ArgumentException
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
+                Exit Sub
+            End Try
             Dim Lista As New List(Of String)
             ' Tag must hold the full List(Of String) of entries.
             Lista = CType(Me.cmbCaixaEntrada.Tag, List(Of String))
