@@ -602,6 +602,8 @@ Partial Public Class frmMenu
 
             Catch ex As Exception
 
+                Throw
+
             Finally
 
                 If ConexaoDB.State = ConnectionState.Open Then ConexaoDB.Close()
