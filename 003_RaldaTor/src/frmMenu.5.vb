@@ -453,6 +453,7 @@ Partial Public Class frmMenu
                             End If
 
                         Catch objerr As Exception
+                            Throw
 
                         Finally
                             If con.State = ConnectionState.Open Then _
