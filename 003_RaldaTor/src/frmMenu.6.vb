@@ -384,7 +384,7 @@ Partial Public Class frmMenu
 
         frmNFServicoObj.CodigoCidadeCaixaEntrada = CaixaEntradaObj.CodigoCidadeCaixaEntrada
         frmNFServicoObj.InscricaoMunicipal = CaixaEntradaObj.InscricaoMunicipal
-        If CaixaEntradaObj.CodigoGenericoNFServico.Trim.Length = 0 Then
+        If CaixaEntradaObj.CodigoGenericoNFServico.Trim.Length > 0 Then
             frmNFServicoObj.CodigoGenericoNFServicoPrestado = CaixaEntradaObj.CodigoGenericoNFServico
         End If
         frmNFServicoObj.CodigoGenericoNFServicoContratado = CaixaEntradaObj.CodigoGenericoNFServicoContratado
