@@ -41,7 +41,7 @@ Partial Public Class frmMenu
     ''' surfaces as an exception at that call, not when the form loads. Being Public, any caller can
     ''' reach it through the form.
     ''' </summary>
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
 
 End Class
