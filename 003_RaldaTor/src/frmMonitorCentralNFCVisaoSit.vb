@@ -332,13 +332,16 @@ Public Class frmMonitorCentralNFCVisaoSit
     Private Sub txtCompetencia_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCompetencia.ValueChanged
 
         DataGridView1.Columns.Clear()
+        btnImprimir.Enabled = False
 
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
 
-        ' Columns 0 and 1 hold no day status, and header clicks give RowIndex -1.
+        ' Columns 0 and 1 hold no day status, nor column 2 in the chart view, and header clicks
+        ' give RowIndex -1.
         If DataGridView1.SelectedCells.Count < 0 Or e.ColumnIndex < 2 Or e.RowIndex < 0 Then Exit Sub
+        If cmbFiltros.Text = "<grafico>" And e.ColumnIndex < 3 Then Exit Sub
 
         Dim Data, DataT As String
 
@@ -455,7 +458,7 @@ Public Class frmMonitorCentralNFCVisaoSit
             Str = "1 = 1"
             ' Blank text or a series of 0 means no series filter.
             If Not Val(txtSerie.Text) = 0 Then
-                Str += " AND Serie = " + txtSerie.Text
+                Str += " AND Serie = " + Val(txtSerie.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
             End If
 
             Dim RegCorrente, d As Integer
@@ -527,7 +530,7 @@ Public Class frmMonitorCentralNFCVisaoSit
             End If
 
             If Not Val(txtSerie.Text) = 0 Then
-                Str += " AND Serie = " + txtSerie.Text
+                Str += " AND Serie = " + Val(txtSerie.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
             End If
 
             Dim Dado As DataView
@@ -591,6 +594,7 @@ Public Class frmMonitorCentralNFCVisaoSit
     Private Sub btnIncluiDesativadas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIncluiDesativadas.Click
 
         DataGridView1.Columns.Clear()
+        btnImprimir.Enabled = False
 
     End Sub
 

@@ -104,6 +104,38 @@ Public Class TelasDocumentosTests
     End Sub
 
     <Fact>
+    Public Sub VisaoNFC_DuploCliqueNaColunaDoPDVNoGraficoNaoAbreDia()
+        ' The screen holds OleDb fields, whose constructor throws under Mono, as frmMonitoramento's above.
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(RaldaTor.frmMonitorCentralNFCVisaoSit)), RaldaTor.frmMonitorCentralNFCVisaoSit)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        Tela.GetType().GetMethod("InitializeComponent", Privado).Invoke(Tela, Nothing)
+        ' The procedure's two result sets: the day detail, then the chart (CaixaEntrada, Serie, CodigoLocal, d1 ... d31).
+        Dim Dados As New DataSet
+        Dados.Tables.Add("Tabela")
+        Dim Grafico As DataTable = Dados.Tables.Add("Tabela1")
+        For Each Coluna As String In {"CaixaEntrada", "Serie", "CodigoLocal"}
+            Grafico.Columns.Add(Coluna)
+        Next
+        For Dia As Integer = 1 To 31
+            Grafico.Columns.Add("d" & Dia)
+        Next
+        Grafico.Rows.Add("12345678000195", "1", "PDV01")
+        Tela.GetType().GetField("Dataset", Privado).SetValue(Tela, Dados)
+        Dim Competencia As DateTimePicker = Controle(Of DateTimePicker)(Tela, "txtCompetencia")
+        Competencia.Value = New Date(2024, 3, 1)
+        ' The picker gives its Text, which the chart view reads, once its handle exists.
+        Assert.NotEqual(IntPtr.Zero, Competencia.Handle)
+        Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridView1")
+        Grade.BindingContext = New BindingContext
+        Dim Filtros As ToolStripComboBox = Controle(Of ToolStripComboBox)(Tela, "cmbFiltros")
+        Filtros.Items.Add("<grafico>")
+        Filtros.SelectedIndex = 0
+        Assert.Equal("CodigoLocal", Grade.Columns(2).Name)
+        Tela.GetType().GetMethod("DataGridView1_CellDoubleClick", Privado).Invoke(Tela, New Object() {Grade, New DataGridViewCellEventArgs(2, 0)})
+        Tela.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub NFCom_GradeDeItensMostraDescricaoEIndicadorSimples()
         ' As the screen's click on a note: the item grid's columns, the items bound, then its layout.
         Dim Nota = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(RaldaTor.ArquivoNFCom)), RaldaTor.ArquivoNFCom)
