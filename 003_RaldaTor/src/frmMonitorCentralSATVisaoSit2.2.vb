@@ -121,12 +121,12 @@ Partial Public Class frmMonitorCentralSATVisaoSit2
     ''' </summary>
     Private Sub CarregarPermissoes()
         'permissão usuarios administradores
+        Dim cnn As OleDbConnection = Nothing
+        Dim rd As OleDbDataReader = Nothing
         Try
 
             Dim strSQL As String
             Dim cmd As OleDbCommand
-            Dim cnn As OleDbConnection
-            Dim rd As OleDbDataReader
 
             '
             strSQL = ""
@@ -244,6 +244,9 @@ Partial Public Class frmMonitorCentralSATVisaoSit2
 
         Catch ex As Exception
 
+        Finally
+            If rd IsNot Nothing AndAlso Not rd.IsClosed Then rd.Close()
+            If cnn IsNot Nothing Then cnn.Dispose()
         End Try
 
     End Sub
