@@ -446,7 +446,7 @@ Public Class frmMonitoramento
                 If FuncaoEquipamento = "E" Then
 
                     ' Strictly greater than the limit is late; equal stays green.
-                    If row.Cells("TempoDecorrido").Value > Val(My.Settings.TempoMonitorECF) Then
+                    If Not IsDBNull(row.Cells("TempoDecorrido").Value) AndAlso row.Cells("TempoDecorrido").Value > Val(My.Settings.TempoMonitorECF) Then
                         Exibir = False
                         row.Cells("UltimaDataHora").Style.ForeColor = Color.Red
                     Else
@@ -455,7 +455,7 @@ Public Class frmMonitoramento
 
                 ElseIf FuncaoEquipamento = "S" Then
 
-                    If row.Cells("TempoDecorrido").Value > Val(My.Settings.TempoMonitorSAT) Then
+                    If Not IsDBNull(row.Cells("TempoDecorrido").Value) AndAlso row.Cells("TempoDecorrido").Value > Val(My.Settings.TempoMonitorSAT) Then
                         Exibir = False
                         row.Cells("UltimaDataHora").Style.ForeColor = Color.Red
                     Else

@@ -104,6 +104,26 @@ Public Class TelasDocumentosTests
     End Sub
 
     <Fact>
+    Public Sub Monitoramento_SATSemTempoDecorridoFicaVerde()
+        ' A device that never reported comes with a null elapsed time.
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(RaldaTor.frmMonitoramento)), RaldaTor.frmMonitoramento)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        GetType(RaldaTor.frmMonitoramento).GetMethod("InitializeComponent", Privado).Invoke(Tela, Nothing)
+        Dim Equipamentos As New DataTable
+        Equipamentos.Columns.Add("Equipamento")
+        Equipamentos.Columns.Add("UltimaDataHora")
+        Equipamentos.Columns.Add("TempoDecorrido", GetType(Integer))
+        Equipamentos.Columns.Add("CorEquipamento")
+        Equipamentos.Rows.Add("900001234", "", DBNull.Value, "")
+        Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridView2")
+        Grade.BindingContext = New BindingContext
+        Grade.DataSource = Equipamentos
+        GetType(RaldaTor.frmMonitoramento).GetMethod("FormataGridEquipamentos", Privado).Invoke(Tela, New Object() {"S"})
+        Assert.Equal(Color.Green, Grade.Rows(0).Cells("UltimaDataHora").Style.ForeColor)
+        Tela.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub VisaoNFC_DuploCliqueNaColunaDoPDVNoGraficoNaoAbreDia()
         ' The screen holds OleDb fields, whose constructor throws under Mono, as frmMonitoramento's above.
         Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(RaldaTor.frmMonitorCentralNFCVisaoSit)), RaldaTor.frmMonitorCentralNFCVisaoSit)
