@@ -140,9 +140,9 @@ Partial Public Class frmNF
             Me.cmbStatus.SelectedIndex = -1
             Me.cmbStatus.Enabled = False
             Me.cmbTipoMovimento.Items.RemoveAt(0)
-            Me.tabEventos.Hide()
-            Me.tabDocReferenciado.Hide()
-            Me.tabTimeLine.Hide()
+            tabDadosNF.TabPages.Remove(tabEventos)
+            tabDadosNF.TabPages.Remove(tabDocReferenciado)
+            tabDadosNF.TabPages.Remove(tabTimeLine)
         End If
 
         Dim oCaixaEntrada As New TORROREXFuncoes.CaixaEntrada(My.Settings.ConnectionStringDB2, My.Settings.ConnectionStringDB)
