@@ -536,7 +536,7 @@ Partial Class frmNF
         '
         Me.txtUFEmitente.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtUFEmitente.Location = New System.Drawing.Point(580, 125)
-        Me.txtUFEmitente.MaxLength = 8
+        Me.txtUFEmitente.MaxLength = 2
         Me.txtUFEmitente.Name = "txtUFEmitente"
         Me.txtUFEmitente.Size = New System.Drawing.Size(30, 20)
         Me.txtUFEmitente.TabIndex = 97
