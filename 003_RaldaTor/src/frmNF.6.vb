@@ -69,6 +69,7 @@ Partial Public Class frmNF
                     ' Whatever the tank dialog hands back is always written into the grid cell,
                     ' however the dialog was closed. Nothing is saved to the database here.
                     DataGridItens.Rows(DataGridItens.CurrentCell.RowIndex).Cells("Tanques").Value = objfrmRFDMonitorLMC171_2.TanquesSalvos
+                    objfrmRFDMonitorLMC171_2.Dispose()
                 End If
                 Exit Sub
             End If
@@ -91,6 +92,7 @@ Partial Public Class frmNF
                 If objfrmNFEDI.Abortou = False Then
                     DataGridItens.Rows(DataGridItens.CurrentCell.RowIndex).Cells("DadosDI").Value = objfrmNFEDI.DadosDI.Trim
                 End If
+                objfrmNFEDI.Dispose()
                 Exit Sub
             End If
 
@@ -135,6 +137,7 @@ Partial Public Class frmNF
                 objfrmMsg.Texto = vMensagem
 
                 objfrmMsg.ShowDialog()
+                objfrmMsg.Dispose()
 
                 Exit Sub
             End If
