@@ -80,7 +80,7 @@ Partial Public Class frmNF
                 msgSql = "select Ano, Mes from Buffer_C100 c with (nolock)"
                 msgSql = msgSql & " where	c.CaixaEntrada = ?"
                 msgSql = msgSql & " and	c.CHV_NFE = ?"
-                msgSql = msgSql & " and	c.IND_OPER = '0'"
+                msgSql = msgSql & " and	c.IND_OPER = '" & If(Mid(cmbTipoMovimento.Text, 1, 1) = "E", "0", "1") & "'"
                 msgSql = msgSql & " and	c.COD_MOD = '55'"
                 msgSql = msgSql & " and	c.SER = ?"
                 ' Val turns the grid text into a number, so " 0042 " becomes 42; text that does
