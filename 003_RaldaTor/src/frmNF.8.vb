@@ -31,6 +31,7 @@ Partial Public Class frmNF
             ' empty selection is rejected above.
             Me.lblStatusProgressBar.Maximum = Me.DataGridView1.SelectedRows.Count
             Me.lblStatusProgressBar.Visible = True
+            Me.DataGridView1.Enabled = False
             Dim totalconsultados As Int32 = 0
             For i As Integer = 0 To Me.DataGridView1.SelectedRows.Count - 1
                 Me.lblStatusProgressBar.Value = i + 1
@@ -145,6 +146,7 @@ Partial Public Class frmNF
                             If .CodigoResposta = "112" Then
                                 If Val(.IE) <> Val(IEEmitente) Then
                                     msgErrWebService = "ATENÇÃO: Multipas Inscrições Estaduais Retornadas. Verifique no botão do XML se houve retorno para a Inscrição Estadual constante no XML."
+                                    MsgBox(msgErrWebService, MsgBoxStyle.Exclamation, "MENSAGEM")
                                 End If
                             End If
 
@@ -155,7 +157,7 @@ Partial Public Class frmNF
 
                             Me.CadEmitXMLInnerXml = xmlretornado.InnerXml.Trim
                             If Situacao.ToString.Trim.Length = 0 Or (.CodigoResposta <> "111" And .CodigoResposta <> "112") Then
-                                Exit Sub
+                                GoTo Proximo
                             End If
                             msg = ""
                             msg = "update RFDNFE set "
@@ -220,6 +222,7 @@ Proximo:
             Me.Cursor = Cursors.Default
             If conndestino.State = ConnectionState.Open Then conndestino.Close()
             Me.lblStatusProgressBar.Visible = False
+            Me.DataGridView1.Enabled = True
             Me.btnRefresh_Click(sender, e)
         End Try
     End Sub
