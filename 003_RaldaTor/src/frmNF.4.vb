@@ -43,9 +43,11 @@ Partial Public Class frmNF
             rowRelNF.Serie = DataGridView1.Rows.Item(i).Cells("Serie").Value.ToString.Trim
             rowRelNF.NumeroVolume = DataGridView1.Rows.Item(i).Cells("NumeroNFE").Value.ToString.Trim
             ' The date text is parsed with CDate under the current culture and reprinted as
-            ' dd/MM/yyyy. A cell that does not parse throws here, outside the Try, so the wait
-            ' cursor stays set.
-            rowRelNF.DataEmissao = Format(CDate(DataGridView1.Rows.Item(i).Cells("DataEmissao").Value.ToString.Trim), "dd/MM/yyyy")
+            ' dd/MM/yyyy. A blank cell leaves the date empty; other text that does not parse
+            ' throws here, outside the Try, so the wait cursor stays set.
+            If DataGridView1.Rows.Item(i).Cells("DataEmissao").Value.ToString.Trim <> "" Then
+                rowRelNF.DataEmissao = Format(CDate(DataGridView1.Rows.Item(i).Cells("DataEmissao").Value.ToString.Trim), "dd/MM/yyyy")
+            End If
             rowRelNF.CnpjCpf = DataGridView1.Rows.Item(i).Cells("CNPJCPF").Value.ToString.Trim
             rowRelNF.RazaoSocial = DataGridView1.Rows.Item(i).Cells("RazaoSocial").Value.ToString.Trim
             rowRelNF.ValorTotal = DataGridView1.Rows.Item(i).Cells("ValorTotal").Value.ToString.Trim
@@ -90,6 +92,9 @@ Partial Public Class frmNF
 
             rptExibir.rptDocument = rpt
             rptExibir.ShowDialog()
+            rptExibir.Dispose()
+            rpt.Close()
+            rpt.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Finally

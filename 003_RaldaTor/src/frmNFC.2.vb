@@ -51,7 +51,9 @@ Partial Public Class frmNFC
             ' DataEmissao wins when both columns exist. CDate parses the cell text with the
             ' current culture, and the result is re-printed as day/month/year.
             If DataGridView1.Columns.Contains("DataEmissao") Then
-                ta.DataEmissao = Format(CDate(Me.DataGridView1.Rows(i).Cells("DataEmissao").Value.ToString().Trim()), "dd/MM/yyyy")
+                If Convert.ToString(Me.DataGridView1.Rows(i).Cells("DataEmissao").Value).Trim() <> "" Then
+                    ta.DataEmissao = Format(CDate(Me.DataGridView1.Rows(i).Cells("DataEmissao").Value.ToString().Trim()), "dd/MM/yyyy")
+                End If
             ElseIf DataGridView1.Columns.Contains("DataInutilizacao") Then
                 ta.DataEmissao = Format(CDate(Me.DataGridView1.Rows(i).Cells("DataInutilizacao").Value.ToString().Trim()), "dd/MM/yyyy")
             End If
@@ -99,6 +101,9 @@ Partial Public Class frmNFC
             rptV.rptDocument = rptA
             ' ShowDialog blocks until the viewer closes, so the wait cursor stays until then.
             Call rptV.ShowDialog()
+            rptV.Dispose()
+            rptA.Close()
+            rptA.Dispose()
 
         Catch ex As System.Exception
             ' The user sees only the message of a report-building error. Finally still runs after
