@@ -96,9 +96,9 @@ Partial Public Class frmNF
                 End If
 
                 ' vARQUIVO_FOI_EXPORTADO ends True when a ticket is to be queued. A row that
-                ' failed the date test is still queued if no ticket for its access key is already
+                ' passed the date test is queued only if no ticket for its access key is already
                 ' in RFDTICKETTSPED.
-                If vARQUIVO_FOI_EXPORTADO = False Then
+                If vARQUIVO_FOI_EXPORTADO = True Then
 
                     Dim vNumeroTicket As String = ""
                     Dim vNumeroTicketFilaProcessamento As String
@@ -109,7 +109,7 @@ Partial Public Class frmNF
                     ' The returned text is pipe-delimited. Val of its first field is 0 when no
                     ' ticket exists, and also when that field is empty or not numeric.
                     tArrayVetor = vNumeroTicketFilaProcessamento.Trim.Split("|"c)
-                    If Val(tArrayVetor(0)) = 0 Then vARQUIVO_FOI_EXPORTADO = True
+                    If Val(tArrayVetor(0)) <> 0 Then vARQUIVO_FOI_EXPORTADO = False
 
                 End If
 
