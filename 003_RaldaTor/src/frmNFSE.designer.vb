@@ -1604,7 +1604,7 @@ Partial Class frmNFSE
         '
         Me.txtCEP.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtCEP.Location = New System.Drawing.Point(430, 120)
-        Me.txtCEP.MaxLength = 7
+        Me.txtCEP.MaxLength = 8
         Me.txtCEP.Name = "txtCEP"
         Me.txtCEP.Size = New System.Drawing.Size(76, 20)
         Me.txtCEP.TabIndex = 102
