@@ -190,7 +190,7 @@ Public Class frmPOC
 
     Private Sub ToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton.Click
 
-        If cmbCentralizadores.SelectedItem.ToString.Trim.Length = 0 Then
+        If cmbCentralizadores.SelectedItem Is Nothing OrElse cmbCentralizadores.SelectedItem.ToString.Trim.Length = 0 Then
             MsgBox("Centralizador não Selecionado!", vbCritical, "MENSAGEM")
             Exit Sub
         End If
@@ -551,6 +551,8 @@ Public Class frmPOC
             If objConexao.State = ConnectionState.Closed Then
                 objConexao.Open()
             End If
+            objTran = objConexao.BeginTransaction()
+            objCommand.Transaction = objTran
 
             Dim vEntrouNFE As Boolean = False
             strSQL = "select 1 from RFDNFE b with (nolock)"
@@ -564,8 +566,8 @@ Public Class frmPOC
             End If
             Row.Close()
 
-            ' An exception in any statement ends this row's work with no message, and the loop
-            ' moves on. No transaction is used, so statements that already ran stay applied.
+            ' An exception in any statement ends this row's work with a message, and the loop
+            ' moves on. The row's statements share one transaction, so they are undone together.
             Try
                 If chNFeEventoNFe = vchave And tpEvento = vtpEvento And nSeqEvento = vnSeqEvento And vEntrouNFE = True Then
                     DataGridView1.SelectedRows(j).Cells("StatusAnalise").Value = "Tudo Ok, sem erro entre o conteudo XML e a Chave de Acesso"
@@ -706,15 +708,18 @@ Public Class frmPOC
                     'EXCLUSAO
                     If vchave.Trim.Length = 0 Then
 
-                        ' A row with no stored key can only be found by matching its whole
-                        ' EventoXML text.
+                        ' A row with no stored key is found by its whole EventoXML text together
+                        ' with its stored key, tpEvento and nSeqEvento.
                         strSQL = " Delete from RFDNFEEVE"
                         strSQL += " Where  EventoXML = " & Funcoes.aspas(DataGridView1.SelectedRows(j).Cells("EventoXML").Value)
+                        strSQL += " and  ChaveAcessoNFE = " & Funcoes.aspas(vchave)
+                        strSQL += " and  tpEvento = " & Funcoes.aspas(vtpEvento)
+                        strSQL += " and  nSeqEvento = " & Funcoes.aspas(vnSeqEvento)
 
                     Else
                         ' The stored row is found by its grid values (vchave, vtpEvento,
                         ' vnSeqEvento), not by the values read from the XML. When the two sets
-                        ' agree, this removes the same event row the existence check above found.
+                        ' agree, the delete is skipped, since the stored row is already correct.
                         strSQL = " Delete from RFDNFEEVE"
                         strSQL += " Where  CaixaEntrada = " & Funcoes.aspas(vCaixaEntrada)
                         strSQL += " and  ChaveAcessoNFE = " & Funcoes.aspas(vchave)
@@ -724,12 +729,16 @@ Public Class frmPOC
                     End If
 
                     objCommand.CommandText = strSQL
-                    objCommand.ExecuteNonQuery()
+                    If Not (chNFeEventoNFe = vchave And tpEvento = vtpEvento And nSeqEvento = vnSeqEvento) Then
+                        objCommand.ExecuteNonQuery()
+                    End If
 
                 End If
 
+                objTran.Commit()
             Catch ex As Exception
-
+                objTran.Rollback()
+                MsgBox(ex.Message, vbCritical, "MENSAGEM")
             End Try
 
             If objConexao.State = ConnectionState.Open Then
@@ -738,8 +747,8 @@ Public Class frmPOC
 
         Next
 
-        ' Shown even when some rows failed inside the try block above, since those failures
-        ' produce no message.
+        ' Shown even when some rows failed inside the try block above; each failure was already
+        ' reported with its own message.
         MsgBox("Processo Concluido!", vbInformation, "MENSAGEM")
 
 
