@@ -69,6 +69,7 @@ Public Class frmRFDListExtratoNFE
             If CaixasGrupoEconomico <> "<todas as caixas de entrada que tenho permissão>" Then
 
                 ' An inbox already in the list is not added again.
+                TemNoGrupoEconomico = False
                 For Contador2 = 0 To ListaItensGrupoEconomico.Items.Count - 1
 
                     If ListaItensGrupoEconomico.Items(Contador2).ToString = CaixasGrupoEconomico Then
@@ -140,7 +141,7 @@ Public Class frmRFDListExtratoNFE
         For iX = 0 To ListaCaixasEntrada.Items.Count - 1
             Grupo = Grupo & "?,"
         Next
-        Grupo = Mid(Grupo, 1, Len(Grupo) - 1)
+        If Len(Grupo) > 0 Then Grupo = Mid(Grupo, 1, Len(Grupo) - 1)
 
         Dim cnx As New OleDbConnection
         sqlCmd = New OleDbCommand
@@ -336,6 +337,8 @@ Public Class frmRFDListExtratoNFE
             MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Catch ex As System.Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            If cnx.State = ConnectionState.Open Then cnx.Close()
         End Try
 
     End Sub
