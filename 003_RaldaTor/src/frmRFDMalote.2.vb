@@ -81,8 +81,8 @@ Partial Public Class frmTORROREXMalote
         If (cmbOrigemInformacaoCAT.Text.ToUpper = "Não se Aplica".ToUpper) And (cmbExecutorCAT.Text.ToUpper <> "Não se Aplica".ToUpper) Then
             Me.cmbExecutorCAT.SelectedIndex = Me.cmbExecutorCAT.FindString("Não se Aplica")
         End If
-        If (cmbOrigemInformacaoINTF.Text.ToUpper = "Não se Aplica".ToUpper) And (cmbExecutorINTF.Text.ToUpper <> "Não se Aplica".ToUpper) And (cmbExecutorINTF.Text.ToUpper <> "".ToUpper) Then
-            Me.cmbExecutorINTF.SelectedIndex = Me.cmbExecutorINTF.FindString("")
+        If (cmbOrigemInformacaoCAT.Text.ToUpper = "Não se Aplica".ToUpper) And (cmbExecutorCAT.Text.ToUpper <> "Não se Aplica".ToUpper) And (cmbExecutorCAT.Text.ToUpper <> "".ToUpper) Then
+            Me.cmbExecutorCAT.SelectedIndex = Me.cmbExecutorCAT.FindString("")
         End If
 
     End Sub
@@ -93,8 +93,8 @@ Partial Public Class frmTORROREXMalote
         End If
 
 
-        If (cmbOrigemInformacaoINTF.Text.ToUpper = "Não se Aplica".ToUpper) And (cmbExecutorINTF.Text.ToUpper <> "Não se Aplica".ToUpper) And (cmbExecutorINTF.Text.ToUpper <> "".ToUpper) Then
-            Me.cmbExecutorINTF.SelectedIndex = Me.cmbExecutorINTF.FindString("")
+        If (cmbOrigemInformacaoPRD.Text.ToUpper = "Não se Aplica".ToUpper) And (cmbExecutorPRD.Text.ToUpper <> "Não se Aplica".ToUpper) And (cmbExecutorPRD.Text.ToUpper <> "".ToUpper) Then
+            Me.cmbExecutorPRD.SelectedIndex = Me.cmbExecutorPRD.FindString("")
         End If
 
     End Sub
