@@ -32,10 +32,10 @@ Partial Public Class frmTORROREXMalote
 
         Dim Inconsistencias As String = ""
 
-        ' Val reads only the leading number, and an empty or non-numeric box gives 0, which is
-        ' rejected here. The range is a plain 1 to 31 check, so 31 passes whatever month it is
-        ' applied to.
-        If Val(txtDiaLimiteDocumentosExigidos.Text) < 1 Or Val(txtDiaLimiteDocumentosExigidos.Text) > 31 Then
+        ' Val reads only the leading number, so the whole box must also be numeric; an empty or
+        ' non-numeric box is rejected here. The range is a plain 1 to 31 check, so 31 passes
+        ' whatever month it is applied to.
+        If Not IsNumeric(txtDiaLimiteDocumentosExigidos.Text) Or Val(txtDiaLimiteDocumentosExigidos.Text) < 1 Or Val(txtDiaLimiteDocumentosExigidos.Text) > 31 Then
             Inconsistencias &= "  Dia Limite preenchido Inválido." & vbCrLf
         End If
 

@@ -38,9 +38,9 @@ Partial Public Class frmTORROREXMalote
         Dim MsgRetorno As String = ""
 
         ' Val reads only the leading number, so a blank or non-numeric day gives 0 and is
-        ' reported. "10a" reads as 10 and passes. The day is checked even when no filing row is
-        ' filled.
-        If Val(txtDiaLimiteEntregas.Text) < 1 Or Val(txtDiaLimiteEntregas.Text) > 31 Then
+        ' reported; "10a" is not numeric and is reported too. The day is checked even when no
+        ' filing row is filled.
+        If Not IsNumeric(txtDiaLimiteEntregas.Text) Or Val(txtDiaLimiteEntregas.Text) < 1 Or Val(txtDiaLimiteEntregas.Text) > 31 Then
             MsgRetorno = MsgRetorno & "  Dia Limite preenchido Inválido." & vbCrLf
         End If
 
