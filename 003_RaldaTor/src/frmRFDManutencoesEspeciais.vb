@@ -122,7 +122,7 @@ Public Class frmRFDManutencoesEspeciais
             Dim nome As String = ""
             ' Each user item is read as "CPF-Name": the text before the first "-" is the CPF used
             ' for lookups and login, and the text after it is the name. For "12345-Ana-Maria", CPF
-            ' is "12345" and the name stored is only "Ana".
+            ' is "12345" and the name stored is "Ana-Maria".
             Call Usuarios.VerificaExistenciaUsuarioCPF(lstUsuarios.SelectedItems.Item(i).ToString.Split("-")(0), jaautorizado, ativo, nome, conexaoRFD)
 
             'só permite um login por CPF have... por enquanto
@@ -145,7 +145,7 @@ Public Class frmRFDManutencoesEspeciais
             usuario2test.Usuario = lstUsuarios.SelectedItems.Item(i).ToString.Split("-")(0)
             ' An item with no "-" has no index 1. The exception reaches the caller's Catch and
             ' stops the remaining centralizadores.
-            usuario2test.Nome = lstUsuarios.SelectedItems.Item(i).ToString.Split("-")(1)
+            usuario2test.Nome = lstUsuarios.SelectedItems.Item(i).ToString.Split(New Char() {"-"c}, 2)(1)
             usuario2test.Email = DadosSeguranca.Email
             ' This is set to True whatever the lookup returned in ativo, so an existing inactive
             ' user is saved as active.
