@@ -143,8 +143,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
                 ' If the certificate cannot be loaded, the form closes and Exit Sub skips every
                 ' later setup step.
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
-                Close()
-                Dispose()
+                BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Close))
                 Exit Sub
             End Try
         End If
