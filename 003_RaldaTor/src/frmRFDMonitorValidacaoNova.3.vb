@@ -265,7 +265,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
                     End If
 
                     If Val(Me.DataGridItens.Rows(x_).Cells("UsoNFEntrada").Value.ToString.Trim) = 0 Then
-                        MsgProdutoCodigoUsoNFEntrada += Me.DataGridItens.Rows(x_).Cells("UsoNFEntrada").Value.ToString.Trim & ","
+                        MsgProdutoCodigoUsoNFEntrada += Me.DataGridItens.Rows(x_).Cells("CodigoProduto").Value.ToString.Trim & ","
                     End If
 
                     If Val(Me.DataGridItens.Rows(x_).Cells("FatorConvEstoque").Value.ToString.Trim.Replace(",", ".")) <= 0 Then
@@ -713,7 +713,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
                     rsdb = cmddb.ExecuteReader
 
                     While rsdb.Read
-                        ClassificaNFRef = rsdb.Item("NFeReferenciadas")
+                        ClassificaNFRef = rsdb.Item("NFeReferenciadas").ToString
                     End While
                     rsdb.Close()
 
@@ -1677,20 +1677,20 @@ IrNasNotasGerais:
             Dim MsgOleDbException As String = ex.Message
             MsgErroParaLog = MsgOleDbException
 
-            If Not objTran Is Nothing Then
+            If Not objTran Is Nothing And flagCommit = False Then
                 objTran.Rollback()
                 MsgErroParaLog = MsgErroParaLog + " - objTran.Rollback Efetuado"
             End If
 
             If MySettingsINTE = "S" Then
-                If Not objTran2 Is Nothing Then
+                If Not objTran2 Is Nothing And flagCommitC = False Then
                     objTran2.Rollback()
                     MsgErroParaLog = MsgErroParaLog + " - objTran2.Rollback Efetuado"
                 End If
             End If
 
             If MySettingsTSPED = "S" And SalvarComErro = True Then
-                If Not objTran3 Is Nothing Then
+                If Not objTran3 Is Nothing And bCommitDB3 = False Then
                     objTran3.Rollback()
                     MsgErroParaLog = MsgErroParaLog + " - objTran3.Rollback Efetuado"
                 End If
@@ -1702,18 +1702,18 @@ IrNasNotasGerais:
             Dim MsgException As String = ex.Message
             MsgErroParaLog = MsgException
 
-            If Not objTran Is Nothing Then
+            If Not objTran Is Nothing And flagCommit = False Then
                 objTran.Rollback()
                 MsgErroParaLog = MsgErroParaLog + " - objTran.Rollback Efetuado"
             End If
             If MySettingsINTE = "S" Then
-                If Not objTran2 Is Nothing Then
+                If Not objTran2 Is Nothing And flagCommitC = False Then
                     objTran2.Rollback()
                     MsgErroParaLog = MsgErroParaLog + " - objTran2.Rollback Efetuado"
                 End If
             End If
             If MySettingsTSPED = "S" And SalvarComErro = True Then
-                If Not objTran3 Is Nothing Then
+                If Not objTran3 Is Nothing And bCommitDB3 = False Then
                     objTran3.Rollback()
                     MsgErroParaLog = MsgErroParaLog + " - objTran3.Rollback Efetuado"
                 End If

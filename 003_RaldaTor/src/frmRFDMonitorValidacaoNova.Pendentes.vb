@@ -37,7 +37,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
                 CodigoEanProdutoEfetivadoInvalido &= DataGridItens.Rows(Cont).Cells("CodigoProdutoEfetivado").Value.ToString.Trim & ","
             End If
             If Val(DataGridItens.Rows(Cont).Cells("UsoNFEntrada").Value.ToString.Trim) = 0 Then
-                UsoNFEntradaInvalido &= DataGridItens.Rows(Cont).Cells("UsoNFEntrada").Value.ToString.Trim & ","
+                UsoNFEntradaInvalido &= DataGridItens.Rows(Cont).Cells("CodigoProduto").Value.ToString.Trim & ","
             End If
             ' A CFOP starting with 69 is rejected unless it is exactly 6910 or 6949.
             If Mid(DataGridItens.Rows(Cont).Cells("CFOPItem").Value.ToString.Trim, 1, 2) = "69" And DataGridItens.Rows(Cont).Cells("CFOPItem").Value.ToString.Trim <> "6910" And DataGridItens.Rows(Cont).Cells("CFOPItem").Value.ToString.Trim <> "6949" Then
