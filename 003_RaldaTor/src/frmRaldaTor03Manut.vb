@@ -239,6 +239,7 @@ Public Class frmRaldaTor03Manut
 
         Try
 
+            objTran = Nothing
             If DB.State = ConnectionState.Open Then DB.Close()
             If DB2.State = ConnectionState.Open Then DB2.Close()
             DB2.ConnectionString = My.Settings.ConnectionStringDB
@@ -251,10 +252,10 @@ Public Class frmRaldaTor03Manut
             cmd.Connection = DB
             cmd2.Connection = DB2
 
-            ' objTran belongs to DB. It is committed once, after every basket row has been
+            ' objTran belongs to DB2. It is committed once, after every basket row has been
             ' processed, and any exception rolls it back.
-            objTran = DB.BeginTransaction
-            cmd.Transaction = objTran
+            objTran = DB2.BeginTransaction
+            cmd2.Transaction = objTran
 
             Dim COD_ITEM As String
             Dim TOT_PAR As String
@@ -268,6 +269,7 @@ Public Class frmRaldaTor03Manut
                 Identificacao = lstCesta.Items(nCesta).SubItems(0).Text.Trim
                 NroFabricacao = lstCesta.Items(nCesta).SubItems(1).Text.Trim
                 DataMovimento = lstCesta.Items(nCesta).SubItems(2).Text.Trim
+                DataMovimentoAte = DataMovimento
                 SeqRecepcao = lstCesta.Items(nCesta).SubItems(3).Text.Trim
                 COD_ITEM = lstCesta.Items(nCesta).SubItems(4).Text.Trim
                 TOT_PAR = lstCesta.Items(nCesta).SubItems(5).Text.Trim
@@ -403,6 +405,7 @@ Public Class frmRaldaTor03Manut
             Next nCesta
 
             objTran.Commit()
+            objTran = Nothing
             If DB.State = ConnectionState.Open Then DB.Close()
             If DB2.State = ConnectionState.Open Then DB2.Close()
 
@@ -411,16 +414,26 @@ Public Class frmRaldaTor03Manut
         Catch ed As OleDbException
 
             Dim strMsg As String = ed.Message
+            If Not RS Is Nothing AndAlso Not RS.IsClosed Then RS.Close()
             If Not objTran Is Nothing Then objTran.Rollback()
+            objTran = Nothing
             MsgBox("Aviso do Banco de Dados: " & strMsg, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "MENSAGEM")
             Exit Sub
 
         Catch ex As Exception
 
             Dim strMsg As String = ex.Message
+            If Not RS Is Nothing AndAlso Not RS.IsClosed Then RS.Close()
             If Not objTran Is Nothing Then objTran.Rollback()
+            objTran = Nothing
             MsgBox(strMsg, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), "MENSAGEM")
             Exit Sub
+
+        Finally
+
+            If Not RS Is Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
+            If DB2.State = ConnectionState.Open Then DB2.Close()
 
         End Try
 
