@@ -61,11 +61,11 @@ Partial Public Class frmTORROREXMalote
 
         If TipoClienteGestaoEmalote = "P" Then
             If PerfilUsuario = "5" Then
-                ' Pages are addressed by their position among the pages still present after the
-                ' shortcut and non-SPED removals.
-                TabControl.TabPages.Item(0).Enabled = False
-                TabControl.TabPages.Item(1).Enabled = False
-                TabControl.TabPages.Item(2).Enabled = False
+                ' The three sheet pages are addressed by name, so the pages removed above do not
+                ' shift the signature page into their place.
+                tabDocumentosExigidos.Enabled = False
+                tabProcessos.Enabled = False
+                tabEntregas.Enabled = False
             End If
         End If
 
