@@ -244,8 +244,8 @@ Partial Public Class frmTORROREXMalote
             'Consistencia Dia Limite Executor e Origem da Informação
             If Not ConsistenciasProcessos() Then Exit Sub
 
-            ' Val and CInt read the day text differently. "5x" passes the 1 to 31 check as 5 but
-            ' makes CInt throw, which lands in the generic handler. "15.5" passes as 15.5 and is
+            ' Val and CInt read the day text differently. Text that is not numeric, such as "5x",
+            ' is rejected by the check before any save. "15.5" passes as 15.5 and is
             ' stored as 16, because CInt rounds halves to even.
             If Me.SalvarCAT Then tSPEDMalote.SalvarTabelaMalote(Me.DB, cmd, Me.CaixaEntrada, "P", "CAT", _
                                                   Me.cmbExecutorCAT.Text, _
@@ -371,7 +371,7 @@ Partial Public Class frmTORROREXMalote
         Dim mensagemErro As String = ""
 
         'Consistencia Dia Limite
-        If (Val(Me.txtDiaLimiteProcessos.Text) < 1) Or (Val(Me.txtDiaLimiteProcessos.Text) > 31) Then
+        If (Val(Me.txtDiaLimiteProcessos.Text) < 1) Or (Val(Me.txtDiaLimiteProcessos.Text) > 31) Or Not IsNumeric(Me.txtDiaLimiteProcessos.Text) Then
             ' Val gives 0 for blank or non-numeric text, so an empty day fails here. The range is
             ' 1 to 31 for every month, so 31 is accepted even where the month is shorter.
             mensagemErro &= "  Dia Limite preenchido Inválido." & vbNewLine
@@ -416,7 +416,7 @@ Partial Public Class frmTORROREXMalote
         End If
 
         'Sistema Origem Executor MFST
-        If (Me.cmbExecutorMFST.Text <> "") Or (Me.cmbOrigemInformacaoMFST.Text <> "") Then
+        If Not Me.SalvarMFST AndAlso ((Me.cmbExecutorMFST.Text <> "") Or (Me.cmbOrigemInformacaoMFST.Text <> "")) Then
             Me.SalvarMFST = True
             If (Me.cmbExecutorMFST.Text = "") Or (Me.cmbOrigemInformacaoMFST.Text = "") Or (Me.txtDiaLimiteProcessos.Text = "") Then
                 mensagemErro &= Me.lblMFST.Text & vbNewLine
