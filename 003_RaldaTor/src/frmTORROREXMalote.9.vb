@@ -28,7 +28,7 @@ Partial Public Class frmTORROREXMalote
             ' The executor selection is then cleared, not left unchanged.
             Me.cmbExecutorNFES.SelectedIndex = Me.cmbExecutorNFES.FindString("Não se Aplica")
         End If
-        If (cmbOrigemInformacaoNFES.Text.ToUpper = "Não se Aplica".ToUpper) And (cmbExecutorNFES.Text.ToUpper <> "Não se Aplica".ToUpper) And (cmbExecutorNFES.Text.ToUpper <> "".ToUpper) Then
+        If (cmbOrigemInformacaoNFES.Text.ToUpper = "Aplica".ToUpper) And (cmbExecutorNFES.Text.ToUpper <> "".ToUpper) Then
             Me.cmbExecutorNFES.SelectedIndex = Me.cmbExecutorNFES.FindString("")
         End If
     End Sub
