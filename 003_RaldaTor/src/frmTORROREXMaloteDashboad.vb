@@ -163,6 +163,7 @@ Public Class frmTORROREXMaloteDashboad
             'CAIXAS DE ENTRADAS ID=1 DO FIM
 
         Catch ex As Exception
+            MsgBox("Erro ao Carregar os Dados do Dashboard: " & ex.Message, MsgBoxStyle.Exclamation, "MENSAGEM")
         End Try
 
     End Sub
@@ -439,7 +440,7 @@ Public Class frmTORROREXMaloteDashboad
 
         frm = New frmTORROREXMalote
         frm.Text = frm.Text & "  (" & cmbCaixaEntrada.Text.Trim & ")"
-        frm.Centralizador = CentralizadorSelecionado
+        frm.Centralizador = Centralizador
         frm.CaixaEntrada = CaixaEntrada
         frm.NomeCaixaEntrada = NomeCaixaEntrada
         frm.MySettingsConnectionStringDB2 = MySettingsConnectionStringDB2
