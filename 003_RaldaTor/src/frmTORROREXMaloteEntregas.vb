@@ -188,7 +188,7 @@ Public Class frmTORROREXMaloteEntregas
         Me.txtStatusComplemento.Text = ""
         Me.txtOcorrencias.Text = ""
 
-        If Me.DataGridView1.Rows.Count = 1 Then
+        If Me.DataGridView1.Rows.Count = 0 Then
             Exit Sub
         End If
 
@@ -444,12 +444,17 @@ Public Class frmTORROREXMaloteEntregas
 
         Dim TORROREXClienteMaloteEntregas As New TORROREXFuncoes.TSPEDMalote(Me.MySettingsConnectionStringDB2, Me.MySettingsConnectionStringDB)
 
-        ' The timestamp comes from PegarTimeStampDataHoraProcessamento, not the local clock.
-        DataHora = TORROREXClienteMaloteEntregas.PegarTimeStampDataHoraProcessamento()
+        Try
+            ' The timestamp comes from PegarTimeStampDataHoraProcessamento, not the local clock.
+            DataHora = TORROREXClienteMaloteEntregas.PegarTimeStampDataHoraProcessamento()
 
-        TORROREXClienteMaloteEntregas.SalvarFechamentoMaloteEntregas(Me.DataGridView1, Me.CaixaEntrada, Me.Ano, Me.Mes, DataHora, Situacao, Me.MySettingsUsuarioLogin)
-        MsgBox(msg, MsgBoxStyle.Exclamation, "MENSAGEM")
+            TORROREXClienteMaloteEntregas.SalvarFechamentoMaloteEntregas(Me.DataGridView1, Me.CaixaEntrada, Me.Ano, Me.Mes, DataHora, Situacao, Me.MySettingsUsuarioLogin)
+            MsgBox(msg, MsgBoxStyle.Exclamation, "MENSAGEM")
 
-        Me.btnRefresh_Click(Me.btnRefresh, e)
+            Me.btnRefresh_Click(Me.btnRefresh, e)
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        End Try
     End Sub
 End Class

@@ -160,4 +160,20 @@ Public Class SpedMaloteLmcTests
                      End Sub)
     End Sub
 
+    <Fact>
+    Public Sub MaloteEntregas_UnicoDocumentoDoMesMostraDetalheEFechar()
+        Using Tela As New RaldaTor.frmTORROREXMaloteEntregas
+            Dim Grade As DataGridView = CType(Campo(Tela, "DataGridView1"), DataGridView)
+            For Each Coluna As String In {"TipoDoc", "Descricao", "Situacao", "StatusComplemento", "Ocorrencias"}
+                Grade.Columns.Add(Coluna, Coluna)
+            Next
+            Grade.Rows.Add("EFDC", "EFD Contribuições", "Aberto", "Entregue", "Sem ocorrências")
+            GetType(RaldaTor.frmTORROREXMaloteEntregas).GetMethod("DataGridView1_RowEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, New Object() {Grade, New DataGridViewCellEventArgs(0, 0)})
+            Assert.Equal("Sem ocorrências", Campo(Tela, "txtOcorrencias").Text)
+            Dim Barra As ToolStrip = CType(Campo(Tela, "ts"), ToolStrip)
+            Assert.True(Barra.Items("btnFechar").Available)
+            Assert.False(Barra.Items("btnReabrir").Available)
+        End Using
+    End Sub
+
 End Class
