@@ -101,15 +101,15 @@ Public Class frmTORROREXMaloteEntregasDashboad
                 QtdeVermelho += Val(dt.Rows(I)("Vermelho").ToString.Trim)
                 QtdeLaranja += Val(dt.Rows(I)("Laranja").ToString.Trim)
             Next
-            ' Laranja is left out of the total, yet barLaranja shares this maximum, so its value
-            ' must not exceed the sum of the other four. For example, with 3 blue, 1 yellow, 2
-            ' green and 4 red the total is 10, and 5 orange fills half the bar.
+            ' Laranja is left out of the total, yet barLaranja shares this maximum unless its own
+            ' count exceeds the sum of the other four, when that count is its maximum. For example,
+            ' with 3 blue, 1 yellow, 2 green and 4 red the total is 10, and 5 orange fills half the bar.
             TotalCaixas = QtdeAzul + QtdeAmarelo + QtdeVerde + QtdeVermelho
             barAzul.Maximum = TotalCaixas
             barAmarelo.Maximum = TotalCaixas
             barVerde.Maximum = TotalCaixas
             barVermelho.Maximum = TotalCaixas
-            barLaranja.Maximum = TotalCaixas
+            barLaranja.Maximum = Math.Max(TotalCaixas, QtdeLaranja)
 
 
             barAzul.Value = QtdeAzul
@@ -137,7 +137,7 @@ Public Class frmTORROREXMaloteEntregasDashboad
             If DataGridView1.Columns.Count <> 0 Then Call FormataGrid(DataGridView1)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
         End Try
     End Sub
     Private Sub cmbCentralizador_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCentralizador.SelectedIndexChanged
@@ -343,7 +343,7 @@ Public Class frmTORROREXMaloteEntregasDashboad
 
         Dim FichaTecnica As New frmTORROREXMalote
         FichaTecnica.Text = FichaTecnica.Text & "  (" & cmbCaixaEntrada.Text.Trim & ")"
-        FichaTecnica.Centralizador = CentralizadorSelecionado
+        FichaTecnica.Centralizador = Centralizador
         FichaTecnica.CaixaEntrada = CaixaEntrada
         FichaTecnica.NomeCaixaEntrada = NomeCaixaEntrada
         FichaTecnica.MySettingsConnectionStringDB2 = MySettingsConnectionStringDB2
