@@ -99,7 +99,7 @@ Abre:
         oCommandConsulta.Parameters.AddWithValue("@ChaveAcessoNFE", Me.txtChaveAcessoNFE.Text)
         Dim oDataReader As OleDb.OleDbDataReader = oCommandConsulta.ExecuteReader
         If oDataReader.Read = True Then
-            If Mid(oDataReader.Item("CFOPItem").ToString.Trim, 1) <= "3" Then 'Verifica CFOP de entrada
+            If Mid(oDataReader.Item("CFOPItem").ToString.Trim, 1, 1) <= "3" Then 'Verifica CFOP de entrada
                 If oDataReader.Item("CNPJCPFEmitente").ToString.Trim <> Identificacao.Trim Then
                     bExistePorFornecedor = True
                 End If
@@ -123,6 +123,7 @@ Abre:
             MsgBox("Nota NAO GERA SPED. Não é possível fazer a validação." _
                    , MsgBoxStyle.Information, "MENSAGEM")
             Me.Cursor = Cursors.Default
+            oConnectionConsulta.Close()
             Exit Sub
         End If
         oCommandConsulta.Parameters.Clear()
@@ -409,7 +410,7 @@ Abre:
                                                             Identificacao, _
                                                             Me.txtCNPJCPFEmitente.Text, Mid(Me.txtChaveAcessoNFE.Text, 23, 3), Mid(Me.txtChaveAcessoNFE.Text, 26, 9), Me.txtChaveAcessoNFE.Text, _
                                                             My.Settings.UsuarioLogin, _
-                                                            "NF DE PRODUTOR REFERENTE A NOTA DE ENTRADA N" + Mid(Me.txtChaveAcessoNFE.Text, 23, 3)) Then
+                                                            "NF DE PRODUTOR REFERENTE A NOTA DE ENTRADA N" + Mid(Me.txtChaveAcessoNFE.Text, 26, 9)) Then
                         End If
                     End If
                     If oConnectionConsulta.State = ConnectionState.Open Then
@@ -436,7 +437,7 @@ Abre:
                 txtDataEntradaSaidaApuracao.Text = Format(Now, "dd/MM/yyyy")
                 btnSalvaClassificacao_Click(sender, e)
             End If
-            If MySettingsINTE = "S" And (txtSerie.Text.Trim.Length = 0 Or Val(txtNumero.Text) = 0) And (TipoXML = "NFE" And TipoXML = "CTE") Then
+            If MySettingsINTE = "S" And (txtSerie.Text.Trim.Length = 0 Or Val(txtNumero.Text) = 0) And (TipoXML = "NFE" Or TipoXML = "CTE") Then
                 LimparTela()
                 txtMensagemResposta.Text = "-00-Arquivo XML é de Saída. Validação Não Efetivada/Necessária"
                 Throw New Exception("Arquivo XML é de NF de Saída. Validação Não Efetivada")
@@ -447,6 +448,9 @@ Abre:
             End If
         Finally
             Me.Cursor = Cursors.Default
+            If oConnectionConsulta.State = ConnectionState.Open Then
+                oConnectionConsulta.Close()
+            End If
         End Try
         '-----------------------------------------------------------------------
         'Trecho de Carregar XML Resposta no WebBrowser
