@@ -124,7 +124,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
         ' Setting Checked to False raises this handler again, and the same guard exits, so this
         ' does not loop.
         If EANCorrente.Trim.Length = 0 Then chkFiltroEAN.Checked = False : Exit Sub
-        If EANTribCorrente.Trim.Length = 0 Then chkFiltroEANTrib.Checked = False : Exit Sub
+        If EANTribCorrente.Trim.Length = 0 Then chkFiltroEANTrib.Checked = False
 
         ' The EAN filter excludes NCM and description. Re-enabling leaves txtFiltroDesc off until
         ' chkFiltroDesc is checked again.
@@ -334,6 +334,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
             If cnSped.State = ConnectionState.Closed Then cnSped.Open()
             Dim strProduto As String = ""
             Dim strCodigoProdutoRelacionar As String = ""
+            Try
             ' Only rows whose CodigoProdutoEfetivado is empty are filled, so existing links are
             ' never overwritten.
             For i As Integer = 0 To DataGridItens.Rows.Count - 1
@@ -377,7 +378,10 @@ Partial Public Class frmRFDMonitorValidacaoNova
                     End If
                 End If
             Next
-            If cnSped.State = ConnectionState.Open Then cnSped.Close()
+            Finally
+                If cnSped.State = ConnectionState.Open Then cnSped.Close()
+                cnSped.Dispose()
+            End Try
             If strProduto.Trim.Length <> 0 Then
                 ' This drops the trailing comma, e.g. "A,B," becomes "A,B".
                 strProduto = Mid(strProduto, 1, strProduto.Trim.Length - 1)
