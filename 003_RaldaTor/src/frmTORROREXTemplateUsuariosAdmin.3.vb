@@ -378,7 +378,7 @@ Partial Public Class frmTORROREXTemplateUsuariosAdmin
 
         If MsgBox("Pesquisar a partir desta posição? ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.No Then
             RowX = 0
-            ColX = 0
+            ColX = -1
         End If
 
         Dim currentValue As String = Nothing
@@ -412,7 +412,7 @@ Partial Public Class frmTORROREXTemplateUsuariosAdmin
     End Sub
 
     Private Sub SujarTela_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) _
-Handles chkAbaSPED.CheckedChanged, chkDigitarProdutoRelacionado.CheckedChanged, chkBloqueioAplicacao.CheckedChanged, txtCfopBloqueio.TextAlignChanged, chkTrocarStatusNFE.CheckedChanged, chkExcluirArquivoECF.CheckedChanged,
+Handles chkAbaSPED.CheckedChanged, chkDigitarProdutoRelacionado.CheckedChanged, chkBloqueioAplicacao.CheckedChanged, txtCfopBloqueio.TextChanged, chkTrocarStatusNFE.CheckedChanged, chkExcluirArquivoECF.CheckedChanged,
         chkExcluirNF1.CheckedChanged, chkVerSenha.CheckedChanged, chkMarcarNFEImpSPED.CheckedChanged, cmbManifestacaoDestinatario.SelectedIndexChanged, chkNaoPodeImprimirDANFE.CheckedChanged, chkManifestacaoCiencia.CheckedChanged, chkManifestacaoConfirmacao.CheckedChanged,
         chkManifestacaoDesconhecimento.CheckedChanged, chkManifestacaoOperNaoRealizada.CheckedChanged, chkRespeitaDataLimite.CheckedChanged, chkSubirXMLAdHoc.CheckedChanged, chkConvSintegra.CheckedChanged,
         chkPermCadastroProdutos.CheckedChanged,
@@ -458,6 +458,7 @@ Handles chkAbaSPED.CheckedChanged, chkDigitarProdutoRelacionado.CheckedChanged, 
 
             'abrir janela
             frmPermissao.ShowDialog()
+            frmPermissao.Dispose()
 
 
         End If
