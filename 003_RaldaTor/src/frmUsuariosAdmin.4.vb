@@ -8,6 +8,7 @@ Partial Public Class frmUsuariosAdmin
         Dim err As String
         Dim ex As Exception
         Dim retorno As Integer
+        Dim houveFalha As Boolean = False
 
         If My.Settings.EstaServidorHistorico = "S" Then
             MsgBox("Esta Conexão é com o Database Histórico. Funcionalidade Não Disponível!", MsgBoxStyle.Exclamation, "MENSAGEM")
@@ -40,6 +41,8 @@ Partial Public Class frmUsuariosAdmin
 
                 err = err & vbNewLine & vbNewLine & "Deseja Continuar ?"
 
+                houveFalha = True
+
                 retorno = MsgBox(err, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM")
 
                 If retorno = vbNo Then
@@ -51,7 +54,11 @@ Partial Public Class frmUsuariosAdmin
 
         Next
 
-        MsgBox("Enviado(s) Com Sucesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+        If houveFalha Then
+            MsgBox("Envio Concluído, Porém Houve Falha em Um ou Mais Emails!", MsgBoxStyle.Exclamation, "MENSAGEM")
+        Else
+            MsgBox("Enviado(s) Com Sucesso!", MsgBoxStyle.Exclamation, "MENSAGEM")
+        End If
 
     End Sub
 
@@ -163,7 +170,7 @@ Partial Public Class frmUsuariosAdmin
 
                 obj.Usuario = Me.txtUsuario.Text.Trim
 
-                obj.CPF = Me.txtUsuario.Text.Trim
+                obj.CPF = Me.txtCPF.Text.Trim
 
                 If obj.ExcluirRegistro() = False Then
                     MsgBox("Exclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
@@ -208,7 +215,7 @@ Partial Public Class frmUsuariosAdmin
         posy = DataGridView1.CurrentCell.ColumnIndex
         If MsgBox("Pesquisar a partir desta posição? ", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = vbNo Then
             posx = 0
-            posy = 0
+            posy = -1
         End If
         Dim resultado As String
         resultado = Nothing
