@@ -75,7 +75,7 @@ Partial Public Class frmUsuariosAdmin
                                                                                    chkConvSintegra.CheckedChanged, chkExcluirNF1.CheckedChanged, cmbShadowCenter.SelectedIndexChanged, _
                                                                                    chkAbaSPED.CheckedChanged, chkValidaNCM.CheckedChanged, chkIntervencao.CheckedChanged, chkPermSincronizacaoCad.CheckedChanged, _
                                                                                    chkVerSenha.CheckedChanged, chkExcluirArquivoECF.CheckedChanged, chkNaoPodeImprimirDANFE.CheckedChanged, chkTrocarStatusNFE.CheckedChanged, _
-                                                                                   chkMarcarNFEImpSPED.CheckedChanged, txtCfopBloqueio.TextAlignChanged, chkRespeitaDataLimite.CheckedChanged, chkDigitarProdutoRelacionado.CheckedChanged, _
+                                                                                   chkMarcarNFEImpSPED.CheckedChanged, txtCfopBloqueio.TextChanged, chkRespeitaDataLimite.CheckedChanged, chkDigitarProdutoRelacionado.CheckedChanged, _
                                                                                    chkBloqueioAplicacao.CheckedChanged, chkPermNotaServico.CheckedChanged, chkHabilitarFilaTSPED.CheckedChanged, chkPermCadastroProdutos.CheckedChanged, _
                                                                                    cmbManifestacaoDestinatario.SelectedIndexChanged
         ' While the form fills the controls, Tag is "load", so programmatic changes do not mark
@@ -252,7 +252,7 @@ Partial Public Class frmUsuariosAdmin
 
         ' A CPF and at least one grid row are required before screen permissions are opened.
         If Me.txtCPF.Text.Trim.Length = 0 Then Exit Sub
-        If Me.DataGridView1.Rows.Count = 0 Then Exit Sub
+        If Me.DataGridView1.Rows.Count = 0 OrElse Me.DataGridView1.SelectedRows.Count = 0 Then Exit Sub
         formTelas = New frmRFDPermissaoTelas
         formTelas.CPF = Me.txtCPF.Text.Trim
         ' The profile is read from the PerfilUsuario column of the first selected grid row.
