@@ -161,6 +161,7 @@ Partial Public Class frmUsuariosAdmin
         ' An empty or blank CPF from the dialog ends the copy before any control is changed.
         If F.CPFUsuarioTemplate.Trim.Length = 0 Then
             MsgBox("Nenhum Usuário Template Foi Selecionado." & F.CPFUsuarioTemplate.Trim)
+            F.Dispose()
             Exit Sub
         End If
 
@@ -168,6 +169,7 @@ Partial Public Class frmUsuariosAdmin
         ' field copy, then the screen list, then the refresh run in that order.
         Me.PopularPermissoesNosCampos(sender, F.CPFUsuarioTemplate.Trim)
         Me.PopularPermissoesTelas(lstTelasTemplate, F.CPFUsuarioTemplate.Trim)
+        F.Dispose()
         btnRefreshPermissao_Click(sender, e)
     End Sub
 
@@ -185,6 +187,7 @@ Partial Public Class frmUsuariosAdmin
         F.CPF = ""
         F.Usuario = My.Settings.UsuarioLogin
         F.ShowDialog()
+        F.Dispose()
     End Sub
 
     ''' <summary>
