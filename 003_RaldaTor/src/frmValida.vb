@@ -259,8 +259,9 @@ Public Class frmValida
             '=========================================================================================================
             '2) VERIFICA SE O ARQUIVO PERTENCE A NOSSA CAIXA DE ENTRADA
             '=========================================================================================================
-            If (LeArquivo.DataSet.Tables("E01") Is Nothing) Then Exit Sub
-            If (LeArquivo.DataSet.Tables("E01").Rows.Count = 0) Then
+            If (LeArquivo.DataSet.Tables("E01") Is Nothing) Then
+                CxEntradaInvalida = True
+            ElseIf (LeArquivo.DataSet.Tables("E01").Rows.Count = 0) Then
                 'Não gera crítica pois será apontada futuramente
             Else
                 ' Identificacao must equal E01 c11 exactly after trimming; case and punctuation
@@ -286,7 +287,8 @@ Public Class frmValida
             '=========================================================================================================
 
 
-            ArqDataMovimento = LeArquivo.DataSet.Tables("E01").Rows(0).Item("c15").ToString.Trim
+            ArqDataMovimento = ""
+            If (LeArquivo.DataSet.Tables("E01").Rows.Count > 0) Then ArqDataMovimento = LeArquivo.DataSet.Tables("E01").Rows(0).Item("c15").ToString.Trim
 
             '=========================================================================================================
             '3) CRITICA DA ESTRUTURA ALGORITMICA DO ARQUIVO 
@@ -324,10 +326,10 @@ Public Class frmValida
             CriticarE13xE14xE15(LeArquivo.DataSet.Tables("E13"), LeArquivo.DataSet.Tables("E14"), LeArquivo.DataSet.Tables("E15"), DsRel, ArqDataMovimento)
 
             '---------------------------------------------------------------------------------------------
-            If (LeArquivo.DataSet.Tables("E02").Rows.Count > 0) Then
+            If (LeArquivo.DataSet.Tables("E12").Rows.Count > 0) Then
 
                 '---------------------------------------------------------------------------------------------
-                If (Not (Val(LeArquivo.DataSet.Tables("E02").Rows(0).Item("c12").ToString.Trim.Replace(",", ".")) = 0)) Then
+                If (Not (Val(LeArquivo.DataSet.Tables("E12").Rows(0).Item("c12").ToString.Trim.Replace(",", ".")) = 0)) Then
 
                     '---------------------------------------------------------------------------------------------
                     Dim S As String = ""
@@ -347,7 +349,7 @@ Public Class frmValida
                         Dim DrRel As ZALSALIX_relatorioRow
                         DrRel = DsRel.NewRow
                         DrRel.obs = "<não identificado>"
-                        DrRel.NomeArquivo = NroFabricacaoCorrente.Trim & vbNewLine & "(" & ArqDataMovimento & ")"
+                        DrRel.NomeArquivo = ArquivoCorrente & vbNewLine & "(" & ArqDataMovimento & ")"
                         DrRel.NroFabricacao = IIf(NroFabricacaoCorrente.Trim.Length <> 0, NroFabricacaoCorrente.Trim, "<não identificado>")
                         DrRel.modelo = ""
                         DrRel.obs1 = "Erro Estrutura"
@@ -365,7 +367,7 @@ Public Class frmValida
                 Dim DrRel As ZALSALIX_relatorioRow
                 DrRel = DsRel.NewRow
                 DrRel.obs = "<não identificado>"
-                DrRel.NomeArquivo = NroFabricacaoCorrente.Trim & vbNewLine & "(" & ArqDataMovimento & ")"
+                DrRel.NomeArquivo = ArquivoCorrente & vbNewLine & "(" & ArqDataMovimento & ")"
                 DrRel.NroFabricacao = IIf(NroFabricacaoCorrente.Trim.Length <> 0, NroFabricacaoCorrente.Trim, "<não identificado>")
                 DrRel.modelo = ""
                 DrRel.obs1 = "Erro Estrutura"
@@ -451,6 +453,7 @@ Public Class frmValida
         Dim f As New TorreNo.rptViewer
         f.rptDocument = Rpt
 
+        Me.Cursor = Cursors.Default
         f.ShowDialog()
 
     End Sub
@@ -1257,7 +1260,7 @@ Public Class frmValida
                     Totalizador(OndeSoma) = CodigoTotalizador.Trim.ToUpper
                     Total(OndeSoma) = CStr(Val(Total(OndeSoma).Replace(",", ".")) + Val(ValorItemSoma.Replace(",", ".")))
                 Else
-                    TotalUtilizadoParaCalculoPerc = CStr(Val(TotalUtilizadoParaCalculoPerc) + Val(ValorItemSoma))
+                    TotalUtilizadoParaCalculoPerc = CStr(Val(TotalUtilizadoParaCalculoPerc.Replace(",", ".")) + Val(ValorItemSoma.Replace(",", ".")))
                 End If
 
                 '------------------------------------------------------------------------------------------------------

@@ -87,6 +87,38 @@ Public Class DocumentosECFTests
     End Sub
 
     <Fact>
+    Public Sub Validar_DiaSemVendaComGTNaoApontaE12SemCupons()
+        ' A day with no sales: E12's gross sales are zero while E02 carries the grand total, and no E14/E15.
+        Dim E02 As String = Registro("E02", 3, Fabricacao, 20, "", 1, "MODELO X", 20, "12345678000195", 14, "123456789", 14, "LOJA", 40, "RUA A", 120,
+                                     "20230115", 8, "143005", 6, "000010", 6, "000000000012345000", 18, "00", 2)
+        Dim E12 As String = Registro("E12", 3, Fabricacao, 20, "", 1, "MODELO X", 20, "01", 2, "000012", 6, "000100", 6, "000010", 6,
+                                     "20240301", 8, "20240302", 8, "080000", 6, "00000000000000", 14, "N", 1)
+        Dim Arquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "ecf_" & Guid.NewGuid.ToString("N") & ".txt")
+        IO.File.WriteAllLines(Arquivo, {E01(), E02, E12}, Text.Encoding.GetEncoding(1252))
+        Dim Achados As DataTable = Nothing
+        Try
+            Using Tela As New RaldaTor.frmValida, Relogio As New Timer With {.Interval = 100}
+                Tela.Identificacao = "12345678000195"
+                Tela.ListaArquivos = Arquivo
+                CType(Tela.GetType().GetProperty("ListView2", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Tela), ListView).Items.Add(Arquivo)
+                ' The findings go to the report viewer, which is closed once read.
+                AddHandler Relogio.Tick, Sub()
+                                             For Each Visor In Application.OpenForms.OfType(Of TorreNo.rptViewer)().ToArray()
+                                                 Achados = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("Tabelas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Visor.rptDocument), List(Of DataTable))(0)
+                                                 Visor.DialogResult = DialogResult.OK
+                                             Next
+                                         End Sub
+                Relogio.Start()
+                Tela.GetType().GetMethod("btnValidar_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, New Object() {Nothing, EventArgs.Empty})
+            End Using
+        Finally
+            IO.File.Delete(Arquivo)
+        End Try
+        Assert.NotNull(Achados)
+        Assert.DoesNotContain("E12 com Valor Venda Bruta sem E14 e/ou E15", Achados.Rows.Cast(Of DataRow).Select(Function(Linha) Linha("obs2").ToString))
+    End Sub
+
+    <Fact>
     Public Sub LerArquivoECF_ArquivoVazioNaoTemRegistro()
         Dim StringDados As String = ""
         Dim Leitura = Ler(New String() {}, StringDados)
