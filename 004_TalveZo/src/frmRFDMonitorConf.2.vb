@@ -168,6 +168,7 @@ Partial Public Class frmRFDMonitorConf
                     If Usr.Status <> "A" Then
                         MsgBox("Usuário para o Processamento do Download dos XMLs Informado, Não esta Ativo!", MsgBoxStyle.Information, "MENSAGEM")
                         txtDownloadSenha.Focus()
+                        Exit Sub
                     End If
                     If Usr.Senha <> txtDownloadSenha.Text Then
                         MsgBox("Senha do Usuário para o Processamento do Download dos XMLs INVÁLIDA!", MsgBoxStyle.Information, "MENSAGEM")
@@ -226,6 +227,7 @@ Partial Public Class frmRFDMonitorConf
                     If UsrSATNFC.Status <> "A" Then
                         MsgBox("Usuário para o Processamento do Download dos XMLs Informado, Não esta Ativo!", MsgBoxStyle.Information, "MENSAGEM")
                         txtDownloadSenhaSATNFC.Focus()
+                        Exit Sub
                     End If
                     If UsrSATNFC.Senha <> txtDownloadSenhaSATNFC.Text Then
                         MsgBox("Senha do Usuário para o Processamento do Download das notas INVÁLIDA!", MsgBoxStyle.Information, "MENSAGEM")
