@@ -37,6 +37,8 @@ Partial Public Class frmRFDMonitorConf
 
     Private Function SalvarTask() As Boolean
         Dim ret As Boolean = False
+        Dim ScheduledTasks As TaskScheduler.ScheduledTasks = Nothing
+        Dim MyTask As TaskScheduler.Task = Nothing
         Try
             Dim oControladoServico As New ServiceController("Agendador de tarefas")
             ' The scheduler service has to be running before tasks can be listed, created or
@@ -44,7 +46,7 @@ Partial Public Class frmRFDMonitorConf
             If oControladoServico.Status = ServiceControllerStatus.Stopped Then
                 oControladoServico.Start()
             End If
-            Dim ScheduledTasks As New TaskScheduler.ScheduledTasks()
+            ScheduledTasks = New TaskScheduler.ScheduledTasks()
             Dim Name As String() = ScheduledTasks.GetTaskNames()
             Dim TarefaEncontrada As Boolean = False
             For ttc As Integer = 0 To Name.Length - 1
@@ -55,7 +57,6 @@ Partial Public Class frmRFDMonitorConf
                     Exit For
                 End If
             Next
-            Dim MyTask As TaskScheduler.Task
             If TarefaEncontrada = False Then
                 MyTask = ScheduledTasks.CreateTask("RFDMonitor")
             Else
@@ -93,7 +94,9 @@ Partial Public Class frmRFDMonitorConf
             MyTask.Triggers.Add(dt)
             MyTask.Save()
             MyTask.Close()
+            MyTask = Nothing
             ScheduledTasks.Dispose()
+            ScheduledTasks = Nothing
             ' This is True only when every step up to Dispose has succeeded.
             ret = True
         Catch ex As Exception
@@ -105,6 +108,9 @@ Partial Public Class frmRFDMonitorConf
             If MsgBox(msg, MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then
                 Throw New Exception("Agendamento Não Efetuado")
             End If
+        Finally
+            If MyTask IsNot Nothing Then MyTask.Close()
+            If ScheduledTasks IsNot Nothing Then ScheduledTasks.Dispose()
         End Try
         Return ret
     End Function
@@ -140,6 +146,9 @@ Partial Public Class frmRFDMonitorConf
             ' then clears both fields, so they only ever hold a certificate that passed every
             ' check.
             Dim pvk As AsymmetricAlgorithm = oCert.PrivateKey
+            If pvk Is Nothing Then
+                Throw New Exception("Certificado Digital sem Chave Privada")
+            End If
             ' Verify runs basic chain validation with the default policy. A False result is turned
             ' into an exception so it takes the same clearing path as other failures.
             If oCert.Verify() = False Then
@@ -196,6 +205,7 @@ Partial Public Class frmRFDMonitorConf
         ' This key-usage filter always applies, whatever the two checkboxes say. Only
         ' digital-signature certificates are listed.
         Dim CertificadosFiltradosDigitalSignature As X509Certificate2Collection = CertificadosFiltrados01.Find(X509FindType.FindByKeyUsage, X509KeyUsageFlags.DigitalSignature, False)
+        store.Close()
 
         For count As Integer = 0 To CertificadosFiltradosDigitalSignature.Count - 1
             Dim oCert As New X509Certificate2
