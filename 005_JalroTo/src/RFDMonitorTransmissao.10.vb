@@ -190,14 +190,14 @@ Partial Public Class RFDMonitorTransmissao
                     ' accept this "yyyy/MM/dd HH:mm" form.
                     Cmm.Parameters.AddWithValue("@DataEvento", Format(CDate(DataHoraUltimoDownloadEveCancNFE), "yyyy/MM/dd HH:mm"))
                 ElseIf DataHoraImplantacaoDownloadEveCancNFE.Length <> 0 Then
-                    ' With no last-download time but an implantation time, this selects rows
-                    ' that are already marked, from implantation up to now, so each run
-                    ' exports them again. Only the other two branches skip marked rows.
-                    Sql &= " and DataHoraExtracaoXML between ?"
+                    ' With no last-download time but an implantation time, this selects
+                    ' unmarked rows dated from implantation up to now.
+                    Sql &= " and DataHoraExtracaoXML IS NULL "
+                    Sql &= " and DataEvento between ?"
                     Cmm.Parameters.AddWithValue("@DataInicio", Format(CDate(DataHoraImplantacaoDownloadEveCancNFE), "yyyy/MM/dd HH:mm"))
                     Sql &= " and ?"
-                    ' The upper bound is fixed when the query is built; events extracted later
-                    ' in this run are outside it.
+                    ' The upper bound is fixed when the query is built; events dated later
+                    ' are outside it.
                     Cmm.Parameters.AddWithValue("@DataFim", Format(Now(), "yyyy/MM/dd HH:mm"))
                 Else
                     Sql &= " and DataHoraExtracaoXML IS NULL "
@@ -323,11 +323,9 @@ Partial Public Class RFDMonitorTransmissao
                             Catch ex As Exception
                                 ''Mover o Arquivo para Pasta BuddWinEvents\ERROS ==> o Arquivo que Foi Para o BuddyWin ainda com erro
                                 Dim nomeArquivo = lstArquivos(i).Split("\")(lstArquivos(i).Split("\").Length - 1)
-                                ' File.Copy does not overwrite. If ERROS already holds this
-                                ' name it throws, Finally still deletes the working file, and
-                                ' the handler at the record level catches it, leaving the row
-                                ' unmarked.
-                                File.Copy(lstArquivos(i), pastaObrigatoria & "\" & nomeArquivo)
+                                ' File.Copy overwrites a file of the same name already in
+                                ' ERROS; Finally then deletes the working file.
+                                File.Copy(lstArquivos(i), pastaObrigatoria & "\" & nomeArquivo, True)
                                 Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento: " & PathExtracao, ArquivoLogOperacaoDownloadEveCancNFE)
                             Finally
                                 ''Excluir o Arquivo de Trabalho
@@ -379,10 +377,10 @@ Partial Public Class RFDMonitorTransmissao
                         AquivoXML.Flush()
                         AquivoXML.Close()
 
-                        ' When DownloadPathCancSAT is set, no e-mail is sent even if
+                        ' When the destination is PASTA, no e-mail is sent even if
                         ' DownloadEmail is filled in. The file is only logged and the row is
                         ' marked.
-                        If DownloadPathCancSAT.Trim.Length <> 0 Then
+                        If DownloadDestinoEveCancNFE = "PASTA" Then
                             Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & CxEn.CaixaEntrada & " - Arquivo Salvo: " & PathExtracao, ArquivoLogOperacaoDownloadEveCancNFE)
                             ConteudoEstaCorrompido = True
                         ElseIf DownloadEmail.Trim.Length <> 0 Then
@@ -414,10 +412,10 @@ Partial Public Class RFDMonitorTransmissao
                             Cmm.Parameters.AddWithValue("@CaixaEntrada", CxEn.CaixaEntrada)
                             Sql &= " AND ChaveAcessoNFE = ?"
                             Cmm.Parameters.AddWithValue("@ChaveAcessoNFE", ChaveAcessoDocumento)
+                            Sql &= " AND tpEvento = '110111'"
                             Cmm.CommandText = Sql
-                            ' This UPDATE matches on mailbox and access key only, so every
-                            ' event row with that key in the mailbox is marked, not just the
-                            ' 110111 row that was exported.
+                            ' This UPDATE matches on mailbox, access key and event type, so
+                            ' only the 110111 rows with that key in the mailbox are marked.
                             Cmm.ExecuteNonQuery()
                             Funcoes.GravaLogOperacao("", "", "Chave Acesso" & ChaveAcessoDocumento & "Atualizada Com Sucesso.", ArquivoLogOperacaoDownloadEveCancNFE)
                         Catch ex As Exception

@@ -262,7 +262,7 @@ Partial Public Class RFDMonitorTransmissao
                 Sql_Archive &= " and tpEvento = '110111' "
                 ' There are three selection modes. With a last-download time, the query takes
                 ' unstamped events dated at or after it. Without one but with a go-live time, it
-                ' takes rows whose extraction stamp lies between that time and now. Otherwise it
+                ' takes unstamped events dated between that time and now. Otherwise it
                 ' takes all unstamped events. Dates are sent as "yyyy/MM/dd HH:mm" strings.
                 If DataHoraUltimoDownloadEveCancNFC.Length <> 0 Then
                     Sql_Archive &= " and DataHoraExtracaoXML IS NULL "
@@ -270,7 +270,8 @@ Partial Public Class RFDMonitorTransmissao
                     ComandoArchive.Parameters.AddWithValue("DataEvento", Format(CDate(DataHoraUltimoDownloadEveCancNFC), "yyyy/MM/dd HH:mm"))
                 Else
                     If DataHoraImplantacaoDownloadEveCancNFC.Length <> 0 Then
-                        Sql_Archive &= " and DataHoraExtracaoXML between ?"
+                        Sql_Archive &= " and DataHoraExtracaoXML IS NULL "
+                        Sql_Archive &= " and DataEvento between ?"
                         ComandoArchive.Parameters.AddWithValue("DataInicio", Format(CDate(DataHoraImplantacaoDownloadEveCancNFC), "yyyy/MM/dd HH:mm"))
                         Sql_Archive &= " and ?"
                         ComandoArchive.Parameters.AddWithValue("DataFim", Format(Now, "yyyy/MM/dd HH:mm"))
@@ -417,12 +418,9 @@ Partial Public Class RFDMonitorTransmissao
                                     Shell(BuddyWinModo, vbNormalFocus, True)
                                 Catch ex As Exception
                                     ChaveFileBuddyWin = files(FilesItem).Split("\")(files(FilesItem).Split("\").Length - 1)
-                                    ' File.Copy does not overwrite, so a file of the same name
-                                    ' already in ERROS makes this Catch throw. Finally still
-                                    ' deletes the source file, and the exception then leaves the
-                                    ' row loop and is caught at the inbox level, which skips this
-                                    ' inbox's remaining rows.
-                                    File.Copy(files(FilesItem), DowPathBuddyWinErroEveCanc & "\" & ChaveFileBuddyWin)
+                                    ' File.Copy overwrites a file of the same name already in
+                                    ' ERROS; Finally then deletes the source file.
+                                    File.Copy(files(FilesItem), DowPathBuddyWinErroEveCanc & "\" & ChaveFileBuddyWin, True)
                                     Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento: " & DefTipoConteudo, ArquivoLogOperacaoDownloadEveCancNFC)
                                 Finally
                                     File.Delete(files(FilesItem))
@@ -484,7 +482,7 @@ Partial Public Class RFDMonitorTransmissao
                             arquivo.Close()
 
                             'Grava HISTORICO DA EXTRAÇÃO POR CENTRALIZadOR/CAIXA ENTRADA
-                            If DownloadPathCancSAT.Trim.Length <> 0 Then
+                            If DownloadDestinoEveCancNFC = "PASTA" Then
                                 Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & LinhaCaixa.CaixaEntrada & " - Arquivo Salvo: " & JobCaixaEntrada, ArquivoLogOperacaoDownloadEveCancNFC)
                                 ArquivoSalvo = True
                             Else
@@ -511,8 +509,8 @@ Partial Public Class RFDMonitorTransmissao
 
                             ' The stamp is the database server's GETDATE(), not the local clock.
                             ' Once stamped, a row is excluded by the "IS NULL" filters above. The
-                            ' UPDATE is keyed by inbox plus access key, so every row sharing that
-                            ' pair is stamped together.
+                            ' UPDATE is keyed by inbox, access key and event type, so the 110111
+                            ' rows sharing that pair are stamped together.
                             Try
                                 ComandoArchive.Parameters.Clear()
                                 UpdateComandoArchive = "UPDATE RFDNFCEVE SET DataHoraExtracaoXML = GETDATE()"
@@ -520,6 +518,7 @@ Partial Public Class RFDMonitorTransmissao
                                 ComandoArchive.Parameters.AddWithValue("CaixaEntrada", If(LinhaCaixa.CaixaEntrada, ""))
                                 UpdateComandoArchive &= " AND ChaveAcessoNFC = ?"
                                 ComandoArchive.Parameters.AddWithValue("ChaveAcessoNFC", ChaveAcessoNF)
+                                UpdateComandoArchive &= " AND tpEvento = '110111'"
 
                                 ComandoArchive.CommandText = UpdateComandoArchive
                                 ComandoArchive.ExecuteNonQuery()

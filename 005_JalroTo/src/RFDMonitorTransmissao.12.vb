@@ -188,15 +188,16 @@ Partial Public Class RFDMonitorTransmissao
                 sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and tpEvento = '110111' "
 
                 ' With a last-download time, only unextracted events on or after it are taken.
-                ' Without one but with an implantation time, rows already extracted in that window
-                ' are selected again and exported a second time. With neither, only unextracted
+                ' Without one but with an implantation time, unextracted events dated from
+                ' implantation up to now are taken. With neither, only unextracted
                 ' rows are taken.
                 If DataHoraUltimoDownloadEveCancCTE.Length <> 0 Then
                     sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and DataHoraExtracaoXML IS NULL "
                     sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and DataEvento >= " & Funcoes.aspas(Format(CDate(DataHoraUltimoDownloadEveCancCTE), "yyyy/MM/dd HH:mm"))
                 Else
                     If DataHoraImplantacaoDownloadEveCancCTE.Length <> 0 Then
-                        sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and DataHoraExtracaoXML between " & Funcoes.aspas(Format(CDate(DataHoraImplantacaoDownloadEveCancCTE), "yyyy/MM/dd HH:mm"))
+                        sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and DataHoraExtracaoXML IS NULL "
+                        sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and DataEvento between " & Funcoes.aspas(Format(CDate(DataHoraImplantacaoDownloadEveCancCTE), "yyyy/MM/dd HH:mm"))
                         sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and " & Funcoes.aspas(Format(Now, "yyyy/MM/dd HH:mm"))
                     Else
                         sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " and DataHoraExtracaoXML IS NULL "
@@ -333,10 +334,8 @@ Partial Public Class RFDMonitorTransmissao
 
                                 Catch ex As Exception
                                     Dim NomeArquivo As String = ListaArquivosXML(k).Split("\")(ListaArquivosXML(k).Split("\").Length - 1)
-                                    ' File.Copy does not overwrite. If a same-named file is
-                                    ' already in ERROS, this throws, and the outer Catch skips the
-                                    ' final file and the marking for this event.
-                                    System.IO.File.Copy(ListaArquivosXML(k), PathRascBWErros & "\" & NomeArquivo)
+                                    ' File.Copy overwrites a same-named file already in ERROS.
+                                    System.IO.File.Copy(ListaArquivosXML(k), PathRascBWErros & "\" & NomeArquivo, True)
                                     Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento: " & PathFinalBw, ArquivoLogOperacaoDownloadEveCancCTE)
 
                                 Finally
@@ -417,7 +416,7 @@ Partial Public Class RFDMonitorTransmissao
                             End If
 
                             Try
-                                ' Every row with this mailbox and key is stamped with the database
+                                ' The 110111 rows with this mailbox and key are stamped with the database
                                 ' server's time, not DataHoraExtracaoXML from the caller. This
                                 ' runs whether the file went to a folder or by email, and also
                                 ' when neither applies.
@@ -426,6 +425,7 @@ Partial Public Class RFDMonitorTransmissao
                                 ' Parameters follow the placeholder order: mailbox first, then
                                 ' key.
                                 sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " AND ChaveAcessoNFE = ?"
+                                sSQL_CTE_MONITOR = sSQL_CTE_MONITOR & " AND tpEvento = '110111'"
                                 cm.CommandText = sSQL_CTE_MONITOR
                                 cm.Parameters.Clear()
                                 cm.Parameters.AddWithValue("@CaixaEntrada", CaixaEntradaPermitida.CaixaEntrada)

@@ -268,10 +268,9 @@ Partial Public Class RFDMonitorTransmissao
                                     Shell(LinhaCmdBuddyWinSAT, AppWinStyle.NormalFocus, True)
                                 Catch ex As Exception
                                     Dim NomeArquivoBuddy As String = ArquivosImportBuddy(j4).Split("\"c)(ArquivosImportBuddy(j4).Split("\"c).Length - 1)
-                                    ' File.Copy does not overwrite. If the name is already in
-                                    ' ERROS, this raises; the Finally still deletes the source,
-                                    ' and the exception ends this inbox at the outer Catch.
-                                    System.IO.File.Copy(ArquivosImportBuddy(j4), PastaRascunhoErros & "\" & NomeArquivoBuddy)
+                                    ' File.Copy overwrites a file of that name already in ERROS;
+                                    ' the Finally then deletes the source.
+                                    System.IO.File.Copy(ArquivosImportBuddy(j4), PastaRascunhoErros & "\" & NomeArquivoBuddy, True)
                                     Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento: " & PathDestCancSAT, ArquivoLogOperacaoDownloadCancSAT)
                                 Finally
                                     ' The source is deleted whether the import succeeded or not,
