@@ -392,7 +392,7 @@ Partial Public Class RFDMonitorTransmissao
                             eve.Flush()
                             eve.Close()
 
-                            If DownloadPathCancSAT.Trim.Length <> 0 Then
+                            If DownloadDestinoEveCancCTE = "PASTA" Then
                                 Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo Salvo: " & PathFinal, ArquivoLogOperacaoDownloadEveCancCTE)
                                 EnviarEmailDownload = True
 
