@@ -104,10 +104,15 @@ Partial Public Class RFDMonitorTransmissao
             Dim arrCommand() As String
             Dim t_Diretorio As String = ""
 
-            ' Fields are separated by ";". Indexes 0 to 3 are read with no length check and
-            ' outside any Try, so fewer than four fields raise an exception here. An example is
-            ' "TURBINADO;a;b;c".
+            ' Fields are separated by ";". Indexes 0 to 3 are read, so a command line with fewer
+            ' than four fields (five for PEINERAR) is logged and ends the process here. An example
+            ' is "TURBINADO;a;b;c".
             arrCommand = tComand.Split(";"c)
+            If arrCommand.Length < 4 OrElse (arrCommand(0) = "PEINERAR" AndAlso arrCommand.Length < 5) Then
+                Funcoes.GravaLogOperacao("", "", "Quantidade de Parametros Insuficiente na Linha de Comando: " & tComand, tLogOperacao)
+                Console.WriteLine(vbNewLine & "Quantidade de Parametros Insuficiente na Linha de Comando: " & tComand)
+                End
+            End If
             Funcoes.GravaLogOperacao("", "", "Parametro arrCommand(0): " & arrCommand(0).Trim, tLogOperacao)
             Funcoes.GravaLogOperacao("", "", "Parametro arrCommand(1): " & arrCommand(1).Trim, tLogOperacao)
             Funcoes.GravaLogOperacao("", "", "Parametro arrCommand(2): " & arrCommand(2).Trim, tLogOperacao)

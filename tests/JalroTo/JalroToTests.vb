@@ -118,6 +118,16 @@ Public Class JalroToTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub LinhaDeComando_ComMenosDeQuatroCamposTerminaRegistrandoOErro()
+        GravaIni()
+
+        Dim Saida As String = RodaJalroTo("TURBINADO")
+
+        Assert.Contains("Quantidade de Parametros Insuficiente na Linha de Comando: TURBINADO", Saida)
+        Assert.DoesNotContain("IndexOutOfRangeException", Saida)
+    End Sub
+
+    <Xunit.Fact>
     Public Sub RecusaDoCentralizador_ManutencaoTrialEStatus()
         Dim Manutencao, Trial As Boolean
         Dim Hoje As Date = New Date(2024, 3, 15)
