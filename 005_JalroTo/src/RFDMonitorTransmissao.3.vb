@@ -580,11 +580,11 @@ Sub_Rotina_1:
 
                                         String_Separador = Split(RetornoSefaz, "|")
 
-                                        ' Fewer than three pipe-separated fields is treated as
+                                        ' Fewer than four pipe-separated fields is treated as
                                         ' a failure. On success, field 0 is the reception date
                                         ' and time, field 1 the reception number, and fields 2
                                         ' and 3 the status code and text.
-                                        If UBound(String_Separador) <= 1 Then
+                                        If UBound(String_Separador) <= 2 Then
 Retorno_Erro_Sefaz:
                                             ' Only replies containing "TIME" or "LIMITE", in any
                                             ' case, are retried, and immediately. cont counts
@@ -793,6 +793,8 @@ Fim_do_Programa:
             Funcoes.GravaLogOperacao(NFiscal, CNPJ, "Erro no Procesamento: " & Ex.Message, ArquivoLogOperacao)
 
         Finally
+
+            If fs IsNot Nothing Then fs.Close()
 
             If RetificacaoAtiva = False Then
                 Funcoes.GravaLogOperacao(NFiscal, CNPJ, "===FIM DE PROCESSAMENTO===(Sub -> Processamento)======================================================================================================", ArquivoLogOperacao)
