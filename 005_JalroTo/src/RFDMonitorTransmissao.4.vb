@@ -93,6 +93,7 @@ Partial Public Class RFDMonitorTransmissao
                         Funcoes.GravaLogOperacao("", "", "Erro no Download do RFDRobo: " & PathDestino & "\" & ArquivoBaixar & " - Erro: " & ex.Message.Trim, ArquivoLogOperacao)
                     Finally
                         PathDestino = PathDestino.Replace("\AtualizacaoRFDRobo\", "")
+                        WebClientRFDRobo.Dispose()
                     End Try
                 End If
             End If
