@@ -373,9 +373,12 @@ Partial Public Class RFDMonitorTransmissao
                         ''Salvar o arquivo na Pasta 
                         PathExtracao = PathExtracao & "\" & ChaveAcessoDocumento & "-canc.XML"
                         Dim AquivoXML As StreamWriter = File.CreateText(PathExtracao)
-                        AquivoXML.Write(Conteudo)
-                        AquivoXML.Flush()
-                        AquivoXML.Close()
+                        Try
+                            AquivoXML.Write(Conteudo)
+                            AquivoXML.Flush()
+                        Finally
+                            AquivoXML.Close()
+                        End Try
 
                         ' When the destination is PASTA, no e-mail is sent even if
                         ' DownloadEmail is filled in. The file is only logged and the row is

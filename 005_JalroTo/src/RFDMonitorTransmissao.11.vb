@@ -477,9 +477,12 @@ Partial Public Class RFDMonitorTransmissao
 
                             ' CreateText replaces any existing file with this name.
                             Dim arquivo As System.IO.StreamWriter = File.CreateText(JobCaixaEntrada)
-                            arquivo.Write(XML)
-                            arquivo.Flush()
-                            arquivo.Close()
+                            Try
+                                arquivo.Write(XML)
+                                arquivo.Flush()
+                            Finally
+                                arquivo.Close()
+                            End Try
 
                             'Grava HISTORICO DA EXTRAÇÃO POR CENTRALIZadOR/CAIXA ENTRADA
                             If DownloadDestinoEveCancNFC = "PASTA" Then

@@ -388,9 +388,12 @@ Partial Public Class RFDMonitorTransmissao
                             Dim eve As System.IO.StreamWriter
                             ' CreateText replaces an existing file with the same key.
                             eve = System.IO.File.CreateText(PathFinal)
-                            eve.Write(CTEXML)
-                            eve.Flush()
-                            eve.Close()
+                            Try
+                                eve.Write(CTEXML)
+                                eve.Flush()
+                            Finally
+                                eve.Close()
+                            End Try
 
                             If DownloadDestinoEveCancCTE = "PASTA" Then
                                 Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo Salvo: " & PathFinal, ArquivoLogOperacaoDownloadEveCancCTE)

@@ -287,6 +287,7 @@ Partial Public Class RFDMonitorTransmissao
                     Try
                         Funcoes.ARCHIVE_XMLNFE(cmd4, ChaveAcessoNFE, XMLnteiro, VersaoAtual)
                     Catch ex As Exception
+                        XMLnteiro = ""
                         Funcoes.GravaLogOperacao("", "", "Erro ao Recuperar o XML. Chave Acesso NFE: " & ChaveAcessoNFE & " - Erro: " & " XML Não Localizado", ArquivoLogOperacaoDownloadXML)
                     End Try
                     ' This default applies when the XML has no "versao" text, an empty XML
@@ -372,15 +373,14 @@ Partial Public Class RFDMonitorTransmissao
                             ' Gerando Versão do XML Final
                             Dim DadosNotaNFEXMLFinal As New NFE
                             Try
-                                ' A False result returns from the whole routine, not only from
-                                ' this note: the remaining notes and inboxes are not read, and the
-                                ' closing line at FimProcessamento is not logged.
+                                ' A False result skips the rest of this note only: no file, no
+                                ' import and no stamp. The remaining notes are still read.
                                 If DadosNotaNFEXMLFinal.MontarXMLCompleto(PathGerarXML, XMLnteiro, _
                                                                           VersaoAtual, _
                                                                           VersaoXMLOriginal, _
                                                                           VersaoXMLOriginal, _
                                                                           "", "") = False Then
-                                    Exit Sub
+                                    Continue While
                                 End If
                                 ' The copy in DiretorioBuddyWin is named by access key alone,
                                 ' without the -nfe suffix used in the month folders.
@@ -427,11 +427,9 @@ Partial Public Class RFDMonitorTransmissao
                                         Catch exX As Exception
                                             ' Em caso de erro copia o documento para a pasta de erros
                                             NomeArquivoBuddyWin = ArquivosRemessaBuddyWin(i_BuddyWin).Split("\")(ArquivosRemessaBuddyWin(i_BuddyWin).Split("\").Length - 1)
-                                            ' File.Copy does not overwrite. If ERROS already holds
-                                            ' a file with this name, the copy throws, the Finally
-                                            ' still deletes the source, and the exception goes to
-                                            ' the Catch for the final XML assembly.
-                                            System.IO.File.Copy(ArquivosRemessaBuddyWin(i_BuddyWin), DiretorioBuddyWinErros & "\" & NomeArquivoBuddyWin)
+                                            ' The copy replaces any file with this name already in
+                                            ' ERROS, and the Finally then deletes the source.
+                                            System.IO.File.Copy(ArquivosRemessaBuddyWin(i_BuddyWin), DiretorioBuddyWinErros & "\" & NomeArquivoBuddyWin, True)
                                             Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento: " & PathGerarXML, ArquivoLogOperacaoDownloadXML)
                                         Finally
                                             ' This runs on success and failure alike, so each file
@@ -481,9 +479,12 @@ Partial Public Class RFDMonitorTransmissao
                             ' before is replaced with the current XMLnteiro. The same happens to
                             ' the file at PathGerarXML when the two paths coincide.
                             StreamWriterArquivoXMLBackup = System.IO.File.CreateText(Pasta)
-                            StreamWriterArquivoXMLBackup.Write(XMLnteiro)
-                            StreamWriterArquivoXMLBackup.Flush()
-                            StreamWriterArquivoXMLBackup.Close()
+                            Try
+                                StreamWriterArquivoXMLBackup.Write(XMLnteiro)
+                                StreamWriterArquivoXMLBackup.Flush()
+                            Finally
+                                StreamWriterArquivoXMLBackup.Close()
+                            End Try
 
                             ' The folder destination wins over e-mail. With both empty, the file
                             ' is still written to the scratch folder, but the flag stays False, so

@@ -356,9 +356,12 @@ Partial Public Class RFDMonitorTransmissao
                             ' File.CreateText overwrites a file with the same access key, so a
                             ' document read again replaces the earlier copy.
                             Dim objWriter As StreamWriter = File.CreateText(ArquivoZip)
-                            objWriter.Write(ConteudoNFE)
-                            objWriter.Flush()
-                            objWriter.Close()
+                            Try
+                                objWriter.Write(ConteudoNFE)
+                                objWriter.Flush()
+                            Finally
+                                objWriter.Close()
+                            End Try
 
                             ' A configured folder counts as delivery. Otherwise the saved file
                             ' is e-mailed, with one message per document. If both are blank,

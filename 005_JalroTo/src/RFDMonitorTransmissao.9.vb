@@ -324,9 +324,12 @@ Partial Public Class RFDMonitorTransmissao
                         ' CreateText replaces any file already at this path.
                         Dim ArquivoGerado As StreamWriter = File.CreateText(PathDest)
 
-                        ArquivoGerado.Write(ConteudoXMLSAT)
-                        ArquivoGerado.Flush()
-                        ArquivoGerado.Close()
+                        Try
+                            ArquivoGerado.Write(ConteudoXMLSAT)
+                            ArquivoGerado.Flush()
+                        Finally
+                            ArquivoGerado.Close()
+                        End Try
 
                         ' Save versus e-mail is decided by whether the download path is set, not
                         ' by the destination setting logged at the start. Mail goes out only when
