@@ -95,9 +95,10 @@ Partial Public Class RFDMonitorTransmissao
             If Directory.Exists(PathRascunho) = False Then Directory.CreateDirectory(PathRascunho)
 
             ''Limpar o Diretório de Trabalho
+            ' The copies kept in the ERROS folders stay.
             Dim lstArquivosDeTrabalho As String() = Directory.GetFiles(PathRascunho, "*.xml", SearchOption.AllDirectories)
             For f As Integer = 0 To lstArquivosDeTrabalho.Length - 1
-                File.Delete(lstArquivosDeTrabalho(f).Trim())
+                If lstArquivosDeTrabalho(f).IndexOf("\ERROS\", StringComparison.OrdinalIgnoreCase) < 0 Then File.Delete(lstArquivosDeTrabalho(f).Trim())
             Next
 
             ''Criando Pasta Para BuddyWin na Área de Trabalho

@@ -160,9 +160,12 @@ Partial Public Class RFDMonitorTransmissao
 
             'Limpa a Pasta Rascunho de CTe
 
+            ' The copies kept in the ERROS folders stay.
             Dim Arquivos() As String = Directory.GetFiles(DownPath, "*.xml", SearchOption.AllDirectories)
             For Each sFile As String In Arquivos
-                File.Delete(sFile.Trim)
+                If sFile.IndexOf("\ERROS\", StringComparison.OrdinalIgnoreCase) < 0 Then
+                    File.Delete(sFile.Trim)
+                End If
             Next
             DowPathBuddyWinEveCanc = DownPath & "\BuddyWinEveCancNFE"
             DowPathBuddyWinEveCanc.Replace("\\", "\").Replace("\\", "\")

@@ -110,10 +110,13 @@ Partial Public Class RFDMonitorTransmissao
             End If
 
             ' This also deletes the month, ENTRADA and SAIDA files left by earlier runs, because
-            ' those are written under this same root (PathRascInicial).
+            ' those are written under this same root (PathRascInicial). The copies kept in the
+            ' ERROS folders stay.
             ListaArquivosLimparRascunho = System.IO.Directory.GetFiles(PathRasc, "*.xml", System.IO.SearchOption.AllDirectories)
             For iw = 0 To ListaArquivosLimparRascunho.Length - 1
-                System.IO.File.Delete(ListaArquivosLimparRascunho(iw).Trim)
+                If ListaArquivosLimparRascunho(iw).IndexOf("\ERROS\", StringComparison.OrdinalIgnoreCase) < 0 Then
+                    System.IO.File.Delete(ListaArquivosLimparRascunho(iw).Trim)
+                End If
             Next
 
             PathRascBW = PathRasc & "\" & "BuddyWinEveCancCTE"

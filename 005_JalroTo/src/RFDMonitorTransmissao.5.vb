@@ -137,9 +137,12 @@ Partial Public Class RFDMonitorTransmissao
                 ' Limpando PastaRascunho
                 ArquivosRascunho = System.IO.Directory.GetFiles(PathDownload, "*.xml", System.IO.SearchOption.AllDirectories)
                 ' This deletes the .xml files left by the previous run. The importer folder is
-                ' included, since the search covers all subfolders.
+                ' included, since the search covers all subfolders, except the copies kept in
+                ' BuddyWinNFE\ERROS.
                 For iRascunho = 0 To ArquivosRascunho.Length - 1
-                    System.IO.File.Delete(ArquivosRascunho(iRascunho).Trim)
+                    If Not ArquivosRascunho(iRascunho).StartsWith(PathDownload & "\BuddyWinNFE\ERROS\", StringComparison.OrdinalIgnoreCase) Then
+                        System.IO.File.Delete(ArquivosRascunho(iRascunho).Trim)
+                    End If
                 Next
                 ' In scratch mode, DiretorioBuddyWin and its ERROS folder are made once; with
                 ' DownloadPath they are made per inbox below.
@@ -313,7 +316,7 @@ Partial Public Class RFDMonitorTransmissao
                             If Left(CE.CaixaEntrada, 8) <> Left(CNPJCPFEmitente, 8) Then
                                 If StatusConsultaNFe <> "V" Then
                                     Funcoes.GravaLogOperacao("", "", "Documento Não Integrado ao Buddy Win por Não estar Validado, Caixa Entrada: " & CaixaEntrada & " Número: " & Numero & " Série: " & Serie & "Chave Acesso: " & ChaveAcessoNFE, ArquivoLogOperacaoDownloadXML)
-                                    Continue While
+                                    GoTo FimBuddyWin
                                 End If
                             End If
                             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -445,6 +448,7 @@ Partial Public Class RFDMonitorTransmissao
                                 Funcoes.GravaLogOperacao("", "", "Erro na Montagem Final do XML Invertido: " & DadosNota & "  - Erro: " & ex.Message, ArquivoLogOperacaoDownloadXML)
                             End Try
                         End If
+FimBuddyWin:
                         Try
                             Pasta = PathDownload & "\" & SubPasta
                             Try

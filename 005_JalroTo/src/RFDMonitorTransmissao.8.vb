@@ -93,11 +93,14 @@ Partial Public Class RFDMonitorTransmissao
                     Directory.CreateDirectory(PathDownload)
                 End If
                 ' Every XML under the draft folder, subfolders included, is deleted before the
-                ' run. Only files extracted now are left there to be e-mailed.
+                ' run, except the copies kept in BuddyWinCTE\ERROS. Only files extracted now
+                ' are left there to be e-mailed.
                 Dim listaArquivos() As String = Directory.GetFiles(PathDownload, "*.xml", SearchOption.AllDirectories)
                 Dim Indice As Integer
                 For Indice = 0 To listaArquivos.Length - 1
-                    File.Delete(listaArquivos(Indice).Trim)
+                    If Not listaArquivos(Indice).StartsWith(PathDownload & "\BuddyWinCTE\ERROS\", StringComparison.OrdinalIgnoreCase) Then
+                        File.Delete(listaArquivos(Indice).Trim)
+                    End If
                 Next
                 If ExecutarBuddyWin = "S" Then
                     DiretorioCTE = PathDownload & "\BuddyWinCTE"
@@ -225,12 +228,12 @@ Partial Public Class RFDMonitorTransmissao
                         If ExecutarBuddyWin = "S" Then
                             ' When the first 8 characters of the inbox and of the issuer's
                             ' CNPJ/CPF differ, only documents with status V go on to BuddyWin.
-                            ' The others jump to FimCTE, so they are neither imported nor
-                            ' saved or e-mailed.
+                            ' The others jump to FimBuddyWin, so they are not imported but
+                            ' are still saved or e-mailed.
                             If Not Left(CaixaEntradaDadosBasicos.CaixaEntrada, 8) = Left(CnpjEmitente, 8) Then
                                 If StatusNFE <> "V" Then
                                     Funcoes.GravaLogOperacao("", "", "Documento Não Integrado ao Buddy Win por Não estar Validado, Caixa Entrada: " & CaixaEntrada & " Número: " & NumeroNFE & " Série: " & Serie & "Chave Acesso: " & ChaveAcessoNFE, ArquivoLogOperacaoDownloadCTE)
-                                    GoTo FimCTE
+                                    GoTo FimBuddyWin
                                 End If
                             End If
                             Dim COD_ROTINA As String = "2"
@@ -305,11 +308,10 @@ Partial Public Class RFDMonitorTransmissao
                                         ' This is the text after the last backslash, that is,
                                         ' the file name.
                                         Dim NomeArquivoExcecao As String = ListaXML(IndiceArquivo).Split("\"c)(ListaXML(IndiceArquivo).Split("\"c).Length - 1)
-                                        ' File.Copy does not overwrite. If ERROS already holds
-                                        ' a file of that name, this throws after the Finally
-                                        ' has deleted the source, and the error is logged by
-                                        ' the "Erro ao Salvar" handler.
-                                        File.Copy(ListaXML(IndiceArquivo), DiretorioNFTransportes & "\" & NomeArquivoExcecao)
+                                        ' File.Copy overwrites a file of that name already held
+                                        ' in ERROS, so the copy is kept before the Finally
+                                        ' deletes the source.
+                                        File.Copy(ListaXML(IndiceArquivo), DiretorioNFTransportes & "\" & NomeArquivoExcecao, True)
                                         Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento: " & COD_NOT_SERV, ArquivoLogOperacaoDownloadCTE)
                                     Finally
                                         ' This runs on success and on failure alike. After a
@@ -322,6 +324,7 @@ Partial Public Class RFDMonitorTransmissao
                                 Funcoes.GravaLogOperacao("", "", "BuddyWin Finalizado: " & COD_NOT_SERV, ArquivoLogOperacaoDownloadCTE)
                             End If
                         End If
+FimBuddyWin:
                         Try
                             ArquivoZip = PathDownload & "\" & DiretorioMesAnoEntradaSaida
                             Try
@@ -370,14 +373,16 @@ Partial Public Class RFDMonitorTransmissao
                             If DownloadPathCTE.Trim.Length <> 0 Then
                                 Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & CaixaEntradaDadosBasicos.CaixaEntrada & " - Arquivo Salvo: " & ArquivoZip, ArquivoLogOperacaoDownloadCTE)
                                 CaixaEntradaNFEExtraido = True
+                                QtdeCTEsExtraidos += 1
 
-                            ElseIf DownloadEmail.Trim.Length <> 0 Then
+                            ElseIf DownloadEmailCTE.Trim.Length <> 0 Then
                                 Try
-                                    Funcoes.EnviaEmail(DownloadEmailSMTP, DownloadEmailPorta, DownloadEmailUsuario, DownloadEmailSenha, DownloadEmailAutenticacao, ArquivoZip, "rfdmonitor@remetente.example", DownloadEmail, "", "", "XML Baixado da Base do e-Malote do Fornecedor", Mensagem, "", "", False)
-                                    Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o CTE da CaixaEntrada: " & CaixaEntradaDadosBasicos.CaixaEntrada & " - Arquivo: " & ArquivoZip & " - Email: " & DownloadEmail, ArquivoLogOperacaoDownloadCTE)
+                                    Funcoes.EnviaEmail(DownloadEmailSMTP, DownloadEmailPorta, DownloadEmailUsuario, DownloadEmailSenha, DownloadEmailAutenticacao, ArquivoZip, "rfdmonitor@remetente.example", DownloadEmailCTE, "", "", "XML Baixado da Base do e-Malote do Fornecedor", Mensagem, "", "", False)
+                                    Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o CTE da CaixaEntrada: " & CaixaEntradaDadosBasicos.CaixaEntrada & " - Arquivo: " & ArquivoZip & " - Email: " & DownloadEmailCTE, ArquivoLogOperacaoDownloadCTE)
                                     CaixaEntradaNFEExtraido = True
+                                    QtdeCTEsExtraidos += 1
                                 Catch ex As Exception
-                                    Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o CTE da CaixaEntrada: " & CaixaEntradaDadosBasicos.CaixaEntrada & " - Arquivo: " & ArquivoZip & " - Email: " & DownloadEmail & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadCTE)
+                                    Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o CTE da CaixaEntrada: " & CaixaEntradaDadosBasicos.CaixaEntrada & " - Arquivo: " & ArquivoZip & " - Email: " & DownloadEmailCTE & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadCTE)
                                     GoTo FimCTE
                                 End Try
                             End If

@@ -73,10 +73,11 @@ Partial Public Class RFDMonitorTransmissao
                 If System.IO.Directory.Exists(PathRascunho) = False Then System.IO.Directory.CreateDirectory(PathRascunho)
 
                 ' Leftover XML anywhere under the scratch tree is removed first, because the
-                ' import loop takes every XML it finds in an inbox folder.
+                ' import loop takes every XML it finds in an inbox folder. The copies kept in
+                ' the ERROS folders stay.
                 Dim SubFiles() As String = System.IO.Directory.GetFiles(PathRascunho, "*.xml", SearchOption.AllDirectories)
                 For xd1 As Integer = 0 To SubFiles.Length - 1
-                    System.IO.File.Delete(SubFiles(xd1).Trim)
+                    If SubFiles(xd1).IndexOf("\ERROS\", StringComparison.OrdinalIgnoreCase) < 0 Then System.IO.File.Delete(SubFiles(xd1).Trim)
                 Next
 
                 PastaRascunho = PathRascunho & "\BuddyWinCancSAT"
