@@ -222,8 +222,10 @@ Partial Public Class RFDMonitorTransmissao
 
                         ' WriteAllText overwrites, so a key returned twice by the query leaves one
                         ' file in the import folder.
-                        System.IO.File.WriteAllText(PastaRascunho & "\" & ChaveSAT & ".XML", ConteudoXMLSAT)
-                        Funcoes.GravaLogOperacao("", "", "BuddyWin Copiou o Documento: " & ChaveSAT & ".XML Para a Pasta do BuddyWin", ArquivoLogOperacaoDownloadCancSAT)
+                        If PastaRascunho.Trim.Length <> 0 Then
+                            System.IO.File.WriteAllText(PastaRascunho & "\" & ChaveSAT & ".XML", ConteudoXMLSAT)
+                            Funcoes.GravaLogOperacao("", "", "BuddyWin Copiou o Documento: " & ChaveSAT & ".XML Para a Pasta do BuddyWin", ArquivoLogOperacaoDownloadCancSAT)
+                        End If
 
                         'Chamando BuddyWin
                         If Not (PathRascunho.Trim.Length = 0) And JalroTo.ExecutarBuddyWin = "S" Then
@@ -287,15 +289,13 @@ Partial Public Class RFDMonitorTransmissao
 
                         End If
 
-                    Next
-
                     'DOWNLOAD PARA EMAIL
                     Try
 
-                        ' This step runs once per inbox, after the row loop, so DataEmissao,
-                        ' ChaveSAT and ConteudoXMLSAT hold the values left by the last row; only
-                        ' that row's XML is saved or mailed here.
-                        PathDest = PathRascunhoCentralizador & "\" & DataEmissao
+                        ' This step runs once per row, inside the row loop, so DataEmissao,
+                        ' ChaveSAT and ConteudoXMLSAT hold the values of the current row; each
+                        ' row's XML is saved or mailed here.
+                        PathDest = If(JalroTo.DownloadPathCancSAT.Trim.Length <> 0, JalroTo.DownloadPathCancSAT, PathRascunhoCentralizador) & "\" & DataEmissao
                         Try
                             If System.IO.Directory.Exists(PathDest) = False Then System.IO.Directory.CreateDirectory(PathDest)
                         Catch erro As Exception
@@ -349,6 +349,8 @@ Partial Public Class RFDMonitorTransmissao
                     Catch erro As Exception
                         Funcoes.GravaLogOperacao("", "", "Erro ao Salvar o Canceladores SAT da CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo: " & PathDest & " - Erro: " & erro.Message, ArquivoLogOperacaoDownloadCancSAT)
                     End Try
+
+                    Next
 
                 End If
 
