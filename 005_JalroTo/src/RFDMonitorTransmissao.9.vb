@@ -195,11 +195,11 @@ Partial Public Class RFDMonitorTransmissao
                         ChaveSAT = TabelaLidas.Tables("Tabela").Rows(XCont1).Item("ChaveAcessoNFE").ToString.Trim
                         Funcoes.ARCHIVE_XMLSAT(CmdSQLUPD, ChaveSAT, ConteudoXMLSAT, ConteudoXMLCancSAT, "")
 
-                        ' A missing XML for one key jumps past the remaining rows and the
-                        ' save/e-mail step for this inbox. The other inboxes still run.
+                        ' A missing XML for one key skips only that key; the remaining rows
+                        ' of this inbox still run.
                         If ConteudoXMLSAT.Trim.Length = 0 Then
                             Funcoes.GravaLogOperacao("", "", "Erro ao Buscar os Canceladores SAT no Archive da CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Chave Acesso SAT: " & ChaveSAT & " - Erro:  Cancelador SAT Não Localizado", ArquivoLogOperacaoDownloadCancSAT)
-                            GoTo FimCentralizador
+                            Continue For
                         End If
 
                         PathDestCancSAT = ""

@@ -111,7 +111,8 @@ Partial Public Class RFDMonitorTransmissao
             End Try
         End If
 
-        ' This table collects rows from all mailboxes and is never cleared. Its column order
+        ' This table collects rows from the mailboxes and is cleared after each per-mailbox
+        ' spreadsheet is written. Its column order
         ' must match the Rows.Add call in the spreadsheet branch. Columns added by name only
         ' are of type String.
         Dim ds As New DataSet
@@ -129,8 +130,10 @@ Partial Public Class RFDMonitorTransmissao
         tab.Columns.Add("Valor")
         tab = Nothing
 
+        Try
         For Each Caixa As TORROREXFuncoes.UniversoCaixasEntradasPermitidas.CaixaEntradaDadosBasicos In UniversoCaixasEntradasPermitidas.ListaCaixaEntradaPermitidas
             ConnectionString = Funcoes.RetornaProviderDatabaseCentralizador(Caixa.Centralizador, Caixa.TipoBase, Caixa.ServidorLocalRemoto, "", DownloadUsuarioSATNFC, "", "")
+            Dim PastasIntegracao As New List(Of String)
 
             Funcoes.GravaLogOperacao("", "", "INICIO do Processamento  do Centralizador: " & Caixa.Centralizador & " - CaixaEntrada: " & Caixa.CaixaEntrada & " - " & Caixa.NomeCaixaEntrada, ArquivoLogOperacaoDownloadSATNFC)
 
@@ -219,11 +222,12 @@ Partial Public Class RFDMonitorTransmissao
                     Next
 
                     ' With "S", the spreadsheet is written after each mailbox that has
-                    ' coupons. Because the shared table keeps earlier rows, each file also
-                    ' holds every mailbox processed before it.
+                    ' coupons. The shared table is then cleared, so each file holds only
+                    ' its own mailbox.
                     If ArquivosCaixaEntrada = "S" Then
                         Funcoes.GravaLogOperacao("", "", "Salvando no Excel...", ArquivoLogOperacaoDownloadSATNFC)
                         SalvaExcelSAT(ds, ArquivoLogOperacaoDownloadSATNFC, BodyCaixaEntrada, datahoraExecucaoSATNFC)
+                        ds.Tables("Tabela").Rows.Clear()
                     End If
 
                 ElseIf TipoExtracaoSATNFC = "XML" Then
@@ -248,7 +252,7 @@ Partial Public Class RFDMonitorTransmissao
 
                         If XML.Trim.Length = 0 Then
                             Funcoes.GravaLogOperacao("", "", "Erro ao Buscar o XML no Archive da CaixaEntrada: " & Caixa.CaixaEntrada & " - Chave Acesso NFE: " & ChaveAcesso & " - Erro:  XML Não Localizado", ArquivoLogOperacaoDownloadSATNFC)
-                            GoTo PulaCaixaEntrada
+                            Continue For
                         Else
                             Try
                                 If Not Exists(DownloadPathSATNFC & "\Lojas\" & Caixa.CaixaEntrada & "\" & MesPasta) Then
@@ -280,6 +284,7 @@ Partial Public Class RFDMonitorTransmissao
                                     ' The INTEGRACAO folder is the one scanned later and
                                     ' handed to the import tool.
                                     File.WriteAllText(XMLIntegracao & "\" & ChaveAcesso & "-CFe.XML", XML)
+                                    If Not PastasIntegracao.Contains(XMLIntegracao) Then PastasIntegracao.Add(XMLIntegracao)
                                 End If
 
                             Catch ex As Exception
@@ -290,7 +295,7 @@ Partial Public Class RFDMonitorTransmissao
                             ' key can sit in the same folder.
                             If XMLCanc.Trim.Length <> 0 Then
                                 Try
-                                    File.WriteAllText(XMLIntegracao & "\CAN-" & ChaveAcesso & "-CFe.XML", XMLCanc)
+                                    File.WriteAllText(XMLGoodPath & "\CAN-" & ChaveAcesso & "-CFe.XML", XMLCanc)
 
                                     QtdeXMLSAT = QtdeXMLSAT + 1
                                     If ExecutarBuddyWin = "S" Then
@@ -308,10 +313,13 @@ Partial Public Class RFDMonitorTransmissao
                     Funcoes.GravaLogOperacao("", "", "Foram Extraidos " & QtdeXMLSAT & " XMLs Na Pasta.", ArquivoLogOperacaoDownloadSATNFC)
                 End If
 
-                If DownloadPathSATNFC.Trim.Length <> 0 And ExecutarBuddyWin = "S" Then
-                    ' XMLIntegracao holds the INTEGRACAO folder of the last coupon written in
-                    ' this mailbox, so only that folder is scanned.
-                    Dim XMLsAReceber() As String = Directory.GetFiles(XMLIntegracao.Trim, "*.XML", SearchOption.TopDirectoryOnly)
+                If DownloadPathSATNFC.Trim.Length <> 0 And ExecutarBuddyWin = "S" And TipoExtracaoSATNFC = "XML" Then
+                    ' Every INTEGRACAO folder written for this mailbox is scanned.
+                    Dim ListaXMLsAReceber As New List(Of String)
+                    For Each PastaIntegracao As String In PastasIntegracao
+                        ListaXMLsAReceber.AddRange(Directory.GetFiles(PastaIntegracao.Trim, "*.XML", SearchOption.TopDirectoryOnly))
+                    Next
+                    Dim XMLsAReceber() As String = ListaXMLsAReceber.ToArray()
 
                     Funcoes.GravaLogOperacao("", "", "Iniciando BuddyWin.", ArquivoLogOperacaoDownloadSATNFC)
 
@@ -352,10 +360,9 @@ Partial Public Class RFDMonitorTransmissao
                             ' The last segment after the final backslash is the bare file
                             ' name.
                             Dim ArquivoSoNome As String = CaminhoCompleto(XMLsAReceber(Arquivo).Split("\"c).Length - 1)
-                            ' File.Copy does not overwrite. If ERROS already holds a file of
-                            ' the same name, this raises out of the Catch, though the Finally
-                            ' block still runs.
-                            File.Copy(XMLsAReceber(Arquivo), XMLErrorPath & "\" & ArquivoSoNome)
+                            ' File.Copy overwrites any file of the same name already in
+                            ' ERROS.
+                            File.Copy(XMLsAReceber(Arquivo), XMLErrorPath & "\" & ArquivoSoNome, True)
                             Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento " & XMLsAReceber(Arquivo), ArquivoLogOperacaoDownloadSATNFC)
                         Finally
                             ' The source file is deleted whether or not the import started.
@@ -371,6 +378,9 @@ Partial Public Class RFDMonitorTransmissao
 
 PulaCaixaEntrada:
         Next
+        Finally
+            If ConnectionCentralizador.State = ConnectionState.Open Then ConnectionCentralizador.Close()
+        End Try
 
         Try
 
