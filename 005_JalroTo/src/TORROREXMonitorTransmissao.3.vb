@@ -107,6 +107,7 @@ Partial Public Class RFDMonitorTransmissao
         Try
             For Each CaixaEntrada In U.ListaCaixaEntradaPermitidas
                 Dim DataBaseLojaOrigem As String = Funcoes.RetornaProviderDatabaseCentralizador(CaixaEntrada.Centralizador, CaixaEntrada.TipoBase, CaixaEntrada.ServidorLocalRemoto, "", DownloadUsuarioSATNFC, "", "")
+                Dim PastasIntegracao As New List(Of String)
 
                 Funcoes.GravaLogOperacao("", "", "INICIO do Processamento  do Centralizador: " & CaixaEntrada.Centralizador & " - CaixaEntrada: " & CaixaEntrada.CaixaEntrada & " - " & CaixaEntrada.NomeCaixaEntrada, ArquivoLogOperacaoDownloadSATNFC)
 
@@ -192,6 +193,7 @@ Partial Public Class RFDMonitorTransmissao
                         If ArquivosCaixaEntrada = "S" Then
                             Funcoes.GravaLogOperacao("", "", "Salvando no Excel...", ArquivoLogOperacaoDownloadSATNFC)
                             SalvaExcelNFC(excelDs, ArquivoLogOperacaoDownloadSATNFC, EmailTitulo, datahoraExecucaoSATNFC)
+                            excelDs.Tables("Tabela").Rows.Clear()
                         End If
 
                     ElseIf TipoExtracaoSATNFC = "XML" Then
@@ -243,7 +245,7 @@ Partial Public Class RFDMonitorTransmissao
                                 newdirectory = DownloadPathSATNFC & "\Lojas\" & CaixaEntrada.CaixaEntrada & "\" & DataEmissao & "\NFC\"
                                 newdirectory.Replace("\\", "\").Replace("\\", "\")
 
-                                ' newdirectory2 is the folder the BuddyWin block scans after
+                                ' newdirectory2 is added to the folders the BuddyWin block scans after
                                 ' this store.
                                 newdirectory2 = DownloadPathSATNFC & "\Lojas\" & CaixaEntrada.CaixaEntrada & "\" & DataEmissao & "\NFC\INTEGRACAO\"
                                 newdirectory2.Replace("\\", "\").Replace("\\", "\")
@@ -253,6 +255,7 @@ Partial Public Class RFDMonitorTransmissao
                                 If ExecutarBuddyWin = "S" Then
                                     File.WriteAllText(newdirectory & "\" & Chave & "-NFCe.XML", XML)
                                     File.WriteAllText(newdirectory2 & "\" & Chave & "-NFCe.XML", XML)
+                                    If Not PastasIntegracao.Contains(newdirectory2) Then PastasIntegracao.Add(newdirectory2)
                                 End If
 
                             Catch ex As Exception
@@ -273,7 +276,11 @@ Partial Public Class RFDMonitorTransmissao
 
                 'inicio do bloco de buddywin
                 If (Not DownloadPathSATNFC.Trim.Length = 0) And (ExecutarBuddyWin = "S") Then
-                    Dim BuddyFiles() As String = Directory.GetFiles(newdirectory2.Trim(), "*.XML", SearchOption.TopDirectoryOnly)
+                    Dim ListaBuddyFiles As New List(Of String)
+                    For Each PastaIntegracao As String In PastasIntegracao
+                        ListaBuddyFiles.AddRange(Directory.GetFiles(PastaIntegracao.Trim(), "*.XML", SearchOption.TopDirectoryOnly))
+                    Next
+                    Dim BuddyFiles() As String = ListaBuddyFiles.ToArray()
                     Funcoes.GravaLogOperacao("", "", "Iniciando BuddyWin.", ArquivoLogOperacaoDownloadSATNFC)
 
                     ' Settings come from the BUDDYWIN section of IniFile. The literal defaults
@@ -304,7 +311,7 @@ Partial Public Class RFDMonitorTransmissao
                             Shell(cmd1, AppWinStyle.NormalFocus, True)
                         Catch ex As Exception
                             Dim novo As String = BuddyFiles(ArquivoNFCe).Split("\")(BuddyFiles(ArquivoNFCe).Split("\").Length - 1)
-                            File.Copy(BuddyFiles(ArquivoNFCe), newdirectory1 & "\" & novo)
+                            File.Copy(BuddyFiles(ArquivoNFCe), newdirectory1 & "\" & novo, True)
                             Funcoes.GravaLogOperacao("", "", "BuddyWin ERRO no Documento " & BuddyFiles(ArquivoNFCe), ArquivoLogOperacaoDownloadSATNFC)
                             GoTo proximo
                         Finally
