@@ -24,7 +24,7 @@ Public Class RalvaNia
     End Enum
     Public Function SubirParaSefaz(ByVal CNPJ As String, ByVal Usuario As String, ByVal Senha As String, ByVal CategoriaUsuario As String, ByVal NomeArquivo As String, ByVal Conteudo As String, ByVal TipoArquivo As String, ByVal ProcessandoRetificacao As Boolean, ByVal UF As String) As String
         Try
-            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls
+            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
             If Not ProcessandoRetificacao Then
                 Return Me.EnviarArquivo(CNPJ, Usuario, Senha, CategoriaUsuario, NomeArquivo, Conteudo, True, "", TipoArquivo, UF)
@@ -79,7 +79,7 @@ Public Class RalvaNia
     End Function
 
     Public Function ConsultarArquivo(ByVal CNPJ As String, ByVal Usuario As String, ByVal Senha As String, ByVal CategoriaUsuario As String, ByVal NroProtocolo As String, ByVal TipoArquivo As String, ByVal UF As String) As String
-        ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls
+        ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
         Dim SREnvio As String = ""
         Dim Step_ As String = ""
@@ -128,6 +128,7 @@ Public Class RalvaNia
                 SRSEFAZ = oServico.Consultar(NroProtocolo)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+                SRSEFAZ = "-001|" & ex.Message
             End Try
 
 
@@ -210,13 +211,16 @@ Public Class RalvaNia
             ElseIf UrlWSDL = UrlWSDL.StatusServico Then        'Consultar Status Servico
             ElseIf UrlWSDL = UrlWSDL.ConsultaCAD Then          'Consultar Cadastro
             End If
+            If CStr(Resultado) = "" Then
+                Throw New Exception("Serviço não suportado")
+            End If
 
         Catch ex As Exception
             'Monta documento com a mensagem de erro para enviar como resposta.
             Resultado = "<?xml version=""1.0"" encoding=""UTF-8""?>"
             Resultado &= "<retRFDMonitor xmlns=""http://www.portalfiscal.inf.br/nfe"">"
             Resultado &= "<cStat>-01</cStat>"
-            Resultado = Resultado & "<xMotivo>ERRO: " & Mid(ex.Message, 1, 255) & "</xMotivo>"
+            Resultado = Resultado & "<xMotivo>ERRO: " & System.Security.SecurityElement.Escape(Mid(ex.Message, 1, 255)) & "</xMotivo>"
             Resultado &= "</retRFDMonitor>"
         Finally
             'Salva no HD o arquivo a ser devolvido
@@ -262,7 +266,7 @@ Public Class RalvaNia
             Resultado = "<?xml version=""1.0"" encoding=""UTF-8""?>"
             Resultado &= "<retRFDMonitor xmlns=""http://www.portalfiscal.inf.br/nfe"">"
             Resultado &= "<cStat>-01</cStat>"
-            Resultado = Resultado & "<xMotivo>ERRO: " & Mid(ex.Message, 1, 255) & "</xMotivo>"
+            Resultado = Resultado & "<xMotivo>ERRO: " & System.Security.SecurityElement.Escape(Mid(ex.Message, 1, 255)) & "</xMotivo>"
             Resultado &= "</retRFDMonitor>"
         Finally
             'Salva no HD o arquivo a ser devolvido
@@ -330,6 +334,8 @@ Public Class RalvaNia
                 oWS.ClientCertificates.Add(oCertificado)
                 Resultado = oWS.ConsultarNfseV3(Cabecalho, XML)
 
+            Else
+                Throw New Exception("Cidade não suportada")
             End If
 
         Catch ex As Exception
@@ -337,7 +343,7 @@ Public Class RalvaNia
             Resultado = "<?xml version=""1.0"" encoding=""UTF-8""?>"
             Resultado &= "<retRFDMonitor xmlns=""http://www.portalfiscal.inf.br/nfe"">"
             Resultado &= "<cStat>-01</cStat>"
-            Resultado = Resultado & "<xMotivo>ERRO: " & Mid(ex.Message, 1, 255) & "</xMotivo>"
+            Resultado = Resultado & "<xMotivo>ERRO: " & System.Security.SecurityElement.Escape(Mid(ex.Message, 1, 255)) & "</xMotivo>"
             Resultado &= "</retRFDMonitor>"
 
         Finally

@@ -36,7 +36,7 @@ Partial Public Class RalvaNia
             Resultado = "<?xml version=""1.0"" encoding=""UTF-8""?>"
             Resultado &= "<retRFDMonitor xmlns=""http://www.portalfiscal.inf.br/nfe"">"
             Resultado &= "<cStat>-01</cStat>"
-            Resultado = Resultado & "<xMotivo>ERRO: " & Mid(ex.Message, 1, 255) & "</xMotivo>"
+            Resultado = Resultado & "<xMotivo>ERRO: " & System.Security.SecurityElement.Escape(Mid(ex.Message, 1, 255)) & "</xMotivo>"
             Resultado &= "</retRFDMonitor>"
         Finally
             'Salva no HD o arquivo a ser devolvido

@@ -96,6 +96,32 @@ Public Class ClientesSoapTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub ConsomeWebServicesCTE_ServicoSemClienteGravaOErroNaResposta()
+        Dim dados = ArquivoTemp("<consStatServCte xmlns=""http://www.portalfiscal.inf.br/cte"" versao=""2.00""/>")
+        Dim resposta = ArquivoTemp(Nothing)
+        Dim ws As New RalvaNia.RalvaNia
+        ws.ConsomeWebServicesCTE(New System.Security.Cryptography.X509Certificates.X509Certificate2(), "http://127.0.0.1:9/", RalvaNia.RalvaNia.UrlWSDL.StatusServico, dados, resposta, "35", "2.00")
+
+        Dim ret As New System.Xml.XmlDocument
+        ret.Load(resposta)
+        Xunit.Assert.Equal("retRFDMonitor", ret.DocumentElement.LocalName)
+        Xunit.Assert.Equal("-01", Valor(ret, "cStat"))
+    End Sub
+
+    <Xunit.Fact>
+    Public Sub ConsomeWebServicesNFS_ErroComEComercialNaMensagemGravaOErroNaResposta()
+        Dim resposta = ArquivoTemp(Nothing)
+        Dim dados = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "P&D " & Guid.NewGuid().ToString(), "ConsultarNfse-ped.xml")
+        Dim ws As New RalvaNia.RalvaNia
+        ws.ConsomeWebServicesNFS(New System.Security.Cryptography.X509Certificates.X509Certificate2(), "GINFES", RalvaNia.RalvaNia.WSServicoNFS.ConsultaNFSeEmitidas, dados, resposta)
+
+        Dim ret As New System.Xml.XmlDocument
+        ret.Load(resposta)
+        Xunit.Assert.Equal("-01", Valor(ret, "cStat"))
+        Xunit.Assert.Contains("P&D", Valor(ret, "xMotivo"))
+    End Sub
+
+    <Xunit.Fact>
     Public Sub ConsomeWebServicesNFC_EnviaAConsultaDaNotaPeloNfeConsulta2()
         Dim dados = ArquivoTemp("<consSitNFe xmlns=""http://www.portalfiscal.inf.br/nfe"" versao=""2.01""><tpAmb>1</tpAmb><xServ>CONSULTAR</xServ><chNFe>35150000000000000000650010000000011000000010</chNFe></consSitNFe>")
         Dim resposta = ArquivoTemp(Nothing)
