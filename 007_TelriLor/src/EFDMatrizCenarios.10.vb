@@ -137,7 +137,7 @@ Partial Public Class EFDMatrizCenarios
                         DBCommand.Parameters.AddWithValue("@pAliqICMSEfetiva", DataSet2.Tables("IMPOSTOS").Rows(ii)("pAliqICMSEfetiva").ToString.Replace(",", "."))
                         DBCommand.Parameters.AddWithValue("@CFOP", DataSet2.Tables("IMPOSTOS").Rows(ii)("CFOP").ToString.Replace(",", "."))
                         DBCommand.Parameters.AddWithValue("@CEST", DataSet2.Tables("IMPOSTOS").Rows(ii)("CEST").ToString.Replace(",", "."))
-                        DBCommand.Parameters.AddWithValue("@Lei", DataSet2.Tables("IMPOSTOS").Rows(ii)("Lei").ToString.Replace(",", "."))
+                        DBCommand.Parameters.AddWithValue("@Lei", DataSet2.Tables("IMPOSTOS").Rows(ii)("Lei").ToString)
                         DBCommand.ExecuteNonQuery()
 
                         ProgressBar3.Value = ii
@@ -187,6 +187,12 @@ Partial Public Class EFDMatrizCenarios
             ' Any failure in the loop stops processing at that scenario and is reported only by
             ' its message.
             MsgBox(ex.Message)
+
+        Finally
+
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
 
         End Try
 
