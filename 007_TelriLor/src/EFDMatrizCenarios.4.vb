@@ -38,11 +38,16 @@ Partial Public Class EFDMatrizCenarios
                             Exit Sub
                         End If
                     End If
+                Next
+
+                For i = 0 To (dtgCenario.RowCount - 1)
 
                     ProgressBar1.Value = i
 
                     SQL = " DELETE FROM EFDMatrizCenarios"
                     SQL += " WHERE IDCenario =" & aspas(dtgCenario.Rows(i).Cells("IDCenario").Value.ToString.Trim)
+                    cmd.CommandText = SQL
+                    cmd.ExecuteNonQuery()
 
                     SQL = "Insert EFDMatrizCenarios ("
                     SQL += "IDCenario,"
@@ -99,7 +104,7 @@ Partial Public Class EFDMatrizCenarios
                     SQL += aspas(dtgCenario.Rows(i).Cells("CFOP").Value.ToString.Trim) & ","
                     SQL += aspas(dtgCenario.Rows(i).Cells("c_pRedBCEfetiva").Value) & ","
                     SQL += aspas(dtgCenario.Rows(i).Cells("c_pAliqICMSEfetiva").Value) & ","
-                    SQL += Mid(aspas(dtgCenario.Rows(i).Cells("c_ConsultarProtocolo").Value), 1, 1) & ","
+                    SQL += aspas(Mid(Convert.ToString(dtgCenario.Rows(i).Cells("c_ConsultarProtocolo").Value), 1, 1)) & ","
                     SQL += " GETDATE(),"
                     SQL += aspas(dtgCenario.Rows(i).Cells("c_pICMSUFDest").Value)
                     SQL += ")"
@@ -177,7 +182,7 @@ Partial Public Class EFDMatrizCenarios
                     SQL += aspas(dtgCenario.Rows(i).Cells("CFOP").Value.ToString.Trim) & ","
                     SQL += aspas(dtgCenario.Rows(i).Cells("c_pRedBCEfetiva").Value) & ","
                     SQL += aspas(dtgCenario.Rows(i).Cells("c_pAliqICMSEfetiva").Value) & ","
-                    SQL += Mid(aspas(dtgCenario.Rows(i).Cells("c_ConsultarProtocolo").Value), 1, 1) & ","
+                    SQL += aspas(Mid(Convert.ToString(dtgCenario.Rows(i).Cells("c_ConsultarProtocolo").Value), 1, 1)) & ","
                     SQL += " GETDATE(),"
                     SQL += aspas(dtgCenario.Rows(i).Cells("c_pICMSUFDest").Value)
                     SQL += ")"
@@ -212,7 +217,7 @@ Partial Public Class EFDMatrizCenarios
                     SQL += "pRedBCEfetiva =" & aspas(dtgCenario.Rows(i).Cells("c_pRedBCEfetiva").Value) & ","
                     SQL += "pAliqICMSEfetiva =" & aspas(dtgCenario.Rows(i).Cells("c_pAliqICMSEfetiva").Value) & ","
                     SQL += "CFOP =" & aspas(dtgCenario.Rows(i).Cells("CFOP").Value.ToString.Trim) & ","
-                    SQL += "ConsultarProtocolo =" & aspas(dtgCenario.Rows(i).Cells("c_ConsultarProtocolo").Value) & ","
+                    SQL += "ConsultarProtocolo =" & aspas(Mid(Convert.ToString(dtgCenario.Rows(i).Cells("c_ConsultarProtocolo").Value), 1, 1)) & ","
                     SQL += "VigenciaAlteracao = GETDATE(),"
                     SQL += "pICMSUFDest =" & aspas(dtgCenario.Rows(i).Cells("c_pICMSUFDest").Value)
                     SQL += "WHERE IDCenario =" & aspas(dtgCenario.Rows(i).Cells("IDCenario").Value.ToString.Trim)
