@@ -73,6 +73,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_pAliqICMSEfetiva"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -123,7 +124,9 @@ Partial Public Class EFDMatrizCenarios
         ' A cell value missing from Items makes the grid raise DataError when it formats that
         ' cell.
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -138,6 +141,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_pICMSUFDest"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -177,7 +181,9 @@ Partial Public Class EFDMatrizCenarios
         coluna.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
         coluna.SortMode = DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -192,6 +198,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_pRedBCEfetiva"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -231,7 +238,9 @@ Partial Public Class EFDMatrizCenarios
         coluna.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
         coluna.SortMode = DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -246,6 +255,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_CST"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -285,7 +295,9 @@ Partial Public Class EFDMatrizCenarios
         coluna.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
         coluna.SortMode = DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -300,6 +312,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_Aliquota"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -339,7 +352,9 @@ Partial Public Class EFDMatrizCenarios
         coluna.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
         coluna.SortMode = DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -354,6 +369,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_FCP"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -393,7 +409,9 @@ Partial Public Class EFDMatrizCenarios
         coluna.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
         coluna.SortMode = DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -408,6 +426,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_Reducao"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -447,7 +466,9 @@ Partial Public Class EFDMatrizCenarios
         coluna.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
         coluna.SortMode = DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -462,6 +483,7 @@ Partial Public Class EFDMatrizCenarios
         coluna.Name = "c_IVA"
         Dim i As Integer
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
 
         Dim ds As New DataSet()
@@ -501,7 +523,9 @@ Partial Public Class EFDMatrizCenarios
         coluna.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing
         coluna.SortMode = DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(coluna)
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
     End Sub
 
 End Class

@@ -14,6 +14,7 @@ Partial Public Class EFDMatrizCenarios
         myColumn.Name = "c_AliquotaST"
 
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
         Dim TBE As New DataSet
         Dim DAE As New OleDb.OleDbDataAdapter
 
@@ -57,7 +58,9 @@ Partial Public Class EFDMatrizCenarios
         ' The column name must match the name copied in btncopypaste_Click.
         dtgCenario.Columns.Add(myColumn)
 
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
 
     End Sub
 
@@ -71,6 +74,7 @@ Partial Public Class EFDMatrizCenarios
         myColumn.Name = "c_FCPST"
 
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
         Dim TBE As New DataSet
         Dim DAE As New OleDb.OleDbDataAdapter
 
@@ -108,7 +112,9 @@ Partial Public Class EFDMatrizCenarios
         myColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(myColumn)
 
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
 
     End Sub
 
@@ -122,6 +128,7 @@ Partial Public Class EFDMatrizCenarios
         myColumn.Name = "c_ReducaoST"
 
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
         Dim TBE As New DataSet
         Dim DAE As New OleDb.OleDbDataAdapter
 
@@ -159,7 +166,9 @@ Partial Public Class EFDMatrizCenarios
         myColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         dtgCenario.Columns.Add(myColumn)
 
+        Finally
         If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
 
     End Sub
 
