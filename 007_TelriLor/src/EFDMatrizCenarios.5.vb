@@ -80,8 +80,7 @@ Partial Public Class EFDMatrizCenarios
         Dim dac As New OleDbDataAdapter()
 
         ' Only the first row's EmitAtiv picks the options, so every row in the column gets the
-        ' same list. Only 0, 1 and 2 build a query. SQL is a form-level field, so any other value
-        ' leaves its previous text in place.
+        ' same list. Only 0, 1 and 2 match lookup rows; any other value gives an empty list.
         If dtgCenario.Rows(0).Cells("EmitAtiv").Value.ToString.Trim = "0" Then
             SQL = " SELECT * "
             SQL = SQL & " FROM EFDMatrizCenariosColunas"
@@ -100,6 +99,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'pAliqICMSEfetiva'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL
@@ -131,7 +134,7 @@ Partial Public Class EFDMatrizCenarios
 
     ''' <summary>
     ''' Same steps as CarregaCombopAliqICMSEfetiva, using the pICMSUFDest lookup rows. It needs a
-    ''' first grid row whose EmitAtiv is 0, 1 or 2.
+    ''' first grid row.
     ''' </summary>
     Private Sub CarregaCombopICMSUFDest()
 
@@ -165,6 +168,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'pICMSUFDest'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL
@@ -222,6 +229,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'pRedBCEfetiva'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL
@@ -279,6 +290,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'AliqInter'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL
@@ -336,6 +351,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'pICMS'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL
@@ -393,6 +412,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'pFCP'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL
@@ -450,6 +473,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'pRedBC'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL
@@ -507,6 +534,10 @@ Partial Public Class EFDMatrizCenarios
             SQL = SQL & " WHERE Coluna = 'pMVAST'"
             SQL = SQL & " AND Tela = 'I'"
             SQL = SQL & " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL = SQL & " FROM EFDMatrizCenariosColunas"
+            SQL = SQL & " WHERE 1 = 0"
         End If
 
         cmd.CommandText = SQL

@@ -37,6 +37,10 @@ Partial Public Class EFDMatrizCenarios
             SQL &= " WHERE Coluna = 'pICMSST'"
             SQL &= " AND Tela = 'I'"
             SQL &= " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL &= " FROM EFDMatrizCenariosColunas"
+            SQL &= " WHERE 1 = 0"
         End If
         cmd.CommandText = SQL : cmd.ExecuteNonQuery()
 
@@ -96,6 +100,10 @@ Partial Public Class EFDMatrizCenarios
             SQL &= " WHERE Coluna = 'pFCPST'"
             SQL &= " AND Tela = 'I'"
             SQL &= " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL &= " FROM EFDMatrizCenariosColunas"
+            SQL &= " WHERE 1 = 0"
         End If
         cmd.CommandText = SQL : cmd.ExecuteNonQuery()
 
@@ -150,6 +158,10 @@ Partial Public Class EFDMatrizCenarios
             SQL &= " WHERE Coluna = 'pRedBCST'"
             SQL &= " AND Tela = 'I'"
             SQL &= " AND Ativ = '2'"
+        Else
+            SQL = " SELECT * "
+            SQL &= " FROM EFDMatrizCenariosColunas"
+            SQL &= " WHERE 1 = 0"
         End If
         cmd.CommandText = SQL : cmd.ExecuteNonQuery()
 
@@ -231,7 +243,7 @@ Partial Public Class EFDMatrizCenarios
                                                 , CStr(dtgCenario.CurrentRow.Cells("EmitUF").Value) _
                                                 , txtReferencial.Text _
                                                 , CStr(dtgCenario.CurrentRow.Cells("Operacao").Value) _
-                                                , CStr(dtgCenario.Rows(i).Cells("EmitRegEsp").Value) _
+                                                , CStr(dtgCenario.CurrentRow.Cells("EmitRegEsp").Value) _
                                                 , CStr(dtgCenario.CurrentRow.Cells("EmitAtiv").Value) _
                                                 , CStr(dtgCenario.CurrentRow.Cells("EmitSNAC").Value) _
                                                 , CStr(dtgCenario.CurrentRow.Cells("Destinacao").Value) _
