@@ -732,7 +732,8 @@ Partial Public Class EFDMatrizCenarios
         chkaliquotast.Checked = False
         chkreducaost.Checked = False
         chkfcpst.Checked = False
-        chkiva.Checked = False
+        chkcst.Checked = False
+        chkpICMSUFDest.Checked = False
         chkpaliqicmsefetiva.Checked = False
         chkpreducbcefetiva.Checked = False
         txtaddcombo.Text = ""

@@ -1,0 +1,35 @@
+''' <summary>
+''' The scenarios screen (without its database): the panel that adds an option to the column combos.
+''' </summary>
+Public Class EFDMatrizCenariosTests
+
+    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
+        Return CType(Tela.GetType.GetProperty(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(Tela), T)
+    End Function
+
+    ''' <summary>
+    ''' The back button and the add button leave no column box checked, so the next name saved goes
+    ''' to the columns chosen for it alone.
+    ''' </summary>
+    <Fact>
+    Public Sub VoltarEAbrirDeNovo_DesmarcamCSTEICMSUFDest()
+        ' The screen holds OleDb fields, which Mono cannot create: Form's constructor and the
+        ' screen's own InitializeComponent alone build its controls and their Handles.
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.EFDMatrizCenarios)), TelriLor.EFDMatrizCenarios)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        GetType(TelriLor.EFDMatrizCenarios).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Try
+            Dim Caixas = {Membro(Of CheckBox)(Tela, "chkcst"), Membro(Of CheckBox)(Tela, "chkpICMSUFDest")}
+            For Each Caixa In Caixas : Caixa.Checked = True : Next
+            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Membro(Of Button)(Tela, "btnvoltarcombo"), New Object() {EventArgs.Empty})
+            Assert.All(Caixas, Sub(Caixa) Assert.False(Caixa.Checked, Caixa.Name))
+
+            For Each Caixa In Caixas : Caixa.Checked = True : Next
+            Membro(Of ToolStripButton)(Tela, "btnaddcombo").PerformClick()
+            Assert.All(Caixas, Sub(Caixa) Assert.False(Caixa.Checked, Caixa.Name))
+        Finally
+            Tela.Dispose()
+        End Try
+    End Sub
+
+End Class
