@@ -145,10 +145,14 @@ Partial Public Class EFDMatrizCenarios
                         ' it before aliq2 is taken from its first row.
                         dtgICMS.DataSource = DataSet
                         dtgICMS.DataMember = "TabelaAliq"
-                        ' Needs at least one rate row for the state pair, and an ICMS text that
-                        ' converts to a whole number from 0 to 255. Only 12 and 7 are matched
-                        ' below; any other rate leaves c_Aliquota as it was.
-                        aliq2 = CByte(dtgICMS.Rows(0).Cells("ICMS").Value.ToString.Trim)
+                        ' A state pair with no rate row, or an ICMS text that does not convert
+                        ' to a whole number from 0 to 255, leaves aliq2 at 0. Only 12 and 7 are
+                        ' matched below; any other rate leaves c_Aliquota as it was.
+                        Try
+                            aliq2 = CByte(dtgICMS.Rows(0).Cells("ICMS").Value.ToString.Trim)
+                        Catch ex As Exception
+                            aliq2 = 0
+                        End Try
 
                         ' The rate has already been copied to aliq2, so clearing the lookup grid
                         ' here does not affect the rules for this row.
