@@ -111,7 +111,7 @@ Public Class MatrizConsultaRefInexistentesUF
             SQL += " SaidaCST,"
             SQL += " SaidaICMSAliq,"
             SQL += " SaidaICMSAliqReducao,"
-            SQL += " SaidaCSTECF"
+            SQL += " SaidaCSTECF,"
             SQL += " SaidaICMSAliqECF,"
             SQL += " SaidaCST2,"
             SQL += " SaidaICMSAliq2,"
@@ -166,7 +166,12 @@ Public Class MatrizConsultaRefInexistentesUF
         FormataDataGridView(DataGridView1)
         FormataDataGridView(dtgConsulta)
 
-        AnalisarUFFaltante()
+        HabilitaControles(False)
+        Try
+            AnalisarUFFaltante()
+        Finally
+            HabilitaControles(True)
+        End Try
         GroupBoxOculto.Visible = False
     End Sub
 
@@ -239,6 +244,18 @@ Public Class MatrizConsultaRefInexistentesUF
         dtgConsulta.Columns.Clear()
         DataGridView1.DataSource = Nothing
         DataGridView1.Columns.Clear()
+    End Sub
+
+    Private Sub HabilitaControles(ByVal Habilitar As Boolean)
+        btnSair.Enabled = Habilitar
+        txtPesquisar.Enabled = Habilitar
+        btnRefresh.Enabled = Habilitar
+        btnExportExcel.Enabled = Habilitar
+        btnMultiplos.Enabled = Habilitar
+        cmbCentralizador.Enabled = Habilitar
+        cmbCaixaEntrada.Enabled = Habilitar
+        btnPesquisar.Enabled = Habilitar
+        dtgConsulta.Enabled = Habilitar
     End Sub
 
     Private Sub FormataDataGridView(ByRef dtg As DataGridView)
@@ -339,7 +356,7 @@ Public Class MatrizConsultaRefInexistentesUF
                     SQL += " SaidaCST,"
                     SQL += " SaidaICMSAliq,"
                     SQL += " SaidaICMSAliqReducao,"
-                    SQL += " SaidaCSTECF"
+                    SQL += " SaidaCSTECF,"
                     SQL += " SaidaICMSAliqECF,"
                     SQL += " SaidaCST2,"
                     SQL += " SaidaICMSAliq2,"
@@ -395,7 +412,12 @@ Public Class MatrizConsultaRefInexistentesUF
 
                 FormataDataGridView(DataGridView1)
                 FormataDataGridView(dtgConsulta)
-                AnalisarUFFaltante()
+                HabilitaControles(False)
+                Try
+                    AnalisarUFFaltante()
+                Finally
+                    HabilitaControles(True)
+                End Try
                 GroupBoxOculto.Visible = False
             Catch ex As Exception
                 MsgBox("Erro Na Leitura do XLS: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
@@ -430,6 +452,7 @@ Public Class MatrizConsultaRefInexistentesUF
         ' Takes up to 14 characters from position 37, which is the identifier part of the item
         ' built in the Load handler.
         ServidorCentralizador = Mid((cmbCentralizador.Text.Trim.PadRight(14)), 37, 14)
+        Dim DB_REMOTO As OleDbConnection = Nothing
 
         Try
             If DB.State = ConnectionState.Closed Then DB.Open()
@@ -447,7 +470,7 @@ Public Class MatrizConsultaRefInexistentesUF
 
             If DB.State = ConnectionState.Open Then DB.Close()
 
-            Dim DB_REMOTO As New OleDbConnection
+            DB_REMOTO = New OleDbConnection
             DB_REMOTO.ConnectionString = ConnectionStringDBCentralizador
             ' The shared command is pointed at the branch database only for this query. It is set
             ' back to DB afterwards, because the other handlers run their SQL through cmd on the
@@ -468,6 +491,7 @@ Public Class MatrizConsultaRefInexistentesUF
             Dim daX As New OleDbDataAdapter
             daX.SelectCommand = cmd
             daX.Fill(DsX)
+            DataGridView1.AllowUserToAddRows = False
             DataGridView1.DataSource = DsX.Tables(0)
             ' This is the number of distinct reference codes in the branch product list.
             lblTotalRef.Text = DataGridView1.RowCount
@@ -493,7 +517,7 @@ Public Class MatrizConsultaRefInexistentesUF
             SQL += " SaidaCST,"
             SQL += " SaidaICMSAliq,"
             SQL += " SaidaICMSAliqReducao,"
-            SQL += " SaidaCSTECF"
+            SQL += " SaidaCSTECF,"
             SQL += " SaidaICMSAliqECF,"
             SQL += " SaidaCST2,"
             SQL += " SaidaICMSAliq2,"
@@ -584,6 +608,12 @@ Public Class MatrizConsultaRefInexistentesUF
             MsgBox("Erro No Banco de Dados: " & EX.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+        Finally
+            cmd.Connection = DB
+            If RS IsNot Nothing AndAlso Not RS.IsClosed Then RS.Close()
+            If DB_REMOTO IsNot Nothing Then DB_REMOTO.Dispose()
+            If DB.State = ConnectionState.Open Then DB.Close()
+            HabilitaControles(True)
         End Try
     End Sub
 End Class
