@@ -13,6 +13,7 @@ Partial Public Class MatrizProdutos
 		Dim cn As OleDbConnection
 		Dim SQL As String
 		Dim ProdutoForaFocoVigencia As String
+		Dim tr As OleDbTransaction = Nothing
 
 		SalvarFederal = False
 
@@ -27,6 +28,8 @@ Partial Public Class MatrizProdutos
 		ProdutoForaFocoVigencia = ""
 		Try
 			If cn.State = ConnectionState.Closed Then cn.Open()
+			tr = cn.BeginTransaction()
+			cm.Transaction = tr
 
 			Dim Linha As Integer
 			For Linha = 0 To DataGridView1.Rows.Count - 1
@@ -357,9 +360,11 @@ Partial Public Class MatrizProdutos
 				End Try
 			End If
 
+			tr.Commit()
 			SalvarFederal = True
 
 		Catch ex As Exception
+			If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
 			MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
 			Exit Function
 

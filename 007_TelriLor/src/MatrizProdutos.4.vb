@@ -11,6 +11,7 @@ Partial Public Class MatrizProdutos
         Dim connection As OleDbConnection
         Dim UFs As List(Of String)
         Dim Produtos As String
+        Dim tr As OleDbTransaction = Nothing
 
         SalvarSefaz = False
         connection = New OleDbConnection
@@ -28,6 +29,8 @@ Partial Public Class MatrizProdutos
             If connection.State = ConnectionState.Closed Then
                 connection.Open()
             End If
+            tr = connection.BeginTransaction()
+            command.Transaction = tr
 
             Dim SegmentoSplit As String = ""
             For I As Integer = 0 To DataGridView1.Rows.Count - 1
@@ -989,9 +992,11 @@ Partial Public Class MatrizProdutos
                 End Try
             End If
 
+            tr.Commit()
             SalvarSefaz = True
 
         Catch ex As Exception
+            If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
             Dim msg As New MsgBoxStyle
 
             MsgBox(ex.Message, msg.Critical Or msg.OkOnly, "MENSAGEM DE ERRO")
