@@ -938,7 +938,7 @@ Partial Public Class MatrizProdutos
                         command.CommandText = SQL
                         command.ExecuteNonQuery()
 
-                        If Produtos.IndexOf(DataGridView1.Rows(I).Cells("Produto").Value.ToString.Trim) = -1 Then
+                        If Produtos.IndexOf(aspas(DataGridView1.Rows(I).Cells("Produto").Value.ToString.Trim) + ",") = -1 Then
                             Produtos += aspas(DataGridView1.Rows(I).Cells("Produto").Value.ToString.Trim) + ","
                         End If
 

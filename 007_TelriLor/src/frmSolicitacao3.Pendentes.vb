@@ -59,7 +59,7 @@ Partial Public Class frmSolicitacao3
 
                     'Ver se já consistiu lá em cima, e é o produto não ja consistido nos anteriores (Ex: Produto de Varios EANs, consiste somente
                     'para 1º registro encontrado de cada produto na grid
-                    If Produtos.IndexOf(Me.DataGridView1.SelectedRows(i).Cells("ProdutoReferencialSPED").Value.ToString.Trim) = -1 Then
+                    If ("," & Produtos).IndexOf("," & Me.DataGridView1.SelectedRows(i).Cells("ProdutoReferencialSPED").Value.ToString.Trim & ",") = -1 Then
                         sql = "select Produto from EFDMatrizProdutos with (NOLOCK)"
                         sql = sql & " where Produto = ?"
 
