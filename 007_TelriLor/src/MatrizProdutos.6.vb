@@ -431,7 +431,7 @@ Partial Public Class MatrizProdutos
         DataGridView1.Columns("CSTBenefEspEntradaInd").DefaultCellStyle = estiloIndustria
         DataGridView1.Columns("AliqBenefEspEntradaInd").DefaultCellStyle = estiloIndustria
         DataGridView1.Columns("LeiBenefEspEntradaInd").DefaultCellStyle = estiloIndustria
-        DataGridView1.Columns("SaidaCST0InterEst").DefaultCellStyle = estiloIndustria
+        DataGridView1.Columns("SaidaCST0InterEst").DefaultCellStyle = estiloIndustriaInter
         DataGridView1.Columns("SaidaCST0").DefaultCellStyle = estiloIndustria
         DataGridView1.Columns("SaidaICMSAliq0").DefaultCellStyle = estiloIndustria
         DataGridView1.Columns("SaidaICMSAliqFCP0").DefaultCellStyle = estiloIndustria
