@@ -43,6 +43,8 @@ Public Class MatrizSegmentosDados
             MsgBox("Aviso do Banco de Dados: " & myerror.Message, MsgBoxStyle.Critical, "MENSAGEM")
         Catch err As Exception
             MsgBox(err.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            If myConnection.State = ConnectionState.Open Then myConnection.Close()
         End Try
 
     End Sub
@@ -236,12 +238,14 @@ Public Class MatrizSegmentosDados
 
             If myConnection.State = ConnectionState.Closed Then myConnection.Open()
 
-            mySelectQuery = "select  Segmento = max(IDSegmento) from EFDMatrizSegmento  (nolock)"
+            mySelectQuery = "select  Segmento from EFDMatrizSegmento  (nolock)"
+            mySelectQuery &= " where IDSegmento = ?"
 
             myCommand.CommandText = mySelectQuery
+            myCommand.Parameters.AddWithValue("@IDSegmento", IDSegmento)
             myDataReader = myCommand.ExecuteReader
             If myDataReader.Read Then
-                RetornaSegmento = myDataReader("MaxIDSegmento").ToString
+                RetornaSegmento = myDataReader("Segmento").ToString
             End If
             myDataReader.Close()
 
@@ -345,7 +349,7 @@ Public Class MatrizSegmentosDados
 
                 For linha = 0 To (DataGridView2.Rows.Count - 1)
 
-                    If Not (DataGridView2.Rows(linha).Cells(0).Value.ToString.Trim().Length = 0) Then
+                    If Not (Convert.ToString(DataGridView2.Rows(linha).Cells(0).Value).Trim().Length = 0) Then
                         mySelectQuery = "insert #m (Produto) values (?)"
                         myCommand.CommandText = mySelectQuery
                         myCommand.Parameters.Clear()
