@@ -78,10 +78,12 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
                 Try
                     ImportarPlanilhaExcelGrid(txtPathPlanilha.Text, dgvEFDGestaoNCM)
                 Catch ex As Exception
+                    MsgBox("Erro Na Leitura do XLS: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+                    Exit Sub
                 End Try
 
-                Dim LayoutIncorreto As Boolean = False
-                For I As Integer = 0 To dgvEFDGestaoNCM.Columns.Count - 1
+                Dim LayoutIncorreto As Boolean = dgvEFDGestaoNCM.Columns.Count < 5
+                For I As Integer = 0 To If(LayoutIncorreto, -1, dgvEFDGestaoNCM.Columns.Count - 1)
                     ' The check goes by position: the first five columns must carry exactly these
                     ' names in this order. Columns after the fifth are accepted.
                     If Not dgvEFDGestaoNCM.Columns.Item(0).Name = "EAN" Then
@@ -122,7 +124,18 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
 
                 Try
                     ImportarPlanilhaExcelGrid(txtPathPlanilha.Text, dgvEFDMatrizNCMIBPT2)
+
+                    If OrigemAliquotaPercentual = False Then
+                        '//Formata os Impostos para Percentual
+                        For Each Linha As DataGridViewRow In dgvEFDMatrizNCMIBPT2.Rows
+                            For Each Coluna As String In New String() {"NacionalFederal", "ImportadosFederal", "Estadual", "Municipal"}
+                                Linha.Cells(Coluna).Value = Format((Linha.Cells(Coluna).Value * 100), "#0.00")
+                            Next
+                        Next
+                    End If
                 Catch ex As Exception
+                    MsgBox("Erro Na Leitura do XLS: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+                    Exit Sub
                 End Try
 
                 ' OrigemPlanilha is set only when at least one row came in; it is never reset to
@@ -164,9 +177,11 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
 
         ' DataSource is cleared first because Rows.Clear throws on a grid that is still
         ' data-bound.
-        dgvEFDMatrizNCM.DataSource = Nothing
-        dgvEFDMatrizNCM.Rows.Clear()
-        dgvEFDMatrizNCM.Columns.Clear()
+        If tc.SelectedIndex = 1 Then
+            dgvEFDMatrizNCM.DataSource = Nothing
+            dgvEFDMatrizNCM.Rows.Clear()
+            dgvEFDMatrizNCM.Columns.Clear()
+        End If
 
         Dim NomeArquivo As String = ""
 
@@ -193,15 +208,22 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
             eDs.Fill(dt)
 
             ' A fraction from the sheet becomes a percentage, e.g. 0.175 becomes "17.50" (decimal
-            ' separator follows the current culture). The column names used here are those of the
-            ' second SELECT.
+            ' separator follows the current culture). The column names used here follow the
+            ' SELECT for the current tab.
             If OrigemAliquotaPercentual = False Then
                 '//Formata os Impostos para Percentual
                 For I As Integer = 0 To dt.Rows.Count - 1
-                    dt.Rows(I).Item("NacionalFederal") = Format((dt.Rows(I).Item("NacionalFederal") * 100), "#0.00")
-                    dt.Rows(I).Item("ImportadosFederal") = Format((dt.Rows(I).Item("ImportadosFederal") * 100), "#0.00")
-                    dt.Rows(I).Item("Estadual") = Format((dt.Rows(I).Item("Estadual") * 100), "#0.00")
-                    dt.Rows(I).Item("Municipal") = Format((dt.Rows(I).Item("Municipal") * 100), "#0.00")
+                    If tc.SelectedIndex = 1 Then
+                        dt.Rows(I).Item("AliqIBPTFedNac") = Format((dt.Rows(I).Item("AliqIBPTFedNac") * 100), "#0.00")
+                        dt.Rows(I).Item("AliqIBPTFedImp") = Format((dt.Rows(I).Item("AliqIBPTFedImp") * 100), "#0.00")
+                        dt.Rows(I).Item("AliqIBPTEst") = Format((dt.Rows(I).Item("AliqIBPTEst") * 100), "#0.00")
+                        dt.Rows(I).Item("AliqIBPTMun") = Format((dt.Rows(I).Item("AliqIBPTMun") * 100), "#0.00")
+                    Else
+                        dt.Rows(I).Item("NacionalFederal") = Format((dt.Rows(I).Item("NacionalFederal") * 100), "#0.00")
+                        dt.Rows(I).Item("ImportadosFederal") = Format((dt.Rows(I).Item("ImportadosFederal") * 100), "#0.00")
+                        dt.Rows(I).Item("Estadual") = Format((dt.Rows(I).Item("Estadual") * 100), "#0.00")
+                        dt.Rows(I).Item("Municipal") = Format((dt.Rows(I).Item("Municipal") * 100), "#0.00")
+                    End If
                 Next
             End If
 
@@ -263,13 +285,12 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
             If dgv.Columns.Contains("Descricao") Then dgv.Columns("Descricao").DisplayIndex = 1
         ElseIf tc.SelectedTab.Name = "tpEFDMatrizNCM" Then
             If dgv.Columns.Contains("Descricao") Then dgv.Columns("Descricao").DisplayIndex = 2
-            ' On this tab the grid must have a DataHoraRevisaoIntegral column; Columns("…")
-            ' returns Nothing otherwise and the assignment throws.
-            dgv.Columns("DataHoraRevisaoIntegral").ReadOnly = True
+            ' On this tab the DataHoraRevisaoIntegral column, when the grid has it, is locked.
+            If dgv.Columns.Contains("DataHoraRevisaoIntegral") Then dgv.Columns("DataHoraRevisaoIntegral").ReadOnly = True
         ElseIf tc.SelectedTab.Name = "tbEFDGestaoNCM" Then
-            ' On this tab the grid must have a DATA_INICIO column; the import layout check makes
-            ' it the fourth column.
-            dgv.Columns("DATA_INICIO").DefaultCellStyle.Format = "dd/MM/yyyy"
+            ' A sheet without the DATA_INICIO column goes on to the import layout check, which
+            ' turns it down.
+            If dgv.Columns.Contains("DATA_INICIO") Then dgv.Columns("DATA_INICIO").DefaultCellStyle.Format = "dd/MM/yyyy"
         End If
 
     End Sub

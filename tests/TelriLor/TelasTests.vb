@@ -81,4 +81,62 @@ Public Class TelasTests
         End Try
     End Sub
 
+
+    ''' <summary>
+    ''' Imports a spreadsheet on one tab of the NCM tables screen with the toolbar's browse button,
+    ''' the file dialog and the questions answered in turn, then checks the screen and the messages.
+    ''' </summary>
+    Private Shared Sub ImportaPlanilhaTIPI(ByVal Aba As Integer, ByVal Planilha As DataTable, ByVal Verifica As Action(Of Form, List(Of String)), ByVal ParamArray Respostas() As DialogResult)
+        Dim Pasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "h8_xls_" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(Pasta)
+        Dim Arquivo As String = IO.Path.Combine(Pasta, "plan.xlsx")
+        TORROREXFuncoes.TORROREXMonitorFuncoes.GeraXLS.Grava(Arquivo, New List(Of DataTable) From {Planilha})
+        Dim Tela As New TelriLor.TORROREXMatrizImpostos_TIPI2
+        Try
+            Tela.Show()
+            Application.DoEvents()
+            Membro(Of TabControl)(Tela, "tc").SelectedIndex = Aba
+            Using Respondidas As New RespostasMensagens(DialogResult.Yes)
+                Respondidas.ArquivoSalvar = Arquivo
+                For Each Resposta In Respostas : Respondidas.Seguintes.Enqueue(Resposta) : Next
+                Membro(Of ToolStripButton)(Tela, "btnBrowse").PerformClick()
+                Verifica(Tela, Respondidas.Mensagens)
+            End Using
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+            IO.Directory.Delete(Pasta, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MatrizNCM_ImportaAliquotasIBPTEmFracaoComoPercentual()
+        Dim Planilha As New DataTable("Plan1")
+        For Each Coluna As String In New String() {"UF", "Ex", "Codigo", "Descricao", "NacionalFederal", "ImportadosFederal", "Estadual", "Municipal", "VigenciaInicio", "VigenciaFim"}
+            Planilha.Columns.Add(Coluna, GetType(Object))
+        Next
+        Planilha.Rows.Add("SP", "", "22021000", "AGUAS MINERAIS", 0.1345, 0.1845, 0.18, 0.0, "01/01/2024", "31/12/2024")
+
+        ' Go on with the import; the rates in the sheet are not yet percentages.
+        ImportaPlanilhaTIPI(2, Planilha, Sub(Tela, Mensagens)
+                                             Dim Linha As DataGridViewRow = Membro(Of DataGridView)(Tela, "dgvEFDMatrizNCMIBPT2").Rows(0)
+                                             Assert.Equal(Format(13.45, "#0.00"), Linha.Cells("NacionalFederal").Value.ToString)
+                                             Assert.Equal(Format(18, "#0.00"), Linha.Cells("Estadual").Value.ToString)
+                                         End Sub, DialogResult.Yes, DialogResult.No)
+    End Sub
+
+    <Fact>
+    Public Sub MatrizNCM_RecusaPlanilhaDeGestaoComMenosDeCincoColunas()
+        ' Headings only: under Mono, clearing the columns of a bound grid that has rows fails.
+        Dim Planilha As New DataTable("Plan1")
+        For Each Coluna As String In New String() {"EAN", "REFERENCIAL_DE", "REFERENCIAL_PARA"}
+            Planilha.Columns.Add(Coluna, GetType(Object))
+        Next
+
+        ImportaPlanilhaTIPI(4, Planilha, Sub(Tela, Mensagens)
+                                             Assert.Contains(Mensagens, Function(Mensagem) Mensagem.StartsWith("Layout da planilha importada diferente do esperado!"))
+                                             Assert.Equal(0, Membro(Of DataGridView)(Tela, "dgvEFDGestaoNCM").Columns.Count)
+                                         End Sub)
+    End Sub
+
 End Class
