@@ -44,43 +44,43 @@ Public Class frmLogin
 
         Dim PathDir As String = ""
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathCaixaEntrada", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathCaixaEntradaXML", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathNFeWSDL", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathNFeSchemas", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathNFeXML", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathLixeira", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathErros", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "RFDMONITORSERVICES", "PathBackupEnviados", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "POP", "PathSalvarAnexos", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
         PathDir = Funcoes.INIRead(IniFile, "POP", "txtPathTemp", "")
-        If Directory.Exists(PathDir) = False Then
+        If PathDir.Trim.Length <> 0 AndAlso Directory.Exists(PathDir) = False Then
             Directory.CreateDirectory(PathDir)
         End If
 

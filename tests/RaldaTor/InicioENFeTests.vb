@@ -1,7 +1,8 @@
 ''' <summary>
-''' The start of RaldaTor.exe (My.Application opens frmLogin) and the reading of an NF-e by the
-''' part's own reader NFELidaPOC2.
+''' The start of RaldaTor.exe (My.Application opens frmLogin, which reads RFD.INI) and the
+''' reading of an NF-e by the part's own reader NFELidaPOC2.
 ''' </summary>
+<Collection("INIs da pasta do programa")>
 Public Class InicioENFeTests
 
     <Fact>
@@ -13,6 +14,20 @@ Public Class InicioENFeTests
         Dim Principal As Object = TipoAplicacao.GetProperty("MainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Aplicacao)
         Assert.IsType(Of RaldaTor.frmLogin)(Principal)
         DirectCast(Principal, Form).Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Inicio_RFDINISemAsPastasAbreOLogin()
+        Using Ini As New INIDaPastaDoPrograma("RFD.INI")
+            File.WriteAllText(Ini.Caminho, "[RFDMONITORSERVICES]" & vbCrLf & "Centralizador=0042" & vbCrLf)
+            Using Tela As New RaldaTor.frmLogin
+                Dim Privado As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                ' The runner's base directory has no closing separator, which the program's has.
+                GetType(RaldaTor.frmLogin).GetField("IniFile", Privado).SetValue(Tela, Ini.Caminho)
+                GetType(RaldaTor.frmLogin).GetMethod("Login_Load", Privado).Invoke(Tela, New Object() {Tela, EventArgs.Empty})
+                Assert.Equal("0042", GetType(RaldaTor.frmLogin).GetField("IDCentralizador", Privado).GetValue(Tela))
+            End Using
+        End Using
     End Sub
 
     Private Shared Function NFe(ByVal Itens As String) As String
