@@ -71,7 +71,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
             StrAux = ""
 
 
-            SQL = "select distinct UF from  EFDMatrizNCMIBPT2_Buffer WITH (NOLOCK)"
+            SQL = "select distinct UF from  EFDMatrizNCMIBPT_Buffer WITH (NOLOCK)"
 
             Cmd.CommandText = SQL
             Reader = Cmd.ExecuteReader
@@ -193,6 +193,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
 
             Me.Cronometro.Enabled = True
             Me.Cronometro.Start()
+            Crono.Reset()
             Crono.Start()
 
 
@@ -345,9 +346,11 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
         requisicao.Timeout = 10000
         ' GetResponse throws on a timeout or an error status. The batch loop catches this per NCM
         ' and logs it, so one failed code does not stop the remaining codes or UFs.
-        Dim resposta As HttpWebResponse = requisicao.GetResponse()
-        Dim objStream As New StreamReader(resposta.GetResponseStream())
-        sourcecode = objStream.ReadToEnd
+        Using resposta As HttpWebResponse = requisicao.GetResponse()
+            Using objStream As New StreamReader(resposta.GetResponseStream())
+                sourcecode = objStream.ReadToEnd
+            End Using
+        End Using
 
         ' Flattens the JSON reply into "key:value" fields. For example,
         ' {"Nacional":13.45,"Estadual":18} becomes "Nacional":13.45|"Estadual":18, and each field
@@ -497,7 +500,8 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
                         ' matched, so it adds a new period next to the existing ones.
                         SQL = "DELETE EFDMatrizNCMIBPT "
                         SQL = SQL & "WHERE Exists ( SELECT 1 FROM EFDMatrizNCMIBPT_Buffer b "
-                        SQL = SQL & "WHERE EFDMatrizNCMIBPT.capitulo = b.capitulo "
+                        SQL = SQL & "WHERE b.UF = " & Funcoes.aspas(UF_selecionada) & " "
+                        SQL = SQL & "AND EFDMatrizNCMIBPT.capitulo = b.capitulo "
                         SQL = SQL & "AND EFDMatrizNCMIBPT.item = b.item "
                         SQL = SQL & "AND EFDMatrizNCMIBPT.UF = b.UF "
                         SQL = SQL & "AND EFDMatrizNCMIBPT.VigenciaInicio = b.VigenciaInicio )"
