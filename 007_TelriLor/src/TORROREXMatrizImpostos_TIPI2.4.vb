@@ -138,7 +138,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
         expptMAtrizProdutos.ImportExcel(dtTabelaErros, txtPathPlanilha, ProgressBar1, lblUltimoRegistro)
 
         DataGridView1.DataSource = dtTabelaErros
-        Call FormataDataGridView(dgvEFDGestaoNCM)
+        Call FormataDataGridView(DataGridView1)
 
     End Sub
 
