@@ -56,7 +56,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
                 oCMD.CommandText = vSQL
                 tDataReader = oCMD.ExecuteReader()
                 Do While tDataReader.Read
-                    VigenciaExcluir = tDataReader("VIGENCIA").ToString().Trim()
+                    VigenciaExcluir = Format(CDate(tDataReader("VIGENCIA")), "yyyy-MM-dd HH:mm:ss")
                 Loop
                 tDataReader.Close()
                 ' Nothing wraps these statements in a transaction, so this delete and each row
@@ -182,9 +182,9 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
             MsgBox("Mensagem: " & Ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             If Cn.State = System.Data.ConnectionState.Open Then Cn.Close()
-            ' This message appears even after an error message; the returned Executou is what
-            ' tells whether every row was saved.
-            MsgBox("Processamento Concluido com Sucesso", MsgBoxStyle.Information, "MENSAGEM")
+            ' This message appears only when every row was saved, as the returned Executou
+            ' also tells.
+            If Executou Then MsgBox("Processamento Concluido com Sucesso", MsgBoxStyle.Information, "MENSAGEM")
             Me.ProgressBar1.Visible = False
             Me.lblUltimoRegistro.Visible = False
         End Try
@@ -263,7 +263,7 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
             MsgBox("Mensagem: " & Ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
             If Cn.State = System.Data.ConnectionState.Open Then Cn.Close()
-            MsgBox("Processamento Concluido com Sucesso", MsgBoxStyle.Information, "MENSAGEM")
+            If Executou Then MsgBox("Processamento Concluido com Sucesso", MsgBoxStyle.Information, "MENSAGEM")
             Me.ProgressBar1.Visible = False
             Me.lblUltimoRegistro.Visible = False
         End Try
