@@ -128,8 +128,8 @@ Public Class TORROREXMatrizProtocolos
     Private Sub limpaCampos()
         txtProtocolo.Text = ""
         txtLeiICMSOpeInterEstProtoc.Text = ""
+        txtVigenciaInicio.Value = Now
         txtLinkWeb.Text = ""
-        TxtVigenciaFinal.Text = Now
         ' The text is parsed with the current culture, which must read the day first.
         TxtVigenciaFinal.Text = "31/12/2050"
         txtProtocolo.Enabled = False
@@ -206,9 +206,11 @@ Public Class TORROREXMatrizProtocolos
 
                 SQL = "Delete From EFDMatrizProtocolosProdutosUF"
                 SQL += " Where Protocolo = ?"
+                SQL += " And   VigenciaInicio  = ?"
                 cmd.CommandText = SQL
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@Protocolo", protocolo)
+                cmd.Parameters.AddWithValue("@VigenciaInicio", vigenciaInicio)
                 cmd.ExecuteNonQuery()
 
             Next
@@ -366,11 +368,13 @@ Public Class TORROREXMatrizProtocolos
             End If
 
             SQL = " SELECT 1 "
-            SQL += " FROM EFDMatrizProtocolosUF "
+            SQL += " FROM EFDMatrizProtocolos "
             SQL += " WHERE Protocolo = ?"
+            SQL += " AND VigenciaInicio = ?"
             cmd.CommandText = SQL
             cmd.Parameters.Clear()
-            cmd.Parameters.AddWithValue("@Protocolo", txtProtocolo.Text)
+            cmd.Parameters.AddWithValue("@Protocolo", txtProtocolo.Text.Trim)
+            cmd.Parameters.AddWithValue("@VigenciaInicio", txtVigenciaInicio.Value.Date)
             RS = cmd.ExecuteReader
             cmd.Parameters.Clear()
 
@@ -400,10 +404,11 @@ Public Class TORROREXMatrizProtocolos
             Exit Sub
         End If
 
-        ' The code stays locked during an update because it is part of the key in the Where
-        ' clause.
+        ' The code and start date stay locked during an update because they are the key in the
+        ' Where clause.
         IncUpd = "A"
         txtProtocolo.Enabled = False
+        txtVigenciaInicio.Enabled = False
 
         Try
             txtProtocolo.Text = DataGridView1.Rows(e.RowIndex).Cells("Protocolo").Value.ToString.Trim

@@ -288,11 +288,12 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         ' A negative index means a header, not a data row.
         If e.RowIndex < 0 Then Exit Sub
 
-        ' Selecting a row switches to edit mode and locks the code, so an existing entry's key
-        ' cannot be changed here.
+        ' Selecting a row switches to edit mode and locks the code and start date, so an existing
+        ' entry's key cannot be changed here.
         IncUpd = "A"
 
         txtProtocolo.Enabled = False
+        txtVigenciaInicio.Enabled = False
 
         Try
             ' The cells are read by column name from the query's select list, so renaming a column

@@ -71,11 +71,13 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                 cmd.ExecuteNonQuery()
                 'PRODUTOS das UFs
                 cmd.Parameters.Clear()
-                ' Matched on Protocolo alone, so product rows of every VigenciaInicio of this
-                ' protocol are removed.
+                ' Matched on Protocolo and VigenciaInicio, so product rows of other start dates
+                ' of this protocol stay.
                 SQL = "DELETE FROM EFDMatrizProtocolosProdutosUF"
                 SQL += " WHERE Protocolo = ?"
+                SQL += " AND   VigenciaInicio  = ?"
                 cmd.Parameters.AddWithValue("Protocolo", DataGridView1.SelectedRows.Item(Linha).Cells("Protocolo").Value.ToString.Trim)
+                cmd.Parameters.AddWithValue("VigenciaInicio", CDate(DataGridView1.SelectedRows.Item(Linha).Cells("VigenciaInicio").Value.ToString.Trim).Date)
                 cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
             Next
