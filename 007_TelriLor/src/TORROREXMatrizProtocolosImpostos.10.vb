@@ -19,6 +19,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
     Private Sub btnSalvarExp_Click(sender As System.Object, e As System.EventArgs) Handles btnSalvarExp.Click
         Try
             If DB.State = ConnectionState.Closed Then DB.Open()
+            cmd.CommandText = "BEGIN TRANSACTION"
+            cmd.ExecuteNonQuery()
             For i As Integer = 0 To DataGridView5.Rows.Count - 1
                 If Acao = "M" Then
                     DataGridView5.FirstDisplayedScrollingRowIndex = i
@@ -167,6 +169,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                     cmd.ExecuteNonQuery()
                 End If
             Next
+            cmd.CommandText = "COMMIT TRANSACTION"
+            cmd.ExecuteNonQuery()
         Catch excecao As System.Data.OleDb.OleDbException
             MsgBox("Mensagem do Banco de Dados: " & excecao.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
@@ -174,7 +178,11 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             MsgBox("Mensagem: " & excecao.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
-            If DB.State = ConnectionState.Open Then DB.Close()
+            If DB.State = ConnectionState.Open Then
+                cmd.CommandText = "IF @@TRANCOUNT > 0 ROLLBACK TRANSACTION"
+                cmd.ExecuteNonQuery()
+                DB.Close()
+            End If
         End Try
 
         btnRefreshExp_Click(sender, e)
