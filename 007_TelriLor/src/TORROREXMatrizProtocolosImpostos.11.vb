@@ -112,10 +112,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         End If
 
         If DataGridView3.Rows.Count <> 0 Then
-            Me.cmbUFOrigem.Items.Add("Multiplos")
+            If Not Me.cmbUFOrigem.Items.Contains("Multiplos") Then Me.cmbUFOrigem.Items.Add("Multiplos")
             Me.cmbUFOrigem.Text = "Multiplos"
             Me.cmbUFOrigem.Width = 65
-            Me.cmbUFDestino.Items.Add("Multiplos")
+            If Not Me.cmbUFDestino.Items.Contains("Multiplos") Then Me.cmbUFDestino.Items.Add("Multiplos")
             Me.cmbUFDestino.Text = "Multiplos"
             Me.cmbUFDestino.Width = 65
         End If
@@ -124,6 +124,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
     Private Sub btnPesquisaNCM_Click(sender As Object, e As EventArgs) Handles btnPesquisaNCM.Click
         Me.DataGridView5.Columns.Clear()
         If DB.State = ConnectionState.Closed Then DB.Open()
+        Try
 
         If Me.txtPesquisaNCM.Text = "<multiplos>" Then
             SQL = "create table #p (Produto varchar(25) ) "
@@ -245,9 +246,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                     If x > 0 Then
                         SQL = SQL + " OR p.Produto LIKE '%" + PesNCM.Split("|")(x).Trim.Replace("'", "''") + "%'"
                     Else
-                        SQL = SQL + " WHERE p.Produto LIKE '%" + PesNCM.Split("|")(x).Trim.Replace("'", "''") + "%'"
+                        SQL = SQL + " WHERE (p.Produto LIKE '%" + PesNCM.Split("|")(x).Trim.Replace("'", "''") + "%'"
                     End If
                 Next
+                SQL = SQL + ")"
             End If
 
             If Me.txtProtocoloExp.Text.Length <> "0" Then
@@ -318,9 +320,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                         SQL = SQL + " OR Protocolo LIKE '%" + Me.txtProtocoloExp.Text.Replace("'", "''") + "%'"
                         SQL = SQL + " AND p.Produto LIKE '%" + PesNCM.Split("|")(x).Trim.Replace("'", "''") + "%'"
                     Else
-                        SQL = SQL + " AND p.Produto LIKE '%" + PesNCM.Split("|")(x).Trim.Replace("'", "''") + "%'"
+                        SQL = SQL + " AND (p.Produto LIKE '%" + PesNCM.Split("|")(x).Trim.Replace("'", "''") + "%'"
                     End If
                 Next
+                SQL = SQL + ")"
             End If
 
             If Me.cmbPesqUFOrigemImp.Text.Length > 0 Then
@@ -347,14 +350,16 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         lblContImport.Text = "Qtde Registros : " & Me.DataGridView5.Rows.Count
 
 
-        If Me.txtPesquisaNCM.Text = "<multiplos>" Then
-            SQL = "drop table #p "
-            cmd.CommandText = SQL
-            cmd.ExecuteNonQuery()
-        End If
+        Finally
+            If Me.txtPesquisaNCM.Text = "<multiplos>" Then
+                SQL = "if object_id('tempdb..#p') is not null drop table #p "
+                cmd.CommandText = SQL
+                cmd.ExecuteNonQuery()
+            End If
 
 
-        If DB.State = ConnectionState.Open Then DB.Close()
+            If DB.State = ConnectionState.Open Then DB.Close()
+        End Try
 
     End Sub
     Private Sub btnExportExcel_Click(sender As Object, e As EventArgs) Handles btnExportExcel.Click
