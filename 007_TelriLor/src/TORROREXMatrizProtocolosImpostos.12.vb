@@ -194,17 +194,23 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                 SQL += " AND UFDestino = ?"
                 SQL += " AND Produto = ?"
                 SQL += " AND TipoAcordo = ?"
+                SQL += " AND VigenciaInicio = ?"
+                SQL += " AND VigenciaInicioUF = ?"
+                SQL += " AND VigenciaInicioProduto = ?"
 
                 cmd.CommandText = SQL
                 cmd.Parameters.Clear()
                 ' The protocol comes from txtProtocolosAss, not from the row, so the selected rows
-                ' must belong to the protocol shown there. The other four keys come from the row,
+                ' must belong to the protocol shown there. The other seven keys come from the row,
                 ' in the order of the "?" marks.
                 cmd.Parameters.AddWithValue("?", Me.txtProtocolosAss.Text.Trim)
                 cmd.Parameters.AddWithValue("?", Me.DataGridView8.SelectedRows(linha).Cells("UFOrigem").Value.ToString.Trim)
                 cmd.Parameters.AddWithValue("?", Me.DataGridView8.SelectedRows(linha).Cells("UFDestino").Value.ToString.Trim)
                 cmd.Parameters.AddWithValue("?", Me.DataGridView8.SelectedRows(linha).Cells("Produto").Value.ToString.Trim)
                 cmd.Parameters.AddWithValue("?", Me.DataGridView8.SelectedRows(linha).Cells("TipoAcordo").Value.ToString.Trim)
+                cmd.Parameters.AddWithValue("?", Me.DataGridView8.SelectedRows(linha).Cells("VigenciaInicio").Value)
+                cmd.Parameters.AddWithValue("?", Me.DataGridView8.SelectedRows(linha).Cells("VigenciaInicioUF").Value)
+                cmd.Parameters.AddWithValue("?", Me.DataGridView8.SelectedRows(linha).Cells("VigenciaInicioProduto").Value)
                 cmd.ExecuteNonQuery()
 
             Next
@@ -426,6 +432,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
         If Me.txtPesquisaUf.Text.Length <> 2 Then
             MsgBox("Favor Digitar uma UF Válida.", MsgBoxStyle.Information, "MENSAGEM") : Exit Sub
+        End If
+
+        If dtgProtocolos.CurrentRow Is Nothing Then
+            MsgBox("Favor Selecionar um Protocolo.", MsgBoxStyle.Information, "MENSAGEM") : Exit Sub
         End If
 
 
