@@ -455,9 +455,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         SQL += " FROM EFDMatrizProtocolosUF WITH (NOLOCK)"
 
 
-        ' Contains match on both sides, so "12" also matches "112" and "120". Origin and
-        ' destination filters below use the same contains match on the trimmed combo text.
-        SQL &= " WHERE Protocolo LIKE ?"
+        ' The protocol is matched exactly. Origin and destination filters below use a contains
+        ' match on the trimmed combo text.
+        SQL &= " WHERE Protocolo = ?"
         ' dtgProtocolos must have a current row. Both the date here and the parameters below read
         ' it.
         SQL &= " AND VigenciaInicio =" & Funcoes.SQLDate(dtgProtocolos.CurrentRow.Cells("VigenciaInicio").Value.ToString, "S", "DATE")
@@ -482,7 +482,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
         cmd.CommandText = SQL
         cmd.Parameters.Clear()
-        cmd.Parameters.AddWithValue("?", "%" & dtgProtocolos.CurrentRow.Cells("Protocolo").Value.ToString & "%")
+        cmd.Parameters.AddWithValue("?", dtgProtocolos.CurrentRow.Cells("Protocolo").Value.ToString)
         cmd.Parameters.AddWithValue("?", dtgProtocolos.CurrentRow.Cells("TipoAcordo").Value.ToString)
         ' Each optional parameter is added under the same test as its clause above, so the values
         ' stay in step with the "?" marks. Origin must come before destination, matching the order

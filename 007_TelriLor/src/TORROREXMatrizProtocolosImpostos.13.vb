@@ -214,10 +214,11 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             SQL += " m.UFDestino"
             SQL += " FROM EFDMatrizProtocolosProdutos m (NOLOCK)"
             SQL += " INNER JOIN EFDMatrizProdutos p (NOLOCK) ON ( m.Produto = p.Produto )"
+            SQL += " WHERE 1 = 1"
             ' Each filter adds its ? marker and its value together, which keeps the text and the
             ' bindings in the same order.
             If txtPesquisaProtocoloRef.Text.Length > 0 Then
-                SQL &= " WHERE m.Protocolo LIKE ?"
+                SQL &= " AND m.Protocolo LIKE ?"
                 CmdRef.Parameters.AddWithValue("@Protocolo", "%" & txtPesquisaProtocoloRef.Text.Trim & "%")
             End If
             If cmbUFOrigemRef.Text.Length > 0 Then
@@ -233,22 +234,21 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
             If s_texto.Trim.Length > 0 Then
                 ' Each nonempty piece of txtFiltroNCM between "|" adds a substring match on
-                ' Produto. For example, "8471|8528" appends " AND m.Produto LIKE ? OR m.Produto
-                ' LIKE ?" with the values %8471% and %8528%.
+                ' Produto. For example, "8471|8528" appends " AND ( m.Produto LIKE ? OR m.Produto
+                ' LIKE ? )" with the values %8471% and %8528%.
+                Dim s_filtro As String = ""
                 For i As Integer = 0 To s_texto.Split("|").Length - 1
-                    If i > 0 Then
-                        SQL &= " OR"
-                    Else
-                        SQL &= " AND"
-                    End If
-
                     If s_texto.Split("|")(i).Trim.Length <> 0 Then
-                        SQL &= " m.Produto LIKE ?"
+                        If s_filtro.Length > 0 Then
+                            s_filtro &= " OR"
+                        End If
+                        s_filtro &= " m.Produto LIKE ?"
                         ' The index gives each parameter a distinct name, although OLE DB still
                         ' matches them by position.
                         CmdRef.Parameters.AddWithValue("@Produto" & i, "%" & s_texto.Split("|")(i).Trim & "%")
                     End If
                 Next
+                If s_filtro.Length > 0 Then SQL &= " AND (" & s_filtro & " )"
             End If
 
             SQL += " ORDER BY m.Protocolo, m.VigenciaInicio"
@@ -280,6 +280,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             MsgBox("Favor Selecionar uma UF.", vbInformation, "MENSAGEM")
             Exit Sub
         End If
+        If Me.dtgProtocolos.CurrentRow Is Nothing Then Exit Sub
         ' The columns are removed so the grid rebuilds them from the new result.
         DataGridView3.Columns.Clear()
         DataGridView3.DataSource = Nothing
@@ -297,11 +298,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         ' cmd is shared with other handlers, so its leftover parameters must go before the new
         ' ones are added in marker order.
         cmd.Parameters.Clear()
-        SQL += " WHERE Protocolo LIKE ?"
-        ' The key comes from the current row of dtgProtocolos. Protocolo is matched with wildcards
-        ' on both sides, so any protocol containing that text qualifies, while VigenciaInicio and
+        SQL += " WHERE Protocolo = ?"
+        ' The key comes from the current row of dtgProtocolos. Protocolo, VigenciaInicio and
         ' TipoAcordo must match exactly.
-        cmd.Parameters.AddWithValue("@Protocolo", "%" & Me.dtgProtocolos.CurrentRow.Cells("Protocolo").Value.ToString & "%")
+        cmd.Parameters.AddWithValue("@Protocolo", Me.dtgProtocolos.CurrentRow.Cells("Protocolo").Value.ToString)
         SQL += " AND VigenciaInicio =" & Funcoes.SQLDate(dtgProtocolos.CurrentRow.Cells("VigenciaInicio").Value.ToString, "S", "DATE")
         SQL += " AND TipoAcordo = ?"
         cmd.Parameters.AddWithValue("@TipoAcordo", dtgProtocolos.CurrentRow.Cells("TipoAcordo").Value.ToString)

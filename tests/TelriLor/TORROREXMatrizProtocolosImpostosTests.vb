@@ -40,4 +40,16 @@ Public Class TORROREXMatrizProtocolosImpostosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FiltroUFsDoAcordo_SemProtocolo_GuardaAGrid()
+        Dim Tela = TelaComUmaUF()
+        Try
+            Membro(Of ComboBox)(Tela, "cmbUFOrigemUF").Text = "SP"
+            Clica(Tela, "Button1")
+            Assert.Equal(1, Membro(Of DataGridView)(Tela, "DataGridView3").ColumnCount)
+        Finally
+            Tela.Dispose()
+        End Try
+    End Sub
+
 End Class
