@@ -213,11 +213,11 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
     Private Sub limpaCampos()
         txtProtocolo.Text = ""
         txtLeiICMSOpeInterEstProtoc.Text = ""
-        txtLinkWeb.Text = ""
-        ' Setting the start date after the link is cleared can fire the link rebuild, which leaves
-        ' a link built from the empty code. Assigning Now() to Text goes through a string and is
+        ' Setting the start date can fire the link rebuild, so the link is cleared after it.
+        ' Assigning Now() to Text goes through a string and is
         ' parsed back in the current culture.
         txtVigenciaInicio.Text = Now()
+        txtLinkWeb.Text = ""
         ' The default final date is a day-first string, so it parses as intended only under a
         ' culture that reads day before month.
         txtVigenciaFinal.Text = "31/12/2050"
@@ -262,13 +262,13 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             Exit Function
         End If
 
-        ' The duplicate check runs only for new entries ("I"), and it queries the per-state table
-        ' EFDMatrizProtocolosUF. Edits ("A") skip it.
+        ' The duplicate check runs only for new entries ("I"), and it queries the main table
+        ' EFDMatrizProtocolos. Edits ("A") skip it.
         If IncUpd = "I" Then
             If DB.State = ConnectionState.Closed Then DB.Open()
 
             SQL = " SELECT 1 "
-            SQL = SQL & " FROM EFDMatrizProtocolosUF "
+            SQL = SQL & " FROM EFDMatrizProtocolos "
             SQL += " WHERE Protocolo = " & Funcoes.aspas(txtProtocolo.Text)
 
             cmd.CommandText = SQL
