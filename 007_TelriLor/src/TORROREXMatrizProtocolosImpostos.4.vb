@@ -51,22 +51,26 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                 cmd.ExecuteNonQuery()
                 'PRODUTOS
                 cmd.Parameters.Clear()
-                ' Products are matched on Protocolo and VigenciaInicio only, so rows of every
-                ' TipoAcordo for that pair are removed.
+                ' Products are matched on Protocolo, VigenciaInicio and TipoAcordo, so only rows
+                ' of this row's TipoAcordo are removed.
                 SQL = "DELETE FROM EFDMatrizProtocolosProdutos"
                 SQL += " WHERE Protocolo = ?"
                 SQL += " AND   VigenciaInicio  =" & Funcoes.SQLDate(DataGridView1.SelectedRows.Item(Linha).Cells("VigenciaInicio").Value.ToString.Trim, "S", "DATE")
+                SQL += " AND   TipoAcordo = ?"
                 cmd.Parameters.AddWithValue("Protocolo", DataGridView1.SelectedRows.Item(Linha).Cells("Protocolo").Value.ToString.Trim)
+                cmd.Parameters.AddWithValue("TipoAcordo", DataGridView1.SelectedRows.Item(Linha).Cells("TipoAcordo").Value.ToString.Trim)
                 cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
                 'UFs
                 cmd.Parameters.Clear()
-                ' Matched without TipoAcordo too, while the check above only looked for UF rows
+                ' Matched with TipoAcordo too, the same way the check above looked for UF rows
                 ' with this row's TipoAcordo.
                 SQL = "DELETE FROM EFDMatrizProtocolosUF"
                 SQL += " WHERE Protocolo = ?"
                 SQL += " AND   VigenciaInicio  =" & Funcoes.SQLDate(DataGridView1.SelectedRows.Item(Linha).Cells("VigenciaInicio").Value.ToString.Trim, "S", "DATE")
+                SQL += " AND   TipoAcordo = ?"
                 cmd.Parameters.AddWithValue("Protocolo", DataGridView1.SelectedRows.Item(Linha).Cells("Protocolo").Value.ToString.Trim)
+                cmd.Parameters.AddWithValue("TipoAcordo", DataGridView1.SelectedRows.Item(Linha).Cells("TipoAcordo").Value.ToString.Trim)
                 cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
                 'PRODUTOS das UFs
@@ -175,11 +179,14 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             ElseIf IncUpd = "R" Then
 
                 'RENOVAR
-                For Linha = 0 To DataGridView1.ColumnCount - 1
+                For Linha = 0 To DataGridView1.RowCount - 1
                     SQL = " DELETE FROM EFDMatrizProtocolos"
                     SQL += " WHERE Protocolo =" & Funcoes.aspas(DataGridView1.Rows(Linha).Cells("Protocolo").Value.ToString.Trim)
                     SQL += " AND VigenciaInicio =" & Funcoes.SQLDate(DataGridView1.Rows(Linha).Cells("VigenciaInicio").Value.ToString.Trim, "S", "SMALLDATETIME")
                     SQL += " AND TipoAcordo =" & Funcoes.aspas(DataGridView1.Rows(Linha).Cells("TipoAcordo").Value.ToString.Trim)
+                    cmd.Parameters.Clear()
+                    cmd.CommandText = SQL
+                    cmd.ExecuteNonQuery()
                     cmd.Parameters.Clear()
                     SQL = "Insert EFDMatrizProtocolos ("
                     SQL += "Protocolo,"
