@@ -28,6 +28,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             If Acao = "M" Then
 
                 Dim Linha As Integer
+                Dim Transacao As OleDbTransaction = Nothing
 
                 Try
 
@@ -38,6 +39,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                         Exit Sub
 
                     End If
+
+                    Transacao = DB.BeginTransaction()
+                    cmd.Transaction = Transacao
 
                     For Linha = 0 To DataGridView3.Rows.Count - 1
 
@@ -76,14 +80,18 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
                     Next
 
+                    Transacao.Commit()
+
                 Catch ex As OleDbException
+                    If Transacao IsNot Nothing Then Transacao.Rollback()
                     MsgBox("Mensagem do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
                     Exit Sub
                 Catch ex As Exception
+                    If Transacao IsNot Nothing Then Transacao.Rollback()
                     MsgBox("Mensagem: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
                     Exit Sub
                 Finally
-
+                    cmd.Transaction = Nothing
                 End Try
 
                 btnSalvarExp.Enabled = False
@@ -110,7 +118,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
             ElseIf Acao = "N" Then
 
-                If txtProtocolo.Text.Length < 0 Then
+                If txtProtocoloUF.Text.Trim = "" Then
                     MsgBox("Favor Selecionar um Protocolo", MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
@@ -247,8 +255,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                     SQL &= " WHERE Protocolo = " & Funcoes.aspas(txtProtocoloUF.Text.Trim)
                     SQL &= " AND VigenciaInicio = " & Funcoes.SQLDate(txtVigenciaInicioProtocoloUF.Text.Trim, "S", "SMALLDATETIME")
                     SQL &= " AND TipoAcordo = " & Funcoes.aspas(cmbTipoAcordoUF.Text.Trim)
-                    SQL &= " AND UFOrigem = " & Funcoes.aspas(DataGridView3.Rows(Linha).Cells("UFOrigem").Value.ToString.Trim)
-                    SQL &= " AND UFDestino = " & Funcoes.aspas(DataGridView3.Rows(Linha).Cells("UFDestino").Value.ToString.Trim)
+                    SQL &= " AND UFOrigem = " & Funcoes.aspas(DataGridView5.Rows(Linha).Cells("UFOrigem").Value.ToString.Trim)
+                    SQL &= " AND UFDestino = " & Funcoes.aspas(DataGridView5.Rows(Linha).Cells("UFDestino").Value.ToString.Trim)
 
                     cmd.CommandText = SQL
                     cmd.ExecuteNonQuery()

@@ -7,12 +7,15 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
             If DB.State = ConnectionState.Closed Then DB.Open()
 
             If Acao = "M" Then
+                Dim Transacao As OleDbTransaction = Nothing
                 Try
                     If txtProtocoloUF.Text = "" Then
                         MsgBox("Favor Selecionar um Protocolo.", vbCritical)
                         Exit Sub
                     End If
 
+                    Transacao = DB.BeginTransaction()
+                    cmd.Transaction = Transacao
                     For x = 0 To DataGridView3.Rows.Count - 1
                         DataGridView3.FirstDisplayedScrollingRowIndex = x
                         Application.DoEvents()
@@ -49,14 +52,17 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
                         cmd.CommandText = SQL
                         cmd.ExecuteNonQuery()
                     Next
+                    Transacao.Commit()
                 Catch ex As OleDbException
+                    If Transacao IsNot Nothing Then Transacao.Rollback()
                     MsgBox("Mensagem do Banco de Dados: " & ex.Message, vbCritical, "MENSAGEM DE ERRO")
                     Exit Sub
                 Catch ex As Exception
+                    If Transacao IsNot Nothing Then Transacao.Rollback()
                     MsgBox("Mensagem: " & ex.Message, vbCritical, "MENSAGEM DE ERRO")
                     Exit Sub
                 Finally
-
+                    cmd.Transaction = Nothing
                 End Try
                 btnSalvarExp.Enabled = False
                 btnRefreshExp.Enabled = True
