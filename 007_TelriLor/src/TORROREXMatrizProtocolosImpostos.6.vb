@@ -101,6 +101,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
             If RS.Read Then
                 MsgBox("Vigência informada entra em conflito com Vigência ja cadastrada!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+                RS.Close()
+                If DB.State = ConnectionState.Open Then DB.Close()
                 Exit Function
             End If
             RS.Close()
@@ -403,7 +405,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
     End Sub
 
     Private Sub DataGridView4_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.RowEnter
-        If e.RowIndex <= 0 Then
+        If e.RowIndex < 0 Then
             Exit Sub
         End If
 

@@ -1,11 +1,15 @@
 ''' <summary>
 ''' The protocols and taxes screen (without its database): the two UF filters of an agreement when
-''' the protocol grid has no current row.
+''' the protocol grid has no current row, the product dates of the referentials grid and the Enter
+''' key in the UF products search box.
 ''' </summary>
 Public Class TORROREXMatrizProtocolosImpostosTests
 
     Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Return CType(Tela.GetType.GetProperty(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(Tela), T)
+        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim Propriedade = Tela.GetType.GetProperty(Nome, Campos)
+        If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
+        Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
     End Function
 
     ''' <summary>
@@ -48,6 +52,44 @@ Public Class TORROREXMatrizProtocolosImpostosTests
             Clica(Tela, "Button1")
             Assert.Equal(1, Membro(Of DataGridView)(Tela, "DataGridView3").ColumnCount)
         Finally
+            Tela.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
+    ''' screen's own InitializeComponent alone, and gives it its Funcoes.
+    ''' </summary>
+    Private Shared Function TelaSemConexao() As TelriLor.TORROREXMatrizProtocolosImpostos
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.TORROREXMatrizProtocolosImpostos)), TelriLor.TORROREXMatrizProtocolosImpostos)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(TelriLor.TORROREXMatrizProtocolosImpostos).GetMethod("InitializeComponent", Campos).Invoke(Tela, Nothing)
+        GetType(TelriLor.TORROREXMatrizProtocolosImpostos).GetField("Funcoes", Campos).SetValue(Tela, New TORROREXFuncoes.TORROREXMonitorFuncoes)
+        Return Tela
+    End Function
+
+    <Fact>
+    Public Sub Referenciais_VoltarAoPrimeiroProduto_TrazAsVigenciasDele()
+        Dim Tela = TelaSemConexao()
+        Try
+            Dim Produtos As New DataTable
+            For Each Coluna As String In New String() {"Produto", "VigenciaInicioProduto", "VigenciaFinalProduto"}
+                Produtos.Columns.Add(Coluna)
+            Next
+            Produtos.Rows.Add("22021000", "01/03/2024", "30/06/2024")
+            Produtos.Rows.Add("22030000", "01/01/2024", "31/12/2024")
+            Dim Grid As DataGridView = Membro(Of DataGridView)(Tela, "DataGridView4")
+            Grid.BindingContext = New BindingContext()
+            Grid.AllowUserToAddRows = False
+            Grid.DataSource = Produtos
+            Grid.CurrentCell = Grid.Rows(1).Cells(0)
+            Grid.CurrentCell = Grid.Rows(0).Cells(0)
+
+            Assert.Equal(#3/1/2024#, Membro(Of DateTimePicker)(Tela, "txtVigenciaInicioRef").Value.Date)
+            Assert.Equal(#6/30/2024#, Membro(Of DateTimePicker)(Tela, "txtVigenciaFinalRef").Value.Date)
+        Finally
+            Tela.Close()
             Tela.Dispose()
         End Try
     End Sub
