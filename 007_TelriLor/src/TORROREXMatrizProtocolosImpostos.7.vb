@@ -10,12 +10,12 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             If dtgProtocolosProdutos.SelectedRows.Count = 0 Then
                 MsgBox("Favor Selecionar um Produto.", MsgBoxStyle.Critical, "MENSAGEM DE ERRO.")
                 ' Only preselects a row. The user still has to press save again.
-                dtgProtocolosProdutos.Rows(0).Selected = True
+                If dtgProtocolosProdutos.Rows.Count > 0 Then dtgProtocolosProdutos.Rows(0).Selected = True
                 Exit Sub
             End If
             If dtgProtocolosUF.SelectedRows.Count = 0 Then
                 MsgBox("Favor Selecionar uma UF.", MsgBoxStyle.Critical, "MENSAGEM DE ERRO.")
-                dtgProtocolosUF.Rows(0).Selected = True
+                If dtgProtocolosUF.Rows.Count > 0 Then dtgProtocolosUF.Rows(0).Selected = True
                 Exit Sub
             End If
             If DB.State = ConnectionState.Closed Then DB.Open()
