@@ -10,6 +10,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
     Private Sub txtPesquisarProdutoDatagridView8_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPesquisarProdutoDatagridView8.KeyPress
         ' Asc 13 is the Enter key, so the search runs only when the user confirms.
         If Asc(e.KeyChar) = 13 Then
+            If Me.dtgProtocolosUF.SelectedRows.Count = 0 Then
+                MsgBox("Favor Fazer uma Seleção no Grid UFs.", MsgBoxStyle.Information, "MENSAGEM")
+                Exit Sub
+            End If
             Me.DataGridView8.Columns.Clear()
             Me.DataGridView8.DataSource = Nothing
 
@@ -120,20 +124,20 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
     Private Sub btnPesquisarUfs_Click(sender As Object, e As EventArgs) Handles btnPesquisarUfs.Click
 
-        ' The guard checks this grid's row count, while the query below filters on the current row
-        ' of dtgProtocolosAss.
-        If Me.dtgProtocolosUF.RowCount = 0 Then
+        ' The guard checks the row count of dtgProtocolosAss, whose current row the query below
+        ' filters on.
+        If Me.dtgProtocolosAss.Rows.Count = 0 Then
             MsgBox("Favor Selecionar um Protocolo.", MsgBoxStyle.Information, "MENSAGEM")
             Me.txtPesquisaProtocoloAss.Focus()
 
         Else
             If Me.txtPesquisarUFs.Text = "" Then
                 MsgBox("Favor Digitar uma UF Para Pesquisa.", MsgBoxStyle.Information, "MENSAGEM")
-                Me.txtPesquisaProduto.Focus()
+                Me.txtPesquisarUFs.Focus()
             Else
 
-                ' The grid is emptied before querying. If the search returns no rows, the guard
-                ' above refuses further UF searches until the grid is filled again.
+                ' The grid is emptied before querying. An empty result does not block later UF
+                ' searches.
                 Me.dtgProtocolosUF.Columns.Clear()
                 Me.dtgProtocolosUF.DataSource = Nothing
 
@@ -177,15 +181,15 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
     Private Sub btnPesquisarProdutoDatagridview1_Click(sender As Object, e As EventArgs) Handles btnPesquisarProdutoDatagridview1.Click
 
-        ' This grid is cleared before each search. After a search with no result, this guard stops
-        ' further searches until the grid is filled again.
-        If Me.DataGridView8.RowCount = 0 Then
+        ' This grid is cleared before each search. The guard checks the UF grid, whose current row
+        ' supplies the UF pair for the query.
+        If Me.dtgProtocolosUF.CurrentRow Is Nothing Then
             MsgBox("Favor Fazer uma Seleção no Grid UFs.", MsgBoxStyle.Information, "MENSAGEM")
 
         Else
             If Me.txtPesquisarProdutoDatagridView8.Text = "" Then
                 MsgBox("Favor Digitar um Referencial Para Pesquisa.", MsgBoxStyle.Information, "MENSAGEM")
-                Me.txtPesquisaProduto.Focus()
+                Me.txtPesquisarProdutoDatagridView8.Focus()
             Else
 
                 Me.DataGridView8.Columns.Clear()

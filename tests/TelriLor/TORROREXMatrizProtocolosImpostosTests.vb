@@ -94,4 +94,19 @@ Public Class TORROREXMatrizProtocolosImpostosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PesquisaProdutosDaUF_EnterSemUFSelecionada_Avisa()
+        Dim Tela = TelaSemConexao()
+        Try
+            Dim Caixa As TextBox = Membro(Of TextBox)(Tela, "txtPesquisarProdutoDatagridView8")
+            Using Respostas As New RespostasMensagens(DialogResult.OK)
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caixa, New Object() {New KeyPressEventArgs(ChrW(13))})
+                Assert.Contains("Seleção no Grid UFs", String.Join("|", Respostas.Mensagens))
+            End Using
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+        End Try
+    End Sub
+
 End Class
