@@ -4,6 +4,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
     Private Sub btnPesquisa_RefxProduto_Click(sender As System.Object, e As System.EventArgs) Handles btnPesquisa_RefxProduto.Click
         dtgRefxProtocolo.Columns.Clear()
+        If txtPesquisaProtocoloRef_Protocolo.Text = "" Then Exit Sub
         If (DB.State = ConnectionState.Closed) Then DB.Open()
         ' "<multiplos>" is set only by the import handler, after the spreadsheet grid has rows.
         ' Its first column holds the agreements.
@@ -163,6 +164,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
         Dim ds As New DataSet
         Dim da As New OleDbDataAdapter
+        Try
         ' 0 removes the command timeout.
         cmd.CommandTimeout = 0
         cmd.CommandText = SQL
@@ -182,6 +184,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
         AtivarColunasGrid_RefxProtocolo(dtgRefxProtocolo)
 
+        Finally
         ' #p exists only in this mode, so it is dropped only here.
         If txtPesquisaProtocoloRef_Protocolo.Text = "<multiplos>" Then
             SQL = "drop table #p "
@@ -190,6 +193,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
         End If
 
         If (DB.State = ConnectionState.Open) Then DB.Close()
+        End Try
 
     End Sub
 
