@@ -195,9 +195,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
                     SQL &= Funcoes.aspas(DataGridView3.Rows(Linha).Cells("UFDestino").Value.ToString.Trim) & ","
                     SQL &= Funcoes.SQLDate(DataGridView3.Rows(Linha).Cells("VigenciaInicioUF").Value.ToString.Trim, "S", "SMALLDATETIME") & ","
                     SQL &= Funcoes.SQLDate(DataGridView3.Rows(Linha).Cells("VigenciaFinalUF").Value.ToString.Trim, "S", "SMALLDATETIME") & ","
-                    SQL &= Funcoes.aspas(IIf(chkInd.Checked = True, "S", "N")) & ","
-                    SQL &= Funcoes.aspas(IIf(chkAtc.Checked = True, "S", "N")) & ","
-                    SQL &= Funcoes.aspas(IIf(chkVar.Checked = True, "S", "N")) & ","
+                    SQL &= Funcoes.aspas(DataGridView3.Rows(Linha).Cells("Ind").Value.ToString.Trim) & ","
+                    SQL &= Funcoes.aspas(DataGridView3.Rows(Linha).Cells("Atc").Value.ToString.Trim) & ","
+                    SQL &= Funcoes.aspas(DataGridView3.Rows(Linha).Cells("Var").Value.ToString.Trim) & ","
                     SQL &= Funcoes.aspas(DataGridView3.Rows(Linha).Cells("TipoAcordo").Value.ToString.Trim)
                     SQL &= " ) "
 

@@ -82,7 +82,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
                 cmbUFDestino.SelectedIndex = cmbUFDestino.FindString("")
 
             ElseIf Acao = "N" Then
-                If txtProtocolo.Text.Length < 0 Then
+                If txtProtocoloUF.Text.Trim.Length = 0 Then
                     MsgBox("Favor Selecionar um Protocolo", vbExclamation, )
                     Exit Sub
                 End If
@@ -160,9 +160,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
                     SQL = SQL + Funcoes.aspas(DataGridView3.Rows(x).Cells("UFDestino").Value.ToString.Trim) & ","
                     SQL = SQL + Funcoes.SQLDate(DataGridView3.Rows(x).Cells("VigenciaInicioUF").Value.ToString.Trim, "S", "SMALLDATETIME") & ","
                     SQL = SQL + Funcoes.SQLDate(DataGridView3.Rows(x).Cells("VigenciaFinalUF").Value.ToString.Trim, "S", "SMALLDATETIME") & ","
-                    SQL = SQL + Funcoes.aspas(IIf(chkInd.Checked = True, "S", "N")) & ","
-                    SQL = SQL + Funcoes.aspas(IIf(chkAtc.Checked = True, "S", "N")) & ","
-                    SQL = SQL + Funcoes.aspas(IIf(chkVar.Checked = True, "S", "N")) & ","
+                    SQL = SQL + Funcoes.aspas(DataGridView3.Rows(x).Cells("Ind").Value.ToString.Trim) & ","
+                    SQL = SQL + Funcoes.aspas(DataGridView3.Rows(x).Cells("Atc").Value.ToString.Trim) & ","
+                    SQL = SQL + Funcoes.aspas(DataGridView3.Rows(x).Cells("Var").Value.ToString.Trim) & ","
                     SQL = SQL + Funcoes.aspas(DataGridView3.Rows(x).Cells("TipoAcordo").Value.ToString.Trim) & ","
                     SQL = SQL + Funcoes.aspas(My.Settings.UsuarioLogin) & ","
                     SQL = SQL & "Getdate()"
@@ -204,8 +204,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
                         SQL = SQL + " WHERE Protocolo = " + Funcoes.aspas(txtProtocoloUF.Text.Trim)
                         SQL = SQL + " AND VigenciaInicio = " + Funcoes.SQLDate(txtVigenciaInicio.Text.Trim, "S", "SMALLDATETIME")
                         SQL = SQL + " AND TipoAcordo = " + Funcoes.aspas(cmbTipoAcordoUF.Text.Trim)
-                        SQL = SQL + " AND UFOrigem = " + Funcoes.aspas(DataGridView3.Rows(x).Cells("UFOrigem").Value.ToString.Trim)
-                        SQL = SQL + " AND UFDestino = " + Funcoes.aspas(DataGridView3.Rows(x).Cells("UFDestino").Value.ToString.Trim)
+                        SQL = SQL + " AND UFOrigem = " + Funcoes.aspas(DataGridView5.Rows(x).Cells("UFOrigem").Value.ToString.Trim)
+                        SQL = SQL + " AND UFDestino = " + Funcoes.aspas(DataGridView5.Rows(x).Cells("UFDestino").Value.ToString.Trim)
                         cmd.CommandText = SQL
                         cmd.ExecuteNonQuery()
                     Next
