@@ -83,6 +83,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
             RS = cmd.ExecuteReader
             If RS.Read Then
                 MsgBox("Vigência informada entra em conflito com Vigência ja cadastrada!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
+                RS.Close()
+                DB.Close()
                 Exit Function
             End If
             RS.Close()
@@ -375,7 +377,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
     End Sub
     Private Sub DataGridView4_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView4.RowEnter
 
-        If e.RowIndex <= 0 Then
+        If e.RowIndex < 0 Then
             Exit Sub
         End If
 

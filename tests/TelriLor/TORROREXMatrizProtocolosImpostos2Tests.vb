@@ -1,0 +1,51 @@
+''' <summary>
+''' The protocols screen (TORROREXMatrizProtocolosImpostos2, without its database): entering the
+''' first product row.
+''' </summary>
+Public Class TORROREXMatrizProtocolosImpostos2Tests
+
+    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
+        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        Dim Propriedade = Tela.GetType.GetProperty(Nome, Campos)
+        If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
+        Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
+    End Function
+
+    ''' <summary>
+    ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
+    ''' screen's own InitializeComponent alone, so the controls and their Handles are the program's.
+    ''' </summary>
+    Private Shared Function TelaSemConexao() As TelriLor.TORROREXMatrizProtocolosImpostos2
+        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.TORROREXMatrizProtocolosImpostos2)), TelriLor.TORROREXMatrizProtocolosImpostos2)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
+        GetType(TelriLor.TORROREXMatrizProtocolosImpostos2).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Return Tela
+    End Function
+
+    <Fact>
+    Public Sub EntrarNaPrimeiraLinhaDeProduto_CarregaAsVigenciasDela()
+        Dim Tela = TelaSemConexao()
+        Try
+            Dim Produtos As New DataTable
+            Produtos.Columns.Add("Produto")
+            Produtos.Columns.Add("VigenciaInicioProduto")
+            Produtos.Columns.Add("VigenciaFinalProduto")
+            Produtos.Rows.Add("22021000", #2/1/2024#.ToShortDateString, #12/31/2024#.ToShortDateString)
+            Produtos.Rows.Add("22030000", #3/1/2025#.ToShortDateString, #12/31/2025#.ToShortDateString)
+            Dim Grid As DataGridView = Membro(Of DataGridView)(Tela, "DataGridView4")
+            Grid.BindingContext = New BindingContext()
+            Grid.AllowUserToAddRows = False
+            Grid.DataSource = Produtos
+
+            Grid.CurrentCell = Grid.Rows(1).Cells(0)
+            Grid.CurrentCell = Grid.Rows(0).Cells(0)
+
+            Assert.Equal(#2/1/2024#, Membro(Of DateTimePicker)(Tela, "txtVigenciaInicioRef").Value.Date)
+            Assert.Equal(#12/31/2024#, Membro(Of DateTimePicker)(Tela, "txtVigenciaFinalRef").Value.Date)
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+        End Try
+    End Sub
+
+End Class
