@@ -21,11 +21,11 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
             'VERIFICANDO SE O USUÁRIO SELECIONOU UM DOS CAMPOS
             If dtgProtocolosProdutos.SelectedRows.Count = 0 Then
                 MsgBox("Favor Selecionar um Produto.", vbCritical, "MENSAGEM DE ERRO.")
-                dtgProtocolosProdutos.Rows(0).Selected = True
+                If dtgProtocolosProdutos.Rows.Count > 0 Then dtgProtocolosProdutos.Rows(0).Selected = True
                 Exit Sub
             ElseIf dtgProtocolosUF.SelectedRows.Count = 0 Then
                 MsgBox("Favor Selecionar uma UF.", vbCritical, "MENSAGEM DE ERRO.")
-                dtgProtocolosUF.Rows(0).Selected = True
+                If dtgProtocolosUF.Rows.Count > 0 Then dtgProtocolosUF.Rows(0).Selected = True
                 Exit Sub
             End If
 
