@@ -223,6 +223,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         Dim oDv       As DataView
         ' Only Enter runs the search. Other keys are left to the text box as usual.
         If e.KeyChar = Chr(13) Then
+            If dtgProtocolosAss.CurrentRow Is Nothing Then Exit Sub
             ' Columns are cleared so the new source builds them again before
             ' FormataDataGridViewAss formats them.
             dtgProtocolosProdutos.Columns.Clear()
@@ -271,6 +272,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         Dim oDr       As OleDbDataAdapter
         Dim oDv       As DataView
         If e.KeyChar = Chr(13) Then
+            If dtgProtocolosAss.CurrentRow Is Nothing Then Exit Sub
             dtgProtocolosUF.Columns.Clear()
             dtgProtocolosUF.DataSource = Nothing
             SQL = " SELECT Protocolo,"

@@ -204,6 +204,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
         'AQUI VAI SER UM FILTRO PARA PESQUISA NA TABELA 
 
         If e.KeyChar = Chr(13) Then
+            If dtgProtocolosAss.CurrentRow Is Nothing Then Exit Sub
 
             dtgProtocolosProdutos.Columns.Clear()
             dtgProtocolosProdutos.DataSource = Nothing
@@ -241,6 +242,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
     Private Sub txtPesquisarUFs_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtPesquisarUFs.KeyPress
         If e.KeyChar = Chr(13) Then
+            If dtgProtocolosAss.CurrentRow Is Nothing Then Exit Sub
 
             dtgProtocolosUF.Columns.Clear()
             dtgProtocolosUF.DataSource = Nothing

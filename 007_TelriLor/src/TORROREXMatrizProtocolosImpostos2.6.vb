@@ -9,6 +9,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
     ''' </summary>
     Private Sub txtPesquisarProdutoDatagridView8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPesquisarProdutoDatagridView8.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
+            If dtgProtocolosUF.SelectedRows.Count = 0 Then Exit Sub
 
             ' Clearing columns and the source before rebinding lets the grid generate its columns
             ' again from the new result. The Columns("...") lookups below then find them.
@@ -112,8 +113,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
     Private Sub btnPesquisarUfs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPesquisarUfs.Click
         ' The filter values below are read from dtgProtocolosAss.CurrentRow, so that grid must
-        ' also have a current row.
-        If dtgProtocolosUF.RowCount = 0 Then
+        ' have a current row.
+        If dtgProtocolosAss.CurrentRow Is Nothing Then
             MsgBox("Favor Selecionar um Protocolo.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
             txtPesquisaProtocoloAss.Focus()
             Exit Sub
@@ -122,7 +123,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
         'SE O CAMPO DE PESQUISA ESTIVER EM BRANCO
         If txtPesquisarUFs.Text = "" Then
             MsgBox("Favor Digitar uma UF Para Pesquisa.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            txtPesquisaProduto.Focus()
+            txtPesquisarUFs.Focus()
             Exit Sub
         End If
 
@@ -170,8 +171,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
     Private Sub btnPesquisarProdutoDatagridview1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPesquisarProdutoDatagridview1.Click
 
-        ' Needs earlier rows here, since this grid is cleared and refilled only from them.
-        If DataGridView8.RowCount = 0 Then
+        ' Needs a current row in the UF grid, since the filters below are read from it.
+        If dtgProtocolosUF.CurrentRow Is Nothing Then
             MsgBox("Favor Fazer uma Seleção no Grid UFs.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
             Exit Sub
         End If
@@ -179,7 +180,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
         'SE O CAMPO DE PESQUISA ESTIVER EM BRANCO
         If txtPesquisarProdutoDatagridView8.Text = "" Then
             MsgBox("Favor Digitar um Referencial Para Pesquisa.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM")
-            txtPesquisaProduto.Focus()
+            txtPesquisarProdutoDatagridView8.Focus()
             Exit Sub
         End If
 

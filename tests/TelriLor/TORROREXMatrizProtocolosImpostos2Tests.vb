@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The protocols screen (TORROREXMatrizProtocolosImpostos2, without its database): entering the
-''' first product row.
+''' first product row and pressing Enter in the referential search before any UF is listed.
 ''' </summary>
 Public Class TORROREXMatrizProtocolosImpostos2Tests
 
@@ -42,6 +42,20 @@ Public Class TORROREXMatrizProtocolosImpostos2Tests
 
             Assert.Equal(#2/1/2024#, Membro(Of DateTimePicker)(Tela, "txtVigenciaInicioRef").Value.Date)
             Assert.Equal(#12/31/2024#, Membro(Of DateTimePicker)(Tela, "txtVigenciaFinalRef").Value.Date)
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EnterNaPesquisaDeReferencialSemUFListada_NaoFalha()
+        Dim Tela = TelaSemConexao()
+        Try
+            Dim Caixa As TextBox = Membro(Of TextBox)(Tela, "txtPesquisarProdutoDatagridView8")
+            Caixa.Text = "2202"
+            Dim Erro = Record.Exception(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caixa, New Object() {New KeyPressEventArgs(ChrW(13))}))
+            Assert.Null(Erro)
         Finally
             Tela.Close()
             Tela.Dispose()
