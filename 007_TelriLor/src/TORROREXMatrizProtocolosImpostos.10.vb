@@ -18,6 +18,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
     Private Sub btnSalvarExp_Click(sender As System.Object, e As System.EventArgs) Handles btnSalvarExp.Click
         Try
+            btnSalvarExp.Enabled = False
+            DataGridView5.Enabled = False
             If DB.State = ConnectionState.Closed Then DB.Open()
             cmd.CommandText = "BEGIN TRANSACTION"
             cmd.ExecuteNonQuery()
@@ -178,6 +180,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             MsgBox("Mensagem: " & excecao.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
         Finally
+            btnSalvarExp.Enabled = True
+            DataGridView5.Enabled = True
             If DB.State = ConnectionState.Open Then
                 cmd.CommandText = "IF @@TRANCOUNT > 0 ROLLBACK TRANSACTION"
                 cmd.ExecuteNonQuery()

@@ -20,6 +20,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
     Private Sub btnSalvarUF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvarUF.Click
 
         Try
+            btnSalvarUF.Enabled = False
+            DataGridView3.Enabled = False
             If MsgBox("Deseja Salvar?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = vbNo Then Exit Sub
 
             If DB.State = ConnectionState.Closed Then DB.Open()
@@ -278,6 +280,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
         Finally
             If DB.State = ConnectionState.Open Then DB.Close()
+            btnSalvarUF.Enabled = True
+            DataGridView3.Enabled = True
         End Try
 
 

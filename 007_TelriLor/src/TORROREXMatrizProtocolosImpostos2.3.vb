@@ -4,6 +4,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
     Private Sub btnSalvarUF_Click(sender As System.Object, e As System.EventArgs) Handles btnSalvarUF.Click
         Try
+            btnSalvarUF.Enabled = False
+            DataGridView3.Enabled = False
             If DB.State = ConnectionState.Closed Then DB.Open()
 
             If Acao = "M" Then
@@ -217,6 +219,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
             MsgBox(ex.Message, vbCritical, "MENSAGEM DE ERRO")
         Finally
             If DB.State = ConnectionState.Open Then DB.Close()
+            btnSalvarUF.Enabled = True
+            DataGridView3.Enabled = True
         End Try
     End Sub
 End Class

@@ -8,7 +8,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
     ''' Acao. Each row runs as its own statement, so rows saved before a failure stay saved.
     ''' </summary>
     Private Sub btnSalvarExp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSalvarExp.Click
+        Dim trans As OleDbTransaction = Nothing
         Try
+            btnSalvarExp.Enabled = False
+            DataGridView5.Enabled = False
 
             If DB.State = ConnectionState.Closed Then
                 DB.Open()
@@ -47,6 +50,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
                     SQL += " AND VigenciaInicioUF = " & Funcoes.SQLDate(DataGridView5.Rows(i).Cells("VigenciaInicioUF").Value.ToString, "S", "SMALLDATETIME")
                     SQL += " AND TipoAcordo = " & Funcoes.aspas(DataGridView5.Rows(i).Cells("TipoAcordo").Value.ToString)
 
+                    trans = DB.BeginTransaction()
+                    cmd.Transaction = trans
                     cmd.CommandText = SQL
                     cmd.ExecuteNonQuery()
 
@@ -183,6 +188,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
                     cmd.CommandText = SQL
                     cmd.ExecuteNonQuery()
+                    trans.Commit()
+                    cmd.Transaction = Nothing
+                    trans = Nothing
                     ' This public flag is only ever set to True here. It stays True after a later
                     ' row fails, so a caller reading it knows at least one row was written.
                     SalvouDadosProtocolosAcessandoPelaSefaz = True
@@ -289,9 +297,15 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
         Finally
             ' The connection is opened at the start of each click and always closed here, on
             ' success or on error.
+            If trans IsNot Nothing Then
+                trans.Rollback()
+                cmd.Transaction = Nothing
+            End If
             If DB.State = ConnectionState.Open Then
                 DB.Close()
             End If
+            btnSalvarExp.Enabled = True
+            DataGridView5.Enabled = True
         End Try
 
         ' The refresh runs only when every row went through, so the grid reloads what the database
