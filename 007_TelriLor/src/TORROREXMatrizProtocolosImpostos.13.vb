@@ -69,7 +69,7 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
     Private Sub btnExluirPesqRef_Click(sender As Object, e As EventArgs) Handles btnExluirPesqRef.Click
         Try
-            If dtgRefxProtocolo.Rows.Count = 0 Then
+            If dtgRefxProtocolo.SelectedRows.Count = 0 Then
                 If MsgBox("Nenhuma linha selecionada para Exclusão!", MsgBoxStyle.Information, "MENSAGEM") Then
                     Exit Sub
                 End If

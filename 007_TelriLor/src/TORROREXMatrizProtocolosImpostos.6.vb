@@ -123,8 +123,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
 
         Try
             'VALIDAÇÕES
-            If DataGridView3.Rows.Count = 0 Then
-                ' MsgBox with OkOnly returns Ok, which converts to True, so an empty grid always
+            If DataGridView3.SelectedRows.Count = 0 Then
+                ' MsgBox with OkOnly returns Ok, which converts to True, so no selected row always
                 ' ends the sub here.
                 If MsgBox("Nenhuma linha selecionada para Exclusão!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM") Then Exit Sub
             End If

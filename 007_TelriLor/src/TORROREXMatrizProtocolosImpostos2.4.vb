@@ -104,9 +104,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
 
         Try
 
-            If DataGridView3.Rows.Count = 0 Then
+            If DataGridView3.SelectedRows.Count = 0 Then
                 ' MsgBox with OkOnly returns Ok, which is nonzero and so counts as True, so this
-                ' always exits when the grid is empty.
+                ' always exits when no row is selected.
                 If MsgBox("Nenhuma linha selecionada para Exclusão!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "MENSAGEM") Then Exit Sub
             End If
 

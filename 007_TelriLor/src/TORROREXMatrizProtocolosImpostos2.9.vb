@@ -11,9 +11,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
     Private Sub btnExluirPesqRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExluirPesqRef.Click
 
         Try
-            ' This guard only checks for an empty grid. With rows present but none selected, the
-            ' loop below runs zero times and the success message still appears.
-            If dtgRefxProtocolo.Rows.Count = 0 Then
+            ' This guard checks the selection, so with rows present but none selected nothing is
+            ' deleted and no success message appears.
+            If dtgRefxProtocolo.SelectedRows.Count = 0 Then
                 If MsgBox("Nenhuma linha selecionada para Exclusão!", MsgBoxStyle.Information, "MENSAGEM") Then
                     Exit Sub
 
@@ -234,24 +234,27 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
                 ' Product codes are separated by "|" and joined with OR inside one parenthesis.
                 ' For example, "8471|8473" gives "AND ( m.Produto LIKE ? OR m.Produto LIKE ? )"
                 ' with values "%8471%" and "%8473%".
+                Dim n As Integer = 0
                 For j As Integer = 0 To textoNCM.Split("|"c).Length - 1
-
-                    If j > 0 Then
-                        SQL += " OR"
-                    Else
-                        SQL += " AND ("
-                    End If
 
                     If textoNCM.Split("|"c)(j).Trim.Length = 0 Then
 
                     Else
+                        If n > 0 Then
+                            SQL += " OR"
+                        Else
+                            SQL += " AND ("
+                        End If
                         SQL += " m.Produto LIKE ?"
                         cmd.Parameters.AddWithValue("@Produto" & j, "%" & textoNCM.Split("|"c)(j).Trim & "%")
+                        n += 1
                     End If
 
                 Next
 
-                SQL += " )"
+                If n > 0 Then
+                    SQL += " )"
+                End If
 
             End If
 
@@ -310,11 +313,10 @@ Partial Public Class TORROREXMatrizProtocolosImpostos2
             SQL += " TipoAcordo"
 
             SQL += " FROM EFDMatrizProtocolosUF WITH (NOLOCK)"
-            SQL += " WHERE Protocolo LIKE ?"
-            ' The protocol is matched with LIKE %…%, so a protocol whose text contains the current
-            ' one, such as "ICMS 1" inside "ICMS 15", is also returned. Its date and type are not
+            SQL += " WHERE Protocolo = ?"
+            ' The protocol is matched exactly. Its date and type are not
             ' parameters, so only the UF values below add more ? placeholders, in order.
-            cmd.Parameters.AddWithValue("@Protocolo", "%" & dtgProtocolos.CurrentRow.Cells("Protocolo").Value.ToString & "%")
+            cmd.Parameters.AddWithValue("@Protocolo", dtgProtocolos.CurrentRow.Cells("Protocolo").Value.ToString)
             SQL += " AND VigenciaInicio =" & Funcoes.SQLDate(dtgProtocolos.CurrentRow.Cells("VigenciaInicio").Value.ToString, "S", "DATE")
             SQL += " AND TipoAcordo =" & Funcoes.aspas(dtgProtocolos.CurrentRow.Cells("TipoAcordo").Value.ToString)
 
