@@ -5,6 +5,10 @@ Partial Public Class frmAlertas
 
     Private Sub TimerIMPC_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerIMPC.Tick
         TimerIMPC.Stop()
+        ' Set before any query, so a tick that fails restarts at the normal period and not at the
+        ' 100 ms of the first tick. A Windows Forms Timer rejects an Interval below 1, so TempoIMC
+        ' must be positive when this line runs.
+        TimerIMPC.Interval = TempoIMC
         lblIMPC.Text = "Processando ..."
         Application.DoEvents()
 
@@ -117,9 +121,11 @@ Partial Public Class frmAlertas
 
         Catch OleDbEx As OleDbException
             MsgBox("Erro No Banco de Dados: " + OleDbEx.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Finally
             If ConnectionMovel.State = ConnectionState.Open Then ConnectionMovel.Close()
@@ -155,9 +161,11 @@ Partial Public Class frmAlertas
 
         Catch OleDbEx As OleDbException
             MsgBox("Erro No Banco de Dados: " + OleDbEx.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Finally
             If ConnectionMovel.State = ConnectionState.Open Then ConnectionMovel.Close()
@@ -182,9 +190,11 @@ Partial Public Class frmAlertas
             dr.Close()
         Catch mySQLEx As System.Data.OleDb.OleDbException
             MsgBox("Erro No Banco de Dados: " + mySQLEx.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Finally
             If ConnectionCron.State = ConnectionState.Open Then ConnectionCron.Close()
@@ -208,9 +218,11 @@ Partial Public Class frmAlertas
             dr.Close()
         Catch mySQLEx As System.Data.OleDb.OleDbException
             MsgBox("Erro No Banco de Dados: " + mySQLEx.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
+            TimerIMPC.Start()
             Exit Sub
         Finally
             If ConnectionCron.State = ConnectionState.Open Then ConnectionCron.Close()
@@ -221,9 +233,6 @@ Partial Public Class frmAlertas
             pctIMPC_EAN.Image = ImageList1.Images(2)
         End If
 
-        ' A Windows Forms Timer rejects an Interval below 1, so TempoIMC must be positive when
-        ' this line runs.
-        TimerIMPC.Interval = TempoIMC
         TimerIMPC.Start()
         lblIMPC.Text = "Último: " + Format(Now, "HH:mm:ss")
         ' The next run is timed from the end of this tick, so the real period is the query time
