@@ -60,7 +60,7 @@ Partial Public Class frmComparativoRevisao
             ' The reader must be closed before the connection is closed or reused by another
             ' command.
             Reader.Close()
-            If Me.cmbCentralizadorPlanilha.Items.Count = 1 Then
+            If Me.cmbCentralizadorPlanilha.Items.Count = 2 Then
                 MsgBox("ATENÇÂO: Seu usuario Não tem Permissão de ADMIN para Nenhum Centralizador." & vbCrLf &
                        vbCrLf & "Funcionalidade Indisponível!", MsgBoxStyle.Critical, "MENSAGEM")   'Mensagem de erro
 
