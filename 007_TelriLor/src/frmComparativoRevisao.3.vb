@@ -137,21 +137,21 @@ Partial Public Class frmComparativoRevisao
             ' that tax's differing products. One product can differ in both, so the two shares can
             ' add up to more than 100%. For example, with 200 products, 50 ICMS rows, 30 CST and
             ' 35 rate differences, the labels show 25.0%, 60.0% and 70.0%.
-            lblTotICMS_Perc.Text = Format(Val(lblTotICMS.Text) / Val(lblTotProdutos.Text) * 100, "#0.0") & "%"
-            lblTotICMS_CST_Perc.Text = Format(Val(lblTotICMS_CST.Text) / Val(lblTotICMS.Text) * 100, "#0.0") & "%"
-            lblTotICMS_Aliq_Perc.Text = Format(Val(lblTotICMS_Aliq.Text) / Val(lblTotICMS.Text) * 100, "#0.0") & "%"
+            lblTotICMS_Perc.Text = Percentual(lblTotICMS.Text, lblTotProdutos.Text)
+            lblTotICMS_CST_Perc.Text = Percentual(lblTotICMS_CST.Text, lblTotICMS.Text)
+            lblTotICMS_Aliq_Perc.Text = Percentual(lblTotICMS_Aliq.Text, lblTotICMS.Text)
 
-            lblTotIPI_Perc.Text = Format(Val(lblTotIPI.Text) / Val(lblTotProdutos.Text) * 100, "#0.0") & "%"
-            lblTotIPI_CST_Perc.Text = Format(Val(lblTotIPI_CST.Text) / Val(lblTotIPI.Text) * 100, "#0.0") & "%"
-            lblTotIPI_Aliq_Perc.Text = Format(Val(lblTotIPI_Aliq.Text) / Val(lblTotIPI.Text) * 100, "#0.0") & "%"
+            lblTotIPI_Perc.Text = Percentual(lblTotIPI.Text, lblTotProdutos.Text)
+            lblTotIPI_CST_Perc.Text = Percentual(lblTotIPI_CST.Text, lblTotIPI.Text)
+            lblTotIPI_Aliq_Perc.Text = Percentual(lblTotIPI_Aliq.Text, lblTotIPI.Text)
 
-            lblTotPIS_Perc.Text = Format(Val(lblTotPIS.Text) / Val(lblTotProdutos.Text) * 100, "#0.0") & "%"
-            lblTotPIS_CST_Perc.Text = Format(Val(lblTotPIS_CST.Text) / Val(lblTotPIS.Text) * 100, "#0.0") & "%"
-            lblTotPIS_Aliq_Perc.Text = Format(Val(lblTotPIS_Aliq.Text) / Val(lblTotPIS.Text) * 100, "#0.0") & "%"
+            lblTotPIS_Perc.Text = Percentual(lblTotPIS.Text, lblTotProdutos.Text)
+            lblTotPIS_CST_Perc.Text = Percentual(lblTotPIS_CST.Text, lblTotPIS.Text)
+            lblTotPIS_Aliq_Perc.Text = Percentual(lblTotPIS_Aliq.Text, lblTotPIS.Text)
 
-            lblTotCOFINS_Perc.Text = Format(Val(lblTotCOFINS.Text) / Val(lblTotProdutos.Text) * 100, "#0.0") & "%"
-            lblTotCOFINS_CST_Perc.Text = Format(Val(lblTotCOFINS_CST.Text) / Val(lblTotCOFINS.Text) * 100, "#0.0") & "%"
-            lblTotCOFINS_Aliq_Perc.Text = Format(Val(lblTotCOFINS_Aliq.Text) / Val(lblTotCOFINS.Text) * 100, "#0.0") & "%"
+            lblTotCOFINS_Perc.Text = Percentual(lblTotCOFINS.Text, lblTotProdutos.Text)
+            lblTotCOFINS_CST_Perc.Text = Percentual(lblTotCOFINS_CST.Text, lblTotCOFINS.Text)
+            lblTotCOFINS_Aliq_Perc.Text = Percentual(lblTotCOFINS_Aliq.Text, lblTotCOFINS.Text)
 
             ' The counts are reformatted only after every percentage has been computed from them.
             lblTotProdutos.Text = Format(Val(lblTotProdutos.Text), "#0")
@@ -173,10 +173,10 @@ Partial Public Class frmComparativoRevisao
             lblTotCOFINS_Aliq.Text = Format(Val(lblTotCOFINS_Aliq.Text), "#0")
 
             lblReferenciaisLocalizados.Text = Format(Val(lblReferenciaisLocalizados.Text), "#0")
-            lblReferenciaisLocalizadosPerc.Text = Format(Val(lblReferenciaisLocalizados.Text) / Val(lblTotProdutos.Text) * 100, "#0.0") & "%"
+            lblReferenciaisLocalizadosPerc.Text = Percentual(lblReferenciaisLocalizados.Text, lblTotProdutos.Text)
 
             lblReferenciaisNaoLocalizados.Text = Format(Val(lblTotProdutos.Text) - Val(lblReferenciaisLocalizados.Text), "#0")
-            lblReferenciaisNaoLocalizadosPerc.Text = Format(Val(lblReferenciaisNaoLocalizados.Text) / Val(lblTotProdutos.Text) * 100, "#0.0") & "%"
+            lblReferenciaisNaoLocalizadosPerc.Text = Percentual(lblReferenciaisNaoLocalizados.Text, lblTotProdutos.Text)
 
             ' Statistics are enabled only after the query and all counts have finished. Any
             ' exception leaves the button disabled.
@@ -218,6 +218,10 @@ Partial Public Class frmComparativoRevisao
         DataGridView1.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DataGridView1.RowHeadersVisible = False
     End Sub
+    Private Function Percentual(ByVal Parte As String, ByVal Total As String) As String
+        If Val(Total) = 0 Then Return Format(0, "#0.0") & "%"
+        Return Format(Val(Parte) / Val(Total) * 100, "#0.0") & "%"
+    End Function
     Private Sub LimpaGrids()
         DataGridView1.Columns.Clear()
         ProgressBar1.Visible = False
@@ -329,10 +333,12 @@ Partial Public Class frmComparativoRevisao
             strSQL += " and PRD = 'S'"
             strSQL += " and isnull(IPServidorSPED,'') <> ''"
             strSQL += " and isnull(NomeDatabaseSPED,'') <> ''"
-            ' If a restricted user has no allowed boxes, the list stays empty and no filter is
-            ' added. The query then returns every active box of the branch.
+            ' If a restricted user has no allowed boxes, a filter matching no row is added, so
+            ' no box of the branch is returned.
             If CaixasAdonisLiberadas.Trim.Length <> 0 Then
                 strSQL += " and Identificacao in (" & CaixasAdonisLiberadas.Trim & ")"
+            ElseIf Restricao = "S" Then
+                strSQL += " and 1 = 0"
             End If
             strSQL += " ORDER BY Nome ASC"
 

@@ -557,6 +557,7 @@ Partial Public Class frmComparativoRevisao
             ' The IN placeholders come after the Centralizador placeholder, so the box parameters
             ' are added after it, in the order they were read.
             If CaixasLiberasUsuariosAdmin.Trim.Length <> 0 Then sqlString = sqlString & " and Identificacao in (" & CaixasLiberasUsuariosAdmin.Trim & ")"
+            If CaixasLiberasUsuariosAdmin.Trim.Length = 0 And RestricaoCxAdministrativo = "S" Then sqlString = sqlString & " and 1 = 0"
             sqlString = sqlString & " ORDER BY Nome ASC"
 
             'ABRE O COMANDO

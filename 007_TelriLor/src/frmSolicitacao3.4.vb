@@ -211,6 +211,8 @@ Partial Public Class frmSolicitacao3
 
             If deOnde.Trim.Length <> 0 Then
                 Query = Query & " and e.Identificacao in (" & deOnde.Trim & ")"
+            ElseIf RestricaoCx = "S" Then
+                Query = Query & " and 1 = 0"
             End If
 
             ' FILTRO EXCLUSIVO PARA OS PRODUTOS DA EXECUCAO FISCAL
