@@ -201,6 +201,11 @@ Partial Public Class frmComparativoRevisao
         Dim outroBanco As String
         Dim outraCaixaDeEntrada As String
 
+        Dim dtr As OleDbDataReader = Nothing
+        Dim trans As OleDbTransaction = Nothing
+
+        Try
+
         If DB.State = ConnectionState.Closed Then
             DB.Open()
         End If
@@ -214,7 +219,7 @@ Partial Public Class frmComparativoRevisao
         Sql += " FROM EFDBufferProdutosComparativo c with (NOLOCK)"
         cmd.CommandText = Sql
 
-        Dim dtr As OleDbDataReader = cmd.ExecuteReader()
+        dtr = cmd.ExecuteReader()
 
         Do While dtr.Read
             If dtr.Item("NomeDatabaseSPED").ToString.Trim = caixa Then
@@ -241,6 +246,9 @@ Partial Public Class frmComparativoRevisao
         ProgressBar1.Visible = True
         ' Value runs from 1 to Rows.Count, so it never exceeds Maximum.
         ProgressBar1.Maximum = DataGridView1.Rows.Count
+
+        trans = DB.BeginTransaction()
+        cmd.Transaction = trans
 
         ' This empties the whole table, including rows saved for any other database, which is why
         ' the warnings above run first.
@@ -360,6 +368,7 @@ Partial Public Class frmComparativoRevisao
         End If
         ' Clears this save's parameters so the shared command starts empty next time.
         cmd.Parameters.Clear()
+        trans.Commit()
 
         Dim Msg As String = ""
         If msgErr.Trim.Length = 0 Then
@@ -368,6 +377,21 @@ Partial Public Class frmComparativoRevisao
             Msg = "Dados Inseridos Exceto os Itens abaixo com Erro:" & vbCrLf & vbCrLf & msgErr
         End If
         MsgBox(Msg, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "MENSAGEM")
+
+        Catch ex As Exception
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then
+                trans.Rollback()
+            End If
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
+            cmd.Transaction = Nothing
+            If dtr IsNot Nothing AndAlso Not dtr.IsClosed Then
+                dtr.Close()
+            End If
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
+        End Try
 
     End Sub
 
