@@ -474,6 +474,8 @@ Public Class frmDashboard
             ' runs.
             lblSolicitacaoPendenteAntigaQtde.Text = ""
             lblSolicitacaoStartupAntigaQtde.Text = ""
+            Dim nPendenteQtde As Long = 0
+            Dim nPendenteHoras As Long = 0
 
             ' datediff(hour) counts hour boundaries crossed, so 10:59 to 11:01 is 1. Max gives the
             ' age of the oldest open request of each status.
@@ -485,8 +487,10 @@ Public Class frmDashboard
             dr = cmd.ExecuteReader()
             While dr.Read
                 If dr("Status").ToString.Trim = "P" Or dr("Status").ToString.Trim = "I" Then
-                    lblSolicitacaoPendenteAntigaQtde.Text = Format(dr("Qtde"), "###,###,##0")
-                    lblSolicitacaoPendenteAntigaHoras.Text = Format(dr("Horas"), "###,###,##0")
+                    nPendenteQtde += CLng(dr("Qtde"))
+                    If Not IsDBNull(dr("Horas")) AndAlso CLng(dr("Horas")) > nPendenteHoras Then nPendenteHoras = CLng(dr("Horas"))
+                    lblSolicitacaoPendenteAntigaQtde.Text = Format(nPendenteQtde, "###,###,##0")
+                    lblSolicitacaoPendenteAntigaHoras.Text = Format(nPendenteHoras, "###,###,##0")
                 Else
                     lblSolicitacaoStartupAntigaQtde.Text = Format(dr("Qtde"), "###,###,##0")
                     lblSolicitacaoStartupAntigaHoras.Text = Format(dr("Horas"), "###,###,##0")
