@@ -122,8 +122,8 @@ Public Class frmEscalaRef000_001
                 If MsgBox("ATENÇÃO 4: Este Processo é IRREVERSIVEL!" & vbCrLf & vbCrLf & "Continuar ?", vbQuestion + vbYesNo, "MENSAGEM") = vbNo Then
                     Exit Sub
                 End If
-                Msg = "Somente as Linhas com Acao = SALVAR é que serão Processadas!" & vbCrLf & vbCrLf & "CONFIRMA ?"
             End If
+            Msg = "Somente as Linhas com Acao = SALVAR é que serão Processadas!" & vbCrLf & vbCrLf & "CONFIRMA ?"
         End If
 
         If MsgBox(Msg, vbQuestion + vbYesNo, "MENSAGEM") = vbNo Then Exit Sub
@@ -442,7 +442,7 @@ Next_I:
                 ' The dialog reopens until a file is saved, so the error log cannot be skipped.
                 Do
                     Dim Arquivo As New SaveFileDialog
-                    Arquivo.Filter = "(texto)|TXT"
+                    Arquivo.Filter = "(texto)|*.TXT"
                     Arquivo.DefaultExt = "TXT"
                     If Not Arquivo.ShowDialog = System.Windows.Forms.DialogResult.OK Then Continue Do
                     System.IO.File.WriteAllText(Arquivo.FileName, Resultado & vbCrLf & Resultados)
@@ -490,7 +490,7 @@ Next_I:
             If DB.State = ConnectionState.Closed Then DB.Open()
 
             SQL = "select  NCM = n.capitulo+n.item from EFDMatrizProdutos n with (NOLOCK)"
-            SQL = SQL & " where  n.capitulo+n.item = " & Funcoes.aspas(txtNCM.Text.Trim + ".001")
+            SQL = SQL & " where  n.Produto = " & Funcoes.aspas(txtNCM.Text.Trim + ".001")
             cmd.CommandText = SQL
             Dim readNCM As OleDbDataReader
             readNCM = cmd.ExecuteReader
