@@ -269,7 +269,7 @@ Partial Public Class frmManutencaoReferenciaisEAN
             End If
             Dim u As String = InputBox("Entre parte da Descrição:", "Pesquisar Industria/Status Industria", dgvEAN.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Trim)
             If u.Trim.Length = 0 Then Return
-            Dim telaPesquisaEANNCM As New frmManutencaoReferenciaisEAN
+            Using telaPesquisaEANNCM As New frmManutencaoReferenciaisEAN
             With telaPesquisaEANNCM
                 .DashboardCampo = "Solicitacao"
                 .DashboardFiltroEAN = u.Trim
@@ -281,6 +281,7 @@ Partial Public Class frmManutencaoReferenciaisEAN
                 End If
 
             End With
+            End Using
         End If
     End Sub
 
