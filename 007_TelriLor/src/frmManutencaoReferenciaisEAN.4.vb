@@ -379,7 +379,7 @@ Partial Public Class frmManutencaoReferenciaisEAN
 
         For i = 0 To dgvEAN.SelectedRows.Count - 1
 
-            dgvEAN.FirstDisplayedScrollingRowIndex = i
+            dgvEAN.FirstDisplayedScrollingRowIndex = dgvEAN.SelectedRows(i).Index
 
             EAN = dgvEAN.SelectedRows(i).Cells("EAN").Value.ToString.Trim
             Capitulo = Mid(dgvEAN.SelectedRows(i).Cells("NCM").Value.ToString.Trim, 1, 4)
