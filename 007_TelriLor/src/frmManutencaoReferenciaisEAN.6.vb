@@ -106,15 +106,15 @@ Partial Public Class frmManutencaoReferenciaisEAN
                     ' Descricao.
                     If cmbFiltroDetalhes.Text <> "Medicamentos" Then
                         If intA = 0 Then
-                            strContendo += " [Descricao] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strContendo += " [Descricao] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         Else
-                            strContendo += " OR [Descricao] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strContendo += " OR [Descricao] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         End If
                     Else
                         If intA = 0 Then
-                            strContendo += " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strContendo += " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         Else
-                            strContendo += " OR [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strContendo += " OR [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         End If
                     End If
 
@@ -122,9 +122,9 @@ Partial Public Class frmManutencaoReferenciaisEAN
                 strContendo += ")"
             Else
                 If cmbFiltroDetalhes.Text <> "Medicamentos" Then
-                    strContendo += " [Descricao] like '%" & txtContendo.Text.Trim & "%'"
+                    strContendo += " [Descricao] like '%" & txtContendo.Text.Trim.Replace("'", "''") & "%'"
                 Else
-                    strContendo += " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim & "%'"
+                    strContendo += " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Replace("'", "''") & "%'"
                 End If
 
             End If
@@ -138,24 +138,24 @@ Partial Public Class frmManutencaoReferenciaisEAN
                 For intA = 0 To (txtNaoContendo.Text.Trim.Split(",").Length - 1)
                     If cmbFiltroDetalhes.Text <> "Medicamentos" Then
                         If intA = 0 Then
-                            strNaoContendo += " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strNaoContendo += " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         Else
-                            strNaoContendo += " AND [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strNaoContendo += " AND [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         End If
                     Else
                         If intA = 0 Then
-                            strNaoContendo += " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strNaoContendo += " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         Else
-                            strNaoContendo += " AND [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim & "%'"
+                            strNaoContendo += " AND [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(",")(intA).Trim.Replace("'", "''") & "%'"
                         End If
                     End If
                 Next
                 strNaoContendo += ")"
             Else
                 If cmbFiltroDetalhes.Text <> "Medicamentos" Then
-                    strNaoContendo += " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim & "%'"
+                    strNaoContendo += " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Replace("'", "''") & "%'"
                 Else
-                    strNaoContendo += " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim & "%'"
+                    strNaoContendo += " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Replace("'", "''") & "%'"
                 End If
 
             End If
@@ -309,9 +309,8 @@ Partial Public Class frmManutencaoReferenciaisEAN
                 objTran = DB.BeginTransaction()
                 cmd.Transaction = objTran
 
-                ' The delete below runs even when this insert is skipped, whether because the
-                ' request already exists or because no contributor was found. The source row is
-                ' removed either way.
+                ' The delete below runs even when this insert is skipped because the request
+                ' already exists. When no contributor was found, the source row is kept.
                 If blnExiste = False And strCNPJ_Contribuinte.Trim.Length <> 0 Then
 
                     strSQL = "insert into EFDProdutoSolicitacao ("
@@ -348,15 +347,18 @@ Partial Public Class frmManutencaoReferenciaisEAN
                     cmd.ExecuteNonQuery()
                 End If
 
-                strSQL = "DELETE EFDProdutoEmitente"
-                strSQL += " WHERE  CNPJCPFEmitente = " & Funcoes.aspas(strCNPJCPFEmitente)
-                strSQL += " AND  EAN = " & Funcoes.aspas(strEAN)
-                strSQL += " AND  ProdutoEmitente = " & Funcoes.aspas(strProduto)
+                If strCNPJ_Contribuinte.Trim.Length <> 0 Then
+                    strSQL = "DELETE EFDProdutoEmitente"
+                    strSQL += " WHERE  CNPJCPFEmitente = " & Funcoes.aspas(strCNPJCPFEmitente)
+                    strSQL += " AND  EAN = " & Funcoes.aspas(strEAN)
+                    strSQL += " AND  ProdutoEmitente = " & Funcoes.aspas(strProduto)
 
-                cmd.CommandText = strSQL
-                cmd.ExecuteNonQuery()
+                    cmd.CommandText = strSQL
+                    cmd.ExecuteNonQuery()
+                End If
 
                 objTran.Commit()
+                objTran = Nothing
             Next
 
             ' The grid is not reloaded here. Moved rows still show until it is refreshed.
@@ -424,7 +426,7 @@ Partial Public Class frmManutencaoReferenciaisEAN
 
             MsgBox("Referencial " & strReferencialCorrente & " replicado para TODAS as linhas do GRID!", MsgBoxStyle.Information, "MENSAGEM")
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
     End Sub
