@@ -119,7 +119,7 @@ Partial Public Class frmManutencaoReferenciaisEAN2
                     Sql = Sql & " AND    pe.Origem IN ('I','S')"
                 End If
 
-                If optExistentesSolicitacoes.Checked = False And optNaoExistentesSolicitacoes.Checked = False Then
+                If optExistentesSolicitacoes.Checked = True Or optNaoExistentesSolicitacoes.Checked = True Then
                     If optExistentesSolicitacoes.Checked = True Then
                         Sql = Sql & " and exists (select 1 from EFDProdutoSolicitacao s (NOLOCK) "
                     Else
@@ -444,6 +444,8 @@ Partial Public Class frmManutencaoReferenciaisEAN2
                         dgvEAN.Rows(e.RowIndex).Cells("ProdutoReferencialSPED").Value = Form.SolicitacaoRetornoProdutoReferencialSPED.Trim()
                         dgvEAN.Rows(e.RowIndex).Cells("Salvar").Value = "SIM"
                     End If
+
+                    Form.Dispose()
 
                 End If
 
