@@ -130,7 +130,7 @@ Partial Public Class frmManutencaoReferenciaisEAN2
                 Sql &= vbNewLine
 
                 Sql &= " Update #dica"
-                Sql &= " set CEST = t.CEST"
+                Sql &= " set CEST = isnull(convert(varchar(15),t.CEST),'')"
                 Sql &= " From #t_CEST t"
                 Sql &= " Where  t.Produto   = #dica.codigo"
                 Sql &= " and    t.UF        = #dica.UF"
