@@ -36,15 +36,15 @@ Partial Public Class frmManutencaoReferenciaisEAN2
                     ' the description.
                     If cmbFiltroDetalhes.Text <> "Medicamentos" Then
                         If i = 0 Then
-                            indicadorNOT = indicadorNOT & " [Descricao] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            indicadorNOT = indicadorNOT & " [Descricao] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         Else
-                            indicadorNOT = indicadorNOT & " OR [Descricao] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            indicadorNOT = indicadorNOT & " OR [Descricao] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         End If
                     Else
                         If i = 0 Then
-                            indicadorNOT = indicadorNOT & " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            indicadorNOT = indicadorNOT & " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         Else
-                            indicadorNOT = indicadorNOT & " OR [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            indicadorNOT = indicadorNOT & " OR [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         End If
                     End If
                 Next
@@ -52,9 +52,9 @@ Partial Public Class frmManutencaoReferenciaisEAN2
 
             Else
                 If cmbFiltroDetalhes.Text <> "Medicamentos" Then
-                    indicadorNOT = indicadorNOT & " [Descricao] like '%" & txtContendo.Text.Trim & "%'"
+                    indicadorNOT = indicadorNOT & " [Descricao] like '%" & txtContendo.Text.Trim.Replace("'", "''") & "%'"
                 Else
-                    indicadorNOT = indicadorNOT & " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim & "%'"
+                    indicadorNOT = indicadorNOT & " [LISTA_CONCESSAO_PISCOFINS] like '%" & txtContendo.Text.Trim.Replace("'", "''") & "%'"
                 End If
             End If
         End If
@@ -67,24 +67,24 @@ Partial Public Class frmManutencaoReferenciaisEAN2
                 For i As Integer = 0 To txtNaoContendo.Text.Trim.Split(","c).Length - 1
                     If cmbFiltroDetalhes.Text <> "Medicamentos" Then
                         If i = 0 Then
-                            filtroNaoContendo = filtroNaoContendo & " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            filtroNaoContendo = filtroNaoContendo & " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         Else
-                            filtroNaoContendo = filtroNaoContendo & " AND [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            filtroNaoContendo = filtroNaoContendo & " AND [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         End If
                     Else
                         If i = 0 Then
-                            filtroNaoContendo = filtroNaoContendo & " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            filtroNaoContendo = filtroNaoContendo & " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         Else
-                            filtroNaoContendo = filtroNaoContendo & " AND [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim & "%'"
+                            filtroNaoContendo = filtroNaoContendo & " AND [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Split(","c)(i).Trim.Replace("'", "''") & "%'"
                         End If
                     End If
                 Next
                 filtroNaoContendo = filtroNaoContendo & ")"
             Else
                 If cmbFiltroDetalhes.Text <> "Medicamentos" Then
-                    filtroNaoContendo = filtroNaoContendo & " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim & "%'"
+                    filtroNaoContendo = filtroNaoContendo & " [Descricao] NOT like '%" & txtNaoContendo.Text.Trim.Replace("'", "''") & "%'"
                 Else
-                    filtroNaoContendo = filtroNaoContendo & " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim & "%'"
+                    filtroNaoContendo = filtroNaoContendo & " [LISTA_CONCESSAO_PISCOFINS] NOT like '%" & txtNaoContendo.Text.Trim.Replace("'", "''") & "%'"
                 End If
             End If
         End If
@@ -316,16 +316,18 @@ Partial Public Class frmManutencaoReferenciaisEAN2
 
                 End If
 
-                ' The delete runs even when no request was inserted. It uses the same EAN and
-                ' Versao conditions as the lookup, and also matches the emitter and product that
-                ' were read.
-                SQL = "DELETE EFDProdutoEmitente"
-                SQL = SQL & " WHERE  CNPJCPFEmitente = " & Funcoes.aspas(CNPJ_CPF_Emitente)
-                SQL = SQL & " AND  EAN = " & Funcoes.aspas(EAN)
-                SQL = SQL & " AND  ProdutoEmitente = " & Funcoes.aspas(Produto)
-                SQL = SQL & " and (Versao IS NULL OR Versao in (90,99))"
-                cmd.CommandText = SQL
-                cmd.ExecuteNonQuery()
+                ' The delete runs only when a buffer name was found, even if the request already
+                ' existed. It uses the same EAN and Versao conditions as the lookup, and also
+                ' matches the emitter and product that were read.
+                If nomeBuffer.Trim.Length <> 0 Then
+                    SQL = "DELETE EFDProdutoEmitente"
+                    SQL = SQL & " WHERE  CNPJCPFEmitente = " & Funcoes.aspas(CNPJ_CPF_Emitente)
+                    SQL = SQL & " AND  EAN = " & Funcoes.aspas(EAN)
+                    SQL = SQL & " AND  ProdutoEmitente = " & Funcoes.aspas(Produto)
+                    SQL = SQL & " and (Versao IS NULL OR Versao in (90,99))"
+                    cmd.CommandText = SQL
+                    cmd.ExecuteNonQuery()
+                End If
 
                 ' The insert and the delete for this row are committed together.
                 objTran.Commit()
@@ -336,7 +338,7 @@ Partial Public Class frmManutencaoReferenciaisEAN2
 
         Catch ex4 As OleDbException
             ' Only the transaction for the row being processed is rolled back.
-            If Not objTran Is Nothing Then
+            If Not objTran Is Nothing AndAlso Not objTran.Connection Is Nothing Then
                 objTran.Rollback()
             End If
 
