@@ -197,12 +197,14 @@ Partial Public Class frmManutencaoReferenciaisEAN2
                 End If
 
                 objTran.Commit()
+                objTran = Nothing
             Next
             MsgBox("Registro(s) Atualizado(s) no Banco de Dados. Faça um Refresh da GRID!", MsgBoxStyle.Information, "MENSAGEM")
 
         Catch ex As OleDbException
             If Not objTran Is Nothing Then
                 objTran.Rollback()
+                objTran = Nothing
             End If
             MsgBox("Erro No Banco de Dados: " + ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
 
@@ -261,7 +263,7 @@ Partial Public Class frmManutencaoReferenciaisEAN2
             MsgBox("Referencial " + strReferencia + " replicado para TODAS as linhas do GRID!", vbInformation + vbOKOnly, "MENSAGEM")
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         End Try
 
 
