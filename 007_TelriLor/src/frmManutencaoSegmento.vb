@@ -218,8 +218,14 @@ Public Class frmManutencaoSegmento
 
         Dim Seg As New MatrizSegmentosDados(Diversos.ConnectionStringDB2)
         ' Runs for every row the grid adds, loaded rows included, so the pending code is always
-        ' the highest code in the database plus one; for example, a maximum of 41 gives 42.
+        ' the highest code in the database or the grid plus one; for example, a maximum of 41 gives 42.
         GIDSegmento = Seg.RetornaMaxIDSegmento() + 1
+        For Each Linha As DataGridViewRow In DataGridView1.Rows
+            Dim Codigo As Object = Linha.Cells("IDSegmento").Value
+            If Codigo IsNot Nothing AndAlso Not IsDBNull(Codigo) AndAlso CInt(Codigo) >= GIDSegmento Then
+                GIDSegmento = CInt(Codigo) + 1
+            End If
+        Next
 
     End Sub
 End Class
