@@ -41,7 +41,7 @@ Public Class frmMatrizConsultaLOG
         cmbUF.SelectedIndex = 0
         '
         txtDe.Value = "01" & "/" & Format(Now, "MM/yyyy")
-        txtAte.Text = txtDe.Value.Day & "/" & Format(Now, "MM/yyyy")
+        txtAte.Text = Now.Day & "/" & Format(Now, "MM/yyyy")
         '
     End Sub
 
@@ -325,7 +325,9 @@ Public Class frmMatrizConsultaLOG
         Dim xColuna As String
         Dim xValor As String
         '
-        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        Dim xLinha As DataGridViewRow = DataGridView1.CurrentRow
+        If TypeOf e Is DataGridViewCellEventArgs Then xLinha = DataGridView1.Rows(DirectCast(e, DataGridViewCellEventArgs).RowIndex)
+        If xLinha Is Nothing Then Exit Sub
         '
         If chkColunasDiferentes.Checked Then
             '
@@ -337,7 +339,7 @@ Public Class frmMatrizConsultaLOG
                     Continue For
                 End If
                 '
-                xValor = DataGridView1.CurrentRow.Cells(xColuna).Value.ToString.Trim.ToUpper
+                xValor = xLinha.Cells(xColuna).Value.ToString.Trim.ToUpper
                 '
                 Dim xAchou As Boolean = False
                 For y As Integer = 0 To DataGridView2.Rows.Count - 1
