@@ -629,7 +629,7 @@ Partial Public Class frmMatrizConsultaSefaz
                 txtCargaLiquidaVar.Text = dr("CargaLiquidaVar").ToString.Trim
                 txtIVAReduzidoVar.Text = dr("IVAReduzidoVar").ToString.Trim
                 txtIVAReduzidoAjustadoVar.Text = dr("IVAReduzidoAjustadoVar").ToString.Trim
-                txtIVAReduzidoVar.Text = dr("IVAReduzidoImpVar").ToString.Trim
+                txtReduzidoImpVar.Text = dr("IVAReduzidoImpVar").ToString.Trim
                 txtIVAAjustadoVar7.Text = dr("IVAAjustadoVar7").ToString.Trim
                 txtIVAReduzidoAjustadoVar7.Text = dr("IVAReduzidoAjustadoVar7").ToString.Trim
                 txtLeiICMSOpetIntInterEst.Text = dr("LeiICMSOpetIntInterEst").ToString.Trim
