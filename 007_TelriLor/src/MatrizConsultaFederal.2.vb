@@ -348,10 +348,13 @@ Partial Public Class MatrizConsultaFederal
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         If MatrizExportarSefaz = False Then
-            Clipboard.Clear()
-            Application.DoEvents()
-            Clipboard.SetDataObject("copia_não_autorizada")
-            Application.DoEvents()
+            Try
+                Clipboard.Clear()
+                Application.DoEvents()
+                Clipboard.SetDataObject("copia_não_autorizada")
+                Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+            End Try
         End If
     End Sub
 

@@ -42,10 +42,13 @@ Partial Public Class TORROREXMatrizImpostos_TIPI2
     ''' </summary>
     Private Sub Form_Deactivate(sender As Object, e As System.EventArgs) Handles MyBase.Deactivate
         'BLOQUEIO DO COPIA AO ALT+TABE
-        Clipboard.Clear()
-        Application.DoEvents()
-        Clipboard.SetDataObject("copia_não_autorizada")
-        Application.DoEvents()
+        Try
+            Clipboard.Clear()
+            Application.DoEvents()
+            Clipboard.SetDataObject("copia_não_autorizada")
+            Application.DoEvents()
+        Catch ex As System.Runtime.InteropServices.ExternalException
+        End Try
     End Sub
 
     Private Sub btnExportExcel_Click(sender As System.Object, e As System.EventArgs) Handles btnExportExcel.Click

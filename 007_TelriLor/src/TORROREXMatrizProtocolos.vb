@@ -454,10 +454,13 @@ Public Class TORROREXMatrizProtocolos
     ''' elsewhere.
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
-        Clipboard.Clear()
-        Application.DoEvents()
-        Clipboard.SetDataObject("copia_não_autorizada")
-        Application.DoEvents()
+        Try
+            Clipboard.Clear()
+            Application.DoEvents()
+            Clipboard.SetDataObject("copia_não_autorizada")
+            Application.DoEvents()
+        Catch ex As System.Runtime.InteropServices.ExternalException
+        End Try
     End Sub
 
     ''' <summary>

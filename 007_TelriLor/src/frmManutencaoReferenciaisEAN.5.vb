@@ -158,10 +158,13 @@ Partial Public Class frmManutencaoReferenciaisEAN
         ' Unless the last Ctrl+C was on the EAN or Descricao column, the clipboard is overwritten
         ' with the placeholder text whenever the form loses focus.
         If flagCopiandoEAN = False Then
-            Clipboard.Clear()
-            Application.DoEvents()
-            Clipboard.SetDataObject("copia_não_autorizada")
-            Application.DoEvents()
+            Try
+                Clipboard.Clear()
+                Application.DoEvents()
+                Clipboard.SetDataObject("copia_não_autorizada")
+                Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+            End Try
         End If
     End Sub
 

@@ -402,11 +402,14 @@ Partial Public Class frmManutencaoReferenciaisEAN2
         ' When the form loses focus, the clipboard is replaced with the placeholder unless the
         ' last Ctrl+C was on an allowed column.
         If flagCopiandoEAN = False Then
-            Clipboard.Clear()
-            Application.DoEvents()
+            Try
+                Clipboard.Clear()
+                Application.DoEvents()
 
-            Clipboard.SetDataObject("copia_não_autorizada")
-            Application.DoEvents()
+                Clipboard.SetDataObject("copia_não_autorizada")
+                Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+            End Try
         End If
     End Sub
 

@@ -300,10 +300,13 @@ Public Class frmMatrizConsultaLOG
     ''' The clipboard is overwritten whenever the form loses focus, whatever the user's permission.
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        System.Windows.Forms.Clipboard.Clear()
-        Application.DoEvents()
-        System.Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
-        Application.DoEvents()
+        Try
+            System.Windows.Forms.Clipboard.Clear()
+            Application.DoEvents()
+            System.Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
+            Application.DoEvents()
+        Catch ex As System.Runtime.InteropServices.ExternalException
+        End Try
     End Sub
 
     Private Sub cmbTabela_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTabela.SelectedIndexChanged

@@ -57,10 +57,14 @@ Partial Public Class frmMatrizConsultaSefaz
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         If Diversos.MatrizExportarSefaz = False Then
-            Clipboard.Clear()
-            Application.DoEvents()
-            Clipboard.SetDataObject("copia_não_autorizada")
-            Application.DoEvents()
+            Try
+                Clipboard.Clear()
+                Application.DoEvents()
+                Clipboard.SetDataObject("copia_não_autorizada")
+                Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+                ' Clipboard held open by another program; leave it as it is.
+            End Try
         End If
     End Sub
 #End Region

@@ -218,10 +218,13 @@ Partial Public Class frmMatrizFederal
         ' This uses the consult permission, not the export permission checked in Form_KeyDown. A
         ' user can hold one and not the other.
         If Not Diversos.MatrizConsultarFederal Then
-            Windows.Forms.Clipboard.Clear()
-            Application.DoEvents()
-            Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
-            Application.DoEvents()
+            Try
+                Windows.Forms.Clipboard.Clear()
+                Application.DoEvents()
+                Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
+                Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+            End Try
         End If
     End Sub
 

@@ -134,10 +134,13 @@ Partial Public Class frmMatrizSefaz
 
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Deactivate
         If Not Diversos.MatrizConsultarSefaz Then
-            Windows.Forms.Clipboard.Clear()
-            Application.DoEvents()
-            Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
-            Application.DoEvents()
+            Try
+                Windows.Forms.Clipboard.Clear()
+                Application.DoEvents()
+                Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
+                Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+            End Try
         End If
     End Sub
 

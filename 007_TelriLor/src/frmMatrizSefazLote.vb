@@ -37,10 +37,13 @@ Public Class frmMatrizSefazLote
     ''' user's permissions. Nothing copied from this form survives a switch to another window.
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        System.Windows.Forms.Clipboard.Clear()
-        Application.DoEvents()
-        System.Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
-        Application.DoEvents()
+        Try
+            System.Windows.Forms.Clipboard.Clear()
+            Application.DoEvents()
+            System.Windows.Forms.Clipboard.SetDataObject("copia_não_autorizada")
+            Application.DoEvents()
+        Catch ex As System.Runtime.InteropServices.ExternalException
+        End Try
     End Sub
 
     ''' <summary>

@@ -175,12 +175,15 @@ VerificarClassificados:
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         If Not Me.CopiandoInformacaoAutorizada Then
-            Clipboard.Clear()
+            Try
+                Clipboard.Clear()
 
-            Application.DoEvents()
+                Application.DoEvents()
 
-            Clipboard.SetDataObject("copia_não_autorizada")
-            Application.DoEvents()
+                Clipboard.SetDataObject("copia_não_autorizada")
+                Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+            End Try
         End If
     End Sub
 

@@ -353,10 +353,13 @@ Public Class frmTORROREXConsultaColecao
     ''' </summary>
     Private Sub Form_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         If flagCopiandoEAN = False Then
-            Clipboard.Clear()
-            System.Windows.Forms.Application.DoEvents()
-            Clipboard.SetDataObject("copia_não_autorizada")
-            System.Windows.Forms.Application.DoEvents()
+            Try
+                Clipboard.Clear()
+                System.Windows.Forms.Application.DoEvents()
+                Clipboard.SetDataObject("copia_não_autorizada")
+                System.Windows.Forms.Application.DoEvents()
+            Catch ex As System.Runtime.InteropServices.ExternalException
+            End Try
         End If
     End Sub
 
