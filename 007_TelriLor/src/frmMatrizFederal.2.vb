@@ -16,6 +16,7 @@ Partial Public Class frmMatrizFederal
             Dim Row As Integer = DataGridView1.SelectedCells(0).RowIndex
             Dim FormMatrizConsultaFederal As New MatrizConsultaFederal
             Me.Cursor = Cursors.WaitCursor
+            Try
             ' Pumps messages so the wait cursor shows before the dialog is built and shown.
             Application.DoEvents()
             ' A DBNull cell gives an empty string here, but a cell whose Value is Nothing throws
@@ -128,6 +129,10 @@ Partial Public Class frmMatrizFederal
                 btnExcluir.Enabled = False
                 btnSalvar.Enabled = True
             End If
+            Finally
+                Me.Cursor = Cursors.Default
+                FormMatrizConsultaFederal.Dispose()
+            End Try
         Else
             ' The cursor was never changed on this path, so leaving early needs no reset.
             Exit Sub
