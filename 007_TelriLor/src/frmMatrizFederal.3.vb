@@ -203,7 +203,7 @@ Partial Public Class frmMatrizFederal
             ' Users with export permission get a paste instead. The clipboard text goes into every
             ' selected cell, and each touched row is flagged FlagSalvar = "S". Since KeyUp also
             ' runs this, the same text is written twice.
-            If e.Control And e.KeyCode = Keys.V And Me.ActiveControl.Name = "DataGridView1" Then
+            If e.Control And e.KeyCode = Keys.V And Me.ActiveControl.Name = "DataGridView1" And DataGridView1.SelectedCells.Count > 0 Then
                 Dim ColunaColada As String = DataGridView1.Columns(DataGridView1.SelectedCells(0).ColumnIndex).Name
                 For i = 0 To DataGridView1.SelectedCells.Count - 1
                     DataGridView1.SelectedCells(i).Value = Windows.Forms.Clipboard.GetText

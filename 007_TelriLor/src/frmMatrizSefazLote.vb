@@ -382,7 +382,7 @@ Fim:
             ' The whole clipboard text goes into every selected cell, with no splitting on tabs or
             ' lines. These writes do not pass through CellValidating, and at save time only the
             ' two dates are checked again.
-            If e.Control And e.KeyCode = Keys.V And Me.ActiveControl.Name = "DataGridView1" Then 'colar
+            If e.Control And e.KeyCode = Keys.V And Me.ActiveControl.Name = "DataGridView1" And DataGridView1.SelectedCells.Count > 0 Then 'colar
                 Dim ColunaAtual = DataGridView1.Columns(DataGridView1.SelectedCells(0).ColumnIndex).Name
                 For II = 0 To DataGridView1.SelectedCells.Count - 1
                     DataGridView1.SelectedCells.Item(II).Value = System.Windows.Forms.Clipboard.GetText

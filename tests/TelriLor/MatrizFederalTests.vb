@@ -61,4 +61,19 @@ Public Class MatrizFederalTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ColarSemCelulaSelecionada_NaoFazNada()
+        Dim Tela = AbreComLinha()
+        Try
+            Dim Grid As DataGridView = Membro(Of DataGridView)(Tela, "DataGridView1")
+            Tela.ActiveControl = Grid
+            Grid.ClearSelection()
+            GetType(TelriLor.frmMatrizFederal).GetMethod("Form_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, New Object() {Tela, New KeyEventArgs(Keys.Control Or Keys.V)})
+            Assert.Equal("6.50", Grid.Rows(0).Cells("IPI").Value.ToString)
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+        End Try
+    End Sub
+
 End Class
