@@ -319,9 +319,10 @@ Partial Public Class frmMatrizFederal
     ''' </summary>
     Function GeraHistoricoAlteracoesReferenciais() As Boolean
 
+        Dim conn2 As New OleDb.OleDbConnection
+
         Try
 
-            Dim conn2 As New OleDb.OleDbConnection
             Dim cmd2 As New OleDb.OleDbCommand
             Dim SQL2 As String = ""
 
@@ -520,6 +521,9 @@ Partial Public Class frmMatrizFederal
 
             MsgBox("Erro ao gerar o Histórico de Alteração dos Referenciais: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Return False
+
+        Finally
+            conn2.Dispose()
 
         End Try
 
