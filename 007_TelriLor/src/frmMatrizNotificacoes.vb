@@ -115,6 +115,10 @@ Public Class frmMatrizNotificacoes
             msg = "Deseja Excluir o Registro?"
         End If
 
+        If MsgBox(msg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "MENSAGEM") <> MsgBoxResult.Yes Then
+            Exit Sub
+        End If
+
         If txtDataHoraLiberadoLeitura.Text.Length = 0 Then
             txtDataHoraLiberadoLeitura.Text = Format(Date.Now, "yyyy/MM/dd HH:mm")
         End If
@@ -179,7 +183,7 @@ Public Class frmMatrizNotificacoes
                     cmd.Parameters.AddWithValue("@UsuarioAlteracao", My.Settings.UsuarioLogin)
                     SQL = SQL & "DataHoraAlteracao = GETDATE(),"
                     SQL = SQL & "DataHoraLiberadoLeitura = ?"
-                    cmd.Parameters.AddWithValue("@DataHoraLiberadoLeitura", Format(Date.Now, "yyyy/MM/dd HH:mm"))
+                    cmd.Parameters.AddWithValue("@DataHoraLiberadoLeitura", Format(CDate(txtDataHoraLiberadoLeitura.Text), "yyyy/MM/dd HH:mm"))
                     SQL = SQL & " where DataHoraCriacao = ?"
                     ' Added last because its ? is the last one in the UPDATE text.
                     cmd.Parameters.AddWithValue("@DataHoraCriacao", Format(CDate(txtDataHoraCriacao.Text), "yyyy/MM/dd HH:mm"))
@@ -196,6 +200,10 @@ Public Class frmMatrizNotificacoes
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
             Exit Sub
+        Finally
+            If DB.State = ConnectionState.Open Then
+                DB.Close()
+            End If
         End Try
 
         ' Reached only on success; after an error the panel stays enabled so the user can retry.
