@@ -11,9 +11,8 @@ Partial Public Class frmMatrizFederal
         ' do nothing.
         If pesquisafederal = "0" Then
 
-            ' Values are read from the row of the first selected cell, while every write-back
-            ' below goes to CurrentRow, so both must be the same row.
-            Dim Row As Integer = DataGridView1.SelectedCells(0).RowIndex
+            ' Values are read from CurrentRow, the same row every write-back below goes to.
+            Dim Row As Integer = DataGridView1.CurrentRow.Index
             Dim FormMatrizConsultaFederal As New MatrizConsultaFederal
             Me.Cursor = Cursors.WaitCursor
             Try

@@ -16,13 +16,12 @@ Partial Public Class frmMatrizSefaz
         ' pesquisasefaz is compared as text. Any value other than "0", including an empty string,
         ' exits at once without touching the grid, the cursor or the buttons.
         If pesquisasefaz = "0" Then
-            ' The row to seed is taken from the first selected cell, not from e.RowIndex, but the
-            ' write-back below targets CurrentRow. The dialog edits the same row it was filled
-            ' from only while that first selected cell lies in the current row. With no cell
-            ' selected, Item(0) throws before the dialog opens. The handler does not check
+            ' The row to seed is taken from CurrentRow, not from e.RowIndex, and the write-back
+            ' below targets the same row. With no current row, the read throws before the dialog
+            ' opens. The handler does not check
             ' e.RowIndex, so double-clicking a header cell (index -1) still opens the dialog for
-            ' the selected row.
-            linha = DataGridView1.SelectedCells.Item(0).RowIndex
+            ' the current row.
+            linha = DataGridView1.CurrentRow.Index
             ' A new dialog instance is made on each double-click, so nothing typed in an earlier
             ' dialog carries over except what the row itself holds.
             objfrmMatrizConsultaSefaz = New frmMatrizConsultaSefaz()
@@ -30,6 +29,7 @@ Partial Public Class frmMatrizSefaz
             ' dialog is filled and shown. DoEvents also dispatches any other pending messages for
             ' this form at this point.
             DirectCast(Me, Form).Cursor = Cursors.WaitCursor
+            Try
             Application.DoEvents()
 
             ' Value.ToString() throws NullReferenceException when a cell's Value is Nothing. A
@@ -55,7 +55,8 @@ Partial Public Class frmMatrizSefaz
             ' String taken from a control's Text.
             DataGridView1.CurrentRow.Cells("Produto").Value = objfrmMatrizConsultaSefaz.lblProduto.Text
             DataGridView1.CurrentRow.Cells("UF").Value = objfrmMatrizConsultaSefaz.cmbuf.Text
-            DataGridView1.CurrentRow.Cells("VigenciaInicioPK").Value = objfrmMatrizConsultaSefaz.txtDataVigenciaInicio.Text
+            ' VigenciaInicioPK is not written back: it keeps the stored start date that the save
+            ' uses as the key, while the dialog's revision label ends up holding DataHoraAlteracao.
             ' FlagSalvar is copied back before the check at the end, so the row keeps the same
             ' flag that decides the button state.
             DataGridView1.CurrentRow.Cells("FlagSalvar").Value = objfrmMatrizConsultaSefaz.lblFlagSalvar.Text
@@ -97,7 +98,7 @@ Partial Public Class frmMatrizSefaz
             DataGridView1.CurrentRow.Cells("CSTBenefEspSaida0").Value = objfrmMatrizConsultaSefaz.txtCSTBenefEspSaida0.Text
             DataGridView1.CurrentRow.Cells("SaidaCSTECF0").Value = objfrmMatrizConsultaSefaz.txtSaidaCSTECF0.Text
             DataGridView1.CurrentRow.Cells("SaidaICMSAliq0").Value = objfrmMatrizConsultaSefaz.txtSaidaICMSAliq0.Text
-            DataGridView1.CurrentRow.Cells("SaidaICMSAliqFCP0").Value = objfrmMatrizConsultaSefaz.txtSaidaICMSAliqFCP.Text
+            DataGridView1.CurrentRow.Cells("SaidaICMSAliqFCP0").Value = objfrmMatrizConsultaSefaz.txtSaidaICMSAliqFCP0.Text
             DataGridView1.CurrentRow.Cells("SaidaICMSAliqReducao0").Value = objfrmMatrizConsultaSefaz.txtSaidaICMSAliqReducao0.Text
             DataGridView1.CurrentRow.Cells("SaidaICMSAliqReducaoBenefEsp0").Value = objfrmMatrizConsultaSefaz.txtSaidaICMSAliqReducaoBenefEsp0.Text
             DataGridView1.CurrentRow.Cells("SaidaICMSAliqECF0").Value = objfrmMatrizConsultaSefaz.txtSaidaICMSAliqECF0.Text
@@ -304,7 +305,7 @@ Partial Public Class frmMatrizSefaz
             DataGridView1.CurrentRow.Cells("CargaLiquidaVar").Value = objfrmMatrizConsultaSefaz.txtCargaLiquidaVar.Text
             DataGridView1.CurrentRow.Cells("IVAReduzidoVar").Value = objfrmMatrizConsultaSefaz.txtIVAReduzidoVar.Text
             DataGridView1.CurrentRow.Cells("IVAReduzidoAjustadoVar").Value = objfrmMatrizConsultaSefaz.txtIVAReduzidoAjustadoVar.Text
-            DataGridView1.CurrentRow.Cells("IVAReduzidoImpVar").Value = objfrmMatrizConsultaSefaz.txtIVAReduzidoVar.Text
+            DataGridView1.CurrentRow.Cells("IVAReduzidoImpVar").Value = objfrmMatrizConsultaSefaz.txtReduzidoImpVar.Text
             DataGridView1.CurrentRow.Cells("IVAAjustadoVar7").Value = objfrmMatrizConsultaSefaz.txtIVAAjustadoVar7.Text
             DataGridView1.CurrentRow.Cells("IVAReduzidoAjustadoVar7").Value = objfrmMatrizConsultaSefaz.txtIVAReduzidoAjustadoVar7.Text
 
@@ -343,6 +344,10 @@ Partial Public Class frmMatrizSefaz
                 btnExcluir.Enabled = False
                 btnSalvar.Enabled = True
             End If
+            Finally
+                DirectCast(Me, Form).Cursor = Cursors.Default
+                objfrmMatrizConsultaSefaz.Dispose()
+            End Try
 
         Else
             ' The wait cursor was never set on this branch, so leaving without resetting it
@@ -350,8 +355,7 @@ Partial Public Class frmMatrizSefaz
             Exit Sub
         End If
         ' This point is reached only on the path that opened the dialog. An exception in any read
-        ' or write above skips it, because there is no Try/Finally, and the form keeps the wait
-        ' cursor.
+        ' or write above skips it, but the Finally above has already reset the cursor.
         DirectCast(Me, Form).Cursor = Cursors.Default
         ' DoEvents lets the default cursor repaint right away instead of waiting for the next idle
         ' message.
