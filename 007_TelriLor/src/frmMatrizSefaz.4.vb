@@ -83,7 +83,7 @@ Partial Public Class frmMatrizSefaz
             Else
                 DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(CDate(e.FormattedValue.ToString.Trim), "dd/MM/yyyy")
             End If
-        ElseIf Coluna = "CSTInd" Or Coluna = "CSTVar" Or Coluna = "CSTAtc" Or Coluna = "SaidaCST" Or Coluna = "SaidaCSTECF" Or Coluna = "SaidaCST0" Or Coluna = "SaidaCSTInterEst" Or Coluna = "SaidaCST2" Then
+        ElseIf Coluna = "CSTInd" Or Coluna = "CSTVar" Or Coluna = "CSTAtc" Or Coluna = "SaidaCST" Or Coluna = "SaidaCSTECF" Or Coluna = "SaidaCST0" Or Coluna = "SaidaCSTInterEst" Or Coluna = "SaidaCST2" Or Coluna = "CSTBenefEspSaida0" Or Coluna = "CSTBenefEspSaida2" Then
             ' A blank CST skips validation and is stored blank.
             If Not e.FormattedValue.ToString.Trim.Length = 0 Then
                 If Not Funcoes.ValidaSituacaoTributaria("ICMS", e.FormattedValue.ToString.Trim) Then
@@ -113,7 +113,7 @@ Partial Public Class frmMatrizSefaz
                Coluna = "ICMSValorPautaOpeInt" Or Coluna = "IVAAjustado" Or Coluna = "IVAAjustadoImp" Or Coluna = "ICMSAliqOpeIntVar" Or Coluna = "ICMSAliqOpeIntFCPVar" Or
                Coluna = "ICMSReducOpeIntVar" Or Coluna = "ICMSAliqFinalOpeIntVar" Or Coluna = "IVAOpeIntVar" Or Coluna = "ICMSValorPautaOpeIntVar" Or Coluna = "IVAAjustadoVar" Or
                Coluna = "IVAAjustadoImpVar" Or Coluna = "ICMSAliqOpeIntAtc" Or Coluna = "ICMSAliqOpeIntFCPAtc" Or Coluna = "ICMSReducOpeIntAtc" Or
-               Coluna = "ICMSAliqFinalOpeIntAtc" Or Coluna = "AliqBenefEspEntradaInd" Or Coluna = "AliqBenefEspSaida0" _
+               Coluna = "ICMSAliqFinalOpeIntAtc" Or Coluna = "AliqBenefEspEntradaInd" Or Coluna = "AliqBenefEspSaida0" Or Coluna = "AliqBenefEspSaida2" _
                Or Coluna = "IVAOpeIntAtc" Or Coluna = "ICMSValorPautaOpeIntAtc" Or Coluna = "IVAAjustadoAtc" Or Coluna = "IVAAjustadoImpAtc" Or
                Coluna = "ICMSAliqConfaz" Or Coluna = "IVAConfaz" Or Coluna = "SaidaICMSAliq" Or Coluna = "SaidaICMSAliqFCP" _
                Or Coluna = "SaidaICMSAliqReducao" Or Coluna = "SaidaICMSAliqECF" Or Coluna = "SaidaICMSAliq0" Or Coluna = "SaidaICMSAliqFCP0" Or
@@ -235,11 +235,9 @@ Partial Public Class frmMatrizSefaz
 
         ElseIf Coluna = "Segmento" Then
             If e.FormattedValue.ToString.Trim.Length > 0 Then
-                ' Keeps only the code after the hyphen in the last five characters. For example,
-                ' "ABC - 07" gives " - 07", which splits into " " and " 07", and the stored value
-                ' is "07". The text must be at least five characters long and have a hyphen within
-                ' its last five.
-                DataGridView1.Rows(e.RowIndex).Cells("Segmento").Value = e.FormattedValue.ToString.Trim.Substring(e.FormattedValue.ToString.Trim.Length - 5).Split(New Char() {"-"c})(1).Trim
+                ' Keeps only the code after the last hyphen. For example, "ABC - 07" gives "07", and
+                ' "ABC - 1234" gives "1234". Text without a hyphen is kept whole.
+                DataGridView1.Rows(e.RowIndex).Cells("Segmento").Value = e.FormattedValue.ToString.Trim.Substring(e.FormattedValue.ToString.Trim.LastIndexOf("-"c) + 1).Trim
             Else
                 DataGridView1.Rows(e.RowIndex).Cells("Segmento").Value = e.FormattedValue.ToString.Trim
             End If

@@ -27,7 +27,7 @@ Public Class MatrizSefazTests
     Private Shared Function AbreComLinhas() As TelriLor.frmMatrizSefaz
         Dim Tela = TelaSemConexao()
         Dim Linhas As New DataTable
-        For Each Coluna As String In New String() {"Produto", "UF", "VigenciaInicioPK", "FlagSalvar", "FlagProducao", "VigenciaInicio", "VigenciaFinal", "OBS", "CEST"}
+        For Each Coluna As String In New String() {"Produto", "UF", "VigenciaInicioPK", "FlagSalvar", "FlagProducao", "VigenciaInicio", "VigenciaFinal", "OBS", "CEST", "CSTBenefEspSaida0", "CSTBenefEspEntradaInd"}
             Linhas.Columns.Add(Coluna)
         Next
         Linhas.Rows.Add("22021000", "SP", "01/01/2024", "N", "S", "01/01/2024", "31/12/2099", "ST conforme protocolo", "0300100")
@@ -78,6 +78,24 @@ Public Class MatrizSefazTests
                 Assert.Contains("Modo de Edição", String.Join("|", Respostas.Mensagens))
             End Using
             Assert.Equal("", Grid.Rows(1).Cells("CEST").Value.ToString)
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CSTBenefEspSaida0Digitado_VaiTambemParaAEntradaDaIndustria()
+        Dim Tela = AbreComLinhas()
+        Try
+            Dim Grid As DataGridView = Membro(Of DataGridView)(Tela, "DataGridView1")
+            Tela.Show()
+            Membro(Of ToolStripButton)(Tela, "btnEditar").PerformClick()
+            Grid.CurrentCell = Grid.Rows(0).Cells("CSTBenefEspSaida0")
+            Grid.BeginEdit(True)
+            Grid.EditingControl.Text = "40"
+            Assert.True(Grid.EndEdit())
+            Assert.Equal("40", Grid.Rows(0).Cells("CSTBenefEspEntradaInd").Value.ToString)
         Finally
             Tela.Close()
             Tela.Dispose()
