@@ -283,7 +283,7 @@ Partial Public Class frmMatrizSefaz
                         ' length of the law text. A CST without a law is not checked.
                         If (v_CST = "") Then
                             If MyVal(DataGridView1.Rows(iRegistro).Cells("LeiBenefEspSaida0").Value.ToString.Trim.Length) > 0 Then
-                                v_CST_BenefEspecifico = v_CST_BenefEspecifico & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST Ind : " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("CSTBenefEspSaida0", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("LeiBenefEspSaidaInterEst", "Matriz"))
+                                v_CST_BenefEspecifico = v_CST_BenefEspecifico & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST Ind : " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("CSTBenefEspSaida0", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("LeiBenefEspSaida0", "Matriz"))
                             End If
                         End If
 
@@ -359,7 +359,7 @@ Partial Public Class frmMatrizSefaz
                         v_CST = DataGridView1.Rows(iRegistro).Cells("SaidaCST2").Value.ToString.Trim
                         If (DataGridView1.Rows(iRegistro).Cells("SaidaCST2").Value.ToString.Trim = "20" And _
                              MyVal(DataGridView1.Rows(iRegistro).Cells("SaidaICMSAliqReducao2").Value.ToString.Trim) = 0.0) Then
-                            v_aliq_CST20 = v_aliq_CST20 & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCST2", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("SaidaCST2", "Matriz"))
+                            v_aliq_CST20 = v_aliq_CST20 & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCST2", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("SaidaICMSAliqReducao2", "Matriz"))
                         End If
 
                         v_CST = DataGridView1.Rows(iRegistro).Cells("CSTAtc").Value.ToString.Trim
@@ -513,12 +513,12 @@ Partial Public Class frmMatrizSefaz
                         If v_SEFAZ = "PR" Or v_SEFAZ = "RS" Then
                             If ((v_CST >= "30" And v_CST <= "60") And (v_CST <> "51") And _
                                  MyVal(DataGridView1.Rows(iRegistro).Cells("SaidaICMSAliqECF").Value.ToString.Trim) <> 0.0) Then
-                                v_CSTAliqessErro = v_CSTAliqessErro & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCSTECF", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("ICMSAliqOpeIntVar", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("ICMSAliqFinalOpeIntVar", "Matriz"))
+                                v_CSTAliqessErro = v_CSTAliqessErro & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCSTECF", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("SaidaICMSAliqECF", "Matriz"))
                             End If
                         Else
                             If ((v_CST >= "30" And v_CST <= "60") And _
                                  MyVal(DataGridView1.Rows(iRegistro).Cells("SaidaICMSAliqECF").Value.ToString.Trim) <> 0.0) Then
-                                v_CSTAliqessErro = v_CSTAliqessErro & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCSTECF", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("ICMSAliqOpeIntVar", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("ICMSAliqFinalOpeIntVar", "Matriz"))
+                                v_CSTAliqessErro = v_CSTAliqessErro & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCSTECF", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("SaidaICMSAliqECF", "Matriz"))
                             End If
                         End If
 
@@ -610,10 +610,9 @@ oProduto.DicionarioColunasGridSefaz("ICMSReducOpeIntVar", "Matriz"))
                         End If
 
 
-                        ' v_CST still holds SaidaCSTRE from the step above, so only a blank RE
-                        ' code reaches the 544 branch, and a filled RE code reaches this one. This
-                        ' block compares SaidaICMSAliq, not the RE rate, and reports under the
-                        ' same section as the SaidaCST check.
+                        ' This block checks the SaidaCSTECF code against SaidaICMSAliqECF and
+                        ' reports under Regra 12.
+                        v_CST = DataGridView1.Rows(iRegistro).Cells("SaidaCSTECF").Value.ToString.Trim
                         If v_CST = "00" Or v_CST = "20" Or v_CST = "30" Or v_CST = "70" Then
                             FlagErro = False
                             'aqui é codigo de teste nao tem tabela de regras.
@@ -621,19 +620,19 @@ oProduto.DicionarioColunasGridSefaz("ICMSReducOpeIntVar", "Matriz"))
                                 ' This keys on the cmbUF selection, not on the row's UF column. A
                                 ' match here sets FlagErro before the loop runs, so the rate is
                                 ' accepted even when ArrCST does not list it.
-                                If MyVal(DataGridView1.Rows(iRegistro).Cells("SaidaICMSAliq").Value.ToString.Trim) = MyVal("3,2") Then
+                                If MyVal(DataGridView1.Rows(iRegistro).Cells("SaidaICMSAliqECF").Value.ToString.Trim) = MyVal("3,2") Then
                                     FlagErro = True
                                 End If
                             End If
                             For iAliq As Integer = 0 To _
                                 ArrCST.Length - 1
-                                If MyVal(DataGridView1.Rows(iRegistro).Cells("SaidaICMSAliq").Value.ToString.Trim) = MyVal(ArrCST(iAliq)) Then
+                                If MyVal(DataGridView1.Rows(iRegistro).Cells("SaidaICMSAliqECF").Value.ToString.Trim) = MyVal(ArrCST(iAliq)) Then
                                     FlagErro = True
                                     Exit For
                                 End If
                             Next
                             If Not FlagErro Then
-                                v_AliqFinalNormalVar = v_AliqFinalNormalVar & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCST", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("SaidaICMSAliq", "Matriz"))
+                                v_AliqSaidaECFVar = v_AliqSaidaECFVar & AdicionaMensagemErro(DataGridView1.Rows(iRegistro), "- CST: " & v_CST & " no Campo " & oProduto.DicionarioColunasGridSefaz("SaidaCSTECF", "Matriz") & " x " & oProduto.DicionarioColunasGridSefaz("SaidaICMSAliqECF", "Matriz"))
                             End If
                         End If
 
