@@ -290,8 +290,8 @@ Partial Public Class frmMatrizSefaz
     ''' </summary>
     Function GeraHistoricoAlteracoesReferenciais() As Boolean
 
+        Dim DB As New OleDb.OleDbConnection
         Try
-            Dim DB As New OleDb.OleDbConnection
             Dim cmd As New OleDb.OleDbCommand
             Dim strSQL As String = ""
 
@@ -479,6 +479,8 @@ Partial Public Class frmMatrizSefaz
         Catch ex As Exception
             MsgBox("Erro ao gerar o Histórico de Alteração dos Referenciais: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
             Return False
+        Finally
+            DB.Dispose()
         End Try
 
     End Function
