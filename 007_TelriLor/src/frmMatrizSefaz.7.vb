@@ -38,6 +38,7 @@ Partial Public Class frmMatrizSefaz
                     ' This runs after the modal window closes. Each opening overwrites the flag,
                     ' so it reflects only the most recently opened window.
                     Me.SalvouDadosProtocolosAcessandoPelaSefaz = frm.SalvouDadosProtocolosAcessandoPelaSefaz
+                    frm.Dispose()
                     ' An empty value fails the check above, so the window opens at most once per
                     ' row.
                     DataGridView1.Rows(e.RowIndex).Cells("BuscarProtocolo").Value = "" 'o botão será retirado daqui
