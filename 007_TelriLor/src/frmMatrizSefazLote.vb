@@ -213,13 +213,13 @@ Public Class frmMatrizSefazLote
 
         ElseIf ColunaAtual = "flagFEEF" Then
             If e.FormattedValue.ToString.Trim.Length <> 0 Then
-                If Funcoes.MyVal(e.FormattedValue.ToString.Trim) > 1 Then
+                If e.FormattedValue.ToString.Trim.ToUpper <> "S" And e.FormattedValue.ToString.Trim.ToUpper <> "N" Then
                     DataGridView1.Rows(e.RowIndex).ErrorText = "Preencher o campo com 'S' ou 'N'."
                     e.Cancel = True
                     GoTo Fim
                 End If
             End If
-            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString.Trim
+            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString.Trim.ToUpper
         Else
             DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString.Trim
         End If
