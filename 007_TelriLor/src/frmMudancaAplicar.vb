@@ -222,6 +222,7 @@ Public Class frmMudancaAplicar
         Dim DataHora As String = Format(Now, "yyyy/MM/dd HH:mm:ss")
         Dim gErro As Boolean = False
         Dim gIPServidor As String = ""
+        Me.Enabled = False
         For i As Integer = 0 To DataGridView1.SelectedRows.Count - 1
 
             If chkPularOK.Checked Then
@@ -241,7 +242,7 @@ Public Class frmMudancaAplicar
             Try
                 DataGridView1.SelectedRows(i).Cells("OBS").Value = "Fechando/Abrindo DBSped ..."
                 ' The work runs on the UI thread, and DoEvents repaints the status cell. Clicks
-                ' made during the run are handled too.
+                ' made during the run are ignored while the form is disabled.
                 Application.DoEvents()
 
                 ' ConnectionString cannot be changed while the connection is open, so DB is closed
@@ -261,7 +262,7 @@ Public Class frmMudancaAplicar
 
                 DataGridView1.SelectedRows(i).Cells("OBS").Value = "Lendo LOG da Mudança ..."
                 Application.DoEvents()
-                ' #t lives only on this DB session. Closing DB at the start of the next row drops
+                ' #t lives only on this DB session. Closing DB when each row finishes drops
                 ' it, so this "select into #t" does not collide with the previous row's table;
                 ' #Produtos_NCM_Novos is dropped the same way.
                 SQL = "select * into #t "
@@ -324,11 +325,11 @@ Public Class frmMudancaAplicar
                         SQL &= " DataInicioMudancaLegalNCM "
                         SQL &= " from  #Produtos_NCM_Novos n "
                         ' This filter makes a reapplication skip products that already have a row
-                        ' for the same previous chapter, item and start date.
+                        ' for the same new chapter, item and start date.
                         SQL &= " where not exists (select 1 from Produtos_NCM pn "
                         SQL &= "        where pn.Produto = n.Produto "
-                        SQL &= "        and pn.capitulo_Ant = n.capitulo_Ant "
-                        SQL &= "        and pn.item_Ant = n.item_Ant "
+                        SQL &= "        and pn.capitulo = n.capitulo "
+                        SQL &= "        and pn.item = n.item "
                         SQL &= "        and pn.DataInicioMudancaLegalNCM = n.DataInicioMudancaLegalNCM) "
                         cmd.CommandText = SQL : cmd.ExecuteNonQuery()
                     End If
@@ -479,25 +480,29 @@ Fim:
                 cmd2.CommandText = SQL : cmd2.ExecuteNonQuery()
 
             Catch ex As OleDbException
+                Me.Enabled = True
                 MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
                 ' A failure while recording the result stops the whole run. The remaining rows are
                 ' not processed, and neither the release check nor the final messages are reached.
                 Exit Sub
             Catch ex As Exception
+                Me.Enabled = True
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
                 Exit Sub
             Finally
                 If DB2.State = 1 Then DB2.Close()
+                If DB.State = ConnectionState.Open Then DB.Close()
             End Try
 
         Next
+        Me.Enabled = True
 
         '' Atu GMUD Executada
         cmbCentralizador.SelectedIndex = cmbCentralizador.FindString("<Todos>")
         ' Reloads every centralizador from the result table, so the release check below covers all
         ' eligible databases, not only the selected ones.
         btnRefresh_Click(sender, e)
-        Dim vExecutada As Boolean = True
+        Dim vExecutada As Boolean = DataGridView1.Columns.Count > 0
         For I = 0 To DataGridView1.Rows.Count - 1
             If Not DataGridView1.Rows(I).Cells("OBS").Value.ToString.ToUpper = "Processamento Concluido com Sucesso!".ToUpper Then
                 vExecutada = False : Exit For
