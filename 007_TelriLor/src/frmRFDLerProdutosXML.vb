@@ -226,7 +226,7 @@ Public Class frmRFDLerProdutosXML
                 ElseIf chkAtivarFiltroXML.Checked = True Then
                     ' Only the last three characters are compared, in any case; no dot is
                     ' required.
-                    If Mid(Nome, Nome.Length - 2, 3).ToUpper = "XML".ToUpper Then
+                    If Nome.Length >= 3 AndAlso Mid(Nome, Nome.Length - 2, 3).ToUpper = "XML".ToUpper Then
                         Aceito = True
                     End If
                 End If
