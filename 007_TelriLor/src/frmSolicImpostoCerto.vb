@@ -275,8 +275,8 @@ Public Class frmSolicImpostoCerto
         If e.Control = True And e.KeyCode = Keys.V Then
             Dim i As Integer = 0
             For i = 0 To dgv.SelectedCells.Count - 1
-                If dgv.Columns(dgv.CurrentCell.ColumnIndex).Name.ToUpper = "capitulo".ToUpper Or _
-                dgv.Columns(dgv.CurrentCell.ColumnIndex).Name.ToUpper = "Item".ToUpper Then
+                If dgv.Columns(dgv.SelectedCells(i).ColumnIndex).Name.ToUpper = "capitulo".ToUpper Or _
+                dgv.Columns(dgv.SelectedCells(i).ColumnIndex).Name.ToUpper = "Item".ToUpper Then
                     ' Assigning Value from code works although the grid is read-only.
                     dgv.SelectedCells(i).Value = Clipboard.GetText
                 End If
