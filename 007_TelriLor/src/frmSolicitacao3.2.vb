@@ -141,7 +141,7 @@ Partial Public Class frmSolicitacao3
         ' Cleared again so the next query on the shared command does not inherit these values.
         cmd.Parameters.Clear()
 
-        If cmbCentralizador.Items.Count = 1 Then
+        If cmbCentralizador.Items.Count = 3 Then
             MsgBox("ATENÇÂO: Seu usuario Não tem Permissão de ADMIN para Nenhum Centralizador." & vbCrLf & vbCrLf & _
                    "Funcionalidade Indisponível!", MsgBoxStyle.Critical, "MENSAGEM")
 
@@ -179,7 +179,7 @@ Partial Public Class frmSolicitacao3
 
         Try
             For Number As Integer = 0 To DataGridView1.Rows.Count - 1
-                If DataGridView1.Rows(Number).Cells("Salvar").Value = "SIM" Then
+                If Convert.ToString(DataGridView1.Rows(Number).Cells("Salvar").Value) = "SIM" Then
                     If MsgBox("Existem Atribuições de Referenciais ainda não Salvas!" & vbNewLine & "Deseja realmente Sair sem Salvar?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "ATENÇÃO!") = vbNo Then
                         Return False
                     Else
