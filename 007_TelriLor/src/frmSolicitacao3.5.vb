@@ -79,6 +79,7 @@ Partial Public Class frmSolicitacao3
                                 Row.Cells("ProdutoReferencialSPED").Value = DR.Item("ProdutoReferencialSPED").ToString.Trim
                             End If
                             DR.Close()
+                            If Row.Cells("Salvar").Value.ToString.Trim <> "SIM" Then Continue For
                         End If
 
                         ' This is a text comparison of characters 10 to 12 of the referential. For
