@@ -21,10 +21,12 @@ Partial Public Class frmSolicitacao3
 
         Try
 
+            Me.Enabled = False
+
             For i As Integer = 0 To DataGridView1.SelectedRows.Count - 1
 
-                ' DoEvents lets the grid repaint between statements. Any clicks the user has
-                ' queued also run at this point.
+                ' DoEvents lets the grid repaint between statements. The form is disabled, so
+                ' clicks the user queues meanwhile are not acted on.
                 DataGridView1.FirstDisplayedScrollingRowIndex = i
                 Application.DoEvents()
 
@@ -69,6 +71,7 @@ Partial Public Class frmSolicitacao3
                 DB.Close()
             End If
             If cmd IsNot Nothing Then cmd.Parameters.Clear()
+            Me.Enabled = True
 
         End Try
 
@@ -186,6 +189,8 @@ Partial Public Class frmSolicitacao3
 
         Try
 
+            Me.Enabled = False
+
             For i As Integer = 0 To DataGridView1.SelectedRows.Count - 1
 
                 DataGridView1.FirstDisplayedScrollingRowIndex = i
@@ -235,6 +240,7 @@ Partial Public Class frmSolicitacao3
                 DB.Close()
             End If
             If cmd IsNot Nothing Then cmd.Parameters.Clear()
+            Me.Enabled = True
 
         End Try
 
