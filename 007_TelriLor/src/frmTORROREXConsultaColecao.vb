@@ -178,7 +178,7 @@ Public Class frmTORROREXConsultaColecao
                 ElseIf Mid(cmbFiltroOrigem.Text, 1, 1) = "4" Then
                     str += " AND    pe.Origem IN ('I','S')"
                 End If
-                str += Funcoes.AdicionarClausulaPermissaoCapituloUsuario(My.Settings.UsuarioLogin, "left(EFDProdutoEmitente.NCM,4)")
+                str += Funcoes.AdicionarClausulaPermissaoCapituloUsuario(My.Settings.UsuarioLogin, "left(pe.NCM,4)")
                 If txtOpcoes.Text.Trim.Length > 0 Then
                     If cmbFiltroDetalhes.Text = "EAN" Then
                         If txtOpcoes.Text.Trim.IndexOf(",") >= 0 Then
