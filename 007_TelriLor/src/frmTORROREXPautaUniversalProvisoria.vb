@@ -251,11 +251,17 @@ Public Class frmTORROREXPautaUniversalProvisoria
 
             Catch ex As Exception
                 MsgBox("Erro Na Leitura do XLS: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+                Exit Sub
             End Try
+        Else
+            Exit Sub
         End If
 
-        ' This runs even when the file dialog was cancelled or the read failed. The grid is then
-        ' empty, nothing is inserted, and the success message still appears.
+        ' This runs only after the spreadsheet was chosen and read.
+        If Not (DataGridView2.Columns.Contains("UF") AndAlso DataGridView2.Columns.Contains("Produto_De") AndAlso DataGridView2.Columns.Contains("Produto_Para")) Then
+            MsgBox("A planilha não contém as colunas UF, Produto_De e Produto_Para.", MsgBoxStyle.Critical, "MENSAGEM")
+            Exit Sub
+        End If
         Try
             If DB.State = ConnectionState.Closed Then DB.Open()
             For i As Integer = 0 To DataGridView2.Rows.Count - 1
@@ -282,6 +288,7 @@ Public Class frmTORROREXPautaUniversalProvisoria
 
     Private Sub DataGridView1_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         If e.RowIndex < 0 Then Exit Sub
+        If Not DataGridView1.Columns.Contains("flagSalvar") Then Exit Sub
         ' Column lookup by name ignores case, so this is the flagSalvar column.
         DataGridView1.Rows(e.RowIndex).Cells("FlagSalvar").Value = "S"
     End Sub
@@ -291,6 +298,10 @@ Public Class frmTORROREXPautaUniversalProvisoria
         ' rather than writing the old value.
         If DataGridView1.IsCurrentCellInEditMode Then
             MsgBox("Não é possivel Salvar com celulas em Modo Edição", MsgBoxStyle.Exclamation, "MENSAGEM")
+            Exit Sub
+        End If
+        If Not DataGridView1.Columns.Contains("flagSalvar") Then
+            MsgBox("Nenhum registro da tabela carregado para Salvar", MsgBoxStyle.Exclamation, "MENSAGEM")
             Exit Sub
         End If
 
