@@ -76,8 +76,8 @@ Public Class frmTORROREXTesteDriveContabilidade
                     ' same order as its "?" in the SQL.
                     SQL += " and DataHoraUpload >= ?"
                     cmd.Parameters.AddWithValue("DataDe", Format(txtDe.Value, "yyyy/MM/dd"))
-                    SQL += " and DataHoraUpload <= ?"
-                    cmd.Parameters.AddWithValue("DataAte", Format(txtAte.Value, "yyyy/MM/dd"))
+                    SQL += " and DataHoraUpload < ?"
+                    cmd.Parameters.AddWithValue("DataAte", Format(txtAte.Value.AddDays(1), "yyyy/MM/dd"))
                     SQL += " and DataHoraConclusao is null"
 
                 ElseIf cmbStatus.Text = "Revisões Concluídas" Then
@@ -86,8 +86,8 @@ Public Class frmTORROREXTesteDriveContabilidade
                     ' filtered by upload date.
                     SQL += " and DataHoraConclusao >= ?"
                     cmd.Parameters.AddWithValue("DataDe", Format(txtDe.Value, "yyyy/MM/dd"))
-                    SQL += " and DataHoraConclusao <= ?"
-                    cmd.Parameters.AddWithValue("DataAte", Format(txtAte.Value, "yyyy/MM/dd"))
+                    SQL += " and DataHoraConclusao < ?"
+                    cmd.Parameters.AddWithValue("DataAte", Format(txtAte.Value.AddDays(1), "yyyy/MM/dd"))
 
                 End If
 
