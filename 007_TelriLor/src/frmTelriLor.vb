@@ -61,8 +61,8 @@ Public Class frmTelriLor
 
         lblWorkstation.Text = "Estação: " & My.Settings.WorkStation.Trim
         ' Reads the second entry of the resolved address list, not the first. A host that resolves
-        ' to fewer than two addresses throws here, inside Load.
-        lblIPInterno.Text = "IP Interno: " & myIp.AddressList(1).ToString.Trim
+        ' to a single address shows that one.
+        lblIPInterno.Text = "IP Interno: " & myIp.AddressList(If(myIp.AddressList.Length > 1, 1, 0)).ToString.Trim
         lblVersao.Text = "Versão: " & VersaoExecutavelTelriLor()   'FUNCAO QUE ESTA NO MODULO DE DIVERSOS DESTE PROJETO
 
         lblUsuario.Text = "Usuário: " & My.Settings.UsuarioLogin
@@ -114,6 +114,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         FrmMatrizRef.ShowDialog()
+        FrmMatrizRef.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnuAtribuicoesReferenciais2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAtribuicoesReferenciais2.Click
@@ -133,6 +135,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         FrmMatrizRef.ShowDialog()
+        FrmMatrizRef.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -157,6 +161,8 @@ Public Class frmTelriLor
         System.Windows.Forms.Application.DoEvents()
 
         frmAtendSoli.ShowDialog()
+        frmAtendSoli.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnuImpostoCertoSolicitacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImpostoCertoSolicitacao.Click
@@ -173,6 +179,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         FrmSoliImpostoCerto.ShowDialog()
+        FrmSoliImpostoCerto.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub btnEscalarReferencias000_001_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEscalarReferencias000_001.Click
@@ -187,6 +195,7 @@ Public Class frmTelriLor
 
         Dim frmEscalaLista As New frmEscalaRef000_001
         frmEscalaLista.ShowDialog()
+        frmEscalaLista.Dispose()
     End Sub
 
     Private Sub mnuGerarComparativoCadastroCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGerarComparativoCadastroCliente.Click
@@ -205,6 +214,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmComparativoRev.ShowDialog()
+        frmComparativoRev.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -214,6 +225,7 @@ Public Class frmTelriLor
     Private Sub ConsultaGeralToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsultaGeralToolStripMenuItem.Click
         Dim frmColecao As New frmTORROREXConsultaColecao
         frmColecao.ShowDialog()
+        frmColecao.Dispose()
     End Sub
 
     Private Sub mnuManutencaoMatrizFederal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManutencaoMatrizFederal.Click
@@ -233,6 +245,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatriz.ShowDialog()
+        frmMatriz.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnuManutencaoMatrizSefaz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManutencaoMatrizSefaz.Click
@@ -251,6 +265,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizSefaz.ShowDialog()
+        frmMatrizSefaz.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnuManutProtocolos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProtocolos.Click
@@ -270,6 +286,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmTORROREXMatrizProtocolos.ShowDialog()
+        frmTORROREXMatrizProtocolos.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub btnReferenciaisEntreUF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -280,6 +298,7 @@ Public Class frmTelriLor
 
         Dim FrmInexUFRef As New MatrizConsultaRefInexistentesUF
         FrmInexUFRef.ShowDialog()
+        FrmInexUFRef.Dispose()
     End Sub
 
     Private Sub mnuManutencaoMatrizSefazLote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManutencaoMatrizSefazLote.Click
@@ -298,6 +317,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizSefaz.ShowDialog()
+        frmMatrizSefaz.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnufrmMatrizConsultaLOG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnufrmMatrizConsultaLOG.Click
@@ -316,6 +337,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizLOG.ShowDialog()
+        frmMatrizLOG.Dispose()
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -334,6 +357,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizAliq.ShowDialog()
+        frmMatrizAliq.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnuManutencaoMatrizTIPI2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuManutencaoMatrizTIPI2.Click
@@ -352,6 +377,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizTIPI.ShowDialog()
+        frmMatrizTIPI.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub btnPautaTemporaria_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPautaTemporaria.Click
@@ -368,6 +395,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmPauta.ShowDialog()
+        frmPauta.Dispose()
+        Me.Cursor = Cursors.Default
 
     End Sub
 
@@ -384,6 +413,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmAlertas.ShowDialog()
+        frmAlertas.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>
@@ -396,6 +427,8 @@ Public Class frmTelriLor
         Me.Cursor = Cursors.WaitCursor
         Windows.Forms.Application.DoEvents()
         frmTesteDrive.ShowDialog()
+        frmTesteDrive.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub mnuNotificacoes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNotificacoes.Click
@@ -414,6 +447,7 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         FrmMatrizNotif.ShowDialog()
+        FrmMatrizNotif.Dispose()
     End Sub
 
     ''' <summary>
@@ -434,6 +468,7 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizPR.ShowDialog()
+        frmMatrizPR.Dispose()
     End Sub
 
     ''' <summary>
@@ -448,6 +483,7 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmEFDMatrizCenarios.ShowDialog()
+        frmEFDMatrizCenarios.Dispose()
     End Sub
 
     Private Sub mnufrmMatrizConsultaRefxUFs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnufrmMatrizConsultaRefxUFs.Click
@@ -464,6 +500,7 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizConsultaRefxUFs.ShowDialog()
+        frmMatrizConsultaRefxUFs.Dispose()
     End Sub
 
     Private Sub MnuManutencaoSegmentos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuManutencaoSegmentos.Click
@@ -480,6 +517,8 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         FrmMatrizSegm.ShowDialog()
+        FrmMatrizSegm.Dispose()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub CadastroGeralDeProtocolosToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CadastroGeralDeProtocolosToolStripMenuItem2.Click
@@ -496,5 +535,6 @@ Public Class frmTelriLor
         Windows.Forms.Application.DoEvents()
 
         frmMatrizPR.ShowDialog()
+        frmMatrizPR.Dispose()
     End Sub
 End Class
