@@ -12,9 +12,9 @@ Public Class AtualizarProduto
     Public Function PorProdutoKey(APIKey As String, Produto As Produto, TipoAmbiente As BlueSoftUtilidades.TipoAmbiente) As Boolean
 
 
-        ' The key goes in the path; for example, produtoKey 123 gives the service address followed
-        ' by "/123".
-        Dim Url As String = BlueSoftFuncoes.ObterEnderecoServico(BlueSoftUtilidades.TipoServico.AtualizaProduto, TipoAmbiente) & "/" & Produto.produtoKey.ToString
+        ' The key goes in the path; for example, produtoKey 123 gives the service address, less its
+        ' trailing slash, followed by "/123".
+        Dim Url As String = BlueSoftFuncoes.ObterEnderecoServico(BlueSoftUtilidades.TipoServico.AtualizaProduto, TipoAmbiente).TrimEnd("/"c) & "/" & Produto.produtoKey.ToString
 
         ' Sets TLS 1.2 for the whole process before the request is made.
         System.Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
@@ -32,10 +32,10 @@ Public Class AtualizarProduto
         ' Both 200 and 201 count as success.
         If response.StatusCode <> System.Net.HttpStatusCode.OK And response.StatusCode <> System.Net.HttpStatusCode.Created Then
             Funcoes.GravaLogOperacao("", "", "Erro na resposta da requisição do metodo Atualizar produto BlueSoft: " & (response.StatusCode) & ", descrição: " & response.Content, MelraVio.ArquivoLogOperacao)
+        Else
+            ' Runs only after a success status.
+            Dim objRetornoAtualizaProduto As RetornoAtualizaProduto = JsonConvert.DeserializeObject(Of RetornoAtualizaProduto)(response.Content.ToString())
         End If
-
-        ' Runs after an error status too, so a body that is not JSON throws here.
-        Dim objRetornoAtualizaProduto As RetornoAtualizaProduto = JsonConvert.DeserializeObject(Of RetornoAtualizaProduto)(response.Content.ToString())
 
         Return True
 
