@@ -95,7 +95,8 @@ Public Class BlueSoftStart
                                 objTORROREXProdutoWS.Url = UrlWs
 
                                 'carrega objeto WS para preenchimento do Cadastro de Produtos BlueSoft
-                                If TipoAmbiente = BlueSoftUtilidades.TipoAmbiente.Homologacao Then ProdutoItem.descricao = "TESTE BS " + ProdutoItem.descricao.ToString()
+                                Dim DescricaoProduto As String = ProdutoItem.descricao.ToString()
+                                If TipoAmbiente = BlueSoftUtilidades.TipoAmbiente.Homologacao Then DescricaoProduto = "TESTE BS " + DescricaoProduto
                                 ' In homologation the description already carries the
                                 ' 9-character "TESTE BS " prefix. That leaves only 21 of the
                                 ' 30 Apelido characters for the real description.
@@ -109,33 +110,33 @@ Public Class BlueSoftStart
                                 ' base. AtualizaImpostosProdutosEmaloteParaBlueSoft later
                                 ' looks the product up in the API by that code, through
                                 ' PorGTIN with p.produto.
-                                XmlDadosBasicos = XmlDadosBasicos & "<Produto>" & GTIN.Trim & "</Produto>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<Produto>" & EscapaXml(GTIN.Trim) & "</Produto>"
                                 ' CB is filled only when the last character of the GTIN equals
                                 ' the digit returned by CalculaDigitoEAN. Otherwise an empty
                                 ' CB is sent, while Produto still carries the GTIN.
                                 If Funcoes.MyRight(GTIN.Trim, 1) <> GTIN1 Then
                                     XmlDadosBasicos = XmlDadosBasicos & "<CB></CB>"
                                 Else
-                                    XmlDadosBasicos = XmlDadosBasicos & "<CB>" & GTIN.Trim & "</CB>"
+                                    XmlDadosBasicos = XmlDadosBasicos & "<CB>" & EscapaXml(GTIN.Trim) & "</CB>"
                                 End If
                                 ' For a 35-character description, Apelido keeps 30 characters,
                                 ' Descricao keeps all 35 and DescricaoFiscal keeps 29.
-                                XmlDadosBasicos = XmlDadosBasicos & "<Apelido>" & Left(ProdutoItem.descricao.ToString.Trim, 30).Trim & "</Apelido>"
-                                XmlDadosBasicos = XmlDadosBasicos & "<Descricao>" & Left(ProdutoItem.descricao.ToString.Trim, 120).Trim & "</Descricao>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<Apelido>" & EscapaXml(Left(DescricaoProduto.Trim, 30).Trim) & "</Apelido>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<Descricao>" & EscapaXml(Left(DescricaoProduto.Trim, 120).Trim) & "</Descricao>"
                                 ' Unlike the two lines above, this truncates before trimming.
                                 ' Leading spaces therefore count toward the 29 characters.
-                                XmlDadosBasicos = XmlDadosBasicos & "<DescricaoFiscal>" & Left(ProdutoItem.descricao.ToString, 29).Trim & "</DescricaoFiscal>"
-                                XmlDadosBasicos = XmlDadosBasicos & "<UnidadeEstoque>" & ProdutoItem.embalagemKey.ToString.Trim & "</UnidadeEstoque>"
-                                XmlDadosBasicos = XmlDadosBasicos & "<UnidadeComercial>" & ProdutoItem.embalagemKey.ToString.Trim & "</UnidadeComercial>"
-                                XmlDadosBasicos = XmlDadosBasicos & "<FatorConvComercial>" & ProdutoItem.fatorEstoque.ToString.Trim & "</FatorConvComercial>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<DescricaoFiscal>" & EscapaXml(Left(DescricaoProduto, 29).Trim) & "</DescricaoFiscal>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<UnidadeEstoque>" & EscapaXml(ProdutoItem.embalagemKey.ToString.Trim) & "</UnidadeEstoque>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<UnidadeComercial>" & EscapaXml(ProdutoItem.embalagemKey.ToString.Trim) & "</UnidadeComercial>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<FatorConvComercial>" & EscapaXml(ProdutoItem.fatorEstoque.ToString.Trim) & "</FatorConvComercial>"
                                 XmlDadosBasicos = XmlDadosBasicos & "<TipoItem>00</TipoItem>"
                                 If Not (ProdutoItem.ncm Is Nothing) Then
                                     ' These tags are sent only when ncm is present. For an
                                     ' 8-digit NCM such as "22030000", GeneroItem is "22",
                                     ' Capitulo is "2203" and Item is "0000".
-                                    XmlDadosBasicos = XmlDadosBasicos & "<GeneroItem>" & Left(ProdutoItem.ncm.ToString.Trim, 2) & "</GeneroItem>"
-                                    XmlDadosBasicos = XmlDadosBasicos & "<Capitulo>" & Left(ProdutoItem.ncm.ToString.Trim, 4) & "</Capitulo>"
-                                    XmlDadosBasicos = XmlDadosBasicos & "<Item>" & Right(ProdutoItem.ncm.ToString.Trim, 4) & "</Item>"
+                                    XmlDadosBasicos = XmlDadosBasicos & "<GeneroItem>" & EscapaXml(Left(ProdutoItem.ncm.ToString.Trim, 2)) & "</GeneroItem>"
+                                    XmlDadosBasicos = XmlDadosBasicos & "<Capitulo>" & EscapaXml(Left(ProdutoItem.ncm.ToString.Trim, 4)) & "</Capitulo>"
+                                    XmlDadosBasicos = XmlDadosBasicos & "<Item>" & EscapaXml(Right(ProdutoItem.ncm.ToString.Trim, 4)) & "</Item>"
                                 End If
                                 XmlDadosBasicos = XmlDadosBasicos & "<CodigoServico>0</CodigoServico>"
                                 XmlDadosBasicos = XmlDadosBasicos & "<ContaContabil>504</ContaContabil>"
@@ -149,11 +150,10 @@ Public Class BlueSoftStart
                                 ' An API status of "0" marks the product as deactivated ("S");
                                 ' any other status sends "N".
                                 XmlDadosBasicos += "<Desativado>" & IIf(ProdutoItem.status = "0", "S", "N") & "</Desativado>"
-                                XmlDadosBasicos = XmlDadosBasicos & "<ProdutoRegistroSped>" & GTIN.Trim & "</ProdutoRegistroSped>"
+                                XmlDadosBasicos = XmlDadosBasicos & "<ProdutoRegistroSped>" & EscapaXml(GTIN.Trim) & "</ProdutoRegistroSped>"
                                 XmlDadosBasicos = XmlDadosBasicos & "<NaoSincBuffer>N</NaoSincBuffer>"
                                 XmlDadosBasicos = XmlDadosBasicos & "</DadosBasicos>"
                                 XmlDadosBasicos = XmlDadosBasicos & "</InclusaoProduto>"
-                                XmlDadosBasicos = XmlDadosBasicos.Replace("&", String.Empty) 'Para evitar erro de Incluir o Produto se tiver o & na Descrição ou Apelido do Produto
 
                                 'Cria e/ou Atualiza o Produto na Base do SPED para o Flex, porém no Database Mater
                                 Try
@@ -239,6 +239,10 @@ Public Class BlueSoftStart
 
         Return True
 
+    End Function
+
+    Private Function EscapaXml(Valor As String) As String
+        Return System.Security.SecurityElement.Escape(Valor)
     End Function
 
     ''' <summary>
@@ -400,7 +404,7 @@ Public Class BlueSoftStart
                 ProdutoParaAtualizar.pisCofinsSaidaCumulativo.pisAliquota = Convert.ToDecimal(RS("f.LPresPisAliq").ToString.Trim)
                 'PIS/COFINS SAÍDA (REGIME NOVO)
                 ProdutoParaAtualizar.pisCofinsSaidaNaoCumulativo = New Piscofinssaidanaocumulativo
-                ProdutoParaAtualizar.pisCofinsSaidaNaoCumulativo.cofinsAliquota = Convert.ToDecimal(RS("f.LRealCofinsAliq").ToString.Trim)
+                ProdutoParaAtualizar.pisCofinsSaidaNaoCumulativo.cofinsAliquota = Convert.ToDecimal(RS("f.LRealCofinsAliqSaida").ToString.Trim)
                 ProdutoParaAtualizar.pisCofinsSaidaNaoCumulativo.cst = RS("f.CSTPisSaida").ToString.Trim
                 ' The reader looks names up case-sensitively first and then
                 ' case-insensitively. This spelling therefore still finds the column aliased
