@@ -683,6 +683,8 @@ Public Class DORMENIA_ProdutosExterno
                                     ProdutoEmitenteProduto = ""
                                     ProdutoEmitenteFatorConv = ""
                                     ProdutoEmitenteUsoNFEntrada = ""
+                                    objTran = Nothing
+                                    cmd.Transaction = Nothing
                                     ' The existing mapping is found by emitter CNPJ/CPF and
                                     ' supplier product code. FatorConvEstoque is read through
                                     ' isnull so a missing factor compares as 0.
@@ -717,6 +719,8 @@ Public Class DORMENIA_ProdutosExterno
                                             Funcoes.GravaLogOperacao("", "", "Produto Emitente ja Existente na Tabela ProdutoEmitente. Nenhuma Atualização foi efetuada", ArquivoLogDetalhe)
                                             GoTo proximoregistroemitente
                                         Else
+                                            objTran = DB.BeginTransaction()
+                                            cmd.Transaction = objTran
                                             SQL = "delete ProdutoEmitente "
                                             SQL = SQL + " where CnpjCpf = " & Funcoes.aspas(DtsDatasetProdutosEmitente.Tables("ProdutoEmitente").Rows(LinhaProdutoEmitente)("CNPJCPF"))
                                             SQL = SQL + " and ProdutoEmitente = " & Funcoes.aspas(DtsDatasetProdutosEmitente.Tables("ProdutoEmitente").Rows(LinhaProdutoEmitente)("PRODUTOEMITENTE"))
@@ -755,8 +759,18 @@ Public Class DORMENIA_ProdutosExterno
                                         cmd.CommandText = SQL
                                         cmd.ExecuteNonQuery()
                                         Volumetria.PegaRowCount(cmd, 2)
+                                        If objTran IsNot Nothing Then
+                                            objTran.Commit()
+                                            objTran = Nothing
+                                            cmd.Transaction = Nothing
+                                        End If
 
                                     Catch ex As Exception
+                                        If objTran IsNot Nothing Then
+                                            objTran.Rollback()
+                                            objTran = Nothing
+                                            cmd.Transaction = Nothing
+                                        End If
                                         Funcoes.GravaLogOperacao("", "", "Erro ao Salvar o ProdutoEmitente " & DtsDatasetProdutosEmitente.Tables("ProdutoEmitente").Rows(LinhaProdutoEmitente)("CNPJCPF").ToString.Trim & " / " & DtsDatasetProdutosEmitente.Tables("ProdutoEmitente").Rows(LinhaProdutoEmitente)("PRODUTOEMITENTE") & " : " & ex.Message, ArquivoLogDetalhe)
                                         Funcoes.GravaLogOperacao("", "", "Erro na SpedSincProdutosExterno2 - Verifique no LOG de Detalhe nesta Hora/Minuto: " & ex.Message, ArquivoLogOperacao)
                                     End Try
