@@ -159,22 +159,44 @@ Public Class DORMENIA_SincNotasManuaisExterno
                     GridItens.Rows.Clear()
                     GridFatura.Rows.Clear()
 
+                    Dim BaseICMS As String = ""
+                    Dim BaseICMSSubs As String = ""
+                    Dim ValorICMS As String = ""
+                    Dim ValorICMSSubs As String = ""
+                    Dim ValorTotalManual As String = ""
+                    Dim TotalIPI As String = ""
+                    Dim ValorRetidoPIS As String = ""
+                    Dim ValorRetidoCofins As String = ""
+                    Dim TotalServicos As String = ""
+                    Dim ValorISS As String = ""
+                    Dim TotalPIS As String = ""
+                    Dim TotalCOFINS As String = ""
+                    Dim ValorTotal As String = ""
+                    Dim ValorLiquido As String = ""
+
                     For i As Integer = 0 To TabelaNF0.Tables("NF0").Rows.Count - 1
                         UltimoSequencialNFNF0Externa = TabelaNF0.Tables("NF0").Rows.Item(i)("SEQUENCIANF").ToString.Trim
 
-                        Dim BaseICMS As String = ""
-                        Dim BaseICMSSubs As String = ""
-                        Dim ValorICMS As String = ""
-                        Dim ValorTotalManual As String = ""
-                        Dim TotalIPI As String = ""
-                        Dim ValorRetidoPIS As String = ""
-                        Dim ValorRetidoCofins As String = ""
-                        Dim TotalServicos As String = ""
-                        Dim ValorISS As String = ""
-                        Dim TotalPIS As String = ""
-                        Dim TotalCOFINS As String = ""
-                        Dim ValorTotal As String = ""
-                        Dim ValorLiquido As String = ""
+                        ' A new note starts with empty grids and totals, also after a note that was
+                        ' rejected or not saved.
+                        If i > 0 AndAlso (TabelaNF0.Tables("NF0").Rows.Item(i - 1)("NUMERO").ToString.Trim <> TabelaNF0.Tables("NF0").Rows.Item(i)("NUMERO").ToString.Trim Or TabelaNF0.Tables("NF0").Rows.Item(i - 1)("CAIXAENTRADA").ToString.Trim <> TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim) Then
+                            GridItens.Rows.Clear()
+                            GridFatura.Rows.Clear()
+                            BaseICMS = ""
+                            BaseICMSSubs = ""
+                            ValorICMS = ""
+                            ValorICMSSubs = ""
+                            ValorTotalManual = ""
+                            TotalIPI = ""
+                            ValorRetidoPIS = ""
+                            ValorRetidoCofins = ""
+                            TotalServicos = ""
+                            ValorISS = ""
+                            TotalPIS = ""
+                            TotalCOFINS = ""
+                            ValorTotal = ""
+                            ValorLiquido = ""
+                        End If
 
                         Dim Participante As New TORROREXFuncoes.Participante(ConnectionStringMYGASGER, ConnectionStringSPED, ConnectionStringSPED)
                         Dim Produtos As New TORROREXFuncoes.Produtos(ConnectionStringMYGASGER, ConnectionStringSPED, ConnectionStringSPED)
@@ -203,14 +225,21 @@ Public Class DORMENIA_SincNotasManuaisExterno
                                     Continue For
                                 End Try
 
+                                Dim CaixaEncontrada As Boolean = False
                                 Reader2 = cmd2.ExecuteReader()
                                 While Reader2.Read
+                                    CaixaEncontrada = True
                                     IpServidorSPED = Reader2.Item("IPSERVIDORSPED").ToString.Trim
                                     NomeDatabaseSPED = Reader2.Item("NomeDatabaseSPED").ToString.Trim
                                     UF = Reader2.Item("UF").ToString.Trim
                                     Razao = Reader2.Item("Nome").ToString.Trim
                                 End While
                                 Reader2.Close()
+
+                                If Not CaixaEncontrada Then
+                                    Funcoes.GravaLogOperacao("", TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim, "Caixa de Entrada não encontrada ou inativa: " + TabelaNF0.Tables("NF0").Rows.Item(i)("CAIXAENTRADA").ToString.Trim, LogDetalheSincNotaManualExterno)
+                                    Continue For
+                                End If
 
                                 ConnectionStringSPED = "Provider=SQLOLEDB.1;" +
                                                         "Data Source=" + IpServidorSPED + ";" +
@@ -254,7 +283,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
                         NF0.CidadeTransp = ""
                         NF0.CnpjCpf = NF0.CNPJCPFEmitente
                         NF0.CFOP = TabelaNF0.Tables("NF0").Rows.Item(i)("CFOPITEM").ToString.Trim
-                        If TabelaNF0.Tables("NF0").Rows.Item(i)("MODELONF").ToString.Trim <> 0 Then
+                        If Val(TabelaNF0.Tables("NF0").Rows.Item(i)("MODELONF").ToString.Trim) <> 0 Then
                             NF0.ModeloDocumento = TabelaNF0.Tables("NF0").Rows.Item(i)("MODELONF").ToString.Trim
                         End If
                         NF0.ComandoNFP = "I"
@@ -324,6 +353,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
 
                         Else
                             BaseICMSSubs = Val((BaseICMSSubs).Trim.Replace(",", ".")) + Val(TabelaNF0.Tables("NF0").Rows.Item(i)("VALORBASEICMSSUBS").ToString.Trim.Replace(",", "."))
+                            ValorICMSSubs = Val(ValorICMSSubs.Trim.Replace(",", ".")) + Val(TabelaNF0.Tables("NF0").Rows.Item(i)("VALORICMSSUBS").ToString.Trim.Replace(",", "."))
                             ValorTotalManual = Val(ValorTotalManual.Trim.Replace(",", ".")) + Val(TabelaNF0.Tables("NF0").Rows.Item(i)("VALTOT").ToString.Trim.Replace(",", "."))
                             TotalIPI = Val(TotalIPI.Trim.Replace(",", ".")) + Val(TabelaNF0.Tables("NF0").Rows.Item(i)("VALORIPI").ToString.Trim.Replace(",", "."))
                             ValorRetidoPIS = Val(ValorRetidoPIS.Trim.Replace(",", ".")) + Val(TabelaNF0.Tables("NF0").Rows.Item(i)("VALORPIS").ToString.Trim.Replace(",", "."))
@@ -448,14 +478,22 @@ Public Class DORMENIA_SincNotasManuaisExterno
                                 vetor(30) = NF0.CSTPis
                                 vetor(33) = NF0.CSTCofins
 
-                                BaseICMS = vValorTotalItem1
-                                ValorICMS = vetor(15)
+                                BaseICMS = Val(BaseICMS.Trim.Replace(",", ".")) + Val(vValorTotalItem1.Trim.Replace(",", "."))
+                                ValorICMS = Val(ValorICMS.Trim.Replace(",", ".")) + Val(vetor(15).Trim.Replace(",", "."))
 
-                                vetor(32) = CDbl(vValorTotalItem2) * (CDbl(NF0.PIS) / 100)
-                                vetor(35) = CDbl(vValorTotalItem2) * (CDbl(NF0.COFINS) / 100)
+                                If NF0.PIS.Trim.Length = 0 Then
+                                    vetor(32) = "0"
+                                Else
+                                    vetor(32) = CDbl(vValorTotalItem2) * (CDbl(NF0.PIS) / 100)
+                                End If
+                                If NF0.COFINS.Trim.Length = 0 Then
+                                    vetor(35) = "0"
+                                Else
+                                    vetor(35) = CDbl(vValorTotalItem2) * (CDbl(NF0.COFINS) / 100)
+                                End If
 
-                                ValorRetidoPIS = vetor(32)
-                                ValorRetidoCofins = vetor(35)
+                                ValorRetidoPIS = Val(ValorRetidoPIS.Trim.Replace(",", ".")) - Val(TabelaNF0.Tables("NF0").Rows.Item(i)("VALORPIS").ToString.Trim.Replace(",", ".")) + Val(vetor(32).Trim.Replace(",", "."))
+                                ValorRetidoCofins = Val(ValorRetidoCofins.Trim.Replace(",", ".")) - Val(TabelaNF0.Tables("NF0").Rows.Item(i)("VALORCOFINS").ToString.Trim.Replace(",", ".")) + Val(vetor(35).Trim.Replace(",", "."))
 
                             End If
 
@@ -471,7 +509,7 @@ Public Class DORMENIA_SincNotasManuaisExterno
                                 NF0.BaseICMS = BaseICMS
                                 NF0.BaseICMSSubs = BaseICMSSubs
                                 NF0.ValorICMS = ValorICMS
-                                NF0.ValorICMSSubs = ValorICMS
+                                NF0.ValorICMSSubs = ValorICMSSubs
                                 NF0.TotalProduto = ValorTotalManual
                                 NF0.TotalIPI = TotalIPI
                                 NF0.TotalPIS = ValorRetidoPIS
