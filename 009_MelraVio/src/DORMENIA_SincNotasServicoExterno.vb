@@ -196,7 +196,7 @@ Public Class DORMENIA_SincNotasServicoExterno
                         ' Makes sure the table handed to the form has a COD_CCUS column even
                         ' when the view returns none. Because Clear keeps columns, later
                         ' inboxes already have it, which is why the check is needed.
-                        If Not DtsNotasServico.Tables("Notas").Columns.Contains("COD_CCUS") Then DtsNotasServico.Tables("Notas").Columns.Add("COD_CCUS", DtsNotasServico.Tables("Notas").Columns("CaixaEntrada").GetType)
+                        If Not DtsNotasServico.Tables("Notas").Columns.Contains("COD_CCUS") Then DtsNotasServico.Tables("Notas").Columns.Add("COD_CCUS", DtsNotasServico.Tables("Notas").Columns("CaixaEntrada").DataType)
 
                         ' Logs every field of every row. A column missing from the view makes
                         ' Item throw, which aborts the whole run through the outer Catch. Null
