@@ -140,12 +140,18 @@ Public Class DORMENIA_SincR1600Externo
                         cmd2.Parameters.Clear()
                         cmd2.Parameters.AddWithValue("@IDENTIFICACAO", ds.Tables("R1600").Rows(i)("CAIXADEENTRADA").ToString.Trim())
                         Reader2 = cmd2.ExecuteReader
+                        Dim CaixaEntradaEncontrada As Boolean = False
 
                         While Reader2.Read
+                            CaixaEntradaEncontrada = True
                             DBMYGASGER_IPSERVIDORSPED = Reader2("IPSERVIDORSPED").ToString()
                             DBMYGASGER_NomeDatabaseSPED = Reader2("NomeDatabaseSPED").ToString()
                         End While
                         Reader2.Close()
+                        If Not CaixaEntradaEncontrada Then
+                            Funcoes.GravaLogOperacao("", CaixaEntradaBaseRelacionaProduto, "Caixa de Entrada " & ds.Tables("R1600").Rows(i)("CAIXADEENTRADA").ToString.Trim() & " Não Encontrada ou Inativa. Registro Ignorado", ArquivoLogOperacaoDetalhe)
+                            GoTo ProximoRegistroDoR1600
+                        End If
                         ' Overwrites the field for the rest of the run; every R1600 object built
                         ' for this inbox writes to this database.
                         ConnectionStringSPED = "Provider=SQLOLEDB.1;Data Source=" & DBMYGASGER_IPSERVIDORSPED & ";" & _
