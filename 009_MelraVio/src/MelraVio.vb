@@ -197,7 +197,7 @@ Module MelraVio
         cn.Connection = cxa
         ' A timeout of 0 lets commands wait without limit.
         cn.CommandTimeout = 0
-        Dim dtrTMP As System.Data.OleDb.OleDbDataReader
+        Dim dtrTMP As System.Data.OleDb.OleDbDataReader = Nothing
 
         ConnectionStringMYGASGER = Funcoes.RetornaProviderDatabaseMYGASGER(ServidorCelera, "MelraVio", LogadoAmbienteHomologacao)
         Dim TSPED As String = "N"
@@ -677,6 +677,12 @@ Module MelraVio
         Catch erroRoutine As Exception
             Funcoes.GravaLogOperacao("", "", "Erro: " & erroRoutine.Message, ArquivoLogOperacao)
         Finally
+            If dtrTMP IsNot Nothing AndAlso Not dtrTMP.IsClosed Then
+                dtrTMP.Close()
+            End If
+            If cx.State = ConnectionState.Open Then
+                cx.Close()
+            End If
             If cxa.State = ConnectionState.Open Then
                 cxa.Close()
             End If
@@ -712,7 +718,7 @@ Module MelraVio
                 If ConnectionStringSPED.Length = 0 Then Throw New Exception("String de Conexão não definida para a Base Sped.")
 
                 Dim ClasseSincFamilia As New DORMENIA_SincInventario(ConnectionStringExterno, ConnectionStringSPED, ConnectionStringMYGASGER, TabelaBasesSPED, NomeDatabaseSPED, CaixaEntradaBaseRelacionaProduto)
-                ClasseSincFamilia.DataHoraUltimaConsulta = DataHoraUltimaConsultaExterna
+                ClasseSincFamilia.DataHoraUltimaConsulta = DataHoraUltimaConsultaFamilia
                 ClasseSincFamilia.strMailTo = Funcoes.INIRead(IniFile, "EMAIL", "EmailPara", "")
                 If ClasseSincFamilia.SpedSincFamilia(ArquivoLogOperacao, True) = False Then
                     AtualizaDataSincronizacao = False
