@@ -63,14 +63,14 @@ Public Class MelraVioParticipante
             Dim R As Integer
 
             Funcoes.GravaLogOperacao("", "", "Captando dados para o Database " & _
-                                             "BaseSPEDComandando a Tabela Participante.", ArquivoLogOperacao)
+                                             BaseSPEDComandando & " a Tabela Participante.", ArquivoLogOperacao)
 
             For R = 0 To TabelaBasesSPED.Rows.Count - 1
                 ' Each row of TabelaBasesSPED names one database, and the trimmed name gets
                 ' ".dbo.Participante" to form the three-part table name.
                 Database = TabelaBasesSPED.Rows(R)("NomeDatabaseSPED").ToString.Trim & ".dbo.Participante"
 
-                If TabelaBasesSPED.Rows(R)("NomeDatabaseSPED").ToString.Trim = BaseSPEDComandando Then
+                If TabelaBasesSPED.Rows(R)("NomeDatabaseSPED").ToString.Trim <> BaseSPEDComandando Then
                     SQL = "insert " & BaseSPEDComandando & ".dbo.Participante ("
                     SQL = SQL & "CnpjCpf,"
                     SQL = SQL & "RazaoSocial,"

@@ -328,7 +328,7 @@ Public Class MelraVioProduto
                 Volumetria.PegaRowCount(cmd, 1)
             Next iComando
 
-            Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tProdutos, #tProdutosCB, #tProdutosFederal, #tProdutosSefaz"
+            Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tProdutos, #tProdutosCB, #tProdutosFederal, #tProdutosSefaz"
             Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
             For iComando = 0 To TabelaBasesSPED.Rows.Count - 1
                 '--Entrando na base que esta sendo Coletada
@@ -337,7 +337,7 @@ Public Class MelraVioProduto
                     BaseProdutosCB = TabelaBasesSPED.Rows(iComando).Item("NomeDatabaseSPED").ToString.Trim & ".dbo.ProdutosCB"
 
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tProdutos"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tProdutos"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tProdutos ("
@@ -458,7 +458,7 @@ Public Class MelraVioProduto
                     Volumetria.PegaRowCount(cmd, 1)
 
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tProdutosCB"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tProdutosCB"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tProdutosCB ("
@@ -481,7 +481,7 @@ Public Class MelraVioProduto
                     cmd.ExecuteNonQuery()
                     Volumetria.PegaRowCount(cmd, 1)
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tR0205"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tR0205"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tR0205("
@@ -517,7 +517,7 @@ Public Class MelraVioProduto
                     cmd.ExecuteNonQuery()
                     Volumetria.PegaRowCount(cmd, 1)
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tCadDepartamento"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tCadDepartamento"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tCadDepartamento( "
@@ -533,7 +533,7 @@ Public Class MelraVioProduto
                     cmd.ExecuteNonQuery()
                     Volumetria.PegaRowCount(cmd, 1)
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tCadSetor"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tCadSetor"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tCadSetor( "
@@ -548,7 +548,7 @@ Public Class MelraVioProduto
                     cmd.ExecuteNonQuery()
                     Volumetria.PegaRowCount(cmd, 1)
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tCadGrupo"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tCadGrupo"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tCadGrupo( "
@@ -563,7 +563,7 @@ Public Class MelraVioProduto
                     cmd.ExecuteNonQuery()
                     Volumetria.PegaRowCount(cmd, 1)
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tCadSubGrupo"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tCadSubGrupo"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tCadSubGrupo( "
@@ -581,7 +581,7 @@ Public Class MelraVioProduto
                     Volumetria.PegaRowCount(cmd, 1)
 
 
-                    Comando = "Captando dados para o Database BaseSPEDComandando as Tabelas #tCadFamilia"
+                    Comando = "Captando dados para o Database " & BaseSPEDComandando & " as Tabelas #tCadFamilia"
                     Funcoes.GravaLogOperacao("", "", Comando, ArquivoLogOperacao)
 
                     SQL = "insert #tCadFamilia( "

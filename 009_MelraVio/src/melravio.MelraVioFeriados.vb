@@ -45,7 +45,7 @@ Public Class MelraVioFeriados
             End If
             RFDFeriadosOk = BaseSPEDComandando & ".dbo.RFDFeriados"
 
-            Funcoes.GravaLogOperacao("", "", "Captando dados para o Database BaseSPEDComandando a Tabela RFDFeriados.", ArquivoLogOperacao)
+            Funcoes.GravaLogOperacao("", "", "Captando dados para o Database " & BaseSPEDComandando & " a Tabela RFDFeriados.", ArquivoLogOperacao)
 
             ' Session temp table that exists only on this open connection. Every command reading
             ' it must go through cmd on DB before Finally closes it.
