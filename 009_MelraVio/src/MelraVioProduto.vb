@@ -200,7 +200,7 @@ Public Class MelraVioProduto
             SQL = SQL & "UsuarioAlteracao char(30),"
             SQL = SQL & "DataAlteracaoTela datetime NULL,"
             SQL = SQL & "UsuarioAlteracaoTela varchar(30) NULL,"
-            SQL = SQL & "DataAlteracaoRoboImpostos" & ChrW(65279) & " datetime NULL,"
+            SQL = SQL & "DataAlteracaoRoboImpostos datetime NULL,"
             SQL = SQL & "Capitulo char(4)  NULL,"
             SQL = SQL & "Item char(4) NULL,"
             SQL = SQL & "IndicadorPropriedade char(1) NULL,"
