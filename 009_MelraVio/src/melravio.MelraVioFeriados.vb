@@ -82,9 +82,9 @@ Public Class MelraVioFeriados
             '//inserida no Database Origem.
             Funcoes.GravaLogOperacao("", "", "Executando comando 'DELETE/INSERT RFDFeriados' nos Databases Destinos.", ArquivoLogOperacao)
             For i As Integer = 0 To TabelaBasesSPED.Rows.Count - 1
-                ' Both names are bracketed so the master database itself is skipped and never
-                ' cleared.
-                If "[" & TabelaBasesSPED.Rows(i)("NomeDatabaseSPED").ToString.Trim() & "]" <> BaseSPEDComandando Then
+                ' The table's names already carry brackets, like BaseSPEDComandando, so the
+                ' master database itself is skipped and never cleared.
+                If TabelaBasesSPED.Rows(i)("NomeDatabaseSPED").ToString.Trim() <> BaseSPEDComandando Then
                 RFDFeriadosOk = TabelaBasesSPED.Rows(i)("NomeDatabaseSPED").ToString.Trim() & ".dbo.RFDFeriados"
 
                 ' The target is emptied first, so the insert below fully replaces its holidays.
@@ -106,12 +106,13 @@ Public Class MelraVioFeriados
                     SQL += "o.Descricao"
                     ' Rows are filtered against the target's own RFDCaixaEntrada. Tipo F always
                     ' matches, E matches by UF, M matches by CodigoCidade. If that table is empty,
-                    ' nothing is copied, not even Tipo F. Each of its rows yields its own match.
-                    SQL += " from #Feriados o , [" & TabelaBasesSPED.Rows(i)("NomeDatabaseSPED").ToString.Trim() & "].dbo.RFDCaixaEntrada c "
+                    ' nothing is copied, not even Tipo F. Each holiday is copied at most once.
+                    SQL += " from #Feriados o "
                     SQL += " where not exists ( select 1 from " & RFDFeriadosOk & " d (nolock)"
                     SQL += " where d.Data = o.Data"
                     SQL += " and d.Tipo = o.Tipo )"
-                    SQL += " and ((o.Tipo = 'F') or (o.Tipo = 'E' and o.UF = c.UF) or (o.Tipo = 'M' and o.CodigoCidade = c.CodigoCidade))"
+                    SQL += " and exists ( select 1 from " & TabelaBasesSPED.Rows(i)("NomeDatabaseSPED").ToString.Trim() & ".dbo.RFDCaixaEntrada c "
+                    SQL += " where (o.Tipo = 'F') or (o.Tipo = 'E' and o.UF = c.UF) or (o.Tipo = 'M' and o.CodigoCidade = c.CodigoCidade))"
                     cmd.CommandText = SQL
                     cmd.ExecuteNonQuery()
                     Volumetria.PegaRowCount(cmd, 1)
