@@ -3,21 +3,13 @@
 ''' </summary>
 Public Class EFDMatrizCenariosTests
 
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Return CType(Tela.GetType.GetProperty(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(Tela), T)
-    End Function
-
     ''' <summary>
     ''' The back button and the add button leave no column box checked, so the next name saved goes
     ''' to the columns chosen for it alone.
     ''' </summary>
     <Fact>
     Public Sub VoltarEAbrirDeNovo_DesmarcamCSTEICMSUFDest()
-        ' The screen holds OleDb fields, which Mono cannot create: Form's constructor and the
-        ' screen's own InitializeComponent alone build its controls and their Handles.
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.EFDMatrizCenarios)), TelriLor.EFDMatrizCenarios)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.EFDMatrizCenarios).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Tela = TelaSemConexao(Of TelriLor.EFDMatrizCenarios)()
         Try
             Dim Caixas = {Membro(Of CheckBox)(Tela, "chkcst"), Membro(Of CheckBox)(Tela, "chkpICMSUFDest")}
             For Each Caixa In Caixas : Caixa.Checked = True : Next

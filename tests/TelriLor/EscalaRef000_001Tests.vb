@@ -3,17 +3,9 @@
 ''' </summary>
 Public Class EscalaRef000_001Tests
 
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Return CType(Tela.GetType.GetProperty(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(Tela), T)
-    End Function
-
     <Fact>
     Public Sub RenomearSemMudancaLegal_PerguntaOQueSeraProcessado()
-        ' The screen holds OleDb fields, which Mono cannot create: Form's constructor and the
-        ' screen's own InitializeComponent alone build its controls and their Handles.
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.frmEscalaRef000_001)), TelriLor.frmEscalaRef000_001)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.frmEscalaRef000_001).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Tela = TelaSemConexao(Of TelriLor.frmEscalaRef000_001)()
         Try
             ' One client base loaded, one spreadsheet row in the grid, the legal-change box left
             ' unchecked.

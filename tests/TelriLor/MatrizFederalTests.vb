@@ -4,20 +4,13 @@
 ''' </summary>
 Public Class MatrizFederalTests
 
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
-        Return CType(Tela.GetType.GetProperty(Nome, Campos).GetValue(Tela), T)
-    End Function
-
     ''' <summary>
     ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
     ''' screen's own InitializeComponent alone (so its Load, which searches the database, is not
     ''' joined), and takes off the row-enter handler, which reads the referential from the database.
     ''' </summary>
     Private Shared Function AbreComLinha() As TelriLor.frmMatrizFederal
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.frmMatrizFederal)), TelriLor.frmMatrizFederal)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.frmMatrizFederal).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Tela = TelaSemConexao(Of TelriLor.frmMatrizFederal)()
         Dim Grid As DataGridView = Membro(Of DataGridView)(Tela, "DataGridView1")
         GetType(DataGridView).GetEvent("RowEnter").RemoveEventHandler(Grid, [Delegate].CreateDelegate(GetType(DataGridViewCellEventHandler), Tela, "DataGridView1_RowEnter"))
         Dim Linhas As New DataTable

@@ -5,27 +5,10 @@
 ''' </summary>
 Public Class MatrizSefazTests
 
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
-        Dim Propriedade = Tela.GetType.GetProperty(Nome, Campos)
-        If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
-        Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
-    End Function
-
-    ''' <summary>
-    ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
-    ''' screen's own InitializeComponent alone, so the controls and their Handles are the program's.
-    ''' Its grid gets three periods: one referential in SP and RJ, another in RJ.
-    ''' </summary>
-    Private Shared Function TelaSemConexao() As TelriLor.frmMatrizSefaz
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.frmMatrizSefaz)), TelriLor.frmMatrizSefaz)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.frmMatrizSefaz).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
-        Return Tela
-    End Function
-
+    ''' <summary>The screen without its database; its grid gets three periods: one referential in SP
+    ''' and RJ, another in RJ.</summary>
     Private Shared Function AbreComLinhas() As TelriLor.frmMatrizSefaz
-        Dim Tela = TelaSemConexao()
+        Dim Tela = TelaSemConexao(Of TelriLor.frmMatrizSefaz)()
         Dim Linhas As New DataTable
         For Each Coluna As String In New String() {"Produto", "UF", "VigenciaInicioPK", "FlagSalvar", "FlagProducao", "VigenciaInicio", "VigenciaFinal", "OBS", "CEST", "CSTBenefEspSaida0", "CSTBenefEspEntradaInd"}
             Linhas.Columns.Add(Coluna)
@@ -104,7 +87,7 @@ Public Class MatrizSefazTests
 
     <Fact>
     Public Sub BotaoChk_DesmarcaEMarcaAsCaixasDosSegmentos()
-        Dim Tela = TelaSemConexao()
+        Dim Tela = TelaSemConexao(Of TelriLor.frmMatrizSefaz)()
         Try
             Dim Botao As Button = Membro(Of Button)(Tela, "btnchk")
             Dim Caixas = New String() {"chkIndustria", "chkAtacado", "chkVarejo", "chkIndustriaInter", "chkAtacadoInter", "chkVarejoInter"}
@@ -122,7 +105,7 @@ Public Class MatrizSefazTests
 
     <Fact>
     Public Sub FiltroData_VigenciasQuebradas_NaoPedeData()
-        Dim Tela = TelaSemConexao()
+        Dim Tela = TelaSemConexao(Of TelriLor.frmMatrizSefaz)()
         Try
             Dim Filtro As ToolStripComboBox = Membro(Of ToolStripComboBox)(Tela, "cmbFiltroData")
             Filtro.Items.AddRange(New Object() {"<nenhum>", "Vigencia Quebradas, Truncada ou Ausente"})

@@ -4,27 +4,9 @@
 ''' </summary>
 Public Class TORROREXMatrizProtocolosImpostos2Tests
 
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
-        Dim Propriedade = Tela.GetType.GetProperty(Nome, Campos)
-        If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
-        Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
-    End Function
-
-    ''' <summary>
-    ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
-    ''' screen's own InitializeComponent alone, so the controls and their Handles are the program's.
-    ''' </summary>
-    Private Shared Function TelaSemConexao() As TelriLor.TORROREXMatrizProtocolosImpostos2
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.TORROREXMatrizProtocolosImpostos2)), TelriLor.TORROREXMatrizProtocolosImpostos2)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.TORROREXMatrizProtocolosImpostos2).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
-        Return Tela
-    End Function
-
     <Fact>
     Public Sub EntrarNaPrimeiraLinhaDeProduto_CarregaAsVigenciasDela()
-        Dim Tela = TelaSemConexao()
+        Dim Tela = TelaSemConexao(Of TelriLor.TORROREXMatrizProtocolosImpostos2)()
         Try
             Dim Produtos As New DataTable
             Produtos.Columns.Add("Produto")
@@ -50,7 +32,7 @@ Public Class TORROREXMatrizProtocolosImpostos2Tests
 
     <Fact>
     Public Sub EnterNaPesquisaDeReferencialSemUFListada_NaoFalha()
-        Dim Tela = TelaSemConexao()
+        Dim Tela = TelaSemConexao(Of TelriLor.TORROREXMatrizProtocolosImpostos2)()
         Try
             Dim Caixa As TextBox = Membro(Of TextBox)(Tela, "txtPesquisarProdutoDatagridView8")
             Caixa.Text = "2202"

@@ -5,21 +5,9 @@
 ''' </summary>
 Public Class TORROREXMatrizProtocolosImpostosTests
 
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
-        Dim Propriedade = Tela.GetType.GetProperty(Nome, Campos)
-        If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
-        Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
-    End Function
-
-    ''' <summary>
-    ''' The screen holds OleDb fields, which Mono cannot create: Form's constructor and the screen's
-    ''' own InitializeComponent alone build its controls and their Handles. The UF grid gets one row.
-    ''' </summary>
+    ''' <summary>The screen without its database; the UF grid gets one row.</summary>
     Private Shared Function TelaComUmaUF() As TelriLor.TORROREXMatrizProtocolosImpostos
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.TORROREXMatrizProtocolosImpostos)), TelriLor.TORROREXMatrizProtocolosImpostos)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.TORROREXMatrizProtocolosImpostos).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Tela = TelaSemConexao(Of TelriLor.TORROREXMatrizProtocolosImpostos)()
         Membro(Of DataGridView)(Tela, "DataGridView3").Columns.Add("UFOrigem", "UFOrigem")
         Membro(Of DataGridView)(Tela, "DataGridView3").Rows.Add("SP")
         Return Tela
@@ -56,22 +44,16 @@ Public Class TORROREXMatrizProtocolosImpostosTests
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The screen holds OleDb fields, which Mono cannot create; this runs Form's constructor and the
-    ''' screen's own InitializeComponent alone, and gives it its Funcoes.
-    ''' </summary>
-    Private Shared Function TelaSemConexao() As TelriLor.TORROREXMatrizProtocolosImpostos
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.TORROREXMatrizProtocolosImpostos)), TelriLor.TORROREXMatrizProtocolosImpostos)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        GetType(TelriLor.TORROREXMatrizProtocolosImpostos).GetMethod("InitializeComponent", Campos).Invoke(Tela, Nothing)
-        GetType(TelriLor.TORROREXMatrizProtocolosImpostos).GetField("Funcoes", Campos).SetValue(Tela, New TORROREXFuncoes.TORROREXMonitorFuncoes)
+    ''' <summary>The screen without its database, given its Funcoes.</summary>
+    Private Shared Function TelaComFuncoes() As TelriLor.TORROREXMatrizProtocolosImpostos
+        Dim Tela = TelaSemConexao(Of TelriLor.TORROREXMatrizProtocolosImpostos)()
+        GetType(TelriLor.TORROREXMatrizProtocolosImpostos).GetField("Funcoes", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Tela, New TORROREXFuncoes.TORROREXMonitorFuncoes)
         Return Tela
     End Function
 
     <Fact>
     Public Sub Referenciais_VoltarAoPrimeiroProduto_TrazAsVigenciasDele()
-        Dim Tela = TelaSemConexao()
+        Dim Tela = TelaComFuncoes()
         Try
             Dim Produtos As New DataTable
             For Each Coluna As String In New String() {"Produto", "VigenciaInicioProduto", "VigenciaFinalProduto"}
@@ -96,7 +78,7 @@ Public Class TORROREXMatrizProtocolosImpostosTests
 
     <Fact>
     Public Sub PesquisaProdutosDaUF_EnterSemUFSelecionada_Avisa()
-        Dim Tela = TelaSemConexao()
+        Dim Tela = TelaComFuncoes()
         Try
             Dim Caixa As TextBox = Membro(Of TextBox)(Tela, "txtPesquisarProdutoDatagridView8")
             Using Respostas As New RespostasMensagens(DialogResult.OK)

@@ -5,13 +5,6 @@
 Public Class TelasTests
 
     ''' <summary>A control or component of a screen, by the name the screen's code gives it.</summary>
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Dim Campos = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
-        Dim Propriedade = Tela.GetType.GetProperty(Nome, Campos)
-        If Propriedade IsNot Nothing Then Return CType(Propriedade.GetValue(Tela), T)
-        Return CType(Tela.GetType.GetField(Nome, Campos).GetValue(Tela), T)
-    End Function
-
     <Fact>
     Public Sub Inicio_MyApplicationAbreFrmLogin()
         Dim Programa As Reflection.Assembly = GetType(TelriLor.frmLogin).Assembly

@@ -3,17 +3,9 @@
 ''' </summary>
 Public Class frmManutencaoReferenciaisEANTests
 
-    Private Shared Function Membro(Of T)(ByVal Tela As Form, ByVal Nome As String) As T
-        Return CType(Tela.GetType.GetProperty(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(Tela), T)
-    End Function
-
     <Fact>
     Public Sub Aplicar_FiltraDescricaoComApostrofo()
-        ' The screen holds OleDb fields, which Mono cannot create: Form's constructor and the
-        ' screen's own InitializeComponent alone build its controls and their Handles.
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.frmManutencaoReferenciaisEAN)), TelriLor.frmManutencaoReferenciaisEAN)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.frmManutencaoReferenciaisEAN).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Tela = TelaSemConexao(Of TelriLor.frmManutencaoReferenciaisEAN)()
         Try
             Dim Produtos As New DataTable
             Produtos.Columns.Add("Descricao")

@@ -3,11 +3,7 @@ Public Class frmMatrizNotificacoesTests
 
     <Fact>
     Public Sub Excluir_PerguntaAntesDeExcluirONoticeCarregado()
-        ' The screen holds OleDb fields, which Mono cannot create: Form's constructor and the
-        ' screen's InitializeComponent run alone.
-        Dim Tela = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TelriLor.frmMatrizNotificacoes)), TelriLor.frmMatrizNotificacoes)
-        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(Tela, Nothing)
-        GetType(TelriLor.frmMatrizNotificacoes).GetMethod("InitializeComponent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, Nothing)
+        Dim Tela = TelaSemConexao(Of TelriLor.frmMatrizNotificacoes)()
         Dim Avisos As New DataTable
         For Each Coluna As String In New String() {"DataHoraCriacao", "Titulo", "Texto", "DataHoraLiberadoLeitura"}
             Avisos.Columns.Add(Coluna, If(Coluna.StartsWith("DataHora"), GetType(Date), GetType(String)))
