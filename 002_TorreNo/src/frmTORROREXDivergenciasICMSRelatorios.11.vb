@@ -1,8 +1,0 @@
-Imports System.Data.OleDb
-Imports RaldaTor
-
-Partial Public Class frmTORROREXDivergenciasICMS
-    Inherits System.Windows.Forms.Form
-
-
-End Class

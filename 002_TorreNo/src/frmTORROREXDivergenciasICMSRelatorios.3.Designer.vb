@@ -1,4 +1,0 @@
-Partial Class frmTORROREXDivergenciasICMS
-    Inherits System.Windows.Forms.Form
-
-End Class
