@@ -5,7 +5,7 @@
 ''' </summary>
 Partial Public Class frmRFDM110M510
 
-    ' pctVL_BC_PIS_TOT_Click, from frmRFDM110M510.5.vb: opens a screen that exists nowhere: frmGadGetMCalc
+    ' pctVL_BC_PIS_TOT_Click, from frmRFDM110M510.Validacao.vb: opens a screen that exists nowhere: frmGadGetMCalc
     Private Sub pctVL_BC_PIS_TOT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pctVL_BC_PIS_TOT.Click, pctVL_BC_COFINS_TOT.Click
 
         ' The guard checks the grid of whichever tab is open. Another tab passes through, and the
