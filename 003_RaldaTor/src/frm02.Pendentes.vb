@@ -1,8 +1,8 @@
 Partial Public Class frm02
 
-    ' The handler of frm02.19.vb that opens frmCadNFC, a screen that exists nowhere.
+    ' The handler of frm02.ValidacaoInscSubst.vb that opens frmCadNFC, a screen that exists nowhere.
 
-    ' from frm02.19.vb
+    ' from frm02.ValidacaoInscSubst.vb
     Private Sub btnAssocciaNFC_Click(sender As Object, e As EventArgs) Handles btnAssocciaNFC.Click
         ' Each click opens a new modal dialog with trimmed values from this screen.
         Dim Frm As New frmCadNFC
