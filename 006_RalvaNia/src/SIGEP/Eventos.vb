@@ -1,4 +1,4 @@
-' Event arguments of the ...Completed delegates that Reference.3.vb declares for this service.
+' Event arguments of the ...Completed delegates that Reference.EnumeracoesDelegados.vb declares for this service.
 ' The client (AtendeClienteService.vb) holds consultaCEP, whose reply is an enderecoERP; the
 ' other operations are not in the client, so their arguments carry the reply untyped.
 
