@@ -5,7 +5,7 @@
 ''' </summary>
 Partial Public Class frmTurboSpedImpMovDOC
 
-    ' btnAjustarECF_Click, from frmTurboSpedImpMovDOC.20.vb: opens screens that exist nowhere: TorreNoATAjusFederal, TORROREXGadgetNFCAjusFederal, frmECFAjus
+    ' btnAjustarECF_Click, from frmTurboSpedImpMovDOC.DiferencaCanT.vb: opens screens that exist nowhere: TorreNoATAjusFederal, TORROREXGadgetNFCAjusFederal, frmECFAjus
     Private Sub btnAjustarECF_Click(sender As Object, e As EventArgs) Handles btnAjustarECF.Click
         If OperacaoProibida = True Then
             MsgBox("Operação Não Permitida! Competência Selecionada JÁ se Encontra Fechada/Encerrada", MsgBoxStyle.Exclamation, "MENSAGEM")
@@ -50,7 +50,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         End If
     End Sub
 
-    ' ReclassificaçãoManualDeCSTToolStripMenuItem_Click, from frmTurboSpedImpMovDOC.20.vb: opens screens that exist nowhere: frmImpMovSATAjusSefaz, frmImpMovECFAjusSefaz
+    ' ReclassificaçãoManualDeCSTToolStripMenuItem_Click, from frmTurboSpedImpMovDOC.DiferencaCanT.vb: opens screens that exist nowhere: frmImpMovSATAjusSefaz, frmImpMovECFAjusSefaz
     Private Sub ReclassificaçãoManualDeCSTToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles btnAjustarECFSEFAZ.Click
         If OperacaoProibida = True Then
             MsgBox("Operação Não Permitida! Competência Selecionada JÁ se Encontra Fechada/Encerrada", MsgBoxStyle.Exclamation, "MENSAGEM")
@@ -94,7 +94,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         End If
     End Sub
 
-    ' SubstituirC170CODITEMPorNovoCódigoDeProdutoRelacionadoToolStripMenuItem_Click, from frmTurboSpedImpMovDOC.20.vb: opens a screen that exists nowhere: frmSubsCodProd
+    ' SubstituirC170CODITEMPorNovoCódigoDeProdutoRelacionadoToolStripMenuItem_Click, from frmTurboSpedImpMovDOC.DiferencaCanT.vb: opens a screen that exists nowhere: frmSubsCodProd
     Private Sub SubstituirC170CODITEMPorNovoCódigoDeProdutoRelacionadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SubstituirC170CODITEMPorNovoCódigoDeProdutoRelacionadoToolStripMenuItem.Click
         If OperacaoProibida = True Then
             MsgBox("Operação Não Permitida! Competência Selecionada JÁ se Encontra Fechada/Encerrada", MsgBoxStyle.Exclamation, "MENSAGEM")
@@ -115,7 +115,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
     End Sub
 
-    ' btnEditaC113_Click, from frmTurboSpedImpMovDOC.22.vb: opens a screen that exists nowhere: TORROREXAjustaC113
+    ' btnEditaC113_Click, from frmTurboSpedImpMovDOC.DiferencaTotalItens.vb: opens a screen that exists nowhere: TORROREXAjustaC113
     Private Sub btnEditaC113_Click(sender As Object, e As EventArgs) Handles btnEditaC113.Click
 
         ' A closed month still opens the editor. CompetenciaFechada tells it that changes are not
@@ -164,7 +164,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
     End Sub
 
-    ' btnConsultaLog_Click, from frmTurboSpedImpMovDOC.23.vb: opens a screen that exists nowhere: frmSPEDConsultaLOGAlteracaoBuffer
+    ' btnConsultaLog_Click, from frmTurboSpedImpMovDOC.UFParticipanteCTe.vb: opens a screen that exists nowhere: frmSPEDConsultaLOGAlteracaoBuffer
     Private Sub btnConsultaLog_Click(sender As System.Object, e As System.EventArgs) Handles btnConsultaLog.Click
         Dim H As New frmSPEDConsultaLOGAlteracaoBuffer(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB, ConnectionStringSPED)
         H.CaixaEntrada = CaixaEntrada
@@ -174,7 +174,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         H.ShowDialog()
     End Sub
 
-    ' btnCriaCIAP_Click, from frmTurboSpedImpMovDOC.23.vb: opens a screen that exists nowhere: RFDAjustaBlocoG
+    ' btnCriaCIAP_Click, from frmTurboSpedImpMovDOC.UFParticipanteCTe.vb: opens a screen that exists nowhere: RFDAjustaBlocoG
     Private Sub btnCriaCIAP_Click(sender As System.Object, e As System.EventArgs) Handles btnCriaCIAP.Click
         Dim D As New RFDAjustaBlocoG
         D.MySettingsConnectionStringMYGASGER = Diversos.ConnectionStringDB2
@@ -200,7 +200,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         D.ShowDialog()
     End Sub
 
-    ' btnRelatorioAlteracoesEscrituracao_Click, from frmTurboSpedImpMovDOC.24.vb: opens a screen that exists nowhere: TORROREXAlteracoesEscrituracao
+    ' btnRelatorioAlteracoesEscrituracao_Click, from frmTurboSpedImpMovDOC.CNPJDestinatario.vb: opens a screen that exists nowhere: TORROREXAlteracoesEscrituracao
     Private Sub btnRelatorioAlteracoesEscrituracao_Click(sender As Object, e As EventArgs) Handles btnRelatorioAlteracoesEscrituracao.Click
         Dim frm As New TORROREXAlteracoesEscrituracao(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB, ConnectionStringSPED)
         frm.CaixaEntrada = Me.CaixaEntrada
