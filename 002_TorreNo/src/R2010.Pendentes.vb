@@ -5,7 +5,7 @@
 ''' </summary>
 Partial Public Class R2010
 
-    ' mnuLogsR2010_Click, from R2010.2.vb: opens a screen that exists nowhere: REINFLogs
+    ' mnuLogsR2010_Click, from R2010.EdicaoNotas.vb: opens a screen that exists nowhere: REINFLogs
     Private Sub mnuLogsR2010_Click(sender As Object, e As EventArgs)
         Try
             Dim REINFLogs1 As New REINFLogs
