@@ -5,7 +5,7 @@
 ''' </summary>
 Partial Public Class frmGadgetMenu
 
-    ' btnZalsaLixImpMovDOC_Click, from frmGadgetMenu.10.vb: opens a screen that exists nowhere: frmTORROREXGadGetGestaoDoc
+    ' btnZalsaLixImpMovDOC_Click, from frmGadgetMenu.Subapuracao.vb: opens a screen that exists nowhere: frmTORROREXGadGetGestaoDoc
     ''' <summary>
     ''' Opens the C195/C595/D195 observation screen. The steps run in order: permission check,
     ''' specific inbox selected, inbox not blocked, inbox record loaded, then data copied into the
@@ -101,7 +101,7 @@ Partial Public Class frmGadgetMenu
         mGestaoDoc.ShowDialog()
     End Sub
 
-    ' btnInvFiscalEditar_Click, from frmGadgetMenu.10.vb: opens a screen that exists nowhere: frmTORROREXInvEditar
+    ' btnInvFiscalEditar_Click, from frmGadgetMenu.Subapuracao.vb: opens a screen that exists nowhere: frmTORROREXInvEditar
     ''' <summary>
     ''' Opens the inventory editor. It requires a specific inbox that is not blocked, a
     ''' non-historical server and INV equal to "S".
@@ -151,7 +151,7 @@ Partial Public Class frmGadgetMenu
         mInv.ShowDialog()
     End Sub
 
-    ' btnAjusteCreditoPerdas_Click, from frmGadgetMenu.10.vb: opens a screen that exists nowhere: frmGeraAjusteCreditoPerda
+    ' btnAjusteCreditoPerdas_Click, from frmGadgetMenu.Subapuracao.vb: opens a screen that exists nowhere: frmGeraAjusteCreditoPerda
     ''' <summary>
     ''' Opens the PIS/COFINS credit-loss adjustment screen. It loads the inbox record twice, once
     ''' before and once after the wait cursor is set, and shows the screen only if both loads
@@ -237,7 +237,7 @@ Partial Public Class frmGadgetMenu
         mTela.ShowDialog()
     End Sub
 
-    ' MnuDivergenciasProdutorRural_Click, from frmGadgetMenu.11.vb: opens a screen that exists nowhere: frmDivergeciasProdutorRural
+    ' MnuDivergenciasProdutorRural_Click, from frmGadgetMenu.SimplesNacionalGuias.vb: opens a screen that exists nowhere: frmDivergeciasProdutorRural
     ''' <summary>
     ''' Loads the inbox record again before opening the form. GrupoEconomico, UF and the regime
     ''' values come from that record, not from this form's fields.
@@ -309,7 +309,7 @@ Partial Public Class frmGadgetMenu
         Divergencias.ShowDialog()
     End Sub
 
-    ' mnuRegistro0500_Click, from frmGadgetMenu.12.vb: opens a screen that exists nowhere: frmTORROREXRegistro0500
+    ' mnuRegistro0500_Click, from frmGadgetMenu.EvolucaoImpostos.vb: opens a screen that exists nowhere: frmTORROREXRegistro0500
     ''' <summary>
     ''' Opens the chart-of-accounts (0500) form after the common gates and passes the inbox settings
     ''' through.
@@ -371,7 +371,7 @@ Partial Public Class frmGadgetMenu
         frm.ShowDialog()
     End Sub
 
-    ' mnuApuracaoImpCSLL_Click, from frmGadgetMenu.12.vb: opens a screen that exists nowhere: frmTORROREXApuracaoImpCSLL
+    ' mnuApuracaoImpCSLL_Click, from frmGadgetMenu.EvolucaoImpostos.vb: opens a screen that exists nowhere: frmTORROREXApuracaoImpCSLL
     ''' <summary>
     ''' Opens the CSLL calculation form after the common gates.
     ''' </summary>
@@ -420,7 +420,7 @@ Partial Public Class frmGadgetMenu
         frm.ShowDialog()
     End Sub
 
-    ' btnBloqueioTicketsTurboSped_Click, from frmGadgetMenu.13.vb: opens RaldaTor.frmTORROREXBloqueioCompTurboSped: 002 cannot reference 003, and the screen exists nowhere in 003 either
+    ' btnBloqueioTicketsTurboSped_Click, from frmGadgetMenu.ReinfR1000R2070.vb: opens RaldaTor.frmTORROREXBloqueioCompTurboSped: 002 cannot reference 003, and the screen exists nowhere in 003 either
     ''' <summary>
     ''' Opens the period-locking screen for the selected inbox. Besides the shared guards, it also
     ''' requires PermGestaoCompetencia to be something other than "N".
@@ -490,7 +490,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' RelatoriosDeServicosMenuItem_Click, from frmGadgetMenu.14.vb: opens a screen that exists nowhere: frmTORROREXDivergenciasServicos
+    ' RelatoriosDeServicosMenuItem_Click, from frmGadgetMenu.ReinfR2060R9000.vb: opens a screen that exists nowhere: frmTORROREXDivergenciasServicos
     Private Sub RelatoriosDeServicosMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RelatoriosDeServicosMenuItem.Click
         Try
             Dim AutorizacaoUsuario As New TORROREXFuncoes.Seguranca(My.MySettings.Default.UsuarioLogin)
@@ -550,7 +550,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' mnuRelNFArmazenGeral_Click, from frmGadgetMenu.15.vb: opens a screen that exists nowhere: frmRelNFArmazenGeral
+    ' mnuRelNFArmazenGeral_Click, from frmGadgetMenu.DiferencialSN.vb: opens a screen that exists nowhere: frmRelNFArmazenGeral
     ''' <summary>
     ''' Opens the general-warehouse invoice report for the selected inbox, after permission, inbox
     ''' selection, block status and record load all pass.
@@ -617,7 +617,7 @@ Partial Public Class frmGadgetMenu
         frmrel.ShowDialog()
     End Sub
 
-    ' mnuLanctoC857_C897_Click, from frmGadgetMenu.16.vb: opens a screen that exists nowhere: frmGerarC857_C897
+    ' mnuLanctoC857_C897_Click, from frmGadgetMenu.ReinfR4010R4020.vb: opens a screen that exists nowhere: frmGerarC857_C897
     ''' <summary>
     ''' One handler serves both C857 and C897; the block is chosen from the sender's name.
     ''' </summary>
@@ -683,7 +683,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' mnuR4040_Click, from frmGadgetMenu.17.vb: opens a screen that exists nowhere: R4040
+    ' mnuR4040_Click, from frmGadgetMenu.CreditosFiscais1200.vb: opens a screen that exists nowhere: R4040
     Private Sub mnuR4040_Click(sender As Object, e As EventArgs) Handles mnuR4040.Click
         Try
 
@@ -736,7 +736,7 @@ Partial Public Class frmGadgetMenu
         R4040.ShowDialog()
     End Sub
 
-    ' mnuR4080_Click, from frmGadgetMenu.17.vb: opens a screen that exists nowhere: R4080
+    ' mnuR4080_Click, from frmGadgetMenu.CreditosFiscais1200.vb: opens a screen that exists nowhere: R4080
     Private Sub mnuR4080_Click(sender As Object, e As EventArgs) Handles mnuR4080.Click
         Try
 
@@ -789,7 +789,7 @@ Partial Public Class frmGadgetMenu
         R4080.ShowDialog()
     End Sub
 
-    ' SPEDReverso_Click, from frmGadgetMenu.17.vb: opens a screen still left out: frmSPEDReverso
+    ' SPEDReverso_Click, from frmGadgetMenu.CreditosFiscais1200.vb: opens a screen still left out: frmSPEDReverso
     Private Sub SPEDReverso_Click(sender As Object, e As EventArgs) Handles SPEDReverso.Click
         Dim SPED As New frmSPEDReverso
         SPED.MySettingsConnectionStringMYGASGER = ConnectionStringDB2
@@ -798,7 +798,7 @@ Partial Public Class frmGadgetMenu
         SPED.ShowDialog()
     End Sub
 
-    ' mnuManutProdutoEmitente_Click, from frmGadgetMenu.2.vb: opens a screen that exists nowhere: frmProdutoEmitente
+    ' mnuManutProdutoEmitente_Click, from frmGadgetMenu.CargaPermissoes.vb: opens a screen that exists nowhere: frmProdutoEmitente
     Private Sub mnuManutProdutoEmitente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuManutProdutoEmitente.Click
 
         Try
@@ -855,7 +855,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' mnuF130_Click, from frmGadgetMenu.4.vb: opens a screen that exists nowhere: frmF130
+    ' mnuF130_Click, from frmGadgetMenu.BlocoF.vb: opens a screen that exists nowhere: frmF130
     ''' <summary>
     ''' Opens the F130 screen. It has the same checks as F100 but does not load the inbox record.
     ''' </summary>
@@ -910,7 +910,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' mnuSincronizacao_Click, from frmGadgetMenu.5.vb: opens a screen that exists nowhere: frmSincro
+    ' mnuSincronizacao_Click, from frmGadgetMenu.ConsultaCaixaEntrada.vb: opens a screen that exists nowhere: frmSincro
     Private Sub mnuSincronizacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSincronizacao.Click
 
         Try
@@ -968,7 +968,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' btnConfrontarPlanilha_Click, from frmGadgetMenu.7.vb: opens a screen that exists nowhere: TORROREXPlanilhaConferencia
+    ' btnConfrontarPlanilha_Click, from frmGadgetMenu.LivrosFiscais.vb: opens a screen that exists nowhere: TORROREXPlanilhaConferencia
     Private Sub btnConfrontarPlanilha_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnConfrontarPlanilha.Click
         Dim UsuarioNaoTemAcesso As Boolean
 
@@ -1025,7 +1025,7 @@ Partial Public Class frmGadgetMenu
 
     End Sub
 
-    ' MnuBlocoH_Click, from frmGadgetMenu.9.vb: opens a screen that exists nowhere: frmInventario
+    ' MnuBlocoH_Click, from frmGadgetMenu.LancamentosAjuste.vb: opens a screen that exists nowhere: frmInventario
     Private Sub MnuBlocoH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBlocoH.Click
         Dim Tela As frmInventario, CX As CaixaEntrada
         Try
