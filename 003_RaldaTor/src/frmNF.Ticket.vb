@@ -1,6 +1,6 @@
 Partial Public Class frmNF
 
-    ' frmNFC's ticket job (frmNFC.4.vb) on the NF-e grid: the file type is NFE and the operation
+    ' frmNFC's ticket job (frmNFC.EventosSefazTicket.vb) on the NF-e grid: the file type is NFE and the operation
     ' follows the row's EntradaSaida (E = 0, S = 1).
     ''' <summary>
     ''' Queues import tickets on ConnectionStringDB2 for the selected invoices. Permission is

@@ -1,8 +1,8 @@
 Partial Public Class frmNFC
 
-    ' The handlers of frmNFC.4.vb that open frmRFDMonitorConsultaXMLInutil, a screen that exists nowhere.
+    ' The handlers of frmNFC.EventosSefazTicket.vb that open frmRFDMonitorConsultaXMLInutil, a screen that exists nowhere.
 
-    ' from frmNFC.4.vb
+    ' from frmNFC.EventosSefazTicket.vb
     ''' <summary>
     ''' Opens the voided-number import for model 65 only. The import competence is the month and
     ''' year of txtDe, so the movement type must be "Saída".
@@ -74,7 +74,7 @@ Partial Public Class frmNFC
 
     End Sub
 
-    ' from frmNFC.4.vb
+    ' from frmNFC.EventosSefazTicket.vb
     ''' <summary>
     ''' Changes the emission date of the selected voided numbers. It requires the status combo to
     ''' read exactly "I-Números Inutilizados".
