@@ -5,7 +5,7 @@
 ''' </summary>
 Partial Public Class frmDarfPisCofins
 
-    ' BtnVizualizarDarfs_Click, from frmDarfPisCofins.3.vb: opens a screen that exists nowhere: frmDarfDetalhes
+    ' BtnVizualizarDarfs_Click, from frmDarfPisCofins.RecalculoDARF.vb: opens a screen that exists nowhere: frmDarfDetalhes
     Private Sub BtnVizualizarDarfs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVizualizarDarfs.Click
 
         Dim Vizualizar As New frmDarfDetalhes
