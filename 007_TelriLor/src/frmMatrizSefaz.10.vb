@@ -1,5 +1,5 @@
 ' Added to join the toolbar, form and grid events of the screen that no file handles, as the federal
-' matrix (frmMatrizFederal.3.vb) does the same jobs: export and import of the sheet, the clipboard
+' matrix (frmMatrizFederal.ValidacaoEnqIPI.vb) does the same jobs: export and import of the sheet, the clipboard
 ' guard, the filters, the popup of the grid (copy a referential, duplicate a row), check and exit.
 Partial Public Class frmMatrizSefaz
     Inherits System.Windows.Forms.Form
