@@ -1,5 +1,5 @@
 ' Added to join the cell check of the grid that no file handles, as the SEFAZ matrix
-' (frmMatrizSefaz.4.vb) checks its own cells: the referential, the period, the CST of IPI, PIS and
+' (frmMatrizSefaz.ValidacaoCelulas.vb) checks its own cells: the referential, the period, the CST of IPI, PIS and
 ' COFINS, and the rates and values.
 Partial Public Class frmMatrizFederal
     Inherits System.Windows.Forms.Form
