@@ -2,9 +2,9 @@ Partial Public Class frmRFDMonitorValidacaoNova
     Inherits System.Windows.Forms.Form
 
     ' Left out of the build: this handler opens frmRFDCalculoGNRE, a screen that stands in no
-    ' file of the project. Moved here verbatim, from frmRFDMonitorValidacaoNova.4.vb.
+    ' file of the project. Moved here verbatim, from frmRFDMonitorValidacaoNova.TipoCertificado.vb.
 
-    ' from frmRFDMonitorValidacaoNova.4.vb
+    ' from frmRFDMonitorValidacaoNova.TipoCertificado.vb
     ''' <summary>
     ''' Runs the ST calculation, checks each item and shows every problem found. If there are none,
     ''' it saves the supplier product links and opens the calculation screen.
