@@ -1,4 +1,0 @@
-Partial Class frmManutencaoReferenciaisEAN
-    Inherits System.Windows.Forms.Form
-
-End Class
