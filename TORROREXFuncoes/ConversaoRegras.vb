@@ -6,7 +6,7 @@
 ''' Nomes das tabelas e colunas tirados de: ArquivoNF1.PopulaDadosGeralNF (003; itens em
 ''' TORROREXNota1Item: CFOPItem, Tributacao, TributacaoIPI, TributacaoPIS, UsoNFEntrada, e a junção com
 ''' TORROREXRegrasConvCFOP por TipoImposto, NomeRegra, CFOP, CST e Aplicacao = isnull(UsoNFEntrada, uso
-''' padrão), 'ICMS-SN' quando a Tributacao tem 3 posições), frm08.9 (003; NF de entrada em
+''' padrão), 'ICMS-SN' quando a Tributacao tem 3 posições), frm08.ImpressaoCTeEntrada.vb (003; NF de entrada em
 ''' TORROREXNota1 com TipoEntrada = 'X' no período por isnull(DataEntradaSaida, DataEmissao)),
 ''' frm08ConvINTE (colunas das regras) e TORROREXMonitorFuncoes.CriaComboCFOP (RFDCFOP: CFOP, descricao).
 ''' </summary>
