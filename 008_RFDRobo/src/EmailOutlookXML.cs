@@ -29,20 +29,16 @@ namespace RFDRobo
 
 		private void GravaLogOperacao (string Mensagem)
 		{
-			string text = "LogOperacao_" + Strings.Format (DateAndTime.Now, "yyyyMMdd") + ".TXT";
-			string text2;
-			string text3 = System.AppDomain.CurrentDomain.BaseDirectory + "LogOperacao";
-			if (!System.IO.Directory.Exists (text3)) {
-				System.IO.Directory.CreateDirectory (text3);
+			string nomeArquivo = "LogOperacao_" + Strings.Format (DateAndTime.Now, "yyyyMMdd") + ".TXT";
+			string pastaLog = System.AppDomain.CurrentDomain.BaseDirectory + "LogOperacao";
+			if (!System.IO.Directory.Exists (pastaLog)) {
+				System.IO.Directory.CreateDirectory (pastaLog);
 			}
-			text2 = Strings.Format (DateAndTime.Now, "dd/MM/yyyy HH:mm:ss") + " -> " + Mensagem + "\r\n";
+			string linha = Strings.Format (DateAndTime.Now, "dd/MM/yyyy HH:mm:ss") + " -> " + Mensagem + "\r\n";
 			try {
-				System.IO.File.AppendAllText (text3 + "\\" + text, text2);
+				System.IO.File.AppendAllText (pastaLog + "\\" + nomeArquivo, linha);
 			} catch (System.Exception ex) {
 				ProjectData.SetProjectError (ex);
-				string text4;
-				System.Exception ex2 = ex;
-				text4 = ex2.Message;
                 ProjectData.ClearProjectError ();
                 return;
 			}
@@ -52,60 +48,40 @@ namespace RFDRobo
 		{
 			bool result = true;
 			System.Net.Mail.MailMessage mailMessage = new System.Net.Mail.MailMessage ();
-			bool flag;
 			if (Operators.CompareString (EmailTo.Trim (), "", false) != 0) {
-				string[] array = EmailTo.Trim ().Split (new char[] {
+				string[] destinatarios = EmailTo.Trim ().Split (new char[] {
 					';'
 				});
-				int num = 0;
-				int num2 = Information.UBound (array, 1);
-				int i;
-				for (i = num; i <= num2; i++) {
-					flag = (Operators.CompareString (array [i].Trim (), "", false) != 0);
-					if (flag) {
-						bool flag2 = false;
-						int num3 = 0;
-						int num4 = checked (mailMessage.To.Count - 1);
-						int j;
-						for (j = num3; j <= num4; j++) {
-							flag = (Operators.CompareString (mailMessage.To [j].Address.Trim ().ToUpper (), array [i].Trim ().ToUpper (), false) == 0);
-							if (flag) {
-								flag2 = true;
+				for (int i = 0; i <= Information.UBound (destinatarios, 1); i++) {
+					if (Operators.CompareString (destinatarios [i].Trim (), "", false) != 0) {
+						bool jaIncluido = false;
+						for (int j = 0; j <= checked (mailMessage.To.Count - 1); j++) {
+							if (Operators.CompareString (mailMessage.To [j].Address.Trim ().ToUpper (), destinatarios [i].Trim ().ToUpper (), false) == 0) {
+								jaIncluido = true;
 								break;
 							}
 						}
-						flag = !flag2;
-						if (flag) {
-							mailMessage.To.Add (new System.Net.Mail.MailAddress (array [i]));
+						if (!jaIncluido) {
+							mailMessage.To.Add (new System.Net.Mail.MailAddress (destinatarios [i]));
 						}
 					}
 				}
 			}
-			flag = (!Information.IsNothing (emailCC) & Operators.CompareString (emailCC, System.String.Empty, false) != 0);
-			if (flag) {
-				string[] array2 = emailCC.Trim ().Split (new char[] {
+			if (!Information.IsNothing (emailCC) & Operators.CompareString (emailCC, System.String.Empty, false) != 0) {
+				string[] copias = emailCC.Trim ().Split (new char[] {
 					';'
 				});
-				int num5 = 0;
-				int num6 = Information.UBound (array2, 1);
-				int k;
-				for (k = num5; k <= num6; k++) {
-					flag = (Operators.CompareString (array2 [k].Trim (), "", false) != 0);
-					if (flag) {
-						bool flag3 = false;
-						int num7 = 0;
-						int num8 = checked (mailMessage.CC.Count - 1);
-						int l;
-						for (l = num7; l <= num8; l++) {
-							flag = (Operators.CompareString (mailMessage.CC [l].Address.Trim ().ToUpper (), array2 [k].Trim ().ToUpper (), false) == 0);
-							if (flag) {
-								flag3 = true;
+				for (int k = 0; k <= Information.UBound (copias, 1); k++) {
+					if (Operators.CompareString (copias [k].Trim (), "", false) != 0) {
+						bool jaIncluido = false;
+						for (int l = 0; l <= checked (mailMessage.CC.Count - 1); l++) {
+							if (Operators.CompareString (mailMessage.CC [l].Address.Trim ().ToUpper (), copias [k].Trim ().ToUpper (), false) == 0) {
+								jaIncluido = true;
 								break;
 							}
 						}
-						flag = !flag3;
-						if (flag) {
-							mailMessage.CC.Add (new System.Net.Mail.MailAddress (array2 [k]));
+						if (!jaIncluido) {
+							mailMessage.CC.Add (new System.Net.Mail.MailAddress (copias [k]));
 						}
 					}
 				}
@@ -116,14 +92,14 @@ namespace RFDRobo
 			mailMessage.IsBodyHtml = false;
 			mailMessage.Priority = System.Net.Mail.MailPriority.Normal;
 			string host = "smtp.mailhost.example";
-			int num9 = 587;
-			System.Net.Mail.SmtpClient smtpClient = new System.Net.Mail.SmtpClient (host, num9);
+			int porta = 587;
+			System.Net.Mail.SmtpClient smtpClient = new System.Net.Mail.SmtpClient (host, porta);
 			try {
-				string text = "monitor@mailhost.example";
-				string text2 = "<SMTP_PASSWORD>";
-				smtpClient.Credentials = new System.Net.NetworkCredential (text, text2);
+				string usuario = "monitor@mailhost.example";
+				string senha = "<SMTP_PASSWORD>";
+				smtpClient.Credentials = new System.Net.NetworkCredential (usuario, senha);
 				smtpClient.EnableSsl = false;
-				smtpClient.Port = num9;
+				smtpClient.Port = porta;
 				smtpClient.Send (mailMessage);
 				this.GravaLogOperacao (string.Concat (new string[] {
 					"Email Enviado com Sucesso - UniqueID: ",
@@ -133,7 +109,6 @@ namespace RFDRobo
 				}));
 			} catch (System.Exception ex) {
 				ProjectData.SetProjectError (ex);
-				System.Exception ex2 = ex;
 				result = false;
 				this.GravaLogOperacao (string.Concat (new string[] {
 					"Falha ao Enviar Email - UniqueID: ",
@@ -141,7 +116,7 @@ namespace RFDRobo
 					" - Para : ",
 					EmailTo,
 					" Erro - ",
-					ex2.Message
+					ex.Message
 				}));
                 ProjectData.ClearProjectError ();
                 return result;
@@ -157,7 +132,6 @@ namespace RFDRobo
 			System.Data.DataSet dataSet;
 			bool result = false;
 			dataSet = new System.Data.DataSet ();
-			bool flag;
 			try {
 				System.Xml.XmlReaderSettings xmlReaderSettings = new System.Xml.XmlReaderSettings ();
 				xmlReaderSettings.DtdProcessing = System.Xml.DtdProcessing.Prohibit;
@@ -165,28 +139,23 @@ namespace RFDRobo
 				using (System.Xml.XmlReader xmlReader = System.Xml.XmlReader.Create (Arquivo, xmlReaderSettings)) {
 					dataSet.ReadXml (xmlReader, System.Data.XmlReadMode.Auto);
 				}
-				flag = (dataSet.Tables.Count == 0);
-				if (flag) {
+				if (dataSet.Tables.Count == 0) {
 					throw new System.Exception ("Erro Na Identificação do Tipo de XML Lido");
 				}
-				flag = (Operators.CompareString (dataSet.Namespace.ToUpper (), "http://www.portalfiscal.inf.br/nfe".ToUpper (), false) == 0);
-				if (flag) {
+				if (Operators.CompareString (dataSet.Namespace.ToUpper (), "http://www.portalfiscal.inf.br/nfe".ToUpper (), false) == 0) {
 					result = true;
 				} else {
-					flag = (Operators.CompareString (dataSet.Namespace.ToUpper (), "http://www.portalfiscal.inf.br/cte".ToUpper (), false) == 0);
-					if (flag) {
+					if (Operators.CompareString (dataSet.Namespace.ToUpper (), "http://www.portalfiscal.inf.br/cte".ToUpper (), false) == 0) {
 						result = true;
 					} else {
-						flag = (Operators.CompareString (dataSet.DataSetName.ToUpper (), "CFE".ToUpper (), false) == 0);
-						if (flag) {
+						if (Operators.CompareString (dataSet.DataSetName.ToUpper (), "CFE".ToUpper (), false) == 0) {
 							result = true;
 						}
 					}
 				}
 			} catch (System.Exception ex) {
 				ProjectData.SetProjectError (ex);
-				System.Exception ex2 = ex;
-				msgErroQualificacao = ex2.Message.Trim ();
+				msgErroQualificacao = ex.Message.Trim ();
                 ProjectData.ClearProjectError ();
                 return result;
 			} finally {
@@ -200,28 +169,26 @@ namespace RFDRobo
 			System.Data.OleDb.OleDbCommand oleDbCommand;
 			System.Data.OleDb.OleDbConnection oleDbConnection = null;
 			bool result = false;
-			string text = "";
-			bool flag;
+			string sql = "";
 			try {
 				// Made here, where a failure is caught: without OLE DB (Mono) the constructor already throws.
 				oleDbConnection = new System.Data.OleDb.OleDbConnection ();
 				oleDbCommand = new System.Data.OleDb.OleDbCommand ();
 				oleDbConnection.ConnectionString = TORROREXFuncoes.TORROREXMonitorFuncoes.RetornaProviderDatabaseMYGASGER (ServidorTelveza, "RFDRobo", "N");
 				oleDbCommand.Connection = oleDbConnection;
-				flag = (oleDbConnection.State == System.Data.ConnectionState.Closed);
-				if (flag) {
+				if (oleDbConnection.State == System.Data.ConnectionState.Closed) {
 					oleDbConnection.Open ();
 				}
-				text = "insert RFDCaixaEntradaLogTrafegoEmailRobo (";
-				text += "Centralizador,";
-				text += "Identificacao,";
-				text += "EmailDestino,";
-				text += "DataHoraRecepcao,";
-				text += "EmailOrigem,";
-				text += "Anexo,";
-				text += "Mensagem";
-				text += ") values (";
-				text += "?,?,?,?,?,?,?)";
+				sql = "insert RFDCaixaEntradaLogTrafegoEmailRobo (";
+				sql += "Centralizador,";
+				sql += "Identificacao,";
+				sql += "EmailDestino,";
+				sql += "DataHoraRecepcao,";
+				sql += "EmailOrigem,";
+				sql += "Anexo,";
+				sql += "Mensagem";
+				sql += ") values (";
+				sql += "?,?,?,?,?,?,?)";
 				oleDbCommand.Parameters.AddWithValue ("@Centralizador", Centralizador ?? "");
 				oleDbCommand.Parameters.AddWithValue ("@Identificacao", Identificacao ?? "");
 				oleDbCommand.Parameters.AddWithValue ("@EmailDestino", EmailDestino ?? "");
@@ -229,22 +196,20 @@ namespace RFDRobo
 				oleDbCommand.Parameters.AddWithValue ("@EmailOrigem", EmailOrigem ?? "");
 				oleDbCommand.Parameters.AddWithValue ("@Anexo", Anexo ?? "");
 				oleDbCommand.Parameters.AddWithValue ("@Mensagem", Mensagem ?? "");
-				oleDbCommand.CommandText = text;
+				oleDbCommand.CommandText = sql;
 				oleDbCommand.ExecuteNonQuery ();
 				result = true;
 			} catch (System.Exception ex) {
 				ProjectData.SetProjectError (ex);
-				System.Exception ex2 = ex;
 				this.GravaLogOperacao (string.Concat (new string[] {
 					"Erro ao Gravar LogTrafegoEmailRobo - SQL: ",
-					text,
+					sql,
 					" Erro: ",
-					ex2.Message
+					ex.Message
 				}));
 				ProjectData.ClearProjectError ();
 			} finally {
-				flag = (oleDbConnection != null && oleDbConnection.State == System.Data.ConnectionState.Open);
-				if (flag) {
+				if (oleDbConnection != null && oleDbConnection.State == System.Data.ConnectionState.Open) {
 					oleDbConnection.Close ();
 				}
 			}
