@@ -199,10 +199,9 @@ namespace RFDRobo
                                             catch (Exception ex)
                                             {
                                                 ProjectData.SetProjectError(ex);
-                                                Exception exception = ex;
                                                 string MsgErroArquivo = "RFDRobo - na Tentativa " + Conversions.ToString(tentativa) + " - Erro ao Fazer o Download para o Arquivo " + BaseDir + fileName;
                                                 object ObjectToLog = MsgErroArquivo;
-                                                ObjectToLog = Operators.ConcatenateObject(ObjectToLog, "\r\nErro: " + exception.Message);
+                                                ObjectToLog = Operators.ConcatenateObject(ObjectToLog, "\r\nErro: " + ex.Message);
                                                 GravaLogOperacao(Conversions.ToString(ObjectToLog), ArquivoLogOperacao);
                                                 if (tentativa == 1)
                                                 {
@@ -221,10 +220,9 @@ namespace RFDRobo
                                 catch (Exception ex)
                                 {
                                     ProjectData.SetProjectError(ex);
-                                    Exception exceptionLista = ex;
                                     string MsgErroLista = "RFDRobo - Erro ao Baixar a Lista deDownload para o Arquivo " + BaseDir + fileName;
                                     object LogLista = MsgErroLista;
-                                    LogLista = Operators.ConcatenateObject(LogLista, "\r\nErro: " + exceptionLista.Message);
+                                    LogLista = Operators.ConcatenateObject(LogLista, "\r\nErro: " + ex.Message);
                                     GravaLogOperacao(Conversions.ToString(LogLista), ArquivoLogOperacao);
                                     ErroDownload = true;
                                     ProjectData.ClearProjectError();
@@ -233,7 +231,7 @@ namespace RFDRobo
                                 {
                                     int segundosEspera = 5;
                                     GravaLogOperacao("RFDRobo - Aguardando Tempo de I/O em (segundos): " + segundosEspera.ToString().Trim(), ArquivoLogOperacao);
-                                    Thread.Sleep((int)(segundosEspera * 0x3e8));
+                                    Thread.Sleep(segundosEspera * 1000);
                                 }
                                 if (!ErroDownload) TORROREXFuncoes.TORROREXMonitorFuncoes.INIWrite(ArquivoIni, "RFDRobo", "AndamentoDownLoad", "COMMIT");
                             }
@@ -324,7 +322,6 @@ namespace RFDRobo
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                string message = ex.Message;
                 ProjectData.ClearProjectError();
             }
         }
@@ -349,7 +346,7 @@ namespace RFDRobo
             protected override WebRequest GetWebRequest(Uri uri)
             {
                 WebRequest request = base.GetWebRequest(uri);
-                request.Timeout = 0x124f80;
+                request.Timeout = 1200000;
                 return request;
             }
 
