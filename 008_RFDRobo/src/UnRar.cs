@@ -13,15 +13,15 @@ namespace RFDRobo
 
         public void ExtractUnRar(string destino, string caminhoOrigem, ref string Arguments, ref string WorkingDiretorio)
         {
-            object DescConversao;
+            object comandoAbrir;
             string arguments;
             Process process;
             string fileName;
-            RegistryKey registryKey1 = Registry.ClassesRoot.OpenSubKey(@"WinRAR\Shell\Open\Command");
-            DescConversao = RuntimeHelpers.GetObjectValue(registryKey1.GetValue(""));
-            fileName = (DescConversao.ToString());
+            RegistryKey chaveWinRAR = Registry.ClassesRoot.OpenSubKey(@"WinRAR\Shell\Open\Command");
+            comandoAbrir = RuntimeHelpers.GetObjectValue(chaveWinRAR.GetValue(""));
+            fileName = comandoAbrir.ToString();
             fileName = fileName.Substring(1, fileName.Length - 7);
-            registryKey1.Close();
+            chaveWinRAR.Close();
             arguments = " X -o+  \"" + caminhoOrigem + "\"  \"" + destino + "\"";
             Arguments = arguments;
             ProcessStartInfo info = new ProcessStartInfo();
