@@ -93,10 +93,10 @@ namespace RFDRobo.RFDSetUserRecuperar
         [SoapDocumentMethod("http://www.service.example/PegaSenhaTaldaTo", RequestNamespace="http://www.service.example/", ResponseNamespace="http://www.service.example/", Use=SoapBindingUse.Literal, ParameterStyle=SoapParameterStyle.Wrapped)]
         public bool PegaSenhaTaldaTo(string Signature, ref string SenhaCriptografada, ref string MsgErro)
         {
-            object[] objArray = this.Invoke("PegaSenhaTaldaTo", new object[] { Signature, SenhaCriptografada, MsgErro });
-            SenhaCriptografada = Conversions.ToString(objArray[1]);
-            MsgErro = Conversions.ToString(objArray[2]);
-            return Conversions.ToBoolean(objArray[0]);
+            object[] results = this.Invoke("PegaSenhaTaldaTo", new object[] { Signature, SenhaCriptografada, MsgErro });
+            SenhaCriptografada = Conversions.ToString(results[1]);
+            MsgErro = Conversions.ToString(results[2]);
+            return Conversions.ToBoolean(results[0]);
         }
 
         public void PegaSenhaTaldaToAsync(string Signature, string SenhaCriptografada, string MsgErro)
