@@ -2,7 +2,7 @@ Partial Public Class frmR1100_R1500
     Inherits System.Windows.Forms.Form
 
     ' The COFINS side of the screen (registers 1500, M500 and M600): the same steps as the PIS side
-    ' (1100, M100, M200) in frmR1100_R1500.Pis.vb and .4.vb, on the COFINS controls.
+    ' (1100, M100, M200) in frmR1100_R1500.Pis.vb and frmR1100_R1500.CargaCofins.vb, on the COFINS controls.
 
     Private Sub txtM500_Utilizar_Credito_LostFocus(sender As Object, e As System.EventArgs) Handles txtM500_Utilizar_Credito.TabIndexChanged, txtM500_Utilizar_Credito.Validated
         If txtM500_Utilizar_Credito.Text.Length = 0 Then
