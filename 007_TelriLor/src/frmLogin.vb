@@ -100,75 +100,70 @@ Public Class frmLogin
                 End If
             End If
 
-            If UCase(txtUsuarioLogin.Text) = "NSQP" Then
-            Else
+            If UsuarioLoginExecucaoFiscalAmigoCadProd.Trim().Length = 0 Then
 
-                If UsuarioLoginExecucaoFiscalAmigoCadProd.Trim().Length = 0 Then
-
-                    sql = "select u.*, PerfilUsuario = (select PerfilUsuario from RFDUsuariosAdmin a (nolock) where a.CPF = u.CPF)"
-                    sql = sql & " from MYGASGER.dbo.EFDUsuarios u (NOLOCK)"
-                    sql = sql & "  where cpf = ?"
-                    cmd.CommandText = sql
-                    cmd.Parameters.Clear()
-                    cmd.Parameters.AddWithValue("@cpf", txtUsuarioLogin.Text)
-                    reg = cmd.ExecuteReader
-                    If reg.Read() = False Then
-                        Throw New Exception("Usuario Nao existe")
-                    End If
-                    If Trim(reg("senha").ToString().Trim().ToUpper()) <> txtSenha.Text.Trim().ToUpper() Then
-                        Throw New Exception("Senha Invalida")
-                    End If
-                    If IIf(IsDBNull(reg("Status")), "B", reg("Status").ToString().Trim()) <> "A" Then
-                        Throw New Exception("Conta do Usuário no TelriLor Não Esta Ativa!")
-                    End If
-
-                    PerfilUsuario = reg("PerfilUsuario").ToString().Trim()
-
-                    RevisarColecaoIndustria = IIf(reg("RevisarColecaoIndustria").ToString().Trim() = "S", True, False)
-                    AtribuirStatusIndustria = IIf(reg("AtribuirStatusIndustria").ToString().Trim() = "S", True, False)
-
-                    AtenderSolicitacao = IIf(reg("AtenderSolicitacao").ToString().Trim() = "S", True, False)
-                    AtenderSolicitacaoEANSemColecao = IIf(reg("AtenderSolicitacaoEANSemColecao").ToString().Trim() = "S", True, False)
-                    ExcluirSolicitacao = IIf(reg("ExcluirSolicitacao").ToString().Trim() = "S", True, False)
-                    ClassificarSolicitacao = IIf(reg("ClassificarSolicitacao").ToString().Trim() = "S", True, False)
-                    SolicImpostoCerto = IIf(reg("SolicImpostoCerto").ToString().Trim() = "S", True, False)
-                    CriarProdutosCAT = IIf(reg("CriarProdutosCAT").ToString().Trim() = "S", True, False)
-
-                    MovimentarMudanca = IIf(reg("MovimentarMudanca").ToString().Trim() = "S", True, False)
-                    AberturaMudanca = IIf(reg("AberturaMudanca").ToString().Trim() = "S", True, False)
-
-                    CadastrarFLV = IIf(reg("CadastrarFLV").ToString().Trim() = "S", True, False)
-
-                    NivelGestaoColecao = reg("NivelGestaoColecao").ToString().Trim()
-
-                    OffLineMensageria = IIf(reg("OffLineMensageria").ToString().Trim() = "S", True, False)
-
-                    MatrizConsultarReferencial = IIf(reg("MatrizConsultarReferencial").ToString().Trim() = "S", True, False)
-                    MatrizManutencaoReferencial = IIf(reg("MatrizManutencaoReferencial").ToString().Trim() = "S", True, False)
-                    MatrizExportarReferencial = IIf(reg("MatrizExportarReferencial").ToString().Trim() = "S", True, False)
-                    MatrizImportarReferencial = IIf(reg("MatrizImportarReferencial").ToString().Trim() = "S", True, False)
-
-                    MatrizConsultarFederal = IIf(reg("MatrizConsultarFederal").ToString().Trim() = "S", True, False)
-                    MatrizManutencaoFederal = IIf(reg("MatrizManutencaoFederal").ToString().Trim() = "S", True, False)
-                    MatrizExportarFederal = IIf(reg("MatrizExportarFederal").ToString().Trim() = "S", True, False)
-                    MatrizImportarFederal = IIf(reg("MatrizImportarFederal").ToString().Trim() = "S", True, False)
-                    MatrizAplicarProducaoFederal = IIf(reg("MatrizAplicarProducaoFederal").ToString().Trim() = "S", True, False)
-
-                    MatrizConsultarSefaz = IIf(reg("MatrizConsultarSefaz").ToString().Trim() = "S", True, False)
-                    MatrizManutencaoSefaz = IIf(reg("MatrizManutencaoSefaz").ToString().Trim() = "S", True, False)
-                    MatrizExportarSefaz = IIf(reg("MatrizExportarSefaz").ToString().Trim() = "S", True, False)
-                    MatrizImportarSefaz = IIf(reg("MatrizImportarSefaz").ToString().Trim() = "S", True, False)
-                    MatrizAplicarProducaoSefaz = IIf(reg("MatrizAplicarProducaoSefaz").ToString().Trim() = "S", True, False)
-
-                    RenomearNCM = IIf(reg("RenomearNCM").ToString().Trim() = "S", True, False)
-                    MatrizPodeCopyPasteEAN = IIf(reg("MatrizPodeCopyPasteEAN").ToString().Trim() = "S", True, False)
-                    MatrizManutencaoProtocolos = IIf(reg("MatrizManutencaoProtocolos").ToString().Trim() = "S", True, False)
-
-                    MatrizUFAutorizado = reg("MatrizUFAutorizado").ToString().Trim()
-
-                    reg.Close()
-
+                sql = "select u.*, PerfilUsuario = (select PerfilUsuario from RFDUsuariosAdmin a (nolock) where a.CPF = u.CPF)"
+                sql = sql & " from MYGASGER.dbo.EFDUsuarios u (NOLOCK)"
+                sql = sql & "  where cpf = ?"
+                cmd.CommandText = sql
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("@cpf", txtUsuarioLogin.Text)
+                reg = cmd.ExecuteReader
+                If reg.Read() = False Then
+                    Throw New Exception("Usuario Nao existe")
                 End If
+                If Trim(reg("senha").ToString().Trim().ToUpper()) <> txtSenha.Text.Trim().ToUpper() Then
+                    Throw New Exception("Senha Invalida")
+                End If
+                If IIf(IsDBNull(reg("Status")), "B", reg("Status").ToString().Trim()) <> "A" Then
+                    Throw New Exception("Conta do Usuário no TelriLor Não Esta Ativa!")
+                End If
+
+                PerfilUsuario = reg("PerfilUsuario").ToString().Trim()
+
+                RevisarColecaoIndustria = IIf(reg("RevisarColecaoIndustria").ToString().Trim() = "S", True, False)
+                AtribuirStatusIndustria = IIf(reg("AtribuirStatusIndustria").ToString().Trim() = "S", True, False)
+
+                AtenderSolicitacao = IIf(reg("AtenderSolicitacao").ToString().Trim() = "S", True, False)
+                AtenderSolicitacaoEANSemColecao = IIf(reg("AtenderSolicitacaoEANSemColecao").ToString().Trim() = "S", True, False)
+                ExcluirSolicitacao = IIf(reg("ExcluirSolicitacao").ToString().Trim() = "S", True, False)
+                ClassificarSolicitacao = IIf(reg("ClassificarSolicitacao").ToString().Trim() = "S", True, False)
+                SolicImpostoCerto = IIf(reg("SolicImpostoCerto").ToString().Trim() = "S", True, False)
+                CriarProdutosCAT = IIf(reg("CriarProdutosCAT").ToString().Trim() = "S", True, False)
+
+                MovimentarMudanca = IIf(reg("MovimentarMudanca").ToString().Trim() = "S", True, False)
+                AberturaMudanca = IIf(reg("AberturaMudanca").ToString().Trim() = "S", True, False)
+
+                CadastrarFLV = IIf(reg("CadastrarFLV").ToString().Trim() = "S", True, False)
+
+                NivelGestaoColecao = reg("NivelGestaoColecao").ToString().Trim()
+
+                OffLineMensageria = IIf(reg("OffLineMensageria").ToString().Trim() = "S", True, False)
+
+                MatrizConsultarReferencial = IIf(reg("MatrizConsultarReferencial").ToString().Trim() = "S", True, False)
+                MatrizManutencaoReferencial = IIf(reg("MatrizManutencaoReferencial").ToString().Trim() = "S", True, False)
+                MatrizExportarReferencial = IIf(reg("MatrizExportarReferencial").ToString().Trim() = "S", True, False)
+                MatrizImportarReferencial = IIf(reg("MatrizImportarReferencial").ToString().Trim() = "S", True, False)
+
+                MatrizConsultarFederal = IIf(reg("MatrizConsultarFederal").ToString().Trim() = "S", True, False)
+                MatrizManutencaoFederal = IIf(reg("MatrizManutencaoFederal").ToString().Trim() = "S", True, False)
+                MatrizExportarFederal = IIf(reg("MatrizExportarFederal").ToString().Trim() = "S", True, False)
+                MatrizImportarFederal = IIf(reg("MatrizImportarFederal").ToString().Trim() = "S", True, False)
+                MatrizAplicarProducaoFederal = IIf(reg("MatrizAplicarProducaoFederal").ToString().Trim() = "S", True, False)
+
+                MatrizConsultarSefaz = IIf(reg("MatrizConsultarSefaz").ToString().Trim() = "S", True, False)
+                MatrizManutencaoSefaz = IIf(reg("MatrizManutencaoSefaz").ToString().Trim() = "S", True, False)
+                MatrizExportarSefaz = IIf(reg("MatrizExportarSefaz").ToString().Trim() = "S", True, False)
+                MatrizImportarSefaz = IIf(reg("MatrizImportarSefaz").ToString().Trim() = "S", True, False)
+                MatrizAplicarProducaoSefaz = IIf(reg("MatrizAplicarProducaoSefaz").ToString().Trim() = "S", True, False)
+
+                RenomearNCM = IIf(reg("RenomearNCM").ToString().Trim() = "S", True, False)
+                MatrizPodeCopyPasteEAN = IIf(reg("MatrizPodeCopyPasteEAN").ToString().Trim() = "S", True, False)
+                MatrizManutencaoProtocolos = IIf(reg("MatrizManutencaoProtocolos").ToString().Trim() = "S", True, False)
+
+                MatrizUFAutorizado = reg("MatrizUFAutorizado").ToString().Trim()
+
+                reg.Close()
 
             End If
 
