@@ -14,7 +14,7 @@ Partial Public Class CIAP
     End Sub
 
     ''' <summary>
-    ''' Filters on the ANO and MES fields. CInt throws on an empty or non-numeric value, which ends
+    ''' Filters on the _Ano and _Mes arguments. CInt throws on an empty or non-numeric value, which ends
     ''' in the message box after the columns were already cleared.
     ''' </summary>
     Sub PopulaGridG125(ByRef dgv As DataGridView, _Mes As String, _Ano As String)
@@ -30,8 +30,8 @@ Partial Public Class CIAP
             SQL &= " ON ( a.CodigoBem = G125.COD_IND_BEM "
             SQL &= " AND a.CaixaEntrada = G125.CaixaEntrada ) "
             SQL &= " WHERE G125.CaixaEntrada = ?"
-            SQL &= " AND G125.ANO=" & CInt(ANO)
-            SQL &= " AND G125.MES=" & CInt(MES)
+            SQL &= " AND G125.ANO=" & CInt(_Ano)
+            SQL &= " AND G125.MES=" & CInt(_Mes)
             ' Ordering by the integer value puts code 10 after 9. A non-numeric COD_IND_BEM makes
             ' the conversion, and so the whole query, fail.
             SQL &= " ORDER BY convert(int, COD_IND_BEM)"
