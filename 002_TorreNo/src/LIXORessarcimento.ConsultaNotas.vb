@@ -253,6 +253,9 @@ Partial Public Class LIXORessarcimento
 
                 End If
             End If
+            If (sFiltroNF_ENT.Trim.Length <> 0) Then
+                SQL += " and exists (select 1 from Buffer_RessarcRef r where b.PKNotaSaida = r.PKNotaSaida and r.R_NUM_DOC in (" & ParametrosLista(sFiltroNF_ENT) & "))"
+            End If
 
             cmd.CommandText = SQL
 
