@@ -121,14 +121,17 @@ Public Class Feriados
                 DB.Open()
             End If
 
-            ' This deletes every row with this Data and Tipo (and, for Tipo M, this CodigoCidade),
-            ' whatever UF they have.
+            ' This deletes every row with this Data and Tipo (and, for Tipo M, this CodigoCidade;
+            ' for Tipo E, this UF).
             SQL = "Delete TORROREXFeriados "
             SQL = SQL & " Where Data = " & Funcoes.SQLDate(Data, "S", "")
             SQL += " And Tipo =" & Funcoes.aspas(Tipo)
             If Tipo = "M" Then
                 SQL += " And CodigoCidade = ?"
                 cmd.Parameters.AddWithValue("@CodigoCidade", CodigoCidade)
+            ElseIf Tipo = "E" Then
+                SQL += " And UF = ?"
+                cmd.Parameters.AddWithValue("@UF", UF)
             End If
 
             cmd.CommandText = SQL

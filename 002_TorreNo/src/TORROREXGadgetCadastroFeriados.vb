@@ -125,8 +125,8 @@ Public Class TORROREXGadgetCadastroFeriados
             Exit Sub
         End If
 
-        ' Deletion is keyed on date and type, plus the city for a municipal holiday.
-        ' Consistencias still requires a description before a delete.
+        ' Deletion is keyed on date and type, plus the city for a municipal holiday and the UF
+        ' for a state one. Consistencias still requires a description before a delete.
         Dim feriados As New Feriados(Diversos.ConnectionStringDB2, Diversos.ConnectionStringDB)
         feriados.Data = dtpData.Value
 
@@ -137,10 +137,16 @@ Public Class TORROREXGadgetCadastroFeriados
         ElseIf rdMunicipal.Checked = True Then
             feriados.Tipo = "M"
         End If
+        feriados.UF = cmbUf.Text
         feriados.CodigoCidade = Mid(cmbCidades.Text, 1, 7)
 
         If feriados.Excluir() = False Then
             MsgBox("Exclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
+        Else
+            ' As after a save, the group's bases are synchronised, so they lose the holiday too.
+            Dim TabelaBasesSPED As New DataTable("TabelaBasesSPED")
+            Funcoes.PopulaTabelaBasesGrupoEconomico(Diversos.ConnectionStringDB2, CaixaEntrada, CaixaEntradaGrupoEconomico, TabelaBasesSPED)
+            feriados.SincronizaBasesGrupo(CaixaEntrada, TabelaBasesSPED, lblStatus, lblProgressBar, ProgressBar)
         End If
 
         ' Runs even when the delete fails, so the grid always shows the stored state.
