@@ -179,8 +179,8 @@ Public Class Feriados
                 SQL += Funcoes.aspas(CodigoCidade) & ","
                 SQL += Funcoes.aspas(Descricao) & ")"
             Else
-                ' Data and Tipo, plus CodigoCidade for Tipo M, form the key in the where clause, so
-                ' an update cannot change them.
+                ' Data and Tipo, plus CodigoCidade for Tipo M and UF for Tipo E, form the key in the
+                ' where clause, so an update cannot change them.
                 ' A key with no matching row changes nothing and still returns True.
                 SQL = "Update TORROREXFeriados Set "
                 SQL += "Tipo  = " & Funcoes.aspas(Tipo) & ","
@@ -192,6 +192,9 @@ Public Class Feriados
                 If Tipo = "M" Then
                     SQL += " AND CodigoCidade = ?"
                     cmd.Parameters.AddWithValue("@CodigoCidade", CodigoCidade)
+                ElseIf Tipo = "E" Then
+                    SQL += " AND UF = ?"
+                    cmd.Parameters.AddWithValue("@UF", UF)
                 End If
             End If
 
