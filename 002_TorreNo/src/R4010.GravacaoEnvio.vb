@@ -163,12 +163,10 @@ Partial Public Class R4010
             objReinfPrincFuncoes.CaixaEntrada = CaixaEntrada
             objReinfPrincFuncoes.Mes = dtpGeracao.Value.Month
             objReinfPrincFuncoes.Ano = dtpGeracao.Value.Year
-            objReinfPrincFuncoes.ID = DataGridEventosPagamentos.SelectedRows(i).Cells("ID").Value.ToString.Trim
-            ' This lookup runs outside the Try below, so an exception here ends the whole loop. It
-            ' also ends if the grid has no "ID" column or the cell is empty.
-            objReinfPrincFuncoes.BuscaRegistroIDR4010()
 
             Try
+                objReinfPrincFuncoes.ID = DataGridEventosPagamentos.SelectedRows(i).Cells("ID").Value.ToString.Trim
+                objReinfPrincFuncoes.BuscaRegistroIDR4010()
                 Me.Cursor = Cursors.WaitCursor : Windows.Forms.Application.DoEvents()
 
                 Dim objReinfPrinc As New TORROREXReinfPrincipalFuncoes(GCD, IDCentralizador, CaixaEntrada, ConnectionStringDB2, ConnectionStringDB)

@@ -1,0 +1,74 @@
+''' <summary>
+''' 002's REINF screens (R-2070, R-4010, R-9000) as the user types into them and sends events,
+''' without a database.
+''' </summary>
+Public Class FederalReinfDigitacaoEnvioTests
+
+    Public Sub New()
+        ' The program runs in the Brazilian locale (decimal comma).
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+    End Sub
+
+    Private Shared Function Abre(Of T As Form)(ByVal Tela As T) As T
+        Tela.Show()
+        Application.DoEvents()
+        Return Tela
+    End Function
+
+    Private Shared Function Controle(Of C As Control)(ByVal Tela As Form, ByVal Nome As String) As C
+        Return CType(Tela.Controls.Find(Nome, True).Single, C)
+    End Function
+
+    Private Shared Sub Clica(ByVal Tela As Form, ByVal Handler As String, ByVal ParamArray Argumentos() As Object)
+        Tela.GetType.GetMethod(Handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, Argumentos)
+    End Sub
+
+    ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
+    Private NotInheritable Class RespostasMensagens
+        Implements IDisposable
+
+        Public ReadOnly Mensagens As New List(Of String)
+        Private ReadOnly Relogio As New Timer With {.Interval = 100}
+
+        Public Sub New()
+            AddHandler Relogio.Tick, AddressOf Responde
+            Relogio.Start()
+        End Sub
+
+        Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
+            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If Caixa.GetType.Name <> "MessageBoxForm" Then Continue For
+                Dim Campo = Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Mensagens.Add(If(Campo Is Nothing, "", CStr(Campo.GetValue(Caixa))))
+                Caixa.DialogResult = DialogResult.OK
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Relogio.Stop()
+            Relogio.Dispose()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub R4010_EnviarComLinhaSemID_AvisaQueNaoFoiTransmitido()
+        Using Respostas As New RespostasMensagens
+            Dim Tela As TorreNo.R4010 = Abre(New TorreNo.R4010 With {.CaixaEntrada = "12345678000195"})
+            Try
+                Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridEventosPagamentos")
+                Grade.AllowUserToAddRows = False
+                Grade.Columns.Add("ID", "ID")
+                Grade.Rows.Add()
+                Grade.SelectionMode = DataGridViewSelectionMode.FullRowSelect
+                Grade.Rows(0).Selected = True
+
+                Clica(Tela, "btnEnviarEvento_Click", Tela, EventArgs.Empty)
+
+                Assert.StartsWith("Um ou mais Eventos não foram Transmitidos!", Respostas.Mensagens.Last)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
+End Class
