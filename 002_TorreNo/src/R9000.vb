@@ -156,8 +156,8 @@ Public Class R9000
         Regs.ConnectionStringMYGASGER = ConnectionStringMYGASGER
         Regs.CaixaEntrada = CaixaEntrada
         Regs.ID = CarregaID
-        Regs.BuscaRegistroIDR9000()
         Try
+            Regs.BuscaRegistroIDR9000()
             Me.Cursor = Cursors.WaitCursor
             ' Lets the wait cursor paint before the transmission call blocks the UI thread.
             Application.DoEvents()

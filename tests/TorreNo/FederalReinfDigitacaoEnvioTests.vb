@@ -71,4 +71,19 @@ Public Class FederalReinfDigitacaoEnvioTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub R9000_EnviarSemRegistroCarregado_MostraOErro()
+        Using Respostas As New RespostasMensagens
+            Dim Tela As TorreNo.R9000 = Abre(New TorreNo.R9000 With {.CaixaEntrada = "12345678000195"})
+            Try
+                Respostas.Mensagens.Clear()
+                Clica(Tela, "btnEnviar_Click", Tela, EventArgs.Empty)
+                Assert.Single(Respostas.Mensagens)
+                Assert.Equal(Cursors.Default, Tela.Cursor)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
+
 End Class
