@@ -611,7 +611,7 @@ Partial Class R2070
         'txtnmRazaoBenef
         '
         Me.txtnmRazaoBenef.Location = New System.Drawing.Point(356, 96)
-        Me.txtnmRazaoBenef.MaxLength = 14
+        Me.txtnmRazaoBenef.MaxLength = 150
         Me.txtnmRazaoBenef.Name = "txtnmRazaoBenef"
         Me.txtnmRazaoBenef.Size = New System.Drawing.Size(309, 20)
         Me.txtnmRazaoBenef.TabIndex = 12

@@ -23,6 +23,15 @@ Public Class FederalReinfDigitacaoEnvioTests
         Tela.GetType.GetMethod(Handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, Argumentos)
     End Sub
 
+    ''' <summary>Types the text into the box one key at a time (WM_CHAR), as the keyboard does.</summary>
+    Private Shared Sub Digita(ByVal Caixa As TextBox, ByVal Texto As String)
+        Caixa.Focus()
+        Dim Processa = GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        For Each Letra As Char In Texto
+            Processa.Invoke(Caixa, New Object() {Message.Create(Caixa.Handle, &H102, New IntPtr(AscW(Letra)), IntPtr.Zero)})
+        Next
+    End Sub
+
     ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
     Private NotInheritable Class RespostasMensagens
         Implements IDisposable
@@ -49,6 +58,20 @@ Public Class FederalReinfDigitacaoEnvioTests
             Relogio.Dispose()
         End Sub
     End Class
+
+    <Fact>
+    Public Sub R2070_RazaoSocialDoBeneficiario_AceitaONomeInteiro()
+        Using Respostas As New RespostasMensagens
+            Dim Tela As TorreNo.R2070 = Abre(New TorreNo.R2070)
+            Try
+                Dim Nome As TextBox = Controle(Of TextBox)(Tela, "txtnmRazaoBenef")
+                Digita(Nome, "COMERCIAL EXEMPLO LTDA")
+                Assert.Equal("COMERCIAL EXEMPLO LTDA", Nome.Text)
+            Finally
+                Tela.Close()
+            End Try
+        End Using
+    End Sub
 
     <Fact>
     Public Sub R4010_EnviarComLinhaSemID_AvisaQueNaoFoiTransmitido()
