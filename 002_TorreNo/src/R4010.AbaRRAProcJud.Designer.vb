@@ -451,7 +451,7 @@ Partial Class R4010
         'txtqtdMesesRRA_InfoRRA
         '
         Me.txtqtdMesesRRA_InfoRRA.Location = New System.Drawing.Point(233, 72)
-        Me.txtqtdMesesRRA_InfoRRA.MaxLength = 1
+        Me.txtqtdMesesRRA_InfoRRA.MaxLength = 4
         Me.txtqtdMesesRRA_InfoRRA.Name = "txtqtdMesesRRA_InfoRRA"
         Me.txtqtdMesesRRA_InfoRRA.Size = New System.Drawing.Size(62, 20)
         Me.txtqtdMesesRRA_InfoRRA.TabIndex = 5

@@ -74,6 +74,18 @@ Public Class FederalReinfDigitacaoEnvioTests
     End Sub
 
     <Fact>
+    Public Sub R4010_MesesDoRRA_AceitaDoisDigitos()
+        Dim Tela As TorreNo.R4010 = Abre(New TorreNo.R4010 With {.CaixaEntrada = "12345678000195"})
+        Try
+            Dim Meses As TextBox = Controle(Of TextBox)(Tela, "txtqtdMesesRRA_InfoRRA")
+            Digita(Meses, "12")
+            Assert.Equal("12", Meses.Text)
+        Finally
+            Tela.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub R4010_EnviarComLinhaSemID_AvisaQueNaoFoiTransmitido()
         Using Respostas As New RespostasMensagens
             Dim Tela As TorreNo.R4010 = Abre(New TorreNo.R4010 With {.CaixaEntrada = "12345678000195"})
