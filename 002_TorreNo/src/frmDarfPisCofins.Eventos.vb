@@ -66,7 +66,7 @@ Partial Public Class frmDarfPisCofins
             Dim Cmd As New OleDb.OleDbCommand("SELECT ISNULL(VL_TOT_CONT_REC, 0) FROM " & Tabela & " (NOLOCK) WHERE CaixaEntradaMatriz = ? AND Ano = ? AND Mes = ?", bd)
             Cmd.Parameters.AddWithValue("@CaixaEntradaMatriz", Mid(CaixaEntrada, 1, 8))
             Cmd.Parameters.AddWithValue("@Ano", CInt(Ano).ToString)
-            Cmd.Parameters.AddWithValue("@Mes", CInt(Mes).ToString)
+            Cmd.Parameters.AddWithValue("@Mes", Mes)
             bd.Open()
             Dim Valor As Object = Cmd.ExecuteScalar
             If Valor Is Nothing OrElse IsDBNull(Valor) Then Return 0D

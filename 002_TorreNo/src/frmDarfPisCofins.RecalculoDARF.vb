@@ -42,9 +42,9 @@ Partial Public Class frmDarfPisCofins
                 Sql = Sql + " AND Mes = '12'"
             Else
                 Sql = Sql + " AND Ano = " & Funcoes.aspas(Ano)
-                ' The month is rebuilt as a number without padding, so Mes "05" queries Mes = "4",
-                ' while January queries '12' of the year before.
-                Sql = Sql + " AND Mes = " & Funcoes.aspas(CStr(CDbl(Mes) - 1))
+                ' The month before keeps the two-digit form the update below writes, so Mes "05"
+                ' queries Mes = "04", while January queries '12' of the year before.
+                Sql = Sql + " AND Mes = " & Funcoes.aspas(Format(CDbl(Mes) - 1, "00"))
             End If
 
             Cmd.CommandText = Sql
