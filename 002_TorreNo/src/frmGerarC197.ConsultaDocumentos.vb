@@ -333,13 +333,15 @@ Partial Public Class frmGerarC197
 
                 If txtCSTIcmsCADPROD.Text.Trim.Length <> 0 Then
                     txtCSTIcmsCADPROD.Text = txtCSTIcmsCADPROD.Text.Replace("""", "").Trim
-                    ' The product CST depends on p.IndAtiv: "0" uses CSTInd, "1" uses CSTVar, "2"
-                    ' uses CST, and anything else uses SaidaCST. Its last two characters are
-                    ' compared.
+                    ' The product CST comes from the item's ProdutosSefaz row (s) of the inbox's UF
+                    ' in force on DT_E_S, and depends on the inbox's IndAtiv (p): "0" uses CSTInd,
+                    ' "1" uses CSTVar, "2" uses CST, and anything else uses SaidaCST. Its last two
+                    ' characters are compared.
+                    strSQL += " and exists (select 1 from TORROREXCaixaEntrada p (nolock), ProdutosSefaz s (nolock) where p.Identificacao = a.CaixaEntrada and s.Produto = a.C170_COD_ITEM and s.UF = p.UF and s.cnpjcpfMandatorio = '99999999999999' and a.DT_E_S between s.VigenciaInicio and s.VigenciaFinal"
                     strSQL += "   and  right((case" & vbTab & "when isnull(p.IndAtiv,'') = '0'" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "    then isnull(s.CSTInd,0)"
                     strSQL += "                       when isnull(p.IndAtiv,'') = '1'" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "                then isnull(s.CSTVar,0)"
                     strSQL += "                       when isnull(p.IndAtiv,'') = '2'" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "                then isnull(s.CST,0)"
-                    strSQL += "               else s.SaidaCST end),2) = " & Funcoes.aspas(txtCSTIcmsCADPROD.Text)
+                    strSQL += "               else s.SaidaCST end),2) = " & Funcoes.aspas(txtCSTIcmsCADPROD.Text) & ")"
 
                 End If
 
