@@ -355,10 +355,13 @@ Partial Public Class frmGerarC597
                 If txtCSTIcmsCADPROD.Text.Trim.Length <> 0 Then
                     txtCSTIcmsCADPROD.Text = txtCSTIcmsCADPROD.Text.Replace("""", "").Trim()
 
+                    ' The product CST comes from the item's ProdutosSefaz row (s) of the inbox's UF
+                    ' in force on DT_E_S, chosen by the inbox's IndAtiv (p).
+                    Comando += " and exists (select 1 from TORROREXCaixaEntrada p (nolock), ProdutosSefaz s (nolock) where p.Identificacao = a.CaixaEntrada and s.Produto = a.C170_COD_ITEM and s.UF = p.UF and s.cnpjcpfMandatorio = '99999999999999' and a.DT_E_S between s.VigenciaInicio and s.VigenciaFinal"
                     Comando += "   and  right((case" & vbTab & "when isnull(p.IndAtiv,'') = '0'" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "    then isnull(s.CSTInd,0)"
                     Comando += "                       when isnull(p.IndAtiv,'') = '1'" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "                then isnull(s.CSTVar,0)"
                     Comando += "                       when isnull(p.IndAtiv,'') = '2'" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "                then isnull(s.CST,0)"
-                    Comando = Comando + "               else s.SaidaCST end),2) = ?"
+                    Comando = Comando + "               else s.SaidaCST end),2) = ?)"
                     AdicionaParametro(Cmd, "@CADPROD_CST_ICMS", txtCSTIcmsCADPROD.Text)
 
                 End If
