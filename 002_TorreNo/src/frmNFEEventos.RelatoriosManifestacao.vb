@@ -475,7 +475,7 @@ Partial Public Class frmNFEEventos
                     End If
 
                     If dtg.Rows(i).Cells("DataEntradaMercadoria").Value.ToString.Trim.Length > 0 Then
-                        .R150_PART_NOME = dtg.Rows(i).Cells("DataEntradaMercadoria").Value.ToString.Trim
+                        .DataEntradaMercadoria = dtg.Rows(i).Cells("DataEntradaMercadoria").Value.ToString.Trim
                     End If
 
                     .UsuarioDaManifestacao = dtg.Rows(i).Cells("UsuarioDaManifestacao").Value.ToString.Trim.ToUpper
