@@ -32,36 +32,9 @@ Public Class FederalReinfDigitacaoEnvioTests
         Next
     End Sub
 
-    ''' <summary>Answers (OK) each message box opened on this thread, keeping its text.</summary>
-    Private NotInheritable Class RespostasMensagens
-        Implements IDisposable
-
-        Public ReadOnly Mensagens As New List(Of String)
-        Private ReadOnly Relogio As New Timer With {.Interval = 100}
-
-        Public Sub New()
-            AddHandler Relogio.Tick, AddressOf Responde
-            Relogio.Start()
-        End Sub
-
-        Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
-            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                If Caixa.GetType.Name <> "MessageBoxForm" Then Continue For
-                Dim Campo = Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Mensagens.Add(If(Campo Is Nothing, "", CStr(Campo.GetValue(Caixa))))
-                Caixa.DialogResult = DialogResult.OK
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Relogio.Stop()
-            Relogio.Dispose()
-        End Sub
-    End Class
-
     <Fact>
     Public Sub R2070_RazaoSocialDoBeneficiario_AceitaONomeInteiro()
-        Using Respostas As New RespostasMensagens
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
             Dim Tela As TorreNo.R2070 = Abre(New TorreNo.R2070)
             Try
                 Dim Nome As TextBox = Controle(Of TextBox)(Tela, "txtnmRazaoBenef")
@@ -87,7 +60,7 @@ Public Class FederalReinfDigitacaoEnvioTests
 
     <Fact>
     Public Sub R4010_EnviarComLinhaSemID_AvisaQueNaoFoiTransmitido()
-        Using Respostas As New RespostasMensagens
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
             Dim Tela As TorreNo.R4010 = Abre(New TorreNo.R4010 With {.CaixaEntrada = "12345678000195"})
             Try
                 Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "DataGridEventosPagamentos")
@@ -108,7 +81,7 @@ Public Class FederalReinfDigitacaoEnvioTests
 
     <Fact>
     Public Sub R9000_EnviarSemRegistroCarregado_MostraOErro()
-        Using Respostas As New RespostasMensagens
+        Using Respostas As New RespostasMensagens(DialogResult.OK)
             Dim Tela As TorreNo.R9000 = Abre(New TorreNo.R9000 With {.CaixaEntrada = "12345678000195"})
             Try
                 Respostas.Mensagens.Clear()

@@ -55,32 +55,6 @@ Public Class InicioNFEEventosTests
         End Try
     End Sub
 
-    ''' <summary>Answers each message box opened on this thread.</summary>
-    Private NotInheritable Class RespostasMensagens
-        Implements IDisposable
-
-        Private ReadOnly Relogio As New Timer With {.Interval = 100}
-        Private ReadOnly Resposta As DialogResult
-
-        Public Sub New(ByVal Resposta As DialogResult)
-            Me.Resposta = Resposta
-            AddHandler Relogio.Tick, AddressOf Responde
-            Relogio.Start()
-        End Sub
-
-        Private Sub Responde(ByVal sender As Object, ByVal e As EventArgs)
-            For Each Caixa As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                If Caixa.InvokeRequired OrElse Not Caixa.Modal OrElse Caixa.GetType.Name <> "MessageBoxForm" Then Continue For
-                Caixa.DialogResult = Resposta
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Relogio.Stop()
-            Relogio.Dispose()
-        End Sub
-    End Class
-
     ''' <summary>Closes each report viewer opened modally on this thread, handing it over first.</summary>
     Private NotInheritable Class FechaVisualizador
         Implements IDisposable
