@@ -98,6 +98,14 @@ Public Class DivergenciasIcmsTests
         Assert.Equal(Antes, Regular.Checked)
     End Sub
 
+    <Fact>
+    Public Sub VeiculosUsados_BasesDeReferenciaVemDaCaixaEscolhida()
+        Dim Tela = TelaSemConexao("55-NFe (Saída) ")
+        Dim Argumentos As Object() = {"", "11222333000181", "2023", "5"}
+        Chama(Tela, "MontaSelectVeiculosUsados", Argumentos)
+        Assert.DoesNotContain("03518732006873", CStr(Argumentos(0)))
+    End Sub
+
     ''' <summary>Closes each report viewer opened modally on this thread, handing it over first.</summary>
     Private NotInheritable Class FechaVisualizador
         Implements IDisposable
