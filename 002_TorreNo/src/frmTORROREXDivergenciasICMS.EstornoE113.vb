@@ -159,7 +159,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
                                         strCodigoAjuste = "24"
                                     Else : If btnFEEF.Checked = True Then
                                             COD_AJ_APUR = COD_AJ_APUR_19
-                                            strCodigoAjuste = "24"
+                                            strCodigoAjuste = "19"
 
                                         Else : If strOrigemTela = "21" Then
                                                 COD_AJ_APUR = COD_AJ_APUR_21
