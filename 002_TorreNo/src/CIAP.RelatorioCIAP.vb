@@ -217,7 +217,7 @@ Partial Public Class CIAP
             SQLC += "TIPO_MOV," + Space(1)
             SQLC += "DT_MOV," + Space(1)
             SQLC += "VALOR = (a.VL_IMOB_ICMS_OP + a.VL_IMOB_ICMS_ST + a.VL_IMOB_ICMS_FRT + a.VL_IMOB_ICMS_DIF), " + Space(1)
-            SQLC += "FATOR" + Chr(9) + "= '1'"
+            SQLC += "FATOR" + Chr(9) + "= '0'"
             SQLC += "FROM G125 a" + Space(1)
             SQLC += "WHERE a.CaixaEntrada = ?" + Space(1)
             SQLC += "AND a.COD_IND_BEM IN (SELECT COD_IND_BEM FROM #u)" + Space(1)
@@ -226,7 +226,7 @@ Partial Public Class CIAP
             SQLD = "UPDATE #t SET" + Space(1)
             ' This is the month's share of taxed and export output, in percent, spread over 48
             ' installments. Example: VL_TRIB_EXP 60000 and VL_TOTAL 100000 give 60 / 48 = 1.25.
-            ' The two > 0 filters keep the division off zero, and rows with no match keep FATOR 1.
+            ' The two > 0 filters keep the division off zero, and rows with no match keep FATOR 0.
             SQLD += "FATOR = (ISNULL(VL_TRIB_EXP,0) / ISNULL(VL_TOTAL,0) * 100) / 48" + Space(1)
             SQLD += "FROM G110 g" + Space(1)
             SQLD += "WHERE CaixaEntrada = ?" + Space(1)
@@ -237,7 +237,7 @@ Partial Public Class CIAP
 
             SQLE = "UPDATE #t SET" + Space(1)
             ' Dividing by 100 undoes the percent scale of FATOR, so VALOR 4800 with FATOR 1.25
-            ' gives 60. A row left at FATOR 1 ends as one hundredth of its VALOR.
+            ' gives 60. A row left at FATOR 0 (no G110 share of taxed output that month) credits 0.
             SQLE += "VALOR = VALOR * FATOR / 100" + Space(1)
 
             SQLF = "UPDATE #t SET" + Space(1)
