@@ -16,14 +16,16 @@ Partial Public Class CalculoSimplesNacional
         cmd.Connection = DB
 
         If DB.State = ConnectionState.Closed Then DB.Open()
+        ' The delete and the inserts share one transaction: closing DB without Commit rolls both back.
+        cmd.Transaction = DB.BeginTransaction
 
-        Dim CalculoSimplesNacionalLocal As New CalculoSimplesNacional()
-        If CalculoSimplesNacionalLocal.ApagaTabela(CaixaEntrada, Ano, Mes, Anexo, Aba) = False Then
+        If ApagaTabela(CaixaEntrada, Ano, Mes, Anexo, Aba) = False Then
             DB.Close()
             Exit Function
         End If
 
         Try
+            cmd.Parameters.Clear()
             For a = 0 To datagrid.Rows.Count - 1
 
                 Dim RelacaoImpostosLocal As String =
@@ -436,6 +438,7 @@ Partial Public Class CalculoSimplesNacional
                 cmd.CommandText = SQL
                 cmd.ExecuteNonQuery()
             Next
+            cmd.Transaction.Commit()
 
             SalvaAnexo1 = True
 

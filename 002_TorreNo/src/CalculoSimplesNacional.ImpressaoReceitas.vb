@@ -352,7 +352,7 @@ Partial Public Class CalculoSimplesNacional
         Dim Ret As Boolean = False
 
         Try
-            DB.ConnectionString = ConnectionStringDB
+            If DB.State = ConnectionState.Closed Then DB.ConnectionString = ConnectionStringDB
             cmd.Connection = DB
 
             If DB.State = ConnectionState.Closed Then
@@ -385,8 +385,9 @@ Partial Public Class CalculoSimplesNacional
             MsgBox(ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
         Finally
 
-            ' Runs on success and failure, so the connection is never left open by this method.
-            If DB.State = ConnectionState.Open Then
+            ' Runs on success and failure; the connection stays open only inside SalvaAnexo1's
+            ' transaction, which commits or rolls back the delete with its inserts.
+            If DB.State = ConnectionState.Open AndAlso cmd.Transaction Is Nothing Then
                 DB.Close()
             End If
         End Try
