@@ -439,13 +439,22 @@ Partial Public Class frmRFDM220M620
             M220_620 = New M220M620(Ano, Mes, CaixaEntradaMatriz, "")
         End If
 
-        M220_620.COD_CONT = Mid$(cmbCodContribuicaoM220.Text, 1, 2)
-        ' Substring(0, 2) throws if the trimmed code has fewer than two characters. Mid$ on the
-        ' lines around it returns what is there instead of throwing.
-        M220_620.COD_AJ = cmbCOD_AJM220.Text.Trim.Substring(0, 2)
-        M220_620.NUM_DOC = txtNUM_DOCM220.Text.Trim
+        ' The key comes from the fields of the grid whose button was pressed.
+        If sender.name = "btnNaoUtilizarM220" Then
+            M220_620.COD_CONT = Mid$(cmbCodContribuicaoM220.Text, 1, 2)
+            ' Substring(0, 2) throws if the trimmed code has fewer than two characters. Mid$ on the
+            ' lines around it returns what is there instead of throwing.
+            M220_620.COD_AJ = cmbCOD_AJM220.Text.Trim.Substring(0, 2)
+            M220_620.NUM_DOC = txtNUM_DOCM220.Text.Trim
 
-        M220_620.DESCR_AJ = txtDESCR_AJM220.Text
+            M220_620.DESCR_AJ = txtDESCR_AJM220.Text
+        Else
+            M220_620.COD_CONT = Mid$(cmbCodContribuicaoM620.Text, 1, 2)
+            M220_620.COD_AJ = cmbCOD_AJM620.Text.Trim.Substring(0, 2)
+            M220_620.NUM_DOC = txtNUM_DOCM620.Text.Trim
+
+            M220_620.DESCR_AJ = txtDESCR_AJM620.Text
+        End If
 
         M220_620.NaoUtilizarM220M620(NaoUtilizar)
 

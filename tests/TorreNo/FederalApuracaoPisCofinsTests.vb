@@ -164,6 +164,29 @@ Public Class FederalApuracaoPisCofinsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AjustesM220M620_NaoUtilizarDaGradeM620_MarcaComAChaveDosCamposDoM620()
+        ' Only the M620 adjustment is filled; the M220 fields stay blank.
+        Using Respostas As New Tests.RespostasMensagens(DialogResult.Yes), Tela As New TorreNo.frmRFDM220M620
+            Dim Grade As DataGridView = Controle(Of DataGridView)(Tela, "dtgM620")
+            For Each Coluna As String In {"COD_CONT", "COD_AJ", "NUM_DOC", "NaoUtilizado"}
+                Grade.Columns.Add(Coluna, Coluna)
+            Next
+            Grade.Rows.Add("01", "06", "123", "")
+            Grade.Rows(0).Selected = True
+            Controle(Of ComboBox)(Tela, "cmbCodContribuicaoM620").Items.Add("01 - Contribuição não-cumulativa")
+            Controle(Of ComboBox)(Tela, "cmbCodContribuicaoM620").SelectedIndex = 0
+            Controle(Of ComboBox)(Tela, "cmbCOD_AJM620").Items.Add("06-Estorno")
+            Controle(Of ComboBox)(Tela, "cmbCOD_AJM620").SelectedIndex = 0
+            Controle(Of TextBox)(Tela, "txtNUM_DOCM620").Text = "123"
+
+            ' The marking goes on to the base (none here), whose error is shown after the question.
+            Record.Exception(Sub() Dispara(Tela, "btnNaoUtilizar_Click", Membro(Of ToolStripItem)(Tela, "btnNaoUtilizarM620"), EventArgs.Empty))
+            Assert.StartsWith("Essa opção irá Inutilizar", Respostas.Mensagens(0))
+            Assert.True(Respostas.Mensagens.Count > 1)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("01", "0")>
     <InlineData("02", "1")>
