@@ -131,7 +131,7 @@ Partial Public Class frmTurboSpedImpMovDOC
 
                 Else
 
-                    SQL += " and    Buffer_C100_Erros.ColecaoErros like '%[C113]%'"
+                    SQL += " and    Buffer_C100_Erros.ColecaoErros like '%[[]C113]%'"
 
                 End If
 
