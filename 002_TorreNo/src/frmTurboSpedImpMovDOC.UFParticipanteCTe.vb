@@ -219,6 +219,7 @@ Partial Public Class frmTurboSpedImpMovDOC
         Dim I As Integer
         For I = 0 To DataGridView1.SelectedRows.Count - 1
             ' CNPJ takes precedence; the CPF is used whole only when the CNPJ cell is blank.
+            R150_PART_CNPJ = ""
             If DataGridView1.SelectedRows(I).Cells("R150_PART_CNPJ").Value.ToString.Trim.Length <> 0 Then
                 R150_PART_CNPJ = DataGridView1.SelectedRows(I).Cells("R150_PART_CNPJ").Value.ToString.Trim
                 ' Keeps the 8-digit CNPJ root plus the two check digits and drops the branch
