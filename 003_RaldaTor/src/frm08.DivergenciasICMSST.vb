@@ -130,55 +130,55 @@ Partial Public Class frm08
                 ' two places. For example, "12,5" becomes 12.5 and is kept, while "0,004" becomes
                 ' 0.00 and leaves the field unset. The same rule applies to every numeric column
                 ' below.
-                If Caracteristicas.Tables("DTE113").Columns.Contains("C170_VL_BC_ICMS_ST") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_VL_BC_ICMS_ST").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("C170_VL_BC_ICMS_ST") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_VL_BC_ICMS_ST").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.C170_VL_BC_ICMS_ST = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_VL_BC_ICMS_ST").ToString(), Decimal)
                 End If
 
-                If Caracteristicas.Tables("DTE113").Columns.Contains("C170_VL_ICMS_ST") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_VL_ICMS_ST").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("C170_VL_ICMS_ST") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_VL_ICMS_ST").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.C170_VL_ICMS_ST = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_VL_ICMS_ST").ToString(), Decimal)
                 End If
 
-                If Caracteristicas.Tables("DTE113").Columns.Contains("C170_ALIQ_ICMS") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_ALIQ_ICMS").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("C170_ALIQ_ICMS") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_ALIQ_ICMS").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.C170_ALIQ_ICMS = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("C170_ALIQ_ICMS").ToString(), Decimal)
                 End If
 
 
                 '***XML
-                If Caracteristicas.Tables("DTE113").Columns.Contains("IVA_XML") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("IVA_XML").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("IVA_XML") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("IVA_XML").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.IVA_XML = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("IVA_XML").ToString(), Decimal)
                 End If
-                If Caracteristicas.Tables("DTE113").Columns.Contains("XML_REDUCAOBASEICMS") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("XML_REDUCAOBASEICMS").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("XML_REDUCAOBASEICMS") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("XML_REDUCAOBASEICMS").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.XML_REDUCAOBASEICMS = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("XML_REDUCAOBASEICMS").ToString(), Decimal)
                 End If
 
                 '***Cadastro de Produtos
-                If Caracteristicas.Tables("DTE113").Columns.Contains("VL_BC_ICMS_ST_CADPROD") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("VL_BC_ICMS_ST_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("VL_BC_ICMS_ST_CADPROD") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("VL_BC_ICMS_ST_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.VL_BC_ICMS_ST_CADPROD = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("VL_BC_ICMS_ST_CADPROD").ToString(), Decimal)
                 End If
 
-                If Caracteristicas.Tables("DTE113").Columns.Contains("VL_ICMS_ST_CADPROD") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("VL_ICMS_ST_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("VL_ICMS_ST_CADPROD") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("VL_ICMS_ST_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.VL_ICMS_ST_CADPROD = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("VL_ICMS_ST_CADPROD").ToString(), Decimal)
                 End If
 
-                If Caracteristicas.Tables("DTE113").Columns.Contains("ICMSAliqOpeInt_CADPROD") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSAliqOpeInt_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("ICMSAliqOpeInt_CADPROD") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSAliqOpeInt_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.ICMSAliqOpeInt_CADPROD = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSAliqOpeInt_CADPROD").ToString(), Decimal)
                 End If
-                If Caracteristicas.Tables("DTE113").Columns.Contains("IVAOpeInt_CADPROD") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("IVAOpeInt_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("IVAOpeInt_CADPROD") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("IVAOpeInt_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.IVAOpeInt_CADPROD = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("IVAOpeInt_CADPROD").ToString(), Decimal)
                 End If
-                If Caracteristicas.Tables("DTE113").Columns.Contains("IVAAjustado_CADPROD") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("IVAAjustado_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("IVAAjustado_CADPROD") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("IVAAjustado_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.IVAAjustado_CADPROD = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("IVAAjustado_CADPROD").ToString(), Decimal)
                 End If
 
-                If Caracteristicas.Tables("DTE113").Columns.Contains("ICMSReducOpeInt_CADPROD") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSReducOpeInt_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("ICMSReducOpeInt_CADPROD") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSReducOpeInt_CADPROD").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.CADPROD_ICMSREDUCOPEINT = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSReducOpeInt_CADPROD").ToString(), Decimal)
                 End If
 
-                If Caracteristicas.Tables("DTE113").Columns.Contains("DIFERENCA") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("DIFERENCA").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("DIFERENCA") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("DIFERENCA").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.DIF_VL_ICMS_ST = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("DIFERENCA").ToString(), Decimal)
                 End If
 
-                If Caracteristicas.Tables("DTE113").Columns.Contains("ICMSValorPauta") = True And CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSValorPauta").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
+                If Caracteristicas.Tables("DTE113").Columns.Contains("ICMSValorPauta") = True AndAlso CDbl(Format(Val(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSValorPauta").ToString().Replace(",", ".")), "#0.00")) <> 0 Then
                     Divergencia.ICMSValorPauta = CType(Caracteristicas.Tables("DTE113").Rows(i).Item("ICMSValorPauta").ToString(), Decimal)
                 End If
 
