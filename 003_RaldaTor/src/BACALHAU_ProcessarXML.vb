@@ -649,6 +649,10 @@ EncerraLeituraXML:
 
                         End If
                     End If
+                ElseIf TipoXML.Length <> 0 Then
+                    ' CT-e, SAT and NF-e voiding files are recognized but not sent from here. They
+                    ' stay in the inbox rather than being deleted unsent.
+                    Transmitir = "C"
                 End If
 
                 '____________________________________________________________________________________
