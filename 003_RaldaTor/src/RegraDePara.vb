@@ -49,12 +49,12 @@ Public Class RegraDePara
             ' shows, and "" is returned.
             Res = dt.Rows(0).Item("IpServidorNovo").ToString()
 
+        Catch ex As Exception
+            MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
+        Finally
             If DB.State = ConnectionState.Open Then
                 DB.Close()
             End If
-
-        Catch ex As Exception
-            MsgBox("Aviso do Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM")
         End Try
         Return Res
     End Function
@@ -68,7 +68,7 @@ Public Class RegraDePara
             Dim DataTable As New DataTable
             Dim IPCentralizador As String = ""
             ' This must run before the connection string changes below, because it uses the same
-            ' connection and command and closes the connection on success.
+            ' connection and command and closes the connection when done.
             IPCentralizador = RetornaServidor(Centralizador)
 
             DB.ConnectionString = My.Settings.ConnectionStringDB
