@@ -441,7 +441,9 @@ Partial Public Class RFDMonitorTransmissao
                             ''*** EXTRAIR/CRIAR XML EVENTO CANCELAMENTO NFC
                             ''********************************************************************************************************
 
-                            JobCaixaEntrada = DirRascunho & "\" & MesName
+                            ' With the folder destination the event is kept in the download folder itself, outside
+                            ' the scratch root whose xml files the next run's start-up cleanup deletes.
+                            JobCaixaEntrada = IIf(DownloadDestinoEveCancNFC = "PASTA", DirRascunho.Substring(0, DirRascunho.LastIndexOf("\")), DirRascunho) & "\" & MesName
                             Try
 
                                 If Not Directory.Exists(JobCaixaEntrada) Then
