@@ -471,6 +471,9 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
             SQL &= " AND  UFDestino like ?"
         End If
 
+        ' The state typed in the search box is either end of the pair.
+        SQL &= " AND (UFOrigem = ? OR UFDestino = ?)"
+
         ' Ordering by protocol, start date and origin keeps the rows of each state pair together.
         SQL &= " Order by Protocolo,VigenciaInicio,UFOrigem"
 
@@ -493,6 +496,8 @@ Partial Public Class TORROREXMatrizProtocolosImpostos
         If cmbUFDestinoUF.Text.Length > 0 Then
             cmd.Parameters.AddWithValue("?", "%" & cmbUFDestinoUF.Text.Trim & "%")
         End If
+        cmd.Parameters.AddWithValue("?", Me.txtPesquisaUf.Text)
+        cmd.Parameters.AddWithValue("?", Me.txtPesquisaUf.Text)
         da.SelectCommand = cmd
 
         ds.Tables.Clear()

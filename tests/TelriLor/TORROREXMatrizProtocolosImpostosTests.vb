@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The protocols and taxes screen (without its database): the two UF filters of an agreement when
-''' the protocol grid has no current row, the product dates of the referentials grid and the Enter
-''' key in the UF products search box.
+''' the protocol grid has no current row, the state typed in the UF filter, the product dates of the
+''' referentials grid and the Enter key in the UF products search box.
 ''' </summary>
 Public Class TORROREXMatrizProtocolosImpostosTests
 
@@ -39,6 +39,27 @@ Public Class TORROREXMatrizProtocolosImpostosTests
             Membro(Of ComboBox)(Tela, "cmbUFOrigemUF").Text = "SP"
             Clica(Tela, "Button1")
             Assert.Equal(1, Membro(Of DataGridView)(Tela, "DataGridView3").ColumnCount)
+        Finally
+            Tela.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FiltroUf_UFDigitada_EntraNaConsulta()
+        Dim Tela = TelaComFuncoes()
+        Try
+            Membro(Of DataGridView)(Tela, "DataGridView3").Columns.Add("UFOrigem", "UFOrigem")
+            Membro(Of DataGridView)(Tela, "DataGridView3").Rows.Add("SP")
+            Dim Protocolos As DataGridView = Membro(Of DataGridView)(Tela, "dtgProtocolos")
+            For Each Coluna As String In New String() {"Protocolo", "VigenciaInicio", "TipoAcordo"}
+                Protocolos.Columns.Add(Coluna, Coluna)
+            Next
+            Protocolos.Rows.Add("ICMS 41/08", "01/01/2024", "P")
+            Protocolos.CurrentCell = Protocolos.Rows(0).Cells(0)
+            Membro(Of TextBox)(Tela, "txtPesquisaUf").Text = "MG"
+            ' The query is built in SQL and then goes to the database, which is not here.
+            Assert.ThrowsAny(Of Exception)(Sub() Clica(Tela, "btnFiltroUf"))
+            Assert.Contains("(UFOrigem = ? OR UFDestino = ?)", Membro(Of String)(Tela, "SQL"))
         Finally
             Tela.Dispose()
         End Try
