@@ -301,6 +301,12 @@ Partial Public Class frmManutencaoReferenciaisEAN
 
             ' For each selected EAN, dgvDetalhes is rebuilt with that EAN's issuer rows, and the
             ' rows then selected there are deleted.
+            ' The rows the user chose in dgvDetalhes are kept by issuer, EAN and issuer product,
+            ' since the rebuilding drops the selection.
+            Dim Escolhidos As New List(Of String)
+            For Each Linha As DataGridViewRow In dgvDetalhes.SelectedRows
+                Escolhidos.Add(Linha.Cells("CNPJCPFEmitente").Value.ToString.Trim & "|" & Linha.Cells("EAN").Value.ToString.Trim & "|" & Linha.Cells("ProdutoEmitente").Value.ToString.Trim)
+            Next
             For i = 0 To dgvEAN.SelectedRows.Count - 1
 
                 ds = New DataSet
@@ -345,6 +351,12 @@ Partial Public Class frmManutencaoReferenciaisEAN
                 '------------------------
                 If Me.dgvDetalhes.Rows.Count > 0 Then
                     Me.dgvDetalhes.CurrentCell = Me.dgvDetalhes.Rows(0).Cells("EAN")
+                    ' The rows the user chose for this EAN, if any, are selected in place of the first.
+                    Dim Linhas = Me.dgvDetalhes.Rows.Cast(Of DataGridViewRow).Where(Function(Linha) Escolhidos.Contains(Linha.Cells("CNPJCPFEmitente").Value.ToString.Trim & "|" & Linha.Cells("EAN").Value.ToString.Trim & "|" & Linha.Cells("ProdutoEmitente").Value.ToString.Trim)).ToList
+                    If Linhas.Count > 0 Then
+                        Me.dgvDetalhes.ClearSelection()
+                        Linhas.ForEach(Sub(Linha) Linha.Selected = True)
+                    End If
                 Else
                     ' An EAN with no issuer rows has nothing to delete and is skipped.
                     Continue For
@@ -424,7 +436,7 @@ Partial Public Class frmManutencaoReferenciaisEAN
             ' The chapter permission filter is added only when a login is set; with an empty login
             ' all chapters are returned.
             If My.Settings.UsuarioLogin.Trim.Length <> 0 Then
-                STSQL += Funcoes.AdicionarClausulaPermissaoCapituloUsuario(My.Settings.UsuarioLogin, "c.capitulo")
+                STSQL += Funcoes.AdicionarClausulaPermissaoCapituloUsuario(My.Settings.UsuarioLogin, "p.capitulo")
             End If
             STSQL += vbNewLine
 
