@@ -135,6 +135,12 @@ Partial Public Class frmManutencaoReferenciaisEAN2
             End If
             ' For each selected EAN, the detail grid is rebound to that EAN's emitter records. The
             ' selected detail rows are then deleted one by one.
+            ' The rows the user chose in the detail grid are kept by emitter, EAN and emitter
+            ' product, since the rebinding drops the selection.
+            Dim Escolhidos As New List(Of String)
+            For Each Linha As DataGridViewRow In dgvDetalhes.SelectedRows
+                Escolhidos.Add(Linha.Cells("CNPJCPFEmitente").Value.ToString.Trim & "|" & Linha.Cells("EAN").Value.ToString.Trim & "|" & Linha.Cells("ProdutoEmitente").Value.ToString.Trim)
+            Next
             For i As Integer = 0 To dgvEAN.SelectedRows.Count - 1
                 Dim ds As New DataSet
                 Dim da As New OleDb.OleDbDataAdapter
@@ -187,8 +193,13 @@ Partial Public Class frmManutencaoReferenciaisEAN2
                 ' the next selected EAN.
                 If dgvDetalhes.Rows.Count > 0 Then
                     ' Setting the current cell moves the selection to the first detail row before
-                    ' the deletes run.
+                    ' the deletes run; the rows the user chose for this EAN, if any, take its place.
                     dgvDetalhes.CurrentCell = dgvDetalhes.Rows(0).Cells("EAN")
+                    Dim Linhas = dgvDetalhes.Rows.Cast(Of DataGridViewRow).Where(Function(Linha) Escolhidos.Contains(Linha.Cells("CNPJCPFEmitente").Value.ToString.Trim & "|" & Linha.Cells("EAN").Value.ToString.Trim & "|" & Linha.Cells("ProdutoEmitente").Value.ToString.Trim)).ToList
+                    If Linhas.Count > 0 Then
+                        dgvDetalhes.ClearSelection()
+                        Linhas.ForEach(Sub(Linha) Linha.Selected = True)
+                    End If
                 Else
                     Continue For
                 End If
@@ -256,7 +267,7 @@ Partial Public Class frmManutencaoReferenciaisEAN2
             ' quoted by Funcoes.aspas and spliced into the SQL rather than bound as a parameter.
             SQL += " and p.capitulo + p.item = " & Funcoes.aspas(Mid(Me.dgvEAN.Rows(e.RowIndex).Cells("ProdutoReferencialSPED").Value.ToString.Trim, 1, 8))
             If Not My.Settings.UsuarioLogin.Trim.Length = 0 Then
-                SQL += Funcoes.AdicionarClausulaPermissaoCapituloUsuario(My.Settings.UsuarioLogin, "c.capitulo")
+                SQL += Funcoes.AdicionarClausulaPermissaoCapituloUsuario(My.Settings.UsuarioLogin, "p.capitulo")
             End If
             SQL += vbCrLf
             SQL += " update #dica set "
