@@ -20,9 +20,10 @@ Partial Public Class frmManutencaoReferenciaisEAN2
         '02/04/2014 VOLTAR A ROTINA ABAIXO FOI CRIADA PARA RETORNAR PARA O FORM DE ONDE PARTIU PARA ESTE
         If Me.DashboardCampo = "lblA_Sem" Then
             Me.cmbFiltroDetalhes.SelectedIndex = Me.cmbFiltroDetalhes.FindString("TOP")
-            ' Val keeps only the leading number, so " 15" becomes 15 and text with no leading
-            ' digits becomes 0.
-            Me.txtFiltroValor.Text = Val(Me.DashboardFiltroEAN.Trim())
+            ' The dashboard sends the TOP count: no detail field is named "TOP", so none is
+            ' chosen, and the count goes to the TOP box. Val keeps only the leading number, so
+            ' " 15" becomes 15 and text with no leading digits becomes 0.
+            Me.txtTOP.Text = Val(Me.DashboardFiltroEAN.Trim())
         End If
         '02/04/2014 VOLTAR A ROTINA ABAIXO FOI CRIADA PARA RETORNAR PARA O FORM DE ONDE PARTIU PARA ESTE
         If Me.DashboardCampo = "Solicitacao" Then
