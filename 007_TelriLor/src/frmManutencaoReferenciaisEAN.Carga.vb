@@ -28,9 +28,10 @@ Partial Public Class frmManutencaoReferenciaisEAN
 
         If DashboardCampo = "lblA_Sem" Then
             cmbFiltroDetalhes.SelectedIndex = cmbFiltroDetalhes.FindString("TOP")
-            ' Val keeps only the leading number, so "12abc" becomes 12 and non-numeric text
-            ' becomes 0.
-            txtFiltroValor.Text = Val(DashboardFiltroEAN.Trim)
+            ' The dashboard sends the TOP count: no detail field is named "TOP", so none is
+            ' chosen, and the count goes to the TOP box. Val keeps only the leading number, so
+            ' "12abc" becomes 12 and non-numeric text becomes 0.
+            txtTOP.Text = Val(DashboardFiltroEAN.Trim)
         End If
 
         If DashboardCampo = "Solicitacao" Then
