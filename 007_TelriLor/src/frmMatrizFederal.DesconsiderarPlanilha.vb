@@ -12,6 +12,9 @@ Partial Public Class frmMatrizFederal
         DataGridView3.DataSource = Nothing
         DataGridView3.Rows.Clear()
         DataGridView3.Columns.Clear()
+        ' The mark of a list read before goes with it, so that a search does not take the empty
+        ' grid for that list.
+        If txtNCMDesconsiderar.Text.Trim = "<multiplos>" Then txtNCMDesconsiderar.Text = ""
         Dim xlss As String = ""
         Dim result = openFileDialog.ShowDialog()
         If result = DialogResult.OK Then
@@ -23,7 +26,7 @@ Partial Public Class frmMatrizFederal
             mensagem &= vbCrLf & "Dados na Aba: [Plan1$]"
             mensagem &= vbCrLf & "Excel Versão: 2007"
             mensagem &= vbCrLf & vbCrLf & "Continua?"
-            ' Choosing No leaves the grid already emptied and the field untouched.
+            ' Choosing No leaves the grid already emptied and the field as set above.
             If MsgBox(mensagem, vbQuestion + vbYesNo, "MENSAGEM") = vbNo Then Exit Sub
 
             ' The adapter takes this value as its connection string for the chosen file.
@@ -83,7 +86,7 @@ Partial Public Class frmMatrizFederal
             End Try
         End If
         ' The grid was emptied before the dialog opened, so a cancelled, declined or unreadable
-        ' import leaves the count at zero and the field keeps its text.
+        ' import leaves the count at zero and the field as set above.
         If DataGridView3.Rows.Count <> 0 Then
             txtNCMDesconsiderar.Text = "<multiplos>"
         End If

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The federal matrix screen (without its database) with a row of the test's own in its grid: the
-''' check of a rate typed in a cell.
+''' check of a rate typed in a cell, and the NCM lists read from a sheet when a second reading is
+''' declined.
 ''' </summary>
 Public Class MatrizFederalTests
 
@@ -67,6 +68,37 @@ Public Class MatrizFederalTests
             Tela.Close()
             Tela.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A list read before stands in Grade with its mark in Campo; the button is clicked again, a file
+    ''' is chosen and the reading declined: the mark must not stay over an empty grid.
+    ''' </summary>
+    Private Shared Sub LeituraRecusada(ByVal Grade As String, ByVal Campo As String, ByVal Botao As String)
+        Dim Tela = AbreComLinha()
+        Dim Planilha As String = IO.Path.GetTempFileName()
+        Try
+            Dim Lista As New DataTable
+            Lista.Columns.Add("NCM")
+            Lista.Rows.Add("22030000")
+            Membro(Of DataGridView)(Tela, Grade).DataSource = Lista
+            Membro(Of TextBox)(Tela, Campo).Text = "<multiplos>"
+            Using Respostas As New RespostasMensagens(DialogResult.No) With {.ArquivoSalvar = Planilha}
+                GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Membro(Of Button)(Tela, Botao), New Object() {EventArgs.Empty})
+                Assert.Contains("Importar", String.Join("|", Respostas.Mensagens))
+            End Using
+            Assert.Equal(0, Membro(Of DataGridView)(Tela, Grade).Rows.Count)
+            Assert.Equal("", Membro(Of TextBox)(Tela, Campo).Text)
+        Finally
+            Tela.Close()
+            Tela.Dispose()
+            IO.File.Delete(Planilha)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Desconsiderar_SegundaLeituraRecusada_TiraAMarca()
+        LeituraRecusada("DataGridView3", "txtNCMDesconsiderar", "btnDesconsiderar")
     End Sub
 
 End Class
