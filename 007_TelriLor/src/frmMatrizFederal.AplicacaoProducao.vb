@@ -19,6 +19,9 @@ Partial Public Class frmMatrizFederal
         Me.DataGridView2.DataSource = Nothing
         Me.DataGridView2.Rows.Clear()
         Me.DataGridView2.Columns.Clear()
+        ' The mark of a list read before goes with it, so that a search does not take the empty
+        ' grid for that list.
+        If txtNCM.Text.Trim = "<multiplos>" Then txtNCM.Text = ""
 
 
         Dim pathPlanilha As String = ""
@@ -98,7 +101,7 @@ Partial Public Class frmMatrizFederal
 
 
         ' Runs even when the dialog is cancelled or the read fails. The grid was emptied above, so
-        ' in those cases it has no rows and txtNCM is left as it was.
+        ' in those cases it has no rows and txtNCM is left as set above.
         If Me.DataGridView2.Rows.Count <> 0 Then
             txtNCM.Text = "<multiplos>"
         End If

@@ -101,4 +101,9 @@ Public Class MatrizFederalTests
         LeituraRecusada("DataGridView3", "txtNCMDesconsiderar", "btnDesconsiderar")
     End Sub
 
+    <Fact>
+    Public Sub Multiplos_SegundaLeituraRecusada_TiraAMarca()
+        LeituraRecusada("DataGridView2", "txtNCM", "btnMultiplos")
+    End Sub
+
 End Class
