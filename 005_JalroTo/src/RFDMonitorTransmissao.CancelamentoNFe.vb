@@ -344,8 +344,10 @@ Partial Public Class RFDMonitorTransmissao
                     Try
                         ' The final copy goes under the root, not the mailbox folder, so all
                         ' mailboxes share one month folder. A repeated key overwrites the
-                        ' earlier file because CreateText truncates it.
-                        PathExtracao = PathRascunhoRaiz & "\" & AnoEmissaoNotaFiscal
+                        ' earlier file because CreateText truncates it. With the folder
+                        ' destination the root is the download folder itself, outside the
+                        ' scratch root whose xml files the next run's start-up cleanup deletes.
+                        PathExtracao = IIf(DownloadDestinoEveCancNFE = "PASTA", PathRascunhoRaiz.Substring(0, PathRascunhoRaiz.LastIndexOf("\")), PathRascunhoRaiz) & "\" & AnoEmissaoNotaFiscal
                         '' Criando a Pasta Ano Caseela Não Exista
                         Try
                             If Directory.Exists(PathExtracao) = False Then Directory.CreateDirectory(PathExtracao)
