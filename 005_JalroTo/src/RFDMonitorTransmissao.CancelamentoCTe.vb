@@ -109,9 +109,9 @@ Partial Public Class RFDMonitorTransmissao
                 System.IO.Directory.CreateDirectory(PathRasc)
             End If
 
-            ' This also deletes the month, ENTRADA and SAIDA files left by earlier runs, because
-            ' those are written under this same root (PathRascInicial). The copies kept in the
-            ' ERROS folders stay.
+            ' This also deletes the month, ENTRADA and SAIDA files that earlier runs left for
+            ' e-mail, because those are written under this same root (PathRascInicial). The copies
+            ' kept in the ERROS folders stay.
             ListaArquivosLimparRascunho = System.IO.Directory.GetFiles(PathRasc, "*.xml", System.IO.SearchOption.AllDirectories)
             For iw = 0 To ListaArquivosLimparRascunho.Length - 1
                 If ListaArquivosLimparRascunho(iw).IndexOf("\ERROS\", StringComparison.OrdinalIgnoreCase) < 0 Then
@@ -356,8 +356,10 @@ Partial Public Class RFDMonitorTransmissao
                         Try
                             ' Final files go under the shared root, not the per-mailbox folder.
                             ' Mailboxes therefore share month folders, and the same key from two
-                            ' mailboxes overwrites.
-                            PathFinal = PathRascInicial & "\" & ANOMES
+                            ' mailboxes overwrites. With the folder destination the root is the
+                            ' download folder itself, outside the draft root that the start-up
+                            ' cleanup empties.
+                            PathFinal = IIf(DownloadDestinoEveCancCTE = "PASTA", PathRascInicial.Substring(0, PathRascInicial.LastIndexOf("\")), PathRascInicial) & "\" & ANOMES
 
                             Try
                                 If System.IO.Directory.Exists(PathFinal) = False Then
