@@ -210,15 +210,18 @@ Partial Class frmApuracaoICMS
 
     ''' <summary>
     ''' Recalculates the tax-substitution figures for the selected state. A blank selection only
-    ''' zeroes the fields.
+    ''' zeroes the fields and leaves the ST save, add and clear buttons disabled.
     ''' </summary>
     Private Sub cmbUF_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbUF.SelectedIndexChanged
 
         Dim obj As ApuracaoICMS
 
         ' Clearing first means that switching to another state never shows a mix of the old and
-        ' new state's obligations.
+        ' new state's obligations, nor keeps the previous state's ST buttons enabled.
         Me.dtgE250.Columns.Clear()
+        Me.btnSalvarST.Enabled = False
+        Me.btnAdicionarST.Enabled = False
+        Me.btnLimparST.Enabled = False
         Me.txtVL_SLD_CRED_ANT_ST.Text = "0,00"
         Me.txtVL_DEVOLV_ST.Text = "0,00"
         Me.txtVL_RESSARC_ST.Text = "0,00"
@@ -264,7 +267,7 @@ Partial Class frmApuracaoICMS
             Me.txtTCST.Text = Format(MyVal(txtSCST.Text) + MyVal(txtVL_SLD_CRED_ANT_ST.Text), "###,###,##0.00")
 
             ' ST save, add and clear are enabled only when the calculation leaves OperacaoProibida
-            ' False; otherwise they keep whatever state they had before this selection.
+            ' False; otherwise they stay disabled from the clearing above.
             If OperacaoProibida = False Then
                 Me.btnSalvarST.Enabled = True
                 Me.btnAdicionarST.Enabled = True

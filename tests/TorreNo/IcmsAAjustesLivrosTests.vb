@@ -47,6 +47,25 @@ Public Class IcmsAAjustesLivrosTests
     End Sub
 
     <Fact>
+    Public Sub ApuracaoICMS_UFProibidaOuEmBrancoDesligaOsBotoesDaST()
+        ' A state chosen in an open competence enables the ST buttons; the next state, once the
+        ' operation is prohibited, or a blank one must not keep them (the base's errors are answered).
+        Using Respostas As New RespostasMensagens(DialogResult.OK), Tela As New TorreNo.frmApuracaoICMS()
+            Dim UF = Controle(Of ComboBox)(Tela, "cmbUF"), Salvar = Controle(Of Button)(Tela, "btnSalvarST")
+            UF.Items.AddRange(New Object() {"", "RJ", "SP"})
+            UF.SelectedIndex = 1
+            Assert.True(Salvar.Enabled)
+            GetType(TorreNo.frmApuracaoICMS).GetField("OperacaoProibida", Membros).SetValue(Tela, True)
+            UF.SelectedIndex = 2
+            Assert.False(Salvar.Enabled Or Controle(Of Button)(Tela, "btnAdicionarST").Enabled Or Controle(Of Button)(Tela, "btnLimparST").Enabled)
+            GetType(TorreNo.frmApuracaoICMS).GetField("OperacaoProibida", Membros).SetValue(Tela, False)
+            UF.SelectedIndex = 1
+            UF.SelectedIndex = 0
+            Assert.False(Salvar.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub R1921_ComoOMenuAbre_ComecaNaCompetenciaAbertaDaCaixa()
         ' The menu hands over no competence: the screen reads the inbox's first open one from the base (none here).
         Dim Tela As New TorreNo.frmR1921 With {.CaixaEntrada = "12345678000199", .ConnectionStringSPED = Base,
