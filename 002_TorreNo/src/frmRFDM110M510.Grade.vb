@@ -11,10 +11,9 @@ Partial Public Class frmRFDM110M510
             Exit Sub
         End If
 
-        ' Deletion runs the same validation as saving. That includes the available-credit check
-        ' when the first origin indicator is selected, so a deletion can be refused for lack of
-        ' credit.
-        If Not ConsistenciasM110() Then Exit Sub
+        ' Deletion runs the same validation as saving, except the available-credit check: that
+        ' credit already has this stored adjustment subtracted, and removing it only gives it back.
+        If Not ConsistenciasM110(True) Then Exit Sub
 
         If MsgBox("Deseja Excluir o Registro?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
 
@@ -305,7 +304,7 @@ Partial Public Class frmRFDM110M510
     ''' offending combo where there is one, and returns False. True is returned only when every
     ''' check passes.
     ''' </summary>
-    Private Function ConsistenciasM110() As Boolean
+    Private Function ConsistenciasM110(Optional ByVal Exclusao As Boolean = False) As Boolean
         ConsistenciasM110 = False
 
 
@@ -348,8 +347,8 @@ Partial Public Class frmRFDM110M510
 
             Dim dr As OleDbDataReader = Nothing
             ' The available-credit check runs only when the first origin-indicator item is
-            ' selected. Other origins skip the database query entirely.
-            If cmbIndCredOriM110.SelectedIndex = "0" Then
+            ' selected, and not for a deletion. Other cases skip the database query entirely.
+            If cmbIndCredOriM110.SelectedIndex = "0" And Not Exclusao Then
                 Dim objConn As OleDbConnection = Nothing
                 Try
                     objConn = New OleDbConnection
