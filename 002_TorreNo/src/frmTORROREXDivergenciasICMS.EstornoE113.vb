@@ -738,7 +738,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
                                                         If blnPodeGravarC197 = True And COD_AJ_APUR_40.Trim <> "" And COD_AJ_APUR_41.Trim <> "" And COD_AJ_APUR_42.Trim <> "" And COD_AJ_APUR_43.Trim <> "" And COD_AJ_APUR_46.Trim <> "" And COD_AJ_APUR_47.Trim <> "" Then
 
-                                                            If CDbl(dtg.SelectedRows(k).Cells("IVAOpeIntUsadoCalculo").Value.ToString.Trim) > 0 Or CDbl(dtg.SelectedRows(k).Cells("IVAOpeIntUsadoCalculo").Value.ToString.Trim) > 0 Then
+                                                            If CDbl(dtg.SelectedRows(k).Cells("IVAOpeIntUsadoCalculo").Value.ToString.Trim) > 0 Or CDbl(dtg.SelectedRows(k).Cells("IVAAjustadoUsadoCalculo").Value.ToString.Trim) > 0 Then
                                                                 Try
                                                                     strCodigoAjuste = "40"
                                                                     objC195.Mes = dtpCompetencia.Value.Month
@@ -1383,7 +1383,7 @@ Partial Public Class frmTORROREXDivergenciasICMS
 
                                             Else : If btnNFSaidasMateriaPrima.Checked = True Then
 
-                                                    If blnPodeGravarC113 And COD_AJ_APUR_50.Trim = "" Then
+                                                    If COD_AJ_APUR_50.Trim = "" Then
                                                         If ModoSilencioso = False Then
                                                             MsgBox("Código do Ajuste Origem tela 50, Referente ao ajuste não está cadastrado na Caixa de Entrada.", MsgBoxStyle.Exclamation, "Erro")
                                                         End If
