@@ -233,20 +233,20 @@ Partial Public Class frmTORROREXDivergenciasICMS
             End With
         Next
 
-        ' E115 is neither excluded nor included unless the selection total is positive.
+        ' E115 is always excluded, and included again only when the selection total is positive.
+        ' The E115 entry is built with the E111 class. REG "115" and the E115 methods set it
+        ' apart.
+        Dim e115 As New TORROREXFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
+        e115.REG = "115"
+        With dtg
+            e115.MES = Format(dtpCompetencia.Value.Month, "00")
+            e115.ANO = Format(dtpCompetencia.Value.Year, "0000")
+        End With
+        e115.COD_INF_ADIC = "RJ818342"
+        e115.DESCR_COMPL_AJ = "Diferimento"
+        e115.VL_INF_ADIC = ValorE115
+        e115.ExcluirRegistroE115()
         If ValorE115 > 0 Then
-            ' The E115 entry is built with the E111 class. REG "115" and the E115 methods set it
-            ' apart.
-            Dim e115 As New TORROREXFuncoes.E111(ConnectionStringMYGASGER, ConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
-            e115.REG = "115"
-            With dtg
-                e115.MES = Format(dtpCompetencia.Value.Month, "00")
-                e115.ANO = Format(dtpCompetencia.Value.Year, "0000")
-            End With
-            e115.COD_INF_ADIC = "RJ818342"
-            e115.DESCR_COMPL_AJ = "Diferimento"
-            e115.VL_INF_ADIC = ValorE115
-            e115.ExcluirRegistroE115()
             e115.IncluirRegistroE115()
         End If
     End Sub
