@@ -315,9 +315,9 @@ Partial Public Class frmTORROREXDivergenciasICMS
         E111.ANO = Format(dtpCompetencia.Value.Year, "0000")
         E111.COD_OR = "006" '"COD_OR", '58 E116
         E111.VL_OR = dtg.Rows(0).Cells("SaldoDevedor").Value.ToString.Trim '"VL_OR", '58 E116
-        ' This due date uses the competence month itself, while the guide routine uses the month
-        ' after competence; the day comes from CX_Data_Vencimento in both.
-        E111.DT_VCTO = Feriado.RetornaVencimentoUtil(CX_Data_Vencimento & "/" & Format(dtpCompetencia.Value, "MM/yyyy")) '"DT_VCTO", '58 E116
+        ' The due date is in the month after the competence, as in the guide routine; the day comes
+        ' from CX_Data_Vencimento in both.
+        E111.DT_VCTO = Feriado.RetornaVencimentoUtil(CX_Data_Vencimento & "/" & Format(dtpCompetencia.Value.AddMonths(1), "MM/yyyy")) '"DT_VCTO", '58 E116
         E111.COD_REC = "7501" '"COD_REC", '58 E116
         E111.NUM_PROC = "" '"NUM_PROC", '61 E116
         E111.IND_PROC = "" '"IND_PROC", '61 E116
