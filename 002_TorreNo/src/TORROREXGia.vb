@@ -749,9 +749,9 @@ Partial Public Class TORROREXGia
 
         If UF = "RJ" Then
 
-            ' The RJ table has 26 entries against 27 in the SP table. Key "27" is absent here, so
-            ' under UF "RJ" that code returns "". Values are three-character strings whose leading
-            ' zeros are part of the text; they are never parsed as numbers.
+            ' The RJ table has the same 27 keys as the SP table. Values are three-character
+            ' strings whose leading zeros are part of the text; they are never parsed as numbers.
+            CodigoUF.Add("27", "012")
             CodigoUF.Add("15", "027")
             CodigoUF.Add("23", "016")
             CodigoUF.Add("16", "013")

@@ -139,6 +139,11 @@ Public Class IcmsBP100InventarioGiaTests
         Assert.Single(TorreNo.frmGia2.LinhasGiaProcedimento(Dados, Cabecalho, True))
     End Sub
 
+    <Fact>
+    Public Sub GiaRJ_UFDoAcreTemCodigo()
+        Assert.Equal("012", Tabelas().PegaUFGIA("27", "RJ"))
+    End Sub
+
     <Theory>
     <InlineData("1234,56", 15, "000000000123456")>
     <InlineData("", 4, "0000")>
