@@ -186,7 +186,7 @@ Public Class TORROREXIntervencaoCFOPTipoItem
                     DormeNia = ""
                     Script = ""
                     ' Each target table is emptied and then refilled with every row of the same
-                    ' table in the CaixaEntrada database, addressed on the target's server. The
+                    ' table in the CaixaEntrada database, addressed on its own server. The
                     ' two commands run separately, so if the insert fails, that target stays empty
                     ' and the loop stops before later selections.
                     Script = " Delete [" & ServidorInstalado.Replace("]", "]]") & "].[" & CentralizadoraInstalada.Replace("]", "]]") & "].dbo.TORROREXIntervencaoCFOPTipoItem"
@@ -198,7 +198,7 @@ Public Class TORROREXIntervencaoCFOPTipoItem
                     Script = Script & "CFOP,"
                     Script = Script & "TipoItem,"
                     Script = Script & "UsoNFEntrada"
-                    Script = Script & ") Select CFOP, TipoItem, UsoNFEntrada from  [" & ServidorInstalado.Replace("]", "]]") & "].[" & CaixaEntrada.Replace("]", "]]") & "].dbo.TORROREXIntervencaoCFOPTipoItem "
+                    Script = Script & ") Select CFOP, TipoItem, UsoNFEntrada from  [" & Funcoes.RetornaNomeInstanciaServidorLocalRemoto(MySettingsConnectionStringSPED).Replace("]", "]]") & "].[" & CaixaEntrada.Replace("]", "]]") & "].dbo.TORROREXIntervencaoCFOPTipoItem "
                     cmd.CommandText = Script
                     cmd.ExecuteNonQuery()
 
