@@ -91,9 +91,9 @@ Partial Public Class frmAppFilasTSped_Preto
                     ListaCentraliadores = ListaCentraliadores & readerID.Item("Identificacao").ToString & "|"
                 End While
 
-                ' When the query returns no rows, the length passed to Mid is -1. Mid then raises
-                ' an exception, the generic handler shows it, and the sub exits without running
-                ' the procedure.
+                ' When the query returns no rows, the user has no inbox to show: the sub exits
+                ' without running the procedure and the caller's table stays as it was.
+                If ListaCentraliadores.Length = 0 Then Exit Sub
                 ListaCentraliadores = Mid(ListaCentraliadores, 1, ListaCentraliadores.Trim.Length - 1)
                 readerID.Close()
                 ' The Tag keeps the pipe-joined inbox list. It stays "" if the lookup fails.
