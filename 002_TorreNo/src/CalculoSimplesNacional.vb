@@ -368,11 +368,13 @@ Partial Public Class CalculoSimplesNacional
 
                 SQL = "delete TORROREXCalcSN"
                 ' This comparison is numeric, year first. For example, "03/2024" gives
-                ' 202403. It also applies across every CaixaEntrada.
+                ' 202403. Only this CaixaEntrada's calculations are deleted.
                 SQL += " where Ano * 100 + Mes >= ? "
+                SQL += " and CaixaEntrada = ? "
                 cmd.CommandText = SQL
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@Data", CInt(Mid(Dtg.Rows(Seq).Cells("Data").Value.ToString, 4)) * 100 + CInt(Mid(Dtg.Rows(Seq).Cells("Data").Value.ToString, 1, 2)))
+                cmd.Parameters.AddWithValue("@CaixaEntrada", If(CaixaEntrada, ""))
                 cmd.ExecuteNonQuery()
             Next
             SalvarFaturamento = True
