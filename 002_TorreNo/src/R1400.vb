@@ -178,7 +178,7 @@ Public Class R1400
             SQL = SQL & " AND ANO=" & Funcoes.aspas(ANO)
             SQL = SQL & " AND MES=" & Funcoes.aspas(MES)
             SQL = SQL & " AND COD_ITEM=" & Funcoes.aspas(COD_ITEM_IPM)
-            SQL = SQL & " AND MUN=" & Val(MUN)
+            SQL = SQL & " AND MUN=" & Funcoes.aspas(MUN)
 
             cmd.CommandText = SQL
 
