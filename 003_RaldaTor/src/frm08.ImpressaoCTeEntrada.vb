@@ -288,7 +288,7 @@ Partial Public Class frm08
             Dim ano As String
             Dim mes As String
 
-            ' Year and month always come from txtDe, so both period bounds fall in txtDe's month.
+            ' Year and month of txtDe: the start of the period and the month of the summary.
             ano = Format(txtDe.Value.Year, "0000")
             mes = Format(txtDe.Value.Month, "00")
 
@@ -305,8 +305,8 @@ Partial Public Class frm08
             ' Val reads only the leading number of the picker text and drops zero padding. A text
             ' starting "05/" gives day 5, and month "03" becomes 3.
             sql = sql & " @DataInicial = " & Funcoes.aspas(Val(ano) & "-" & Val(mes) & "-" & Val(txtDe.Text.Trim)) & ","
-            ' Only the day comes from txtAte. Its month and year are ignored.
-            sql = sql & " @DataFinal = " & Funcoes.aspas(Val(ano) & "-" & Val(mes) & "-" & Val(txtAte.Text.Trim)) & ","
+            ' The end of the period takes txtAte's own year and month.
+            sql = sql & " @DataFinal = " & Funcoes.aspas(txtAte.Value.Year & "-" & txtAte.Value.Month & "-" & Val(txtAte.Text.Trim)) & ","
             sql = sql & " @UsuarioLogin = ?"
 
             ' A timeout of 0 lets the procedure run with no time limit.
