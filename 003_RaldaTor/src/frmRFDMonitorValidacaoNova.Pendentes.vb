@@ -34,7 +34,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
         Dim CpParaCalculaGnre As Boolean = False
         For Cont = 0 To DataGridItens.Rows.Count - 1
             If DataGridItens.Rows(Cont).Cells("CodigoProdutoEfetivado").Value.ToString.Trim.Length = 0 Then
-                CodigoEanProdutoEfetivadoInvalido &= DataGridItens.Rows(Cont).Cells("CodigoProdutoEfetivado").Value.ToString.Trim & ","
+                CodigoEanProdutoEfetivadoInvalido &= DataGridItens.Rows(Cont).Cells("CodigoProduto").Value.ToString.Trim & ","
             End If
             If Val(DataGridItens.Rows(Cont).Cells("UsoNFEntrada").Value.ToString.Trim) = 0 Then
                 UsoNFEntradaInvalido &= DataGridItens.Rows(Cont).Cells("CodigoProduto").Value.ToString.Trim & ","
@@ -68,6 +68,7 @@ Partial Public Class frmRFDMonitorValidacaoNova
                 ' Drops the trailing comma added by the loop.
                 CodigoEanProdutoEfetivadoInvalido = CodigoEanProdutoEfetivadoInvalido.Trim.Substring(0, CodigoEanProdutoEfetivadoInvalido.Trim.Length - 1)
                 ItemErros &= vbCrLf & vbCrLf & "Código(s) do(s) produto(s) a ser(em) efetivado(s) inválido(s) para o(s) produto(s): " & CodigoEanProdutoEfetivadoInvalido
+                MsgBox(ItemErros, MsgBoxStyle.Exclamation, "MENSAGEM")
             End If
             If UsoNFEntradaInvalido.Trim.Length <> 0 Then
                 ItemErros = "Inconsistências dos Itens:"
