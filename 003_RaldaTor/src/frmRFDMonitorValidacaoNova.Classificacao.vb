@@ -1797,11 +1797,15 @@ IrNasNotasGerais:
 
             Funcoes.GravaLogOperacao("", Identificacao, LogOperacaoGeralDescricao, varlogFileName)
 
-            LimparTela()
+            ' The screen is cleared only once the note is saved; a stop or error before the commit
+            ' leaves what was entered, to be corrected.
+            If flagCommit Then
+                LimparTela()
 
-            Me.txtChaveAcessoNFE.Text = ""
-            TipoXML = ""
-            cmbModalidade.SelectedIndex = 0
+                Me.txtChaveAcessoNFE.Text = ""
+                TipoXML = ""
+                cmbModalidade.SelectedIndex = 0
+            End If
         End Try
 
         If OrigemChamada = "VisualizacaoNF" Or OrigemChamada = "Valida-CTE" Then
