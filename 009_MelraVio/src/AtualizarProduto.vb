@@ -6,8 +6,8 @@ Public Class AtualizarProduto
     Private Funcoes As New TORROREXMonitorFuncoes
 
     ''' <summary>
-    ''' Returns True whenever the request completes, even when the status is neither 200 nor 201.
-    ''' That case is only written to the operation log.
+    ''' Returns True on a 200 or 201 status; any other status is written to the operation log and
+    ''' gives False.
     ''' </summary>
     Public Function PorProdutoKey(APIKey As String, Produto As Produto, TipoAmbiente As BlueSoftUtilidades.TipoAmbiente) As Boolean
 
@@ -32,6 +32,7 @@ Public Class AtualizarProduto
         ' Both 200 and 201 count as success.
         If response.StatusCode <> System.Net.HttpStatusCode.OK And response.StatusCode <> System.Net.HttpStatusCode.Created Then
             Funcoes.GravaLogOperacao("", "", "Erro na resposta da requisição do metodo Atualizar produto BlueSoft: " & (response.StatusCode) & ", descrição: " & response.Content, MelraVio.ArquivoLogOperacao)
+            Return False
         Else
             ' Runs only after a success status.
             Dim objRetornoAtualizaProduto As RetornoAtualizaProduto = JsonConvert.DeserializeObject(Of RetornoAtualizaProduto)(response.Content.ToString())
