@@ -481,17 +481,16 @@ Public Class TORROREXProdutorRuralConsolidado
                 sql += "	   sum(r.VL_SLD_PERIODO) VL_SLD_PERIODO, "
                 sql += "      VALOR_DEVOLUCAO  = convert(decimal(12, 2), '0.00'),"
                 sql += "	   sum(r.VALOR) VALOR,"
-                sql += "	   ALIQUOTA = '1,5',"
-                ' Unlike the grid query, the export applies the full rates to sum(r.VALOR) for
-                ' every producer. It has no zero floor and no REINF column, so exported amounts
-                ' can differ from the screen.
-                sql += "	   VALORCALCULADO = CONVERT(DECIMAL(12,2),sum(r.VALOR) * (1.5/100)),"
-                sql += "	    ALIQUOTA_INSS = Convert(varchar(10),'1,2'),"
-                sql += "	    VALORCALCULADO_INSS = convert(decimal(12, 2), sum(r.VALOR) * (1.2/100)),"
-                sql += "	    ALIQUOTA_RAT = Convert(varchar(10),'0,1'),"
-                sql += "	    VALORCALCULADO_RAT = convert(decimal(12, 2), sum(r.VALOR) * (0.1/100)),"
-                sql += "	    ALIQUOTA_SENAR = Convert(varchar(10),'0,2'),"
-                sql += "	    VALORCALCULADO_SENAR = convert(decimal(12, 2), sum(r.VALOR) * (0.2/100))"
+                ' The rates and amounts are worked out as in the grid query (SENAR alone for a
+                ' producer flagged 'S', on sum(ValorItem)). The export has no REINF column.
+                sql += "	   ALIQUOTA = CASE WHEN ISNULL(ProdutorRuralRecolhimentoFunrural,'N') = 'S' THEN Convert(varchar(10),'0,2') ELSE Convert(varchar(10),'1,5') END,"
+                sql += "	   VALORCALCULADO = CASE WHEN ISNULL(ProdutorRuralRecolhimentoFunrural,'N') = 'S' THEN CONVERT(DECIMAL(12,2),sum(ValorItem) * (0.2/100)) ELSE CONVERT(DECIMAL(12,2),sum(ValorItem) * (1.5/100)) END,"
+                sql += "	   ALIQUOTA_INSS = CASE WHEN ISNULL(ProdutorRuralRecolhimentoFunrural,'N') = 'S' THEN Convert(varchar(10),'0,0') ELSE Convert(varchar(10),'1,2') END,"
+                sql += "	   VALORCALCULADO_INSS = CASE WHEN ISNULL(ProdutorRuralRecolhimentoFunrural,'N') = 'S' THEN CONVERT(DECIMAL(12,2),0) ELSE CONVERT(DECIMAL(12,2),sum(ValorItem) * (1.2/100)) END,"
+                sql += "	   ALIQUOTA_RAT = CASE WHEN ISNULL(ProdutorRuralRecolhimentoFunrural,'N') = 'S' THEN Convert(varchar(10),'0,0') ELSE Convert(varchar(10),'0,1') END,"
+                sql += "	   VALORCALCULADO_RAT = CASE WHEN ISNULL(ProdutorRuralRecolhimentoFunrural,'N') = 'S' THEN CONVERT(DECIMAL(12,2),0) ELSE CONVERT(DECIMAL(12,2),sum(ValorItem) * (0.1/100)) END,"
+                sql += "	   ALIQUOTA_SENAR = Convert(varchar(10),'0,2'),"
+                sql += "	   VALORCALCULADO_SENAR = CONVERT(DECIMAL(12,2),sum(ValorItem) * (0.2/100))"
                 sql += "  FROM [" & DateBaseSped & "].dbo.R1400 r (NOLOCK), [" & DateBaseSped & "].dbo.Participante p (NOLOCK), [" & DateBaseSped & "].dbo.TORROREXCaixaEntrada e (NOLOCK)"
                 sql += " WHERE	r.COD_ITEM = p.cnpjcpf"
                 sql += " And	r.CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
@@ -499,7 +498,7 @@ Public Class TORROREXProdutorRuralConsolidado
                 sql += " AND Ano	= " & Funcoes.aspas(CStr(txtCompetencia.Value.Year))
                 sql += " AND Mes	= " & Funcoes.aspas(CStr(txtCompetencia.Value.Month))
                 sql += " AND MUN = 'P_RURAL'"
-                sql += " GROUP BY r.ANo, r.mes, r.caixaentrada, r.cod_item, r.mun,p.razaosocial,r.CaixaEntrada, e.Nome, p.CPFProdutorRural"
+                sql += " GROUP BY r.ANo, r.mes, r.caixaentrada, r.cod_item, r.mun,p.razaosocial,r.CaixaEntrada, e.Nome, p.CPFProdutorRural, p.ProdutorRuralRecolhimentoFunrural "
                 cmd.CommandText = sql
 
                 cmd.ExecuteNonQuery()
@@ -507,6 +506,13 @@ Public Class TORROREXProdutorRuralConsolidado
 
             sql = "Update #TempCalc"
             sql += " Set VALOR_DEVOLUCAO = VL_ENTRADA - VL_DEVOLUCAO"
+            cmd.CommandText = sql
+            cmd.ExecuteNonQuery()
+
+            sql = "UPDATE #TempCalc SET VALORCALCULADO		    = Case when VALORCALCULADO		 < 0 then 0 else VALORCALCULADO end,"
+            sql += " 			    VALORCALCULADO_INSS	    = Case when VALORCALCULADO_INSS  < 0 then 0 else VALORCALCULADO_INSS end,"
+            sql += " 			    VALORCALCULADO_RAT	    = Case when VALORCALCULADO_RAT	 < 0 then 0 else VALORCALCULADO_RAT end,"
+            sql += " 			    VALORCALCULADO_SENAR	= Case when VALORCALCULADO_SENAR < 0 then 0 else VALORCALCULADO_SENAR end"
             cmd.CommandText = sql
             cmd.ExecuteNonQuery()
 
