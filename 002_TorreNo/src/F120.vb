@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Holds one F120 record (PIS/COFINS credits on depreciation/amortization of fixed assets) in
 ''' public string fields, kept in the F120 table of the SPED database. Callers set the inbox
-''' (through the constructor), ANO, MES, NAT_BC_CRED, CST_PIS, CST_COFINS and IDENT_BEM_IMOB, which
-''' together pick the row, before calling Select, Alterar or Excluir.
+''' (through the constructor), ANO, MES, NAT_BC_CRED, CST_PIS, CST_COFINS, IDENT_BEM_IMOB, COD_CTA,
+''' ALIQ_PIS and ALIQ_COFINS, which together pick the row, before calling Select, Alterar or Excluir.
 ''' </summary>
 Public Class F120
 
@@ -191,6 +191,10 @@ Public Class F120
         AdicionaParametro(DESC_BEM_IMOB)
         AdicionaParametro(CodCred)
         ChaveF120()
+        SQL += " AND COD_CTA=? AND ALIQ_PIS=? AND ALIQ_COFINS=?"
+        AdicionaParametro(COD_CTA)
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_PIS))
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_COFINS))
         Return Executa()
     End Function
 
@@ -198,6 +202,10 @@ Public Class F120
         cmd.Parameters.Clear()
         SQL = "DELETE F120"
         ChaveF120()
+        SQL += " AND COD_CTA=? AND ALIQ_PIS=? AND ALIQ_COFINS=?"
+        AdicionaParametro(COD_CTA)
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_PIS))
+        AdicionaParametro(Funcoes.ParametroSQLDecimal(ALIQ_COFINS))
         Return Executa()
     End Function
 

@@ -179,7 +179,8 @@ Public Class frmF120
 
         Dim LRegistroF120 As New F120(MySettingsConnectionStringMYGASGER, MySettingsConnectionStringCENTRALIZADOR, ConnectionStringSPED, CaixaEntrada)
 
-        ' The delete is keyed only on month, year, NAT_BC_CRED, the two CSTs and IDENT_BEM_IMOB.
+        ' The delete is keyed on month, year, NAT_BC_CRED, the two CSTs, IDENT_BEM_IMOB, and the
+        ' account and rates of the record loaded, which the screen keeps locked.
         With LRegistroF120
             .MES = Format(Me.dtpCompetencia.Value.Month, "00")
             .ANO = Me.dtpCompetencia.Value.Year
@@ -187,6 +188,9 @@ Public Class frmF120
             .CST_PIS = Mid(Me.cmbCST_PIS.Text, 1, 2)
             .CST_COFINS = Mid(Me.cmbCST_COFINS.Text, 1, 2)
             .IDENT_BEM_IMOB = Mid(Me.cmbIDENT_BEM_IMOB.Text, 1, 2)
+            .COD_CTA = Me.cmbCOD_CTA.Text.ToString().Trim
+            .ALIQ_PIS = Me.txtALIQ_PIS.Text.Trim()
+            .ALIQ_COFINS = Me.txtALIQ_COFINS.Text.Trim()
 
             If Not .ExcluirRegistroF120() Then
                 MsgBox("Exclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
