@@ -315,7 +315,7 @@ Partial Public Class RFDMonitorTransmissao
                         ' of this inbox and skips the FIM log line.
                         MesName = Format(CDate(Tabela.Tables("Tabela").Rows(iItem)("DataEvento").ToString.Trim), "MM-yyyy")
 
-                        ChaveAcessoNF = Tabela.Tables("Tabela").Rows(iItem)("ChaveAcessoNFE").ToString.Trim
+                        ChaveAcessoNF = Tabela.Tables("Tabela").Rows(iItem)("ChaveAcessoNFC").ToString.Trim
                         XML = Tabela.Tables("Tabela").Rows(iItem)("EventoXML").ToString.Trim
                         arquivo_ok = False
 
