@@ -117,11 +117,15 @@ Bloco_Saldo:
 
     ''' <summary>
     ''' Every total is reset to "0,00" first, so switching states never leaves the previous state's
-    ''' figures. If the UF is blank or IgnorarSPEDSefaz is set, the boxes stay at zero.
+    ''' figures. If the UF is blank or IgnorarSPEDSefaz is set, the boxes stay at zero and the
+    ''' editing buttons stay disabled.
     ''' </summary>
     Private Sub cmbUF_DIFAL_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbUF_DIFAL.SelectedIndexChanged
 
         dtgE316.Columns.Clear()
+        btnSalvar_DIFAL.Enabled = False
+        btnAdicionar_DIFAL.Enabled = False
+        btnLimparDIFAL.Enabled = False
 
         txtVL_TOT_DEBITOS_DIFAL.Text = "0,00"
         txtVL_OUT_DEB_DIFAL.Text = "0,00"
@@ -181,8 +185,8 @@ Bloco_Saldo:
                 ' TC is SC plus the prior credit box, which already includes FCP.
                 txtTC_DIFAL.Text = Format(Funcoes.MyVal(txtSC_DIFAL.Text) + Funcoes.MyVal(txtVL_SLD_CRED_ANT_DIFAL.Text), "###,###,##0.00")
 
-                ' OperacaoProibida is read after CalcularE310 has run. Here the editing buttons
-                ' are only ever enabled.
+                ' OperacaoProibida is read after CalcularE310 has run. The editing buttons, turned
+                ' off above, are enabled again only for a permitted operation.
                 If Not OperacaoProibida Then
 
                     btnSalvar_DIFAL.Enabled = True

@@ -47,22 +47,24 @@ Public Class IcmsAAjustesLivrosTests
     End Sub
 
     <Fact>
-    Public Sub ApuracaoICMS_UFProibidaOuEmBrancoDesligaOsBotoesDaST()
-        ' A state chosen in an open competence enables the ST buttons; the next state, once the
-        ' operation is prohibited, or a blank one must not keep them (the base's errors are answered).
-        Using Respostas As New RespostasMensagens(DialogResult.OK), Tela As New TorreNo.frmApuracaoICMS()
-            Dim UF = Controle(Of ComboBox)(Tela, "cmbUF"), Salvar = Controle(Of Button)(Tela, "btnSalvarST")
-            UF.Items.AddRange(New Object() {"", "RJ", "SP"})
-            UF.SelectedIndex = 1
-            Assert.True(Salvar.Enabled)
-            GetType(TorreNo.frmApuracaoICMS).GetField("OperacaoProibida", Membros).SetValue(Tela, True)
-            UF.SelectedIndex = 2
-            Assert.False(Salvar.Enabled Or Controle(Of Button)(Tela, "btnAdicionarST").Enabled Or Controle(Of Button)(Tela, "btnLimparST").Enabled)
-            GetType(TorreNo.frmApuracaoICMS).GetField("OperacaoProibida", Membros).SetValue(Tela, False)
-            UF.SelectedIndex = 1
-            UF.SelectedIndex = 0
-            Assert.False(Salvar.Enabled)
-        End Using
+    Public Sub ApuracaoICMS_UFProibidaOuEmBrancoDesligaOsBotoesDaSTEDoDIFAL()
+        ' A state chosen in an open competence enables the ST (or DIFAL) buttons; the next state, once
+        ' the operation is prohibited, or a blank one must not keep them (the base's errors are answered).
+        For Each Nomes In {({"cmbUF", "btnSalvarST", "btnAdicionarST", "btnLimparST"}), ({"cmbUF_DIFAL", "btnSalvar_DIFAL", "btnAdicionar_DIFAL", "btnLimparDIFAL"})}
+            Using Respostas As New RespostasMensagens(DialogResult.OK), Tela As New TorreNo.frmApuracaoICMS()
+                Dim UF = Controle(Of ComboBox)(Tela, Nomes(0)), Salvar = Controle(Of Button)(Tela, Nomes(1))
+                UF.Items.AddRange(New Object() {"", "RJ", "SP"})
+                UF.SelectedIndex = 1
+                Assert.True(Salvar.Enabled)
+                GetType(TorreNo.frmApuracaoICMS).GetField("OperacaoProibida", Membros).SetValue(Tela, True)
+                UF.SelectedIndex = 2
+                Assert.False(Salvar.Enabled Or Controle(Of Button)(Tela, Nomes(2)).Enabled Or Controle(Of Button)(Tela, Nomes(3)).Enabled)
+                GetType(TorreNo.frmApuracaoICMS).GetField("OperacaoProibida", Membros).SetValue(Tela, False)
+                UF.SelectedIndex = 1
+                UF.SelectedIndex = 0
+                Assert.False(Salvar.Enabled)
+            End Using
+        Next
     End Sub
 
     <Fact>
