@@ -48,7 +48,8 @@ Partial Public Class frmRFDM110M510
             Exit Sub
         End If
 
-        If Not ConsistenciasM510() Then Exit Sub
+        ' As for M110, deletion skips only the available-credit check.
+        If Not ConsistenciasM510(True) Then Exit Sub
 
         If MsgBox("Deseja Excluir o Registro?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "MENSAGEM") = MsgBoxResult.No Then Exit Sub
 

@@ -21,7 +21,7 @@ Partial Public Class frmRFDM110M510
     ''' This returns True only when every check passes. Each failure shows its message and leaves
     ''' the result False. Dropping the combo open points the user at the empty field.
     ''' </summary>
-    Private Function ConsistenciasM510() As Boolean
+    Private Function ConsistenciasM510(Optional ByVal Exclusao As Boolean = False) As Boolean
         ConsistenciasM510 = False
 
         Dim DadosM110M510 As M110M510
@@ -80,9 +80,9 @@ Partial Public Class frmRFDM110M510
         End If
 
 
-        ' The available-credit check runs only for the first credit-indicator option and only
-        ' after the duplicate check has passed.
-        If cmbIndCredOriM510.SelectedIndex = "0" Then
+        ' The available-credit check runs only for the first credit-indicator option, not for a
+        ' deletion, and only after the duplicate check has passed.
+        If cmbIndCredOriM510.SelectedIndex = "0" And Not Exclusao Then
 
             Dim cn As OleDbConnection = Nothing
             Try

@@ -157,19 +157,21 @@ Public Class FederalApuracaoPisCofinsTests
     End Sub
 
     <Fact>
-    Public Sub AjusteCredito_ExcluirAjusteM110DeOperacoesProprias_NaoPassaPeloCreditoDisponivel()
+    Public Sub AjusteCredito_ExcluirAjusteM110OuM510DeOperacoesProprias_NaoPassaPeloCreditoDisponivel()
         ' The available credit already has the stored adjustment subtracted: deleting it goes
         ' straight to the question, with no credit lookup (which would need the base).
-        Using Respostas As New Tests.RespostasMensagens(DialogResult.No), Tela As New TorreNo.frmRFDM110M510
-            For Each Combo In {"cmbCodCredM110", "cmbIndCredOriM110", "cmbCOD_AJM110", "cmbIND_AJM110"}
-                Controle(Of ComboBox)(Tela, Combo).Items.Add("0-Escolhido")
-                Controle(Of ComboBox)(Tela, Combo).SelectedIndex = 0
-            Next
-            Controle(Of TextBox)(Tela, "txtAliquotaM110").Text = "1,65"
-            Controle(Of TextBox)(Tela, "txtVL_AJM110").Text = "600,00"
-            Dispara(Tela, "btnExcluirM110_Click", Tela, EventArgs.Empty)
-            Assert.Equal("Deseja Excluir o Registro?", Assert.Single(Respostas.Mensagens))
-        End Using
+        For Each Registro In {"M110", "M510"}
+            Using Respostas As New Tests.RespostasMensagens(DialogResult.No), Tela As New TorreNo.frmRFDM110M510
+                For Each Combo In {"cmbCodCred", "cmbIndCredOri", "cmbCOD_AJ", "cmbIND_AJ"}
+                    Controle(Of ComboBox)(Tela, Combo & Registro).Items.Add("0-Escolhido")
+                    Controle(Of ComboBox)(Tela, Combo & Registro).SelectedIndex = 0
+                Next
+                Controle(Of TextBox)(Tela, "txtAliquota" & Registro).Text = "1,65"
+                Controle(Of TextBox)(Tela, "txtVL_AJ" & Registro).Text = "600,00"
+                Dispara(Tela, "btnExcluir" & Registro & "_Click", Tela, EventArgs.Empty)
+                Assert.Equal("Deseja Excluir o Registro?", Assert.Single(Respostas.Mensagens))
+            End Using
+        Next
     End Sub
 
     <Fact>
