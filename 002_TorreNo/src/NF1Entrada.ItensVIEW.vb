@@ -415,6 +415,11 @@ Partial Public Class NF1Entrada
 
             RS.Close()
 
+            ' The invoice total is worked out as R1400 works out a document's value: products less
+            ' discount, plus freight, insurance, other charges, ICMS ST and IPI.
+            Dim ValorNota As Double = Funcoes.MyVal(TotalProduto) - Funcoes.MyVal(Desconto) + Funcoes.MyVal(ValorFrete) + Funcoes.MyVal(ValorSeguro) +
+                                      Funcoes.MyVal(ValorOutras) + Funcoes.MyVal(ValorICMSSubs) + Funcoes.MyVal(TotalIPI)
+
             SQL = " Update TORROREXNota1"
             SQL = SQL + " set BaseICMS = " + Funcoes.SQLDecimal(BaseICMS) + ","
             SQL = SQL + " ValorICMS = " + Funcoes.SQLDecimal(ValorICMS) + ","
@@ -428,9 +433,9 @@ Partial Public Class NF1Entrada
             SQL = SQL + " TotalIPI = " + Funcoes.SQLDecimal(TotalIPI) + ","
             SQL = SQL + " TotalPIS = " + Funcoes.SQLDecimal(TotalPIS) + ","
             SQL = SQL + " TotalCOFINS = " + Funcoes.SQLDecimal(TotalCOFINS) + ","
-            ' ValorTotal and ValorTotalManual both receive the summed item ValTot.
-            SQL = SQL + " ValorTotal = " + Funcoes.SQLDecimal(TotalProduto) + ","
-            SQL = SQL + " ValorTotalManual = " + Funcoes.SQLDecimal(TotalProduto)
+            ' ValorTotal and ValorTotalManual both receive the invoice total.
+            SQL = SQL + " ValorTotal = " + Funcoes.SQLDecimal(ValorNota) + ","
+            SQL = SQL + " ValorTotalManual = " + Funcoes.SQLDecimal(ValorNota)
             SQL = SQL + " where CaixaEntrada = " & Funcoes.aspas(CaixaEntrada)
             SQL = SQL + " and Numero  = " + CStr(Val(Numero))
             SQL = SQL + " and Serie = " & Funcoes.aspas(Serie)
