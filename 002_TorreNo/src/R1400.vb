@@ -651,10 +651,10 @@ Public Class R1400
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
-            dtAdapter.Fill(Dataset, "Tabela")
+            dtAdapter.Fill(Dataset, "Notas")
 
             dgv.DataSource = Dataset
-            dgv.DataMember = "Tabela"
+            dgv.DataMember = "Notas"
 
         Catch ex As OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
@@ -714,10 +714,10 @@ Public Class R1400
 
             cmd.CommandText = SQL
             dtAdapter.SelectCommand = cmd
-            dtAdapter.Fill(Dataset, "Tabela")
+            dtAdapter.Fill(Dataset, "Notas")
 
             dgv.DataSource = Dataset
-            dgv.DataMember = "Tabela"
+            dgv.DataMember = "Notas"
 
         Catch ex As OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
@@ -900,10 +900,10 @@ Public Class R1400
 
             dtAdapter.SelectCommand = cmd
 
-            dtAdapter.Fill(Dataset, "Tabela")
+            dtAdapter.Fill(Dataset, "NotasDevolucoes")
 
             dgv.DataSource = Dataset
-            dgv.DataMember = "Tabela"
+            dgv.DataMember = "NotasDevolucoes"
 
         Catch ex As OleDbException
             MsgBox("Erro No Banco de Dados: " & ex.Message, MsgBoxStyle.Critical, "MENSAGEM DE ERRO")
