@@ -222,9 +222,9 @@ Public Class frmGiaSubItens
             Exit Sub
         End If
 
-        ' Only a positive balance blocks saving. Cell validation already rejects edits that would
-        ' take it below zero.
-        If CDec(txtValorE110.Text) > 0 Then
+        ' Any balance other than zero blocks saving. Cell validation rejects typed edits that would
+        ' take it below zero, but load-time values and dialog entries are not checked there.
+        If CDec(txtValorE110.Text) <> 0 Then
             MsgBox("O Saldo á atingir deve ser igual a 0 para Salvar as alterações feitas na tela!", MsgBoxStyle.Exclamation, "MENSAGEM")
             Exit Sub
         End If

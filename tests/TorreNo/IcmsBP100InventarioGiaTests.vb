@@ -144,6 +144,16 @@ Public Class IcmsBP100InventarioGiaTests
         Assert.Equal("012", Tabelas().PegaUFGIA("27", "RJ"))
     End Sub
 
+    <Fact>
+    Public Sub GiaSubItens_SaldoNegativoNaoSalva()
+        ' Subitems loaded or added from the dialog can pass the adjustment total.
+        Using Tela As TorreNo.frmGiaSubItens = TelaSemConexao(Of TorreNo.frmGiaSubItens)(), Respostas As New RespostasMensagens(DialogResult.No)
+            Membro(Of ToolStripLabel)(Tela, "txtValorE110").Text = "-10"
+            GetType(TorreNo.frmGiaSubItens).GetMethod("btnSalvar_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Tela, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal("O Saldo á atingir deve ser igual a 0 para Salvar as alterações feitas na tela!", Assert.Single(Respostas.Mensagens))
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("1234,56", 15, "000000000123456")>
     <InlineData("", 4, "0000")>
