@@ -577,11 +577,15 @@ Partial Public Class frmTORROREXDivergenciasICMS
             cSQL += "  and CaixaEntrada = " & Funcoes.aspas(CaixaEntrada) & Space(1) & vbCr
             cSQL += "  and ChaveAcessoNFE = CHV_DOC " & Space(1) & vbCr
             cSQL += "  and #t.COD_ITEM = e113.COD_ITEM " & Space(1) & vbCr
-            ' For model '59' every #t row of an item pairs with every E113 row of the same key and
-            ' item code. An item repeated in one coupon therefore multiplies the rows.
+            ' Model '59' rows have no item number to match, so a #t row pairs only with E113 rows
+            ' of the same key and item code. A line whose value some adjustment of that item
+            ' carries, and an adjustment whose value some line carries, are accounted for and left
+            ' out, so an item repeated in one coupon with each line declared gives no rows.
             cSQL += "  and e113.NUM_ITEM = case when #t.COD_MOD = '59' then e113.NUM_ITEM else #t.NUM_ITEM end" & Space(1) & vbCr
             cSQL += "  and OrigemTela ='18'" & Space(1) & vbCr
             cSQL += "  and #t.ValorEstorno <> e113.VL_AJ_ITEM" & Space(1) & vbCr
+            cSQL += "  and (#t.COD_MOD <> '59' or (not exists (select 1 from E113 x (NOLOCK) where x.Ano = e113.Ano and x.Mes = e113.Mes and x.CaixaEntrada = e113.CaixaEntrada and x.OrigemTela = '18' and x.CHV_DOC = e113.CHV_DOC and x.COD_ITEM = e113.COD_ITEM and x.VL_AJ_ITEM = #t.ValorEstorno)" & Space(1) & vbCr
+            cSQL += "  and not exists (select 1 from #t y where y.ChaveAcessoNFE = e113.CHV_DOC and y.COD_ITEM = e113.COD_ITEM and y.ValorEstorno = e113.VL_AJ_ITEM)))" & Space(1) & vbCr
 
 
             cSQL = cSQL & " Update #final" & Space(1) & vbCr
