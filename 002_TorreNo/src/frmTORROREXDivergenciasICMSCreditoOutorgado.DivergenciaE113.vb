@@ -590,13 +590,16 @@ Partial Public Class frmTORROREXDivergenciasICMSCreditoOutorgado
             SQL = SQL & "  and ChaveAcessoNFE = CHV_DOC " & Space(1) & vbCr
             SQL = SQL & "  and #t.COD_ITEM = e113.COD_ITEM " & Space(1) & vbCr
             ' As in the test above, a '59' row pairs with every E113 row of the same key and item.
-            ' A coupon with the same item on two lines therefore produces one #final row for each
-            ' pairing.
+            ' A line whose value some adjustment of that item carries, and an adjustment whose
+            ' value some line carries, are accounted for and left out, so a coupon with the same
+            ' item on two lines, each declared, gives no #final row.
             SQL = SQL & "  and e113.NUM_ITEM = case when #t.COD_MOD = '59' then e113.NUM_ITEM else #t.NUM_ITEM end" & Space(1) & vbCr
             SQL = SQL & "  and OrigemTela ='18'" & Space(1) & vbCr
             ' Only pairs whose values differ are inserted. An item present on both sides with
             ' equal values never reaches #final. A NULL on either side also fails this test.
             SQL = SQL & "  and #t.ValorEstorno <> e113.VL_AJ_ITEM" & Space(1) & vbCr
+            SQL = SQL & "  and (#t.COD_MOD <> '59' or (not exists (select 1 from E113 x (NOLOCK) where x.Ano = e113.Ano and x.Mes = e113.Mes and x.CaixaEntrada = e113.CaixaEntrada and x.OrigemTela = '18' and x.CHV_DOC = e113.CHV_DOC and x.COD_ITEM = e113.COD_ITEM and x.VL_AJ_ITEM = #t.ValorEstorno)" & Space(1) & vbCr
+            SQL = SQL & "  and not exists (select 1 from #t y where y.ChaveAcessoNFE = e113.CHV_DOC and y.COD_ITEM = e113.COD_ITEM and y.ValorEstorno = e113.VL_AJ_ITEM)))" & Space(1) & vbCr
 
             SQL = SQL & " Update #final" & Space(1) & vbCr
             SQL = SQL & " Set  Diferenca = ValorCadastro - ValorE113" & Space(1) & vbCr
