@@ -1093,82 +1093,85 @@ Partial Public Class frmTORROREXDivergenciasICMS
                                                         blnPodeGravarC197 = True
                                                     End If
 
-                                                    Try
-                                                        strCodigoAjuste = "71"
-                                                        objC195.Mes = dtpCompetencia.Value.Month
-                                                        objC195.Ano = Format(dtpCompetencia.Value.Year, "0000")
-                                                        objC195.IND_OPER = IND_OPER
-                                                        objC195.IND_EMIT = IIf(dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim = CaixaEntrada, "0", "1")
-                                                        objC195.COD_PART = dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim
-                                                        objC195.COD_MOD = "55"
-                                                        objC195.COD_SIT = dtg.SelectedRows(k).Cells("COD_SIT").Value.ToString.Trim
-                                                        objC195.SER = dtg.SelectedRows(k).Cells("Serie").Value.ToString.Trim
-                                                        objC195.NUM_DOC = dtg.SelectedRows(k).Cells("Numero").Value.ToString.Trim
-                                                        objC195.TXT_COMPL = ""
+                                                    ' Only a row with both values gets the 71/72 adjustments.
+                                                    If blnPodeGravarC197 = True Then
+                                                        Try
+                                                            strCodigoAjuste = "71"
+                                                            objC195.Mes = dtpCompetencia.Value.Month
+                                                            objC195.Ano = Format(dtpCompetencia.Value.Year, "0000")
+                                                            objC195.IND_OPER = IND_OPER
+                                                            objC195.IND_EMIT = IIf(dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim = CaixaEntrada, "0", "1")
+                                                            objC195.COD_PART = dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim
+                                                            objC195.COD_MOD = "55"
+                                                            objC195.COD_SIT = dtg.SelectedRows(k).Cells("COD_SIT").Value.ToString.Trim
+                                                            objC195.SER = dtg.SelectedRows(k).Cells("Serie").Value.ToString.Trim
+                                                            objC195.NUM_DOC = dtg.SelectedRows(k).Cells("Numero").Value.ToString.Trim
+                                                            objC195.TXT_COMPL = ""
 
-                                                        objC195.OrigemTela = strCodigoAjuste
+                                                            objC195.OrigemTela = strCodigoAjuste
 
-                                                        objC195.COD_ITEM = dtg.SelectedRows(k).Cells("C170_COD_ITEM").Value.ToString.Trim
-                                                        objC195.NUM_ITEM = dtg.SelectedRows(k).Cells("C170_NUM_ITEM").Value.ToString.Trim
+                                                            objC195.COD_ITEM = dtg.SelectedRows(k).Cells("C170_COD_ITEM").Value.ToString.Trim
+                                                            objC195.NUM_ITEM = dtg.SelectedRows(k).Cells("C170_NUM_ITEM").Value.ToString.Trim
 
-                                                        objC195.COD_AJ_APUR = "RJ71000001"
-                                                        objC195.VL_BC_ICMS = "0.00"
-                                                        objC195.ALIQ_ICMS = "0.00"
-                                                        objC195.VL_ICMS = dtg.SelectedRows(k).Cells("ValorICMSSubsCalculado").Value.ToString.Trim
-                                                        objC195.VL_OUTROS = "0.00"
+                                                            objC195.COD_AJ_APUR = "RJ71000001"
+                                                            objC195.VL_BC_ICMS = "0.00"
+                                                            objC195.ALIQ_ICMS = "0.00"
+                                                            objC195.VL_ICMS = dtg.SelectedRows(k).Cells("ValorICMSSubsCalculado").Value.ToString.Trim
+                                                            objC195.VL_OUTROS = "0.00"
 
-                                                        objC195.UF = dtg.SelectedRows(k).Cells("C112_UF").Value.ToString.Trim
+                                                            objC195.UF = dtg.SelectedRows(k).Cells("C112_UF").Value.ToString.Trim
 
-                                                        objC195.ExcluirRegistroC195(strCodigoAjuste, False)
-                                                        objC195.IncluirRegistroC195(strCodigoAjuste)
+                                                            objC195.ExcluirRegistroC195(strCodigoAjuste, False)
+                                                            objC195.IncluirRegistroC195(strCodigoAjuste)
 
-                                                        objC195.ExcluirRegistroC197(strCodigoAjuste)
-                                                        objC195.IncluirRegistroC197(strCodigoAjuste)
-                                                    Catch ex As Exception
-                                                        If MsgBox("Inclusão da Nota Não Efetuada: " & objC195.NUM_DOC & vbCrLf & "Continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.No Then
-                                                            Exit Sub
-                                                        End If
-                                                    End Try
+                                                            objC195.ExcluirRegistroC197(strCodigoAjuste)
+                                                            objC195.IncluirRegistroC197(strCodigoAjuste)
+                                                        Catch ex As Exception
+                                                            If MsgBox("Inclusão da Nota Não Efetuada: " & objC195.NUM_DOC & vbCrLf & "Continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.No Then
+                                                                Exit Sub
+                                                            End If
+                                                        End Try
 
-                                                    Try
-                                                        strCodigoAjuste = "72"
-                                                        objC195.Mes = dtpCompetencia.Value.Month
-                                                        objC195.Ano = Format(dtpCompetencia.Value.Year, "0000")
-                                                        objC195.IND_OPER = IND_OPER
-                                                        objC195.IND_EMIT = IIf(dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim = CaixaEntrada, "0", "1")
-                                                        objC195.COD_PART = dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim
-                                                        objC195.COD_MOD = "55"
-                                                        objC195.COD_SIT = dtg.SelectedRows(k).Cells("COD_SIT").Value.ToString.Trim
-                                                        objC195.SER = dtg.SelectedRows(k).Cells("Serie").Value.ToString.Trim
-                                                        objC195.NUM_DOC = dtg.SelectedRows(k).Cells("Numero").Value.ToString.Trim
-                                                        objC195.TXT_COMPL = ""
+                                                        Try
+                                                            strCodigoAjuste = "72"
+                                                            objC195.Mes = dtpCompetencia.Value.Month
+                                                            objC195.Ano = Format(dtpCompetencia.Value.Year, "0000")
+                                                            objC195.IND_OPER = IND_OPER
+                                                            objC195.IND_EMIT = IIf(dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim = CaixaEntrada, "0", "1")
+                                                            objC195.COD_PART = dtg.SelectedRows(k).Cells("CNPJCPFEmitente").Value.ToString.Trim
+                                                            objC195.COD_MOD = "55"
+                                                            objC195.COD_SIT = dtg.SelectedRows(k).Cells("COD_SIT").Value.ToString.Trim
+                                                            objC195.SER = dtg.SelectedRows(k).Cells("Serie").Value.ToString.Trim
+                                                            objC195.NUM_DOC = dtg.SelectedRows(k).Cells("Numero").Value.ToString.Trim
+                                                            objC195.TXT_COMPL = ""
 
-                                                        objC195.OrigemTela = strCodigoAjuste
+                                                            objC195.OrigemTela = strCodigoAjuste
 
-                                                        objC195.COD_ITEM = dtg.SelectedRows(k).Cells("C170_COD_ITEM").Value.ToString.Trim
-                                                        objC195.NUM_ITEM = dtg.SelectedRows(k).Cells("C170_NUM_ITEM").Value.ToString.Trim
+                                                            objC195.COD_ITEM = dtg.SelectedRows(k).Cells("C170_COD_ITEM").Value.ToString.Trim
+                                                            objC195.NUM_ITEM = dtg.SelectedRows(k).Cells("C170_NUM_ITEM").Value.ToString.Trim
 
-                                                        objC195.COD_AJ_APUR = "RJ71000002"
-                                                        objC195.VL_BC_ICMS = "0.00"
-                                                        objC195.ALIQ_ICMS = "0.00"
-                                                        objC195.VL_ICMS = dtg.SelectedRows(k).Cells("Valor_FCPST").Value.ToString.Trim
-                                                        objC195.VL_OUTROS = "0.00"
+                                                            objC195.COD_AJ_APUR = "RJ71000002"
+                                                            objC195.VL_BC_ICMS = "0.00"
+                                                            objC195.ALIQ_ICMS = "0.00"
+                                                            objC195.VL_ICMS = dtg.SelectedRows(k).Cells("Valor_FCPST").Value.ToString.Trim
+                                                            objC195.VL_OUTROS = "0.00"
 
-                                                        objC195.UF = dtg.SelectedRows(k).Cells("C112_UF").Value.ToString.Trim
+                                                            objC195.UF = dtg.SelectedRows(k).Cells("C112_UF").Value.ToString.Trim
 
-                                                        objC195.ExcluirRegistroC195(strCodigoAjuste, False)
-                                                        objC195.IncluirRegistroC195(strCodigoAjuste)
+                                                            objC195.ExcluirRegistroC195(strCodigoAjuste, False)
+                                                            objC195.IncluirRegistroC195(strCodigoAjuste)
 
-                                                        objC195.ExcluirRegistroC197(strCodigoAjuste)
-                                                        objC195.IncluirRegistroC197(strCodigoAjuste)
+                                                            objC195.ExcluirRegistroC197(strCodigoAjuste)
+                                                            objC195.IncluirRegistroC197(strCodigoAjuste)
 
-                                                        blnGravouC113 = True
+                                                            blnGravouC113 = True
 
-                                                    Catch ex As Exception
-                                                        If MsgBox("Inclusão da Nota Não Efetuada: " & objC195.NUM_DOC & vbCrLf & "Continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.No Then
-                                                            Exit Sub
-                                                        End If
-                                                    End Try
+                                                        Catch ex As Exception
+                                                            If MsgBox("Inclusão da Nota Não Efetuada: " & objC195.NUM_DOC & vbCrLf & "Continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "MENSAGEM") = MsgBoxResult.No Then
+                                                                Exit Sub
+                                                            End If
+                                                        End Try
+                                                    End If
 
                                                 End If
 
@@ -1640,21 +1643,21 @@ Partial Public Class frmTORROREXDivergenciasICMS
                                     Next
 
                                     ' REGISTRO E240 
-                                    For item As Integer = 0 To dtg.Rows.Count - 1
+                                    For item As Integer = 0 To dtg.SelectedRows.Count - 1
                                         objRegE220.REG = "240"
                                         objRegE220.MES = dtpCompetencia.Value.Month
                                         objRegE220.ANO = Format(dtpCompetencia.Value.Year, "0000")
                                         objRegE220.UF = Mid(COD_AJ_APUR_48, 1, 2)
                                         objRegE220.COD_AJ_APUR = COD_AJ_APUR_48
-                                        objRegE220.COD_PART = dtg.Rows(item).Cells("COD_PART").Value.ToString.Trim()
-                                        objRegE220.COD_MOD = dtg.Rows(item).Cells("COD_MOD").Value.ToString.Trim()
-                                        objRegE220.SER = dtg.Rows(item).Cells("SER").Value.ToString.Trim()
+                                        objRegE220.COD_PART = dtg.SelectedRows(item).Cells("COD_PART").Value.ToString.Trim()
+                                        objRegE220.COD_MOD = dtg.SelectedRows(item).Cells("COD_MOD").Value.ToString.Trim()
+                                        objRegE220.SER = dtg.SelectedRows(item).Cells("SER").Value.ToString.Trim()
                                         objRegE220.oSUB = ""
-                                        objRegE220.NUM_DOC = dtg.Rows(item).Cells("NUM_DOC").Value.ToString.Trim()
-                                        objRegE220.COD_ITEM = dtg.Rows(item).Cells("C170_COD_ITEM").Value.ToString.Trim
-                                        objRegE220.CHV_DOC = dtg.Rows(item).Cells("CHV_NFE").Value.ToString.Trim()
-                                        objRegE220.DT_DOC = Format(CDate(dtg.Rows(item).Cells("DT_DOC").Value.ToString.Trim), "dd/MM/yyyy")
-                                        objRegE220.VL_AJ_ITEM = dtg.Rows(item).Cells("VL_ICMS_ST_CADPROD").Value.ToString.Trim()
+                                        objRegE220.NUM_DOC = dtg.SelectedRows(item).Cells("NUM_DOC").Value.ToString.Trim()
+                                        objRegE220.COD_ITEM = dtg.SelectedRows(item).Cells("C170_COD_ITEM").Value.ToString.Trim
+                                        objRegE220.CHV_DOC = dtg.SelectedRows(item).Cells("CHV_NFE").Value.ToString.Trim()
+                                        objRegE220.DT_DOC = Format(CDate(dtg.SelectedRows(item).Cells("DT_DOC").Value.ToString.Trim), "dd/MM/yyyy")
+                                        objRegE220.VL_AJ_ITEM = dtg.SelectedRows(item).Cells("VL_ICMS_ST_CADPROD").Value.ToString.Trim()
                                         objRegE220.ExcluirRegistroE240()
                                         If objRegE220.IncluirRegistroE240() = False Then
                                             MsgBox("Inclusão Não Efetuada!", MsgBoxStyle.Information, "MENSAGEM")
