@@ -494,17 +494,17 @@ Partial Public Class RFDMonitorTransmissao
                                 Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & LinhaCaixa.CaixaEntrada & " - Arquivo Salvo: " & JobCaixaEntrada, ArquivoLogOperacaoDownloadEveCancNFC)
                                 ArquivoSalvo = True
                             Else
-                                If DownloadEmail.Trim.Length <> 0 Then
+                                If DownloadEmailEveCancNFC.Trim.Length <> 0 Then
 
                                     Try
-                                        Funcoes.EnviaEmail(DownloadEmailSMTP, DownloadEmailPorta, DownloadEmailUsuario, DownloadEmailSenha, DownloadEmailAutenticacao, JobCaixaEntrada, "rfdmonitor@fornecedor.example", DownloadEmail, "", "", "XML Baixado da Base do e-Malote da Fornecedora", Mensagem, "", "", False)
+                                        Funcoes.EnviaEmail(DownloadEmailSMTP, DownloadEmailPorta, DownloadEmailUsuario, DownloadEmailSenha, DownloadEmailAutenticacao, JobCaixaEntrada, "rfdmonitor@fornecedor.example", DownloadEmailEveCancNFC, "", "", "XML Baixado da Base do e-Malote da Fornecedora", Mensagem, "", "", False)
 
-                                        Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o Evento Cancelamento NFC da CaixaEntrada: " & LinhaCaixa.CaixaEntrada & " - Arquivo: " & JobCaixaEntrada & " - Email: " & DownloadEmail, ArquivoLogOperacaoDownloadEveCancNFC)
+                                        Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o Evento Cancelamento NFC da CaixaEntrada: " & LinhaCaixa.CaixaEntrada & " - Arquivo: " & JobCaixaEntrada & " - Email: " & DownloadEmailEveCancNFC, ArquivoLogOperacaoDownloadEveCancNFC)
 
                                         ArquivoSalvo = True
 
                                     Catch ex As Exception
-                                        Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o Evento Cancelamento NFC da CaixaEntrada: " & LinhaCaixa.CaixaEntrada & " - Arquivo: " & JobCaixaEntrada & " - Email: " & DownloadEmail & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadEveCancNFC)
+                                        Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o Evento Cancelamento NFC da CaixaEntrada: " & LinhaCaixa.CaixaEntrada & " - Arquivo: " & JobCaixaEntrada & " - Email: " & DownloadEmailEveCancNFC & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadEveCancNFC)
                                         ' A failed e-mail skips the UPDATE, so the event stays
                                         ' unstamped and is selected again on the next run. The
                                         ' jump also abandons this inbox's remaining rows.

@@ -281,6 +281,8 @@ Partial Public Class RFDMonitorTransmissao
         End If
 
         DownloadDestinoEveCancNFE = Funcoes.INIRead(IniFile, "BuddyWinEveCancNFE", "DownloadDestinoEveCancNFE", "")
+        ' Each cancellation-event run mails its own recipient, and the XML download's when it has none.
+        DownloadEmailEveCancNFE = Funcoes.INIRead(IniFile, "BuddyWinEveCancNFE", "DownloadEmailEveCancNFE", DownloadEmail)
         DataHoraImplantacaoDownloadEveCancNFE = Funcoes.INIRead(IniFile, "BuddyWinEveCancNFE", "DataHoraImplantacaoDownloadEveCancNFE", "")
         DownloadUsuarioEveCancNFE = Funcoes.INIRead(IniFile, "BuddyWinCTE", "DownloadUsuarioEveCancNFE", "")
         DataHoraUltimoDownloadEveCancNFE = Funcoes.INIRead(IniFile, "BuddyWinCTE", "DataHoraUltimoDownloadEveCancNFE", "")
@@ -297,6 +299,7 @@ Partial Public Class RFDMonitorTransmissao
         End If
 
         DownloadDestinoEveCancNFC = Funcoes.INIRead(IniFile, "BuddyWinEveCancNFC", "DownloadDestinoEveCancNFC", "")
+        DownloadEmailEveCancNFC = Funcoes.INIRead(IniFile, "BuddyWinEveCancNFC", "DownloadEmailEveCancNFC", DownloadEmail)
         DataHoraImplantacaoDownloadEveCancNFC = Funcoes.INIRead(IniFile, "BuddyWinEveCancNFC", "DataHoraImplantacaoDownloadEveCancNFC", "")
         DownloadUsuarioEveCancNFC = Funcoes.INIRead(IniFile, "BuddyWinCTE", "DownloadUsuarioEveCancNFC", "")
         DataHoraUltimoDownloadEveCancNFC = Funcoes.INIRead(IniFile, "BuddyWinCTE", "DataHoraUltimoDownloadEveCancNFC", "")
@@ -313,6 +316,7 @@ Partial Public Class RFDMonitorTransmissao
         End If
 
         DownloadDestinoEveCancCTE = Funcoes.INIRead(IniFile, "BuddyWinEveCancCTE", "DownloadDestinoEveCancCTE", "")
+        DownloadEmailEveCancCTE = Funcoes.INIRead(IniFile, "BuddyWinEveCancCTE", "DownloadEmailEveCancCTE", DownloadEmail)
         DataHoraImplantacaoDownloadEveCancCTE = Funcoes.INIRead(IniFile, "BuddyWinEveCancCTE", "DataHoraImplantacaoDownloadEveCancCTE", "")
         DownloadUsuarioCancCTE = Funcoes.INIRead(IniFile, "BuddyWinCTE", "DownloadUsuarioCancCTE", "")
         DataHoraUltimoDownloadEveCancCTE = Funcoes.INIRead(IniFile, "BuddyWinCTE", "DataHoraUltimoDownloadEveCancCTE", "")

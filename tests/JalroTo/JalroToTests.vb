@@ -118,6 +118,17 @@ Public Class JalroToTests
     End Sub
 
     <Xunit.Fact>
+    Public Sub EventosCanceladosNFC_SeguemParaODestinatarioDaPropriaSecao()
+        GravaIni()
+        IO.File.AppendAllLines(Caminho("RFD.INI"), {"[DOWNLOADXML]", "DownloadEmail=xml@teste.invalid", "[BuddyWinEveCancNFC]", "DownloadEveCancNFC=S",
+                                                    "ExecutarBuddyWin=S", "DownloadDestinoEveCancNFC=EMAIL", "DownloadEmailEveCancNFC=cancnfc@teste.invalid"})
+
+        Dim Saida As String = RodaJalroTo("")
+
+        Assert.Contains("Executando para o Destino: cancnfc@teste.invalid", Saida)
+    End Sub
+
+    <Xunit.Fact>
     Public Sub LinhaDeComando_ComMenosDeQuatroCamposTerminaRegistrandoOErro()
         GravaIni()
 
