@@ -404,17 +404,17 @@ Partial Public Class RFDMonitorTransmissao
                                 Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo Salvo: " & PathFinal, ArquivoLogOperacaoDownloadEveCancCTE)
                                 EnviarEmailDownload = True
 
-                            ElseIf DownloadEmail.Trim.Length <> 0 Then
+                            ElseIf DownloadEmailEveCancCTE.Trim.Length <> 0 Then
 
                                 Try
                                     Funcoes.EnviaEmail(DownloadEmailSMTP, DownloadEmailPorta, DownloadEmailUsuario, DownloadEmailSenha, DownloadEmailAutenticacao, PathFinal,
-                                        "rfdmonitor@empresa.example", DownloadEmail, _
+                                        "rfdmonitor@empresa.example", DownloadEmailEveCancCTE, _
                                         "", "", "XML Baixado da Base do e-Malote da Empresa Exemplo", Corpo, "", "", False)
 
-                                    Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o Evento Cancelamento CTE da CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo: " & PathFinal & " - Email: " & DownloadEmail, ArquivoLogOperacaoDownloadEveCancCTE)
+                                    Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o Evento Cancelamento CTE da CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo: " & PathFinal & " - Email: " & DownloadEmailEveCancCTE, ArquivoLogOperacaoDownloadEveCancCTE)
                                     EnviarEmailDownload = True
                                 Catch ex As Exception
-                                    Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o Evento Cancelamento NFE da CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo: " & PathFinal & " - Email: " & DownloadEmail & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadEveCancCTE)
+                                    Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o Evento Cancelamento NFE da CaixaEntrada: " & CaixaEntradaPermitida.CaixaEntrada & " - Arquivo: " & PathFinal & " - Email: " & DownloadEmailEveCancCTE & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadEveCancCTE)
                                     ' Exit For leaves the row loop for this mailbox, so the UPDATE
                                     ' is skipped for this and every later row. With an IS NULL
                                     ' filter those rows are picked up again on the next run.

@@ -384,22 +384,22 @@ Partial Public Class RFDMonitorTransmissao
                         End Try
 
                         ' When the destination is PASTA, no e-mail is sent even if
-                        ' DownloadEmail is filled in. The file is only logged and the row is
+                        ' DownloadEmailEveCancNFE is filled in. The file is only logged and the row is
                         ' marked.
                         If DownloadDestinoEveCancNFE = "PASTA" Then
                             Funcoes.GravaLogOperacao("", "", "CaixaEntrada: " & CxEn.CaixaEntrada & " - Arquivo Salvo: " & PathExtracao, ArquivoLogOperacaoDownloadEveCancNFE)
                             ConteudoEstaCorrompido = True
-                        ElseIf DownloadEmail.Trim.Length <> 0 Then
+                        ElseIf DownloadEmailEveCancNFE.Trim.Length <> 0 Then
                             Try
                                 Funcoes.EnviaEmail(DownloadEmailSMTP, DownloadEmailPorta, DownloadEmailUsuario, DownloadEmailSenha, DownloadEmailAutenticacao, _
-                                                   PathExtracao, "rfdmonitor@empresamodelo.example", DownloadEmail, _
+                                                   PathExtracao, "rfdmonitor@empresamodelo.example", DownloadEmailEveCancNFE, _
                                                    "", "", "XML Baixado da Base do e-Malote da Empresa Modelo", AssuntoEmail, "", "", False)
-                                Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o Evento Cancelamento NFE da CaixaEntrada: " & CxEn.CaixaEntrada & " - Arquivo: " & PathExtracao & " - Email: " & DownloadEmail, ArquivoLogOperacaoDownloadEveCancNFE)
+                                Funcoes.GravaLogOperacao("", "", "Email Enviado com Sucesso com o Evento Cancelamento NFE da CaixaEntrada: " & CxEn.CaixaEntrada & " - Arquivo: " & PathExtracao & " - Email: " & DownloadEmailEveCancNFE, ArquivoLogOperacaoDownloadEveCancNFE)
 
                                 ConteudoEstaCorrompido = True
 
                             Catch ex As Exception
-                                Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o Evento Cancelamento NFE da CaixaEntrada: " & CxEn.CaixaEntrada & " - Arquivo: " & PathExtracao & " - Email: " & DownloadEmail & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadEveCancNFE)
+                                Funcoes.GravaLogOperacao("", "", "Erro ao Enviar o Email com o Evento Cancelamento NFE da CaixaEntrada: " & CxEn.CaixaEntrada & " - Arquivo: " & PathExtracao & " - Email: " & DownloadEmailEveCancNFE & " - Erro: " & ex.Message, ArquivoLogOperacaoDownloadEveCancNFE)
                                 ' A failed e-mail leaves this row unmarked and skips the
                                 ' remaining events of this mailbox. The loop resumes with the
                                 ' next mailbox.
